@@ -1,0 +1,172 @@
+Imports System.IO
+Public Class clsLogs
+
+    Private Const fileExtension As String = "log"
+    Private Const fileFolder As String = "Logs"
+
+    Private Function GetDateFormatTitle() As String
+        ' declare and initialize variables and constants
+        Dim clsDateTime As DateTime = DateTime.Now
+        Dim TitleDate As String
+
+        TitleDate = clsDateTime.ToString("yyyyMMdd")
+
+        Return (TitleDate)
+
+    End Function
+
+    Private Function GetDateFormatMessage() As String
+        ' declare and initialize variables and constants
+        Dim clsDateTime As DateTime = DateTime.Now
+        Dim msgDate As String
+
+        msgDate = clsDateTime.ToString("dd-MM-yyyy HH:mm:ss")
+
+        Return (msgDate)
+
+    End Function
+
+    Private Function IsFileExists(ByVal mFile As String) As Boolean
+
+        ' The path is built from the current working directory rather than the program's folder,
+        ' so logs move if the working directory changes.
+        If File.Exists(Directory.GetCurrentDirectory & "\" & fileFolder & "\" & mFile & "." & fileExtension) = True Then
+            Return True
+        Else
+            Return False
+        End If
+
+    End Function
+
+    Private Function CreateFile(ByVal Filename As String) As Boolean
+        ' Declare and initialize variables and constants.
+        Dim strStreamW As FileStream
+        Try
+            ' Creates the Logs folder on first use so that File.Create below can succeed.
+            If Not (Directory.Exists(Directory.GetCurrentDirectory & "\" & fileFolder)) Then
+                Directory.CreateDirectory(Directory.GetCurrentDirectory & "\" & fileFolder)
+            End If
+            If Not (File.Exists(Directory.GetCurrentDirectory & "\" & fileFolder & "\" & Filename & "." & fileExtension)) Then
+                strStreamW = File.Create(Directory.GetCurrentDirectory & "\" & fileFolder & "\" & Filename & "." & fileExtension)
+                ' File.Create returns an open stream, and it is closed at once so the StreamWriter
+                ' can open the same file afterwards.
+                strStreamW.Close()
+            End If
+        Catch ex As Exception
+            Return False
+        End Try
+
+        Return True
+
+    End Function
+
+    Private Function WriteToText(ByVal Filename As String, ByVal Message As String) As Boolean
+        ' Declare and initialize variables and constants.
+
+
+        Dim strStreamWriter As StreamWriter = New StreamWriter(Directory.GetCurrentDirectory & "\" & fileFolder & "\" & Filename & "." & fileExtension, True)
+        ' Response is good.
+        Dim myResponse As Boolean = True
+
+        Try
+            strStreamWriter.WriteLine(Message)
+
+        Catch ex As Exception
+            myResponse = False
+        Finally
+            ' Closing in Finally releases the file even when WriteLine throws.
+            strStreamWriter.Close()
+
+        End Try
+        Return (myResponse)
+
+    End Function
+
+    ''' <summary>
+    ''' MType 0 is application, 1 is server and 2 is database; any other value writes nothing and
+    ''' still returns True.
+    ''' </summary>
+    Public Function WriteMsgLog(ByVal MType As Integer, ByVal Message As String) As Boolean
+        Dim FileNameMsg As String = ""
+        Dim fileContent As String = ""
+
+        Try
+            If MType = 0 Then ' App
+                ' The yyyyMMdd suffix starts a new file at local midnight, and the names sort in
+                ' day order.
+                FileNameMsg = "Msg_" & GetDateFormatTitle()
+                ' Each line reads as the dd-MM-yyyy HH:mm:ss time on a 24-hour clock, then " : ",
+                ' then the message.
+                fileContent = GetDateFormatMessage() & " : " & Message
+                If IsFileExists(FileNameMsg) = False Then
+                    CreateFile(FileNameMsg)
+                End If
+                WriteToText(FileNameMsg, fileContent)
+            ElseIf MType = 1 Then ' Server
+                FileNameMsg = "SvrMsg_" & GetDateFormatTitle()
+                fileContent = GetDateFormatMessage() & " : " & Message
+                If IsFileExists(FileNameMsg) = False Then
+                    CreateFile(FileNameMsg)
+                End If
+                WriteToText(FileNameMsg, fileContent)
+            ElseIf MType = 2 Then ' DB
+                FileNameMsg = "DBMsg_" & GetDateFormatTitle()
+                fileContent = GetDateFormatMessage() & " : " & Message
+                If IsFileExists(FileNameMsg) = False Then
+                    CreateFile(FileNameMsg)
+                End If
+                WriteToText(FileNameMsg, fileContent)
+            End If
+
+        Catch ex As Exception
+            Return False
+
+        End Try
+
+        Return True
+
+    End Function
+
+    ''' <summary>
+    ''' Works like WriteMsgLog but writes to the Err_, SvrErr_ and DBErr_ files.
+    ''' </summary>
+    Public Function WriteErrLog(ByVal MType As Integer, ByVal Message As String) As Boolean
+        Dim FileNameMsg As String = ""
+        Dim fileContent As String = ""
+
+        Try
+            If MType = 0 Then ' App
+                FileNameMsg = "Err_" & GetDateFormatTitle()
+                fileContent = GetDateFormatMessage() & " : " & Message
+                If IsFileExists(FileNameMsg) = False Then
+                    CreateFile(FileNameMsg)
+                End If
+
+                WriteToText(FileNameMsg, fileContent)
+            ElseIf MType = 1 Then ' Server
+                FileNameMsg = "SvrErr_" & GetDateFormatTitle()
+                fileContent = GetDateFormatMessage() & " : " & Message
+                If IsFileExists(FileNameMsg) = False Then
+                    CreateFile(FileNameMsg)
+                End If
+
+                WriteToText(FileNameMsg, fileContent)
+            ElseIf MType = 2 Then ' DB
+                FileNameMsg = "DBErr_" & GetDateFormatTitle()
+                fileContent = GetDateFormatMessage() & " : " & Message
+                If IsFileExists(FileNameMsg) = False Then
+                    CreateFile(FileNameMsg)
+                End If
+
+                WriteToText(FileNameMsg, fileContent)
+            End If
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+        Return True
+
+    End Function
+
+End Class

@@ -1,0 +1,5 @@
+using System.Resources;
+using System.Runtime.InteropServices;
+
+[assembly: NeutralResourcesLanguageAttribute("en")]
+[assembly: ComVisible(false)]

@@ -1,0 +1,50 @@
+Partial Class frmCards
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents scAll As System.Windows.Forms.SplitContainer
+    Friend WithEvents tcCards As TabControl
+    Friend WithEvents tbPersonnel As TabPage
+    Friend WithEvents tbPosition As TabPage
+    Friend WithEvents tbDepartment As TabPage
+    Friend WithEvents tbCards As TabPage
+    Friend WithEvents spconPersonnel As SplitContainer
+    Friend WithEvents dgvPersonnel_Info As DataGridView
+    Friend WithEvents tsPersonnel As ToolStrip
+    Friend WithEvents tsbtnPersonnel_StfEdit As ToolStripButton
+    Friend WithEvents tsbtnPersonnel_StfDel As ToolStripButton
+    Friend WithEvents tsbtnPersonnel_StfReport As ToolStripButton
+    Friend WithEvents tsbtnPersonnel_Close As ToolStripButton
+    Friend WithEvents tsbtnPersonnel_Save As ToolStripButton
+    Friend WithEvents scPosition As SplitContainer
+    Friend WithEvents tsPosition As ToolStrip
+    Friend WithEvents tsbtnPosition_Add As ToolStripButton
+    Friend WithEvents tsbtnPosition_Del As ToolStripButton
+    Friend WithEvents tsbtnPosition_Report As ToolStripButton
+    Friend WithEvents tsbtnPosition_Close As ToolStripButton
+    Friend WithEvents tsbtnPosition_Save As ToolStripButton
+    Friend WithEvents dgvPost As System.Windows.Forms.DataGridView
+    Friend WithEvents txtPost_PostDesc As System.Windows.Forms.TextBox
+    Friend WithEvents txtPost_PostID As System.Windows.Forms.TextBox
+    Friend WithEvents lblPost_Desc As System.Windows.Forms.Label
+    Friend WithEvents lblPost_PostID As System.Windows.Forms.Label
+    Friend WithEvents lblPost_Title As System.Windows.Forms.Label
+    Friend WithEvents scDepartment As SplitContainer
+    Friend WithEvents dgvDept_Info As DataGridView
+    Friend WithEvents txtDept_DeptID As System.Windows.Forms.TextBox
+    Friend WithEvents lblDept_DeptID As System.Windows.Forms.Label
+    Friend WithEvents txtDept_DeptDesc As System.Windows.Forms.TextBox
+    Friend WithEvents lblDept_DeptDesc As System.Windows.Forms.Label
+    Friend WithEvents lblDept_Title As System.Windows.Forms.Label
+    Friend WithEvents tsDepartment As ToolStrip
+    Friend WithEvents tsbtnDepartment_Add As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDepartment_Edit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDepartment_Del As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDepartment_Report As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDepartment_Close As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDepartment_Save As System.Windows.Forms.ToolStripButton
+    Friend WithEvents scCards As SplitContainer
+    Friend WithEvents dgvCards_CardInfo As DataGridView
+    Friend WithEvents cboCards_CardType As ComboBox
+    Friend WithEvents lblCards_CardType As Label
+    Friend WithEvents btnCards_AddUsrDefInfo As Button
+End Class

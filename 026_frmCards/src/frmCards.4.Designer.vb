@@ -1,0 +1,52 @@
+Partial Class frmCards
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblPersonnel_StfDept As System.Windows.Forms.Label
+    Friend WithEvents txtPersonnel_StfName As System.Windows.Forms.TextBox
+    Friend WithEvents lblPersonnel_StfName As System.Windows.Forms.Label
+    Friend WithEvents txtPersonnel_StfNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblPersonnel_StfNo As System.Windows.Forms.Label
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pnlPersonn_Optional As System.Windows.Forms.Panel
+    Friend WithEvents lblPersonnel_StfDOB As System.Windows.Forms.Label
+    Friend WithEvents dtpPersonnel_DOB As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblPersonnel_Email As System.Windows.Forms.Label
+    Friend WithEvents txtPersonnel_StfICNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblPersonnel_StfAdd As System.Windows.Forms.Label
+    Friend WithEvents txtPersonnel_StfEmail As System.Windows.Forms.TextBox
+    Friend WithEvents txtPersonnel_StfAdd As System.Windows.Forms.TextBox
+    Friend WithEvents lblPersonnel_StfICNo As System.Windows.Forms.Label
+    Friend WithEvents txtPersonnel_StfMobile As System.Windows.Forms.TextBox
+    Friend WithEvents lblPersonnel_StfCont1 As System.Windows.Forms.Label
+    Friend WithEvents txtPersonnel_StfCon1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblPersonnel_StfCont2 As System.Windows.Forms.Label
+    Friend WithEvents btnPersonn_Optional As System.Windows.Forms.Button
+    Friend WithEvents ttpCards As System.Windows.Forms.ToolTip
+    Friend WithEvents tsbtnPosition_Cancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnCard_Cancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnPersonnel_Cancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDepartment_Cancel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtCards_TotalCards As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCards_UploadedCard As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnPersonnel_SchdDetails As System.Windows.Forms.Button
+    Friend WithEvents tsbtnDelCard_batch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDelDept As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDelStaff As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDelPost As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDept_Sort As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnPost_Sorting As ToolStripButton
+    Friend WithEvents tsbtnPersonnel_Sorting As ToolStripButton
+    Friend WithEvents tsbtnCard_Sorting As ToolStripButton
+    Friend WithEvents chkCards_CPAccess As CheckBox
+    Friend WithEvents BtnExt_Cards As Button
+    Friend WithEvents tsbtnDateExp_Cards As ToolStripMenuItem
+    Friend WithEvents btnPersonnel_GetMyKad As Button
+    Friend WithEvents PnlExt_Cards As Panel
+    Friend WithEvents nudMonth_Cards As NumericUpDown
+    Friend WithEvents btnCanc_Cards As Button
+    Friend WithEvents btnOK_Cards As Button
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label4 As Label
+End Class

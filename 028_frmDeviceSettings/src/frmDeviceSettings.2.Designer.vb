@@ -1,0 +1,55 @@
+Partial Class frmDeviceSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tabDevSet As System.Windows.Forms.TabControl
+    Friend WithEvents tbDevSet_RdrParam As System.Windows.Forms.TabPage
+    Friend WithEvents tbDevSet_Settings As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtDevSet_Param_Tag As System.Windows.Forms.TextBox
+    Friend WithEvents txtDevSet_Param_UnitNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtDevSet_Param_CType As System.Windows.Forms.TextBox
+    Friend WithEvents txtDevSet_Param_Desc As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDevSet_Param_AreaOut As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtDevSet_Param_AreaIn As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cboDevSet_Param_Keypad As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents cboDevSet_Param_CardPIN As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDevSet_Param_CardDB As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDevSet_Param_PDTZ As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDevSet_Param_LAP As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDevSet_Param_EventType As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDevSet_Param_LRTZ As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDevSet_Param_AutoLRTZ As System.Windows.Forms.ComboBox
+    Friend WithEvents chkDevSet_Dev_APDTZ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_ALRTZ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_Sec As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_PIN As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_LRT As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_Custcode As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_Holiday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_Date As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDevSet_Dev_All As System.Windows.Forms.CheckBox
+    Friend WithEvents cboDevSet_Dev_Sec_OnOff As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents clbDevSet_Dev_Rdr As System.Windows.Forms.CheckedListBox
+    Friend WithEvents btnDevSet_Dev_Send As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_Dev_Close As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_Dev_PLR As System.Windows.Forms.Button
+    Friend WithEvents tbDevSet_PIN As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents clbDevSet_PIN_Rdr As System.Windows.Forms.CheckedListBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnDevSet_PIN_Save As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_PIN_Edit As System.Windows.Forms.Button
+    Friend WithEvents txtDevSet_PIN_Code As System.Windows.Forms.TextBox
+    Friend WithEvents btnDevSet_PIN_Cancel As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_PIN_Close As System.Windows.Forms.Button
+End Class

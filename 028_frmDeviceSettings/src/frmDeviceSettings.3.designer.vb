@@ -1,0 +1,51 @@
+Partial Class frmDeviceSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnDevSet_PIN_Send As System.Windows.Forms.Button
+    Friend WithEvents tbDevSet_RdrTZ As System.Windows.Forms.TabPage
+    Friend WithEvents tbDevSet_Hol As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnDevSet_Hol_Add As System.Windows.Forms.Button
+    Friend WithEvents tvDevSet_Hol As System.Windows.Forms.TreeView
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txtDevSet_Hol_Desc As System.Windows.Forms.TextBox
+    Friend WithEvents dtpDevSet_Hol_Date As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtDevSet_Hol_Tag As System.Windows.Forms.TextBox
+    Friend WithEvents btnDevSet_Hol_Close As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_Hol_Save As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_Hol_Del As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_Hol_Edit As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents tvDevSet_PIN As System.Windows.Forms.TreeView
+    Friend WithEvents btnDevSet_PIN_Add As System.Windows.Forms.Button
+    Friend WithEvents lblDevSet_PINCode_StaffName As System.Windows.Forms.Label
+    Friend WithEvents txtDevSet_PIN_StaffName As System.Windows.Forms.TextBox
+    Friend WithEvents btnDevSett_PIN_StfNoSel As System.Windows.Forms.Button
+    Friend WithEvents tbDevSet_DoorAcc As System.Windows.Forms.TabPage
+    Friend WithEvents tbDevSet_FlrAcc As System.Windows.Forms.TabPage
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents btnDevSet_Hol_Report As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_Hol_Cancel As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Add As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Save As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Close As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Report As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Del As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Edit As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Cancel As System.Windows.Forms.Button
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents tvDevSet_DoorAcc As System.Windows.Forms.TreeView
+    Friend WithEvents txtDevSet_DoorAcc_Desc As System.Windows.Forms.TextBox
+    Friend WithEvents lblAcc_Desc As System.Windows.Forms.Label
+    Friend WithEvents txtDevSet_DoorAcc_Tag As System.Windows.Forms.TextBox
+    Friend WithEvents lblAcc_Tag As System.Windows.Forms.Label
+    Friend WithEvents lblAcc_DefAcc As System.Windows.Forms.Label
+    Friend WithEvents btnDevSet_DoorAcc_Remove As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_DoorAcc_Insert As System.Windows.Forms.Button
+    Friend WithEvents tvDevSet_DoorAcc_Timers As System.Windows.Forms.TreeView
+    Friend WithEvents lblAcc_Timers As System.Windows.Forms.Label
+    Friend WithEvents dgvDevSet_DoorAcc_Acc As System.Windows.Forms.DataGridView
+End Class

@@ -1,0 +1,64 @@
+Partial Class frmDeviceSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lstDevSet_DoorAcc_TZ As System.Windows.Forms.ListBox
+    Friend WithEvents lstDevSet_DoorAcc_DoorUnit As System.Windows.Forms.ListBox
+    Friend WithEvents lblAcc_Door As System.Windows.Forms.Label
+    Friend WithEvents lblAcc_TZ As System.Windows.Forms.Label
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents btnDevSet_FlrAcc_Cancel As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_FlrAcc_Save As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_FlrAcc_Close As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_FlrAcc_Report As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_FlrAcc_Del As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_FlrAcc_Edit As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_FlrAcc_Add As System.Windows.Forms.Button
+    Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents tvDevSet_FlrAcc As System.Windows.Forms.TreeView
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents btnDevSet_FlrAcc_Remove As System.Windows.Forms.Button
+    Friend WithEvents btnDevSet_FlrAcc_Insert As System.Windows.Forms.Button
+    Friend WithEvents tvDevSet_FlrAcc_Flr As System.Windows.Forms.TreeView
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents dgvDevSet_FlrAcc_Acc As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lstDevSet_FlrAcc_FZ As System.Windows.Forms.ListBox
+    Friend WithEvents lstDevSet_FlrAcc_Lift As System.Windows.Forms.ListBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents txtDevSet_FlrAcc_Desc As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents txtDevSet_FlrAcc_Tag As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents navDevSet_Param As BindingNavigator
+    Friend WithEvents bnciDevInfo_RdrCountItem As ToolStripLabel
+    Friend WithEvents bnmfirstDevInfo_Rdr As ToolStripButton
+    Friend WithEvents bnmprevDevInfo_Rdr As ToolStripButton
+    Friend WithEvents bnsDevInfo_Rdr1 As ToolStripSeparator
+    Friend WithEvents bnpiDevInfo_Rdr As ToolStripTextBox
+    Friend WithEvents bnsDevInfo_Rdr2 As ToolStripSeparator
+    Friend WithEvents bnmnextDevInfo_Rdr As ToolStripButton
+    Friend WithEvents bnmlastDevInfo_Rdr As ToolStripButton
+    Friend WithEvents bnsDevInfo_Rdr3 As ToolStripSeparator
+    Friend WithEvents tsbtnDevInfo_RdrShow As ToolStripButton
+    Friend WithEvents tssepDevInfo_Rdr1 As ToolStripSeparator
+    Friend WithEvents tsbtn_RdrEdit As ToolStripButton
+    Friend WithEvents tsbtn_RdrCancel As ToolStripButton
+    Friend WithEvents tsbtn_RdrSave As ToolStripButton
+    Friend WithEvents tsbtn_RdrSend As ToolStripButton
+    Friend WithEvents tssepDevInfo_Rdr2 As ToolStripSeparator
+    Friend WithEvents tsbtnDevInfo_RdrClose As ToolStripButton
+    Friend WithEvents tssepDevInfo_Rdr3 As ToolStripSeparator
+    Friend WithEvents pnlDevInfo_Wait As Panel
+    Friend WithEvents Label40 As Label
+    Friend WithEvents btnDevSet_PIN_Delete As Button
+    Friend WithEvents btnDevSet_PIN_Remove As Button
+    Friend WithEvents btnDevSet_PIN_Clear As Button
+    Friend WithEvents colAccDoor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colAccTZ As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmRptSort
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlRptSort_DoorTimer As System.Windows.Forms.Panel
+    Friend WithEvents chkRptSort_DoorTmrShowAll As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_DoorTmrEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_DoorTmrStart As System.Windows.Forms.ComboBox
+    Friend WithEvents lblRptSort_DoorTZEnd As System.Windows.Forms.Label
+    Friend WithEvents lblRptSort_DoorTZStart As System.Windows.Forms.Label
+    Friend WithEvents lblRptSort_DoorTmrTtl As System.Windows.Forms.Label
+    Friend WithEvents btnRptSort_Cancel As System.Windows.Forms.Button
+    Friend WithEvents btnRptSort_View As System.Windows.Forms.Button
+    Friend WithEvents pnlRptSort_DoorTZ As System.Windows.Forms.Panel
+    Friend WithEvents chkRptSort_DoorTZShowall As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_DoorTZEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_DoorTZStart As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents pnlRptSort_DoorAcc As System.Windows.Forms.Panel
+    Friend WithEvents chkRptSort_DoorAccShowall As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_DoorAccEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_DoorAccStart As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents pnlRptSort_Person As System.Windows.Forms.Panel
+    Friend WithEvents cboRptSort_PersonPostEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_PersonDeptEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_PersonNameEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_PersonStfNoEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_PersonPostStart As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_PersonDeptStart As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_PersonNameStart As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_PersonStfNoStart As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents chkRptSort_PersonWorkSchd As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_PersonDateJoined As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_PersonPost As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_PersonDept As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_PersonName As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_PersonStfNo As System.Windows.Forms.CheckBox
+    Friend WithEvents dtpRptSort_PersonJoinedEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_PersonJoinedStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents nudRptSort_PersonWorkEnd As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudRptSort_PersonWorkStart As System.Windows.Forms.NumericUpDown
+    Friend WithEvents pnlRptSort_Cards As System.Windows.Forms.Panel
+    Friend WithEvents cboRptSort_CardsDeptEnd As System.Windows.Forms.ComboBox
+End Class

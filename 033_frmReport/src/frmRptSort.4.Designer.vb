@@ -1,0 +1,49 @@
+Partial Class frmRptSort
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkRptSort_CardLocDate As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_CardLocCardNo As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_CardLocAreaEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_CardLocAreaStart As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpRptSort_CardLocTimeEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_CardLocTimeStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_CardLocDateEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_CardLocDateStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents pnlRptSort_SysUsr As System.Windows.Forms.Panel
+    Friend WithEvents cboRptSort_SysUsrGrpEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_SysUsrGrpStart As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_SysUsrUNameEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_SysUsrUNameStart As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents chkRptSort_SysUsrGrp As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_SysUsrName As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_SysUsrUName As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_SysUsrNameEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_SysUsrNameStart As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlRptSort_SysGrp As System.Windows.Forms.Panel
+    Friend WithEvents chkRptSort_SysGrpAll As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_SysGrpEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_SysGrpStart As System.Windows.Forms.ComboBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents pnlRptSort_AuditTrail As System.Windows.Forms.Panel
+    Friend WithEvents dtpRptSort_AuditTrail_DateEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_AuditTrail_DateStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkRptSort_AuditTrail_Date As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_AuditTrail_UsrEnd As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_AuditTrail_UsrStart As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents cboRptSort_LiftAccE As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_LiftAccS As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRptSort_LiftAcc As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_CPAcc As System.Windows.Forms.CheckBox
+    Friend WithEvents cboRptSort_CPAcc As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCardRptOrderBy As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents PnlRptSort_Unreg As System.Windows.Forms.Panel
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmRptSort
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboRptSort_ETag As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptSort_STag As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpRptSort_ETime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_STime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_EDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptSort_SDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkRptSort_Tag As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptSort_Time As System.Windows.Forms.CheckBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cboRptSort_SortUnreg As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlRptSort_DevInfo As System.Windows.Forms.Panel
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents cbbRpt_SortRdr As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cbbRpt_AreaOutE As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRpt_AreaOut As System.Windows.Forms.CheckBox
+    Friend WithEvents cbbRpt_AreaOutS As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbRpt_AreaInE As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRpt_AreaIn As System.Windows.Forms.CheckBox
+    Friend WithEvents cbbRpt_AreaInS As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbRpt_CtrlTypeE As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbRpt_UnitNoE As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbRpt_RdrTagE As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRpt_CtrlType As System.Windows.Forms.CheckBox
+    Friend WithEvents cbbRpt_CtrlTypeS As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRpt_UnitNo As System.Windows.Forms.CheckBox
+    Friend WithEvents cbbRpt_UnitNoS As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRpt_RdrTag As System.Windows.Forms.CheckBox
+    Friend WithEvents cbbRpt_RdrTagS As System.Windows.Forms.ComboBox
+    Friend WithEvents PnlRptSort_APBStatus As System.Windows.Forms.Panel
+    Friend WithEvents cbbAPB_eStfNo As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAPB_StfNo As System.Windows.Forms.CheckBox
+    Friend WithEvents cbbAPB_sStfNo As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbAPB_ePost As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbAPB_sPost As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbAPB_eDept As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbAPB_sDept As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAPB_Post As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAPB_Dept As System.Windows.Forms.CheckBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents dtpAPB_eTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpAPB_sTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpAPB_eDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpAPB_sDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+End Class

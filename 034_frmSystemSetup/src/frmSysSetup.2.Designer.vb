@@ -1,0 +1,60 @@
+Partial Class frmSysSetup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tabSystemSetup As System.Windows.Forms.TabControl
+    Friend WithEvents TabCompConf As System.Windows.Forms.TabPage
+    Friend WithEvents TabSerNDatabase As System.Windows.Forms.TabPage
+    Friend WithEvents panelCustCode As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblCustCode As System.Windows.Forms.Label
+    Friend WithEvents txtCompName As System.Windows.Forms.TextBox
+    Friend WithEvents lblCompName As System.Windows.Forms.Label
+    Friend WithEvents Code08 As System.Windows.Forms.TextBox
+    Friend WithEvents Code07 As System.Windows.Forms.TextBox
+    Friend WithEvents Code06 As System.Windows.Forms.TextBox
+    Friend WithEvents Code05 As System.Windows.Forms.TextBox
+    Friend WithEvents Code04 As System.Windows.Forms.TextBox
+    Friend WithEvents Code03 As System.Windows.Forms.TextBox
+    Friend WithEvents Code02 As System.Windows.Forms.TextBox
+    Friend WithEvents Code01 As System.Windows.Forms.TextBox
+    Friend WithEvents lblCode07 As System.Windows.Forms.Label
+    Friend WithEvents lblCode05 As System.Windows.Forms.Label
+    Friend WithEvents lblCode03 As System.Windows.Forms.Label
+    Friend WithEvents lblCode01 As System.Windows.Forms.Label
+    Friend WithEvents lblCode02 As System.Windows.Forms.Label
+    Friend WithEvents lblCode04 As System.Windows.Forms.Label
+    Friend WithEvents lblCode06 As System.Windows.Forms.Label
+    Friend WithEvents lblCode08 As System.Windows.Forms.Label
+    Friend WithEvents txtServerLoc As System.Windows.Forms.TextBox
+    Friend WithEvents lblServerLoc As System.Windows.Forms.Label
+    Friend WithEvents TabsysConf As System.Windows.Forms.TabPage
+    Friend WithEvents btnSlctDataLoc As System.Windows.Forms.Button
+    Friend WithEvents lblDataLoc As System.Windows.Forms.Label
+    Friend WithEvents chkCfg_APB As System.Windows.Forms.CheckBox
+    Friend WithEvents checkAlarm As System.Windows.Forms.CheckBox
+    Friend WithEvents checkExpiry As System.Windows.Forms.CheckBox
+    Friend WithEvents btnClose_SvrData As System.Windows.Forms.Button
+    Friend WithEvents btnEdit_SvrData As System.Windows.Forms.Button
+    Friend WithEvents btnCancel_SvrData As System.Windows.Forms.Button
+    Friend WithEvents btnUpdate_SvrData As System.Windows.Forms.Button
+    Friend WithEvents btnCloseComp As System.Windows.Forms.Button
+    Friend WithEvents btnEdit_CompConfig As System.Windows.Forms.Button
+    Friend WithEvents btnCancelComp As System.Windows.Forms.Button
+    Friend WithEvents btnupdate_CompConfig As System.Windows.Forms.Button
+    Friend WithEvents btnClose_SysConfig As System.Windows.Forms.Button
+    Friend WithEvents btnUpdate As System.Windows.Forms.Button
+    Friend WithEvents cboConfig_SQLSvr As System.Windows.Forms.ComboBox
+    Friend WithEvents Search_Msg As System.Windows.Forms.Panel
+    Friend WithEvents lbl_Busy As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtConnRetryDelay As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtMaxConnRetry As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtAutoLogoutTime As System.Windows.Forms.TextBox
+    Friend WithEvents chkAutoLogoutTime As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents CheckUpdate_DateTime As System.Windows.Forms.CheckBox
+
+End Class

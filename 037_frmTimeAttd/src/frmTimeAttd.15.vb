@@ -1,0 +1,357 @@
+Imports System.Data.SqlClient
+Imports System.Drawing.Color
+Imports System.Globalization
+Imports System.Math
+
+Partial Public Class frmTimeAttd
+    Inherits System.Windows.Forms.Form
+
+    '//-- 20130415
+
+    Private Function CalculateWorkingHours(ByVal StaffList As ArrayList, ByVal WorkSchdSet As ArrayList, ByVal TransStartDate As String, ByVal TransEndDate As String) As Boolean
+        Dim AttdRecord As String
+        Dim DB As clsDB.clsDatabase
+        Dim clause As String
+        Dim FlexWorkMaxOTHours, FlexWorkMaxOTMinute As Integer
+        Dim FlexWorkBreakGraceBeforeStart As Integer
+        Dim FlexWorkBreakGraceAfterStart As Integer
+        Dim FlexWorkBreakDuration As Integer
+        Dim WorkingDayListing, HolidayDayListing As ArrayList
+        Dim UnprocessRecord As ArrayList
+        Dim InTime, OutTime, StartBreakTime, EndBreakTime, WDayStartTime, WDayEndTime As String
+        Dim TransData As DataSet
+        Dim WorkIn_WorkOut As String(,)
+        Dim WkInTime As String = ""
+        Dim WoutTime As String = ""
+        Dim TotalTReg As Decimal
+        Dim T_TOT, T_TROT As Decimal
+        Dim AllWorkInOut As String
+
+        Dim Remark As String
+
+        Dim FlexWHH, FlexWHM As Integer
+
+        Dim TCounter As Integer
+        Dim StartCount As Integer
+
+
+        'Added on 20130211
+        WorkIn_WorkOut = New String(31, 1) {}
+
+        '20120410
+        TransData = New DataSet
+
+        '//-- Added on 2012/04/25
+        WDayStartTime = Nothing
+        WDayEndTime = Nothing
+
+        '//-- Added on 2013/02/04
+        StartBreakTime = Nothing
+        EndBreakTime = Nothing
+
+        '//-- Added on 2013/01/22
+        InTime = Nothing
+        OutTime = Nothing
+
+        AllWorkInOut = Nothing
+
+        UnprocessRecord = New ArrayList()
+        WorkingDayListing = New ArrayList()
+        HolidayDayListing = New ArrayList()
+
+        Remark = Nothing
+
+        FlexWorkBreakDuration = 0
+        FlexWorkBreakGraceBeforeStart = 0
+        FlexWorkBreakGraceAfterStart = 0
+        FlexWorkMaxOTMinute = 0
+        FlexWorkMaxOTHours = 0
+
+        '//-- Added on 2012/02/17
+        clause = Nothing
+
+        DB = New clsDB.clsDatabase
+        '20140507
+        DB.DBServer = DBPath
+        Try
+
+            ' Earlier results for the range are removed before anything is inserted. If this
+            ' fails, the function stops before writing.
+            If Not ClearTimeAttendanceRecords(TransStartDate, TransEndDate) Then
+                txtTA_PAD_BarMsg.Text = "Unable to clean time attendance records! Processing data will be terminated"
+                LOG.WriteErrLog(clsLogs.clsLogs.LOGErrCode.E0001, "frmTimeAttd - CalculateWorkingHours : Unable to clean attendance records")
+                Return False
+            End If
+
+            txtTA_PAD_BarMsg.Text = "Cleaning of time attendance records done!"
+
+            '//-- 20130415
+            If lbxSelectedTimeAttdReader.Items.Count > 0 Then
+                ' Each reader name has its single quotes doubled so it stays inside the SQL
+                ' literal. With no reader selected, clause stays empty and all readers count.
+                clause = "AND ( DevTag = '" & Replace(lbxSelectedTimeAttdReader.Items.Item(0).ToString, "'", "''") & "'"
+                If lbxSelectedTimeAttdReader.Items.Count > 1 Then
+                    For TCounter = 1 To lbxSelectedTimeAttdReader.Items.Count - 1
+                        clause += " OR DevTag = '" & Replace(lbxSelectedTimeAttdReader.Items.Item(TCounter).ToString, "'", "''") & "'"
+                    Next
+                End If
+                clause += ")"
+            End If
+
+            '20120410
+            AttdRecord = "SELECT TransDate, TransTime, TransUser " & _
+                "FROM TransRecord " & _
+                "WHERE (TransDate >= '" & Replace(TransStartDate, "'", "''") & "' AND TransDate <= '" & Replace(TransEndDate, "'", "''") & "') " & _
+                "AND (TransCode = '01' OR TransCode = '02') " & clause & " ORDER BY TransUser, TransDate, TransTime"
+            If Not DB.ExecuteSQLTable(AttdRecord, TransData) Then
+                MsgBox("Unable to load transactions from database", MsgBoxStyle.Exclamation, "MAIS Client")
+                LOG.WriteErrLog(clsLogs.clsLogs.LOGErrCode.E0001, "frmTimeAttd - CalculateWorkingHours : Failed to retrieve info from TransRecord table <" & AttdRecord & ">")
+                Return False
+            End If
+            '//-- End of modificaton 20120410
+
+
+            GetHoliday(WorkingDayListing, HolidayDayListing)
+
+
+            For TCounter = 0 To StaffList.Count - 1
+
+                txtTA_PAD_BarMsg.Text = "Processing " & TCounter & " of " & StaffList.Count & " cards"
+
+                ' WorkIn_WorkOut has rows 0 to 31, one per day of the month, and this call fills
+                ' it for the current staff member.
+                If Not GetWorkInOutTime(WorkIn_WorkOut, TransData, StaffList(TCounter), Mid(TransStartDate, 7, 2), Mid(TransEndDate, 7, 2)) Then
+                    MsgBox("Unable to get WorkIn and WorkOut time.")
+                    Return False
+                End If
+
+                ' Only the day part of each date drives this loop, and the year and month come
+                ' from the start date alone, so a range must stay inside one month. The
+                ' date-picker handler keeps the range that way.
+                For StartCount = Mid(TransStartDate, 7, 2) To Mid(TransEndDate, 7, 2)
+                    Dim MyDateTime As DateTime = New DateTime(Mid(TransStartDate, 1, 4), Mid(TransStartDate, 5, 2), CInt(String.Format("{0:00}", StartCount)), MyCalendar)
+                    ' With Monday as the first day this gives 1 to 7, so MyWeekDay - 1 is the
+                    ' WorkSchd column.
+                    Dim MyWeekDay As Integer = Weekday(MyDateTime, FirstDayOfWeek.Monday)
+                    Dim MyDateTimeStr As String
+                    MyDateTimeStr = Mid(TransStartDate, 1, 4) + Mid(TransStartDate, 5, 2) + String.Format("{0:00}", StartCount)
+
+                    ' Skipped days still advance the progress bar, so its count matches the
+                    ' maximum set by the caller.
+                    If (UnprocessRecord.IndexOf(StaffList(TCounter) & "|" & Mid(TransStartDate, 1, 6) & String.Format("{0:00}", StartCount) & "|") >= 0) Then
+                        pgbTA_PAD.Value += 1
+                    ElseIf (MyDateTimeStr > Date.Now.Date.ToString("yyyyMMdd")) Then
+                        pgbTA_PAD.Value += 1
+                    Else
+
+                        If Schd(CInt(WorkSchdSet(TCounter))).Type = "FIX" Then
+
+                            RetrieveWorkSchedule(MyWeekDay, WDayStartTime, WDayEndTime, OutTime, InTime, StartBreakTime, EndBreakTime, AllWorkInOut, WorkSchdSet(TCounter), 0, 0)
+
+
+                            '//-- Adde on 2014/05/11
+                            WDayStartTime = FormatTimeStr(WDayStartTime)
+                            WDayEndTime = FormatTimeStr(WDayEndTime)
+
+                            InTime = FormatTimeStr(InTime)
+                            OutTime = FormatTimeStr(OutTime)
+
+                            StartBreakTime = FormatTimeStr(StartBreakTime)
+                            EndBreakTime = FormatTimeStr(EndBreakTime)
+
+                            CalcNormalWorkSchd(TransStartDate, WDayStartTime, InTime, OutTime, WDayEndTime, StartBreakTime, EndBreakTime, AllWorkInOut, WorkIn_WorkOut, StartCount, WorkingDayListing, HolidayDayListing, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark, WorkSchdSet(TCounter))
+                        ElseIf Schd(CInt(WorkSchdSet(TCounter))).Type = "FLEX" Then
+
+                            '//-- Worktime in hours and hours of break before start work
+                            FlexWHH = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).TotalWorkHours_Hours
+                            FlexWHM = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).TotalWorkHours_Min
+                            WDayStartTime = FormatTimeStr(FlexWorkSchd(CInt(WorkSchdSet(TCounter))).StartWorkTime)
+                            FlexWorkBreakGraceBeforeStart = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).GraceBeforeStart
+                            FlexWorkBreakGraceAfterStart = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).GraceAfterStart
+                            FlexWorkBreakDuration = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).BreakDuration
+                            FlexWorkMaxOTHours = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).MaxOTDuration
+                            FlexWorkMaxOTMinute = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).MinOTDurationStart
+
+                            ' WorkSchd_Type 0, 1 and 2 map to the labels the flexible calculation
+                            ' receives.
+                            Select Case WorkSchd(CInt(WorkSchdSet(TCounter)), MyWeekDay - 1).WorkSchd_Type
+                                Case 0
+                                    AllWorkInOut = "Work Day"
+                                Case 1
+                                    AllWorkInOut = "Off Day"
+                                Case 2
+                                    AllWorkInOut = "Holiday"
+                            End Select
+
+                            CalcFlexibleWorkSchd(TransStartDate, FlexWHH, FlexWHM, WDayStartTime, FlexWorkBreakGraceBeforeStart, FlexWorkBreakGraceAfterStart, FlexWorkBreakDuration, FlexWorkMaxOTHours, FlexWorkMaxOTMinute, AllWorkInOut, WorkIn_WorkOut, StartCount, WorkingDayListing, HolidayDayListing, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
+
+                        End If
+
+                        ' An empty clock time is stored as "00:00".
+                        If WkInTime = "" Then WkInTime = "00:00"
+                        If WoutTime = "" Then WoutTime = "00:00"
+
+                        InsertIntoAttendanceDB(StaffList(TCounter), Mid(TransStartDate, 1, 4) & Mid(TransStartDate, 5, 2) & String.Format("{0:00}", StartCount), WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
+
+                        '20120413
+                        Application.DoEvents()
+
+                        pgbTA_PAD.Value += 1
+                    End If
+                Next
+
+                Application.DoEvents()
+                ' This is the extra per-staff step counted by the "+ 1" in the caller's maximum.
+                pgbTA_PAD.Value += 1
+
+            Next
+        Catch ex As Exception
+            LOG.WriteErrLog(clsLogs.clsLogs.LOGErrCode.E0001, "frmTimeAttd - CalculateWorkingHours : " & ex.Message)
+        Finally
+            ' This runs on every path, including the early Return False exits, so the connection
+            ' is always closed.
+            DB.Close()
+        End Try
+
+
+    End Function
+
+    Private Sub StartProcessing()
+        Dim StartDate, EndDate As String
+        Dim TempMonth As Object
+        Dim TempYear As Object
+        Dim MDay As String
+
+        Try
+            StartDate = ""
+            EndDate = ""
+
+            SetPADControl("P"c)
+            pgbTA_PAD.Value = 0
+
+            '//-- Added on 2011/12/08
+            txtTA_PAD_BarMsg.Text = "Cleaning of time attendance records"
+
+            '//-- Added on 2011/12/06
+            GetModifiedAttd()
+
+
+            If rdoTA_PAD_Daily.Checked = True Then
+
+                ' The text is read as dd?MM?yyyy by position and rearranged to yyyyMMdd.
+                StartDate = Mid(txtTA_PAD_Date.Text, 7, 4) & Mid(txtTA_PAD_Date.Text, 4, 2) & Mid(txtTA_PAD_Date.Text, 1, 2)
+                ' One day plus the extra per-staff step makes 2 steps, and the two passes make 4.
+                pgbTA_PAD.Maximum = (StaffList.Count) * 4
+                ' CalculateWorkingHours clears the range's earlier records, so it runs before the
+                ' second pass.
+                CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, StartDate)
+
+                '//-- Added on 2011/12/29
+                '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
+                '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
+                CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, StartDate)
+
+                '//-- Added on 2013/01/03
+                AuditTrail("Process daily attendance data for <" & StartDate & ">", "Time Attendance", "Process Daily Data")
+
+            ElseIf rdoTA_PAD_Monthly.Checked = True Then
+
+                TempYear = nudTA_PAD_Year.Value
+                ' Combo index 0 is taken as January, and the month number is zero-padded to two
+                ' digits.
+                TempMonth = String.Format("{0:00}", cboTA_PAD_Month.SelectedIndex + 1)
+
+                StartDate = TempYear & TempMonth & "01"
+                ' DaysInMonth is always at least 28, so the day part is always two digits.
+                EndDate = TempYear & TempMonth & DateTime.DaysInMonth(CInt(TempYear), CInt(TempMonth))
+                ' One step is counted per day plus one per staff, for each of the two passes. For
+                ' example, 10 staff in a 30-day month gives 10 * 31 * 2 = 620.
+                pgbTA_PAD.Maximum = (StaffList.Count) * (DateTime.DaysInMonth(CInt(TempYear), CInt(TempMonth)) + 1) * 2
+
+                '//=> For check in, half-day OT
+                CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate)
+                '//-- End of modification on 2014/06/04
+                '//-- Added on 2011/12/29
+                '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
+                '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
+                CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate)
+
+                '//-- Added on 2013/01/03
+                AuditTrail("Process monthly attendance data for <" & TempMonth & ">", "Time Attendance", "Process Monthly Data")
+            Else
+
+                MDay = DateDiff(DateInterval.Day, dtpTA_PAD_SDate.Value, dtpTA_PAD_EDate.Value)
+                StartDate = dtpTA_PAD_SDate.Value.ToString("yyyyMMdd")
+                EndDate = dtpTA_PAD_EDate.Value.ToString("yyyyMMdd")
+                ' MDay is the gap in days, so the range holds MDay + 1 days plus one extra step
+                ' per staff, for each of the two passes. A range from the 1st to the 10th gives
+                ' MDay = 9 and 11 steps per staff per pass.
+                pgbTA_PAD.Maximum = (StaffList.Count) * (MDay + 2) * 2
+
+                '//--- CheckInOut Only for AdjustTimeAttendance and Half-day OT Only
+                CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate)
+
+                '//-- Added on 2011/12/29
+                '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
+                '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
+                CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate)
+
+                '//-- Added on 2013/01/03
+                AuditTrail("Process attendance data from <" & StartDate & "> to <" & EndDate & ">", "Time Attendance", "Process Range Data")
+            End If
+
+            txtTA_PAD_BarMsg.Text = "Time attendance records process completed successfully!"
+
+            SetPADControl("D"c)
+
+        Catch ex As Exception
+            LOG.WriteErrLog(clsLogs.clsLogs.LOGErrCode.E0001, "frmTimeAttd - StartProcessing : " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub dtpTA_PAD_SDate_EDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpTA_PAD_SDate.ValueChanged, dtpTA_PAD_EDate.ValueChanged
+
+        '//-- Added on 20120828
+        Dim DateFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
+        Dim DaysInMonth As String
+        Dim DaysInMonth2 As String
+
+
+        ' This keeps the range inside one month and year, with the start day not after the end
+        ' day, because CalculateWorkingHours loops over days within the start date's month only.
+        If sender.Name = dtpTA_PAD_SDate.Name Then
+            ' Setting Value on the other picker raises this handler again for it. By then both
+            ' pickers are in the same month with start day not after end day, so nothing changes
+            ' and it stops.
+            If dtpTA_PAD_SDate.Value.Day > dtpTA_PAD_EDate.Value.Day Or dtpTA_PAD_SDate.Value.Month <> dtpTA_PAD_EDate.Value.Month Or dtpTA_PAD_SDate.Value.Year <> dtpTA_PAD_EDate.Value.Year Then
+                If dtpTA_PAD_SDate.Value.Day > dtpTA_PAD_EDate.Value.Day Then
+                    dtpTA_PAD_EDate.Value = dtpTA_PAD_SDate.Value
+                Else
+                    ' This moves the end date into the start date's month and caps its day at that
+                    ' month's length. For example, an end day of 31 becomes 30 in a 30-day month.
+                    DaysInMonth = System.DateTime.DaysInMonth(dtpTA_PAD_SDate.Value.Year, dtpTA_PAD_SDate.Value.Month)
+                    If dtpTA_PAD_EDate.Value.Day > DaysInMonth Then
+                        dtpTA_PAD_EDate.Value = Convert.ToDateTime(dtpTA_PAD_SDate.Value.Month & "/" & DaysInMonth & "/" & dtpTA_PAD_SDate.Value.Year, DateFormat)
+                    Else
+                        dtpTA_PAD_EDate.Value = Convert.ToDateTime(dtpTA_PAD_SDate.Value.Month & "/" & dtpTA_PAD_EDate.Value.Day & "/" & dtpTA_PAD_SDate.Value.Year, DateFormat)
+                    End If
+                End If
+            End If
+        ElseIf sender.Name = dtpTA_PAD_EDate.Name Then
+            If dtpTA_PAD_EDate.Value.Day < dtpTA_PAD_SDate.Value.Day Or dtpTA_PAD_EDate.Value.Month <> dtpTA_PAD_SDate.Value.Month Or dtpTA_PAD_EDate.Value.Year <> dtpTA_PAD_SDate.Value.Year Then
+                If dtpTA_PAD_EDate.Value.Day < dtpTA_PAD_SDate.Value.Day Then
+                    dtpTA_PAD_SDate.Value = dtpTA_PAD_EDate.Value
+                Else
+                    DaysInMonth2 = System.DateTime.DaysInMonth(dtpTA_PAD_EDate.Value.Year, dtpTA_PAD_EDate.Value.Month)
+                    If dtpTA_PAD_SDate.Value.Day > DaysInMonth2 Then
+                        dtpTA_PAD_EDate.Value = Convert.ToDateTime(dtpTA_PAD_EDate.Value.Month & "/" & DaysInMonth2 & "/" & dtpTA_PAD_EDate.Value.Year, DateFormat)
+                    Else
+                        ' This moves the start date into the end date's month and keeps its day.
+                        dtpTA_PAD_SDate.Value = Convert.ToDateTime(dtpTA_PAD_EDate.Value.Month & "/" & dtpTA_PAD_SDate.Value.Day & "/" & dtpTA_PAD_EDate.Value.Year, DateFormat)
+                    End If
+                End If
+            End If
+        End If
+
+    End Sub
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmTimeAttd
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboTA_PAD_Week As System.Windows.Forms.ComboBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents dtpTA_PAD_SDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTA_PAD_EDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents rdoTA_PAD_Range As System.Windows.Forms.RadioButton
+    Friend WithEvents cboTA_Rpt_Monthly_Dept_To As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_Monthly_StaffNo_To As System.Windows.Forms.ComboBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_Daily_StaffNo_To As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTA_Rpt_Daily_StaffNo_From As System.Windows.Forms.ComboBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_Daily_Remarks_To As System.Windows.Forms.ComboBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents lblDailyAttdRemarksTo As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_Daily_Department_To As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTA_Rpt_Daily_Name_To As System.Windows.Forms.ComboBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_Daily_Name_From As System.Windows.Forms.ComboBox
+    Friend WithEvents rdoTA_Rpt_Daily_Name As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoTA_Rpt_Daily_StaffNo As System.Windows.Forms.RadioButton
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_TS_Department_To As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTA_Rpt_TS_Name_To As System.Windows.Forms.ComboBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_TS_StaffNo_To As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTA_Rpt_TS_StaffNo_From As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTA_Rpt_TS_Name_From As System.Windows.Forms.ComboBox
+    Friend WithEvents rdoTA_Rpt_TS_StaffNo As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoTA_Rpt_TS_Name As System.Windows.Forms.RadioButton
+    Friend WithEvents cboTA_Rpt_MonthSumm_Department_To As System.Windows.Forms.ComboBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents lblTA_MonthlySumm_StaffNo As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents cboTA_Rpt_MonthSumm_StaffNo_To As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTA_Rpt_MonthSumm_StaffNo_From As System.Windows.Forms.ComboBox
+    Friend WithEvents tbAttdEditor As System.Windows.Forms.TabPage
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblTA_AttEditor_StaffNo As System.Windows.Forms.Label
+    Friend WithEvents cboTA_AttdEditor_StaffNo As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents btnTA_AttdEditor_Close As System.Windows.Forms.Button
+    Friend WithEvents btnTA_AttdEditor_Edit As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmTimeAttd
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnTA_AttdEditor_Update As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents dgvTA_AttdEditor_Data As System.Windows.Forms.DataGridView
+    Friend WithEvents txtTA_AttdEditor_Name As TextBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents btnTA_AttdEditor_Cancel As Button
+    Friend WithEvents pnlTA_AttdEditor_NoRecord As Panel
+    Friend WithEvents Label53 As Label
+    Friend WithEvents lnkAttd_AttdEditor_RemarksMngt As LinkLabel
+    Friend WithEvents pnlAttd_FlexibleSchd As Panel
+    Friend WithEvents pnlAttd_FixedSchd As Panel
+    Friend WithEvents Label59 As Label
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label54 As Label
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents Label65 As Label
+    Friend WithEvents Label66 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents Label69 As Label
+    Friend WithEvents Label57 As Label
+    Friend WithEvents Label71 As Label
+    Friend WithEvents Label73 As Label
+    Friend WithEvents btnTA_WS_Update As Button
+    Friend WithEvents btnTA_WS_Close As Button
+    Friend WithEvents btnTA_WS_Default As Button
+    Friend WithEvents btnTA_WS_Edit As Button
+    Friend WithEvents btnTA_WS_Cancel As Button
+    Friend WithEvents Label75 As Label
+    Friend WithEvents Label76 As Label
+    Friend WithEvents Label72 As Label
+    Friend WithEvents Label68 As Label
+    Friend WithEvents txtAttd_WS_Flex_StartWorkTime As TextBox
+    Friend WithEvents Label67 As Label
+    Friend WithEvents Label74 As Label
+    Friend WithEvents chkAttd_WS_Flex_EnableStartWork As CheckBox
+    Friend WithEvents rdoAttd_WS_Flexible As RadioButton
+    Friend WithEvents rdoAttd_WS_Fix As RadioButton
+    Friend WithEvents chkAttd_WS_Flex_EnableBreakCalc As CheckBox
+    Friend WithEvents Label55 As Label
+    Friend WithEvents chkAttd_WS_Flex_EnableOT As CheckBox
+    Friend WithEvents nudAttd_WS_Flex_GraceBefore As NumericUpDown
+    Friend WithEvents nudAttd_WS_Flex_MinDurationStart As NumericUpDown
+    Friend WithEvents nudAttd_WS_Flex_MaxOTDuration As NumericUpDown
+    Friend WithEvents nudAttd_WS_Flex_BreakDuration As NumericUpDown
+    Friend WithEvents nudAttd_WS_Flex_GraceAfter As NumericUpDown
+    Friend WithEvents nudAttd_WS_Flex_TWork_Hour As NumericUpDown
+    Friend WithEvents nudAttd_WS_Flex_TWork_Min As NumericUpDown
+    Friend WithEvents pnlFlexSchd_OT As Panel
+    Friend WithEvents pnlFlexSchd_Normal As Panel
+    Friend WithEvents lblTA_WS_Title As Label
+End Class

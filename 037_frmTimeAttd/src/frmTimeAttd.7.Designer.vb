@@ -1,0 +1,4 @@
+Partial Class frmTimeAttd
+    Inherits System.Windows.Forms.Form
+
+End Class

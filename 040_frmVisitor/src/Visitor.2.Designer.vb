@@ -1,0 +1,57 @@
+Partial Class Visitor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tcVisitor As System.Windows.Forms.TabControl
+    Friend WithEvents tabFlrAcc_VS As System.Windows.Forms.TabPage
+    Friend WithEvents tabLiftTZ_VS As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents tvFlrAcc_VS As System.Windows.Forms.TreeView
+    Friend WithEvents rbtnFlrAccMulti_VS As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnFlrAccSingle_VS As System.Windows.Forms.RadioButton
+    Friend WithEvents btnFlrAccRemove_VS As System.Windows.Forms.Button
+    Friend WithEvents btnFlrAccAdd_VS As System.Windows.Forms.Button
+    Friend WithEvents dgvFlrAcc_VS As System.Windows.Forms.DataGridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lstboxFZ_VS As System.Windows.Forms.ListBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lstboxLiftTag_VS As System.Windows.Forms.ListBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtFlrAccDesc_VS As System.Windows.Forms.TextBox
+    Friend WithEvents txtFlrAccTag_VS As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents pnlCtrlBtn_VS As System.Windows.Forms.Panel
+    Friend WithEvents btnFlrAccRpt_VS As System.Windows.Forms.Button
+    Friend WithEvents btnFlrAccSave_VS As System.Windows.Forms.Button
+    Friend WithEvents btnFlrAccNew_VS As System.Windows.Forms.Button
+    Friend WithEvents btnFlrAccDel_VS As System.Windows.Forms.Button
+    Friend WithEvents btnFlrAccEdit_VS As System.Windows.Forms.Button
+    Friend WithEvents btnFlrAccCanc_VS As System.Windows.Forms.Button
+    Friend WithEvents tabTimeAcc_VS As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents tsTZ_VS As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnTimeAccNew_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTimeAccEdit_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTimeAccRpt_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTimeAccClose_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnFlrAccClose_VS As System.Windows.Forms.Button
+    Friend WithEvents colLiftTag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFlrZoneTag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFlrSel As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvLiftTZ_VS As System.Windows.Forms.DataGridView
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents tvTimeAcc_VS As System.Windows.Forms.TreeView
+    Friend WithEvents lblAcc_Desc As System.Windows.Forms.Label
+    Friend WithEvents txtTimeAccTag_VS As System.Windows.Forms.TextBox
+    Friend WithEvents lblAcc_Tag As System.Windows.Forms.Label
+    Friend WithEvents btnTZAdd_VS As System.Windows.Forms.Button
+    Friend WithEvents txtTZTag_VS As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtTimeAccDesc_VS As System.Windows.Forms.TextBox
+    Friend WithEvents tsbtnTimeAccSave_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTimeAccDel_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTimeAccCanc_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlTimeAcc As System.Windows.Forms.Panel
+    Friend WithEvents lstAccLiftTag_VS As System.Windows.Forms.ListBox
+End Class

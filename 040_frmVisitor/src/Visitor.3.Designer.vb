@@ -1,0 +1,53 @@
+Partial Class Visitor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lstNoAccLiftTag_VS As System.Windows.Forms.ListBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents btnDevTagRemove_VS As System.Windows.Forms.Button
+    Friend WithEvents btnDevTagAdd_VS As System.Windows.Forms.Button
+    Friend WithEvents colLiftTag_TZ As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colLiftTZ As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents tsLiftTZ_VS As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnLiftTZEdit_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnLiftTZDetail_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnLiftTZClose_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnLiftTZRpt_VS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tabViewRpt_VS As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer4 As System.Windows.Forms.SplitContainer
+    Friend WithEvents pnlRpt As System.Windows.Forms.Panel
+    Friend WithEvents btnViewRpt_VS As System.Windows.Forms.Button
+    Friend WithEvents cboCPRpt_RptSelect As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCPRpt_RptSelect As System.Windows.Forms.Label
+    Friend WithEvents lblRptTitle_VS As System.Windows.Forms.Label
+    Friend WithEvents pnlTransRpt_VS As System.Windows.Forms.Panel
+    Friend WithEvents cboRptActSort_ECardNo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptActSort_SCardNo As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRptActSort_CardNo As System.Windows.Forms.CheckBox
+    Friend WithEvents CbbStfName As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRptActSort_AllTrans As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkStaff As System.Windows.Forms.CheckBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cboRptActSort_ETag As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRptActSort_STag As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpRptActSort_ETime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptActSort_STime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptActSort_EDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpRptActSort_SDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents clbRptActSort_Trans As System.Windows.Forms.CheckedListBox
+    Friend WithEvents chkRptActSort_Tag As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRptActSort_Time As System.Windows.Forms.CheckBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents PnlRegInfo_VS As System.Windows.Forms.Panel
+    Friend WithEvents btnCancRpt_VS As System.Windows.Forms.Button
+    Friend WithEvents cbbVSRec_LiftAccS As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbVSRec_NameE As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbVSRec_NameS As System.Windows.Forms.ComboBox
+    Friend WithEvents chkVSRec_Name As System.Windows.Forms.CheckBox
+    Friend WithEvents chkVSRec_LiftAcc As System.Windows.Forms.CheckBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cbbVSRec_CardNoE As System.Windows.Forms.ComboBox
+    Friend WithEvents cbbVSRec_CardNoS As System.Windows.Forms.ComboBox
+End Class

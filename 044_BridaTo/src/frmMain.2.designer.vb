@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents msMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSystem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmReport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_ShutDown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Help As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_About As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripContainer1 As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbtnCard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnPersonnel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnUpDownLoad As System.Windows.Forms.ToolStripButton
+    Friend WithEvents stMain As System.Windows.Forms.StatusStrip
+    Friend WithEvents scMain_TransList As System.Windows.Forms.SplitContainer
+    Friend WithEvents scMain_TransMap As System.Windows.Forms.SplitContainer
+    Friend WithEvents tvMain_Map As System.Windows.Forms.TreeView
+    Friend WithEvents picboxMain As System.Windows.Forms.PictureBox
+    Friend WithEvents dgvMain_Trans_All As System.Windows.Forms.DataGridView
+    Friend WithEvents tsmMain_Logout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmTimeAttd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_WorkSchd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_ProcData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_AttdReport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_SysConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_SysGroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_TransColor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Personnel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Department As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Position As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_SysUser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmUserDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Action As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Reaction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMap As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Area As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabMain_Trans As System.Windows.Forms.TabControl
+    Friend WithEvents tbMain_Trans_All As System.Windows.Forms.TabPage
+    Friend WithEvents tbMain_Trans_Door As System.Windows.Forms.TabPage
+    Friend WithEvents tbMain_Trans_System As System.Windows.Forms.TabPage
+    Friend WithEvents tbMain_Trans_Alert As System.Windows.Forms.TabPage
+    Friend WithEvents pnlMain_PicBox As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tsmMain_MapDesign As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents scMain_TV As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnMain_TV_Add As System.Windows.Forms.Button
+    Friend WithEvents btnMain_TV_Edit As System.Windows.Forms.Button
+    Friend WithEvents btnMain_TV_Del As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+End Class

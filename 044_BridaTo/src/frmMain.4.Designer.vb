@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tscboTrans As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents tslblView As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbtnTempCard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbtnDoorParam As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnDevSet As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnArea As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbtnRpt As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssFireEvacualtion As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbtnLogout As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnShutdown As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmiAlarm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_AlmTriggList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_AlmAck As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmDevice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DoorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_DoorParam As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_DevSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_PINCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_DoorAcc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_DoorTZ As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Holiday As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmDevLiftSep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ttssMAIN_Timer As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmMain_Timer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Timezone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmDevGAPB As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmMain_GAPB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsMain_Trans2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiMain2_PLRelease As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMain2_PLRelease2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMain2_DisableOrEnable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_ModuleLift As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_FlrAcc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_LiftFlrZone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmMain_FlrSel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_Flrzone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsNoMod As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmsMain_Trans3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiMain3_DisableOrEnable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsMain_Trans4 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiMain4_DelRdr As System.Windows.Forms.ToolStripMenuItem
+End Class

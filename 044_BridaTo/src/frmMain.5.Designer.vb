@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tmrShowHere As System.Windows.Forms.Timer
+    Friend WithEvents tsslMain_Alarm As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tmrAlarmAlert As System.Windows.Forms.Timer
+    Friend WithEvents tsmMain_AttdEditor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsslMain_StatusMsg As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents AlarmArchiveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TerminalServerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbtnHistory As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsddbtn_History As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnMain_Map_Home As System.Windows.Forms.Button
+    Friend WithEvents btnMain_Map_Refresh As System.Windows.Forms.Button
+    Friend WithEvents btnMain_TV_Exit As System.Windows.Forms.Button
+    Friend WithEvents btnMain_Map_NewDoor As System.Windows.Forms.Button
+    Friend WithEvents btnMain_Map_DesignMap As System.Windows.Forms.Button
+    Friend WithEvents cmsFlrPlanDoor As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmShowDoorLocation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmProperties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents picMain_Map_Back As System.Windows.Forms.Button
+    Friend WithEvents picMain_Map_Forward As System.Windows.Forms.Button
+    Friend WithEvents tsmiMain_Properties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FlrPlanImage As System.Windows.Forms.ImageList
+    Friend WithEvents pnlTransAll As System.Windows.Forms.Panel
+    Friend WithEvents pnlTransDoor As System.Windows.Forms.Panel
+    Friend WithEvents pnlTransSystem As System.Windows.Forms.Panel
+    Friend WithEvents pnlTransAlert As System.Windows.Forms.Panel
+    Friend WithEvents tsmiFireEvacuation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsslMain_CountMsgInQ As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsmMain_ModuleVisitor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiVisitor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLiftTZ_VS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmTimeAcc_VS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLiftAcc_VS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiVisitorRpt_VS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmrGetPBInfo As System.Windows.Forms.Timer
+    Friend WithEvents tmrMsgBox As System.Windows.Forms.Timer
+    Friend WithEvents tsmiMain_LiftProperties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMain_CPProperties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiMain_CPSendDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMain_CPDevParameter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiMain_LiftSendDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiMain_LiftDevParameter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiMain_SendDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+End Class

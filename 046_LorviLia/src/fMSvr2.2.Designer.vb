@@ -1,0 +1,52 @@
+Partial Class fMSvr2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtCommStat As System.Windows.Forms.TextBox
+    Friend WithEvents lblPollingStat As System.Windows.Forms.Label
+    Friend WithEvents lblBus2 As System.Windows.Forms.Label
+    Friend WithEvents lblBus1 As System.Windows.Forms.Label
+    Friend WithEvents lblBus3 As System.Windows.Forms.Label
+    Friend WithEvents lblBus4 As System.Windows.Forms.Label
+    Friend WithEvents txtBusStat1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtBusStat2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtBusStat3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtBusStat4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtCmdQ As System.Windows.Forms.TextBox
+    Friend WithEvents lblCmdQ As System.Windows.Forms.Label
+    Friend WithEvents lblSend As System.Windows.Forms.Label
+    Friend WithEvents lblRcv As System.Windows.Forms.Label
+    Friend WithEvents pboSend1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pboRcv1 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnStart As System.Windows.Forms.Button
+    Friend WithEvents btnPause As System.Windows.Forms.Button
+    Friend WithEvents btnStop As System.Windows.Forms.Button
+    Friend WithEvents btnShutdown As System.Windows.Forms.Button
+    Friend WithEvents lblKey As System.Windows.Forms.Label
+    Friend WithEvents lnkConfigSettings As System.Windows.Forms.LinkLabel
+    Friend WithEvents sPortBus1 As System.IO.Ports.SerialPort
+    Friend WithEvents sPortBus2 As System.IO.Ports.SerialPort
+    Friend WithEvents sPortBus3 As System.IO.Ports.SerialPort
+    Friend WithEvents sPortBus4 As System.IO.Ports.SerialPort
+    Friend WithEvents wskListener1 As AxMSWinsockLib.AxWinsock
+    Friend WithEvents wskClient1 As AxMSWinsockLib.AxWinsock
+    Friend WithEvents wskClient2 As AxMSWinsockLib.AxWinsock
+    Friend WithEvents wskClient3 As AxMSWinsockLib.AxWinsock
+    Friend WithEvents wskClient4 As AxMSWinsockLib.AxWinsock
+    Friend WithEvents wskListener2 As AxMSWinsockLib.AxWinsock
+    Friend WithEvents wskClientA As AxMSWinsockLib.AxWinsock
+    Friend WithEvents noiMAIS As System.Windows.Forms.NotifyIcon
+    Friend WithEvents imlMAIS As System.Windows.Forms.ImageList
+    Friend WithEvents tmrSendCmdTOCounter As System.Windows.Forms.Timer
+    Friend WithEvents tmrCardExp As System.Windows.Forms.Timer
+    Friend WithEvents tmrResetCardAPB As System.Windows.Forms.Timer
+    Friend WithEvents tmrUpdateDateTime As System.Windows.Forms.Timer
+    Friend WithEvents tmrAutoRestart As System.Windows.Forms.Timer
+    Friend WithEvents txtDebugSendWaitTime As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents chkDebugSendString As System.Windows.Forms.CheckBox
+    Friend WithEvents btnDebugSet As System.Windows.Forms.Button
+    Friend WithEvents nudDebugBUS As System.Windows.Forms.NumericUpDown
+    Friend WithEvents tmrBusPollCounter As System.Windows.Forms.Timer
+    Friend WithEvents pboSend2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pboRcv2 As System.Windows.Forms.PictureBox
+End Class

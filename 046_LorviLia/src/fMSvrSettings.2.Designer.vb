@@ -1,0 +1,50 @@
+Partial Class fMSvrSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gboDB As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents cboDBLoc As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDBLoc As System.Windows.Forms.Label
+    Friend WithEvents btnTestDB As System.Windows.Forms.Button
+    Friend WithEvents gboBus As System.Windows.Forms.GroupBox
+    Friend WithEvents lblBus4 As System.Windows.Forms.Label
+    Friend WithEvents lblBus3 As System.Windows.Forms.Label
+    Friend WithEvents lblBus2 As System.Windows.Forms.Label
+    Friend WithEvents lblBus1 As System.Windows.Forms.Label
+    Friend WithEvents lblPort As System.Windows.Forms.Label
+    Friend WithEvents cboBus1_Port As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBus4_Port As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBus3_Port As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBus2_Port As System.Windows.Forms.ComboBox
+    Friend WithEvents lblBaud As System.Windows.Forms.Label
+    Friend WithEvents cboBus4_Baud As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBus3_Baud As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBus2_Baud As System.Windows.Forms.ComboBox
+    Friend WithEvents cboBus1_Baud As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPollTO As System.Windows.Forms.Label
+    Friend WithEvents nudBus4_PollTO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudBus3_PollTO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudBus2_PollTO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudBus1_PollTO As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblReadTO As System.Windows.Forms.Label
+    Friend WithEvents lblSendWait As System.Windows.Forms.Label
+    Friend WithEvents txtBus1_ReadTO As System.Windows.Forms.TextBox
+    Friend WithEvents lblSendWait_Desc As System.Windows.Forms.Label
+    Friend WithEvents lblReadTO_Def As System.Windows.Forms.Label
+    Friend WithEvents txtBus1_SndTime As System.Windows.Forms.TextBox
+    Friend WithEvents txtMsg As System.Windows.Forms.TextBox
+    Friend WithEvents txtBus4_SndTime As System.Windows.Forms.TextBox
+    Friend WithEvents txtBus4_ReadTO As System.Windows.Forms.TextBox
+    Friend WithEvents txtBus3_SndTime As System.Windows.Forms.TextBox
+    Friend WithEvents txtBus3_ReadTO As System.Windows.Forms.TextBox
+    Friend WithEvents txtBus2_SndTime As System.Windows.Forms.TextBox
+    Friend WithEvents txtBus2_ReadTO As System.Windows.Forms.TextBox
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnRestore As System.Windows.Forms.Button
+    Friend WithEvents pnlDBSearching As System.Windows.Forms.Panel
+    Friend WithEvents txtMsgDB As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudBus5_PollTO As System.Windows.Forms.NumericUpDown
+End Class
