@@ -1,6 +1,64 @@
 Imports System.IO
 Public Class clsLogs
 
+    ' Log kinds that callers pass as MType: WriteMsgLog and WriteErrLog write to the
+    ' application (0), server (1) or database (2) files.
+    Public Enum LogLevels
+        NORMAL = 0
+    End Enum
+
+    Public Enum ErrLogType
+        error1 = 0
+    End Enum
+
+    Public Enum lType
+        ErrorLog = 0
+    End Enum
+
+    Public Enum LOGErrCode
+        E0001 = 0
+    End Enum
+
+    Public Enum LogType
+        ERR = 0
+        ErrorLog = 0
+        TA = 0
+        SystemLog = 0
+        DebugError = 0
+    End Enum
+
+    Public Enum ErrorLogLevel
+        ClassLevelError = 0
+    End Enum
+
+    Public Enum iErrSeverity
+        Errors = 0
+    End Enum
+
+    Public Enum EventType
+        CatchError = 0
+        gErr = 0
+    End Enum
+
+    Public Enum LOGTYP
+        Err = 0
+    End Enum
+
+    Public Enum ErrCode
+        AppError = 0
+        VB = 0
+        DATABASE = 2
+        DATA = 2
+    End Enum
+
+    Public Enum TypeList
+        ErrorLog = 0
+    End Enum
+
+    Public Enum EnumErrLevel
+        NONE = 0
+    End Enum
+
     Private Const fileExtension As String = "log"
     Private Const fileFolder As String = "Logs"
 
