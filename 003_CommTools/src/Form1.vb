@@ -124,6 +124,8 @@ Public Class Form1
                 SerPort.BaudRate = 9600
             ElseIf cboCommBaud.SelectedIndex = 1 Then
                 SerPort.BaudRate = 19200
+            ElseIf cboCommBaud.SelectedIndex = 2 Then
+                SerPort.BaudRate = 38400
             End If
 
             If SerPort.IsOpen = False Then
@@ -287,9 +289,9 @@ Public Class Form1
         Dim CheckSum As String
 
 
-        ' The checksum covers the trimmed txtMsgSnd text. The result goes into txtCheckSum, which
-        ' btnSndData appends after that text.
-        Data = Trim(txtMsgSnd.Text)
+        ' The checksum covers the trimmed "data to calculate" text (txtDatCS). The result goes into
+        ' txtCheckSum, which btnSndData appends after the data.
+        Data = Trim(txtDatCS.Text)
         CheckSum = GenerateCheckSum(Data)
 
         txtCheckSum.Text = CheckSum.Trim
