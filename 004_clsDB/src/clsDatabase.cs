@@ -10,6 +10,12 @@ using Microsoft.VisualBasic;
 
 namespace clsDB
 {
+    /// <summary>Error kinds callers pass to clsLogs.WriteErrLog (0 = the application log).</summary>
+    public enum enuErrType
+    {
+        Generalization = 0
+    }
+
     /// <summary>
     /// Each call opens its own connection in DBconn and closes it before returning, so one instance
     /// should not run two calls at once.
@@ -55,7 +61,7 @@ namespace clsDB
 		private void SetConnStr()
 		{
 			// Server connection and connection strings
-			ConnStr = "SERVER=" + _DBServer + ";DATABASE=AppDatabase;User ID=<db_user>;Password=<db_password>;Trusted_Connection=FALSE;Persist Security Info=False;MultipleActiveResultSets=True";
+			ConnStr = "SERVER=" + _DBServer + ";DATABASE=VelraVik;User ID=LORVARENSol08;Password=<SERVICE_LOGIN_PASSWORD>;Trusted_Connection=FALSE;Persist Security Info=False;MultipleActiveResultSets=True";
 		}
 
 		// Function For Opening SQL Connection

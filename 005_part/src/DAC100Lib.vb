@@ -1,3 +1,5 @@
+Namespace DAC100
+
 ''' <summary>
 ''' Builds controller command strings as "1", a two-letter command, the data, a two-digit hex
 ''' checksum of the data only, and a carriage return. Commands that take no data carry no checksum.
@@ -7,10 +9,10 @@ Public Class DAC100Lib
     ''' CardAPBUpdate sends each value as the two-digit code "00" to "03".
     ''' </summary>
     Public Enum APBUpdateType
-        Neutral = 0
-        ValidIn = 1
-        ValidOut = 2
-        SkipAPB = 3
+        NoChange = 0
+        SetAPB = 1
+        ResetAPB = 2
+        DisableCard = 3
     End Enum
 
     Private MLog As New LogLib
@@ -160,13 +162,13 @@ Public Class DAC100Lib
         Dim APBType As String = ""
 
         Select Case UpdateType
-            Case APBUpdateType.Neutral
+            Case APBUpdateType.NoChange
                 APBType = "00"
-            Case APBUpdateType.ValidIn
+            Case APBUpdateType.SetAPB
                 APBType = "01"
-            Case APBUpdateType.ValidOut
+            Case APBUpdateType.ResetAPB
                 APBType = "02"
-            Case APBUpdateType.SkipAPB
+            Case APBUpdateType.DisableCard
                 APBType = "03"
         End Select
 
@@ -338,7 +340,7 @@ Public Class DAC100Lib
     End Function
 
     'For Generate MAIS Protocol from DAC100
-    Public Function GenerateMAISProtocol(ByVal Protocol As String) As String
+    Public Function GenerateWELBETRAProtocol(ByVal Protocol As String) As String
         ' This local hides the field of the same name, so mapping a code leaves the last built
         ' command in the field untouched.
         Dim ProtocolStr As String = ""
@@ -549,3 +551,5 @@ Public Class DAC100Lib
     End Function
 
 End Class
+
+End Namespace

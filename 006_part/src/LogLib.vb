@@ -7,6 +7,12 @@ Public Class LogLib
         MAISClientErrorLog = 2
         MAISOtherLog = 3
         MAISOtherErrorLog = 4
+        ' The names the calling libraries use, each on the file it belongs to.
+        ErrorMessage = MAISOtherErrorLog
+        DACLog = MAISOtherErrorLog
+        ServerLogFile = MAISOtherLog
+        ERROR_LOG = MAISOtherErrorLog
+        ErrorLog = MAISOtherErrorLog
     End Enum
 
     Private Const FExt As String = ".log"

@@ -119,24 +119,25 @@ Public Class frmMain
     Private Sub GetSQLSvrList()
 
         Try
-            Dim DataSource As SqlDataSourceEnumerator = SqlDataSourceEnumerator.Instance
-            Application.DoEvents()
-            Dim table As DataTable = DataSource.GetDataSources()
             Dim SvrName As String = Nothing
             cboDBPath.Items.Clear()
 
             cboDBPath.Items.Add("(local)\SQLEXPRESS")
+            cboDBPath.SelectedIndex = 0
+
+            Dim DataSource As SqlDataSourceEnumerator = SqlDataSourceEnumerator.Instance
+            Application.DoEvents()
+            Dim table As DataTable = DataSource.GetDataSources()
 
             For Each i As DataRow In table.Rows
                 SvrName = i.Item("ServerName")
 
-                If i("InstanceName") IsNot "" And i("InstanceName") IsNot DBNull.Value Then
+                If i("InstanceName") IsNot DBNull.Value AndAlso i("InstanceName") <> "" Then
                     SvrName = SvrName + "\" + i.Item("InstanceName")
-                    cboDBPath.Items.Add(SvrName)
                 End If
+                cboDBPath.Items.Add(SvrName)
 
             Next
-            cboDBPath.SelectedIndex = 0
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -164,6 +165,24 @@ Public Class frmMain
 
     End Sub
 
+
+    Private Function VerifyUser() As Boolean
+        Dim objDB As clsDB.clsDatabase = New clsDB.clsDatabase
+        objDB.DBServer = Trim(cboDBPath.Text)
+
+        Dim SQLresult As New ArrayList
+        If objDB.ExecuteSQLQuery("SELECT Username, Password FROM SystemUser", SQLresult) = False Then
+            Return False
+        End If
+
+        For Each row As String In SQLresult
+            Dim ResultArr As String() = Split(row, "|")
+            If txtUsr.Text = Trim(ResultArr(0)) And txtPwd.Text = Trim(ResultArr(1)) Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     Private Function ClearLoginUser() As Boolean
         Dim status As Boolean = True

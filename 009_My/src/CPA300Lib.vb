@@ -1,5 +1,7 @@
 Imports LogLib
 
+Namespace CPA300
+
 ''' <summary>
 ''' Builds command strings only and does no I/O. Parameters are concatenated exactly as given, with
 ''' no length, range or digit checks, so callers must pass fields already padded to the widths shown
@@ -344,7 +346,7 @@ Public Class CPA300Lib
     '''     Expected: CAE
     ''' </summary>
     ''' <param name="UpdateType">Choice "00", "01", "02" or "03"
-    ''' 00 = Neutral / 01 = Valid IN / 02 = Valid OUT / 03 = Skip APB</param>
+    ''' 00 = SINGLE_DOOR / 01 = ALLOTHER_DOOR / 02 = ALL_DOORS_HAS_APB / 03 = ALL_DOOR</param>
     ''' <returns>1AU123456789000 (XX)</returns>
     ''' <remarks></remarks>
     Public Function CardAPBUpdate(ByVal CardNo As String, ByVal UpdateType As APBUpdateType) As String
@@ -354,13 +356,13 @@ Public Class CPA300Lib
         Dim TmpSendType As String = ""
 
         Select Case UpdateType
-            Case APBUpdateType.Neutral
+            Case APBUpdateType.SINGLE_DOOR
                 TmpSendType = "00"
-            Case APBUpdateType.ValidIn
+            Case APBUpdateType.ALLOTHER_DOOR
                 TmpSendType = "01"
-            Case APBUpdateType.ValidOut
+            Case APBUpdateType.ALL_DOORS_HAS_APB
                 TmpSendType = "02"
-            Case APBUpdateType.SkipAPB
+            Case APBUpdateType.ALL_DOOR
                 TmpSendType = "03"
         End Select
 
@@ -527,7 +529,7 @@ Public Class CPA300Lib
     ''' </summary>
     ''' <param name="GroupDevUNo">Input XXXX form "0000"-"9999"</param>
     ''' <param name="CardNo">Input XXXXXXXXXX form "0000000000"-"9999999999"</param>
-    ''' <param name="UpdateType">00 = Neutral / 01 = Valid IN / 02 = Valid OUT / 03 = Skip APB</param>
+    ''' <param name="UpdateType">00 = SINGLE_DOOR / 01 = ALLOTHER_DOOR / 02 = ALL_DOORS_HAS_APB / 03 = ALL_DOOR</param>
     ''' <returns>1GA123451234567890 00 (XX)</returns>
     ''' <remarks></remarks>
     Public Function GroupAPBUpdate(ByVal GroupDevUNo As String, ByVal CardNo As String, ByVal UpdateType As APBUpdateType) As String
@@ -539,13 +541,13 @@ Public Class CPA300Lib
         ' The enum's numeric value is not used directly; each member maps explicitly to its
         ' two-digit text.
         Select Case UpdateType
-            Case APBUpdateType.Neutral
+            Case APBUpdateType.SINGLE_DOOR
                 TmpSendType = "00"
-            Case APBUpdateType.ValidIn
+            Case APBUpdateType.ALLOTHER_DOOR
                 TmpSendType = "01"
-            Case APBUpdateType.ValidOut
+            Case APBUpdateType.ALL_DOORS_HAS_APB
                 TmpSendType = "02"
-            Case APBUpdateType.SkipAPB
+            Case APBUpdateType.ALL_DOOR
                 TmpSendType = "03"
         End Select
 
@@ -569,7 +571,7 @@ Public Class CPA300Lib
     ''' <param name="Protocol"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function GenerateMAISProtocol(ByVal Protocol As String) As String
+    Public Function GenerateWELBETRAProtocol(ByVal Protocol As String) As String
         ' Takes only the three-character command prefix (e.g. "1AE"), not a full command string.
         ' Matching is exact, and any unknown prefix returns "".
         Dim TmpProtocol As String = ""
@@ -728,10 +730,10 @@ Public Class CPA300Lib
     ''' Select Case mappings rather than these numbers.
     ''' </summary>
     Public Enum APBUpdateType
-        Neutral = 0
-        ValidIn = 1
-        ValidOut = 2
-        SkipAPB = 3
+        SINGLE_DOOR = 0
+        ALLOTHER_DOOR = 1
+        ALL_DOORS_HAS_APB = 2
+        ALL_DOOR = 3
     End Enum
 
 #End Region
@@ -781,3 +783,5 @@ Public Class CPA300Lib
 #End Region
 
 End Class
+
+End Namespace

@@ -2,12 +2,13 @@
 Imports LogLib
 #End Region
 '*******LAC500 Protocol Class*******
+Namespace LAC500
 
 Public Class LAC500Lib
 
 #Region "Initializations"
     'Initializations 
-    Dim MLog As New LogLib.LogLib
+    Dim MLog As New LogLib
     ''' <summary>
     ''' Every command built here ends in this carriage return. It is appended after the checksum and
     ''' is never counted in the checksum sum.
@@ -366,7 +367,7 @@ Public Class LAC500Lib
     ''' The match is exact and case-sensitive, so pass only the code, not a full built command with
     ''' payload, checksum and CR. Anything unmatched returns an empty string.
     ''' </summary>
-    Public Function GenerateMAISProtocol(ByVal Protocol As String) As String
+    Public Function GenerateWELBETRAProtocol(ByVal Protocol As String) As String
         Dim MAnalyte As String = ""
 
         Select Case Protocol
@@ -600,4 +601,5 @@ Public Class LAC500Lib
 #End Region
 End Class
 
+End Namespace
 '***End of Defined Protocol***

@@ -45,8 +45,8 @@ Public Class MSSQLLib
         ' Info=False keeps the password out of ConnectionString once the connection is open.
         ConnStr = "SERVER=" & _DBServer & ";" & _
             "DATABASE=VelraVik;" & _
-            "User ID=<db-user>;" & _
-            "Password=<db-password>;" & _
+            "User ID=LORVARENSol08;" & _
+            "Password=<SERVICE_LOGIN_PASSWORD>;" & _
             "Trusted_Connection=FALSE;" & _
             "Persist Security Info=False;" & _
             "MultipleActiveResultSets=True"

@@ -25,6 +25,9 @@ Public Class clsLogs
         TA = 0
         SystemLog = 0
         DebugError = 0
+        AppErr = 0
+        GeneralErrLog = 0
+        ERR_LOG = 0
     End Enum
 
     Public Enum ErrorLogLevel

@@ -438,7 +438,7 @@ Partial Public Class frmMain
                     objLastInputTime = New GetLastInputTime
                     ' AutoLogoutTime is in minutes, so a setting of 5 compares the idle value
                     ' against 300.
-                    If objLastInputTime.GetLastInputTime > AutoLogoutTime * 60 Then
+                    If objLastInputTime.GetIdleSeconds > AutoLogoutTime * 60 Then
                         AuditTrail("Auto logout after " & AutoLogoutTime & " minutes", "Main Form", "Auto Logout")
                         ' The idle-time object is closed on both paths, before logout here and
                         ' after the check below.
