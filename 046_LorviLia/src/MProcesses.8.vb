@@ -515,13 +515,13 @@ Partial Module MProcesses
 
                         ' CCA and CAX pass 1, while CCD passes 2. The returned status replaces
                         ' "OK", and the card number is the one last stored for this unit.
-                        Dim pCardStatus As String = RetrieveWELBETRACardStatus(1, Result)
+                        Dim pCardStatus As String = RetrieveMAISCardStatus(1, Result)
                         Dim pCardNo As String = DevCurrentCardNo(DevBus, CInt(pUnitNo))
                         pOrigTransactData = ConvertUnitNoDecToHex(pLUnitNo).PadLeft(2, "0"c) & DeviceModel & pRcvCmd & pCardStatus & pTimeHex & pCardNo & ControlM
 
                     ElseIf pRcvCmd = "CCD" Then
 
-                        Dim pCardStatus As String = RetrieveWELBETRACardStatus(2, Result)
+                        Dim pCardStatus As String = RetrieveMAISCardStatus(2, Result)
                         Dim pCardNo As String = DevCurrentCardNo(DevBus, CInt(pUnitNo))
 
                         pOrigTransactData = ConvertUnitNoDecToHex(pLUnitNo).PadLeft(2, "0"c) & DeviceModel & pRcvCmd & pCardStatus & pTimeHex & pCardNo & ControlM

@@ -190,7 +190,7 @@ Partial Module MSvr2
     ''' The arguments are ByRef. When the query fails or finds no row, they keep the caller's
     ''' values. Fields arrive pipe-separated in SELECT order.
     ''' </summary>
-    Private Sub GetCardInfo(ByVal CardNo As String, ByRef Accessibility As String, ByRef LiftAccessibility As String, ByRef PIN As String, ByRef StartDate As String)
+    Friend Sub GetCardInfo(ByVal CardNo As String, ByRef Accessibility As String, ByRef LiftAccessibility As String, ByRef PIN As String, ByRef StartDate As String)
         Dim Result As Boolean
         Dim Sql As String = "SELECT PIN, AccTag, LiftAccTag, Start_Date FROM Cards WHERE CardNo = '" & EscapeSql(CardNo) & "'"
         Dim Output As New ArrayList
@@ -214,7 +214,7 @@ Partial Module MSvr2
     ''' The delete goes to every reader in the Reader table, whatever its controller type, in UnitNo
     ''' order. The unit number is sent as hex, padded to at least 2 characters.
     ''' </summary>
-    Private Sub DeleteCardFromSystem(ByVal CardNo As String)
+    Friend Sub DeleteCardFromSystem(ByVal CardNo As String)
         Dim Result As Boolean
         Dim Sql As String = "SELECT ReaderTag, UnitNo FROM Reader ORDER BY UnitNo"
         Dim Output As New ArrayList
@@ -255,7 +255,7 @@ Partial Module MSvr2
     ''' Returns False both when the card has no CP_Card row and when the query fails. A failed
     ''' lookup therefore leads the caller to INSERT.
     ''' </summary>
-    Private Function IsCardCPExist(ByVal CardNo As String) As Boolean
+    Friend Function IsCardCPExist(ByVal CardNo As String) As Boolean
         Dim Result As Boolean
         Dim Sql As String = "SELECT CardNo FROM CP_Card WHERE CardNo = '" & EscapeSql(CardNo) & "'"
         Dim Output As New ArrayList
@@ -273,7 +273,7 @@ Partial Module MSvr2
         End If
     End Function
 
-    Private Function CardGotCPAccess(ByVal CardNo As String, ByVal Accessibility As String) As Boolean
+    Friend Function CardGotCPAccess(ByVal CardNo As String, ByVal Accessibility As String) As Boolean
         ' Rows with SetNo '02' are excluded, so a card whose only car-park entries are set 02
         ' counts as having no car-park access.
         Dim Sql As String = "SELECT Reader.UnitNo FROM Accessibility INNER JOIN Cards ON Accessibility.AccTag = Cards. AccTag INNER JOIN Reader ON Accessibility.DoorTag = Reader.ReaderTag WHERE Cards.CardNo = '" & EscapeSql(CardNo) & "' AND (Reader.ControllerType = '03' OR Reader.ControllerType = '06' OR Reader.ControllerType = '09') AND Accessibility.AccTag = '" & EscapeSql(Accessibility) & "' AND Accessibility.SetNo <> '02'"
@@ -290,7 +290,7 @@ Partial Module MSvr2
         End If
     End Function
 
-    Private Function CardGotDoorAccess(ByVal CardNo As String, ByVal Accessibility As String) As Boolean
+    Friend Function CardGotDoorAccess(ByVal CardNo As String, ByVal Accessibility As String) As Boolean
         Dim Sql As String = "SELECT Reader.UnitNo FROM Accessibility INNER JOIN Cards ON Accessibility.AccTag = Cards. AccTag INNER JOIN Reader ON Accessibility.DoorTag = Reader.ReaderTag WHERE Cards.CardNo = '" & EscapeSql(CardNo) & "' AND (Reader.ControllerType = '01' OR Reader.ControllerType = '02' OR Reader.ControllerType = '05' OR Reader.ControllerType = '08') AND Accessibility.AccTag = '" & EscapeSql(Accessibility) & "' AND Accessibility.SetNo <> '02'"
         Dim QueryResult As New ArrayList
 
@@ -305,7 +305,7 @@ Partial Module MSvr2
         End If
     End Function
 
-    Private Function CardGotLiftAccess(ByVal CardNo As String, ByVal Accessibility As String) As Boolean
+    Friend Function CardGotLiftAccess(ByVal CardNo As String, ByVal Accessibility As String) As Boolean
         Dim Sql As String = "SELECT Reader.UnitNo FROM Accessibility INNER JOIN Cards ON Accessibility.AccTag = Cards.AccTag INNER JOIN Reader ON Accessibility.DoorTag = Reader.ReaderTag WHERE Cards.CardNo = '" & EscapeSql(CardNo) & "' AND (Reader.ControllerType = '04' OR Reader.ControllerType = '07' OR Reader.ControllerType = '0A') AND Accessibility.AccTag = '" & EscapeSql(Accessibility) & "' AND Accessibility.SetNo <> '02'"
         Dim QueryResult As New ArrayList
 
@@ -524,7 +524,7 @@ Partial Module MSvr2
     ''' <summary>
     ''' SkipAPB "1" queues suffix "03". Any other value, including empty, queues "00".
     ''' </summary>
-    Private Sub ProcessCardCommand_CardAPB(ByVal ReaderUnitNo As String, ByVal CardNo As String, ByVal SkipAPB As String)
+    Friend Sub ProcessCardCommand_CardAPB(ByVal ReaderUnitNo As String, ByVal CardNo As String, ByVal SkipAPB As String)
         Dim Command As String = Nothing
 
         If SkipAPB = "1" Then

@@ -16,7 +16,7 @@ Partial Module MSvr2
 
 #Region "Process Card"
 
-    Private Function ProcessCardCommand_Lift(ByVal CardNo As String, _
+    Friend Function ProcessCardCommand_Lift(ByVal CardNo As String, _
                                              ByVal Accessibility As String, _
                                              ByVal LiftAccessibility As String, _
                                              ByVal ExpiryDate As String, _

@@ -90,26 +90,14 @@ Partial Module MSvr2
 
 #Region "Public Variables"
 
-    Public MLog As cLogWritter
-    ''' <summary>
-    ''' Indexed by the global unit number, (bus - 1) * 16 + unit on bus, as ConvertToSoftProtocal
-    ''' uses it for "RT" commands.
-    ''' </summary>
-    Public DeviceController() As Door
-    ''' <summary>
-    ''' Read at indexes 1 to 8 by GetLiftDeviceVersion, so the array needs an upper bound of at
-    ''' least 8.
-    ''' </summary>
-    Public BusActivated() As Boolean
-    ''' <summary>
-    ''' Indexed (bus 1-8, unit 1-16). A value of "SDI" marks a unit whose version request has not
-    ''' yet been queued.
-    ''' </summary>
-    Friend LACDeviceVersion(,) As String
-    ''' <summary>
-    ''' Goes up by one for each version request queued. Nothing here resets it.
-    ''' </summary>
-    Friend LACDevCheckCounter As Integer
+    ' MLog, DeviceController, BusActivated, LACDeviceVersion and LACDevCheckCounter are declared
+    ' (sized) in MSvr2.vb. Notes on them:
+    ' DeviceController is indexed by the global unit number, (bus - 1) * 16 + unit on bus, as
+    ' ConvertToSoftProtocal uses it for "RT" commands.
+    ' BusActivated is read at indexes 1 to 8 by GetLiftDeviceVersion.
+    ' LACDeviceVersion is indexed (bus 1-8, unit 1-16). A value of "SDI" marks a unit whose
+    ' version request has not yet been queued.
+    ' LACDevCheckCounter goes up by one for each version request queued. Nothing here resets it.
 
 #End Region
 

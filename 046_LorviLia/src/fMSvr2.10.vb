@@ -188,9 +188,9 @@ Partial Public Class fMSvr2
 
 								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=1, Priority:=Q_FIRST_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=1, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=1, Priority:=Q_SECOND_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=1, WhichPriority:=Q_SECOND_PRIO, Command:=tStr)
 									End If
 								End SyncLock
 							End If
@@ -280,9 +280,9 @@ Partial Public Class fMSvr2
 
 								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=2, Priority:=Q_FIRST_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=2, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=2, Priority:=Q_SECOND_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=2, WhichPriority:=Q_SECOND_PRIO, Command:=tStr)
 									End If
 								End SyncLock
 							End If
@@ -370,9 +370,9 @@ Partial Public Class fMSvr2
 
 								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
 									If tmpStr1 = CONTROLLINGDEVICE Then
-										QueueToBusBufferPriority(Bus:=3, Priority:=Q_FIRST_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=3, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf tmpStr1 = UNCONTROLLINGDEVICE Then
-										QueueToBusBufferPriority(Bus:=3, Priority:=Q_SECOND_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=3, WhichPriority:=Q_SECOND_PRIO, Command:=tStr)
 									End If
 								End SyncLock
 							End If
@@ -458,9 +458,9 @@ Partial Public Class fMSvr2
 
 								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=4, Priority:=Q_FIRST_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=4, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=4, Priority:=Q_SECOND_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=4, WhichPriority:=Q_SECOND_PRIO, Command:=tStr)
 									End If
 								End SyncLock
 							End If
@@ -544,9 +544,9 @@ Partial Public Class fMSvr2
 
 								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=5, Priority:=Q_FIRST_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=5, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
-										QueueToBusBufferPriority(Bus:=5, Priority:=Q_SECOND_PRIO, Cmd:=tStr)
+										QueueToBusBufferPriority(WhichBus:=5, WhichPriority:=Q_SECOND_PRIO, Command:=tStr)
 									End If
 								End SyncLock
 							End If

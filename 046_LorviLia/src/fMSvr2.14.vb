@@ -175,6 +175,7 @@ Partial Public Class fMSvr2
                 DeleteCardCommandFile()
                 ReenableCardCmdTimer()
             End While
+            Thread.Sleep(100)
         Loop
     End Sub
 
@@ -444,7 +445,7 @@ Partial Public Class fMSvr2
 
         ' A card with no lift accessibility gets no lift command, even when lifts exist.
         If IsLiftExists() And (LiftAccessibility <> "") And CardGotLiftAccess(CardNo, Accessibility) Then
-            ProcessCardCommand_Lift(CardNo, Accessibility, LiftAccessibility, ExpiryDate)
+            ProcessCardCommand_Lift(CardNo, Accessibility, LiftAccessibility, ExpiryDate, "")
         End If
     End Sub
 
@@ -561,7 +562,7 @@ Partial Public Class fMSvr2
                         End Try
                         ' The antipassback setting is sent to the same controller right after its
                         ' card command.
-                        ProcessCardCommand_CarPAPB(CSN, CardNo, SkipAPB)
+                        ProcessCardCommand_CardAPB(CSN, CardNo, SkipAPB)
                     End If
                 End If
             Next

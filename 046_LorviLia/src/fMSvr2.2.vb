@@ -59,7 +59,7 @@ Partial Public Class fMSvr2
 
     End Sub
 
-    Private Sub fMSvr2_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub fMSvr2_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' ConfirmExit means the exit was already decided, so the form closes without asking.
         ' e.Cancel is left at its default of False.
         If ConfirmExit Then Return
@@ -119,7 +119,7 @@ Partial Public Class fMSvr2
         End If
     End Sub
 
-    Private Sub fMSvr2_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fMSvr2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' A minimized form leaves the taskbar and is restored by double-clicking noiMAIS. A
         ' maximized form keeps its current taskbar setting.
         If Me.WindowState = FormWindowState.Minimized Then
@@ -136,7 +136,7 @@ Partial Public Class fMSvr2
         End If
     End Sub
 
-    Private Sub fMSvr2_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fMSvr2_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim bShutDown As Boolean = False
 
         ' Setting ConfirmExit before Close makes FormClosing skip the confirmation prompt.

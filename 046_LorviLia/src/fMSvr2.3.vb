@@ -199,37 +199,37 @@ Partial Public Class fMSvr2
                 sPortOpen(1) = True
             End If
             If MValidKey = True Then        ' Enable all the buses to run if only the key is valid.
-                If (Not sPortBus2.PortName = "Not In Use") And (Not sPortBus1.PortName = "") And sPortBus2.IsOpen = False Then
+                If (Not sPortBus2.PortName = "Not In Use") And (Not sPortBus2.PortName = "") And sPortBus2.IsOpen = False Then
                     sPortBus2.Open()
                     BusActivated(2) = True
                     sPortOpen(2) = True
                 End If
-                If (Not sPortBus3.PortName = "Not In Use") And (Not sPortBus1.PortName = "") And sPortBus3.IsOpen = False Then
+                If (Not sPortBus3.PortName = "Not In Use") And (Not sPortBus3.PortName = "") And sPortBus3.IsOpen = False Then
                     sPortBus3.Open()
                     BusActivated(3) = True
                     sPortOpen(3) = True
                 End If
-                If (Not sPortBus4.PortName = "Not In Use") And (Not sPortBus1.PortName = "") And sPortBus4.IsOpen = False Then
+                If (Not sPortBus4.PortName = "Not In Use") And (Not sPortBus4.PortName = "") And sPortBus4.IsOpen = False Then
                     sPortBus4.Open()
                     BusActivated(4) = True
                     sPortOpen(4) = True
                 End If
-                If (Not sPortBus5.PortName = "Not In Use") And (Not sPortBus1.PortName = "") And sPortBus5.IsOpen = False Then
+                If (Not sPortBus5.PortName = "Not In Use") And (Not sPortBus5.PortName = "") And sPortBus5.IsOpen = False Then
                     sPortBus5.Open()
                     BusActivated(5) = True
                     sPortOpen(5) = True
                 End If
-                If (Not sPortBus6.PortName = "Not In Use") And (Not sPortBus1.PortName = "") And sPortBus6.IsOpen = False Then
+                If (Not sPortBus6.PortName = "Not In Use") And (Not sPortBus6.PortName = "") And sPortBus6.IsOpen = False Then
                     sPortBus6.Open()
                     BusActivated(6) = True
                     sPortOpen(6) = True
                 End If
-                If (Not sPortBus7.PortName = "Not In Use") And (Not sPortBus1.PortName = "") And sPortBus7.IsOpen = False Then
+                If (Not sPortBus7.PortName = "Not In Use") And (Not sPortBus7.PortName = "") And sPortBus7.IsOpen = False Then
                     sPortBus7.Open()
                     BusActivated(7) = True
                     sPortOpen(7) = True
                 End If
-                If (Not sPortBus8.PortName = "Not In Use") And (Not sPortBus1.PortName = "") And sPortBus8.IsOpen = False Then
+                If (Not sPortBus8.PortName = "Not In Use") And (Not sPortBus8.PortName = "") And sPortBus8.IsOpen = False Then
                     sPortBus8.Open()
                     BusActivated(8) = True
                     sPortOpen(8) = True

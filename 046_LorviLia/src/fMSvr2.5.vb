@@ -580,7 +580,7 @@ Partial Public Class fMSvr2
             ' Characters 3 and 4 of Str are the unit number in hex. With a one-digit type before
             ' the comma, these are the same two characters SortClientCommand reads from the
             ' command part. Commands for inactive doors are dropped without logging.
-            If DeviceController.Item(ConvertUnitNoHexToDec(Mid(Str, 3, 2))).DoorActive Then
+            If DeviceController(ConvertUnitNoHexToDec(Mid(Str, 3, 2))).DoorActive Then
                 ' Only these command codes are upper-cased; all others keep their case.
                 If InStr(Str, "CCA") > 0 Or InStr(Str, "CCD") > 0 Or InStr(Str, "CAE") > 0 Or InStr(Str, "CAX") > 0 Then
                     Str = UCase(Str)

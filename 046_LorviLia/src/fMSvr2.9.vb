@@ -630,7 +630,7 @@ Partial Public Class fMSvr2
             ' modal warning is running. It is re-enabled only after a good check or when the user
             ' keeps waiting. An exception leaves it disabled.
             tmrCheckDongle.Enabled = False
-            Dim KLib As New KeyLib.KeyLib
+            Dim KLib As New KeyLib
             ' Evaluate system's key license
             If KLib.CheckDongle(MLicense) = True Then
                 tmrCheckDongle.Enabled = True

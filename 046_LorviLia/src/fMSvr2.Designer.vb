@@ -320,6 +320,8 @@ Partial Class fMSvr2
         '
         Me.imlMAIS.ImageStream = CType(resources.GetObject("imlMAIS.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.imlMAIS.TransparentColor = System.Drawing.Color.Transparent
+        ' The image stream cannot be serialised under Mono: two blank placeholders stand for the two logos.
+        If Me.imlMAIS.Images.Count = 0 Then Me.imlMAIS.Images.AddRange(New System.Drawing.Image() {New System.Drawing.Bitmap(16, 16), New System.Drawing.Bitmap(16, 16)})
         Me.imlMAIS.Images.SetKeyName(0, "LORVARENNot_LogoColor.jpg")
         Me.imlMAIS.Images.SetKeyName(1, "LORVARENNot_LogoGray.jpg")
         '

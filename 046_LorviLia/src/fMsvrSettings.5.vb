@@ -14,7 +14,7 @@ Partial Public Class fMSvrSettings
         LoadConfigSettings = False
         Try
             '  Load config file to the structure MCurrentParam
-            If ServerConfig.MConfig.LoadConfigSettings(CrtAppPath, MCurrentParam) = False Then
+            If MConfig.LoadConfigSettings(CrtAppPath, MCurrentParam) = False Then
                 ' When the file cannot be read, the form controls and IsFirstTime keep whatever
                 ' they held before.
                 MsgBox("Unable to load configuration settings from the configuration file", MsgBoxStyle.Exclamation, "")
@@ -569,7 +569,7 @@ Partial Public Class fMSvrSettings
             End If
             ' Reloading from the file, instead of setting the values in code, makes the form show
             ' exactly what was written.
-            If ServerConfig.MConfig.LoadConfigSettings(CrtAppPath, MCurrentParam) = False Then
+            If MConfig.LoadConfigSettings(CrtAppPath, MCurrentParam) = False Then
                 MsgBox("Unable to retrieve default settings from the configuration file", MsgBoxStyle.Exclamation, "")
                 Call WriteLog(2, "RestoreDefaultSettings - Unable to retrieve settings from the configuration file")
                 Exit Sub

@@ -1,0 +1,195 @@
+Imports System.Threading
+
+Partial Public Class fMSvr2
+    Inherits System.Windows.Forms.Form
+
+    Private Delegate Sub DelegateStopServer()
+    Private Delegate Sub DelegateStopSckClient()
+    Private Delegate Sub DelegateStopCardCmdTmr()
+    Private Delegate Sub DelegateReenableCardCmdTmr()
+    Private Delegate Sub DelegateSetNotifyIcon(ByVal WhichType As Integer)
+    Private Delegate Sub DelegateDisplayCommandQueueCount()
+
+    Public Sub New()
+        InitializeComponent()
+
+        AppPath = Application.StartupPath
+        MSvrCfg = New ServerConfig
+        fTrView = New fTranViewer
+        GA2ndBuffer = New Queue
+        GA2ndEachCmdCounter = New ArrayList
+        CardCommandList = New List(Of String)
+        ' Client slots 1..4 on 18444 and 5 for the VMS link; per-bus arrays 1..8.
+        ReDim mClientID(5)
+        ReDim mBufSerPortReply(8)
+        ReDim mFDataReply(8)
+        ReDim mFTimeout(8)
+        ReDim mSendDuration(8)
+        ReDim SendBusErrCount(8)
+        ReDim BusPollCounter(8)
+        ReDim SendingData(8)
+        ReDim DevTCP(8)
+        ReDim mTCP(0)
+        ReDim mTCPNoRespondCount(0)
+        MyCalendar = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
+        WaitTimeDisposeTCPInterval = 5000
+        tmrGA2ndCmdWaitTimeInterval = 1000
+        ServerState = "Stop"
+
+        LoadMServerConfig()
+        DBSetPath(MSvrCfgParam.DatabasePath)
+        RetrieveSoftwareKey()
+        MCrtLic.MValidKey = MValidKey
+        MCrtLic.MKeyID = MKeyID
+        MCrtLic.MLicense = MLicense
+        MCrtLic.MModule = MModule
+        MCrtLic.MVisitor = VisitorModule
+        MCrtLic.MAISDemo = MAISDemo
+
+        CheckIsRunningFirstTime()
+        DisplayCircularStatus()
+        SetNotifyIconType(0)
+        chkDebugSendString.Checked = (MSvrCfgParam.EnableSendByString <> 0)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the key through KeyLib. Without a dongle KeyLib hands back its demo values, and the
+    ''' server runs as a demo (bus 1, four readers).
+    ''' </summary>
+    Private Sub RetrieveSoftwareKey()
+        Try
+            Dim KLib As New KeyLib
+            KLib.RetrieveLicenseKey(MValidKey, MKeyID, MLicense, MModule, VisitorModule, MAISDemo)
+        Catch ex As Exception
+            MLog.WriteLog(2, "<fMSvr2 : RetrieveSoftwareKey> Error : " & ex.Message)
+            ResetLicenseKey()
+        End Try
+        If MKeyID Is Nothing OrElse Not VerifySoftwareKey() Then ResetLicenseKey()
+        lnkKey.Text = MKeyID & If(MAISDemo, " (Demo)", "")
+    End Sub
+
+    Private Function CheckDBVersion() As Boolean
+        Dim Result As New ArrayList
+        Dim Data() As String
+        If DBQuery("SELECT * FROM DB_Version", Result) = False Then
+            MLog.WriteLog(2, "<fMSvr2 : CheckDBVersion> Error : Failed to retrieve information from table DB_Version")
+            Return False
+        End If
+        If Result.Count = 0 Then Return False
+        Data = Split(CStr(Result(0)), "|")
+        Return Data.Length > 1 AndAlso Trim(Data(0)) = DBVersion AndAlso Trim(Data(1)) = DBRev
+    End Function
+
+    ''' <summary>Runs the database setup program beside this one and waits for it.</summary>
+    Private Sub PerformDBUpdate()
+        Try
+            Dim p As New Process
+            With p.StartInfo
+                .UseShellExecute = False
+                .FileName = Application.StartupPath & "\MAIS 2 Database Setup.exe"
+            End With
+            p.Start()
+            p.WaitForExit()
+        Catch ex As Exception
+            MLog.WriteLog(2, "<fMSvr2 : PerformDBUpdate> Error : " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>The card-command file timer runs only while the feature is enabled.</summary>
+    Private Sub ActiveCardCommandTimer(ByVal Enable As Boolean)
+        If Enable AndAlso MSvrCfgParam.EnableCardCommand AndAlso MSvrCfgParam.PathSaveCardCommand <> "" Then
+            tmrEnCardCommand.Interval = Math.Max(1, MSvrCfgParam.IntCardCommand) * 1000
+            tmrEnCardCommand.Enabled = True
+            If ThCardCmd Is Nothing OrElse Not ThCardCmd.IsAlive Then
+                ThCardCmd = New Thread(AddressOf ProcessCardCommand)
+                ThCardCmd.IsBackground = True
+                ThCardCmd.Start()
+            End If
+        Else
+            tmrEnCardCommand.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Sends the reader format of the card number setting ("1": 10 digits, else 6 digits) to the
+    ''' car-park and lift units, whose readers take a format command.
+    ''' </summary>
+    Private Sub ProcessCardFormatCommand(ByVal Format As String)
+        Dim Data As String
+        If Format = "1" Then
+            Data = CardFormat26Bit10Digit.MaxBit & CardFormat26Bit10Digit.OffSet & CardFormat26Bit10Digit.Length & CardFormat26Bit10Digit.FCustCode
+        Else
+            Data = CardFormat26Bit6Digit.MaxBit & CardFormat26Bit6Digit.OffSet & CardFormat26Bit6Digit.Length & CardFormat26Bit6Digit.FCustCode
+        End If
+        For i As Integer = 1 To DeviceController.GetUpperBound(0)
+            Select Case DeviceController(i).DoorModel
+                Case "03", "06", "09", "04", "07", "0A"
+                    If DeviceController(i).DoorActive Then
+                        QueueClientCommand("0,1," & ConvertUnitNoDecToHex(i).PadLeft(2, "0"c) & "CFT" & Data)
+                    End If
+            End Select
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Text from the visitor (VMS) link: CR-separated commands in the client format, queued as
+    ''' client 5. The reply acknowledges how many were taken.
+    ''' </summary>
+    Private Function ProcessVMSData(ByVal Data As String) As String
+        Dim Count As Integer = 0
+        For Each Piece As String In Data.Split(ChrW(13))
+            If Piece.Trim <> "" Then
+                QueueClientCommand("5," & Piece.Trim)
+                Count += 1
+            End If
+        Next
+        Return "XCCVMS" & Count.ToString
+    End Function
+
+    ''' <summary>The VMS link gets device events only, not the server's own XCC replies.</summary>
+    Private Function ProcessVMSCommand(ByVal Message As String, ByRef Command As String) As Boolean
+        If Message.StartsWith("XCC") Then Return False
+        Command = Message
+        Return True
+    End Function
+
+    Private Sub tmrAutoRestart_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrAutoRestart.Tick
+        If bAutoRestart AndAlso MyCalendar.GetDayName(Now.DayOfWeek) = AutoRestartDay AndAlso Now.ToString("HHmm") = AutoRestartTime Then
+            tmrAutoRestart.Enabled = False
+            MLog.WriteLog(1, "<fMSvr2 : tmrAutoRestart> Scheduled restart.")
+            Restart = True
+            StopServer()
+            Application.Restart()
+        End If
+    End Sub
+
+#Region "Interface listener (18644)"
+    ' One interface program at a time: the listener takes the link itself and listens again
+    ' once it is done.
+    Private Sub wskListener3_ConnectionRequest(ByVal sender As Object, ByVal e As AxMSWinsockLib.DMSWinsockControlEvents_ConnectionRequestEvent) Handles wskListener3.ConnectionRequest
+        Try
+            wskListener3.Accept(e.requestID)
+            lstConnCli.Items.Add("<" & wskListener3.RemoteHostIP & ">  <Interface>")
+        Catch ex As Exception
+            MLog.WriteLog(2, "<fMSvr2 : wskListener3_ConnectionRequest> Error : " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub wskListener3_Error(ByVal sender As Object, ByVal e As AxMSWinsockLib.DMSWinsockControlEvents_ErrorEvent) Handles wskListener3.Error
+        MLog.WriteLog(2, "<fMSvr2 : wskListener3 Error> Error : " & e.number.ToString & " : " & e.description)
+        pboxAuxPort.BackColor = Color.Red
+        StopSckListener3()
+    End Sub
+
+    Private Sub wskListener3_SendComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles wskListener3.SendComplete
+        Try
+            wskListener3.Close()
+            Application.DoEvents()
+            StartSckListener3()
+        Catch ex As Exception
+            MLog.WriteLog(2, "<fMSvr2 : wskListener3_SendComplete> Error : " & ex.Message)
+        End Try
+    End Sub
+#End Region
+
+End Class
