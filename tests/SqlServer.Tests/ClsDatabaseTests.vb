@@ -1,0 +1,173 @@
+''' <summary>
+''' The part 004's clsDatabase (and SqlClient as the forms use it) against the SQL Server stand-in.
+''' One class, so that its tests run one after another.
+''' </summary>
+Public Class ClsDatabaseTests
+    <Fact>
+    Public Sub CommandCreatesInsertsUpdatesAndDeletes()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Cmd", "Tag nvarchar(10) NOT NULL PRIMARY KEY, Qty int")
+        Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Cmd VALUES ('A', 1)"))
+        Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Cmd VALUES ('B', 2)"))
+        Assert.True(db.ExecuteSQLCommand("UPDATE StandInT_Cmd SET Qty = Qty + 10 WHERE Tag = 'B'"))
+        Assert.True(db.ExecuteSQLCommand("DELETE FROM StandInT_Cmd WHERE Tag = 'A'"))
+        Dim rows As New ArrayList
+        Assert.True(db.ExecuteSQLQuery("SELECT Tag, Qty FROM StandInT_Cmd", rows))
+        Assert.Equal(New String() {"B|12|"}, rows.Cast(Of String).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CommandErrorComesBackAsSqlException()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Err", "Tag nvarchar(10) NOT NULL PRIMARY KEY")
+        Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Err VALUES ('A')"))
+        Assert.False(db.ExecuteSQLCommand("INSERT INTO StandInT_Err VALUES ('A')"))
+        Using c As SqlConnection = Connect()
+            Dim ex As SqlException = Assert.Throws(Of SqlException)(Sub() Call New SqlCommand("SELECT * FROM StandInT_Missing", c).ExecuteNonQuery())
+            Assert.Contains("Invalid object name", ex.Message)
+            Assert.Equal(208, ex.Number)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueryJoinsColumnsWithBars()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Query", "Tag nvarchar(10), Descr nvarchar(20)")
+        Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Query VALUES ('A', N'first'), (NULL, 'second'), ('C', 'third')"))
+        Dim rows As New ArrayList
+        Assert.True(db.ExecuteSQLQuery("SELECT Tag, Descr FROM StandInT_Query ORDER BY Descr", rows))
+        Assert.Equal(New String() {"A|first|", " |second|", "C|third|"}, rows.Cast(Of String).ToArray())
+        ' 037's form: EXCEPT leaves out the tags of the second list.
+        Dim tags As New ArrayList
+        Assert.True(db.ExecuteSQLQuery("SELECT Tag FROM StandInT_Query WHERE Tag IS NOT NULL EXCEPT (SELECT Tag FROM StandInT_Query WHERE Descr = N'third')", tags))
+        Assert.Equal(New String() {"A|"}, tags.Cast(Of String).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub TableFillsTypedColumns()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Types", "Tag nchar(5), N int, Small smallint, Big bigint, Tiny tinyint, Flag bit, F float, R real, D datetime, M decimal(10,2), Txt ntext")
+        Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Types VALUES ('ab', 7, -3, 5000000000, 200, 1, 2.5, 1.5, '2021-03-04 05:06:07', 12.34, 'long text')"))
+        Dim ds As New DataSet
+        Assert.True(db.ExecuteSQLTable("SELECT * FROM StandInT_Types", ds))
+        Dim r As DataRow = ds.Tables(0).Rows(0)
+        Assert.Equal("ab   ", r("Tag"))
+        Assert.Equal(7, r("N"))
+        Assert.Equal(CShort(-3), r("Small"))
+        Assert.Equal(5000000000L, r("Big"))
+        Assert.Equal(CByte(200), r("Tiny"))
+        Assert.Equal(True, r("Flag"))
+        Assert.Equal(2.5, r("F"))
+        Assert.Equal(1.5F, r("R"))
+        Assert.Equal(New DateTime(2021, 3, 4, 5, 6, 7), r("D"))
+        Assert.Equal(12.34D, r("M"))
+        Assert.Equal("long text", r("Txt"))
+    End Sub
+
+    <Fact>
+    Public Sub PhotoSavedIsReadBackByteForByte()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Photo", "PhotoTag nvarchar(25) NOT NULL, Photo image")
+        Dim bytes(20000) As Byte
+        Dim rnd As New Random(3)
+        rnd.NextBytes(bytes)
+        Assert.True(db.SavePhotoToDB("INSERT INTO StandInT_Photo (PhotoTag, Photo) VALUES (@PhotoTag, @Photo)", "Face1", bytes))
+        Dim image As MemoryStream = Nothing
+        Assert.True(db.ExecuteSQLImage("SELECT Photo FROM StandInT_Photo WHERE PhotoTag = 'Face1'", image))
+        Assert.Equal(bytes, image.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub BulkCopyLoadsEveryRow()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Bulk", "CardNo nvarchar(12) NOT NULL, Qty int, Seen datetime")
+        Dim t As New DataTable
+        t.Columns.Add("CardNo", GetType(String))
+        t.Columns.Add("Qty", GetType(Integer))
+        t.Columns.Add("Seen", GetType(DateTime))
+        For i As Integer = 1 To 300
+            t.Rows.Add("C" & i, If(i = 300, CObj(DBNull.Value), i), New DateTime(2022, 1, 1).AddMinutes(i))
+        Next
+        Assert.True(db.ExecuteSQLBulkCopy(t, "StandInT_Bulk"))
+        Dim rows As New ArrayList
+        Assert.True(NewDb().ExecuteSQLQuery("SELECT COUNT(*), SUM(Qty), COUNT(Qty) FROM StandInT_Bulk", rows))
+        Assert.Equal("300|44850|299|", rows(0))
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionCheckPassesForTheServiceLogin()
+        Assert.True(NewDb().CheckDBConnection())
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionCheckFailsWhereNoServerAnswers()
+        Dim db As New clsDB.clsDatabase
+        db.DBServer = "127.0.0.1,1"
+        Assert.False(db.CheckDBConnection())
+    End Sub
+
+    <Fact>
+    Public Sub LoginTakesItsOwnPasswordOnly()
+        Connect().Dispose()
+        Dim ex As SqlException = Assert.Throws(Of SqlException)(Sub() Connect("wrong password").Dispose())
+        Assert.Equal(18456, ex.Number)
+    End Sub
+
+    <Fact>
+    Public Sub IfNotExistsBatchRunsItsBlockOnce()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Assert.True(db.ExecuteSQLCommand("IF EXISTS (SELECT * FROM information_schema.tables WHERE table_name = 'StandInT_If') DROP TABLE StandInT_If"))
+        Const create As String = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='StandInT_If') BEGIN CREATE TABLE StandInT_If (Tag nvarchar(10) NOT NULL PRIMARY KEY) END"
+        Const insert As String = "IF NOT EXISTS(SELECT * FROM StandInT_If WHERE Tag = 'A') BEGIN INSERT INTO StandInT_If VALUES ('A') END ELSE BEGIN UPDATE StandInT_If SET Tag = 'B' WHERE Tag = 'X' END"
+        ' CreateDropTable holds only when the command reports -1, as SQL Server does for DDL and
+        ' for a batch that changed no rows; one inserted row reports 1.
+        Assert.True(db.CreateDropTable(create))
+        Assert.True(db.CreateDropTable(create))
+        Assert.False(NewDb().CreateDropTable(insert))
+        Using c As SqlConnection = Connect()
+            Assert.Equal(0, New SqlCommand(insert, c).ExecuteNonQuery())
+            Assert.Equal(1, CInt(New SqlCommand("SELECT COUNT(*) FROM StandInT_If", c).ExecuteScalar()))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ParameterizedCommandRoundTrips()
+        Recreate("StandInT_Param", "Tag nvarchar(20), N int, D datetime, M decimal(9,3), Flag bit, F float, Bin varbinary(50)")
+        Dim stamp As New DateTime(2023, 7, 8, 9, 10, 11, 120)
+        Using c As SqlConnection = Connect()
+            Dim ins As New SqlCommand("INSERT INTO StandInT_Param VALUES (@Tag, @N, @D, @M, @Flag, @F, @Bin)", c)
+            ins.Parameters.AddWithValue("@Tag", "it's")
+            ins.Parameters.AddWithValue("@N", 42)
+            ins.Parameters.AddWithValue("@D", stamp)
+            ins.Parameters.AddWithValue("@M", 3.125D)
+            ins.Parameters.AddWithValue("@Flag", True)
+            ins.Parameters.AddWithValue("@F", 0.5)
+            ins.Parameters.AddWithValue("@Bin", New Byte() {0, 1, 254})
+            Assert.Equal(1, ins.ExecuteNonQuery())
+            Dim sel As New SqlCommand("SELECT N, D, M, Flag, F, Bin FROM StandInT_Param WHERE Tag = @Tag", c)
+            sel.Parameters.Add("@Tag", SqlDbType.NVarChar, 20).Value = "it's"
+            Using r As SqlDataReader = sel.ExecuteReader()
+                Assert.True(r.Read())
+                Assert.Equal(42, r.GetInt32(0))
+                Assert.Equal(stamp, r.GetDateTime(1))
+                Assert.Equal(3.125D, r.GetDecimal(2))
+                Assert.True(r.GetBoolean(3))
+                Assert.Equal(0.5, r.GetDouble(4))
+                Assert.Equal(New Byte() {0, 1, 254}, CType(r(5), Byte()))
+                Assert.False(r.Read())
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BackupWritesADumpOfTheDatabase()
+        Recreate("StandInT_Backup", "Tag nvarchar(10)")
+        Assert.True(NewDb().ExecuteSQLCommand("INSERT INTO StandInT_Backup VALUES ('kept')"))
+        Dim file As String = Path.Combine(Path.GetTempPath(), "StandInT_" & Guid.NewGuid().ToString("N") & ".bak")
+        Assert.True(NewDb().ExecuteSQLCommand("BACKUP DATABASE VelraVik TO DISK = N'" & file & "' WITH NOFORMAT, NOINIT, SKIP"))
+        Dim dump As String = IO.File.ReadAllText(file)
+        IO.File.Delete(file)
+        Assert.Contains("CREATE TABLE `standint_backup`", dump)
+        Assert.Contains("'kept'", dump)
+    End Sub
+End Class
