@@ -12,7 +12,7 @@ Partial Public Class Startup
     Private MsgLog As String = "ErrLog_Backup"
     Private Msg As String = "Summary_Backup"
     Private DBPath As String
-    Private User As String
+    Private User As String = Environment.UserName
     Private BackupPath As String
     Private CurrentMode As String
     Private CurrentFreqType As String
@@ -206,10 +206,10 @@ Partial Public Class Startup
         Dim SQLString As String
         Dim DateNow As String = DateTime.Now.ToString("yyyyMMdd")
         Dim TimeNow As String = DateTime.Now.ToString("HHmm")
-        ' Values follow the AuditTrail column order: date as yyyyMMdd, time as HHmm, user, then
-        ' message. Single quotes are doubled so a quote inside the user or message stays inside
+        ' Values follow the AuditTrail column order: date as yyyyMMdd, time as HHmm, user,
+        ' message, workstation, form name and action. Single quotes are doubled so a quote inside the user or message stays inside
         ' the SQL literal.
-        SQLString = "INSERT INTO AuditTrail VALUES ('" & DateNow & "', '" & TimeNow & "', '" & Replace(User, "'", "''") & "', '" & Replace(Message, "'", "''") & "')"
+        SQLString = "INSERT INTO AuditTrail VALUES ('" & DateNow & "', '" & TimeNow & "', '" & Replace(User, "'", "''") & "', '" & Replace(Message, "'", "''") & "', '" & Replace(My.Computer.Name, "'", "''") & "', 'MAIS Startup', '')"
         Try
             If Not SQLDBConnect.ExecuteSQLCommand(SQLString) Then
                 StartUpCfg.WriteSummaryLog(MsgLog, "Startup - AuditTrail(): Unable to insert audit record into database")
@@ -235,8 +235,8 @@ Partial Public Class Startup
         Try
             ' Names are given without ".exe", as GetProcessesByName expects. Either server name
             ' counts as running.
-            Dim process As Process() = Process.GetProcessesByName("MAIS 2 Server")
-            Dim process2 As Process() = Process.GetProcessesByName("MAIS Server")
+            Dim process As Process() = System.Diagnostics.Process.GetProcessesByName("MAIS 2 Server")
+            Dim process2 As Process() = System.Diagnostics.Process.GetProcessesByName("MAIS Server")
             If process.Length > 0 Or process2.Length > 0 Then
                 Return True
             Else
@@ -738,7 +738,7 @@ Partial Public Class Startup
     '//      INPUT : 
     '//      OUTPUT:
     '// ------------------------------------------------------
-    Private Sub cbbFreqType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbbFreqType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFreq_Backup.SelectedIndexChanged
         If cboFreq_Backup.SelectedIndex = 0 Then
             lblFreqType.Text = "Month"
         ElseIf cboFreq_Backup.SelectedIndex = 1 Then
@@ -764,8 +764,8 @@ Partial Public Class Startup
                 ' A rejected restart time stops the whole save, so none of the other settings on
                 ' the form are saved either.
                 MsgBox("The restart computer timer cannot between 12:00AM and 03:00AM", MsgBoxStyle.Exclamation, "MAIS Startup Configuration")
-                Dim strday As String() = myStartUp.LORVARENSolutionAutoRestartTime.Split("|"c)
-                dtpTime_Restart.Text = Mid(strday(1), 1, 2) & ":" & Mid(strday(1), 3, 2)
+                Dim strday As String = myStartUp.LORVARENSolutionAutoRestartTime
+                dtpTime_Restart.Text = Mid(strday, 1, 2) & ":" & Mid(strday, 3, 2)
                 Exit Sub
             End If
             '// Save the status into configuration parameter
@@ -823,7 +823,7 @@ Partial Public Class Startup
     '//      INPUT : 
     '//      OUTPUT:
     '// ------------------------------------------------------
-    Private Sub BtnOpenFol_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnOpenFol_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOpenFol.MouseHover
         ToolTip.Show("Open the current backup folder", BtnOpenFol)
         Me.ToolTip.IsBalloon = True
     End Sub
@@ -832,7 +832,7 @@ Partial Public Class Startup
     '//      INPUT : 
     '//      OUTPUT:
     '// ------------------------------------------------------
-    Private Sub BtnOpenFol_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnOpenFol_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOpenFol.MouseLeave
         ToolTip.Hide(BtnOpenFol)
     End Sub
     '// ------------------------------------------------------
@@ -906,7 +906,7 @@ Partial Public Class Startup
     '//      INPUT : 
     '//      OUTPUT:
     '// ------------------------------------------------------
-    Private Sub nudRunAfter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub nudRunAfter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudRunAfter_Backup.KeyPress
         If IsNumeric(e.KeyChar) Then
             e.Handled = False
         ElseIf Not Char.IsControl(e.KeyChar) Then
