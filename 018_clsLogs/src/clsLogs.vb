@@ -231,3 +231,9 @@ Public Class clsLogs
     End Function
 
 End Class
+
+' The priority that the database setup program passes as MType; High lands in the database
+' error log.
+Public Enum Priority
+    High = 2
+End Enum

@@ -355,7 +355,7 @@ Partial Public Class frmBlock
         End Try
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 
@@ -363,7 +363,7 @@ Partial Public Class frmBlock
     ''' Returns the screen to its starting state: both option groups, the extend grid, the step
     ''' prompt and the apply button are hidden or disabled, and the staff number is cleared.
     ''' </summary>
-    Private Sub btn_Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtend_Reset.Click
         dummyCheckBox.Visible = False
         dummyCheckBox2.visible = False
         Label1.Visible = False

@@ -78,7 +78,7 @@ Partial Public Class frmBlock
 #End Region
 
 #Region "Extend Card Expiry Date"
-    Public Sub dgvBlock_Extend_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Public Sub dgvBlock_Extend_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExtend.CellDoubleClick
 
         If dgvExtend.RowCount > 0 Then
             pnlExtend_DateInfo.Visible = True
@@ -301,7 +301,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub btnBlock_Apply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBlock_Apply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         ' One staff selection on either tab is enough to continue, whichever tab is active.
         If Trim(cboExtend_StaffNo.Text) = "" And Trim(cboBlock_StaffNo.Text) = "" Then
             MsgBox("Please select a Staff!", MsgBoxStyle.Exclamation, "")

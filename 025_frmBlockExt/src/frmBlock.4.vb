@@ -43,7 +43,7 @@ Partial Public Class frmBlock
             QuerySql = "SELECT Cards.CardNo AS [Card No], Cards.Expiry_Date AS [Door & Lift Expiry Date], CP_Card.ExpiryDate AS [Car Park Expiry Date], Cards.AccTag AS [Door Access Rights], Cards.LiftAccTag AS [Lift Access Rights], Personnel.StaffNo, CP_Card.SendBit, Reader.UnitNo, Cards.Pin, Accessibility.SetNo, Reader.ControllerType, Reader.ReaderTag, ReaderTimezone.TZTag FROM Cards LEFT OUTER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo LEFT OUTER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo INNER JOIN Accessibility ON Cards.AccTag = Accessibility.AccTag INNER JOIN ReaderTimezone ON Accessibility.DoorTag = ReaderTimezone.ReaderTag INNER JOIN Reader ON Reader.ReaderTag = ReaderTimezone.ReaderTag AND Accessibility.SetNo = ReaderTimezone.SetNo AND Accessibility.DoorTag = '" & Replace(DoorTag, "'", "''") & "' AND Cards.CardNo = '" & Replace(CardNo, "'", "''") & "' AND Accessibility.AccTag = '" & Replace(AccTag, "'", "''") & "' ORDER BY Cards.CardNo"
             If Not Db.ExecuteSQLQuery(QuerySql, AccTagArr) Then
                 MsgBox("Unable to retrieve unit no from database.", MsgBoxStyle.OkOnly)
-                LOG.WriteErrLog(clsLogs.ErrCode.DATA, "frmDownloadCard - RemoveAllCard : Failed to retrieve info from Reader table <" & QuerySql & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATA, "frmDownloadCard - RemoveAllCard : Failed to retrieve info from Reader table <" & QuerySql & ">")
                 Exit Sub
             End If
 
@@ -103,7 +103,7 @@ Partial Public Class frmBlock
             Application.DoEvents()
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmBlock - Block All Cards : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmBlock - Block All Cards : " & ex.Message)
         Finally
             ' Runs on every path, including the early Exit Sub after a failed query.
             Db.Close()
@@ -144,7 +144,7 @@ Partial Public Class frmBlock
             QuerySql = "SELECT Cards.CardNo AS [Card No], Cards.Expiry_Date AS [Door & Lift Expiry Date], CP_Card.ExpiryDate AS [Car Park Expiry Date], Cards.AccTag AS [Door Access Rights], Cards.LiftAccTag AS [Lift Access Rights], Personnel.StaffNo, CP_Card.SendBit, Reader.UnitNo, Cards.Pin, Accessibility.SetNo, Reader.ControllerType, Reader.ReaderTag, ReaderTimezone.TZTag FROM Cards LEFT OUTER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo LEFT OUTER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo INNER JOIN Accessibility ON Cards.AccTag = Accessibility.AccTag INNER JOIN ReaderTimezone ON Accessibility.DoorTag = ReaderTimezone.ReaderTag INNER JOIN Reader ON Reader.ReaderTag = ReaderTimezone.ReaderTag AND Accessibility.SetNo = ReaderTimezone.SetNo AND Accessibility.DoorTag = '" & Replace(DoorTag, "'", "''") & "' AND Cards.CardNo = '" & Replace(CardNo, "'", "''") & "' AND Accessibility.AccTag = '" & Replace(AccTag, "'", "''") & "' ORDER BY Cards.CardNo"
             If Not Db.ExecuteSQLQuery(QuerySql, AccTagArr) Then
                 MsgBox("Unable to retrieve unit no from database.", MsgBoxStyle.OkOnly)
-                LOG.WriteErrLog(clsLogs.ErrCode.DATA, "frmDownloadCard - RemoveAllCard : Failed to retrieve info from Reader table <" & QuerySql & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATA, "frmDownloadCard - RemoveAllCard : Failed to retrieve info from Reader table <" & QuerySql & ">")
                 Exit Sub
             End If
 
@@ -199,7 +199,7 @@ Partial Public Class frmBlock
             Application.DoEvents()
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmBlock - Unblock all cards: " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmBlock - Unblock all cards: " & ex.Message)
         Finally
             Db.Close()
         End Try
@@ -236,7 +236,7 @@ Partial Public Class frmBlock
             Return LiftZoneSetNo
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmBlock - GetLiftzoneNo : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmBlock - GetLiftzoneNo : " & ex.Message)
             Return LiftZoneSetNo
 
         Finally
@@ -270,7 +270,7 @@ Partial Public Class frmBlock
             Return LiftAcc
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmDownloadCard - GetLiftAcc : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmDownloadCard - GetLiftAcc : " & ex.Message)
             Return LiftAcc
         Finally
             Db.Close()
@@ -278,11 +278,11 @@ Partial Public Class frmBlock
     End Function
 #End Region
 
-    Private Sub rbnChk_All_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbnChk_All_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnBlk_All.CheckedChanged
         SetCheckBoxStatus(True)
     End Sub
 
-    Private Sub rbnUnchk_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbnUnchk_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnUnblk_All.CheckedChanged
         SetCheckBoxStatus(False)
     End Sub
 
@@ -309,7 +309,7 @@ Partial Public Class frmBlock
 
         If Not dbconn.ExecuteSQLCommand(accQuery) Then
             MsgBox("Unable to save into the database", MsgBoxStyle.Exclamation, frmTitle)
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & accQuery & ">")
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & accQuery & ">")
             Exit Sub
         End If
 
@@ -356,7 +356,7 @@ Partial Public Class frmBlock
             AuditTrail(Details, "Block/Extend Card", Action)
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmCards - AuditTrail(,,,) : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmCards - AuditTrail(,,,) : " & ex.Message)
         Finally
             Db.Close()
         End Try
@@ -377,31 +377,31 @@ Partial Public Class frmBlock
         Try
             If Not Db.ExecuteSQLCommand(Query) Then
                 MsgBox("Unable to insert data into Audit Trail", MsgBoxStyle.Critical, frmTitle)
-                LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & Query & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & Query & ">")
                 Exit Sub
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmMain - AuditTrail : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmMain - AuditTrail : " & ex.Message)
         Finally
             Db.Close()
         End Try
     End Sub
 #End Region
 
-    Private Sub rbnBlk_Ind_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbnBlk_Ind_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnBlk_Ind.CheckedChanged
 
         dgvBlock.Enabled = True
 
     End Sub
 
-    Private Sub rbnUnblk_Ind_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbnUnblk_Ind_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnUnblk_Ind.CheckedChanged
         dgvBlock.Enabled = True
 
     End Sub
 
 #Region "Extend Status"
-    Private Sub btnExtend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExtend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtend_All.Click
         Try
             If rbtnPeriod_ExtDate.Checked Or rbtnDate_ExtDate.Checked Then
                 If rbtnPeriod_ExtDate.Checked Then
@@ -438,7 +438,7 @@ Partial Public Class frmBlock
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(ErrCode.VB, "frmBlock - ProcDate : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.VB, "frmBlock - ProcDate : " & ex.Message)
 
         End Try
     End Sub
@@ -475,7 +475,7 @@ Partial Public Class frmBlock
 
         Catch ex As Exception
             Dim LOG As New clsLogs.clsLogs
-            LOG.WriteErrLog(clsLogs.ErrCode.VB, "frmBlock - ProcPeriodDate :" & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.VB, "frmBlock - ProcPeriodDate :" & ex.Message)
 
         End Try
     End Sub
@@ -507,7 +507,7 @@ Partial Public Class frmBlock
             End If
         Catch ex As Exception
             Dim LOG As New clsLogs.clsLogs
-            LOG.WriteErrLog(clsLogs.ErrCode.VB, "frmBlock - CountExpiryDate :" & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.VB, "frmBlock - CountExpiryDate :" & ex.Message)
 
         End Try
 
@@ -546,7 +546,7 @@ Partial Public Class frmBlock
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.ErrCode.DATABASE, "frmBlock - SaveExpiryDate : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATABASE, "frmBlock - SaveExpiryDate : " & ex.Message)
         Finally
             Db.Close()
         End Try
@@ -555,7 +555,7 @@ Partial Public Class frmBlock
     ''' <summary>
     ''' Handles both radio buttons. The month count goes back to 1 when switching to a fixed date.
     ''' </summary>
-    Private Sub rbtnDate_ExtDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbtnDate_ExtDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnDate_ExtDate.CheckedChanged, rbtnPeriod_ExtDate.CheckedChanged
         If rbtnDate_ExtDate.Checked Then
             PnlPeriod_ExtDate.Visible = False
             nudMonth_ExtDate.Value = 1
@@ -570,7 +570,7 @@ Partial Public Class frmBlock
     ''' Any date before today is moved to tomorrow, and today itself is kept. Setting Value raises
     ''' this handler again, but the new value passes the check, so it does not loop.
     ''' </summary>
-    Private Sub dtpEDate_ExtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpEDate_ExtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpEDate_ExtDate.ValueChanged
         Dim dt As Date = Now.Date
 
         If dt > dtpEDate_ExtDate.Value Then

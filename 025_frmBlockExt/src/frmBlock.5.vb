@@ -12,7 +12,7 @@ Partial Public Class frmBlock
 
 #Region "Set Extend Expiry Date Event"
 
-    Private Sub nudMonth_ExtDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub nudMonth_ExtDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudMonth_ExtDate.KeyPress
         ' Only keys that IsNumeric accepts and control keys such as Backspace get through; all
         ' other keys are swallowed.
         If IsNumeric(e.KeyChar) Then
@@ -22,7 +22,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub nudMonth_ExtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudMonth_ExtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMonth_ExtDate.ValueChanged
         'to control the extended expiry date
         If nudMonth_ExtDate.Value >= 120 Then
             ' Any value of 120 months (ten years) or more is reset to 120, and the message also
@@ -32,7 +32,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub newDatebtn_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub newDatebtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExtend_Save.Click
         Dim NewDate As String
         ' In a custom format, "/" stands for the culture's date separator, so 5 March 2025 gives
         ' "05/03/2025" only where that separator is "/".
@@ -54,7 +54,7 @@ Partial Public Class frmBlock
         MsgBox("Please remember to save changes by clicking on Apply Changes button.", MsgBoxStyle.Information, frmTitle)
     End Sub
 
-    Private Sub drAcss_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub drAcss_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExtend_DoorLift.CheckedChanged
         ' The date picker stays enabled while either box is ticked and is disabled only when both
         ' are clear.
         If chkExtend_DoorLift.Checked = True Or chkExtend_CP.Checked = True Then
@@ -67,7 +67,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub cpAcss_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cpAcss_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExtend_CP.CheckedChanged
         If chkExtend_DoorLift.Checked = True Or chkExtend_CP.Checked = True Then
             dtpExtend_Date.Enabled = True
         End If
@@ -82,7 +82,7 @@ Partial Public Class frmBlock
 
 #Region "Help Label Events"
 
-    Private Sub llHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub llHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles llHelp.MouseHover
         ' Tab 0 uses Label5 as its help text, and the other tabs use lblStep.
         If tabBlockExt.SelectedIndex = 0 Then
             Label5.Visible = True
@@ -91,7 +91,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub llHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub llHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles llHelp.MouseLeave
         Label5.Visible = False
         lblStep.Visible = False
     End Sub
@@ -100,7 +100,7 @@ Partial Public Class frmBlock
 
 #Region "Button Events"
 
-    Private Sub btnBlock_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBlock_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBlock_Reset.Click
         dummyCheckBox.Visible = False ' for focus purpose
         Label1.Visible = False
         Label4.Visible = False
@@ -116,7 +116,7 @@ Partial Public Class frmBlock
         gboBlockOption.Visible = False
     End Sub
 
-    Private Sub btnBlock_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBlock_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBlock_Search.Click
         If Trim(cboBlock_StaffNo.Text) = "" Or CheckStaff(Trim(cboBlock_StaffNo.Text)) = False Then
             MsgBox("Please select a Staff!", MsgBoxStyle.Exclamation, "")
             cboBlock_StaffNo.Focus()
@@ -176,7 +176,7 @@ Partial Public Class frmBlock
 
             CardData.Clear()
             If (LConn.ExecuteSQLQuery(Sql, CardData) = False) Then
-                LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - BlockCard : Failed to retrieve information from Cards table <" & Sql & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - BlockCard : Failed to retrieve information from Cards table <" & Sql & ">")
                 Exit Sub
             End If
 
@@ -190,14 +190,14 @@ Partial Public Class frmBlock
                               "INNER JOIN Accessibility ON Reader.ReaderTag = Accessibility.DoorTag " & _
                               "INNER JOIN Cards ON Accessibility.AccTag = Cards.AccTag " & _
                               "WHERE Cards.CardNo = '" & SqlText(Trim(Array(0))) & "' " & _
-                              "AND Reader.ControllerType < 'A%' AND Reader.ControllerType = '01' OR Reader.ControllerType = '02' OR Reader.ControllerType = '05' OR Reader.ControllerType = '08' OR Reader.ControllerType = '04' OR Reader.ControllerType = '07' OR Reader.ControllerType = '0A'"
+                              "AND Reader.ControllerType < 'A%' AND (Reader.ControllerType = '01' OR Reader.ControllerType = '02' OR Reader.ControllerType = '05' OR Reader.ControllerType = '08' OR Reader.ControllerType = '04' OR Reader.ControllerType = '07' OR Reader.ControllerType = '0A')"
 
                         CardAccData.Clear()
                         ' If any lookup fails, the whole run ends. Cards earlier in the list have
                         ' already had their commands sent and SendBit changed, and later cards are
                         ' left as they were.
                         If (LConn.ExecuteSQLQuery(Sql, CardAccData) = False) Then
-                            LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - BlockCard : Failed to retrieve information from Cards table <" & Sql & ">")
+                            LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - BlockCard : Failed to retrieve information from Cards table <" & Sql & ">")
                             Exit Sub
                         End If
                         If (CardAccData.Count > 0) Then
@@ -244,11 +244,11 @@ Partial Public Class frmBlock
                                   "INNER JOIN Accessibility ON Reader.ReaderTag = Accessibility.DoorTag " & _
                                   "INNER JOIN Cards ON Accessibility.AccTag = Cards.AccTag " & _
                                   "WHERE Cards.CardNo = '" & SqlText(Trim(Array(0))) & "' " & _
-                                  "AND Reader.ControllerType < 'A%' AND Reader.ControllerType = '03' OR Reader.ControllerType = '06' OR Reader.ControllerType = '09'"
+                                  "AND Reader.ControllerType < 'A%' AND (Reader.ControllerType = '03' OR Reader.ControllerType = '06' OR Reader.ControllerType = '09')"
 
                             CardAccData.Clear()
                             If (LConn.ExecuteSQLQuery(Sql, CardAccData) = False) Then
-                                LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - BlockCard : Failed to retrieve information from Cards table <" & Sql & ">")
+                                LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - BlockCard : Failed to retrieve information from Cards table <" & Sql & ">")
                                 Exit Sub
                             End If
                             If (CardAccData.Count > 0) Then
@@ -279,7 +279,7 @@ Partial Public Class frmBlock
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - BlockCard() : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - BlockCard() : " & ex.Message)
         Finally
             LConn.Close()
         End Try
@@ -306,10 +306,10 @@ Partial Public Class frmBlock
                             "FROM Accessibility INNER JOIN Reader " & _
                             "ON Accessibility.DoorTag = Reader.ReaderTag " & _
                             "WHERE AccTag = '" & SqlText(AccTag) & "' " & _
-                            "AND Reader.ControllerType < 'A%' AND Reader.ControllerType = '01' OR Reader.ControllerType = '02' OR Reader.ControllerType = '05' OR Reader.ControllerType = '08' OR Reader.ControllerType = '04' OR Reader.ControllerType = '07' OR Reader.ControllerType = '0A'"
+                            "AND Reader.ControllerType < 'A%' AND (Reader.ControllerType = '01' OR Reader.ControllerType = '02' OR Reader.ControllerType = '05' OR Reader.ControllerType = '08' OR Reader.ControllerType = '04' OR Reader.ControllerType = '07' OR Reader.ControllerType = '0A')"
                     'Get Accessibility of the card 
                     If (LConn.ExecuteSQLQuery(Sql, CardAccData) = False) Then
-                        LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - UploadCard : Failed to retrieve info from Accessibility Table <" & Sql & ">")
+                        LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - UploadCard : Failed to retrieve info from Accessibility Table <" & Sql & ">")
                         Exit Sub
                     End If
                     If (CardAccData.Count > 0) Then
@@ -334,7 +334,7 @@ Partial Public Class frmBlock
 
                             CardInfoData.Clear()
                             If (LConn.ExecuteSQLQuery(Sql, CardInfoData) = False) Then
-                                LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - UploadCard(CardNo, AccTag) : Failed to retrieve info from database <" & Sql & ">")
+                                LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - UploadCard(CardNo, AccTag) : Failed to retrieve info from database <" & Sql & ">")
                             Else
                                 If (CardInfoData.Count > 0) Then
                                     Array1 = Split(CardInfoData(0), "|")
@@ -419,10 +419,10 @@ Partial Public Class frmBlock
                             "FROM Accessibility INNER JOIN Reader " & _
                             "ON Accessibility.DoorTag = Reader.ReaderTag " & _
                             "WHERE AccTag = '" & SqlText(AccTag) & "' " & _
-                            "AND Reader.ControllerType < 'A%' AND Reader.ControllerType = '03' OR Reader.ControllerType = '06' OR Reader.ControllerType = '09'"
+                            "AND Reader.ControllerType < 'A%' AND (Reader.ControllerType = '03' OR Reader.ControllerType = '06' OR Reader.ControllerType = '09')"
                     'Get Accessibility of the card 
                     If (LConn.ExecuteSQLQuery(Sql, CardAccData) = False) Then
-                        LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - UploadCard : Failed to retrieve info from Accessibility Table <" & Sql & ">")
+                        LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - UploadCard : Failed to retrieve info from Accessibility Table <" & Sql & ">")
                         Exit Sub
                     End If
 
@@ -448,7 +448,7 @@ Partial Public Class frmBlock
 
                             CardInfoData.Clear()
                             If (LConn.ExecuteSQLQuery(Sql, CardInfoData) = False) Then
-                                LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - UploadCard(CardNo, AccTag) : Failed to retrieve info from database <" & Sql & ">")
+                                LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - UploadCard(CardNo, AccTag) : Failed to retrieve info from database <" & Sql & ">")
                             Else
                                 If (CardInfoData.Count > 0) Then
                                     Array1 = Split(CardInfoData(0), "|")
@@ -492,7 +492,7 @@ Partial Public Class frmBlock
             End Select
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - UploadCard(CardNo, AccTag) : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - UploadCard(CardNo, AccTag) : " & ex.Message)
         Finally
             LConn.Close()
         End Try
@@ -528,7 +528,7 @@ Partial Public Class frmBlock
             End If
             Return Result
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.ErrorLog, "frmBlock - CardUserSkipAPB : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.ErrorLog, "frmBlock - CardUserSkipAPB : " & ex.Message)
             Return Result
         Finally
             LConn.Close()
@@ -594,12 +594,6 @@ Partial Public Class frmBlock
             Return False
         End Try
         Return True
-    End Function
-
-    Private Function SqlText(ByVal Value As String) As String
-        ' Single quotes are doubled so the value stays inside its quoted SQL literal, so O'Neil
-        ' becomes O''Neil.
-        Return Replace(Value, "'", "''")
     End Function
 
 #End Region

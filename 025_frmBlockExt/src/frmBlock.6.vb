@@ -148,7 +148,7 @@ Partial Public Class frmBlock
     End With
   End Sub
 
-  Private Sub btnExtend_Close_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub btnExtend_Close_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExtend_Close.Click
     dgvExtend.Enabled = True
     pnlExtend_DateInfo.Visible = False
   End Sub
@@ -193,14 +193,14 @@ Partial Public Class frmBlock
     Return True
   End Function
 
-  Private Sub cboExtend_StaffNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+  Private Sub cboExtend_StaffNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboExtend_StaffNo.KeyDown
     ' Enter runs the same path as clicking Search.
     If e.KeyCode = Windows.Forms.Keys.Enter Then
       btnExtend_Search.PerformClick()
     End If
   End Sub
 
-  Private Sub cboBlock_StaffNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+  Private Sub cboBlock_StaffNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboBlock_StaffNo.KeyDown
     If e.KeyCode = Windows.Forms.Keys.Enter Then
       btnBlock_Search.PerformClick()
     End If

@@ -81,7 +81,7 @@ Public Class frmGAPB
             ElseIf Mode = "CP" Then
                 QueryString1 &= QueryCtrlType_CP
             ElseIf Mode = "Door_CP" Then
-                QueryString1 &= QueryCtrlType_D & " AND " & QueryCtrlType_CP
+                QueryString1 &= "(" & QueryCtrlType_D & " OR " & QueryCtrlType_CP & ")"
             End If
             If Not SQL.ExecuteSQLQuery(QueryString1, dbResult) Then
                 MsgBox("Unable to load device", MsgBoxStyle.OkOnly, FrmTitle)
@@ -345,7 +345,7 @@ Public Class frmGAPB
                 ' Any other controller type leaves Mode as it was.
                 If tmpArr(0) = "01" Or tmpArr(0) = "02" Or tmpArr(0) = "05" Or tmpArr(0) = "08" Then
                     Mode = "Door"
-                ElseIf tmpArr(0) = "3" Or tmpArr(0) = "06" Or tmpArr(0) = "09" Then
+                ElseIf tmpArr(0) = "03" Or tmpArr(0) = "06" Or tmpArr(0) = "09" Then
                     Mode = "CP"
                 End If
             End If

@@ -150,7 +150,7 @@ Partial Public Class frmRptSort
             cboRptSort_CardLocCardNoStart.Items.Clear()
             cboRptSort_CardLocCardNoEnd.Items.Clear()
 
-            If SQL.ExecuteSQLQuery(sql, mArr) = False Then
+            If Me.SQL.ExecuteSQLQuery(sql, mArr) = False Then
                 MsgBox("Unable to retrieve card no. data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Sort")
                 ' The combos were already cleared above, so after a failed query they stay empty
                 ' with no selection.
@@ -201,7 +201,7 @@ Partial Public Class frmRptSort
             cboRptSort_CardLocAreaStart.Items.Clear()
             cboRptSort_CardLocAreaEnd.Items.Clear()
 
-            If SQL.ExecuteSQLQuery(sql, mArr) = False Then
+            If Me.SQL.ExecuteSQLQuery(sql, mArr) = False Then
                 MsgBox("Unable to retrieve area data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Sort")
                 WriteErrLog(0, "frmRptSort - GetCardLocArea : Failed to retrieve info from Area table <" + sql + ">")
                 Exit Sub
@@ -395,7 +395,7 @@ Partial Public Class frmRptSort
             cboRptSort_SysUsrUNameStart.Items.Clear()
             cboRptSort_SysUsrUNameEnd.Items.Clear()
 
-            If SQL.ExecuteSQLQuery(sql, mArr) = False Then
+            If Me.SQL.ExecuteSQLQuery(sql, mArr) = False Then
                 MsgBox("Unable to retrieve usrname data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Sort")
                 WriteErrLog(0, "frmRptSort - GetSysUsrUserName : Failed to retrieve info from SystemUser table <" + sql + ">")
                 Exit Sub
@@ -431,7 +431,7 @@ Partial Public Class frmRptSort
             cboRptSort_SysUsrNameStart.Items.Clear()
             cboRptSort_SysUsrNameEnd.Items.Clear()
 
-            If SQL.ExecuteSQLQuery(sql, mArr) = False Then
+            If Me.SQL.ExecuteSQLQuery(sql, mArr) = False Then
                 MsgBox("Unable to retrieve name data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Sort")
                 WriteErrLog(0, "frmRptSort - GetSysUsrName : Failed to retrieve info from SystemUser table <" + sql + ">")
                 Exit Sub
@@ -469,7 +469,7 @@ Partial Public Class frmRptSort
             cboRptSort_SysUsrGrpStart.Items.Clear()
             cboRptSort_SysUsrGrpEnd.Items.Clear()
 
-            If SQL.ExecuteSQLQuery(sql, mArr) = False Then
+            If Me.SQL.ExecuteSQLQuery(sql, mArr) = False Then
                 MsgBox("Unable to retrieve system group data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Sort")
                 WriteErrLog(0, "frmRptSort - GetSysUsrGroup : Failed to retrieve info from SystemGroup table <" + sql + ">")
                 Exit Sub

@@ -408,8 +408,8 @@ Partial Public Class frmRptSort
     Private Sub GetCardLiftAcc()
         Dim nLiftAccCnt As Integer
 
-        Dim gCfg As New ITGSecureClientConfig
-        Dim gParam As New ITGSecureClientConfig.ITGCliParam
+        Dim gCfg As New LORVARENSecureClientConfig
+        Dim gParam As New LORVARENSecureClientConfig.LORVARENCliParam
 
         ' The client settings are read from the application's startup folder.
         gParam = gCfg.LoadConfigParam(System.Windows.Forms.Application.StartupPath)

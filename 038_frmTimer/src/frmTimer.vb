@@ -7,7 +7,7 @@ Public Class frmTimer
     ''' <summary>
     ''' Holds a cFormMode value and is changed only through SetControl.
     ''' </summary>
-    Dim fCurrentMode As Char                        'Form Mode, E = Edit, N = New, D = Default
+    Dim fCurrentMode As cFormMode                        'Form Mode, E = Edit, N = New, D = Default
     Dim Changes As Boolean = False                  'Check if changes is made
 
     ''' <summary>
@@ -27,6 +27,10 @@ Public Class frmTimer
     ''' Written into every audit row, so it must be set before any change is saved.
     ''' </summary>
     Public User As String
+    ''' <summary>
+    ''' Set by frmTimerInfo when it closes: the saved timer tag, or "" when the save failed.
+    ''' </summary>
+    Public TimerTagName As String
 
     ' Name: tsbtnTmr_New_Click
     ' Inputs: sender - (ToolStripButton)
@@ -167,7 +171,7 @@ Public Class frmTimer
 
         ' The report reads from the same database as this form.
         Report.DBPath = DBPath
-        Report.WhichReport = frmReport.cReportDef.TimerReport
+        Report.WhichReport = frmReport.eReports.TimerReport
 
         ' Shown modally with this form as owner, so the timer list cannot change while the report
         ' is open.
@@ -175,11 +179,11 @@ Public Class frmTimer
     End Sub
 
     ' Name: SetControl
-    ' Inputs: Mode (Char) - Holds the mode to set the controls
+    ' Inputs: Mode (cFormMode) - Holds the mode to set the controls
     ' Returns: None
     ' Description: Function is used to set the buttons and controls according to 
     '              selected mode. (E = Edit, N = New, D = Default) 
-    Private Sub SetControl(ByVal Mode As Char)
+    Private Sub SetControl(ByVal Mode As cFormMode)
         ' The mode is stored before the focus and text changes below, so the Leave and TextChanged
         ' handlers they trigger already see the new mode.
         fCurrentMode = Mode
@@ -305,8 +309,10 @@ Public Class frmTimer
                 Next i
 
                 dgvTmr.DataSource = iDS.Tables(0)
-                ' A current cell is set so CurrentRow is not Nothing when LoadTimerInfo reads it.
-                dgvTmr.CurrentCell = dgvTmr.FirstDisplayedCell
+                ' A current cell is set so CurrentRow is not Nothing when LoadTimerInfo reads it:
+                ' the first row's first cell (after rebinding it is the first displayed one; Mono's
+                ' FirstDisplayedCell stays Nothing until the grid has been painted again).
+                dgvTmr.CurrentCell = dgvTmr.Rows(0).Cells(0)
                 LoadTimerInfo()
             End If
             iDT = Nothing

@@ -186,9 +186,9 @@ Public Class frmTimerInfo
     End Function
 
     Private Sub btnTmrDetail_OK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTmrDetail_OK.Click
-        ' The dialog must be shown with a frmTimerNew as its Owner. TimerTagName receives the
+        ' The dialog must be shown with a frmTimer as its Owner. TimerTagName receives the
         ' saved tag, or an empty string when the save fails.
-        Dim frmOwner As frmTimerNew = Me.Owner
+        Dim frmOwner As frmTimer = Me.Owner
 
         If SaveTimerInfo() Then
             frmOwner.TimerTagName = txtTmrDetail_Tag.Text

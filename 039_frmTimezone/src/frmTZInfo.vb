@@ -262,6 +262,14 @@ Public Class frmTZInfo
         db.DBServer = DBPath
         Try
             For DoorCount As Integer = 0 To DoorTagList.Count - 1
+                ' TmrList, LimitTmrSetNo and the slot map DoorTmrList are rebuilt for this door:
+                ' the form's timers plus the timers of every timezone the door has.
+                TmrList.Clear()
+                GetCurrentDoorTimer()
+                LimitSetNo(DoorTagList(DoorCount))
+                GetAllDoorTimer(DoorTagList(DoorCount))
+                GetPreviousDoorTmr(DoorTagList(DoorCount))
+                WhichTmrSetNo = LimitTmrSetNo
                 ' All non-reserved rows of the door are deleted first and then rewritten. If the
                 ' delete fails, that door is skipped and keeps its old rows.
                 If ClearDoorTimer(DoorTagList(DoorCount)) = True Then
@@ -308,8 +316,8 @@ Public Class frmTZInfo
                     Next
                 End If
             Next
-            ' TmrList is built up by CheckDoorTimer and is emptied only here, after every door has
-            ' been written.
+            ' TmrList is rebuilt for each door above and is emptied here, after every door has been
+            ' written.
             TmrList.Clear()
         Catch ex As Exception
             LOG.WriteErrLog(errLev.vError, "frmTZInfo - SaveDoorTimer : " & ex.Message)
@@ -358,8 +366,8 @@ Public Class frmTZInfo
                 If CheckDoorTimer() Then
 
                     SaveTZ()
-                    ' SaveDoorTimer depends on TmrList, DoorTmrList and LimitTmrSetNo as
-                    ' CheckDoorTimer left them, so it must follow that call.
+                    ' SaveDoorTimer rebuilds each door's timer list and slot map itself; it runs only
+                    ' once CheckDoorTimer has passed every door.
                     SaveDoorTimer()
                 End If
 
@@ -802,6 +810,9 @@ Public Class frmTZInfo
             GetCurrentDoorTimer()
 
             For index As Integer = 0 To DoorTagList.Count - 1
+                ' Each door is counted on its own: the form's timers plus its own timezones' timers.
+                TmrList.Clear()
+                GetCurrentDoorTimer()
                 ' This sets LimitTmrSetNo, which sizes the array in GetPreviousDoorTmr and bounds
                 ' every slot loop.
                 LimitSetNo(DoorTagList(index))
@@ -819,20 +830,21 @@ Public Class frmTZInfo
                     If LimitTmrSetNo = 10 Then
                         If MsgBox("The timer of IMX controller<" & DoorTagList(index) & "> cannot more than  8 sets." & vbCrLf & "Continue to save the current timezone ?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, FrmTitle) = MsgBoxResult.Yes Then
 
-                            Return True
+                            Continue For
                         End If
                     ElseIf LimitTmrSetNo = 80 Then
                         If MsgBox("The timer of door controller<" & DoorTagList(index) & "> cannot more than 80 sets." & vbCrLf & "Continue to save the current timezone ?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, FrmTitle) = MsgBoxResult.Yes Then
 
-                            Return True
+                            Continue For
                         End If
 
                     End If
                     Return False
 
                 End If
-                Return True
             Next
+            ' Every door passed (or the user chose to continue).
+            Return True
         Catch ex As Exception
             ' After a logged exception the function reaches its end without a Return and yields
             ' False, so the caller saves nothing.

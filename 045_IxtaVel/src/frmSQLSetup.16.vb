@@ -225,7 +225,7 @@ Partial Public Class frmSQLSetup
         Try
             ' Image.FromFile keeps MainMap.jpg open while picMap holds the image. If the file is
             ' missing from the startup folder, the step logs an error and returns False.
-            picMap.Image = Image.FromFile(DirPath & "\MainMap.jpg")
+            picMap.Image = Image.FromFile(Path.Combine(DirPath, "MainMap.jpg"))
             ' The JPEG is re-encoded as BMP, so FlrPlanMap holds bitmap data, not the file's
             ' bytes.
             picMap.Image.Save(fsImage, Imaging.ImageFormat.Bmp)
@@ -475,7 +475,7 @@ Partial Public Class frmSQLSetup
         End Try
     End Function
 
-    Private Sub btnSearchServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSearchServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchServer.Click
         btnSearchServer.Enabled = False
         btn_Close.Enabled = False
         btn_Connect.Enabled = False

@@ -12,7 +12,7 @@ Partial Public Class frmSQLSetup
     ''' stopping the setup.
     ''' </summary>
     Dim ErrCount As Integer
-    Dim LOG As clsLogs.clsLogs
+    Dim LOG As New clsLogs.clsLogs
     Friend WithEvents cbo_SvrName As ComboBox
     Friend WithEvents txt_Slogin As TextBox
     Friend WithEvents txt_Spwd As TextBox

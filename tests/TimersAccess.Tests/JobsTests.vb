@@ -1,0 +1,170 @@
+' One test per job of issue 17, each through the forms' own code as the client opens them.
+Public Class JobsTests
+
+    <Fact>
+    Public Sub Timer_AddEditDelete_RefusesProtectedAndBadTime()
+        StartAnswering()
+        Exec("DELETE FROM Timer WHERE TimerTag = 'T17X'")
+        If Rows("SELECT TimerTag FROM Timer WHERE TimerTag = 'FreeAccTimer'").Count = 0 Then
+            Exec("INSERT INTO Timer VALUES ('FreeAccTimer','0000','2359','0000','0000','0000','0000','0000','0000')")
+        End If
+        Dim f As New frmTimer.frmTimer With {.DBPath = Server, .User = "t17"}
+        f.Show() : Pump()
+        Dim tag = Ctl(Of TextBox)(f, "txtTmr_Tag")
+        ' add
+        Ctl(Of ToolStripButton)(f, "tsbtnTmr_New").PerformClick()
+        tag.Text = "T17X"
+        Ctl(Of TextBox)(f, "txtTmr_ST1").Text = "0800" : Ctl(Of TextBox)(f, "txtTmr_ET1").Text = "1200"
+        Ctl(Of TextBox)(f, "txtTmr_ST2").Text = "1300" : Ctl(Of TextBox)(f, "txtTmr_ET2").Text = "1700"
+        Ctl(Of ToolStripButton)(f, "tsbtnTmr_Save").PerformClick() : Pump()
+        Assert.Equal({"T17X|0800|1200|1300|1700"}, Rows("SELECT TimerTag, StartTime01, EndTime01, StartTime02, EndTime02 FROM Timer WHERE TimerTag = 'T17X'"))
+        ' a bad time: ":" never reaches the box
+        Dim kp As New KeyPressEventArgs(":"c)
+        Invoke(f, "txtTmr_SetTimer_KeyPress", Ctl(Of TextBox)(f, "txtTmr_ST1"), kp)
+        Assert.True(kp.Handled)
+        ' edit
+        tag.Text = "T17X"
+        Ctl(Of ToolStripButton)(f, "tsbtnTmr_Edit").PerformClick()
+        Ctl(Of TextBox)(f, "txtTmr_ST1").Text = "0900"
+        Ctl(Of ToolStripButton)(f, "tsbtnTmr_Save").PerformClick() : Pump()
+        Assert.Equal("0900", Rows("SELECT StartTime01 FROM Timer WHERE TimerTag = 'T17X'").Single())
+        ' the protected timer is refused
+        tag.Text = "FreeAccTimer"
+        Ctl(Of ToolStripButton)(f, "tsbtnTmr_Del").PerformClick() : Pump()
+        Assert.Contains(Messages, Function(m) m.Contains("cannot be deleted"))
+        Assert.Single(Rows("SELECT TimerTag FROM Timer WHERE TimerTag = 'FreeAccTimer'"))
+        ' delete
+        tag.Text = "T17X"
+        Ctl(Of ToolStripButton)(f, "tsbtnTmr_Del").PerformClick() : Pump()
+        Assert.Empty(Rows("SELECT TimerTag FROM Timer WHERE TimerTag = 'T17X'"))
+        Assert.NotEmpty(Rows("SELECT Description FROM AuditTrail WHERE Description = 'User deletes Timer <T17X>'"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Timezone_EditedOnTwoDoors_EachDoorKeepsItsOwnTimers()
+        StartAnswering()
+        For Each t In {"T17A", "T17B", "T17C"}
+            Exec("DELETE FROM Timer WHERE TimerTag = @p0", t)
+            Exec("INSERT INTO Timer VALUES (@p0,'0800','1700','0000','0000','0000','0000','0000','0000')", t)
+        Next
+        Exec("DELETE FROM Timezone WHERE TZTag IN ('TZ17A','TZ17B')")
+        Exec("INSERT INTO Timezone VALUES ('TZ17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A')")
+        Exec("INSERT INTO Timezone VALUES ('TZ17B','T17B','T17B','T17B','T17B','T17B','T17B','T17B','T17B')")
+        AddReader("D17A", "171", "02") : AddReader("D17B", "172", "02")
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag IN ('D17A','D17B')")
+        Exec("DELETE FROM ReaderTimer WHERE ReaderTag IN ('D17A','D17B')")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17A','03','TZ17A')")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17A','04','TZ17B')")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17B','03','TZ17A')")
+        Exec("INSERT INTO ReaderTimer VALUES ('03','D17A','T17A')")
+        Exec("INSERT INTO ReaderTimer VALUES ('04','D17A','T17B')")
+        Exec("INSERT INTO ReaderTimer VALUES ('03','D17B','T17A')")
+        ' as frmTZ's Edit opens it
+        Dim info As New frmTimezone.frmTZInfo With {.DBPath = Server, .WhichMode = 2, .TZTagInfo = "TZ17A", .User = "t17"}
+        info.Show() : Pump()
+        For d As Integer = 1 To 8 : info.UpdateSelection(d, "T17C") : Next
+        Ctl(Of Button)(info, "btnTZInfo_OK").PerformClick() : Pump()
+        Assert.Equal("T17C", Rows("SELECT MonTmr FROM Timezone WHERE TZTag = 'TZ17A'").Single())
+        Dim a = Rows("SELECT TimerTag FROM ReaderTimer WHERE ReaderTag = 'D17A'")
+        Dim b = Rows("SELECT TimerTag FROM ReaderTimer WHERE ReaderTag = 'D17B'")
+        Assert.Contains("T17B", a)      ' D17A's other timezone keeps its timer
+        Assert.Contains("T17C", a)
+        Assert.Contains("T17C", b)
+        Assert.DoesNotContain("T17B", b) ' D17B has no TZ17B
+    End Sub
+
+    <Fact>
+    Public Sub GAPB_DoorAndCarParkGroup_ListsBothKinds_AndCarParkModeIsFound()
+        StartAnswering()
+        AddReader("D17G", "173", "02") : AddReader("C17G", "174", "03")
+        Dim f As New frmGAPB.frmGAPB With {.DBPath = Server, .User = "t17", .GAPB = New ArrayList From {"GAP10", "GAP20", "GAP30"},
+            .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ",
+            .QueryCtrlType_D = " (ControllerType = '01' OR ControllerType = '02' OR ControllerType = '05' OR ControllerType = '08' )",
+            .QueryCtrlType_CP = " (ControllerType = '03' OR ControllerType = '06' OR ControllerType = '09') "}
+        f.Show() : Pump()
+        f.Mode = "Door_CP"
+        Invoke(f, "LoadDGVcboDev")
+        Dim items = Ctl(Of DataGridViewComboBoxColumn)(f, "DoorTag").Items.Cast(Of Object).Select(Function(x) CStr(x).Trim()).ToList()
+        Assert.Contains("D17G", items)
+        Assert.Contains("C17G", items)
+        f.Mode = "Door"
+        Invoke(f, "GetGroupMode", "174")
+        Assert.Equal("CP", f.Mode)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExcludeCard_SavedForTheGroup()
+        StartAnswering()
+        Exec("DELETE FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17'")
+        SeedCard("S17E", "C17E", "20991231", "AC17")
+        Dim f As New frmGAPB.frmExcludeCard With {.DBPath = Server, .GrpTag = "G17", .User = "t17", .CtrlType = " WHERE (ControllerType < 'A%') ", .CStaff = "Staff"}
+        f.Show() : Pump()
+        Ctl(Of ToolStripButton)(f, "tsbtnExCard_New").PerformClick() : Pump()
+        Dim dgv = Ctl(Of DataGridView)(f, "dgvExCard_Info")
+        dgv.Rows.Add("C17E", "S17E", "Excluded One")
+        Ctl(Of ToolStripButton)(f, "tsbtnExCard_Save").PerformClick() : Pump()
+        Assert.Equal({"G17|C17E"}, Rows("SELECT AntiPassbackTag, CardNo FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17'"))
+        f.Close()
+    End Sub
+
+    Private Shared Sub SeedCard(staff As String, card As String, expiry As String, accTag As String)
+        Exec("DELETE FROM Personnel WHERE StaffNo = @p0", staff)
+        Exec("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES (@p0, 'Staff ' + @p0, '', '', '')", staff)
+        Exec("DELETE FROM Cards WHERE CardNo = @p0", card)
+        Exec("INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, Blocked, SendBit) VALUES (@p0, @p1, '1234', '20200101', @p2, @p3, 'STF', '0', '1')", card, staff, expiry, accTag)
+    End Sub
+
+    <Fact>
+    Public Sub Block_SendsCCD_ThroughCallersSendCmd()
+        StartAnswering()
+        AddReader("D17K", "175", "02")
+        Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17K'")
+        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17K', 'D17K', '03')")
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17K'")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17K', '03', 'TZ17K')")
+        SeedCard("S17K", "C17K", "20991231", "AC17K")
+        Dim sent As New List(Of String)
+        Dim f As New frmBlockExt.frmBlock With {.DBPath = Server, .User = "t17", .CardDigit = "0", .QueuePrioMed = 3,
+            .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ", .QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "}
+        f.SendCmd = Sub(s) sent.Add(s)
+        f.Show() : Pump()
+        Ctl(Of TabControl)(f, "tabBlockExt").SelectedIndex = 1 : Pump()
+        Ctl(Of ComboBox)(f, "cboBlock_StaffNo").Text = "S17K | Staff S17K"
+        Ctl(Of Button)(f, "btnBlock_Search").PerformClick() : Pump()
+        Dim grid = Ctl(Of DataGridView)(f, "dgvBlock")
+        Assert.Equal(1, grid.Rows.Count)
+        grid.Rows(0).Cells(6).Value = True
+        Ctl(Of Button)(f, "btnApply").PerformClick() : Pump(1000)
+        Assert.Equal("1", Rows("SELECT Blocked FROM Cards WHERE CardNo = 'C17K'").Single())
+        Assert.True(sent.Any(Function(s) s.Contains("CCD") AndAlso s.Contains("C17K")), String.Join(" / ", Messages) & " :: " & String.Join(",", sent))
+        ' unblock: the card goes back to the unit with CCA
+        sent.Clear()
+        grid.Rows(0).Cells(6).Value = False
+        Ctl(Of Button)(f, "btnApply").PerformClick() : Pump(1000)
+        Assert.Equal("0", Rows("SELECT Blocked FROM Cards WHERE CardNo = 'C17K'").Single())
+        Assert.True(sent.Any(Function(s) s.Contains("CCA") AndAlso s.Contains("C17K")), String.Join(" / ", Messages) & " :: " & String.Join(",", sent))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ManualExpiry_SendsExpiredCardToItsDoor()
+        StartAnswering()
+        AddReader("D17M", "176", "02")
+        Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17M'")
+        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17M', 'D17M', '03')")
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17M'")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17M', '03', 'TZ17M')")
+        SeedCard("S17M", "C17M", "20000101", "AC17M")
+        Dim sent As New List(Of String)
+        Dim f As New frmBlockExt.frmManual With {.DBPath = Server, .User = "t17", .CardDigit = "0", .QueuePrioMed = 3,
+            .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ", .QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "}
+        f.SendCmd = Sub(s) sent.Add(s)
+        f.Show() : Pump()
+        Ctl(Of Button)(f, "aplyChngeBtn").PerformClick() : Pump(1000)
+        Assert.True(sent.Any(Function(s) s.Contains("CCA") AndAlso s.Contains("C17M")), String.Join(" / ", Messages) & " :: " & String.Join(",", sent))
+        Assert.Equal("1", Rows("SELECT ExpiryCheckBit FROM Cards WHERE CardNo = 'C17M'").Single())
+        f.Close()
+    End Sub
+End Class
