@@ -61,9 +61,10 @@ Public Class frmCardType
             Else
                 ' DeleteCardType asks for its own confirmation and rechecks usage before running
                 ' the DELETE.
-                DeleteCardType()
-                PopulateCardType()
-                MsgBox(" The card type has been deleted")
+                If DeleteCardType() Then
+                    PopulateCardType()
+                    MsgBox(" The card type has been deleted")
+                End If
             End If
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmArea - TSbDelCard : " & ex.Message)
@@ -77,8 +78,15 @@ Public Class frmCardType
     Private Sub tsbtnCardType_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCardType_Save.Click
         Try
             Dim sQuery As String
+            ' Kept for the audit: a successful save reloads the tree, which refills the tag box with
+            ' the first card type.
+            Dim sTag As String = txtCardType_Tag.Text
             If fCurrentMode = "N" Then
                 If MsgBox("Are you sure you want to add this card type?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                    Exit Sub
+                ElseIf txtCardType_Tag.Text.Trim = "" Then
+                    MsgBox("Tag of the card type cannot be left empty. Enter a valid tag for this card type!", vbExclamation, FrmTitle)
+                    txtCardType_Tag.Focus()
                     Exit Sub
                 ElseIf IsCardTypeUsed(txtCardType_Tag.Text, 2) = True Then
                     MsgBox("The tag has been used. Please use another tag.")
@@ -94,7 +102,7 @@ Public Class frmCardType
                     ' description, colour name.
                     sQuery = "INSERT INTO CardType VALUES('" & SafeSql(txtCardType_Tag.Text) & "', '" & SafeSql(txtCardType_Desc.Text) & "', '" & SafeSql(cboCardType_TransColor.Text) & "')"
                     SaveCardType(sQuery)
-                    AuditTrail(0, txtCardType_Tag.Text, "New Card Type Created")
+                    AuditTrail(0, sTag, "New Card Type Created")
                 End If
 
             ElseIf fCurrentMode = "E" Then
@@ -109,7 +117,7 @@ Public Class frmCardType
                     sQuery = "UPDATE CardType SET CardType = '" & SafeSql(txtCardType_Tag.Text) & "', Description = '" & SafeSql(txtCardType_Desc.Text) & "', TransColor = '" & SafeSql(cboCardType_TransColor.Text) _
              & "' WHERE CardType = '" & SafeSql(txtCardType_Tag.Text) & "'"
                     SaveCardType(sQuery)
-                    AuditTrail(1, txtCardType_Tag.Text, "Card Type Modified")
+                    AuditTrail(1, sTag, "Card Type Modified")
                 End If
             End If
         Catch ex As Exception
@@ -357,7 +365,7 @@ Public Class frmCardType
         End Try
     End Sub
 
-    Private Sub DeleteCardType()
+    Private Function DeleteCardType() As Boolean
         ' Points the shared clsDatabase at DBPath again before the delete.
         SQL.DBServer = DBPath
 
@@ -371,10 +379,10 @@ Public Class frmCardType
             sSQL = "DELETE FROM CardType WHERE CardType = '" & SafeSql(Trim(txtCardType_Tag.Text)) & "'"
 
             If iMsgRet = MsgBoxResult.No Then
-                Exit Sub
+                Return False
             ElseIf IsCardTypeUsed(txtCardType_Tag.Text, 1) Then
                 MsgBox("The selected Area Tag is being used. Delete will not be proceeded.")
-                Exit Sub
+                Return False
             Else
                 If Not SQL.ExecuteSQLCommand(sSQL) Then
                     MsgBox("Unable to delete Card Type " & txtCardType_Tag.Text & " from the database", MsgBoxStyle.Exclamation, FrmTitle)
@@ -382,7 +390,7 @@ Public Class frmCardType
                 Else
                     ' The trimmed tag is recorded, the same value the DELETE matched.
                     AuditTrail(2, sTitle, "Card Type Deleted")
-                    Exit Sub
+                    Return True
                 End If
             End If
 
@@ -392,7 +400,7 @@ Public Class frmCardType
             ' The connection is closed on every path, including the early exits.
             SQL.Close()
         End Try
-    End Sub
+    End Function
 
     Private Sub SaveCardType(ByVal sQuery As String)
 

@@ -386,7 +386,7 @@ Public Class RptSorting
             ' still used.
             Report.RptQuery = Sql & " ORDER BY " & OrderBy
             Report.DBPath = DBPath
-            Report.WhichReport = Report.enumWhichReport.ExtCardExpDateHist
+            Report.WhichReport = frmReport.eReports.ExtCardExpDateHist
             ' Modal and owned by this form, so this form waits until the report is closed.
             Report.ShowDialog(Me)
         Catch ex As Exception

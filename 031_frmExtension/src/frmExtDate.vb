@@ -282,12 +282,11 @@ Public Class frmExtDate
                 ExtDateStr = dgvInfo_ExtDate.SelectedRows.Item(i).Cells(3).Value
                 ' This swaps dd/MM/yyyy to MM/dd/yyyy for the en-US parse, so "25/12/2024" becomes
                 ' "12/25/2024". The picker's ValueChanged handler moves any date before today to
-                ' tomorrow. An expired card therefore gets its months counted from tomorrow, and
-                ' UpdDate is read after that change.
+                ' tomorrow. An expired card therefore gets its months counted from tomorrow, so
+                ' UpdDate keeps the true current expiry, taken before that change.
                 ExtDateStr = Mid(ExtDateStr, 4, 3) & Mid(ExtDateStr, 1, 3) & Mid(ExtDateStr, 7, 4)
+                UpdDate = Convert.ToDateTime(ExtDateStr, dt).ToString("yyyyMMdd")
                 dtpEDate_ExtDate.Value = Convert.ToDateTime(ExtDateStr, dt)
-
-                UpdDate = dtpEDate_ExtDate.Value.ToString("yyyyMMdd")
 
                 cardNo = dgvInfo_ExtDate.SelectedRows.Item(i).Cells(0).Value.ToString.Trim
 

@@ -159,9 +159,9 @@ Public Class frmTempCard
                     txtTempCard_TempCard.Text = .CurrentRow.Cells(2).Value
                     ' Both ValueChanged handlers fire here. The expiry is still set explicitly
                     ' below to today plus one day, e.g. 4 October gives 5 October.
-                    dtpTempCard_StDate.Text = Date.Now.Date
+                    dtpTempCard_StDate.Value = Date.Now.Date
                     nudTempCard_Duration.Value = 1
-                    dtpTempCard_ExpDate.Text = (Date.Now.Date).AddDays(nudTempCard_Duration.Value)
+                    dtpTempCard_ExpDate.Value = (Date.Now.Date).AddDays(nudTempCard_Duration.Value)
                 Else
                     ' This card got attach temp. card.
                     tsbtnTempCard_Attach.Enabled = False
@@ -301,7 +301,7 @@ Public Class frmTempCard
             ' Expiry is always start plus duration days, e.g. 4 October plus 3 gives 7 October.
             ' The expiry picker is disabled, so it changes only from these handlers and from
             ' stored dates.
-            dtpTempCard_ExpDate.Text = dtpTempCard_StDate.Value.AddDays(nudTempCard_Duration.Value)
+            dtpTempCard_ExpDate.Value = dtpTempCard_StDate.Value.AddDays(nudTempCard_Duration.Value)
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog.ActivityLog, "frmTempCard - dtpTempCard_StDate_ValueChanged : " & ex.Message)
         End Try
@@ -309,7 +309,7 @@ Public Class frmTempCard
 
     Private Sub nudTempCard_Duration_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTempCard_Duration.ValueChanged
         Try
-            dtpTempCard_ExpDate.Text = dtpTempCard_StDate.Value.AddDays(nudTempCard_Duration.Value)
+            dtpTempCard_ExpDate.Value = dtpTempCard_StDate.Value.AddDays(nudTempCard_Duration.Value)
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog.ActivityLog, "frmTempCard - nudTempCard_Duration_ValueChanged : " & ex.Message)
         End Try
