@@ -508,6 +508,10 @@ Public Class frmFireEvac
             AlreadyUsedDev = New ArrayList
             MultiUserDev = New ArrayList
             For idx = 0 To lstFireEvac_AvailDev.SelectedItems.Count - 1
+                If dgvFireEvacInput.RowCount >= 8 Then
+                    MsgBox("A fire evacuation group can only have 8 input devices.", MsgBoxStyle.Exclamation, "")
+                    Exit For
+                End If
                 ' A tag already in the input grid is skipped silently rather than being reported.
                 If DevAlreadySelected(lstFireEvac_AvailDev.SelectedItems(idx).ToString, 0) = True Then
                     Continue For
@@ -620,6 +624,10 @@ Public Class frmFireEvac
             AlreadyUsedDev = New ArrayList
             MultiUserDev = New ArrayList
             For idx = 0 To lstFireEvac_AvailDev.SelectedItems.Count - 1
+                If dgvFireEvacOutput.RowCount >= 16 Then
+                    MsgBox("A fire evacuation group can only have 16 output devices.", MsgBoxStyle.Exclamation, "")
+                    Exit For
+                End If
                 If DevAlreadySelected(lstFireEvac_AvailDev.SelectedItems(idx).ToString, 1) = True Then
                     Continue For
                 End If
@@ -1090,6 +1098,7 @@ Public Class frmFireEvac
             End If
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmFireEvac - SaveFireEvacGroup : " & ex.Message)
+            RetVal = False
         Finally
             DB.Close()
         End Try

@@ -39,6 +39,7 @@ Partial Public Class frmDeviceSettings
                 ReaderPort = "SELECT LiftFlrZone.LiftZoneSetNo, FlrZone.MonFlrZone, FlrZone.TueFlrZone, FlrZone.WedFlrZone, " _
                              & "FlrZone.ThuFlrZone, FlrZone.FriFlrZone, FlrZone.SatFlrZone, FlrZone.SunFlrZone, FlrZone.HolFlrZone FROM LiftFlrZone INNER JOIN " _
                              & "FlrZone ON LiftFlrZone.FlrZoneTag = FlrZone.FlrZoneTag WHERE LiftTag =  '" & Replace(clbDevSet_Dev_Rdr.CheckedItems(R).ToString, "'", "''") & "'"
+                arrLFZ.Clear()
                 If dbFZ.ExecuteSQLQuery(ReaderPort, arrLFZ) = False Then
                     MsgBox("Unable to retrieve lift floor zone from database.", vbOKOnly, "MAIS Client")
                     LOG.WriteErrLog(0, "frmDeviceSettings - SendLiftFloorZone : Failed to retrieve info from LiftFlrZone table <" & ReaderPort & ">")

@@ -14,7 +14,7 @@ Partial Public Class frmDeviceSettings
     Private Sub btnDevSet_Hol_Report_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDevSet_Hol_Report.Click
         Dim frmRptDevSet As New frmReportViewer
         frmRptDevSet.DBPath = DBPath
-        frmRptDevSet.WhichReport = RptType.RptHolidayDev
+        frmRptDevSet.WhichReport = eReports.RptHolidayDev
         frmRptDevSet.ShowDialog(Me)
     End Sub
     ''' <summary>

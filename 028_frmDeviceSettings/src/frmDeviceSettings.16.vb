@@ -97,7 +97,7 @@ Partial Public Class frmDeviceSettings
                     Return False
                 End If
             Case "Dev_PLR"
-                If Not GetControllerType(ReaderTag) = ControllerType.LAC500 Or Not GetControllerType(ReaderTag) = ControllerType.LAC570 Or Not GetControllerType(ReaderTag) = ControllerType.IPL_1500 Or GetControllerType(ReaderTag) = ControllerType.PINLift Then
+                If Not (GetControllerType(ReaderTag) = ControllerType.LAC500 Or GetControllerType(ReaderTag) = ControllerType.LAC570 Or GetControllerType(ReaderTag) = ControllerType.IPL_1500 Or GetControllerType(ReaderTag) = ControllerType.PINLift) Then
                     Return True
                 Else
                     Return False

@@ -70,10 +70,10 @@ Partial Public Class frmDeviceSettings
             ' logged, with no message shown.
             If Not db.ExecuteSQLCommand(sSQLQuery) Then
                 MsgBox("Unable to update Default Value to the database.", MsgBoxStyle.Critical + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, FrmTitle)
-                LOG.WriteErrLog(clsLogs.LogType.DebugError, "frmDeviceSettings - UpdateDevDefaultValue : Failed to save info into Reader table <" & sSQLQuery & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.LogType.DebugError, "frmDeviceSettings - UpdateDevDefaultValue : Failed to save info into Reader table <" & sSQLQuery & ">")
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.DebugError, "frmDeviceSettings - UpdateDevDefaultValue : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.DebugError, "frmDeviceSettings - UpdateDevDefaultValue : " & ex.Message)
         Finally
             ' The connection is closed whether the update succeeds, fails or throws.
             db.Close()

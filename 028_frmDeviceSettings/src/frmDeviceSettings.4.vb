@@ -76,7 +76,7 @@ Partial Public Class frmDeviceSettings
             cmbPushBtnTZ.DataBindings.Add(New Binding("SelectedItem", ReaderBindSrc, "UnPBTZ", True))
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - BindParamControls : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - BindParamControls : " & ex.Message)
         End Try
     End Sub
 
@@ -135,7 +135,7 @@ Partial Public Class frmDeviceSettings
         DBConn.DBServer = DBPath
         Try
             If Not DBConn.ExecuteSQLQuery(strSQL, ReturnArray) Then
-                LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadHolInfo : " &
+                LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadHolInfo : " &
                                 "Failed to retrieve info from Holiday table <" & strSQL & ">")
                 Exit Sub
             End If
@@ -146,7 +146,7 @@ Partial Public Class frmDeviceSettings
                 txtDevSet_Param_TermSvr.Text = Trim(Arr(0))
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadHolInfo : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadHolInfo : " & ex.Message)
         Finally
             ' Closes the connection whether the query fails, throws or succeeds.
             DBConn.Close()
@@ -242,7 +242,7 @@ Partial Public Class frmDeviceSettings
 
             If Not SQL.ExecuteSQLCommand(strSQL) Then
                 MsgBox("Unable to save changes.", MsgBoxStyle.Exclamation, "MAIS Client")
-                LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " &
+                LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " &
                                 "Failed to update info to Reader table <" & strSQL & ">")
                 Return False
             End If
@@ -252,7 +252,7 @@ Partial Public Class frmDeviceSettings
             MsgBox("Device parameter updated successfully!", MsgBoxStyle.Information)
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " & ex.Message)
             Return False
         Finally
             SQL.Close()
@@ -300,7 +300,7 @@ Partial Public Class frmDeviceSettings
         Try
             If Not MyData.ExecuteSQLCommand(strSQL) Then
                 MsgBox("Unable to save changes.", MsgBoxStyle.Exclamation, "MAIS Client")
-                LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " &
+                LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " &
                                 "Failed to update info to Reader table <" & strSQL & ">")
                 Return False
             End If
@@ -308,7 +308,7 @@ Partial Public Class frmDeviceSettings
             Call AuditTrail("Device <" & Trim(txtDevSet_Param_Tag.Text) & ">", "Device Parameter", "Modified Settings")
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - UpdateDB : " & ex.Message)
         Finally
             MyData.Close()
         End Try
@@ -344,7 +344,7 @@ Partial Public Class frmDeviceSettings
                 End With
             Next
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - CancelChanges : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - CancelChanges : " & ex.Message)
         End Try
     End Sub
 
@@ -364,7 +364,7 @@ Partial Public Class frmDeviceSettings
 
             If Not DBConn.ExecuteSQLQuery(strSQL, ReturnArray) Then
                 MsgBox("Unable to load timezone list from database", MsgBoxStyle.Exclamation, "MAIS Client")
-                LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadTZ : " &
+                LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadTZ : " &
                                 "Failed to retrieve info from Reader table <" & strSQL & ">")
                 Exit Sub
             End If
@@ -383,7 +383,7 @@ Partial Public Class frmDeviceSettings
                 Next
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadTZ : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - LoadTZ : " & ex.Message)
         Finally
             DBConn.Close()
         End Try
@@ -409,7 +409,7 @@ Partial Public Class frmDeviceSettings
             ' If SendCmd has not been assigned, the call throws, and the exception is only logged.
             SendCmd(cmd)
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.LogType.SystemLog, "frmDeviceSettings - SendDateTime(ReaderUnitNo) : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.LogType.SystemLog, "frmDeviceSettings - SendDateTime(ReaderUnitNo) : " & ex.Message)
         End Try
     End Sub
 

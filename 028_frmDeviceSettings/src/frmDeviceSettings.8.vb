@@ -328,8 +328,8 @@ Partial Public Class frmDeviceSettings
     End Sub
 
     ''' <summary>
-    ''' Works like SendAutoTZLR but sends TPZ commands and no enable flag. Its query also takes the
-    ''' time zone from Reader.ATZ_LockRelease.
+    ''' Works like SendAutoTZLR but sends TPZ commands and no enable flag. Its query takes the
+    ''' time zone from Reader.ATZ_PIN.
     ''' </summary>
     Private Sub SendPINDisableTZ()
         Dim CheckAll As Integer = 0
@@ -359,7 +359,7 @@ Partial Public Class frmDeviceSettings
                                     "FROM ReaderTimezone " & _
                                     "INNER JOIN Reader " & _
                                     "ON ReaderTimezone.ReaderTag = Reader.ReaderTag " & _
-                                    "AND ReaderTimezone.TZTag = Reader.ATZ_LockRelease " & _
+                                    "AND ReaderTimezone.TZTag = Reader.ATZ_PIN " & _
                                     "INNER JOIN Timezone ON ReaderTimezone.TZTag = Timezone.TZTag " & QueryCtrlType_MFR & _
                                     " AND Reader.ReaderTag = '" & _
                                     Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString, "'", "''") & "'"

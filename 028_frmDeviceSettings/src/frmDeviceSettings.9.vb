@@ -594,6 +594,7 @@ nextrec:
                 ' The list text is used as LiftTag. No CheckCmdCorrect filter is applied here.
                 sSQLCmd = "SELECT LiftFlrSelection.LiftSelSetNo, FlrSelection.Flr01, FlrSelection.Flr02 FROM LiftFlrSelection INNER JOIN FlrSelection ON LiftFlrSelection.FlrSelTag = FlrSelection.FlrSelTag WHERE LiftTag = '" & Replace(Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo2).ToString, "'", "''") & "'"
 
+                arrCtrlLiftFloorSelection.Clear()
                 If DB.ExecuteSQLQuery(sSQLCmd, arrCtrlLiftFloorSelection) = False Then
                     MsgBox("Unable to retrieve lift floor selection from database.", MsgBoxStyle.OkOnly, "MAIS Client")
                     LOG.WriteErrLog(0, "frmDeviceSettings - SendLiftFloorSelection : Failed to retrieve info from LiftFlrSelection table <" & sSQLCmd & ">")

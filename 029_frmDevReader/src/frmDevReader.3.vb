@@ -121,12 +121,14 @@ Partial Public Class frmDevReader
                 KeypadType = Trim(stringSeparator(18))
                 cboDevRdr_Keypad_Type.SelectedIndex = KeypadType
                 txtDevRdr_DOT.Text = Trim(stringSeparator(20))
-                ' Comm type "1" selects the first entry and "3" selects the second. Other values
-                ' leave the current selection unchanged.
+                ' Comm type "1" (COM port), "2" (terminal server) and "3" (LAN/TCP) select the
+                ' entries 0, 1 and 2 of the list SetCommunicationType builds.
                 If Trim(stringSeparator(21)) = "1" Then
                     cboDevRdr_CommType.SelectedIndex = 0
-                ElseIf Trim(stringSeparator(21)) = "3" Then
+                ElseIf Trim(stringSeparator(21)) = "2" Then
                     cboDevRdr_CommType.SelectedIndex = 1
+                ElseIf Trim(stringSeparator(21)) = "3" Then
+                    cboDevRdr_CommType.SelectedIndex = 2
                 End If
 
                 ' Comm types 2 and 3 treat TermSvrTag as the source for the IP address fields.
@@ -267,7 +269,7 @@ Partial Public Class frmDevReader
             Return True
         Catch Err As Exception
             Dim objLog As New clsLogs.clsLogs
-            objLog.WriteErrLog(clsLogs.ErrLevel.DEBUG, "frmDevReader - LimitCtrl :" & Err.Message)
+            objLog.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - LimitCtrl :" & Err.Message)
         Finally
             SQL.Close()
         End Try

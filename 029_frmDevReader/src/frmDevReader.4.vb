@@ -54,6 +54,8 @@ Partial Public Class frmDevReader
 
             If (cboDevRdr_CommType.SelectedIndex = 0) Then
                 intCMT = 1
+            ElseIf (cboDevRdr_CommType.SelectedIndex = 1) Then
+                intCMT = 2
             Else
                 intCMT = 3
             End If

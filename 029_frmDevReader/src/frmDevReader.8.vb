@@ -28,7 +28,7 @@ Partial Public Class frmDevReader
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(, "frmDevReader - IsFSExisted : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - IsFSExisted : " & ex.Message)
         Finally
             db.Close()
         End Try
@@ -56,7 +56,7 @@ Partial Public Class frmDevReader
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(, "frmDevReader - IsLiftAccExisted : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - IsLiftAccExisted : " & ex.Message)
         Finally
             db.Close()
         End Try
@@ -106,7 +106,7 @@ Partial Public Class frmDevReader
                 End If
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(, "frmDevReader - ClearLiftAccessibility : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - ClearLiftAccessibility : " & ex.Message)
         Finally
             db.Close()
         End Try
@@ -234,7 +234,7 @@ Partial Public Class frmDevReader
             End If
         Catch ex As Exception
             Dim LOG As New clsLogs.clsLogs
-            LOG.WriteErrLog(, "frmTermSvr - txtIPAddr_TS_TextChanged :" & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmTermSvr - txtIPAddr_TS_TextChanged :" & ex.Message)
         End Try
     End Sub
 
@@ -254,7 +254,7 @@ Partial Public Class frmDevReader
             End If
         Catch ex As Exception
             Dim LOG As New clsLogs.clsLogs
-            LOG.WriteErrLog(, "frmTerminalSvr - txtIPAddr1st_TS_KeyPress : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmTerminalSvr - txtIPAddr1st_TS_KeyPress : " & ex.Message)
         End Try
     End Sub
 
@@ -277,7 +277,7 @@ Partial Public Class frmDevReader
             End If
         Catch ex As Exception
             Dim LOG As New clsLogs.clsLogs
-            LOG.WriteErrLog(, "frmTerminalSvr - txtIPAddr2nd_TS_KeyPress : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmTerminalSvr - txtIPAddr2nd_TS_KeyPress : " & ex.Message)
         End Try
     End Sub
 
@@ -300,7 +300,7 @@ Partial Public Class frmDevReader
             End If
         Catch ex As Exception
             Dim LOG As New clsLogs.clsLogs
-            LOG.WriteErrLog(, "frmTerminalSvr - txtIPAddr3rd_TS_KeyPress : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmTerminalSvr - txtIPAddr3rd_TS_KeyPress : " & ex.Message)
         End Try
     End Sub
 
@@ -319,7 +319,7 @@ Partial Public Class frmDevReader
             End If
         Catch ex As Exception
             Dim LOG As New clsLogs.clsLogs
-            LOG.WriteErrLog(, "frmTerminalSvr - txtIPAddr4th_TS_KeyPress(): " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmTerminalSvr - txtIPAddr4th_TS_KeyPress(): " & ex.Message)
         End Try
     End Sub
 
@@ -374,7 +374,7 @@ Partial Public Class frmDevReader
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(, "frmDevReader - GetTSInfo : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - GetTSInfo : " & ex.Message)
         Finally
             db.Close()
         End Try
@@ -404,7 +404,7 @@ ExecExit:
                 Return False
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(, "frmDevReader - IsTSExist : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - IsTSExist : " & ex.Message)
         End Try
     End Function
 
@@ -436,11 +436,11 @@ ExecExit:
         Try
             If db.ExecuteSQLCommand(SQL) = False Then
                 MsgBox("Unable to save the IP address.", vbCritical, FrmTitle)
-                LOG.WriteErrLog(, "frmDevReader - SaveTS : Failed to insert info to TerminalServer table <" & SQL & ">")
+                LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - SaveTS : Failed to insert info to TerminalServer table <" & SQL & ">")
                 GoTo ExecExit
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(, "frmDevReader - SaveTS : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - SaveTS : " & ex.Message)
         Finally
             db.Close()
         End Try
@@ -462,11 +462,11 @@ ExecExit:
             SQL = "DELETE  FROM TerminalServer WHERE TermSvrTag = '" & Replace(TSTag, "'", "''") & "' "
             If db.ExecuteSQLCommand(SQL) = False Then
                 MsgBox("Unable to delete the LAN/TCP IP address from the database.", vbCritical, FrmTitle)
-                LOG.WriteErrLog(, "frmDevReader - DeleteLAN_TCP_IP : Failed to delete info from TerminalServer table <" & SQL & ">")
+                LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - DeleteLAN_TCP_IP : Failed to delete info from TerminalServer table <" & SQL & ">")
                 GoTo ExecExit
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(, "frmDevReader - DeleteLAN_TCP_IP : " & ex.Message)
+            LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - DeleteLAN_TCP_IP : " & ex.Message)
         Finally
             db.Close()
         End Try

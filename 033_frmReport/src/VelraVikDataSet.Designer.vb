@@ -44,6 +44,10 @@ Partial Public Class VelraVikDataSet
         Me.Tables.Add(New AuditTrailDataTable())
         Me.Tables.Add(New AuditTrail2DataTable())
         Me.Tables.Add(New CPTagResourceDataTable())
+        Me.Tables.Add(New CP_CardDataTable())
+        Me.Tables.Add(New CP_CardRptDataTable())
+        Me.Tables.Add(New CP_ActivityRptDataTable())
+        Me.Tables.Add(New CP_IncompProcDataDataTable())
         Me.Tables.Add(New CardLocationDataTable())
         Me.Tables.Add(New CardTypeDataTable())
         Me.Tables.Add(New CardsReportDataTable())
@@ -169,6 +173,59 @@ Partial Public Class VelraVikDataSet
         Inherits VelraVikDataTable
         Public Sub New()
             MyBase.New("CPTagResource", "CPersonnel,CStaff,CDepartment,CPosition")
+        End Sub
+    End Class
+
+    ' The car-park tables (001): CP_Card as its TableAdapter reads it, and the three car-park reports' queries.
+    Public ReadOnly Property CP_Card() As CP_CardDataTable
+        Get
+            Return CType(Me.Tables("CP_Card"), CP_CardDataTable)
+        End Get
+    End Property
+
+    Public Class CP_CardDataTable
+        Inherits VelraVikDataTable
+        Public Sub New()
+            MyBase.New("CP_Card", "CardNo,StartDate,ExpiryDate,Car1,Car2,Car3,ParkingLotNo,SendBit,Description")
+        End Sub
+    End Class
+
+    Public ReadOnly Property CP_CardRpt() As CP_CardRptDataTable
+        Get
+            Return CType(Me.Tables("CP_CardRpt"), CP_CardRptDataTable)
+        End Get
+    End Property
+
+    Public Class CP_CardRptDataTable
+        Inherits VelraVikDataTable
+        Public Sub New()
+            MyBase.New("CP_CardRpt", "CardNo,StartDate,ExpiryDate,Car1,Car2,Car3,ParkingLotNo,Description,Name,DeptDesc,AccTag")
+        End Sub
+    End Class
+
+    Public ReadOnly Property CP_ActivityRpt() As CP_ActivityRptDataTable
+        Get
+            Return CType(Me.Tables("CP_ActivityRpt"), CP_ActivityRptDataTable)
+        End Get
+    End Property
+
+    Public Class CP_ActivityRptDataTable
+        Inherits VelraVikDataTable
+        Public Sub New()
+            MyBase.New("CP_ActivityRpt", "TransDate,TransTime,DevTag,TransCode,TransData,TransUser,StaffNo,TransTSecond")
+        End Sub
+    End Class
+
+    Public ReadOnly Property CP_IncompProcData() As CP_IncompProcDataDataTable
+        Get
+            Return CType(Me.Tables("CP_IncompProcData"), CP_IncompProcDataDataTable)
+        End Get
+    End Property
+
+    Public Class CP_IncompProcDataDataTable
+        Inherits VelraVikDataTable
+        Public Sub New()
+            MyBase.New("CP_IncompProcData", "SDate,StaffNo,Name,CardNo,VInTime,VOutTime,Status")
         End Sub
     End Class
 
