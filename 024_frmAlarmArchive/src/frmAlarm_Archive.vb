@@ -216,6 +216,7 @@ Public Class frmAlarm_Archive
             End If
 
             sQuery = "SELECT SDate FROM AlarmArchive WHERE FeedbackDone = '0'"
+            sResult.Clear()
             If Not ClsDb.ExecuteSQLQuery(sQuery, sResult) Then
                 MsgBox("Unable to calculate total number of archived alarms", MsgBoxStyle.OkOnly, FrmTitle)
             Else
@@ -634,9 +635,9 @@ Public Class frmAlarm_Archive
                 pgbAlarm.Maximum = GetTotalAlmArchInfo()
 
                 For i As Integer = 0 To DataList.Count - 1
-                    ' Rows arrive "|"-delimited and are written with commas between fields. Field
-                    ' text is written as is.
-                    msg = DataList(i).ToString.Replace("|", ",")
+                    ' Rows arrive "|"-delimited and are written as they are, so that the import,
+                    ' which splits on "|", reads them back.
+                    msg = DataList(i).ToString
                     sWriter.WriteLine(msg)
 
                     ExpCurrentRecord = i + 1

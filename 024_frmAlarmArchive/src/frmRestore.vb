@@ -11,7 +11,7 @@ Public Class frmRestore
     Public DBPath As String
     Public QueryRestore As String = Nothing
     Public QueryDelAlarm As String = Nothing
-    Public LOG As clsLogs.clsLogs
+    Public LOG As New clsLogs.clsLogs
     Dim FrmTitle As String = "MAIS 2 Client"
 
     Private Sub LoadDate()
@@ -207,12 +207,9 @@ Public Class frmRestore
             strHeader = "Summary of restore alarm info" & " (Total Records : " & frmAlmArch.ResRecords & ")"
 
             'compile device information summary
-            Do
-                ' Moves cboSDevice's selection forward, so this runs only after the queries have
-                ' already been built.
-                cboSDevice.SelectedIndex += 1
-                strDevTag = strDevTag & "<" & cboSDevice.Text & ">"
-            Loop Until cboSDevice.Text = cboEDevice.Text
+            For intLoop = cboSDevice.SelectedIndex To cboEDevice.SelectedIndex
+                strDevTag = strDevTag & "<" & cboSDevice.Items(intLoop) & ">"
+            Next
 
             'compile alarm type information summary
             If chkAlarmType.Checked = False Then
