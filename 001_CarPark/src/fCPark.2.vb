@@ -271,13 +271,13 @@ Partial Public Class fCPark
     End Sub
 
     Private Sub chkCPRpt_ActSelect_Time_CheckedChanged(ByVal sender As System.Object, _
-                                                       ByVal e As System.EventArgs)
+                                                       ByVal e As System.EventArgs) Handles chkCPRpt_ActSelect_Time.CheckedChanged
         dtpCPRpt_ActSelect_STime.Enabled = chkCPRpt_ActSelect_Time.Checked
         dtpCPRpt_ActSelect_ETime.Enabled = chkCPRpt_ActSelect_Time.Checked
     End Sub
 
     Private Sub chkCPRpt_ActSelect_Tag_CheckedChanged(ByVal sender As System.Object, _
-                                                      ByVal e As System.EventArgs)
+                                                      ByVal e As System.EventArgs) Handles chkCPRpt_ActSelect_Tag.CheckedChanged
         cboCPRpt_ActSelect_STag.Enabled = chkCPRpt_ActSelect_Tag.Checked
         cboCPRpt_ActSelect_ETag.Enabled = chkCPRpt_ActSelect_Tag.Checked
     End Sub
@@ -459,7 +459,7 @@ Partial Public Class fCPark
     ''' Same start &lt;= end rule as for card numbers, applied to the holder name pair.
     ''' </summary>
     Private Sub Name_SelectedIndexChanged(ByVal sender As System.Object, _
-                                                     ByVal e As System.EventArgs)
+                                                     ByVal e As System.EventArgs) Handles cboCPRpt_CardRpt_SName.SelectedIndexChanged, cboCPRpt_CardRpt_EName.SelectedIndexChanged
         Dim obj As ComboBox
         obj = CType(sender, ComboBox)
         With obj
@@ -480,7 +480,7 @@ Partial Public Class fCPark
     ''' ascending DeptDesc order, so index order matches the text comparison.
     ''' </summary>
     Private Sub Dept_SelectedIndexChanged(ByVal sender As System.Object, _
-                                                     ByVal e As System.EventArgs) Handles cboCPRpt_CardRpt_EDept.SelectedIndexChanged
+                                                     ByVal e As System.EventArgs) Handles cboCPRpt_CardRpt_SDept.SelectedIndexChanged, cboCPRpt_CardRpt_EDept.SelectedIndexChanged
         Dim obj As ComboBox
         obj = CType(sender, ComboBox)
         With obj
@@ -501,7 +501,7 @@ Partial Public Class fCPark
     ''' Re-entry stops because the values are then equal.
     ''' </summary>
     Private Sub SDate_ValueChanged(ByVal sender As System.Object, _
-                                              ByVal e As System.EventArgs)
+                                              ByVal e As System.EventArgs) Handles dtpCPRpt_CardRpt_SSDate.ValueChanged, dtpCPRpt_CardRpt_ESDate.ValueChanged
         Dim obj As DateTimePicker
         obj = CType(sender, DateTimePicker)
         With obj
@@ -521,7 +521,7 @@ Partial Public Class fCPark
     ''' Same ordering rule for the expiry-date pair.
     ''' </summary>
     Private Sub SExpDate_ValueChanged(ByVal sender As System.Object, _
-                                      ByVal e As System.EventArgs)
+                                      ByVal e As System.EventArgs) Handles dtpCPRpt_CardRpt_SExpDate.ValueChanged, dtpCPRpt_CardRpt_EExpDate.ValueChanged
         Dim obj As DateTimePicker
         obj = CType(sender, DateTimePicker)
         With obj

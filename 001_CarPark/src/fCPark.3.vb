@@ -15,7 +15,7 @@ Partial Public Class fCPark
     ''' with From on day 10 and To on day 20 of the previous month, To becomes day 20 of From's
     ''' month.
     ''' </summary>
-    Private Sub Sorting_Options_Protection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Sorting_Options_Protection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpCP_IncompProcData_SDate_F.ValueChanged, dtpCP_IncompProcData_SDate_T.ValueChanged
         Try
 
             ' The dates below are rebuilt as month/day/year text, so they are parsed with the
@@ -86,7 +86,7 @@ Partial Public Class fCPark
 
     End Sub
 
-    Private Sub cboIncompProcData_StaffNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboIncompProcData_StaffNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCP_IncompProcData_StaffNo_F.SelectedIndexChanged, cboCP_IncompProcData_StaffNo_T.SelectedIndexChanged
         Dim cboIncompProcData As ComboBox = CType(sender, ComboBox)
         ' Keeps From's index from going above To's. The items are in ascending order, so index
         ' order is value order. The combo that was not just changed is the one that gets moved.
@@ -100,7 +100,7 @@ Partial Public Class fCPark
 
     End Sub
 
-    Private Sub cboIncompProcData_CardNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboIncompProcData_CardNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCP_IncompProcData_CardNo_F.SelectedIndexChanged, cboCP_IncompProcData_CardNo_T.SelectedIndexChanged
         Dim cboIncompProcData As ComboBox = CType(sender, ComboBox)
         ' Same rule as the staff number pair, applied to card numbers.
         If (cboIncompProcData.Name = cboCP_IncompProcData_CardNo_F.Name And _
@@ -113,25 +113,25 @@ Partial Public Class fCPark
 
     End Sub
 
-    Private Sub chkCP_IncompProcData_Sort_By_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCP_IncompProcData_Sort_By_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCP_IncompProcData_Sort_By.CheckedChanged
         cboCP_IncompProcData_Sort_By.Enabled = chkCP_IncompProcData_Sort_By.Checked
         ' Kept equal to the checkbox, because CreateCP_IncompProcData reads both and relies on
         ' them agreeing.
         Sort_Order = chkCP_IncompProcData_Sort_By.Checked
     End Sub
-    Private Sub chkCP_IncompProcData_StaffNo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCP_IncompProcData_StaffNo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCP_IncompProcData_StaffNo.CheckedChanged
         cboCP_IncompProcData_StaffNo_F.Enabled = chkCP_IncompProcData_StaffNo.Checked
         cboCP_IncompProcData_StaffNo_T.Enabled = chkCP_IncompProcData_StaffNo.Checked
     End Sub
 
-    Private Sub chkCP_IncompProcData_CardNo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCP_IncompProcData_CardNo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCP_IncompProcData_CardNo.CheckedChanged
         cboCP_IncompProcData_CardNo_F.Enabled = chkCP_IncompProcData_CardNo.Checked
         cboCP_IncompProcData_CardNo_T.Enabled = chkCP_IncompProcData_CardNo.Checked
     End Sub
 
 #End Region
 
-    Private Sub btnCP_IncompProcData_Process_Data_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCP_IncompProcData_Process_Data_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCP_IncompProcData_Process_Data.Click
         Dim frmProcessIncompleteRecordCarPark As frmProcessIncompleteRecords = New frmProcessIncompleteRecords
         frmProcessIncompleteRecordCarPark.ShowDialog(Me)
 
@@ -378,7 +378,7 @@ Partial Public Class fCPark
         PopulateDataGrid(strTxt)
     End Sub
 
-    Private Sub Rbtn_ParkingLot_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Rbtn_ParkingLot_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Rbtn_ParkingLot.CheckedChanged, Rbtn_CarPlate.CheckedChanged, rbtnName_CP.CheckedChanged, rbtnCardNo_CP1.CheckedChanged
         Try
 
             ' Suggestions from the previous mode are removed first. Car Plate gets no suggestions.
@@ -427,7 +427,7 @@ Partial Public Class fCPark
         End Try
     End Sub
 
-    Private Sub BtnSearch_CarPark_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnSearch_CarPark_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSearch_CarPark.Click
         If Rbtn_ParkingLot.Checked Then
             ' In VB, comparing a string with Nothing is also true for "", so an empty box is
             ' caught. A box holding only spaces passes and is searched as an empty string once
@@ -480,13 +480,13 @@ Partial Public Class fCPark
 
     End Sub
 
-    Private Sub btn_Refresh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btn_Refresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Refresh.Click
         SearchCar = Nothing
         PopulateDataGrid(SearchCar)
         btn_Refresh.Visible = False
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCanc_CarPark.Click
         btn_Refresh.Visible = False
         SetCardsControls("D"c)
         txtSearch.Text = ""
@@ -501,7 +501,7 @@ Partial Public Class fCPark
         End Select
     End Sub
 
-    Private Sub LlblDesc_CarPar_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LlblDesc_CarPar_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LlblDesc_CarPark.LinkClicked
         ' The link text is the toggle state, so both literals must match the ones set in each
         ' branch.
         If LlblDesc_CarPark.Text = "Search Format>>" Then

@@ -7,7 +7,7 @@ Partial Public Class fCPark
 #Region " Var "
 #End Region
 
-    Private Sub ChkFirst_CP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkFirst_CP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkFirst_CP.CheckedChanged, ChkMiddle_CP.CheckedChanged, ChkLast_CP.CheckedChanged
         ' The three boxes act as a one-of-three choice that may also be left empty. Unchecking a
         ' box raises this event again but does nothing, because only a checked box clears the
         ' others. Dispatch is by the sender's name, so this handler must be attached to all three.
@@ -34,7 +34,7 @@ Partial Public Class fCPark
 
     End Sub
 
-    Private Sub btnOK_CP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOK_CP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK_CP.Click
         Dim ICINo As String
         Try
 
@@ -67,20 +67,20 @@ Partial Public Class fCPark
         End Try
     End Sub
 
-    Private Sub btnCanc_CP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCanc_CP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCanc_CP.Click
         ' Cancel hides the panel without touching the expiry date.
         PnlExt_CP.Visible = False
         nudMonth_CP.Value = 0
     End Sub
 
-    Private Sub BtnExt_CP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnExt_CP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExt_CP.Click
         ' The month count starts from 0 each time the panel opens.
         nudMonth_CP.Value = 0
         PnlExt_CP.Visible = True
         PnlExt_CP.BringToFront()
     End Sub
 
-    Private Sub nudMonth_CP_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub nudMonth_CP_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudMonth_CP.KeyPress
         ' Only digits and control keys such as Backspace reach the box; every other printable key
         ' is swallowed.
         If IsNumeric(e.KeyChar) Then
@@ -92,7 +92,7 @@ Partial Public Class fCPark
         End If
     End Sub
 
-    Private Sub nudMonth_CP_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudMonth_CP_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMonth_CP.ValueChanged
         ' Values of 120 and above are pulled back to 120, so one extension adds at most 120
         ' months.
         If nudMonth_CP.Value >= 120 Then
@@ -103,7 +103,7 @@ Partial Public Class fCPark
 
 #Region "Toolbar"
 
-    Private Sub tsmiCP_ExtExpDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiCP_ExtExpDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_ExtExpDate.Click
         Dim xfrmExtension As New frmExtension.frmExtDate
         xfrmExtension.DBPath = SQL.DBServer
         xfrmExtension.Text = "Car Park Expiry Date"
@@ -115,7 +115,7 @@ Partial Public Class fCPark
         End If
     End Sub
 
-    Private Sub tsmiCP_SearchCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiCP_SearchCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_SearchCard.Click
         rbtnName_CP.Text = CPersonnel.Trim & " Name"
         rbtnName_CP.Checked = True
         PnlSearch_CarPark.Visible = True
@@ -124,7 +124,7 @@ Partial Public Class fCPark
         txtSearch.Text = ""
     End Sub
 
-    Private Sub tsmiCP_AddCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiCP_AddCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_AddCard.Click
         'Demo Version 10 Card Limitation
         If dgvCP_Info.RowCount >= 10 And (arrModule.IndexOf("Demo") >= 0) Then
             MsgBox("Demo version only can create 10 cards.", MsgBoxStyle.Critical, FrmTitle)
@@ -132,14 +132,14 @@ Partial Public Class fCPark
         End If
         SetCardsControls("N")
     End Sub
-    Private Sub tsmiCP_EditCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiCP_EditCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_EditCard.Click
         If dgvCP_Info.SelectedRows.Count <= 0 Then
             MsgBox("There are no card(s) selected.", MsgBoxStyle.Critical, FrmTitle)
             Exit Sub
         End If
         SetCardsControls("E")
     End Sub
-    Private Sub tsmiCP_DelCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmiCP_DelCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_DelCard.Click
         If dgvCP_Info.SelectedRows.Count <= 0 Then
             MsgBox("There are no card(s) selected.", MsgBoxStyle.Critical, FrmTitle)
             Exit Sub
@@ -147,7 +147,7 @@ Partial Public Class fCPark
         ' Only the current row is deleted, even when several rows are selected.
         DeleteCPCard(dgvCP_Info.CurrentRow.Cells(0).Value.ToString.Trim)
     End Sub
-    Private Sub tsbtnCP_Upload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbtnCP_Upload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_Upload.Click
         Dim xfrmDwnCPCard As New frmDownload_CPCard
         xfrmDwnCPCard.DBPath = SQL.DBServer
         xfrmDwnCPCard.CardDigit = CardDigit
@@ -169,13 +169,13 @@ Partial Public Class fCPark
         PopulateDataGrid(SearchCar)
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_Save.Click
         SaveCPData()
     End Sub
-    Private Sub tsbtnCP_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbtnCP_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_Close.Click
         Me.Close()
     End Sub
-    Private Sub tsbtnCP_Canc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbtnCP_Canc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_Canc.Click
         Dim msg As String
         Dim ChangedIndex As Integer
         msg = ""
@@ -215,7 +215,7 @@ Partial Public Class fCPark
         SndCmd.Invoke(sCmd)
     End Sub
 
-    Private Sub tsbtnCP_BatchDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbtnCP_BatchDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_BatchDel.Click
         Dim xDeleteCPCard = New frmDelCPCard
         xDeleteCPCard.DBPath = DBPath
         xDeleteCPCard.SelTab.SelectedIndex = 0
@@ -224,6 +224,7 @@ Partial Public Class fCPark
         xDeleteCPCard.CDepartment = CDepartment
         xDeleteCPCard.QueuePrioHigh = 5
         xDeleteCPCard.QueuePrioMed = 3
+        xDeleteCPCard.CardDigit = CardDigit
         xDeleteCPCard.QueuePrioLow = 1
         xDeleteCPCard.User = User
         xDeleteCPCard.QueryCtrlType_CP = QueryCtrlType_CP
@@ -269,7 +270,7 @@ Partial Public Class fCPark
         SetCardsControls("E")
     End Sub
 
-    Private Sub cboCPRpt_ActSelect_STag_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboCPRpt_ActSelect_STag_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCPRpt_ActSelect_STag.SelectedIndexChanged, cboCPRpt_ActSelect_ETag.SelectedIndexChanged
         Select Case sender.name
             Case "cboCPRpt_ActSelect_STag"
                 ' Keeps the start index at or below the end index. Moving the other combo raises
@@ -284,7 +285,7 @@ Partial Public Class fCPark
         End Select
     End Sub
 
-    Private Sub btnCPInfo_CfgPB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCPInfo_CfgPB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCPInfo_CfgPB.Click
         Dim xfrmPB As frmPBGrpInfo
         xfrmPB = New frmPBGrpInfo
         xfrmPB.DBPath = DBPath
@@ -422,7 +423,7 @@ Partial Public Class fCPark
     ''' <summary>
     ''' Same digit-only filter as nudMonth_CP_KeyPress.
     ''' </summary>
-    Private Sub txtCPInfo_BaysTotal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCPInfo_BaysTotal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudCPInfo_TotalPBay.KeyPress, nudCPInfo_ResPBay.KeyPress
         Dim KeyAscii As Char
         KeyAscii = e.KeyChar
         If IsNumeric(e.KeyChar) Then
@@ -476,7 +477,7 @@ Partial Public Class fCPark
         End If
     End Sub
 
-    Private Sub nudCPInfo_PBayUsed_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudCPInfo_PBayUsed_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudCPInfo_PBayUsed.ValueChanged
         ' txtAvaiPBay must hold a number: CDbl throws on empty or non-numeric text, and nothing
         ' here catches it. The value reverts to the last UsedPB set by UpdatePB.
         If nudCPInfo_PBayUsed.Value > CDbl(txtAvaiPBay.Text) Then
@@ -485,18 +486,18 @@ Partial Public Class fCPark
         End If
     End Sub
 
-    Private Sub chkCPRpt_CardNo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCPRpt_CardNo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCPRpt_CardNo.CheckedChanged
         cboCPRpt_SCardNo.Enabled = chkCPRpt_CardNo.Checked
         cboCPRpt_ECardNo.Enabled = chkCPRpt_CardNo.Checked
     End Sub
 
-    Private Sub chkCPRpt_Name_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCPRpt_Name_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCPRpt_Name.CheckedChanged
         cboCPRpt_SName.Enabled = chkCPRpt_Name.Checked
         cboCPRpt_EName.Enabled = chkCPRpt_Name.Checked
     End Sub
 
 
-    Private Sub cboCPRpt_SCardNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboCPRpt_SCardNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCPRpt_SCardNo.SelectedIndexChanged, cboCPRpt_ECardNo.SelectedIndexChanged
         Select Case sender.name
             Case "cboCPRpt_SCardNo"
                 ' Same start-not-after-end rule as the tag range.
@@ -510,7 +511,7 @@ Partial Public Class fCPark
         End Select
     End Sub
 
-    Private Sub cboCPRpt_SName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboCPRpt_SName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCPRpt_SName.SelectedIndexChanged, cboCPRpt_EName.SelectedIndexChanged
         Select Case sender.name
             Case "cboCPRpt_SName"
                 ' Same start-not-after-end rule as the tag range.
@@ -578,7 +579,7 @@ Partial Public Class fCPark
         End Try
     End Function
 
-    Private Sub btnCards_ResetSkipAPB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCards_ResetSkipAPB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCards_ResetSkipAPB.Click
         ResetAPB(Trim(txtCP_CardNo.Text))
     End Sub
 End Class

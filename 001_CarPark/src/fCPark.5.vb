@@ -165,8 +165,8 @@ Partial Public Class fCPark
                                     Dim ExpDate As String
 
                                     'updated 28-01-2014
-                                    ExpDate = Mid(Trim(arrTempData(5)), 3)
-                                    ExpDate = CStr(CDbl(ExpDate) - 1)
+                                    ' The controller gets the day before the expiry date, as yyMMdd.
+                                    ExpDate = DateTime.ParseExact(Trim(arrTempData(5)), "yyyyMMdd", Nothing).AddDays(-1).ToString("yyMMdd")
                                     ' Only doors on the "FreeAccTZ" timezone get the card and APB
                                     ' commands. SendAPB is given the original strCardNo because it
                                     ' does its own hex conversion.

@@ -24,6 +24,7 @@ Public Class frmDelCPCard
     Public CDepartment As String
 
     Public QueuePrioLow As Integer
+    Public CardDigit As String
     Public QueuePrioMed As Integer
     Public QueuePrioHigh As Integer
 
@@ -392,8 +393,10 @@ Public Class frmDelCPCard
                                         UnitNo = ArrCPName(0)
                                     End If
                                     ' Example: QueuePrioMed 2, unit "007" and card "12345" give
-                                    ' "2,007CCD12345".
-                                    CMD_Str = QueuePrioMed & "," & UnitNo & "CCD" & Trim(.dgvRmvCP_Info.Item(0, I).Value)
+                                    ' "2,007CCD12345" (in hex, "2,007CCD003039", when CardDigit is "1", as the upload sends it).
+                                    Dim DelCardNo As String = Trim(.dgvRmvCP_Info.Item(0, I).Value)
+                                    If CardDigit = "1" Then DelCardNo = Convert.ToInt64(DelCardNo).ToString("X").PadLeft(6, "0"c)
+                                    CMD_Str = QueuePrioMed & "," & UnitNo & "CCD" & DelCardNo
                                     Call SendCmd.Invoke(CMD_Str)
                                 End If
 

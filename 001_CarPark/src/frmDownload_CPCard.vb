@@ -788,12 +788,10 @@ Public Class frmDownload_CPCard
                                 UnitNoLen = row(0)
                             End If
                             AccessMode = "00"
-                            ' Characters 3 to 8 of eDate are read as a number and reduced by one
-                            ' before being sent, so an eDate of "12345678" gives 345677. Text that
-                            ' is not numeric throws, and the catch below then skips the audit
-                            ' entry and the SendBit update for this card.
-                            aDay = Mid(eDate, 3, 6)
-                            aDay = CDbl(aDay) - 1
+                            ' The controller gets the day before the expiry date (yyyyMMdd) as
+                            ' yyMMdd, so "20250301" gives 250228. A date that does not parse throws,
+                            ' and the catch below then skips the audit entry and the SendBit update.
+                            aDay = DateTime.ParseExact(Trim(eDate), "yyyyMMdd", Nothing).AddDays(-1).ToString("yyMMdd")
                             ' A command is queued only when the first matching row's timezone tag
                             ' is "FreeAccTZ". Any other tag, or no row, sends nothing to this
                             ' reader.

@@ -25,7 +25,7 @@ Partial Class frmRptViewer_CP
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRptViewer_CP))
         Me.CP_ActivityRptBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.VelraVikDataSet = New CarPark.VelraVikDataSet()
+        Me.VelraVikDataSet = New frmReport.VelraVikDataSet()
         Me.CP_CardRptBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer()
         Me.CPTagBindingSource = New System.Windows.Forms.BindingSource(Me.components)
@@ -98,7 +98,7 @@ Partial Class frmRptViewer_CP
 
     End Sub
     Friend WithEvents CP_CardRptBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents VelraVikDataSet As CarPark.VelraVikDataSet
+    Friend WithEvents VelraVikDataSet As frmReport.VelraVikDataSet
     Friend WithEvents CP_ActivityRptBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents CPTagBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents CP_IncompProcDataBindingSource As System.Windows.Forms.BindingSource

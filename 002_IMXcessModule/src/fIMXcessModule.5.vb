@@ -348,7 +348,7 @@ Partial Public Class fIMXcessModule
             bSuccess = False
 
         Finally
-            objDB.DBServer = DBPath
+            objDB.Close()
 
         End Try
 
@@ -620,7 +620,7 @@ Partial Public Class fIMXcessModule
         Dim sIC As String = ""
         Dim sStaffID As String
 
-        Dim APBRec As ITGHotelAccV2.APBType
+        Dim APBRec As LORVARENHotelAccV2.APBType
 
         ' Retrieve the staff with the card number.
         ' This is because the issue card might be for Contractor.  Therefore stafff ID number may not be the same as the card ID number

@@ -140,7 +140,7 @@ Partial Public Class fIMXcessModule
     ''' Loads PIN, expiry and the anti-passback flag for one card. The SELECT column order fixes the
     ''' split indexes below. Returns False on query failure, on no rows, or on an exception.
     ''' </summary>
-    Private Function RetrieveCardInfo(ByVal WhichCard As String, ByRef ExpDate As String, ByRef PIN As String, ByRef APBState As ITGHotelAccV2.APBType) As Boolean
+    Private Function RetrieveCardInfo(ByVal WhichCard As String, ByRef ExpDate As String, ByRef PIN As String, ByRef APBState As LORVARENHotelAccV2.APBType) As Boolean
         Dim blnValue As Boolean = True
         Dim db As New clsDB.clsDatabase
         Dim objArr As New ArrayList
@@ -167,9 +167,9 @@ Partial Public Class fIMXcessModule
                 ' Only an exact "1" gives APB1Min_Active. Any other value, including an empty
                 ' field, gives APB3Min_Active.
                 If strVals(2).Trim() = "1" Then
-                    APBState = ITGHotelAccV2.APBType.APB1Min_Active
+                    APBState = LORVARENHotelAccV2.APBType.APB1Min_Active
                 Else
-                    APBState = ITGHotelAccV2.APBType.APB3Min_Active
+                    APBState = LORVARENHotelAccV2.APBType.APB3Min_Active
                 End If
 
             Else
@@ -275,11 +275,11 @@ Partial Public Class fIMXcessModule
         Dim I As Integer
         ' This call already sets CurrentCardType to "C0". A read that fails before the later call
         ' leaves it that way.
-        Dim CardTypeDesc As String = GetCardTypeDesc(ITGHotelAccV2.CardType.CardType_Invalid)
+        Dim CardTypeDesc As String = GetCardTypeDesc(LORVARENHotelAccV2.CardType.CardType_Invalid)
         Dim CardInfo As String = ""
         Dim DBInfo As String = ""
         Dim IsError As Boolean = False
-        Dim CardType As ITGHotelAccV2.CardType
+        Dim CardType As LORVARENHotelAccV2.CardType
 
         lstView_CardInfo.Items.Clear()
         lstView_DBInfo.Items.Clear()
@@ -316,10 +316,10 @@ Partial Public Class fIMXcessModule
             CardTypeDesc = GetCardTypeDesc(CardType)
             ' These types carry no data beyond their type, so only the number and description are
             ' listed.
-            If CardType = ITGHotelAccV2.CardType.CardType_Auth Or CardType = ITGHotelAccV2.CardType.CardType_Security Or CardType = ITGHotelAccV2.CardType.CardType_UnblockAll Then
+            If CardType = LORVARENHotelAccV2.CardType.CardType_Auth Or CardType = LORVARENHotelAccV2.CardType.CardType_Security Or CardType = LORVARENHotelAccV2.CardType.CardType_UnblockAll Then
                 CardNo = "Card No: " & CardW20No & ";" & CardTypeDesc
                 CurrentCardEmpty = False
-            ElseIf CardType = ITGHotelAccV2.CardType.CardType_Invalid Then
+            ElseIf CardType = LORVARENHotelAccV2.CardType.CardType_Invalid Then
                 CardNo = "Card No: " & CardW20No & ";" & CardTypeDesc
                 CurrentCardEmpty = True
             Else
@@ -503,39 +503,39 @@ Partial Public Class fIMXcessModule
     ''' therefore decides its value. Invalid and unknown types both give "C0". The codes match the
     ''' Card_Type values tested in GetCardDBInfo.
     ''' </summary>
-    Private Function GetCardTypeDesc(ByVal WhichCardType As ITGHotelAccV2.CardType) As String
+    Private Function GetCardTypeDesc(ByVal WhichCardType As LORVARENHotelAccV2.CardType) As String
         Dim CardDesc As String = ""
 
         Select Case WhichCardType
-            Case ITGHotelAccV2.CardType.CardType_Auth
+            Case LORVARENHotelAccV2.CardType.CardType_Auth
                 CurrentCardType = "CA"
                 CardDesc = "Authorize Card"
 
-            Case ITGHotelAccV2.CardType.CardType_Blocking
+            Case LORVARENHotelAccV2.CardType.CardType_Blocking
                 CurrentCardType = "CB"
                 CardDesc = "Blocking Card"
 
-            Case ITGHotelAccV2.CardType.CardType_Program
+            Case LORVARENHotelAccV2.CardType.CardType_Program
                 CurrentCardType = "CP"
                 CardDesc = "Programming Card"
 
-            Case ITGHotelAccV2.CardType.CardType_UnblockAll
+            Case LORVARENHotelAccV2.CardType.CardType_UnblockAll
                 CurrentCardType = "CZ"
                 CardDesc = "Unblocking All Card"
 
-            Case ITGHotelAccV2.CardType.CardType_Unblock
+            Case LORVARENHotelAccV2.CardType.CardType_Unblock
                 CurrentCardType = "CU"
                 CardDesc = "Unblocking Card"
 
-            Case ITGHotelAccV2.CardType.CardType_User
+            Case LORVARENHotelAccV2.CardType.CardType_User
                 CurrentCardType = "CG"
                 CardDesc = "User Card"
 
-            Case ITGHotelAccV2.CardType.CardType_Security
+            Case LORVARENHotelAccV2.CardType.CardType_Security
                 CurrentCardType = "CS"
                 CardDesc = "Security Card"
 
-            Case ITGHotelAccV2.CardType.CardType_Invalid
+            Case LORVARENHotelAccV2.CardType.CardType_Invalid
                 CurrentCardType = "C0"
                 CardDesc = "Empty Card"
 
@@ -553,7 +553,7 @@ Partial Public Class fIMXcessModule
     ''' user card at least 8 (0 to 7), or the indexing throws. The ";" in the result splits it into
     ''' list box rows, so field text must not contain ";".
     ''' </summary>
-    Private Function GetCardInformation(ByVal CardType As ITGHotelAccV2.CardType, ByVal CardData As String) As String
+    Private Function GetCardInformation(ByVal CardType As LORVARENHotelAccV2.CardType, ByVal CardData As String) As String
         Dim CardInformation As String = ""
         Dim strInfo() As String = CardData.Split(",")
 
@@ -564,7 +564,7 @@ Partial Public Class fIMXcessModule
         Dim AccData As String
 
         Select Case CardType
-            Case ITGHotelAccV2.CardType.CardType_Program
+            Case LORVARENHotelAccV2.CardType.CardType_Program
                 ProgDate = GetProgrammingDate(strInfo(1))
 
                 ProgTime = RetrieveTimeWithFormat(strInfo(2))
@@ -583,20 +583,20 @@ Partial Public Class fIMXcessModule
                                   ";Lock Release Time : " & ProgReleaseTime & ";Programming Timer : ;" & ProgTimerData & _
                                   ";Programming Timezone : ;" & ProgTimezoneData
 
-            Case ITGHotelAccV2.CardType.CardType_Blocking
+            Case LORVARENHotelAccV2.CardType.CardType_Blocking
                 Dim BlockCardNo As String
                 BlockCardNo = strInfo(1)
 
                 CardInformation = "Card No. to Block : " & BlockCardNo
 
-            Case ITGHotelAccV2.CardType.CardType_Unblock
+            Case LORVARENHotelAccV2.CardType.CardType_Unblock
                 Dim UnblockCardNo As String
                 UnblockCardNo = strInfo(1)
 
 
                 CardInformation = "Card No. to Unblock : " & UnblockCardNo
 
-            Case ITGHotelAccV2.CardType.CardType_User
+            Case LORVARENHotelAccV2.CardType.CardType_User
                 Dim ExpDate, ExpTime, FloorSel, OpenTimer As String
                 ExpDate = RetrieveDateWithFormat(strInfo(1))
                 ExpTime = RetrieveTimeWithFormat(strInfo(2))

@@ -515,7 +515,10 @@ Partial Public Class fIMXcessModule
         MainDB.DBServer = DBPath
 
         Try
-
+            If Not MainDB.ExecuteSQLCommand(InsertSql) Then
+                mLog.WriteErrLog(0, "fIMXcessModule - InsertDeletedCardToHistory : Failed to insert into IMX_CardsHistory <" & InsertSql & ">")
+                ReturnValue = False
+            End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
             mLog.WriteErrLog(0, ex.Message)

@@ -151,10 +151,10 @@ Partial Public Class fIMXcessModule
         Try
             If db.ExecuteSQLCommand(ssql) = False Then
                 MsgBox("Unable to insert data into Audit Trail", MsgBoxStyle.Critical, "fIMXcessModule")
-                mLog.WriteErrLog(clsLogs.iErrSeverity.Errors, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & ssql & ">")
+                mLog.WriteErrLog(clsLogs.clsLogs.iErrSeverity.Errors, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & ssql & ">")
             End If
         Catch ex As Exception
-            mLog.WriteErrLog(clsLogs.iErrSeverity.Errors, "frmMain - AuditTrail : " & ex.Message)
+            mLog.WriteErrLog(clsLogs.clsLogs.iErrSeverity.Errors, "frmMain - AuditTrail : " & ex.Message)
         Finally
             ' Runs whether the insert succeeded, failed or threw, so the connection is always
             ' released.

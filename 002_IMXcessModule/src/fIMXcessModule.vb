@@ -1,5 +1,5 @@
 Imports System.Xml
-Imports Db_Class.clsDB
+Imports clsDB
 Imports System.Windows.Forms
 Imports EncryptionLib.EncryptionLib
 Imports cLogs.clsLogs
@@ -68,7 +68,7 @@ Partial Public Class fIMXcessModule
     ''' InitializeComponent runs. Each form instance gets its own copies.
     ''' </summary>
     Private mSQL As New clsDatabase
-    Private mLog As New clsLogs
+    Private mLog As New clsLogs.clsLogs
     Private mIMXConfig As New cIMXcessConfig
     Private mEncrypt As New EncryptionLib
     ''' <summary>

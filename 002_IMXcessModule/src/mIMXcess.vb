@@ -8,9 +8,9 @@ Module mIMXcess
     ''' <summary>
     ''' A single encoder wrapper is shared by every card call in this module.
     ''' </summary>
-    Private mIAcc As New ITGHotelAccV2
+    Private mIAcc As New LORVARENHotelAccV2
     Public mLog As New clsLogs.clsLogs()
-    Private mAccessCardType As ITGHotelAccV2.CardType
+    Private mAccessCardType As LORVARENHotelAccV2.CardType
 
     Public CurrentLoginUser As String
     Public LockAuthorizationCode As String
@@ -472,7 +472,7 @@ Module mIMXcess
         Return Rtn
     End Function
 
-    Public Function Issue_APB(ByVal AntiPassback As ITGHotelAccV2.APBType) As Integer
+    Public Function Issue_APB(ByVal AntiPassback As LORVARENHotelAccV2.APBType) As Integer
         Dim Rtn As Integer
 
         Rtn = mIAcc.ProgramCard_APB(AntiPassback, 14, 0)
@@ -483,7 +483,7 @@ Module mIMXcess
     ''' Both ByRef arguments are filled by the encoder call. The return code can be described with
     ''' ErrorVal.
     ''' </summary>
-    Public Function RetrieveCardInformation(ByRef CardType As ITGHotelAccV2.CardType, ByRef CardInformation As String) As Integer
+    Public Function RetrieveCardInformation(ByRef CardType As LORVARENHotelAccV2.CardType, ByRef CardInformation As String) As Integer
         Dim Rtn As Integer
 
         Rtn = mIAcc.RetrieveCardInfo(CardType, CardInformation, 14, 0)
@@ -521,7 +521,7 @@ Module mIMXcess
     Public Function IsCardEmpty(ByRef Empty As Boolean) As Integer
         Dim Rtn As Integer
         Dim CardNo As String = ""
-        Dim CardType As ITGHotelAccV2.CardType
+        Dim CardType As LORVARENHotelAccV2.CardType
 
         Rtn = mIAcc.RetrieveCardInfo(CardType, CardNo, 14, 0)
         ' Empty is assigned only when the read succeeds. On failure it keeps the caller's value,

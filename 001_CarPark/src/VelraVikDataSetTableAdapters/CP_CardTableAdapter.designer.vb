@@ -1,3 +1,4 @@
+Imports frmReport
 Namespace VelraVikDataSetTableAdapters
     
     '''<summary>
