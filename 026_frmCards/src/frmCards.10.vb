@@ -42,6 +42,7 @@ Partial Public Class frmCards
         ds = New ArrayList
         DB = New clsDB.clsDatabase
         DB.DBServer = DBPath
+        Dim DBCardNo As String = CardNo.Trim
 
         Try
             ' A failed query returns without a message or log entry; Finally still closes the
@@ -91,7 +92,7 @@ Partial Public Class frmCards
                         End If
                         SendCmd.Invoke(sCmd)
 
-                        DBQuery = "UPDATE Cards SET SendBit = '1' WHERE CardNo = '" & Replace(CardNo, "'", "''") & "'"
+                        DBQuery = "UPDATE Cards SET SendBit = '1' WHERE CardNo = '" & Replace(DBCardNo, "'", "''") & "'"
 
                         If Not DB.ExecuteSQLCommand(DBQuery) Then
                             Exit Sub

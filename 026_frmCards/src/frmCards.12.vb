@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports LORVARENHotelAccessV2.Db_Class
-Imports LORVARENHotelAccessV2.cLogs.clsLogs
+Imports clsLogs.clsLogs
 Imports LORVARENHotelAccessV2.LORVARENSecureClientConfig
 Imports LORVARENHotelAccessV2.frmMyKad
 Imports System.IO.Ports.SerialPort

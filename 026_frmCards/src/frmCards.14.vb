@@ -12,8 +12,6 @@ Partial Public Class frmCards
     End Enum
 
 
-    Private Delegate Function DelSoundBuzzer(ByVal NumberOfBuzzer As Integer, _
-           ByVal WhichEncoder As Byte) As Object
 
     Public Delegate Sub SendCmdDelegate(ByVal str As String)
 
@@ -273,8 +271,7 @@ Partial Public Class frmCards
     End Sub
 
     ''' <summary>
-    ''' CPAccess is only ever set to True here and is never reset, so a True from an earlier check
-    ''' carries over. The result is Nothing if an exception is thrown.
+    ''' CPAccess is reset at each check. The result is Nothing if an exception is thrown.
     ''' </summary>
     Public Function checkCarParkACC()
         Dim sql As String
@@ -289,6 +286,7 @@ Partial Public Class frmCards
               "WHERE (Reader.ControllerType ='03' Or Reader.ControllerType = '06' Or" & _
               " Reader.ControllerType = '09') AND Accessibility.SetNo <> '02'"
 
+        CPAccess = False
         Try
 
             If db.ExecuteSQLQuery(sql, dr) = False Then

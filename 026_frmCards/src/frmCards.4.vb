@@ -88,7 +88,7 @@ Partial Public Class frmCards
         ' The report viewer receives the caption words (CPersonnel, CPosition, CStaff,
         ' CDepartment), so report headings match the labels used on this form.
         With frmReportViewer
-            .WhichReport = ReportType.Department
+            .WhichReport = frmReport.eReports.Department
             .DBPath = DBPath
             .CPersonnel = CPersonnel
             .CPosition = CPosition
@@ -404,7 +404,7 @@ Partial Public Class frmCards
             .DBPath = DBPath
             ' The position report receives the same labels but none of the Query settings passed
             ' to the department report.
-            .WhichReport = ReportType.Position
+            .WhichReport = frmReport.eReports.Position
             .CPersonnel = CPersonnel
             .CPosition = CPosition
             .CStaff = CStaff
@@ -579,7 +579,7 @@ Partial Public Class frmCards
             Else
                 ' The audit entry and grid refresh happen only after the delete command reports
                 ' success.
-                AuditTrail(DatabaseActionType.Delete, ActionLogType.PositionTag, PostTag)
+                AuditTrail(ActionLogType.PositionTag, DatabaseActionType.Delete, PostTag)
                 PopulateDataGridPosition(Condition)
             End If
         Catch ex As Exception

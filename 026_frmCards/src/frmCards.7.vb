@@ -429,7 +429,7 @@ Partial Public Class frmCards
             End If
 
             '----------- Added into check the Device No in IMXCess Controller Type -------------
-            If arrModule.IndexOf("IMXC") >= 0 And chkCards_IMX.Checked = True Then
+            If arrModule.IndexOf("IMXcess") >= 0 And chkCards_IMX.Checked = True Then
                 If Not RetrieveDoorAccessibility(Trim(txtCards_DoorAcc.Text)) Then
                     MsgBox("There are no any MF controllers inside the current door accessibility. Please re-select the door accessibility.", MsgBoxStyle.Exclamation, FrmTitle)
                     Dim frmSelectCard As New frmSelect_CardInfo

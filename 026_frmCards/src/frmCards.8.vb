@@ -50,7 +50,7 @@ Partial Public Class frmCards
     Private Sub tsbtnCard_Report_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCard_Report.Click
         Dim frm As New frmReport.frmReportViewer
         frm.DBPath = DBPath
-        frm.WhichReport = frmReport.frmReportViewer.ReportType.fCardReport
+        frm.WhichReport = frmReport.eReports.fCardReport
         frm.arrModule = arrModule
         frm.CPersonnel = CPersonnel
         frm.CPosition = CPosition
@@ -270,15 +270,13 @@ Partial Public Class frmCards
                     Else
                         tsbtnCard_Del.Enabled = False
                     End If
-                    ' CardS_Upload_Remove was enabled earlier in this mode. The CRD14 test and
-                    ' then the CRD15 test each overwrite it, so CRD15 alone decides its final
-                    ' state.
+                    ' Either right (CRD14 download, CRD15 upload) enables Upload/Remove.
                     If Card.IndexOf("CRD14") >= 0 Then  'download card
                         CardS_Upload_Remove.Enabled = True
                     Else
                         CardS_Upload_Remove.Enabled = False
                     End If
-                    If Card.IndexOf("CRD15") >= 0 Then  'upload card
+                    If Card.IndexOf("CRD15") >= 0 Or Card.IndexOf("CRD14") >= 0 Then  'upload card
                         CardS_Upload_Remove.Enabled = True
                     Else
                         CardS_Upload_Remove.Enabled = False

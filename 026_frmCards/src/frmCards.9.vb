@@ -79,11 +79,10 @@ Partial Public Class frmCards
 
             If arrModule.IndexOf("IMXcess") >= 0 And chkCards_IMX.Checked = True Then
                 If CheckDelIMXCard(txtCards_CardNo.Text.Trim) = True Then
-                    ' These three calls receive CardNo, which is the hex form when CardDigit is
-                    ' "1". CheckDelIMXCard above gets the text box value instead.
-                    RemoveIMXCards(CardNo)
-                    RemoveFlrSelTag(CardNo)
-                    RemoveCardSerial(CardNo)
+                    ' The IMX tables are keyed by the stored (decimal) card number.
+                    RemoveIMXCards(txtCards_CardNo.Text.Trim)
+                    RemoveFlrSelTag(txtCards_CardNo.Text.Trim)
+                    RemoveCardSerial(txtCards_CardNo.Text.Trim)
                 Else
                     ' If the card is declined here, the delete commands have already been sent,
                     ' but nothing is removed from the database.

@@ -75,8 +75,7 @@ Partial Public Class frmCards
     ''' A Char field starts as Chr(0), which equals none of fModeNew, fModeEdit or fModeDefault.
     ''' Until each mode is first assigned, a test against any of those constants is False.
     ''' </summary>
-    Private fCurrentPositionMode, fCurrentPersonnelMode, fCurrentDepartmentMode, _
-            fCurrentCardMode As Char
+    Private fCurrentPositionMode, fCurrentDepartmentMode As Char
     Private DeptTag As String
     Private PostTag As String
 

@@ -414,7 +414,7 @@ Public Class frmDelCards
 
         ComputerName = My.Computer.Name
         DateToday = Date.Now.ToString("yyyyMMdd") 'eg. 20080616
-        TimeNow = Date.Now.ToString("HHmm")   'eg. 2200
+        TimeNow = Date.Now.ToString("HHmmss")   'eg. 220000
         ' The INSERT has no column list, so the AuditTrail table must have exactly these seven
         ' columns in this order: date, time, user, text, computer, form name, action.
         sql = "INSERT INTO AuditTrail VALUES ('" & DateToday & "', '" & TimeNow & "', '" & SqlText(User) & "', '"

@@ -119,6 +119,9 @@ Partial Public Class frmReportViewer
     Private Sub frmReportViewer_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' The form stays hidden while the sort dialog and the data load run. Each report routine
         ' shows it again only when loading succeeds, and unknown report numbers show it empty.
+        ' Shown comes once per form; Mono raises it again on every Show after Hide, so the handler
+        ' unhooks itself to run the report once.
+        RemoveHandler Me.Shown, AddressOf frmReportViewer_Shown
         Me.Hide()
         Select Case WhichReport
             Case eReports.DoorTimer

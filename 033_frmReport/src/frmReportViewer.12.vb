@@ -238,18 +238,18 @@ Partial Public Class frmReportViewer
     Private Function ConvertMinutesToHoursMinutes(ByVal Duration As String) As String
         Dim tempDuration As String = Duration
         Try
-            ' For example, 135 gives "2.15"; values of 59 or less keep the input after "0.", so 45
-            ' gives "0.45".
+            ' For example, 135 gives "2.15" and 65 gives "1.05"; values of 59 or less go after "0.",
+            ' so 45 gives "0.45" and 5 gives "0.05".
             If CInt(Duration) > 59 Then
                 Dim strHours As String
                 Dim strMinutes As String
                 Dim hour As Integer = CInt(Duration) \ 60
                 Dim minutes As Integer = CInt(Duration) Mod 60
                 strHours = CStr(hour)
-                strMinutes = CStr(minutes)
+                strMinutes = minutes.ToString("00")
                 tempDuration = strHours & "." & strMinutes
             Else
-                tempDuration = "0." & Duration
+                tempDuration = "0." & CInt(Duration).ToString("00")
             End If
         Catch ex As Exception
 

@@ -361,9 +361,9 @@ Partial Public Class frmReportViewer
                             End If
                             ' This runs once the row's last column is done, so nothing later in
                             ' the loop overwrites the totals. It fires on every row whose 1-based
-                            ' position is a multiple of the current day of the month. On day 10,
-                            ' for example, that is rows 10, 20 and 30.
-                            If Ctr = .Columns.Count - 1 And (RecordCount + 1) Mod Now.Day = 0 Then
+                            ' position is a multiple of the days in the month (one row per staff
+                            ' per day): for a 30-day month, rows 30, 60 and 90.
+                            If Ctr = .Columns.Count - 1 And (RecordCount + 1) Mod DaysInMonth = 0 Then
                                 For PtrTTLMinus = 0 To 2 Step 1
                                     If CInt(Ary_TTLMinus(PtrTTLMinus)) = 0 Then
                                         ' Totals use H:MM with a colon, and hours are not wrapped

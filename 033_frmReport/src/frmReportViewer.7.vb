@@ -293,7 +293,8 @@ Partial Public Class frmReportViewer
     End Function
 
     ''' <summary>
-    ''' Looks up the display name for a login. No matching row or an exception returns "".
+    ''' Looks up the display name for a login. No matching row or an exception returns ""; a failed
+    ''' query returns the login itself.
     ''' </summary>
     Private Function GetSysUsersName(ByVal UsrName As String) As String
         Dim strsql As String = "SELECT Name FROM SystemUser WHERE Username = '" & Replace(UsrName, "'", "''") & "'"
@@ -306,7 +307,8 @@ Partial Public Class frmReportViewer
         Try
             If db.ExecuteSQLQuery(strsql, arrSysUser) = False Then
                 MsgBox("Unable to retrieve system user's name from the database", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MAIS Client - Report")
-                GetSysUsersName = (strSysUser = UsrName)
+                strSysUser = UsrName
+                GetSysUsersName = strSysUser
                 Exit Function
             End If
 

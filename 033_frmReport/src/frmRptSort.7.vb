@@ -108,7 +108,7 @@ Partial Public Class frmRptSort
             ' Dates are sent as fixed-width yyyyMMdd text, so string comparison in SQL matches
             ' date order. The time part of the picker Value is dropped, so the whole end day is
             ' included.
-            QueryString = QueryString + Add + " (TempCard.Date >= '" + dtpRptSort_TmpCardSDateStart.Value.ToString("yyyyMMdd") + "' AND TempCard.Date <= '" + dtpRptSort_TmpCardSDateEnd.Value.ToString("yyyyMMdd") + "')"
+            QueryString = QueryString + Add + " (TempCard.SDate >= '" + dtpRptSort_TmpCardSDateStart.Value.ToString("yyyyMMdd") + "' AND TempCard.SDate <= '" + dtpRptSort_TmpCardSDateEnd.Value.ToString("yyyyMMdd") + "')"
         End If
 
         If chkRptSort_TmpCardExpDate.Checked Then

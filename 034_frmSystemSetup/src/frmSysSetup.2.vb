@@ -201,7 +201,6 @@ Partial Public Class frmSysSetup
                 Exit Sub
             End If
 
-            Call AuditTrail(1)
             SaveCustomerCode()
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmSystemSetup - btnupdate_CompConfig_Click : " & ex.Message)
@@ -264,6 +263,8 @@ Partial Public Class frmSysSetup
                     LOG.WriteErrLog(0, "frmSystemSetup - SaveCustomerCode : Failed to update info to SystemInformation table <" & updstr & ">")
                     Exit Sub
                 End If
+                ' Audited only once the user has confirmed and the update has gone through.
+                Call AuditTrail(1)
             End If
 
             ' Display mode reloads from the database, so the fields show what was actually stored.

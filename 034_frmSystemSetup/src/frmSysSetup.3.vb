@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 Imports System.Net.Mail
 Imports System.IO
 Imports System.Data.SqlClient
-Imports ITGSW01CliConfig.ClientConfig
+Imports LORVARENSecureClientConfig
 Imports frmMyKad
 Partial Public Class frmSysSetup
     Inherits System.Windows.Forms.Form

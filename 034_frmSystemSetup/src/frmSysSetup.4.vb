@@ -33,11 +33,11 @@ Partial Public Class frmSysSetup
             strSQL = "UPDATE SystemInformation SET EnableCPBayCounter = '" & CP_Value & "'"
             If Not SQL.ExecuteSQLCommand(strSQL) Then
                 MsgBox("Unable to update car park board info from the database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - InsertEnableCP : Failed to update info to SystemInformation tabel <" & strSQL & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - InsertEnableCP : Failed to update info to SystemInformation tabel <" & strSQL & ">")
                 Exit Try
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - InsertEnableCP : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - InsertEnableCP : " & ex.Message)
         Finally
             ' Each method opens its own connection, and Finally closes it even after Exit Try or
             ' Return.
@@ -60,7 +60,7 @@ Partial Public Class frmSysSetup
         Try
             If Not SQL.ExecuteSQLQuery(sqlQuery, result) Then
                 MsgBox("Unable to retrieve car park board info from the database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - IsEnableCP : Failed to retrieve info from SystemInformation table <" & sqlQuery & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - IsEnableCP : Failed to retrieve info from SystemInformation table <" & sqlQuery & ">")
                 Return False
             End If
             If result.Count > 0 Then
@@ -77,7 +77,7 @@ Partial Public Class frmSysSetup
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - IsEnableCP : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - IsEnableCP : " & ex.Message)
         Finally
             SQL.Close()
         End Try
@@ -111,7 +111,7 @@ Partial Public Class frmSysSetup
         Try
             If Not SQL.ExecuteSQLCommand(sqlQuery) Then
                 MsgBox("Unable to update fire evacuation status from database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - UpdateFireEvac : Failed to update info from SystemInformation table <" & sqlQuery & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - UpdateFireEvac : Failed to update info from SystemInformation table <" & sqlQuery & ">")
                 Exit Try
             Else
                 ' The controller service is only told after the row has been updated. If SendCmd
@@ -119,7 +119,7 @@ Partial Public Class frmSysSetup
                 SendCmd("XCCRFE")
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - UpdateFireEvac : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - UpdateFireEvac : " & ex.Message)
         Finally
             SQL.Close()
         End Try
@@ -151,7 +151,7 @@ Partial Public Class frmSysSetup
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - IsFireEvacEn : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - IsFireEvacEn : " & ex.Message)
         Finally
             SQL.Close()
         End Try
@@ -182,13 +182,13 @@ Partial Public Class frmSysSetup
         Try
             If Not SQL.ExecuteSQLCommand(sqlQuery) Then
                 MsgBox("Unable to update card number from database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveCardNumber : Failed to update info from SystemInformation table <" & sqlQuery & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveCardNumber : Failed to update info from SystemInformation table <" & sqlQuery & ">")
                 Exit Try
             Else
                 SendCmd("XCCRCF")
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveCardNumber : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveCardNumber : " & ex.Message)
         Finally
             SQL.Close()
         End Try
@@ -209,12 +209,12 @@ Partial Public Class frmSysSetup
             ' this update.
             If Not SQL.ExecuteSQLCommand(sqlQuery) Then
                 MsgBox("Unable to update Encoder Type information into database", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveEncoderType : Failed to update EncoderType into System Information table <" & sqlQuery & ">")
+                LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveEncoderType : Failed to update EncoderType into System Information table <" & sqlQuery & ">")
                 Exit Try
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveEncoderType : " & ex.Message)
+            LOG.WriteErrLog(clsLogs.clsLogs.EnumErrLevel.NONE, "frmSystemSetup - SaveEncoderType : " & ex.Message)
         Finally
             SQL.Close()
         End Try

@@ -37,8 +37,8 @@ Partial Public Class frmSysSetup
   ''''''''''''''Variables'''''''''''''''''
   Private SQL As New clsDB.clsDatabase
   Private LOG As New clsLogs.clsLogs
-  Private mycc As New ITGSecureClientConfig
-  Private myConfig As New ITGSecureClientConfig.ITGCliParam
+  Private mycc As New LORVARENSecureClientConfig
+  Private myConfig As New LORVARENSecureClientConfig.LORVARENCliParam
   ''' <summary>
   ''' Starts False, so a freshly opened form reports no pending changes.
   ''' </summary>

@@ -1,5 +1,5 @@
-Imports Db_Class
-Imports cLogs
+Imports clsDB
+Imports clsLogs
 
 Imports System.Globalization
 Imports System.Text

@@ -441,9 +441,9 @@ Partial Public Class frmTimeAttd
                 If WorkShort < 0 Then
                     WorkShort = 0
                 End If
-                If WorkHours = 0 Then
-                    ' A work day with no worked minutes ends as Incomplete, replacing the value
-                    ' set above.
+                If WorkHours = 0 And AttendanceRemarks <> "Absent" Then
+                    ' A work day with punches but no worked minutes ends as Incomplete; a day
+                    ' with no punches stays Absent.
                     AttendanceRemarks = "Incomplete"
                 End If
             End If

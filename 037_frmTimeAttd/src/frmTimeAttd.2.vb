@@ -1,4 +1,4 @@
-Imports Db_Class.clsDatabase
+Imports clsDB.clsDatabase
 Imports System.Globalization
 
 Partial Public Class frmTimeAttd

@@ -1,4 +1,4 @@
-Imports Db_Class
+Imports clsDB
 Imports System.Data.SqlClient
 
 Partial Public Class frmTimeAttd

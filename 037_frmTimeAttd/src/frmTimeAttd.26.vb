@@ -5,7 +5,7 @@ Imports System.Threading.Thread
 
 Imports System.Data.SqlClient
 
-Imports frmReport.frmReport
+Imports frmReport
 
 
 Partial Public Class frmTimeAttd
@@ -137,10 +137,9 @@ Partial Public Class frmTimeAttd
         ' An empty result from a failed lookup counts as non-administrator.
         If GetUserAccessRight(User) <> "Administrator" Then
 
-            ' This removes whatever page sits at index 3 at this moment. Every later page shifts
-            ' down by one, so SelTab and the Case numbers in tabTimeAttd_SelectedIndexChanged then
-            ' point at different pages for non-administrators.
-            tabTimeAttd.Controls.RemoveAt(3)
+            ' The editor page (index 3) is closed to non-administrators; it stays in place so that
+            ' SelTab and the Case numbers in tabTimeAttd_SelectedIndexChanged keep their pages.
+            Me.tbAttdEditor.Enabled = False
 
 
         End If
@@ -195,7 +194,7 @@ Partial Public Class frmTimeAttd
     End Function
 
     Private Sub TA_Close_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTA_PAD_Close.Click,
-        btnTA_Rpt_Close.Click, btnTA_WS_Close.Click
+        btnTA_Rpt_Close.Click, btnTA_WS_Close.Click, btnTA_AttdEditor_Close.Click
         ' Close on a form shown with ShowDialog only hides it, so Dispose is called to release it.
         Me.Close()
         Me.Dispose()

@@ -1,5 +1,5 @@
-Imports cDB = Db_Class.clsDB
-Imports cLog = cLogs.clsLog
+Imports cDB = clsDB
+Imports cLog = clsLogs.clsLogs
 
 Partial Public Class frmTimeAttd
     Inherits System.Windows.Forms.Form
@@ -15,10 +15,14 @@ Partial Public Class frmTimeAttd
     ''' Steps run in a fixed order, and no result is checked between them.
     ''' </summary>
     Private Sub btnTA_WS_Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTA_WS_Update.Click
-        ' Save amendments to database
-        Call UpdateScheduleType("FIX")
-
-        Call SaveFixSchdType()
+        ' Save amendments to database, as the type the set is edited as
+        If rdoAttd_WS_Flexible.Checked Then
+            Call UpdateScheduleType("FLEX")
+            Call SaveFlexSchdType()
+        Else
+            Call UpdateScheduleType("FIX")
+            Call SaveFixSchdType()
+        End If
 
         Call AuditTrail("Update Work Schedule <" & cboTA_WS_WSSet.Text & ">", "Time Attendance", "Update Schedule")
 

@@ -1,5 +1,5 @@
 Imports frmTimeAttd.clsTimeAttd
-Imports cLogs
+Imports clsLogs
 
 Partial Public Class frmTimeAttd
     Inherits System.Windows.Forms.Form

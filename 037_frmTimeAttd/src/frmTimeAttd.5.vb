@@ -1,5 +1,5 @@
-Imports Db_Class
-Imports cLogs
+Imports clsDB
+Imports clsLogs
 
 Partial Public Class frmTimeAttd
     Inherits System.Windows.Forms.Form
@@ -29,8 +29,9 @@ Partial Public Class frmTimeAttd
             If DB.ExecuteSQLCommand(SQL) = False Then
                 MsgBox("Unable to update schedule type", MsgBoxStyle.OkOnly, "MAIS Client")
                 Call LOG.WriteErrLog(0, "frmTimeAttd - UpdateScheduleType : Failed to update info to TimeAttd_Schedule table <" & SQL & ">")
+            Else
+                MsgBox("Work Schedule updated successfully.", vbInformation)
             End If
-            MsgBox("Work Schedule updated successfully.", vbInformation)
         Catch ex As Exception
             Call LOG.WriteErrLog(0, "frmTimeAttd - UpdateScheduleType : " & ex.Message)
         Finally

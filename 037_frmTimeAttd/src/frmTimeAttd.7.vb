@@ -1,4 +1,4 @@
-Imports Db_Class
+Imports clsDB
 Imports clsLogs
 Imports System.Data.SqlClient
 

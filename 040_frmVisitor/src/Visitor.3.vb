@@ -501,9 +501,9 @@ Partial Public Class Visitor
                 MsgBox("There were " & ErrorCount.ToString() & " visitor lift accessibility configuration that is unable to be saved into the database", MsgBoxStyle.Exclamation, FrmTitle)
             Else
                 If CMode = "N" Then
-                    AuditTrail("User adds new Door Accessibility <" & txtTimeAccTag_VS.Text.Trim() & ">", "Visitor door accessibility added")
+                    AuditTrail("User adds new Lift Accessibility <" & txtFlrAccTag_VS.Text.Trim() & ">", "Visitor lift accessibility added")
                 ElseIf CMode = "E" Then
-                    AuditTrail("User edits Door Accessibility <" & txtTimeAccTag_VS.Text.Trim() & ">", "Visitor door accessibility editted")
+                    AuditTrail("User edits Lift Accessibility <" & txtFlrAccTag_VS.Text.Trim() & ">", "Visitor lift accessibility editted")
                 End If
             End If
         Catch ex As Exception
@@ -513,8 +513,9 @@ Partial Public Class Visitor
         End Try
     End Sub
 
-    Private Function IsLiftAccUsed(ByVal WhichLiftAcc As String) As Boolean
-        Dim sqlCmd As String = "SELECT LiftAccTag FROM Cards WHERE LiftAccTag = '" & SqlText(WhichLiftAcc) & "'"
+    ' Column: the Cards column holding the access tag (LiftAccTag, or AccTag for a door access).
+    Private Function IsLiftAccUsed(ByVal WhichLiftAcc As String, Optional ByVal Column As String = "LiftAccTag") As Boolean
+        Dim sqlCmd As String = "SELECT " & Column & " FROM Cards WHERE " & Column & " = '" & SqlText(WhichLiftAcc) & "'"
         Dim Data As New ArrayList
         Dim DB As New clsDatabase
         DB.DBServer = DBPath

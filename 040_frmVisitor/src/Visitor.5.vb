@@ -206,7 +206,7 @@ Partial Public Class Visitor
 
         ' The in-use check runs before the confirmation prompt, so the user is not asked about a
         ' delete that cannot happen.
-        If IsLiftAccUsed(tvTimeAcc_VS.SelectedNode.Text) Then
+        If IsLiftAccUsed(tvTimeAcc_VS.SelectedNode.Text, "AccTag") Then
             MsgBox("The selected time accessibility <" & tvTimeAcc_VS.SelectedNode.Text & "> cannot be deleted because it is currently in used", MsgBoxStyle.Exclamation, FrmTitle)
             Exit Sub
         End If
@@ -428,16 +428,16 @@ Partial Public Class Visitor
     Private Sub Visitor_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Tabs are only disabled here, never re-enabled; a missing function code from VST10 to
         ' VST40 locks the matching tab.
-        If FctList_VS.IndexOf("VST10") < 0 Then
+        If Visitor.IndexOf("VST10") < 0 Then
             tabLiftTZ_VS.Enabled = False
         End If
-        If FctList_VS.IndexOf("VST20") < 0 Then
+        If Visitor.IndexOf("VST20") < 0 Then
             tabTimeAcc_VS.Enabled = False
         End If
-        If FctList_VS.IndexOf("VST30") < 0 Then
+        If Visitor.IndexOf("VST30") < 0 Then
             tabFlrAcc_VS.Enabled = False
         End If
-        If FctList_VS.IndexOf("VST40") < 0 Then
+        If Visitor.IndexOf("VST40") < 0 Then
             tabViewRpt_VS.Enabled = False
         End If
 

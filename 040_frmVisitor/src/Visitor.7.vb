@@ -465,7 +465,7 @@ Partial Public Class Visitor
         RptFrm.DBPath = DBPath
         RptFrm.IsVisitorRpt = True
         RptFrm.arrModule = arrModule
-        RptFrm.WhichReport = frmReport.frmReportViewer.Report.RPT_VISITOR_TIMEACC
+        RptFrm.WhichReport = frmReport.eReports.RPT_VISITOR_TIMEACC
         ' ShowDialog(Me) makes the viewer modal and owned by this form. Each click builds a new
         ' viewer with this form's DBPath and privilege list.
         RptFrm.ShowDialog(Me)
@@ -484,7 +484,7 @@ Partial Public Class Visitor
         RptFrm.DBPath = DBPath
         RptFrm.IsVisitorRpt = True
         RptFrm.arrModule = arrModule
-        RptFrm.WhichReport = frmReport.frmReportViewer.Report.RPT_VISITOR_FLRACC
+        RptFrm.WhichReport = frmReport.eReports.RPT_VISITOR_FLRACC
         RptFrm.ShowDialog(Me)
     End Sub
 
@@ -503,7 +503,7 @@ Partial Public Class Visitor
         RptFrm.arrModule = arrModule
         ' Only the lift-access report receives QueryCtrlType_L.
         RptFrm.QueryCtrlType_L = QueryCtrlType_L
-        RptFrm.WhichReport = frmReport.frmReportViewer.Report.RPT_VISITOR_LIFTACC_CTRLTYPE
+        RptFrm.WhichReport = frmReport.eReports.RPT_VISITOR_LIFTACC_CTRLTYPE
         RptFrm.ShowDialog(Me)
     End Sub
 

@@ -91,7 +91,7 @@ Partial Public Class Visitor
     Private aName_VS As New ArrayList
     Private QueryString As String
 
-    Public a As ArrayList
+    Public Visitor As ArrayList     ' the VSTxx rights list the client sets (Shown reads it)
     Public QueryCtrlType_L As String
     Public QueryCtrlType_MF As String
     Public QueryCtrlType_MFR As String

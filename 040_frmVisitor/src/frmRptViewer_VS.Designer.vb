@@ -22,7 +22,7 @@ Partial Class frmRptViewer_VS
         Me.components = New System.ComponentModel.Container()
         Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer()
         Me.VisitorRecordsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.VelraVikDataSet = New Global.frmVisitor.VelraVikDataSet()
+        Me.VelraVikDataSet = New Global.frmReport.VelraVikDataSet()
         CType(Me.VisitorRecordsBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.VelraVikDataSet, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -77,5 +77,5 @@ Partial Class frmRptViewer_VS
     End Sub
     Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
     Friend WithEvents VisitorRecordsBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents VelraVikDataSet As Global.frmVisitor.VelraVikDataSet
+    Friend WithEvents VelraVikDataSet As Global.frmReport.VelraVikDataSet
 End Class

@@ -119,8 +119,8 @@ Public Class frmFloorZone
         Dim j As Integer
         'add on 20070804 if specific condition exist, floor at which zone has to be altered
         Dim idxFZV As Integer
-        Dim CFG As New ITGSecureClientConfig
-        Dim param As New ITGSecureClientConfig.ITGCliParam
+        Dim CFG As New LORVARENSecureClientConfig
+        Dim param As New LORVARENSecureClientConfig.LORVARENCliParam
         param = CFG.LoadConfigParam(System.Windows.Forms.Application.StartupPath)
         'end add
 

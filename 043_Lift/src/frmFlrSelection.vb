@@ -124,7 +124,7 @@ Public Class frmFlrSelection
                 SetControl("D")
             End If
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFLrSelection() - tsbtnFlrSelection_Save_Click : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFLrSelection() - tsbtnFlrSelection_Save_Click : " & ex.Message)
         End Try
     End Sub
 
@@ -137,7 +137,7 @@ Public Class frmFlrSelection
     Private Sub tsbtnFlrSelection_Report_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnFlrSelection_Report.Click
         Dim FrmReportView As New frmReport.frmReportViewer()
         FrmReportView.DBPath = DBPath
-        FrmReportView.WhichReport = frmReport.frmReportViewer.Report.FloorSelection
+        FrmReportView.WhichReport = frmReport.eReports.FloorSelection
         FrmReportView.ShowDialog(Me)
     End Sub
 
@@ -240,7 +240,7 @@ Public Class frmFlrSelection
         Try
             If Not DB.ExecuteSQLTable(SQlStr, DtsFlrSel) Then
                 MsgBox("Unable to retrieve floor selection information from the database", MsgBoxStyle.Exclamation, FrmTitle)
-                Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - PopulateFlrSelectionInfo : Failed to retrieve info from FlrSelection table <" & SQlStr & ">")
+                Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - PopulateFlrSelectionInfo : Failed to retrieve info from FlrSelection table <" & SQlStr & ">")
                 Exit Sub
             Else
                 With DtsFlrSel.Tables(0)
@@ -277,7 +277,7 @@ Public Class frmFlrSelection
                 End With
             End If
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - PopulateFlrSelectionInfo : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - PopulateFlrSelectionInfo : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -297,7 +297,7 @@ Public Class frmFlrSelection
         Try
             If Not DB.ExecuteSQLQuery(SqlStr, DtsFlrSel) Then
                 MsgBox("Unable to retrieve floor values from database", MsgBoxStyle.Exclamation, FrmTitle)
-                Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - GetDBFloors : Failed to retrieve info from FlrSelection table <" & SqlStr & ">")
+                Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - GetDBFloors : Failed to retrieve info from FlrSelection table <" & SqlStr & ">")
             Else
                 If DtsFlrSel.Count > 0 Then
                     ' The query row comes back as fields joined by "|".
@@ -307,7 +307,7 @@ Public Class frmFlrSelection
             End If
             Return Flr
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - PopulateFlrSelectionInfo : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - PopulateFlrSelectionInfo : " & ex.Message)
             Return Flr
         Finally
             DB.Close()
@@ -360,7 +360,7 @@ Public Class frmFlrSelection
             ' Get all floor values end
             Return Flr
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - GetFloorsValue : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - GetFloorsValue : " & ex.Message)
             Return Flr
         End Try
     End Function
@@ -384,10 +384,10 @@ Public Class frmFlrSelection
             If Not DB.ExecuteSQLCommand(SqlStr) Then
                 ' Insertion failed
                 MsgBox("Unable to insert data into Audit Trail", MsgBoxStyle.Exclamation, FrmTitle)
-                Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - AuditTrail : Failed to insert info to AuditTrail table <" & SqlStr & ">")
+                Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - AuditTrail : Failed to insert info to AuditTrail table <" & SqlStr & ">")
             End If
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - AuditTrail : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - AuditTrail : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -400,14 +400,14 @@ Public Class frmFlrSelection
         Try
             If Not DB.ExecuteSQLCommand(SqlStr) Then
                 MsgBox("Unable to delete the floor selection tag <" & FlrSelTag & "> from the database", MsgBoxStyle.Exclamation, FrmTitle)
-                Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - DeleteFloorSelection : Failed to delete info from FlrSelection table <" & SqlStr & ">")
+                Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - DeleteFloorSelection : Failed to delete info from FlrSelection table <" & SqlStr & ">")
             Else
                 MsgBox("Floor Selection deleted successfully", MsgBoxStyle.OkOnly + MsgBoxStyle.Information)
                 ' Save information into audit trail table
                 Call AuditTrail("User delete floor selection <" & FlrSelTag & ">", "Delete floor selection")
             End If
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - DeleteFloorSelection : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - DeleteFloorSelection : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -446,10 +446,10 @@ Public Class frmFlrSelection
                     ' Insertion failed
                     If CurrentMode = "N" Then
                         MsgBox("Unable to add new floor selection into the database", MsgBoxStyle.Exclamation, FrmTitle)
-                        Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - SaveFloorSelection : Failed to insert info to FlrSelection table <" & SqlStr & ">")
+                        Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - SaveFloorSelection : Failed to insert info to FlrSelection table <" & SqlStr & ">")
                     Else
                         MsgBox("Unable to update floor selection into the database", MsgBoxStyle.Exclamation, FrmTitle)
-                        Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - SaveFloorSelection : Failed to update info to FlrSelection table <" & SqlStr & ">")
+                        Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - SaveFloorSelection : Failed to update info to FlrSelection table <" & SqlStr & ">")
                     End If
                 Else
                     ' The audit row is written only after the change succeeds. An audit failure
@@ -465,7 +465,7 @@ Public Class frmFlrSelection
                 ' Add new floor selection into database end
             End If
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - SaveFloorSelection : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - SaveFloorSelection : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -624,7 +624,7 @@ Public Class frmFlrSelection
         Try
             If Not DB.ExecuteSQLQuery(SqlStr, DtsFlrSel) Then
                 MsgBox("Unable to retrieve floor selection tag name information from database", MsgBoxStyle.Exclamation, FrmTitle)
-                Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - CheckTagName : Failed to retrieve info from FlrSelection table <" & SqlStr & ">")
+                Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - CheckTagName : Failed to retrieve info from FlrSelection table <" & SqlStr & ">")
                 ' A failed lookup reports the name as taken, so no insert goes ahead without the
                 ' duplicate check.
                 Return True
@@ -635,7 +635,7 @@ Public Class frmFlrSelection
                 Return rtn
             End If
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - CheckTagName : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - CheckTagName : " & ex.Message)
             Return rtn
         Finally
             DB.Close()
@@ -653,7 +653,7 @@ Public Class frmFlrSelection
         Try
             If Not DB.ExecuteSQLQuery(SqlStr, DtsFlrSel) Then
                 MsgBox("Unable to check current floor selection status", MsgBoxStyle.OkOnly, FrmTitle)
-                Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - IsFlrSelUsed : Failed to retrieve info from FlrZone table <" & SqlStr & ">")
+                Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - IsFlrSelUsed : Failed to retrieve info from FlrZone table <" & SqlStr & ">")
             Else
                 If DtsFlrSel.Count > 0 Then
                     Return True
@@ -662,7 +662,7 @@ Public Class frmFlrSelection
                 End If
             End If
         Catch ex As Exception
-            Log.WriteErrLog(cLogs.LoggingLevel.Normal, "frmFlrSelection - IsFlrSelUsed : " & ex.Message)
+            Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - IsFlrSelUsed : " & ex.Message)
             ' An error counts as "used", which keeps the delete blocked.
             Return True
         Finally

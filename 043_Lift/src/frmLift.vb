@@ -53,12 +53,7 @@ Partial Public Class frmLift
 #End Region
 
 #Region "SendCmds"
-    ''' <summary>
-    ''' The ArrayList parameter is untyped, so the code filling it and the handler reading it must
-    ''' agree on what type each element holds and in what order; a mismatch only shows up as a cast
-    ''' error at run time.
-    ''' </summary>
-    Public Delegate Sub SendCmdDelegate(ByVal TempArray As ArrayList)
+    ' SendCmdDelegate (one String: the command text for QueueCommand) is declared in frmLift.5.vb.
     ''' <summary>
     ''' This field is Nothing until something assigns a method to it. Invoking it before then raises
     ''' NullReferenceException, so check it or assign it before any send.

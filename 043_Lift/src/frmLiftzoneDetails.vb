@@ -27,8 +27,8 @@ Public Class frmLiftzoneDetails
         Dim i As Integer
 
         Dim objDB As clsDB.clsDatabase
-        Dim objCfgParam As ITGSecureClientConfig
-        Dim objCfgLoadParam As ITGSecureClientConfig.ITGCliParam
+        Dim objCfgParam As LORVARENSecureClientConfig
+        Dim objCfgLoadParam As LORVARENSecureClientConfig.LORVARENCliParam
         Dim iLoginFlr As Integer    ' Login floor for visitor module
 
         ' Doubling single quotes keeps the tag inside the SQL string literal.
@@ -38,8 +38,8 @@ Public Class frmLiftzoneDetails
         objDB.DBServer = DBPath
 
         'Get login floor for visitor module, the log on floor is only applicable in visitor module only
-        objCfgParam = New ITGSecureClientConfig
-        objCfgLoadParam = New ITGSecureClientConfig.ITGCliParam
+        objCfgParam = New LORVARENSecureClientConfig
+        objCfgLoadParam = New LORVARENSecureClientConfig.LORVARENCliParam
         objCfgLoadParam = objCfgParam.LoadConfigParam(Application.StartupPath)
 
         iLoginFlr = 0

@@ -34,7 +34,7 @@ Partial Class frmLiftzoneSelect
         '
         'spcLiftzoneSelect
         '
-        resources.ApplyResources(Me.spcLiftzoneSelect, "spcLiftzoneSelect")
+        Me.spcLiftzoneSelect.Dock = System.Windows.Forms.DockStyle.Fill
         Me.spcLiftzoneSelect.Name = "spcLiftzoneSelect"
         '
         'spcLiftzoneSelect.Panel1
@@ -50,25 +50,31 @@ Partial Class frmLiftzoneSelect
         '
         Me.clbLiftzoneSelect.CheckOnClick = True
         Me.clbLiftzoneSelect.FormattingEnabled = True
-        resources.ApplyResources(Me.clbLiftzoneSelect, "clbLiftzoneSelect")
-        Me.clbLiftzoneSelect.Items.AddRange(New Object() {resources.GetString("clbLiftzoneSelect.Items")})
+        Me.clbLiftzoneSelect.Location = New System.Drawing.Point(8, 8)
+        Me.clbLiftzoneSelect.Size = New System.Drawing.Size(360, 300)
+        Me.clbLiftzoneSelect.Items.AddRange(New Object() {"All"})
         Me.clbLiftzoneSelect.Name = "clbLiftzoneSelect"
         '
         'btnLiftzoneSelect_Cancel
         '
-        resources.ApplyResources(Me.btnLiftzoneSelect_Cancel, "btnLiftzoneSelect_Cancel")
+        Me.btnLiftzoneSelect_Cancel.Location = New System.Drawing.Point(8, 8)
+        Me.btnLiftzoneSelect_Cancel.Size = New System.Drawing.Size(180, 24)
+        Me.btnLiftzoneSelect_Cancel.Text = "Cancel"
         Me.btnLiftzoneSelect_Cancel.Name = "btnLiftzoneSelect_Cancel"
         Me.btnLiftzoneSelect_Cancel.UseVisualStyleBackColor = True
         '
         'btnLiftzoneSelect_OK
         '
-        resources.ApplyResources(Me.btnLiftzoneSelect_OK, "btnLiftzoneSelect_OK")
+        Me.btnLiftzoneSelect_OK.Location = New System.Drawing.Point(8, 38)
+        Me.btnLiftzoneSelect_OK.Size = New System.Drawing.Size(180, 24)
+        Me.btnLiftzoneSelect_OK.Text = "OK"
         Me.btnLiftzoneSelect_OK.Name = "btnLiftzoneSelect_OK"
         Me.btnLiftzoneSelect_OK.UseVisualStyleBackColor = True
         '
         'frmLiftzoneSelect
         '
-        resources.ApplyResources(Me, "$this")
+        Me.ClientSize = New System.Drawing.Size(760, 540)
+        Me.Text = "Liftzone Select"
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.spcLiftzoneSelect)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

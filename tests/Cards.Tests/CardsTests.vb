@@ -1,0 +1,105 @@
+Imports System.Text.RegularExpressions
+
+' Jobs of 026 frmCards and 030 frmDownloadCard through their own code, against VelraVik on the
+' SQL Server stand-in (stubs/start.sh; VelraVik made by 045's setup, see tests/DatabaseSetup.Tests).
+' Test rows use the tags T14*/card numbers 914xxx and are removed again.
+<Collection("VelraVik")>
+Public Class CardsTests
+    Private Const Server As String = "127.0.0.1"
+
+    Private Shared Sub Exec(sql As String)
+        Dim db As New clsDB.clsDatabase
+        db.DBServer = Server
+        Assert.True(db.ExecuteSQLCommand(sql), sql)
+    End Sub
+
+    Private Shared Function Rows(sql As String) As ArrayList
+        Dim db As New clsDB.clsDatabase, r As New ArrayList
+        db.DBServer = Server
+        Assert.True(db.ExecuteSQLQuery(sql, r), sql)
+        Return r
+    End Function
+
+    Private Shared Function Invoke(o As Object, name As String, ParamArray args As Object()) As Object
+        Return o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(f As Form, name As String) As T
+        Return DirectCast(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ' One door reader (unit 141) in access group T14ACC, set 03.
+    Private Shared Sub MakeDoor()
+        Cleanup()
+        Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
+             "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
+             "VALUES ('T14D', '141', '02', '0', '05', '00', '0', '00', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '3', 'LAN/TCP 14', '0', '00', '00')")
+        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('T14ACC', 'T14D', '03')")
+        Exec("INSERT INTO ReaderTimezone (ReaderTag, SetNo, TZTag) VALUES ('T14D', '03', 'T14TZ')")
+    End Sub
+
+    Private Shared Sub Cleanup()
+        Exec("DELETE FROM Reader WHERE ReaderTag = 'T14D'")
+        Exec("DELETE FROM Accessibility WHERE AccTag = 'T14ACC'")
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'T14D'")
+        Exec("DELETE FROM Cards WHERE CardNo LIKE '914%'")
+        Exec("DELETE FROM CardLocation WHERE CardNo LIKE '914%'")
+    End Sub
+
+    Private Shared Sub AddCardRow(cardNo As String)
+        Exec("INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, LiftAccTag, CardType, TmpCardNo, SkipAPB, SendBit, ExpiryCheckBit, IMX_Mgmt, Blocked) " &
+             "VALUES ('" & cardNo & "', 'T14S1', '1234', '20240101', '20991231', 'T14ACC', '', 'USR', '', '1', '0', '0', '0', '0')")
+    End Sub
+
+    Private Shared Function NewCardsForm(sent As List(Of String)) As frmCards.frmCards
+        Dim f As New frmCards.frmCards
+        f.DBPath = Server
+        f.QueuePrioMed = 3
+        f.QueryCtrlType_MFR = " WHERE (Reader.ControllerType < 'A%') "
+        f.SendCmd = Sub(s As String) sent.Add(s)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub NewCardWithDoorAccessSendsCCAandCAEAndSetsSendBit()
+        MakeDoor()
+        Try
+            AddCardRow("914001")
+            Dim sent As New List(Of String)
+            Using f = NewCardsForm(sent), mb As New MsgBoxAnswerer()
+                Invoke(f, "SendNewCards", "914001", "T14ACC")
+            End Using
+            Assert.Equal({"3,141CCA914001123403", "3,141CAE91400103"}, sent.ToArray())
+            Assert.Equal("1", Rows("SELECT SendBit FROM Cards WHERE CardNo = '914001'")(0).ToString.Split("|"c)(0).Trim)
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GetMyKadDataFillsPersonnelFromTheCardFile()
+        Dim file As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MyKadCard.txt")
+        IO.File.WriteAllLines(file, {"Name=Aminah binti Yusof", "IC=850312-14-5566", "DOB=1985-03-12", "Address=12 Jalan Mawar, Kuala Lumpur"})
+        Try
+            Using f As New frmCards.frmCards
+                Invoke(f, "LoadMyKadInfo")
+                Assert.Equal("Aminah binti Yusof", Ctl(Of TextBox)(f, "txtPersonnel_StfName").Text)
+                Assert.Equal("850312-14-5566", Ctl(Of TextBox)(f, "txtPersonnel_StfICNo").Text)
+                Assert.Equal(New Date(1985, 3, 12), Ctl(Of DateTimePicker)(f, "dtpPersonnel_DOB").Value.Date)
+                Assert.Equal("12 Jalan Mawar, Kuala Lumpur", Ctl(Of TextBox)(f, "txtPersonnel_StfAdd").Text)
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GetMyKadDataWithoutACardSaysSo()
+        IO.File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MyKadCard.txt"))
+        Using f As New frmCards.frmCards, mb As New MsgBoxAnswerer()
+            Invoke(f, "LoadMyKadInfo")
+            Assert.Contains(mb.Texts, Function(t) t.Contains("Unabled to get the data from MyKad"))
+            Assert.Equal("", Ctl(Of TextBox)(f, "txtPersonnel_StfName").Text)
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,42 @@
+Imports System.Reflection
+
+''' <summary>
+''' Rows in VelraVik behind the SQL Server stand-in (127.0.0.1) through the clsDatabase the forms
+''' use, and access to a form's private members by name.
+''' </summary>
+Public Module Db
+    Public Const Server As String = "127.0.0.1"
+
+    Public Sub Exec(ByVal ParamArray sql() As String)
+        For Each s In sql
+            Dim d As New clsDB.clsDatabase With {.DBServer = Server}
+            If Not d.ExecuteSQLCommand(s) Then Throw New Exception("SQL failed: " & s)
+        Next
+    End Sub
+
+    Public Function Rows(ByVal sql As String) As List(Of String())
+        Dim d As New clsDB.clsDatabase With {.DBServer = Server}
+        Dim a As New ArrayList
+        If Not d.ExecuteSQLQuery(sql, a) Then Throw New Exception("SQL failed: " & sql)
+        Return a.Cast(Of String)().Select(Function(r) r.TrimEnd("|"c).Split("|"c).Select(Function(c) c.Trim).ToArray()).ToList()
+    End Function
+
+    ''' <summary>A lift reader (controller type 04) with its unit number.</summary>
+    Public Sub AddReader(ByVal tag As String, ByVal unitNo As String, ByVal ctrlType As String)
+        Exec("DELETE FROM Reader WHERE ReaderTag = '" & tag & "'",
+             "INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, Description, AreaIn, AreaOut, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, CardDatabase, CardPIN, DoorSensor, FloorPlan) " &
+             "VALUES ('" & tag & "', '" & unitNo & "', '" & ctrlType & "', '', '', '', '00', '05', '', '0', '', '0', '0', '1', '0', '0', '')")
+    End Sub
+
+    Public Function Ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    Public Function Field(ByVal obj As Object, ByVal name As String) As Object
+        Return obj.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(obj)
+    End Function
+
+    Public Function CallPrivate(ByVal obj As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return obj.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(obj, args)
+    End Function
+End Module
