@@ -78,6 +78,7 @@ Partial Public Class VelraVikDataSet
         Me.Tables.Add(New TerminalServerDataTable())
         Me.Tables.Add(New TimeAttd_DailyDataTable())
         Me.Tables.Add(New TimeAttd_MonthDataTable())
+        Me.Tables.Add(New VisitorRecordsDataTable())
         Me.Tables.Add(New TimerDataTable())
         Me.Tables.Add(New TimezoneDataTable())
         Me.Tables.Add(New TransRecordDataTable())
@@ -629,6 +630,20 @@ Partial Public Class VelraVikDataSet
         Inherits VelraVikDataTable
         Public Sub New()
             MyBase.New("Timer", "TimerTag,StartTime01,EndTime01,StartTime02,EndTime02,StartTime03,EndTime03,StartTime04,EndTime04")
+        End Sub
+    End Class
+
+    Public ReadOnly Property VisitorRecords() As VisitorRecordsDataTable
+        Get
+            Return CType(Me.Tables("VisitorRecords"), VisitorRecordsDataTable)
+        End Get
+    End Property
+
+    ' The visitor records report (040): the columns of Visitor_Records in its query's order.
+    Public Class VisitorRecordsDataTable
+        Inherits VelraVikDataTable
+        Public Sub New()
+            MyBase.New("VisitorRecords", "RegisterDate,RegisterTime,CardNo,Name,LiftAccTag,DoorAccTag,ExpDate,ReturnDate,ReturnTime")
         End Sub
     End Class
 
