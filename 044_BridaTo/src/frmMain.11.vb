@@ -350,7 +350,7 @@ Partial Public Class frmMain
                                  ByVal TTransCode As String, _
                                  ByVal TDevice As String, _
                                  ByVal Category As Integer, _
-                                 ByVal SystemUser As String)
+                                 Optional ByVal SystemUser As String = "")
 
         Dim TransCurrentPart As Integer = 0
 

@@ -31,14 +31,14 @@ Partial Public Class frmMain
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
                                 strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(strGetCardType.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
                             End If
                         Case "Valid Out"
                             If IndividualColor = False Then
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
                                 strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(strGetCardType.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
                             End If
                         Case "Invalid In"
                             sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(0))
@@ -49,7 +49,7 @@ Partial Public Class frmMain
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
                                 strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(strGetCardType.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
                             End If
                         Case "Invalid Pin"
                             sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(0))
@@ -94,7 +94,7 @@ Partial Public Class frmMain
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
                                 strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(strGetCardType.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
                             End If
                         Case "AC Fail"
                             sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(0))

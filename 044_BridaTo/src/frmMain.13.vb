@@ -94,7 +94,7 @@ Partial Public Class frmMain
         MsgFromServer = New Queue
         CmdToServer = New Queue
         SysRunning = True
-        mycc = New ITGSecureClientConfig
+        mycc = New LORVARENSecureClientConfig
         ' LoginOK starts False, so any exit from New before the login dialog, including a logged
         ' exception, ends in frmMain_Load closing the form.
         LoginOK = False
@@ -160,7 +160,7 @@ Partial Public Class frmMain
             ' DoEvents lets the splash paint before the thread sleeps for 600 ms.
             Application.DoEvents()
             System.Threading.Thread.Sleep(600)
-            Dim SecureCliCfg As New ITGSecureClientConfig.ITGCliParam
+            Dim SecureCliCfg As New LORVARENSecureClientConfig.LORVARENCliParam
             Dim frmLogin As New frmLogin
 
             Dim endMyProject As Boolean = False

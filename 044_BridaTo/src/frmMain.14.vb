@@ -277,7 +277,7 @@ Partial Public Class frmMain
     ''' On minimise the summary is hidden. On restore it comes back only if a card has been loaded
     ''' into it.
     ''' </summary>
-    Private Sub frmMain_SizeChanged(sender As Object, e As System.EventArgs)
+    Private Sub frmMain_SizeChanged(sender As Object, e As System.EventArgs) Handles Me.SizeChanged
         If WindowState = FormWindowState.Maximized Or WindowState = FormWindowState.Normal Then
             If frmTranSummary.txtSumary_CardNo.Text <> "" Then
                     frmTranSummary.TopMost = True
@@ -358,7 +358,7 @@ Partial Public Class frmMain
         fFireDec.SendCmd = New frmDevEventConfig.frmFireEvac.SendCmdDelegate(AddressOf QueueCommand)
         fFireDec.PrioLow = CStr(1)
         fFireDec.PrioMed = CStr(3)
-        fFireDec.PrioMed = CStr(5)
+        fFireDec.PrioHgh = CStr(5)
         fFireDec.QueryCtrlType_MFR = CtrlType_MFR
         fFireDec.QueryCtrlType_CP = CtrlType_CP
         fFireDec.QueryCtrlType_L = CtrlType_L

@@ -338,8 +338,6 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Delegate Sub RemoveTransactionDelegate(ByVal sender As Object)
-    Private Delegate Sub DisplayTransDelegate(ByVal TDate As String, ByVal TTime As String, ByVal TCardNo As String, ByVal TTransCode As String, ByVal TDevice As String, ByVal Category As Integer, ByVal SystemUser As String)
     Private Delegate Sub Logout_ShutDownDelegate(ByVal mode As Char)
     Private Delegate Sub UpdateIconDelegate(ByVal DevTag As String, ByVal DevStatus As Char)
     Private Delegate Sub DeleShowMsgForm()

@@ -385,7 +385,7 @@ Partial Public Class frmMain
 #Region "Setting"
     Private Sub tsmMain_Timer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_Timer.Click
 
-        Dim frmTmr As New frmTimer.frmTimerNew 'With SQL
+        Dim frmTmr As New frmTimer.frmTimer 'With SQL
         frmTmr.User = User
         frmTmr.DBPath = SQL.DBServer
         frmTmr.ShowDialog(Me)

@@ -59,6 +59,7 @@ Partial Public Class frmMain
 
         Try
             CardTypeColor.Clear()
+            CardTypeColorTag.Clear()
 
             If db.ExecuteSQLQuery(SQLQuery, TempList) = False Then
                 MsgBox("Unable to load card type color.")
@@ -68,6 +69,7 @@ Partial Public Class frmMain
                 For Count = 0 To TempList.Count - 1
                     temp = Split(CStr(TempList.Item(Count)), "|")
                     CardTypeColor.Add(temp(0))
+                    CardTypeColorTag.Add(temp(1))
                 Next
             End If
         Catch ex As Exception

@@ -52,6 +52,8 @@ Partial Public Class frmMain
 
     Dim ColorList As ArrayList
     Dim CardTypeColor As ArrayList
+    ' The card type of each CardTypeColor entry, at the same index.
+    Dim CardTypeColorTag As New ArrayList
     Dim IndividualColor As Boolean
 
     Dim MaxReader As String

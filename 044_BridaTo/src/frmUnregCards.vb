@@ -684,6 +684,7 @@ Public Class frmUnregCards
                     Else
                         sMsg = QueuePrioMed & "," & ReaderUnitNo & "CAE" & sCNo & "00"
                     End If
+                    SendCmd.Invoke(sMsg)
                 End If
 
                 ' Runs only when a timezone-linked row was found.
@@ -744,13 +745,15 @@ Public Class frmUnregCards
 
 
                 sEStamp = Mid(sEStamp, 3, 6) ' expirydate yymmdd
+                ' The Cards row is keyed by the card number as stored, before any hex conversion.
+                Dim StoredCardNo As String = CardNo
                 ' convert to hex
                 If CardDigit = "1" Then
                     CNo = Convert.ToInt64(CardNo)
                     sCNo = CNo.ToString("X")
 
-                    ' CardNo itself is replaced by the hex text here, so every later use of CardNo
-                    ' in this method sees the hex form.
+                    ' CardNo itself is replaced by the hex text here, so the messages below carry
+                    ' the hex form.
                     CardNo = sCNo
                     If CardNo.Length < 6 Then
                         CardNo = CardNo.PadLeft(6, "0")
@@ -773,7 +776,7 @@ Public Class frmUnregCards
                     End If
                     SendCmd.Invoke(sMsg)
 
-                    sSQL = "UPDATE Cards SET SendBit = '1' WHERE CardNo = '" & SqlText(CardNo) & "'"
+                    sSQL = "UPDATE Cards SET SendBit = '1' WHERE CardNo = '" & SqlText(StoredCardNo) & "'"
 
                     If Not dbLatestCards.ExecuteSQLCommand(sSQL) Then
                         Exit Sub

@@ -1,0 +1,65 @@
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>VelraVik rows (SQL Server stand-in at 127.0.0.1) and form controls for the client form tests.</summary>
+Friend Module Kit
+    Friend Const Server As String = "127.0.0.1"
+    Friend Const User As String = "q11user"
+
+    Friend Function Rows(ByVal sql As String) As List(Of String)
+        Ensure()
+        Dim c As New clsDB.clsDatabase With {.DBServer = Server}
+        Dim r As New ArrayList
+        Assert.True(c.ExecuteSQLQuery(sql, r), sql)
+        ' Each row comes back as "a|b|": drop the last "|" and trim each column.
+        Return r.Cast(Of String)().Select(Function(s) String.Join("|", s.TrimEnd("|"c).Split("|"c).Select(Function(x) x.Trim()))).ToList()
+    End Function
+
+    Friend Sub Exec(ByVal ParamArray sql() As String)
+        Ensure()
+        For Each s In sql
+            Dim c As New clsDB.clsDatabase With {.DBServer = Server}
+            Assert.True(c.ExecuteSQLCommand(s), s)
+        Next
+    End Sub
+
+    Private Ready As Boolean
+
+    ''' <summary>Makes VelraVik with 045's own CreateDatabase when it is not there yet.</summary>
+    Private Sub Ensure()
+        If Ready Then Return
+        Ready = True
+        Dim c As New clsDB.clsDatabase With {.DBServer = Server}
+        If c.CheckDBConnection() AndAlso c.ExecuteSQLQuery("SELECT COUNT(*) FROM SystemGroup", New ArrayList) Then Return
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until Directory.Exists(Path.Combine(dir.FullName, "stubs", "SqlServer"))
+            dir = dir.Parent
+        Loop
+        Dim json As String = File.ReadAllText(Path.Combine(dir.FullName, "stubs", "SqlServer", "standin.json"))
+        Using frm As New IxtaVel.frmSQLSetup
+            frm.Controls.Find("cbo_SvrName", True)(0).Text = Server
+            frm.Controls.Find("txt_Slogin", True)(0).Text = Regex.Match(json, """AdminLogin""\s*:\s*""([^""]*)""").Groups(1).Value
+            frm.Controls.Find("txt_Spwd", True)(0).Text = Regex.Match(json, """AdminPassword""\s*:\s*""([^""]*)""").Groups(1).Value
+            GetType(IxtaVel.frmSQLSetup).GetMethod("CreateDatabase", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Nothing)
+        End Using
+    End Sub
+
+    ''' <summary>A designer control of a form (a Friend WithEvents property).</summary>
+    Friend Function Ctl(Of T)(ByVal frm As Form, ByVal name As String) As T
+        Return CType(frm.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), T)
+    End Function
+
+    Friend Sub Click(ByVal frm As Form, ByVal name As String)
+        Ctl(Of Button)(frm, name).PerformClick()
+    End Sub
+
+    Friend Sub SelectItem(ByVal frm As Form, ByVal list As String, ByVal item As String)
+        Ctl(Of ListBox)(frm, list).SelectedItem = item
+    End Sub
+
+    Friend Function Audit(ByVal form As String) As List(Of String)
+        Return Rows("SELECT Description FROM AuditTrail WHERE SystemUser = '" & User & "' AND FormName = '" & form & "'")
+    End Function
+End Module
