@@ -81,12 +81,12 @@ Partial Public Class frmDeviceSettings
     End Sub
 
     ''' <summary>
-    ''' Sets Idx to the position of sReaderTag among the readers ordered by UnitNo. For example,
-    ''' with rows "A|..", "B|.." and sReaderTag "B", Idx becomes 1. If the tag appears more than
+    ''' Sets Idx to the position of sReaderTag among the QueryCtrlType_MF readers ordered by UnitNo
+    ''' (the rows LoadNavigatorDatasetReader binds). For example, with rows "A|..", "B|.." and sReaderTag "B", Idx becomes 1. If the tag appears more than
     ''' once, the last match wins. If it is not found, Idx keeps its old value.
     ''' </summary>
     Public Sub getUnitNoParam()
-        Dim sSQLQuery As String = "SELECT ReaderTag FROM Reader Order by UnitNo"
+        Dim sSQLQuery As String = "SELECT ReaderTag FROM Reader " & QueryCtrlType_MF & " Order by UnitNo"
         Dim Params() As String
         Dim arrSQL As New ArrayList
         Dim db As New clsDB.clsDatabase

@@ -29,14 +29,10 @@ Partial Public Class frmDevReader
             Dim TmpTCPIP As String = txtIPAddr1st.Text & "." & txtIPAddr2nd.Text & "." & txtIPAddr3rd.Text & "." & txtIPAddr4th.Text
             Dim TmpLeft As String
 
-            ' Communication types at index 1 and 2 both accept only the IPD-1200, IPC-1300 and
-            ' IPL-1500 models. Index 2 also requires all four address parts.
-            If cboDevRdr_CommType.SelectedIndex = 1 Then
-                If cboDevRdr_RdrType.SelectedItem <> "IPD-1200" And cboDevRdr_RdrType.SelectedItem <> "IPC-1300" And cboDevRdr_RdrType.SelectedItem <> "IPL-1500" Then
-                    MsgBox("Controller model does not match the 'Communication Type'. Please select the correct controller model", MsgBoxStyle.Information, FrmTitle)
-                    Exit Sub
-                End If
-            ElseIf cboDevRdr_CommType.SelectedIndex = 2 Then
+            ' LAN/TCP (index 2) accepts only the IPD-1200, IPC-1300 and IPL-1500 models and
+            ' requires all four address parts. A terminal server (index 1) takes the serial models
+            ' SetCBOTCPType lists for it.
+            If cboDevRdr_CommType.SelectedIndex = 2 Then
                 If cboDevRdr_RdrType.SelectedItem <> "IPD-1200" And cboDevRdr_RdrType.SelectedItem <> "IPC-1300" And cboDevRdr_RdrType.SelectedItem <> "IPL-1500" Then
                     MsgBox("Controller model does not match the 'Communication Type'. Please select the correct controller model", MsgBoxStyle.Information, FrmTitle)
                     Exit Sub
