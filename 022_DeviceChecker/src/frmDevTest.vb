@@ -196,7 +196,7 @@ Public Class frmDevTest
             ' This writes the address to the file in the same folder the constructor reads from.
             ' SvrIP is not changed here, so the new address is used the next time the form is
             ' constructed.
-            If Not SConfig.SaveConfigParams(Application.StartupPath, txtSvrSettings.Text, "", False, False) Then
+            If Not SConfig.SaveServerIP(Application.StartupPath, txtSvrSettings.Text) Then
 
             End If
         Catch ex As Exception

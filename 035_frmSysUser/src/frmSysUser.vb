@@ -359,6 +359,9 @@ Public Class frmSysUser
                     MoveToFirstRowOnGrid()
 
             End Select
+            ' The fields as they stand now are what Cancel compares against.
+            GetCurrentInfo()
+            Array.Clear(bSysUsr, 0, bSysUsr.Length)
         Catch ex As Exception
             LOG.WriteErrLog(gbErrCode.UnexpectedError, "frmSysUser - SetControl : " & ex.Message)
         End Try
@@ -444,6 +447,7 @@ Public Class frmSysUser
                 If Not SQL.ExecuteSQLCommand(Query) Then
                     MsgBox("Unable to delete record", MsgBoxStyle.Exclamation, FrmTitle)
                     LOG.WriteErrLog(gbErrCode.UnexpectedError, "frmSysUser - DeleteSysUser : Failed to delete info from SystemUser table <" & Query & ">")
+                    Exit Sub
                 End If
                 'AUDIT TRAIL ENTRY HERE
                 AuditTrail(WhichMode:=2, sUser:=UserName, Action:="Remove system user")
@@ -535,7 +539,7 @@ Public Class frmSysUser
 
     Private Sub txtSysUsr_Name_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSysUsr_Name.Leave
         Try
-            If sSysUsrTmp(0) IsNot txtSysUsr_Name.Text Then
+            If sSysUsrTmp(0) <> txtSysUsr_Name.Text Then
                 bSysUsr(0) = True
             Else
                 bSysUsr(0) = False
@@ -548,7 +552,7 @@ Public Class frmSysUser
 
     Private Sub txtSysUsr_UsrName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSysUsr_UsrName.Leave
         Try
-            If sSysUsrTmp(1) IsNot txtSysUsr_UsrName.Text Then
+            If sSysUsrTmp(1) <> txtSysUsr_UsrName.Text Then
                 bSysUsr(1) = True
             Else
                 bSysUsr(1) = False
@@ -560,7 +564,7 @@ Public Class frmSysUser
 
     Private Sub txtSysUsr_Pwd_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSysUsr_Pwd.Leave
         Try
-            If sSysUsrTmp(2) IsNot txtSysUsr_Pwd.Text Then
+            If sSysUsrTmp(2) <> txtSysUsr_Pwd.Text Then
                 bSysUsr(2) = True
             Else
                 bSysUsr(2) = False
@@ -572,7 +576,7 @@ Public Class frmSysUser
 
     Private Sub txtSysUsr_ConPwd_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSysUsr_ConPwd.Leave
         Try
-            If sSysUsrTmp(3) IsNot txtSysUsr_ConPwd.Text Then
+            If sSysUsrTmp(3) <> txtSysUsr_ConPwd.Text Then
                 bSysUsr(3) = True
             Else
                 bSysUsr(3) = False
@@ -584,7 +588,7 @@ Public Class frmSysUser
 
     Private Sub cboSysUsr_SysGrp_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSysUsr_SysGrp.SelectedValueChanged
         Try
-            If sSysUsrTmp(4) IsNot cboSysUsr_SysGrp.SelectedText Then
+            If sSysUsrTmp(4) <> cboSysUsr_SysGrp.SelectedText Then
                 bSysUsr(4) = True
             Else
                 bSysUsr(4) = False
@@ -596,7 +600,7 @@ Public Class frmSysUser
 
     Private Sub txtSysUsr_Desc_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSysUsr_Desc.Leave
         Try
-            If sSysUsrTmp(5) IsNot txtSysUsr_Desc.Text Then
+            If sSysUsrTmp(5) <> txtSysUsr_Desc.Text Then
                 bSysUsr(5) = True
             Else
                 bSysUsr(5) = False
@@ -642,7 +646,7 @@ Public Class frmSysUser
     Private Sub TsReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsReport.Click
         Dim SystemUserReport As New frmReportViewer
         SystemUserReport.DBPath = SQL.DBServer
-        SystemUserReport.WhichReport = frmReport.WhichReport.SystemUsers
+        SystemUserReport.WhichReport = frmReport.eReports.SystemUsers
         SystemUserReport.ShowDialog(Me)
     End Sub
 

@@ -243,7 +243,7 @@ Partial Public Class frmTimeAttd
             Case 3
 
                 Me.lblTA_AttEditor_StaffNo.Text = CStaff & " No"
-                Me.dtpTimeAttdEditor.Text = CStr(Date.Now)
+                Me.dtpTimeAttdEditor.Value = Date.Now
 
                 LoadStaffNo()
                 SetAttdEditorControl("D"c)

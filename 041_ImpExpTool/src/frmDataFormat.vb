@@ -1,4 +1,4 @@
-Imports cLogs
+Imports clsLogs.clsLogs
 Imports clsDB
 
 Public Class frmDataFormat

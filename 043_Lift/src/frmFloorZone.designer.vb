@@ -41,7 +41,7 @@ Partial Class frmFloorZone
         'spcFlrZone
         '
         Me.spcFlrZone.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.spcFlrZone.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.spcFlrZone, "spcFlrZone")
         Me.spcFlrZone.Name = "spcFlrZone"
         '
         'spcFlrZone.Panel1
@@ -59,7 +59,7 @@ Partial Class frmFloorZone
         Me.dgvFloorzone.AllowUserToResizeRows = False
         Me.dgvFloorzone.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvFloorzone.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgvFloorzone.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.dgvFloorzone, "dgvFloorzone")
         Me.dgvFloorzone.Name = "dgvFloorzone"
         Me.dgvFloorzone.ReadOnly = True
         Me.dgvFloorzone.RowHeadersVisible = False
@@ -67,8 +67,7 @@ Partial Class frmFloorZone
         '
         'tsFZ
         '
-        Me.tsFZ.Location = New System.Drawing.Point(8, 8)
-        Me.tsFZ.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.tsFZ, "tsFZ")
         Me.tsFZ.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.tsFZ.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.tsFZ.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbtnFlrZone_Add, Me.tsbtnFlrZone_Edit, Me.tsbtnFlrZone_Delete, Me.tsbtnFlrZone_Report, Me.tsbtnFlrZone_Close})
@@ -76,35 +75,34 @@ Partial Class frmFloorZone
         '
         'tsbtnFlrZone_Add
         '
-        Me.tsbtnFlrZone_Add.Text = "Add"
+        resources.ApplyResources(Me.tsbtnFlrZone_Add, "tsbtnFlrZone_Add")
         Me.tsbtnFlrZone_Add.Name = "tsbtnFlrZone_Add"
         '
         'tsbtnFlrZone_Edit
         '
-        Me.tsbtnFlrZone_Edit.Text = "Edit"
+        resources.ApplyResources(Me.tsbtnFlrZone_Edit, "tsbtnFlrZone_Edit")
         Me.tsbtnFlrZone_Edit.Name = "tsbtnFlrZone_Edit"
         '
         'tsbtnFlrZone_Delete
         '
-        Me.tsbtnFlrZone_Delete.Text = "Delete"
+        resources.ApplyResources(Me.tsbtnFlrZone_Delete, "tsbtnFlrZone_Delete")
         Me.tsbtnFlrZone_Delete.Name = "tsbtnFlrZone_Delete"
         '
         'tsbtnFlrZone_Report
         '
-        Me.tsbtnFlrZone_Report.Text = "Report"
+        resources.ApplyResources(Me.tsbtnFlrZone_Report, "tsbtnFlrZone_Report")
         Me.tsbtnFlrZone_Report.Margin = New System.Windows.Forms.Padding(100, 1, 0, 2)
         Me.tsbtnFlrZone_Report.Name = "tsbtnFlrZone_Report"
         '
         'tsbtnFlrZone_Close
         '
         Me.tsbtnFlrZone_Close.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
-        Me.tsbtnFlrZone_Close.Text = "Close"
+        resources.ApplyResources(Me.tsbtnFlrZone_Close, "tsbtnFlrZone_Close")
         Me.tsbtnFlrZone_Close.Name = "tsbtnFlrZone_Close"
         '
         'frmFloorZone
         '
-        Me.ClientSize = New System.Drawing.Size(760, 540)
-        Me.Text = "Floor Zone"
+        resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.spcFlrZone)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

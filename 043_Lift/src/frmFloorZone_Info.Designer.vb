@@ -67,316 +67,252 @@ Partial Class frmFloorZone_Info
         '
         'lblFloorZone_Tag
         '
-        Me.lblFloorZone_Tag.Location = New System.Drawing.Point(8, 8)
-        Me.lblFloorZone_Tag.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Tag.Text = "Tag"
+        resources.ApplyResources(Me.lblFloorZone_Tag, "lblFloorZone_Tag")
         Me.lblFloorZone_Tag.Name = "lblFloorZone_Tag"
         '
         'txtFloorZone_Tag
         '
-        Me.txtFloorZone_Tag.Location = New System.Drawing.Point(8, 38)
-        Me.txtFloorZone_Tag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_Tag, "txtFloorZone_Tag")
         Me.txtFloorZone_Tag.Name = "txtFloorZone_Tag"
         '
         'lblFloorZone_Monday
         '
-        Me.lblFloorZone_Monday.Location = New System.Drawing.Point(8, 68)
-        Me.lblFloorZone_Monday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Monday.Text = "Monday"
+        resources.ApplyResources(Me.lblFloorZone_Monday, "lblFloorZone_Monday")
         Me.lblFloorZone_Monday.Name = "lblFloorZone_Monday"
         '
         'lblFloorZone_Tuesday
         '
-        Me.lblFloorZone_Tuesday.Location = New System.Drawing.Point(8, 98)
-        Me.lblFloorZone_Tuesday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Tuesday.Text = "Tuesday"
+        resources.ApplyResources(Me.lblFloorZone_Tuesday, "lblFloorZone_Tuesday")
         Me.lblFloorZone_Tuesday.Name = "lblFloorZone_Tuesday"
         '
         'lblFloorZone_Wednesday
         '
-        Me.lblFloorZone_Wednesday.Location = New System.Drawing.Point(8, 128)
-        Me.lblFloorZone_Wednesday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Wednesday.Text = "Wednesday"
+        resources.ApplyResources(Me.lblFloorZone_Wednesday, "lblFloorZone_Wednesday")
         Me.lblFloorZone_Wednesday.Name = "lblFloorZone_Wednesday"
         '
         'lblFloorZone_Thursday
         '
-        Me.lblFloorZone_Thursday.Location = New System.Drawing.Point(8, 158)
-        Me.lblFloorZone_Thursday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Thursday.Text = "Thursday"
+        resources.ApplyResources(Me.lblFloorZone_Thursday, "lblFloorZone_Thursday")
         Me.lblFloorZone_Thursday.Name = "lblFloorZone_Thursday"
         '
         'lblFloorZone_Friday
         '
-        Me.lblFloorZone_Friday.Location = New System.Drawing.Point(8, 188)
-        Me.lblFloorZone_Friday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Friday.Text = "Friday"
+        resources.ApplyResources(Me.lblFloorZone_Friday, "lblFloorZone_Friday")
         Me.lblFloorZone_Friday.Name = "lblFloorZone_Friday"
         '
         'lblFloorZone_Saturday
         '
-        Me.lblFloorZone_Saturday.Location = New System.Drawing.Point(8, 218)
-        Me.lblFloorZone_Saturday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Saturday.Text = "Saturday"
+        resources.ApplyResources(Me.lblFloorZone_Saturday, "lblFloorZone_Saturday")
         Me.lblFloorZone_Saturday.Name = "lblFloorZone_Saturday"
         '
         'lblFloorZone_Sunday
         '
-        Me.lblFloorZone_Sunday.Location = New System.Drawing.Point(8, 248)
-        Me.lblFloorZone_Sunday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Sunday.Text = "Sunday"
+        resources.ApplyResources(Me.lblFloorZone_Sunday, "lblFloorZone_Sunday")
         Me.lblFloorZone_Sunday.Name = "lblFloorZone_Sunday"
         '
         'lblFloorZone_Holiday
         '
-        Me.lblFloorZone_Holiday.Location = New System.Drawing.Point(8, 278)
-        Me.lblFloorZone_Holiday.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Holiday.Text = "Holiday"
+        resources.ApplyResources(Me.lblFloorZone_Holiday, "lblFloorZone_Holiday")
         Me.lblFloorZone_Holiday.Name = "lblFloorZone_Holiday"
         '
         'lblFloorZone_FlrSelTag
         '
-        Me.lblFloorZone_FlrSelTag.Location = New System.Drawing.Point(8, 308)
-        Me.lblFloorZone_FlrSelTag.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_FlrSelTag.Text = "Flr Sel Tag"
+        resources.ApplyResources(Me.lblFloorZone_FlrSelTag, "lblFloorZone_FlrSelTag")
         Me.lblFloorZone_FlrSelTag.Name = "lblFloorZone_FlrSelTag"
         '
         'txtFloorZone_MonFlrSelTag
         '
         Me.txtFloorZone_MonFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_MonFlrSelTag.Location = New System.Drawing.Point(8, 338)
-        Me.txtFloorZone_MonFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_MonFlrSelTag, "txtFloorZone_MonFlrSelTag")
         Me.txtFloorZone_MonFlrSelTag.Name = "txtFloorZone_MonFlrSelTag"
         Me.txtFloorZone_MonFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_TueFlrSelTag
         '
         Me.txtFloorZone_TueFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_TueFlrSelTag.Location = New System.Drawing.Point(8, 368)
-        Me.txtFloorZone_TueFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_TueFlrSelTag, "txtFloorZone_TueFlrSelTag")
         Me.txtFloorZone_TueFlrSelTag.Name = "txtFloorZone_TueFlrSelTag"
         Me.txtFloorZone_TueFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_WedFlrSelTag
         '
         Me.txtFloorZone_WedFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_WedFlrSelTag.Location = New System.Drawing.Point(8, 398)
-        Me.txtFloorZone_WedFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_WedFlrSelTag, "txtFloorZone_WedFlrSelTag")
         Me.txtFloorZone_WedFlrSelTag.Name = "txtFloorZone_WedFlrSelTag"
         Me.txtFloorZone_WedFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_ThuFlrSelTag
         '
         Me.txtFloorZone_ThuFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_ThuFlrSelTag.Location = New System.Drawing.Point(198, 8)
-        Me.txtFloorZone_ThuFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_ThuFlrSelTag, "txtFloorZone_ThuFlrSelTag")
         Me.txtFloorZone_ThuFlrSelTag.Name = "txtFloorZone_ThuFlrSelTag"
         Me.txtFloorZone_ThuFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_FriFlrSelTag
         '
         Me.txtFloorZone_FriFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FriFlrSelTag.Location = New System.Drawing.Point(198, 38)
-        Me.txtFloorZone_FriFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FriFlrSelTag, "txtFloorZone_FriFlrSelTag")
         Me.txtFloorZone_FriFlrSelTag.Name = "txtFloorZone_FriFlrSelTag"
         Me.txtFloorZone_FriFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_SatFlrSelTag
         '
         Me.txtFloorZone_SatFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_SatFlrSelTag.Location = New System.Drawing.Point(198, 68)
-        Me.txtFloorZone_SatFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_SatFlrSelTag, "txtFloorZone_SatFlrSelTag")
         Me.txtFloorZone_SatFlrSelTag.Name = "txtFloorZone_SatFlrSelTag"
         Me.txtFloorZone_SatFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_SunFlrSelTag
         '
         Me.txtFloorZone_SunFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_SunFlrSelTag.Location = New System.Drawing.Point(198, 98)
-        Me.txtFloorZone_SunFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_SunFlrSelTag, "txtFloorZone_SunFlrSelTag")
         Me.txtFloorZone_SunFlrSelTag.Name = "txtFloorZone_SunFlrSelTag"
         Me.txtFloorZone_SunFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_HolFlrSelTag
         '
         Me.txtFloorZone_HolFlrSelTag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_HolFlrSelTag.Location = New System.Drawing.Point(198, 128)
-        Me.txtFloorZone_HolFlrSelTag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_HolFlrSelTag, "txtFloorZone_HolFlrSelTag")
         Me.txtFloorZone_HolFlrSelTag.Name = "txtFloorZone_HolFlrSelTag"
         Me.txtFloorZone_HolFlrSelTag.ReadOnly = True
         '
         'txtFloorZone_FloorsHol
         '
         Me.txtFloorZone_FloorsHol.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsHol.Location = New System.Drawing.Point(198, 158)
-        Me.txtFloorZone_FloorsHol.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsHol, "txtFloorZone_FloorsHol")
         Me.txtFloorZone_FloorsHol.Name = "txtFloorZone_FloorsHol"
         Me.txtFloorZone_FloorsHol.ReadOnly = True
         '
         'txtFloorZone_FloorsSun
         '
         Me.txtFloorZone_FloorsSun.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsSun.Location = New System.Drawing.Point(198, 188)
-        Me.txtFloorZone_FloorsSun.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsSun, "txtFloorZone_FloorsSun")
         Me.txtFloorZone_FloorsSun.Name = "txtFloorZone_FloorsSun"
         Me.txtFloorZone_FloorsSun.ReadOnly = True
         '
         'txtFloorZone_FloorsSat
         '
         Me.txtFloorZone_FloorsSat.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsSat.Location = New System.Drawing.Point(198, 218)
-        Me.txtFloorZone_FloorsSat.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsSat, "txtFloorZone_FloorsSat")
         Me.txtFloorZone_FloorsSat.Name = "txtFloorZone_FloorsSat"
         Me.txtFloorZone_FloorsSat.ReadOnly = True
         '
         'txtFloorZone_FloorsFri
         '
         Me.txtFloorZone_FloorsFri.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsFri.Location = New System.Drawing.Point(198, 248)
-        Me.txtFloorZone_FloorsFri.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsFri, "txtFloorZone_FloorsFri")
         Me.txtFloorZone_FloorsFri.Name = "txtFloorZone_FloorsFri"
         Me.txtFloorZone_FloorsFri.ReadOnly = True
         '
         'txtFloorZone_FloorsThu
         '
         Me.txtFloorZone_FloorsThu.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsThu.Location = New System.Drawing.Point(198, 278)
-        Me.txtFloorZone_FloorsThu.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsThu, "txtFloorZone_FloorsThu")
         Me.txtFloorZone_FloorsThu.Name = "txtFloorZone_FloorsThu"
         Me.txtFloorZone_FloorsThu.ReadOnly = True
         '
         'txtFloorZone_FloorsWed
         '
         Me.txtFloorZone_FloorsWed.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsWed.Location = New System.Drawing.Point(198, 308)
-        Me.txtFloorZone_FloorsWed.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsWed, "txtFloorZone_FloorsWed")
         Me.txtFloorZone_FloorsWed.Name = "txtFloorZone_FloorsWed"
         Me.txtFloorZone_FloorsWed.ReadOnly = True
         '
         'txtFloorZone_FloorsTue
         '
         Me.txtFloorZone_FloorsTue.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsTue.Location = New System.Drawing.Point(198, 338)
-        Me.txtFloorZone_FloorsTue.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsTue, "txtFloorZone_FloorsTue")
         Me.txtFloorZone_FloorsTue.Name = "txtFloorZone_FloorsTue"
         Me.txtFloorZone_FloorsTue.ReadOnly = True
         '
         'txtFloorZone_FloorsMon
         '
         Me.txtFloorZone_FloorsMon.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFloorZone_FloorsMon.Location = New System.Drawing.Point(198, 368)
-        Me.txtFloorZone_FloorsMon.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFloorZone_FloorsMon, "txtFloorZone_FloorsMon")
         Me.txtFloorZone_FloorsMon.Name = "txtFloorZone_FloorsMon"
         Me.txtFloorZone_FloorsMon.ReadOnly = True
         '
         'lblFloorZone_Floors
         '
-        Me.lblFloorZone_Floors.Location = New System.Drawing.Point(198, 398)
-        Me.lblFloorZone_Floors.Size = New System.Drawing.Size(180, 24)
-        Me.lblFloorZone_Floors.Text = "Floors"
+        resources.ApplyResources(Me.lblFloorZone_Floors, "lblFloorZone_Floors")
         Me.lblFloorZone_Floors.Name = "lblFloorZone_Floors"
         '
         'btnFloorZone_ModifyMon
         '
-        Me.btnFloorZone_ModifyMon.Location = New System.Drawing.Point(388, 8)
-        Me.btnFloorZone_ModifyMon.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifyMon.Text = "Modify Mon"
+        resources.ApplyResources(Me.btnFloorZone_ModifyMon, "btnFloorZone_ModifyMon")
         Me.btnFloorZone_ModifyMon.Name = "btnFloorZone_ModifyMon"
         Me.btnFloorZone_ModifyMon.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifyTue
         '
-        Me.btnFloorZone_ModifyTue.Location = New System.Drawing.Point(388, 38)
-        Me.btnFloorZone_ModifyTue.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifyTue.Text = "Modify Tue"
+        resources.ApplyResources(Me.btnFloorZone_ModifyTue, "btnFloorZone_ModifyTue")
         Me.btnFloorZone_ModifyTue.Name = "btnFloorZone_ModifyTue"
         Me.btnFloorZone_ModifyTue.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifyWed
         '
-        Me.btnFloorZone_ModifyWed.Location = New System.Drawing.Point(388, 68)
-        Me.btnFloorZone_ModifyWed.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifyWed.Text = "Modify Wed"
+        resources.ApplyResources(Me.btnFloorZone_ModifyWed, "btnFloorZone_ModifyWed")
         Me.btnFloorZone_ModifyWed.Name = "btnFloorZone_ModifyWed"
         Me.btnFloorZone_ModifyWed.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifyThu
         '
-        Me.btnFloorZone_ModifyThu.Location = New System.Drawing.Point(388, 98)
-        Me.btnFloorZone_ModifyThu.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifyThu.Text = "Modify Thu"
+        resources.ApplyResources(Me.btnFloorZone_ModifyThu, "btnFloorZone_ModifyThu")
         Me.btnFloorZone_ModifyThu.Name = "btnFloorZone_ModifyThu"
         Me.btnFloorZone_ModifyThu.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifyFri
         '
-        Me.btnFloorZone_ModifyFri.Location = New System.Drawing.Point(388, 128)
-        Me.btnFloorZone_ModifyFri.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifyFri.Text = "Modify Fri"
+        resources.ApplyResources(Me.btnFloorZone_ModifyFri, "btnFloorZone_ModifyFri")
         Me.btnFloorZone_ModifyFri.Name = "btnFloorZone_ModifyFri"
         Me.btnFloorZone_ModifyFri.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifySat
         '
-        Me.btnFloorZone_ModifySat.Location = New System.Drawing.Point(388, 158)
-        Me.btnFloorZone_ModifySat.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifySat.Text = "Modify Sat"
+        resources.ApplyResources(Me.btnFloorZone_ModifySat, "btnFloorZone_ModifySat")
         Me.btnFloorZone_ModifySat.Name = "btnFloorZone_ModifySat"
         Me.btnFloorZone_ModifySat.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifySun
         '
-        Me.btnFloorZone_ModifySun.Location = New System.Drawing.Point(388, 188)
-        Me.btnFloorZone_ModifySun.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifySun.Text = "Modify Sun"
+        resources.ApplyResources(Me.btnFloorZone_ModifySun, "btnFloorZone_ModifySun")
         Me.btnFloorZone_ModifySun.Name = "btnFloorZone_ModifySun"
         Me.btnFloorZone_ModifySun.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifyHol
         '
-        Me.btnFloorZone_ModifyHol.Location = New System.Drawing.Point(388, 218)
-        Me.btnFloorZone_ModifyHol.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifyHol.Text = "Modify Hol"
+        resources.ApplyResources(Me.btnFloorZone_ModifyHol, "btnFloorZone_ModifyHol")
         Me.btnFloorZone_ModifyHol.Name = "btnFloorZone_ModifyHol"
         Me.btnFloorZone_ModifyHol.UseVisualStyleBackColor = True
         '
         'btnFloorZone_ModifyAll
         '
-        Me.btnFloorZone_ModifyAll.Location = New System.Drawing.Point(388, 248)
-        Me.btnFloorZone_ModifyAll.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_ModifyAll.Text = "Modify All"
+        resources.ApplyResources(Me.btnFloorZone_ModifyAll, "btnFloorZone_ModifyAll")
         Me.btnFloorZone_ModifyAll.Name = "btnFloorZone_ModifyAll"
         Me.btnFloorZone_ModifyAll.UseVisualStyleBackColor = True
         '
         'btnFloorZone_OK
         '
-        Me.btnFloorZone_OK.Location = New System.Drawing.Point(388, 278)
-        Me.btnFloorZone_OK.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_OK.Text = "OK"
+        resources.ApplyResources(Me.btnFloorZone_OK, "btnFloorZone_OK")
         Me.btnFloorZone_OK.Name = "btnFloorZone_OK"
         Me.btnFloorZone_OK.UseVisualStyleBackColor = True
         '
         'btnFloorZone_Cancel
         '
-        Me.btnFloorZone_Cancel.Location = New System.Drawing.Point(388, 308)
-        Me.btnFloorZone_Cancel.Size = New System.Drawing.Size(180, 24)
-        Me.btnFloorZone_Cancel.Text = "Cancel"
+        resources.ApplyResources(Me.btnFloorZone_Cancel, "btnFloorZone_Cancel")
         Me.btnFloorZone_Cancel.Name = "btnFloorZone_Cancel"
         Me.btnFloorZone_Cancel.UseVisualStyleBackColor = True
         '
         'Label15
         '
-        Me.Label15.Location = New System.Drawing.Point(388, 338)
-        Me.Label15.Size = New System.Drawing.Size(180, 24)
-        Me.Label15.Text = "15"
+        resources.ApplyResources(Me.Label15, "Label15")
         Me.Label15.BackColor = System.Drawing.SystemColors.Control
         Me.Label15.ForeColor = System.Drawing.Color.Red
         Me.Label15.Name = "Label15"
         '
         'frmFloorZone_Info
         '
-        Me.ClientSize = New System.Drawing.Size(760, 540)
-        Me.Text = "Floor Zone Info"
+        resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.Label15)
         Me.Controls.Add(Me.btnFloorZone_Cancel)

@@ -50,7 +50,7 @@ Partial Class frmFlrSelection
         'spcFlrSelection
         '
         Me.spcFlrSelection.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.spcFlrSelection.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.spcFlrSelection, "spcFlrSelection")
         Me.spcFlrSelection.Name = "spcFlrSelection"
         '
         'spcFlrSelection.Panel1
@@ -72,7 +72,7 @@ Partial Class frmFlrSelection
         Me.dgvFlrSelection.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvFlrSelection.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.dgvFlrSelection.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgvFlrSelection.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.dgvFlrSelection, "dgvFlrSelection")
         Me.dgvFlrSelection.Name = "dgvFlrSelection"
         Me.dgvFlrSelection.ReadOnly = True
         Me.dgvFlrSelection.RowHeadersVisible = False
@@ -85,51 +85,41 @@ Partial Class frmFlrSelection
         Me.pnlFlrSelection.Controls.Add(Me.txtFlrSelection_Tag)
         Me.pnlFlrSelection.Controls.Add(Me.lblFlrSelection_FlrTitle)
         Me.pnlFlrSelection.Controls.Add(Me.lblFlrSelection_SelTag)
-        Me.pnlFlrSelection.Location = New System.Drawing.Point(8, 8)
-        Me.pnlFlrSelection.Size = New System.Drawing.Size(360, 300)
+        resources.ApplyResources(Me.pnlFlrSelection, "pnlFlrSelection")
         Me.pnlFlrSelection.Name = "pnlFlrSelection"
         '
         'lblFlrSelection_Hint
         '
-        Me.lblFlrSelection_Hint.Location = New System.Drawing.Point(8, 8)
-        Me.lblFlrSelection_Hint.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSelection_Hint.Text = "Hint"
+        resources.ApplyResources(Me.lblFlrSelection_Hint, "lblFlrSelection_Hint")
         Me.lblFlrSelection_Hint.Name = "lblFlrSelection_Hint"
         '
         'txtFlrSelection_Floors
         '
         Me.txtFlrSelection_Floors.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSelection_Floors.Location = New System.Drawing.Point(8, 38)
-        Me.txtFlrSelection_Floors.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSelection_Floors, "txtFlrSelection_Floors")
         Me.txtFlrSelection_Floors.Name = "txtFlrSelection_Floors"
         Me.txtFlrSelection_Floors.ReadOnly = True
         '
         'txtFlrSelection_Tag
         '
         Me.txtFlrSelection_Tag.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSelection_Tag.Location = New System.Drawing.Point(8, 68)
-        Me.txtFlrSelection_Tag.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSelection_Tag, "txtFlrSelection_Tag")
         Me.txtFlrSelection_Tag.Name = "txtFlrSelection_Tag"
         Me.txtFlrSelection_Tag.ReadOnly = True
         '
         'lblFlrSelection_FlrTitle
         '
-        Me.lblFlrSelection_FlrTitle.Location = New System.Drawing.Point(8, 98)
-        Me.lblFlrSelection_FlrTitle.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSelection_FlrTitle.Text = "Flr Title"
+        resources.ApplyResources(Me.lblFlrSelection_FlrTitle, "lblFlrSelection_FlrTitle")
         Me.lblFlrSelection_FlrTitle.Name = "lblFlrSelection_FlrTitle"
         '
         'lblFlrSelection_SelTag
         '
-        Me.lblFlrSelection_SelTag.Location = New System.Drawing.Point(8, 128)
-        Me.lblFlrSelection_SelTag.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSelection_SelTag.Text = "Sel Tag"
+        resources.ApplyResources(Me.lblFlrSelection_SelTag, "lblFlrSelection_SelTag")
         Me.lblFlrSelection_SelTag.Name = "lblFlrSelection_SelTag"
         '
         'tsFlrSelection
         '
-        Me.tsFlrSelection.Location = New System.Drawing.Point(8, 38)
-        Me.tsFlrSelection.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.tsFlrSelection, "tsFlrSelection")
         Me.tsFlrSelection.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.tsFlrSelection.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.tsFlrSelection.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbtnFlrSelection_Add, Me.tsbtnFlrSelection_Edit, Me.tsbtnFlrSelection_Delete, Me.tsbtnFlrSelection_Report, Me.tsbtnFlrSelection_Cancel, Me.tsbtnFlrSelection_Save, Me.tsbtnFlrSelection_Close})
@@ -137,43 +127,42 @@ Partial Class frmFlrSelection
         '
         'tsbtnFlrSelection_Add
         '
-        Me.tsbtnFlrSelection_Add.Text = "Add"
+        resources.ApplyResources(Me.tsbtnFlrSelection_Add, "tsbtnFlrSelection_Add")
         Me.tsbtnFlrSelection_Add.Name = "tsbtnFlrSelection_Add"
         '
         'tsbtnFlrSelection_Edit
         '
-        Me.tsbtnFlrSelection_Edit.Text = "Edit"
+        resources.ApplyResources(Me.tsbtnFlrSelection_Edit, "tsbtnFlrSelection_Edit")
         Me.tsbtnFlrSelection_Edit.Name = "tsbtnFlrSelection_Edit"
         '
         'tsbtnFlrSelection_Delete
         '
-        Me.tsbtnFlrSelection_Delete.Text = "Delete"
+        resources.ApplyResources(Me.tsbtnFlrSelection_Delete, "tsbtnFlrSelection_Delete")
         Me.tsbtnFlrSelection_Delete.Name = "tsbtnFlrSelection_Delete"
         '
         'tsbtnFlrSelection_Report
         '
-        Me.tsbtnFlrSelection_Report.Text = "Report"
+        resources.ApplyResources(Me.tsbtnFlrSelection_Report, "tsbtnFlrSelection_Report")
         Me.tsbtnFlrSelection_Report.Name = "tsbtnFlrSelection_Report"
         '
         'tsbtnFlrSelection_Cancel
         '
-        Me.tsbtnFlrSelection_Cancel.Text = "Cancel"
+        resources.ApplyResources(Me.tsbtnFlrSelection_Cancel, "tsbtnFlrSelection_Cancel")
         Me.tsbtnFlrSelection_Cancel.Name = "tsbtnFlrSelection_Cancel"
         '
         'tsbtnFlrSelection_Save
         '
-        Me.tsbtnFlrSelection_Save.Text = "Save"
+        resources.ApplyResources(Me.tsbtnFlrSelection_Save, "tsbtnFlrSelection_Save")
         Me.tsbtnFlrSelection_Save.Name = "tsbtnFlrSelection_Save"
         '
         'tsbtnFlrSelection_Close
         '
-        Me.tsbtnFlrSelection_Close.Text = "Close"
+        resources.ApplyResources(Me.tsbtnFlrSelection_Close, "tsbtnFlrSelection_Close")
         Me.tsbtnFlrSelection_Close.Name = "tsbtnFlrSelection_Close"
         '
         'frmFlrSelection
         '
-        Me.ClientSize = New System.Drawing.Size(760, 540)
-        Me.Text = "Flr Selection"
+        resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.spcFlrSelection)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

@@ -64,7 +64,7 @@ Partial Class frmFlrZone_SelectFlr
         'spcFlrSel_Selection
         '
         Me.spcFlrSel_Selection.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.spcFlrSel_Selection.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.spcFlrSel_Selection, "spcFlrSel_Selection")
         Me.spcFlrSel_Selection.Name = "spcFlrSel_Selection"
         '
         'spcFlrSel_Selection.Panel1
@@ -101,7 +101,7 @@ Partial Class frmFlrZone_SelectFlr
         Me.dgvFlrSel.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.dgvFlrSel.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvFlrSel.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colFlrSelTag})
-        Me.dgvFlrSel.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.dgvFlrSel, "dgvFlrSel")
         Me.dgvFlrSel.MultiSelect = False
         Me.dgvFlrSel.Name = "dgvFlrSel"
         Me.dgvFlrSel.ReadOnly = True
@@ -110,141 +110,115 @@ Partial Class frmFlrZone_SelectFlr
         '
         'colFlrSelTag
         '
-        Me.colFlrSelTag.HeaderText = "col Flr Sel Tag"
+        resources.ApplyResources(Me.colFlrSelTag, "colFlrSelTag")
         Me.colFlrSelTag.Name = "colFlrSelTag"
         Me.colFlrSelTag.ReadOnly = True
         '
         'txtFlrSel_Hol
         '
         Me.txtFlrSel_Hol.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Hol.Location = New System.Drawing.Point(8, 8)
-        Me.txtFlrSel_Hol.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Hol, "txtFlrSel_Hol")
         Me.txtFlrSel_Hol.Name = "txtFlrSel_Hol"
         Me.txtFlrSel_Hol.ReadOnly = True
         '
         'lblFlrSel_Hol
         '
-        Me.lblFlrSel_Hol.Location = New System.Drawing.Point(8, 38)
-        Me.lblFlrSel_Hol.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Hol.Text = "Hol"
+        resources.ApplyResources(Me.lblFlrSel_Hol, "lblFlrSel_Hol")
         Me.lblFlrSel_Hol.Name = "lblFlrSel_Hol"
         '
         'txtFlrSel_Sun
         '
         Me.txtFlrSel_Sun.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Sun.Location = New System.Drawing.Point(8, 68)
-        Me.txtFlrSel_Sun.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Sun, "txtFlrSel_Sun")
         Me.txtFlrSel_Sun.Name = "txtFlrSel_Sun"
         Me.txtFlrSel_Sun.ReadOnly = True
         '
         'lblFlrSel_Sun
         '
-        Me.lblFlrSel_Sun.Location = New System.Drawing.Point(8, 98)
-        Me.lblFlrSel_Sun.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Sun.Text = "Sun"
+        resources.ApplyResources(Me.lblFlrSel_Sun, "lblFlrSel_Sun")
         Me.lblFlrSel_Sun.Name = "lblFlrSel_Sun"
         '
         'txtFlrSel_Sat
         '
         Me.txtFlrSel_Sat.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Sat.Location = New System.Drawing.Point(8, 128)
-        Me.txtFlrSel_Sat.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Sat, "txtFlrSel_Sat")
         Me.txtFlrSel_Sat.Name = "txtFlrSel_Sat"
         Me.txtFlrSel_Sat.ReadOnly = True
         '
         'lblFlrSel_Sat
         '
-        Me.lblFlrSel_Sat.Location = New System.Drawing.Point(8, 158)
-        Me.lblFlrSel_Sat.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Sat.Text = "Sat"
+        resources.ApplyResources(Me.lblFlrSel_Sat, "lblFlrSel_Sat")
         Me.lblFlrSel_Sat.Name = "lblFlrSel_Sat"
         '
         'txtFlrSel_Fri
         '
         Me.txtFlrSel_Fri.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Fri.Location = New System.Drawing.Point(8, 188)
-        Me.txtFlrSel_Fri.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Fri, "txtFlrSel_Fri")
         Me.txtFlrSel_Fri.Name = "txtFlrSel_Fri"
         Me.txtFlrSel_Fri.ReadOnly = True
         '
         'lblFlrSel_Fri
         '
-        Me.lblFlrSel_Fri.Location = New System.Drawing.Point(8, 218)
-        Me.lblFlrSel_Fri.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Fri.Text = "Fri"
+        resources.ApplyResources(Me.lblFlrSel_Fri, "lblFlrSel_Fri")
         Me.lblFlrSel_Fri.Name = "lblFlrSel_Fri"
         '
         'txtFlrSel_Thu
         '
         Me.txtFlrSel_Thu.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Thu.Location = New System.Drawing.Point(8, 248)
-        Me.txtFlrSel_Thu.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Thu, "txtFlrSel_Thu")
         Me.txtFlrSel_Thu.Name = "txtFlrSel_Thu"
         Me.txtFlrSel_Thu.ReadOnly = True
         '
         'lblFlrSel_Thu
         '
-        Me.lblFlrSel_Thu.Location = New System.Drawing.Point(8, 278)
-        Me.lblFlrSel_Thu.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Thu.Text = "Thu"
+        resources.ApplyResources(Me.lblFlrSel_Thu, "lblFlrSel_Thu")
         Me.lblFlrSel_Thu.Name = "lblFlrSel_Thu"
         '
         'txtFlrSel_Wed
         '
         Me.txtFlrSel_Wed.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Wed.Location = New System.Drawing.Point(8, 308)
-        Me.txtFlrSel_Wed.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Wed, "txtFlrSel_Wed")
         Me.txtFlrSel_Wed.Name = "txtFlrSel_Wed"
         Me.txtFlrSel_Wed.ReadOnly = True
         '
         'lblFlrSel_Wed
         '
-        Me.lblFlrSel_Wed.Location = New System.Drawing.Point(8, 338)
-        Me.lblFlrSel_Wed.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Wed.Text = "Wed"
+        resources.ApplyResources(Me.lblFlrSel_Wed, "lblFlrSel_Wed")
         Me.lblFlrSel_Wed.Name = "lblFlrSel_Wed"
         '
         'txtFlrSel_Tue
         '
         Me.txtFlrSel_Tue.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Tue.Location = New System.Drawing.Point(8, 368)
-        Me.txtFlrSel_Tue.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Tue, "txtFlrSel_Tue")
         Me.txtFlrSel_Tue.Name = "txtFlrSel_Tue"
         Me.txtFlrSel_Tue.ReadOnly = True
         '
         'lblFlrSel_Tue
         '
-        Me.lblFlrSel_Tue.Location = New System.Drawing.Point(8, 398)
-        Me.lblFlrSel_Tue.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Tue.Text = "Tue"
+        resources.ApplyResources(Me.lblFlrSel_Tue, "lblFlrSel_Tue")
         Me.lblFlrSel_Tue.Name = "lblFlrSel_Tue"
         '
         'txtFlrSel_Mon
         '
         Me.txtFlrSel_Mon.BackColor = System.Drawing.SystemColors.Window
-        Me.txtFlrSel_Mon.Location = New System.Drawing.Point(198, 8)
-        Me.txtFlrSel_Mon.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.txtFlrSel_Mon, "txtFlrSel_Mon")
         Me.txtFlrSel_Mon.Name = "txtFlrSel_Mon"
         Me.txtFlrSel_Mon.ReadOnly = True
         '
         'lblFlrSel_Mon
         '
-        Me.lblFlrSel_Mon.Location = New System.Drawing.Point(198, 38)
-        Me.lblFlrSel_Mon.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Mon.Text = "Mon"
+        resources.ApplyResources(Me.lblFlrSel_Mon, "lblFlrSel_Mon")
         Me.lblFlrSel_Mon.Name = "lblFlrSel_Mon"
         '
         'lblFlrSel_Title
         '
-        Me.lblFlrSel_Title.Location = New System.Drawing.Point(198, 68)
-        Me.lblFlrSel_Title.Size = New System.Drawing.Size(180, 24)
-        Me.lblFlrSel_Title.Text = "Title"
+        resources.ApplyResources(Me.lblFlrSel_Title, "lblFlrSel_Title")
         Me.lblFlrSel_Title.Name = "lblFlrSel_Title"
         '
         'spcFlrSelect_Control
         '
         Me.spcFlrSelect_Control.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.spcFlrSelect_Control.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.spcFlrSelect_Control, "spcFlrSelect_Control")
         Me.spcFlrSelect_Control.Name = "spcFlrSelect_Control"
         '
         'spcFlrSelect_Control.Panel1
@@ -257,8 +231,7 @@ Partial Class frmFlrZone_SelectFlr
         '
         'tsFlrSel
         '
-        Me.tsFlrSel.Location = New System.Drawing.Point(8, 8)
-        Me.tsFlrSel.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.tsFlrSel, "tsFlrSel")
         Me.tsFlrSel.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.tsFlrSel.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.tsFlrSel.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsFlrSel_Prev, Me.tsFlrSel_Next, Me.tsFlrSel_OK, Me.tsFlrSel_Cancel})
@@ -266,32 +239,31 @@ Partial Class frmFlrZone_SelectFlr
         '
         'tsFlrSel_Prev
         '
-        Me.tsFlrSel_Prev.Text = "Prev"
+        resources.ApplyResources(Me.tsFlrSel_Prev, "tsFlrSel_Prev")
         Me.tsFlrSel_Prev.Margin = New System.Windows.Forms.Padding(120, 1, 0, 2)
         Me.tsFlrSel_Prev.Name = "tsFlrSel_Prev"
         '
         'tsFlrSel_Next
         '
-        Me.tsFlrSel_Next.Text = "Next"
+        resources.ApplyResources(Me.tsFlrSel_Next, "tsFlrSel_Next")
         Me.tsFlrSel_Next.Margin = New System.Windows.Forms.Padding(50, 1, 0, 2)
         Me.tsFlrSel_Next.Name = "tsFlrSel_Next"
         '
         'tsFlrSel_OK
         '
         Me.tsFlrSel_OK.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
-        Me.tsFlrSel_OK.Text = "OK"
+        resources.ApplyResources(Me.tsFlrSel_OK, "tsFlrSel_OK")
         Me.tsFlrSel_OK.Name = "tsFlrSel_OK"
         '
         'tsFlrSel_Cancel
         '
         Me.tsFlrSel_Cancel.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
-        Me.tsFlrSel_Cancel.Text = "Cancel"
+        resources.ApplyResources(Me.tsFlrSel_Cancel, "tsFlrSel_Cancel")
         Me.tsFlrSel_Cancel.Name = "tsFlrSel_Cancel"
         '
         'frmFlrZone_SelectFlr
         '
-        Me.ClientSize = New System.Drawing.Size(760, 540)
-        Me.Text = "Flr Zone Select Flr"
+        resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.spcFlrSelect_Control)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

@@ -40,8 +40,7 @@ Partial Class frmLiftzoneDetails
         '
         'SplitContainer1
         '
-        Me.SplitContainer1.Location = New System.Drawing.Point(8, 8)
-        Me.SplitContainer1.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.SplitContainer1, "SplitContainer1")
         Me.SplitContainer1.Name = "SplitContainer1"
         '
         'SplitContainer1.Panel1
@@ -57,8 +56,7 @@ Partial Class frmLiftzoneDetails
         '
         Me.Panel1.BackColor = System.Drawing.SystemColors.Window
         Me.Panel1.Controls.Add(Me.dgvLZDetails)
-        Me.Panel1.Location = New System.Drawing.Point(8, 8)
-        Me.Panel1.Size = New System.Drawing.Size(180, 24)
+        resources.ApplyResources(Me.Panel1, "Panel1")
         Me.Panel1.Name = "Panel1"
         '
         'dgvLZDetails
@@ -67,7 +65,7 @@ Partial Class frmLiftzoneDetails
         Me.dgvLZDetails.AllowUserToDeleteRows = False
         Me.dgvLZDetails.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvLZDetails.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colDay, Me.colFlrSelTag, Me.colFlr1})
-        Me.dgvLZDetails.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.dgvLZDetails, "dgvLZDetails")
         Me.dgvLZDetails.MultiSelect = False
         Me.dgvLZDetails.Name = "dgvLZDetails"
         Me.dgvLZDetails.ReadOnly = True
@@ -75,40 +73,37 @@ Partial Class frmLiftzoneDetails
         '
         'colDay
         '
-        Me.colDay.HeaderText = "col Day"
+        resources.ApplyResources(Me.colDay, "colDay")
         Me.colDay.Name = "colDay"
         Me.colDay.ReadOnly = True
         '
         'colFlrSelTag
         '
-        Me.colFlrSelTag.HeaderText = "col Flr Sel Tag"
+        resources.ApplyResources(Me.colFlrSelTag, "colFlrSelTag")
         Me.colFlrSelTag.Name = "colFlrSelTag"
         Me.colFlrSelTag.ReadOnly = True
         '
         'colFlr1
         '
-        Me.colFlr1.HeaderText = "col Flr1"
+        resources.ApplyResources(Me.colFlr1, "colFlr1")
         Me.colFlr1.Name = "colFlr1"
         Me.colFlr1.ReadOnly = True
         '
         'tvLZDetails
         '
-        Me.tvLZDetails.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.tvLZDetails, "tvLZDetails")
         Me.tvLZDetails.Name = "tvLZDetails"
-        Me.tvLZDetails.Nodes.AddRange(New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("All")})
+        Me.tvLZDetails.Nodes.AddRange(New System.Windows.Forms.TreeNode() {CType(resources.GetObject("tvLZDetails.Nodes"), System.Windows.Forms.TreeNode)})
         '
         'btnLZDetails_Close
         '
-        Me.btnLZDetails_Close.Location = New System.Drawing.Point(8, 8)
-        Me.btnLZDetails_Close.Size = New System.Drawing.Size(180, 24)
-        Me.btnLZDetails_Close.Text = "Close"
+        resources.ApplyResources(Me.btnLZDetails_Close, "btnLZDetails_Close")
         Me.btnLZDetails_Close.Name = "btnLZDetails_Close"
         Me.btnLZDetails_Close.UseVisualStyleBackColor = True
         '
         'frmLiftzoneDetails
         '
-        Me.ClientSize = New System.Drawing.Size(760, 540)
-        Me.Text = "Liftzone Details"
+        resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.SplitContainer1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

@@ -34,7 +34,7 @@ Partial Class frmLiftzoneSelect
         '
         'spcLiftzoneSelect
         '
-        Me.spcLiftzoneSelect.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.spcLiftzoneSelect, "spcLiftzoneSelect")
         Me.spcLiftzoneSelect.Name = "spcLiftzoneSelect"
         '
         'spcLiftzoneSelect.Panel1
@@ -50,31 +50,25 @@ Partial Class frmLiftzoneSelect
         '
         Me.clbLiftzoneSelect.CheckOnClick = True
         Me.clbLiftzoneSelect.FormattingEnabled = True
-        Me.clbLiftzoneSelect.Location = New System.Drawing.Point(8, 8)
-        Me.clbLiftzoneSelect.Size = New System.Drawing.Size(360, 300)
-        Me.clbLiftzoneSelect.Items.AddRange(New Object() {"All"})
+        resources.ApplyResources(Me.clbLiftzoneSelect, "clbLiftzoneSelect")
+        Me.clbLiftzoneSelect.Items.AddRange(New Object() {resources.GetString("clbLiftzoneSelect.Items")})
         Me.clbLiftzoneSelect.Name = "clbLiftzoneSelect"
         '
         'btnLiftzoneSelect_Cancel
         '
-        Me.btnLiftzoneSelect_Cancel.Location = New System.Drawing.Point(8, 8)
-        Me.btnLiftzoneSelect_Cancel.Size = New System.Drawing.Size(180, 24)
-        Me.btnLiftzoneSelect_Cancel.Text = "Cancel"
+        resources.ApplyResources(Me.btnLiftzoneSelect_Cancel, "btnLiftzoneSelect_Cancel")
         Me.btnLiftzoneSelect_Cancel.Name = "btnLiftzoneSelect_Cancel"
         Me.btnLiftzoneSelect_Cancel.UseVisualStyleBackColor = True
         '
         'btnLiftzoneSelect_OK
         '
-        Me.btnLiftzoneSelect_OK.Location = New System.Drawing.Point(8, 38)
-        Me.btnLiftzoneSelect_OK.Size = New System.Drawing.Size(180, 24)
-        Me.btnLiftzoneSelect_OK.Text = "OK"
+        resources.ApplyResources(Me.btnLiftzoneSelect_OK, "btnLiftzoneSelect_OK")
         Me.btnLiftzoneSelect_OK.Name = "btnLiftzoneSelect_OK"
         Me.btnLiftzoneSelect_OK.UseVisualStyleBackColor = True
         '
         'frmLiftzoneSelect
         '
-        Me.ClientSize = New System.Drawing.Size(760, 540)
-        Me.Text = "Liftzone Select"
+        resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.spcLiftzoneSelect)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

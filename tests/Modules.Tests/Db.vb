@@ -29,8 +29,17 @@ Public Module Db
     End Sub
 
     Public Function Ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
+        Dim found = frm.Controls.Find(name, True)
+        If found.Length > 0 Then Return CType(found(0), T)
+        ' Mono's Controls.Find does not look inside SplitContainer panels: the form's own field.
+        Return CType(frm.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(frm), T)
     End Function
+
+    ''' <summary>A click as the user gives it; Mono's PerformClick drops it where CanSelect is false
+    ''' (buttons in a SplitContainer panel).</summary>
+    Public Sub Press(ByVal b As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, {EventArgs.Empty})
+    End Sub
 
     Public Function Field(ByVal obj As Object, ByVal name As String) As Object
         Return obj.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(obj)

@@ -10,26 +10,30 @@ Public Class LiftTests
     ' "3,007SUI" + 64 floor flags to SendCmd, the client's QueueCommand.
     <Fact>
     Public Sub FloorReleaseSendsSuiFrame()
-        AddReader("Q43L1", "7", "04")
-        Exec("DELETE FROM FloorRelease WHERE ReaderTag = 'Q43L1'")
-        Dim sent As New List(Of String)
-        Using frm As New Lift.frmLift With {.DBPath = Server, .QueryCtrlType_MF = MF, .QueryCtrlType_L = L, .Lift = Rights, .SelTab = 3}
-            frm.arrModule = New ArrayList
-            frm.SendCmd = Sub(s) sent.Add(s)
-            frm.Show()
-            Application.DoEvents()
-            Dim lifts = Ctl(Of CheckedListBox)(frm, "clbFlrRel_LiftTag")
-            lifts.SetItemChecked(lifts.Items.IndexOf("Q43L1"), True)
-            Dim floors = Ctl(Of CheckedListBox)(frm, "clbFlrRel_Floor")
-            floors.SetItemChecked(1, True)
-            floors.SetItemChecked(3, True)
-            Ctl(Of ComboBox)(frm, "cboFlrRel_Security").SelectedIndex = 1
-            Ctl(Of Button)(frm, "btnFlrRel_Send").PerformClick()
-        End Using
-        Dim flags As String = "101" & New String("0"c, 61)
-        Assert.Equal({"3,007SUI" & flags}, sent.ToArray())
-        Dim row = Rows("SELECT Floor01, Floor02 FROM FloorRelease WHERE ReaderTag = 'Q43L1'").Single()
-        Assert.Equal(flags, row(0) & row(1))
+        Try
+            AddReader("Q43L1", "7", "04")
+            Exec("DELETE FROM FloorRelease WHERE ReaderTag = 'Q43L1'")
+            Dim sent As New List(Of String)
+            Using frm As New Lift.frmLift With {.DBPath = Server, .QueryCtrlType_MF = MF, .QueryCtrlType_L = L, .Lift = Rights, .SelTab = 3}
+                frm.arrModule = New ArrayList
+                frm.SendCmd = Sub(s) sent.Add(s)
+                frm.Show()
+                Application.DoEvents()
+                Dim lifts = Ctl(Of CheckedListBox)(frm, "clbFlrRel_LiftTag")
+                lifts.SetItemChecked(lifts.Items.IndexOf("Q43L1"), True)
+                Dim floors = Ctl(Of CheckedListBox)(frm, "clbFlrRel_Floor")
+                floors.SetItemChecked(1, True)
+                floors.SetItemChecked(3, True)
+                Ctl(Of ComboBox)(frm, "cboFlrRel_Security").SelectedIndex = 1
+                Ctl(Of Button)(frm, "btnFlrRel_Send").PerformClick()
+            End Using
+            Dim flags As String = "101" & New String("0"c, 61)
+            Assert.Equal({"3,007SUI" & flags}, sent.ToArray())
+            Dim row = Rows("SELECT Floor01, Floor02 FROM FloorRelease WHERE ReaderTag = 'Q43L1'").Single()
+            Assert.Equal(flags, row(0) & row(1))
+        Finally
+            Exec("DELETE FROM FloorRelease WHERE ReaderTag = 'Q43L1'", "DELETE FROM Reader WHERE ReaderTag = 'Q43L1'")
+        End Try
     End Sub
 
     ' Floor selections: "1-3,5" is saved as floor flags; a selection a floor zone uses is refused
@@ -59,5 +63,72 @@ Public Class LiftTests
         End Using
         Assert.Equal({"Q43FS1"}, Rows("SELECT FlrSelTag FROM FlrSelection WHERE FlrSelTag LIKE 'Q43%'").Select(Function(x) x(0)).ToArray())
         Exec("DELETE FROM FlrSelection WHERE FlrSelTag LIKE 'Q43%'", "DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'")
+    End Sub
+
+    ' Floor zones: two zones saved through the zone editor (the day tags the floor-selection picker
+    ' hands back through UpdateFloorZone) are written to FlrZone.
+    <Fact>
+    Public Sub FloorZonesSaved()
+        Exec("DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'")
+        Try
+            For Each z In {"Q43Z1", "Q43Z2"}
+                Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm As New Lift.frmFloorZone_Info With {.DBPath = Server, .WhichMode = 1}
+                    frm.Show()
+                    Ctl(Of TextBox)(frm, "txtFloorZone_Tag").Text = z
+                    For d As Integer = 1 To 8
+                        frm.UpdateFloorZone(d, If(d <= 5, "AllFloors", "NoFloors"))
+                    Next
+                    Ctl(Of Button)(frm, "btnFloorZone_OK").PerformClick()
+                End Using
+            Next
+            Assert.Equal({"Q43Z1,AllFloors,AllFloors,NoFloors,NoFloors", "Q43Z2,AllFloors,AllFloors,NoFloors,NoFloors"},
+                         Rows("SELECT FlrZoneTag, MonFlrZone, FriFlrZone, SatFlrZone, HolFlrZone FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%' ORDER BY FlrZoneTag").Select(Function(r) String.Join(",", r)).ToArray())
+        Finally
+            Exec("DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'")
+        End Try
+    End Sub
+
+    ' Lift zones and lift access: two floor zones ticked for the lift reader get set numbers 03 and
+    ' 04 in LiftFlrZone; a lift access per zone on that reader is saved with the zone's set number.
+    <Fact>
+    Public Sub LiftZonesAndLiftAccessSaved()
+        Dim clean = Sub() Exec("DELETE FROM LiftAccessibility WHERE LiftAccTag LIKE 'Q43%'", "DELETE FROM LiftFlrZone WHERE LiftTag = 'Q43L2'",
+                               "DELETE FROM LiftFlrSelection WHERE LiftTag = 'Q43L2'", "DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'",
+                               "DELETE FROM Reader WHERE ReaderTag = 'Q43L2'", "DELETE FROM AuditTrail WHERE Description LIKE '%Q43LA%'")
+        clean()
+        Try
+            AddReader("Q43L2", "8", "04")
+            For Each z In {"Q43Z1", "Q43Z2"}
+                Exec("INSERT INTO FlrZone VALUES ('" & z & "', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'NoFloors', 'NoFloors', 'NoFloors')")
+            Next
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), sel As New Lift.frmLiftzoneSelect With {.DBPath = Server, .CurrentLiftTag = "Q43L2"}
+                sel.Show()
+                Dim clb = Ctl(Of CheckedListBox)(sel, "clbLiftzoneSelect")
+                For Each z In {"Q43Z1", "Q43Z2"}
+                    clb.SelectedIndex = clb.Items.IndexOf(z)
+                    clb.SetItemChecked(clb.SelectedIndex, True)
+                Next
+                Ctl(Of Button)(sel, "btnLiftzoneSelect_OK").PerformClick()
+            End Using
+            Assert.Equal({"03,Q43Z1", "04,Q43Z2"}, Rows("SELECT LiftZoneSetNo, FlrZoneTag FROM LiftFlrZone WHERE LiftTag = 'Q43L2' AND FlrZoneTag LIKE 'Q43%' ORDER BY LiftZoneSetNo").Select(Function(r) String.Join(",", r)).ToArray())
+
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm As New Lift.frmLift With {.DBPath = Server, .QueryCtrlType_MF = MF, .QueryCtrlType_L = L, .Lift = Rights, .SelTab = 2, .User = "admin"}
+                frm.arrModule = New ArrayList
+                frm.Show()
+                Application.DoEvents()
+                For Each pair In {({"Q43LA1", "Q43Z1"}), ({"Q43LA2", "Q43Z2"})}
+                    Press(Ctl(Of Button)(frm, "btnLiftAcc_New"))
+                    Ctl(Of TextBox)(frm, "txtLiftAcc_Tag").Text = pair(0)
+                    Dim lifts = Ctl(Of ListBox)(frm, "lstLiftAcc_Lift")
+                    lifts.SelectedItem = "Q43L2"
+                    Ctl(Of ListBox)(frm, "lstLiftAcc_LZone").SelectedItem = pair(1)
+                    Press(Ctl(Of Button)(frm, "btnLiftAcc_Add"))
+                    Press(Ctl(Of Button)(frm, "btnLiftAcc_Save"))
+                Next
+            End Using
+            Assert.Equal({"Q43LA1,03", "Q43LA2,04"}, Rows("SELECT LiftAccTag, LiftZoneSetNo FROM LiftAccessibility WHERE LiftAccTag LIKE 'Q43%' AND LiftTag = 'Q43L2' ORDER BY LiftAccTag").Select(Function(r) String.Join(",", r)).ToArray())
+        Finally
+            clean()
+        End Try
     End Sub
 End Class

@@ -29,27 +29,35 @@ Public Class TimeAttdTests
     ' Wednesday, and the month summary counts them.
     <Fact>
     Public Sub ProcessRangeComputesDailyAndMonthly()
-        AddReader("Q37R1", "37", "01")
-        Exec("DELETE FROM Personnel WHERE StaffNo LIKE 'Q37%'", "DELETE FROM Cards WHERE CardNo LIKE '9937%'",
-             "DELETE FROM TransRecord WHERE TransUser LIKE 'Q37%'", "DELETE FROM TimeAttd_Device WHERE DeviceTag = 'Q37R1'",
-             "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 0, WorkSchd_WorkIN = '0830', WorkSchd_LunchOUT = '1230', WorkSchd_LunchIN = '1330', WorkSchd_WorkOUT = '1800', WorkSchd_OTStart = '0000', WorkSchd_OTEnd = '0000' WHERE WorkSchd_Set = '9'",
-             "UPDATE TimeAttd_Schedule SET Type = 'FIX' WHERE WorkSchd_Set = '9'",
-             "INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('Q37A', 'Q37 Alpha', '', '', '9')",
-             "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, TmpCardNo) VALUES ('9937A', 'Q37A', '0000', '20240101', '20301231', '', 'STAFF', '')",
-             "INSERT INTO TimeAttd_Device VALUES ('Q37R1')")
-        Swipe("Q37A", "20240304", "0825", "01") : Swipe("Q37A", "20240304", "1800", "02")
-        Swipe("Q37A", "20240305", "0845", "01") : Swipe("Q37A", "20240305", "1730", "02")
-        Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(1)
-            Ctl(Of RadioButton)(frm, "rdoTA_PAD_Range").Checked = True
-            Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_SDate").Value = New Date(2024, 3, 4)
-            Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_EDate").Value = New Date(2024, 3, 6)
-            Ctl(Of Button)(frm, "btnTA_PAD_Process").PerformClick()
-        End Using
-        Dim daily = Rows("SELECT SDate, WorkIN, WorkOUT, WorkHours, WorkOT, WorkShort, Remarks FROM TimeAttd_Daily WHERE StaffNo = 'Q37A' ORDER BY SDate").Select(Function(r) String.Join(",", r)).ToArray()
-        Assert.Equal({"20240304,0825,1800,8.5,0,0,Valid", "20240305,0845,1730,7.75,0,0.75,Late In & Early Out", "20240306,0000,0000,0,0,0,Absent"}, daily)
-        ' Month: Valid, Absent, EarlyOut, LateIn, EarlyOut_LateIn, Incomplete, work/OT/short minutes.
-        Dim month = Rows("SELECT Valid, Absent, EarlyOut, LateIn, EarlyOut_LateIn, Incomplete, TotalWorkHours, TotalWorkOT, TotalWorkShort FROM TimeAttd_Month WHERE StaffNo = 'Q37A' AND AttdMonth = '03' AND AttdYear = '2024'").Single()
-        Assert.Equal("1,1,0,0,1,0,975,0,555", String.Join(",", month))
+        Try
+            AddReader("Q37R1", "37", "01")
+            Exec("DELETE FROM Personnel WHERE StaffNo LIKE 'Q37%'", "DELETE FROM Cards WHERE CardNo LIKE '9937%'",
+                 "DELETE FROM TransRecord WHERE TransUser LIKE 'Q37%'", "DELETE FROM TimeAttd_Device WHERE DeviceTag = 'Q37R1'",
+                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 0, WorkSchd_WorkIN = '0830', WorkSchd_LunchOUT = '1230', WorkSchd_LunchIN = '1330', WorkSchd_WorkOUT = '1800', WorkSchd_OTStart = '0000', WorkSchd_OTEnd = '0000' WHERE WorkSchd_Set = '9'",
+                 "UPDATE TimeAttd_Schedule SET Type = 'FIX' WHERE WorkSchd_Set = '9'",
+                 "INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('Q37A', 'Q37 Alpha', '', '', '9')",
+                 "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, TmpCardNo) VALUES ('9937A', 'Q37A', '0000', '20240101', '20301231', '', 'STAFF', '')",
+                 "INSERT INTO TimeAttd_Device VALUES ('Q37R1')")
+            Swipe("Q37A", "20240304", "0825", "01") : Swipe("Q37A", "20240304", "1800", "02")
+            Swipe("Q37A", "20240305", "0845", "01") : Swipe("Q37A", "20240305", "1730", "02")
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(1)
+                Ctl(Of RadioButton)(frm, "rdoTA_PAD_Range").Checked = True
+                Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_SDate").Value = New Date(2024, 3, 4)
+                Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_EDate").Value = New Date(2024, 3, 6)
+                Ctl(Of Button)(frm, "btnTA_PAD_Process").PerformClick()
+            End Using
+            Dim daily = Rows("SELECT SDate, WorkIN, WorkOUT, WorkHours, WorkOT, WorkShort, Remarks FROM TimeAttd_Daily WHERE StaffNo = 'Q37A' ORDER BY SDate").Select(Function(r) String.Join(",", r)).ToArray()
+            Assert.Equal({"20240304,0825,1800,8.5,0,0,Valid", "20240305,0845,1730,7.75,0,0.75,Late In & Early Out", "20240306,0000,0000,0,0,0,Absent"}, daily)
+            ' Month: Valid, Absent, EarlyOut, LateIn, EarlyOut_LateIn, Incomplete, work/OT/short minutes.
+            Dim month = Rows("SELECT Valid, Absent, EarlyOut, LateIn, EarlyOut_LateIn, Incomplete, TotalWorkHours, TotalWorkOT, TotalWorkShort FROM TimeAttd_Month WHERE StaffNo = 'Q37A' AND AttdMonth = '03' AND AttdYear = '2024'").Single()
+            Assert.Equal("1,1,0,0,1,0,975,0,555", String.Join(",", month))
+        Finally
+            Exec("DELETE FROM Personnel WHERE StaffNo LIKE 'Q37%'", "DELETE FROM Cards WHERE CardNo LIKE '9937%'",
+                 "DELETE FROM TransRecord WHERE TransUser LIKE 'Q37%'", "DELETE FROM TimeAttd_Device WHERE DeviceTag = 'Q37R1'",
+                 "DELETE FROM Reader WHERE ReaderTag = 'Q37R1'", "DELETE FROM TimeAttd_Daily WHERE StaffNo LIKE 'Q37%'",
+                 "DELETE FROM TimeAttd_Month WHERE StaffNo LIKE 'Q37%'", "DELETE FROM New_TimeAttd_Daily WHERE StaffNo LIKE 'Q37%'",
+                 "DELETE FROM New_TimeAttd_DailyWork WHERE StaffNo LIKE 'Q37%'")
+        End Try
     End Sub
     ' Work schedules: set H saved as fixed with the default week (Mon-Fri 0830-1800, Saturday
     ' morning, Sunday off), set J saved as flexible with an 8h30 day starting 0930.
