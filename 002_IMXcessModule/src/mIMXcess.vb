@@ -435,12 +435,14 @@ Module mIMXcess
     Public Function Issue_ProgrammingCard(ByVal CustomerCode As String, ByVal CurrentDate As String, ByVal CurrentTime As String, ByVal LockReleaseTime As String, ByVal Timer As String, ByVal Timezone As String) As Integer
         Dim Rtn As Integer
 
+        Rtn = mIAcc.ProgramCard_Programming(CustomerCode, CurrentDate, CurrentTime, LockReleaseTime, Timer, Timezone, 14, 0)
         Return Rtn
     End Function
 
     Public Function Issue_SecurityCard(ByVal CustomerCode As String) As Integer
         Dim Rtn As Integer
 
+        Rtn = mIAcc.ProgramCard_Security(CustomerCode, 14, 0)
         Return Rtn
     End Function
 
@@ -469,6 +471,7 @@ Module mIMXcess
                                    ByVal PIN As String, ByVal FloorSelection As String, ByVal DoorAccessibility As String) As Integer
         Dim Rtn As Integer
 
+        Rtn = mIAcc.ProgramCard_User(CustomerCode, Card_ExpiryDate, Card_ExpiryTime, PIN, FloorSelection, DoorAccessibility, 14, 0)
         Return Rtn
     End Function
 

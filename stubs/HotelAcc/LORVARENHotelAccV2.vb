@@ -114,4 +114,19 @@ Friend Class LORVARENHotelAccV2
         mData = mData & ",APB" & CInt(AntiPassback)
         Return 0
     End Function
+
+    ' The programming card: date, time, lock release time, a field not given here, then the timer
+    ' and timezone sets as the caller passes them.
+    Public Function ProgramCard_Programming(ByVal CustomerCode As String, ByVal CurrentDate As String, ByVal CurrentTime As String, ByVal LockReleaseTime As String, ByVal Timer As String, ByVal Timezone As String, ByVal Sector As Integer, ByVal WhichEncoder As Byte) As Integer
+        Return Program(CustomerCode, CardType.CardType_Program, "CP," & CurrentDate & "," & CurrentTime & "," & LockReleaseTime & ",," & Timer & "," & Timezone)
+    End Function
+
+    Public Function ProgramCard_Security(ByVal CustomerCode As String, ByVal Sector As Integer, ByVal WhichEncoder As Byte) As Integer
+        Return Program(CustomerCode, CardType.CardType_Security, "CS")
+    End Function
+
+    ' The user card: expiry date and time, two fields not given here, PIN, floor flags, door access.
+    Public Function ProgramCard_User(ByVal CustomerCode As String, ByVal ExpiryDate As String, ByVal ExpiryTime As String, ByVal PIN As String, ByVal FloorSelection As String, ByVal DoorAccessibility As String, ByVal Sector As Integer, ByVal WhichEncoder As Byte) As Integer
+        Return Program(CustomerCode, CardType.CardType_User, "CG," & ExpiryDate & "," & ExpiryTime & ",,," & PIN & "," & FloorSelection & "," & DoorAccessibility)
+    End Function
 End Class
