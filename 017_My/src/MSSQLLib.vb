@@ -259,6 +259,44 @@ Public Class MSSQLLib
     End Function
 
     ''' <summary>
+    ''' Execute a non query command whose values go in as parameters
+    ''' </summary>
+    ''' <param name="Commands">SQL string naming the parameters</param>
+    ''' <param name="Parameters">The values, one SqlParameter each</param>
+    Public Function ExecuteSQLCommand(ByVal Commands As String, ByVal Parameters() As SqlParameter) As Boolean
+
+        Dim retval As Boolean = True
+
+        Try
+
+            If OpenSQLConnection() Then
+
+                SQLCmd = New SqlCommand(Commands, SQLConn)
+                SQLCmd.Parameters.AddRange(Parameters)
+                SQLCmd.ExecuteNonQuery()
+
+            Else
+                retval = False
+            End If
+
+        Catch ex As Exception
+
+            MLog.WriteLog(LogFileType.ErrorMessage, "<MSSQL Library - ExecuteSQLCommand: Error>" & ex.Message)
+
+            retval = False
+            Throw ex
+
+        Finally
+
+            Call CloseSQLConnection()
+
+        End Try
+
+        Return retval
+
+    End Function
+
+    ''' <summary>
     ''' Execute a select command and returns a dataset with the resultant query
     ''' </summary>
     Public Function ExecuteSQLDataset(ByVal Querystring As String, ByRef ResultDataset As DataSet) As Boolean

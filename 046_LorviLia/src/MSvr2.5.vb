@@ -125,18 +125,16 @@ Partial Module MSvr2
         mSQL.DatabaseServer = DatabasePath
     End Sub
 
-    ' Runs a statement whose values go in as @p0, @p1, ... on mSQL's own connection string.
+    ' Runs a statement whose values go in as @p0, @p1, ... through mSQL.
     Private Function DBCommandParams(ByVal Command As String, ByVal ParamArray Values() As Object) As Boolean
         Try
-            Dim ConnStr As String = CStr(GetType(MSSQLLib).GetField("ConnStr", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(mSQL))
-            Using Conn As New SqlConnection(ConnStr), Cmd As New SqlCommand(Command, Conn)
-                For i As Integer = 0 To Values.Length - 1
-                    Cmd.Parameters.AddWithValue("@p" & i, Values(i))
-                Next
-                Conn.Open()
-                Cmd.ExecuteNonQuery()
-            End Using
-            Return True
+            Dim Params(Values.Length - 1) As SqlParameter
+            For i As Integer = 0 To Values.Length - 1
+                Params(i) = New SqlParameter("@p" & i, Values(i))
+            Next
+            SyncLock mSQL
+                Return mSQL.ExecuteSQLCommand(Command, Params)
+            End SyncLock
         Catch ex As Exception
             MLog.WriteLog(2, "<MSvr2 : DBCommandParams> Error : " & ex.Message & " <" & Command & ">")
             Return False

@@ -176,26 +176,26 @@ Partial Public Class fMSvr2
                                         End If
                                     Next
 
-                                    ' Each bus has its own dispose timer. Its callback closes that
-                                    ' bus's links and clears DevTCP(Bus) so that a later scan can
-                                    ' rebuild them.
+                                    ' Each bus has its own dispose timer. WaitTimeDisposeTCPInterval after the scan its
+                                    ' callback closes that bus's links (the replies have come in by then) and clears
+                                    ' DevTCP(Bus) so that a later scan can rebuild them.
                                     Select Case Bus
                                         Case 1
-                                            tmrWaitTimeDisposeTCP1.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP1.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                         Case 2
-                                            tmrWaitTimeDisposeTCP2.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP2.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                         Case 3
-                                            tmrWaitTimeDisposeTCP3.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP3.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                         Case 4
-                                            tmrWaitTimeDisposeTCP4.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP4.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                         Case 5
-                                            tmrWaitTimeDisposeTCP5.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP5.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                         Case 6
-                                            tmrWaitTimeDisposeTCP6.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP6.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                         Case 7
-                                            tmrWaitTimeDisposeTCP7.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP7.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                         Case 8
-                                            tmrWaitTimeDisposeTCP8.Change(0, WaitTimeDisposeTCPInterval)
+                                            tmrWaitTimeDisposeTCP8.Change(WaitTimeDisposeTCPInterval, WaitTimeDisposeTCPInterval)
                                     End Select
                                 End If
                             Catch ex As Exception
@@ -339,6 +339,10 @@ Partial Public Class fMSvr2
                                         ' DeviceCommandQBuffer is locked, so it must parse as an
                                         ' Integer.
                                         Threading.Monitor.Enter(MSvr2.DeviceCommandQBuffer(CInt(sParam(0))))
+                                        ' Back on the bus as "command|units|": the unit list is
+                                        ' broadcast again, and with a third field it does not come
+                                        ' back to this buffer.
+                                        MSvr2.DeviceCommandQBuffer(CInt(sParam(0))).Add(sParam(1) & "|" & sParam(2) & "|")
                                     Catch ex As Exception
                                         MSvr2.MLog.WriteLog(LOG_LVL.ErrMsg, "<fMSvr2 : tmrSendGA2ndCmd TimerCallback - Enqueue> Error : " & ex.Message)
                                     Finally

@@ -126,13 +126,13 @@ Public Class ServerTests
         UseDb()
         Try
             Assert.True(MSvr2.DBCommand("INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, LiftAccTag, CardType, TmpCardNo, SkipAPB, SendBit, ExpiryCheckBit, IMX_Mgmt, Blocked) VALUES ('990001', '', '', '20200101', '20200102', '', '', '', '', '0', 1, 0, '0', '0')"))
-            MSvr2.DBCommand("UPDATE SystemInformation SET CardExpDateCheck = '1'")
+            MSvr2.DBCommand("UPDATE SystemInformation SET CardExpDateCheck = '1', CardExpDateLastCheck = '20200101'")
             MSvr2.LoadAutoExpiryCardCheckingValues()
             QueuedCommands()
-            MSvr2.ProcessExpiredCards()
+            MSvr2.PerformCardExpiryCheck()      ' at the start: not yet checked today
             Dim q = QueuedCommands()
             Assert.Contains(q, Function(c) c.EndsWith("CCD990001"))
-            MSvr2.ProcessExpiredCards()
+            MSvr2.ProcessExpiredCards()         ' the 00:00 tick: already removed
             Assert.DoesNotContain(QueuedCommands(), Function(c) c.EndsWith("CCD990001"))
         Finally
             MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo = '990001'")

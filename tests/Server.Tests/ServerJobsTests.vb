@@ -1,0 +1,160 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports LorviLia
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Jobs of the server window (fMSvr2) and its dialogs, run through their own timers, threads and
+' buttons. The window reads MServerConfig.xml beside the test host; the tests keep a copy of any
+' file there and put it back.
+Public Class ServerJobsTests
+
+    Private Shared ReadOnly CfgFile As String = Path.Combine(Application.StartupPath, "MServerConfig.xml")
+
+    Private Shared Sub Pump(ByVal Until As Func(Of Boolean), ByVal Seconds As Integer)
+        Dim T = Now.AddSeconds(Seconds)
+        While Not Until() And Now < T
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    ' A config file that does not start the first-run dialog, pointing at the SQL stand-in.
+    Private Shared Function PrepareConfig() As String
+        Dim Saved As String = If(File.Exists(CfgFile), File.ReadAllText(CfgFile), Nothing)
+        Dim C As New ServerConfig
+        If Not File.Exists(CfgFile) Then C.CreateConfigFile(Application.StartupPath)
+        C.SaveInitial(Application.StartupPath, False)
+        C.SaveDatabasePath(Application.StartupPath, "127.0.0.1")
+        Return Saved
+    End Function
+
+    Private Shared Sub RestoreConfig(ByVal Saved As String)
+        If Saved Is Nothing Then File.Delete(CfgFile) Else File.WriteAllText(CfgFile, Saved)
+    End Sub
+
+    Private Shared Function Field(ByVal Query As String) As String
+        Dim Rows As New ArrayList
+        Assert.True(MSvr2.DBQuery(Query, Rows))
+        Return If(Rows.Count = 0, Nothing, Split(CStr(Rows(0)), "|")(0).Trim)
+    End Function
+
+    Private Shared Sub Cleanup()
+        MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo IN ('460001', '460002', '460003')")
+        MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag = 'T46D1'")
+        MSvr2.DBCommand("DELETE FROM Accessibility WHERE AccTag = 'T46ACC'")
+        MSvr2.DBCommand("DELETE FROM Personnel WHERE StaffNo = 'T46S1'")
+    End Sub
+
+    <Fact>
+    Public Sub CardCommandFileIsWrittenToCardsQueuedAndDeleted()
+        Dim Saved = PrepareConfig()
+        Dim Dir = Path.Combine(Path.GetTempPath(), "t46cc" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(Dir)
+        Dim f As fMSvr2 = Nothing
+        Try
+            f = New fMSvr2
+            Dim h = f.Handle
+            MSvr2.DBSetPath("127.0.0.1")
+            Assert.True(MSvr2.DBConnectionTest(), "SQL Server stand-in not reachable")
+            Cleanup()
+            MSvr2.DBCommand("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('T46S1', 'T46 staff', '', '', '01')")
+            MSvr2.DBCommand("INSERT INTO Accessibility (AccTag, DoorTag, SetNo, Description) VALUES ('T46ACC', 'T46D1', '01', 'T46')")
+            MSvr2.DBCommand("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, CardDatabase, CardPIN, DoorSensor, FloorPlan) " &
+                            "VALUES ('T46D1', '05', '01', '0', '05', '00', '0', '00', '0', '0', '0', '0', '0', '')")
+            Assert.True(MSvr2.DBCommand("INSERT INTO Cards VALUES ('460001', 'T46S1', '0001', '20240101', '20291231', 'T46ACC', '', 'USR', '', '0', 1, 0, '0', '0')"))
+            Assert.True(MSvr2.DBCommand("INSERT INTO Cards VALUES ('460002', 'T46S1', '0002', '20240101', '20291231', 'T46ACC', '', 'USR', '', '0', 1, 0, '0', '0')"))
+            MSvr2.DeviceController(5).DoorActive = True
+            MSvr2.DeviceController(5).DoorModel = "01"
+            MSvr2.DeviceController(5).DoorUnitNo = "05"
+
+            File.WriteAllLines(Path.Combine(Dir, "cards.txt"), {
+                "CU|460001|20301231",
+                "CM|460002|T46S1|20301130|T46ACC||1",
+                "CA|460003|T46S1|4321|20250101|20301031|T46ACC||USR|0"})
+            MSvr2.MSvrCfgParam.EnableCardCommand = True
+            MSvr2.MSvrCfgParam.PathSaveCardCommand = Dir
+            MSvr2.MSvrCfgParam.CardCommandFilename = "cards.txt"
+            MSvr2.MSvrCfgParam.IntCardCommand = 1
+            SyncLock MSvr2.CommandQ
+                MSvr2.CommandQ.Clear()
+            End SyncLock
+            MSvr2.mProcActive = True
+            GetType(fMSvr2).GetMethod("ActiveCardCommandTimer", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {True})
+
+            Pump(Function() Not File.Exists(Path.Combine(Dir, "cards.txt")), 20)
+            Pump(Function() False, 1)
+            Assert.False(File.Exists(Path.Combine(Dir, "cards.txt")))
+            Assert.Equal("20301231", Field("SELECT Expiry_Date FROM Cards WHERE CardNo = '460001'"))
+            Assert.Equal("1", Field("SELECT SkipAPB FROM Cards WHERE CardNo = '460002'"))
+            Assert.Equal("4321", Field("SELECT PIN FROM Cards WHERE CardNo = '460003'"))
+            Assert.Equal("20250101", Field("SELECT Start_Date FROM Cards WHERE CardNo = '460003'"))
+            Dim q As List(Of String)
+            SyncLock MSvr2.CommandQ
+                q = MSvr2.CommandQ.ToArray().Select(Function(o) CStr(o)).ToList()
+                MSvr2.CommandQ.Clear()
+            End SyncLock
+            For Each Card In {"460001", "460002", "460003"}
+                Assert.Contains(q, Function(c) c.Contains("05CCA") And c.Contains(Card))
+            Next
+        Finally
+            MSvr2.mProcActive = False
+            MSvr2.MSvrCfgParam.EnableCardCommand = False
+            MSvr2.DeviceController(5).DoorActive = False
+            Cleanup()
+            If f IsNot Nothing Then f.Dispose()
+            Directory.Delete(Dir, True)
+            RestoreConfig(Saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingsDialogSavesAndReloadsTheConfigFile()
+        Dim Saved = PrepareConfig()
+        Try
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes)
+                Dim d As New fMSvrSettings
+                d.Show()
+                Application.DoEvents()
+                d.txtBus1_SndTime.Text = "73"
+                d.cboDBLoc.Text = "127.0.0.7"
+                d.btnSave.PerformClick()
+                Pump(Function() d.IsDisposed Or Not d.Visible, 5)
+                Assert.Contains(mb.Texts, Function(t) t.StartsWith("Save changes"))
+            End Using
+            Dim P As New ServerConfig.SvrParam
+            Assert.True(New ServerConfig().LoadConfigSettings(Application.StartupPath, P))
+            Assert.Equal("127.0.0.7", P.DatabasePath)
+            Assert.Equal(73, CInt(P.Bus1SendTime))
+            Dim d2 As New fMSvrSettings
+            d2.Show()
+            Application.DoEvents()
+            Assert.Equal("73", d2.txtBus1_SndTime.Text)
+            Assert.Equal("127.0.0.7", d2.cboDBLoc.Text)
+            d2.Close()
+        Finally
+            RestoreConfig(Saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TraceViewerShowsTheLast300Frames()
+        Dim v As New fTranViewer
+        Try
+            v.Show()
+            Dim t As New Threading.Thread(Sub()
+                                              For i As Integer = 1 To 301
+                                                  v.DisplayTrans("<BUS 1 Sending TCP> : $011PT" & i)
+                                              Next
+                                          End Sub)
+            t.Start()
+            t.Join()
+            Pump(Function() v.lstDbgMsg.Items.Count >= 300 AndAlso CStr(v.lstDbgMsg.Items(v.lstDbgMsg.Items.Count - 1)).EndsWith("PT301"), 10)
+            Assert.Equal(300, v.lstDbgMsg.Items.Count)
+            Assert.EndsWith("PT301", CStr(v.lstDbgMsg.Items(299)))
+        Finally
+            v.Dispose()
+        End Try
+    End Sub
+
+End Class
