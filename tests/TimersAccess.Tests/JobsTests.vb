@@ -1,5 +1,12 @@
 ' One test per job of issue 17, each through the forms' own code as the client opens them.
 Public Class JobsTests
+    Implements IDisposable
+
+    ' The readers the tests add (units within the 1..128 the reader form allows) go again after each
+    ' test, so that the server and other parts never meet them.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Exec("DELETE FROM Reader WHERE ReaderTag IN ('D17A','D17B','D17G','C17G','D17K','D17M')")
+    End Sub
 
     <Fact>
     Public Sub Timer_AddEditDelete_RefusesProtectedAndBadTime()
@@ -51,7 +58,7 @@ Public Class JobsTests
         Exec("DELETE FROM Timezone WHERE TZTag IN ('TZ17A','TZ17B')")
         Exec("INSERT INTO Timezone VALUES ('TZ17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A')")
         Exec("INSERT INTO Timezone VALUES ('TZ17B','T17B','T17B','T17B','T17B','T17B','T17B','T17B','T17B')")
-        AddReader("D17A", "171", "02") : AddReader("D17B", "172", "02")
+        AddReader("D17A", "117", "02") : AddReader("D17B", "118", "02")
         Exec("DELETE FROM ReaderTimezone WHERE ReaderTag IN ('D17A','D17B')")
         Exec("DELETE FROM ReaderTimer WHERE ReaderTag IN ('D17A','D17B')")
         Exec("INSERT INTO ReaderTimezone VALUES ('D17A','03','TZ17A')")
@@ -77,7 +84,7 @@ Public Class JobsTests
     <Fact>
     Public Sub GAPB_DoorAndCarParkGroup_ListsBothKinds_AndCarParkModeIsFound()
         StartAnswering()
-        AddReader("D17G", "173", "02") : AddReader("C17G", "174", "03")
+        AddReader("D17G", "119", "02") : AddReader("C17G", "120", "03")
         Dim f As New frmGAPB.frmGAPB With {.DBPath = Server, .User = "t17", .GAPB = New ArrayList From {"GAP10", "GAP20", "GAP30"},
             .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ",
             .QueryCtrlType_D = " (ControllerType = '01' OR ControllerType = '02' OR ControllerType = '05' OR ControllerType = '08' )",
@@ -89,7 +96,7 @@ Public Class JobsTests
         Assert.Contains("D17G", items)
         Assert.Contains("C17G", items)
         f.Mode = "Door"
-        Invoke(f, "GetGroupMode", "174")
+        Invoke(f, "GetGroupMode", "120")
         Assert.Equal("CP", f.Mode)
         f.Close()
     End Sub
@@ -119,7 +126,7 @@ Public Class JobsTests
     <Fact>
     Public Sub Block_SendsCCD_ThroughCallersSendCmd()
         StartAnswering()
-        AddReader("D17K", "175", "02")
+        AddReader("D17K", "121", "02")
         Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17K'")
         Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17K', 'D17K', '03')")
         Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17K'")
@@ -151,7 +158,7 @@ Public Class JobsTests
     <Fact>
     Public Sub ManualExpiry_SendsExpiredCardToItsDoor()
         StartAnswering()
-        AddReader("D17M", "176", "02")
+        AddReader("D17M", "122", "02")
         Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17M'")
         Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17M', 'D17M', '03')")
         Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17M'")
