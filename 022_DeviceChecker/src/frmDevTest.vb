@@ -286,6 +286,9 @@ Public Class frmDevTest
                     SendToServer(QueueCmd.Dequeue)
                 End While
             End If
+            ' The reply comes in through wskConn_DataArrival on this thread, which clears the
+            ' flags so that the next queued unit goes out.
+            System.Windows.Forms.Application.DoEvents()
         End While
     End Sub
 
@@ -344,6 +347,8 @@ Public Class frmDevTest
                 ' text sent in Protocol are ignored without being displayed.
                 If InStr(StrBuffer, "SDI", CompareMethod.Binary) > 0 Then
                     ProcessData(StrBuffer)
+                    SndCmd = False
+                    WaitReply = False
                 End If
             End If
 

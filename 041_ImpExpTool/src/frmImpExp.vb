@@ -317,6 +317,7 @@ Public Class frmImpExp
                     sCardNo = String.Format("{0:0000000000}", CInt(sCardNo))
                     If CDbl(sCardNo) > 16777215 Then
                         TotalFail = TotalFail + 1
+                        Exit Sub
                     End If
                 End If
             Else
@@ -346,7 +347,7 @@ Public Class frmImpExp
                 End If
             End If
 
-            If ImportPersonnelToDB(sStaffNo, sName, sPostTag, sDeptTag) = False Then
+            If ImportPersonnelToDB(sStaffNo, sName, sPostTag, sDeptTag, sDateJoined) = False Then
                 PersonnelFail = PersonnelFail + 1
             End If
 
@@ -394,7 +395,7 @@ Public Class frmImpExp
                     Replace(ExpDate, "'", "''") & "', '" & _
                     Replace(AccTag, "'", "''") & "', '" & _
                     Replace(LiftAccTag, "'", "''") & "', '" & _
-                    "USR" & "', '" & _
+                    Replace(CardType, "'", "''") & "', '" & _
                     "000000" & "', '" & _
                     SkipAPB & "', '" & _
                     "0" & "', '" & _
@@ -428,7 +429,7 @@ Public Class frmImpExp
         End Try
     End Function
 
-    Private Function ImportPersonnelToDB(ByVal StaffNo As String, ByVal Name As String, ByVal sPost As String, ByVal sDept As String) As Boolean
+    Private Function ImportPersonnelToDB(ByVal StaffNo As String, ByVal Name As String, ByVal sPost As String, ByVal sDept As String, ByVal DateJoined As String) As Boolean
 
         Dim sSql As String
         Dim SQL As New clsDB.clsDatabase
@@ -467,11 +468,11 @@ Public Class frmImpExp
             sSql = "IF (SELECT COUNT(*) FROM Personnel WHERE StaffNo = '" & StaffNo & "')=0 " & _
                    "BEGIN INSERT INTO Personnel VALUES ('" & _
                    StaffNo & "', '" & _
-                   Name & "', '" & DateTime.Now.ToString("yyyyMMdd") & "', " & _
+                   Name & "', '', " & _
                    "'', '', '', '', '', '" & _
                    sDeptTag & "', '" & _
                    sPostTag & "', '" & _
-                   DateTime.Now.ToString("yyyyMMdd") & "', '', '1') END"
+                   Replace(DateJoined, "'", "''") & "', '', '1') END"
 
 
             Flag = False
@@ -738,7 +739,7 @@ Public Class frmImpExp
             ExpFileName = sfdExpCard.FileName
 
             If My.Computer.FileSystem.FileExists(ExpFileName) Then
-                If MsgBox("File already exist, do you want to overwrite?", MsgBoxStyle.Question, "File Exists") = MsgBoxResult.Ok Then
+                If MsgBox("File already exist, do you want to overwrite?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "File Exists") = MsgBoxResult.Yes Then
                     DeleteExistingFile = True
                 Else
                     ExportToLocation = False
@@ -1143,6 +1144,8 @@ Public Class frmImpExp
                 For i = 0 To DataList.Count - 1
 
                     RecordText = DataList(i).ToString
+                    ' Written comma-separated like the car-park branch, so the file can be imported again.
+                    RecordText = RecordText.Replace("|", ",")
 
                     SW.WriteLine(RecordText)
 

@@ -69,7 +69,7 @@ Public Class frmSelExpTransType
                     TransTypeList.RemoveAt(TransTypeList.IndexOf(CStr(TransIndex)))
                 End If
             ElseIf AddRemove = 1 Then
-                If TransTypeList.IndexOf(CStr(TransIndex)) <= 0 Then
+                If TransTypeList.IndexOf(CStr(TransIndex)) < 0 Then
                     TransTypeList.Add(CStr(TransIndex))
                 End If
             End If

@@ -125,6 +125,9 @@ Public Class ServerTests
     Public Sub ExpiredCardIsRemovedFromTheUnitsOnce()
         UseDb()
         Try
+            ' A unit of its own to remove the card from (the card goes from every Reader).
+            Assert.True(MSvr2.DBCommand("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, CardDatabase, CardPIN, DoorSensor, FloorPlan) " &
+                                        "VALUES ('T46X', '09', '01', '0', '05', '00', '0', '00', '0', '0', '0', '0', '0', '')"))
             Assert.True(MSvr2.DBCommand("INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, LiftAccTag, CardType, TmpCardNo, SkipAPB, SendBit, ExpiryCheckBit, IMX_Mgmt, Blocked) VALUES ('990001', '', '', '20200101', '20200102', '', '', '', '', '0', 1, 0, '0', '0')"))
             MSvr2.DBCommand("UPDATE SystemInformation SET CardExpDateCheck = '1', CardExpDateLastCheck = '20200101'")
             MSvr2.LoadAutoExpiryCardCheckingValues()
@@ -136,6 +139,7 @@ Public Class ServerTests
             Assert.DoesNotContain(QueuedCommands(), Function(c) c.EndsWith("CCD990001"))
         Finally
             MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo = '990001'")
+            MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag = 'T46X'")
             MSvr2.DBCommand("UPDATE SystemInformation SET CardExpDateCheck = '0'")
         End Try
     End Sub
