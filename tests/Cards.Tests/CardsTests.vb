@@ -7,29 +7,29 @@ Imports System.Text.RegularExpressions
 Public Class CardsTests
     Private Const Server As String = "127.0.0.1"
 
-    Private Shared Sub Exec(sql As String)
+    Friend Shared Sub Exec(sql As String)
         Dim db As New clsDB.clsDatabase
         db.DBServer = Server
         Assert.True(db.ExecuteSQLCommand(sql), sql)
     End Sub
 
-    Private Shared Function Rows(sql As String) As ArrayList
+    Friend Shared Function Rows(sql As String) As ArrayList
         Dim db As New clsDB.clsDatabase, r As New ArrayList
         db.DBServer = Server
         Assert.True(db.ExecuteSQLQuery(sql, r), sql)
         Return r
     End Function
 
-    Private Shared Function Invoke(o As Object, name As String, ParamArray args As Object()) As Object
+    Friend Shared Function Invoke(o As Object, name As String, ParamArray args As Object()) As Object
         Return o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(f As Form, name As String) As T
+    Friend Shared Function Ctl(Of T As Control)(f As Form, name As String) As T
         Return DirectCast(f.Controls.Find(name, True)(0), T)
     End Function
 
     ' One door reader (unit 141) in access group T14ACC, set 03.
-    Private Shared Sub MakeDoor()
+    Friend Shared Sub MakeDoor()
         Cleanup()
         Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
              "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
@@ -38,7 +38,7 @@ Public Class CardsTests
         Exec("INSERT INTO ReaderTimezone (ReaderTag, SetNo, TZTag) VALUES ('T14D', '03', 'T14TZ')")
     End Sub
 
-    Private Shared Sub Cleanup()
+    Friend Shared Sub Cleanup()
         Exec("DELETE FROM Reader WHERE ReaderTag = 'T14D'")
         Exec("DELETE FROM Accessibility WHERE AccTag = 'T14ACC'")
         Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'T14D'")
@@ -46,7 +46,7 @@ Public Class CardsTests
         Exec("DELETE FROM CardLocation WHERE CardNo LIKE '914%'")
     End Sub
 
-    Private Shared Sub AddCardRow(cardNo As String)
+    Friend Shared Sub AddCardRow(cardNo As String)
         Exec("INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, LiftAccTag, CardType, TmpCardNo, SkipAPB, SendBit, ExpiryCheckBit, IMX_Mgmt, Blocked) " &
              "VALUES ('" & cardNo & "', 'T14S1', '1234', '20240101', '20991231', 'T14ACC', '', 'USR', '', '1', '0', '0', '0', '0')")
     End Sub
