@@ -385,17 +385,19 @@ Public Class frmDevTest
 
     Private Sub ProcessData(ByVal Data As String)
         ' Only replies of exactly 27 characters count as success. The first two characters are the
-        ' logical unit number, and characters 7 to 27 are the 21-character device information. Any
-        ' other length marks the last sent unit (CurrentUnit) as failed.
+        ' unit number, 3 to 4 the model, 5 to 7 "SDI", and 8 to 27 the 20-character device information. Any
+        ' other length marks the last sent unit (CurrentUnit) as failed. The server's reply carries
+        ' "," & the unit's terminal-server address & CR after those 27 characters.
+        If InStr(Data, ",") > 0 Then Data = Data.Substring(0, InStr(Data, ",") - 1)
         If Data.Length = 27 Then
             Dim msg As String
             ' The two-character prefix is converted to Integer. A non-numeric prefix throws, and
             ' wskConn_DataArrival catches and logs the error.
             Dim DevNum As Integer = GetDevUnitNo(Mid(Data, 1, 2))
 
-            msg = Mid(Data, 7, 21)
-            ' The 21 characters are split into 9, 6 and 4 characters joined by two spaces each,
-            ' giving 23 characters. Characters 20 and 21 of the block are dropped.
+            msg = Mid(Data, 8, 20)
+            ' The 20 characters are split into 9, 6 and 4 characters joined by two spaces each,
+            ' giving 23 characters. Character 20 of the block is dropped.
             msg = Mid(msg, 1, 9) & "  " & Mid(msg, 10, 6) & "  " & Mid(msg, 16, 4)
             DisplayResultMessage(DevNum, True, msg)
         Else            'Reading cannot be obtained

@@ -81,4 +81,35 @@ Friend Module Kit
             tmr.Dispose()
         End Sub
     End Class
+    ''' <summary>Answers Mono's open/save file dialogs while a modal loop runs: types the next path
+    ''' into the dialog's file-name box and presses its Open/Save button (the dialog's own accept code).</summary>
+    Friend NotInheritable Class FileDialogAnswerer
+        Implements IDisposable
+        Public ReadOnly Titles As New List(Of String)
+        Private ReadOnly paths As New Queue(Of String)
+        Private WithEvents tmr As New Timer With {.Interval = 100}
+        Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Public Sub New(ParamArray files As String())
+            For Each p In files
+                paths.Enqueue(p)
+            Next
+            tmr.Start()
+        End Sub
+        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+            If paths.Count = 0 Then Return
+            For Each f As Form In Application.OpenForms
+                If f.GetType().Name <> "DialogForm" OrElse Not f.Visible Then Continue For
+                Dim dlg = TryCast(f.GetType().GetField("owner", Flags).GetValue(f), FileDialog)
+                If dlg Is Nothing Then Continue For
+                Titles.Add(f.Text)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dlg), ComboBox).Text = paths.Dequeue()
+                GetType(FileDialog).GetMethod("OnClickOpenSaveButton", Flags).Invoke(dlg, {Nothing, EventArgs.Empty})
+                Exit For
+            Next
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmr.Stop()
+            tmr.Dispose()
+        End Sub
+    End Class
 End Module

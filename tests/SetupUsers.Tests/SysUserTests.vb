@@ -100,4 +100,43 @@ Public Class SysUserTests
             f.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub SystemUserReportHoldsTheUsers()
+        Kit.Exec("DELETE FROM SystemUser WHERE Username IN ('t35r1','t35r2')")
+        Kit.Exec("INSERT INTO SystemUser VALUES ('t35r1', 'Report One', 'pw', 'Administrator', 'r')",
+                 "INSERT INTO SystemUser VALUES ('t35r2', 'Report Two', 'pw', 'Administrator', 'r')")
+        Dim f = Open()
+        Dim rows As List(Of String) = Nothing, caption As String = Nothing
+        ' The toolbar's Report opens 033's viewer modally; its sort form is viewed with its defaults
+        ' (all users), then the viewer's grid is read and the viewer closed.
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 For Each o As Form In Application.OpenForms
+                                     If Not o.Visible Then Continue For
+                                     If o.GetType().Name = "frmRptSort" Then
+                                         CType(o.Controls.Find("btnRptSort_View", True)(0), Button).PerformClick() : Return
+                                     End If
+                                     If o.GetType().Name = "frmReportViewer" AndAlso o.Text.StartsWith("Report :") Then
+                                         caption = o.Text
+                                         Dim g = CType(o.Controls.Find("VelraVikDataSet_SystemUser", True)(0), DataGridView)
+                                         rows = (From r As DataGridViewRow In g.Rows Where Not r.IsNewRow
+                                                 Select String.Join("|", From c As DataGridViewCell In r.Cells Select Convert.ToString(c.Value).Trim())).ToList()
+                                         o.Close() : Return
+                                     End If
+                                 Next
+                             End Sub
+        Try
+            tmr.Start()
+            Kit.Ctl(Of ToolStripButton)(f, "TsReport").PerformClick()
+            tmr.Stop()
+            Assert.NotNull(rows)
+            Assert.Contains(rows, Function(r) r.StartsWith("t35r1|Report One|"))
+            Assert.Contains(rows, Function(r) r.StartsWith("t35r2|Report Two|"))
+            Assert.Contains(rows, Function(r) r.StartsWith("admin|"))
+        Finally
+            tmr.Dispose()
+            f.Dispose()
+            Kit.Exec("DELETE FROM SystemUser WHERE Username IN ('t35r1','t35r2')")
+        End Try
+    End Sub
 End Class

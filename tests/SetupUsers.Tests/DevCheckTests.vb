@@ -1,0 +1,78 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+
+' 022 device checker (frmDevTest, through the Winsock stand-in): two units of the controller stand-in
+' (127.0.0.122:4001) tested through a small loopback stand-in of the server's client port
+' (127.0.0.1:18444). It passes each "3,NNSDI" on to the unit as "$NN1IF" and answers in the server's
+' SDI reply format (hex unit, model, "SDI", the unit's 20 information characters, ",", address, CR).
+Public Class DevCheckTests
+    Private Const TsAddress As String = "127.0.0.122"
+
+    Private Shared Sub ServerPort(l As TcpListener)
+        Try
+            Using c = l.AcceptTcpClient(), dev As New TcpClient(TsAddress, ControllerSim.TerminalServer.Port)
+                Dim s = c.GetStream(), d = dev.GetStream()
+                Dim line As New StringBuilder
+                Dim b(0) As Byte
+                Do While s.Read(b, 0, 1) = 1
+                    If b(0) <> 13 Then line.Append(ChrW(b(0))) : Continue Do
+                    Dim unit = line.ToString().Substring(2, 2)
+                    line.Clear()
+                    Dim q = Encoding.ASCII.GetBytes("$" & unit & "1IF" & vbCr)
+                    d.Write(q, 0, q.Length)
+                    Dim r As New StringBuilder
+                    Do While d.Read(b, 0, 1) = 1 AndAlso b(0) <> 13
+                        r.Append(ChrW(b(0)))
+                    Loop
+                    Dim a = Encoding.ASCII.GetBytes(CInt(unit).ToString("X2") & "01SDI" & r.ToString().Substring(6, 20) & "," & TsAddress & vbCr)
+                    s.Write(a, 0, a.Length)
+                Loop
+            End Using
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Shared Function Box(f As Form, panel As String, tag As String) As TextBox
+        Return Kit.Ctl(Of Panel)(f, panel).Controls.OfType(Of TextBox)().Single(Function(t) CStr(t.Tag) = tag)
+    End Function
+
+    Private Shared Function WaitFor(cond As Func(Of Boolean)) As Boolean
+        Dim until = DateTime.Now.AddSeconds(15)
+        Do Until cond() OrElse DateTime.Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return cond()
+    End Function
+
+    <Fact>
+    Public Sub TwoUnitsAreTestedAndTheirAnswersShown()
+        Dim sim As New ControllerSim.Simulator()
+        sim.Add(TsAddress & "=1:01,2:01")
+        sim.Start()
+        Dim l As New TcpListener(IPAddress.Loopback, 18444)
+        l.Start()
+        Dim th As New Threading.Thread(Sub() ServerPort(l)) With {.IsBackground = True}
+        th.Start()
+        Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
+        Try
+            Using mb As New MsgBoxAnswerer()
+                f.Show()
+                Assert.True(WaitFor(Function() Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text = "Connected..."), String.Join("; ", mb.Texts))
+            End Using
+            Kit.Ctl(Of CheckBox)(f, "chkDevUNo01").Checked = True
+            Kit.Ctl(Of CheckBox)(f, "chkDevUNo02").Checked = True
+            Kit.Ctl(Of Button)(f, "btnTest").PerformClick()
+            Dim shown = Function() String.Join(" ; ", Kit.Ctl(Of Panel)(f, "pnlBus1").Controls.OfType(Of TextBox)().Select(Function(t) CStr(t.Tag) & "=" & t.Text))
+            Assert.True(WaitFor(Function() Box(f, "pnlBus1", "Stat01").Text = "Successful..." AndAlso Box(f, "pnlBus1", "Stat02").Text = "Successful..."), shown())
+            Assert.Equal("DAC100200  010124  0001", Box(f, "pnlBus1", "Info01").Text)
+            Assert.Equal("DAC100200  010124  0002", Box(f, "pnlBus1", "Info02").Text)
+            Assert.Equal("Ready...", Box(f, "pnlBus1", "Stat03").Text)
+        Finally
+            f.Dispose()
+            l.Stop()
+            sim.Stop()
+        End Try
+    End Sub
+End Class
