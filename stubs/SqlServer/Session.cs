@@ -24,6 +24,7 @@ sealed class Session
     Dictionary<string, object> args = new(StringComparer.OrdinalIgnoreCase);
     TdsResponse resp;
     (string Table, List<string> Columns)? bulk;
+    readonly Dictionary<string, bool> ordTables = new();
 
     public Session(Stream s, Settings cfg) { io = new TdsStream(s); this.cfg = cfg; }
 
@@ -176,7 +177,7 @@ sealed class Session
 
     void Reset()
     {
-        noCount = fmtOnly = false; bulk = null;
+        noCount = fmtOnly = false; bulk = null; ordTables.Clear();
         if (database != loginDb) { db.ChangeDatabase(loginDb); database = loginDb; }
     }
 
@@ -304,7 +305,7 @@ sealed class Session
                 break;
             case SelectStatement sel:
                 {
-                    string sql = Translator.Sql(sel, true);
+                    string sql = Translator.Sql(sel, true, HasOrd);
                     if (fmtOnly) sql = "SELECT * FROM (" + sql + ") AS fmt LIMIT 0";
                     Query(sql);
                     break;
@@ -338,8 +339,20 @@ sealed class Session
     void Run(string sql, ushort? cmd)
     {
         using var c = Cmd(sql);
+        if (cmd == null) ordTables.Clear();
         int n = c.ExecuteNonQuery();
         resp.StatementDone(cmd ?? 0, cmd.HasValue && !noCount ? n : null);
+    }
+
+    /// <summary>Whether the table has the hidden insertion-order column (cached until the session's next DDL or reset).</summary>
+    bool HasOrd(SchemaObjectName n)
+    {
+        if (n.SchemaIdentifier?.Value?.ToLowerInvariant() is "information_schema" or "sys") return false;
+        string dbName = n.DatabaseIdentifier?.Value ?? database, key = (dbName + "." + n.BaseIdentifier.Value).ToLowerInvariant();
+        if (!ordTables.TryGetValue(key, out bool has))
+            ordTables[key] = has = Convert.ToInt32(Scalar("SELECT COUNT(*) FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = @v0 AND TABLE_NAME = @v1 AND COLUMN_NAME = @v2",
+                dbName.ToLowerInvariant(), n.BaseIdentifier.Value, Translator.Ord)) > 0;
+        return has;
     }
 
     void Query(string sql, params object[] vals)
@@ -447,7 +460,7 @@ sealed class Session
                     var table = new TSql160Parser(true).ParseSchemaObjectName(new StringReader(A(0)), out _)?.BaseIdentifier.Value ?? A(0);
                     Query("SELECT ORDINAL_POSITION AS colid, COLUMN_NAME AS name, CAST(NULL AS BINARY(5)) AS tds_collation, " +
                           "CASE WHEN CHARACTER_SET_NAME IS NULL THEN NULL ELSE 'SQL_Latin1_General_CP1_CI_AS' END AS collation_name " +
-                          "FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @v0 ORDER BY ORDINAL_POSITION", table);
+                          "FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @v0 AND COLUMN_NAME <> @v1 ORDER BY ORDINAL_POSITION", table, Translator.Ord);
                     break;
                 }
             default: throw new TdsException(2812, $"Could not find stored procedure '{name}'.");

@@ -10,11 +10,16 @@ sealed class Translator
 {
     /// <summary>Marks, in a column alias, a result column SQL Server would send unnamed or as int.</summary>
     public const string NoName = "__noname__", AsInt = "__asint__";
+    /// <summary>The hidden column that numbers a table's rows in insertion order (tables without IDENTITY).</summary>
+    public const string Ord = "__ord";
     readonly StringBuilder sb = new();
+    Func<SchemaObjectName, bool> hasOrd;
 
-    public static string Sql(TSqlFragment f, bool topLevelSelect = false)
+    /// <summary>hasOrd tells whether a table has the Ord column; a top-level single-table ORDER BY then
+    /// sorts ties by it, in the insertion order SQL Server's heap scans return them in.</summary>
+    public static string Sql(TSqlFragment f, bool topLevelSelect = false, Func<SchemaObjectName, bool> hasOrd = null)
     {
-        var t = new Translator();
+        var t = new Translator { hasOrd = hasOrd };
         if (f is SelectStatement s) t.Select(s, topLevelSelect);
         else if (f is TSqlStatement) t.Statement(f);
         else t.Expr(f);
@@ -36,7 +41,9 @@ sealed class Translator
             case UpdateStatement u: Update(u.UpdateSpecification); break;
             case DeleteStatement d: Delete(d.DeleteSpecification); break;
             case CreateTableStatement c:
-                W("CREATE TABLE "); Name(c.SchemaObjectName); W(" ("); TableDef(c.Definition, false); W(")"); break;
+                W("CREATE TABLE "); Name(c.SchemaObjectName); W(" ("); TableDef(c.Definition, false);
+                if (!c.Definition.ColumnDefinitions.Any(x => x.IdentityOptions != null)) W($", {Q(Ord)} BIGINT NOT NULL AUTO_INCREMENT INVISIBLE UNIQUE KEY");
+                W(")"); break;
             case AlterTableAddTableElementStatement a:
                 W("ALTER TABLE "); Name(a.SchemaObjectName); W(" "); TableDef(a.Definition, true); break;
             case AlterTableAlterColumnStatement a:
@@ -226,6 +233,12 @@ sealed class Translator
                     _ => " INTERSECT "
                 });
                 Query(b.SecondQueryExpression, false);
+                // SQL Server binds a qualified ORDER BY column (T.col) of a UNION to the first
+                // SELECT's column; MariaDB takes only the result's column name there.
+                if (q.OrderByClause != null)
+                    foreach (var e in q.OrderByClause.OrderByElements)
+                        if (e.Expression is ColumnReferenceExpression c && c.MultiPartIdentifier?.Identifiers.Count > 1)
+                            while (c.MultiPartIdentifier.Identifiers.Count > 1) c.MultiPartIdentifier.Identifiers.RemoveAt(0);
                 break;
             default: throw No(q);
         }
@@ -257,6 +270,9 @@ sealed class Translator
         }
         if (s.HavingClause != null) { W(" HAVING "); Expr(s.HavingClause.SearchCondition); }
         OrderBy(s.OrderByClause);
+        if (top && s.OrderByClause != null && s.UniqueRowFilter != UniqueRowFilter.Distinct && s.GroupByClause == null
+            && s.FromClause?.TableReferences is [NamedTableReference n] && hasOrd?.Invoke(n.SchemaObject) == true)
+            W(", " + Q(n.Alias?.Value ?? n.SchemaObject.BaseIdentifier.Value) + "." + Q(Ord));
         Top(s.TopRowFilter);
     }
 
@@ -329,7 +345,7 @@ sealed class Translator
     /// <summary>SQL Server's catalog views, as far as the parts read them, over MariaDB's own.</summary>
     static string Catalog(string name) => name switch
     {
-        "information_schema.columns" => "SELECT * FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE()",
+        "information_schema.columns" => "SELECT * FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND COLUMN_NAME <> '" + Ord + "'",
         "information_schema.tables" => "SELECT TABLE_CATALOG, TABLE_SCHEMA, TABLE_NAME, CASE TABLE_TYPE WHEN 'VIEW' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM information_schema.TABLES WHERE TABLE_SCHEMA = DATABASE()",
         "information_schema.views" => "SELECT * FROM information_schema.VIEWS WHERE TABLE_SCHEMA = DATABASE()",
         "information_schema.view_table_usage" => "SELECT TABLE_SCHEMA AS VIEW_CATALOG, TABLE_SCHEMA AS VIEW_SCHEMA, TABLE_NAME AS VIEW_NAME FROM information_schema.VIEWS WHERE TABLE_SCHEMA = DATABASE()",

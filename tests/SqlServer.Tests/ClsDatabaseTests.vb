@@ -44,6 +44,32 @@ Public Class ClsDatabaseTests
     End Sub
 
     <Fact>
+    Public Sub OrderByKeepsInsertionOrderAmongTies()
+        ' 037 places the rows of a work schedule set by position: SQL Server returns the rows that tie
+        ' on the sort key in the order they were inserted.
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Order", "SetNo nvarchar(2) NOT NULL, DayName nvarchar(3)")
+        Try
+            Dim days As String() = {"Mon", "Tue", "Wed", "Thu", "Fri", "Sat", "Sun", "Hol"}
+            For Each d As String In days
+                Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Order VALUES ('2', '" & d & "'), ('1', '" & d & "')"))
+            Next
+            Dim rows As New ArrayList
+            Assert.True(db.ExecuteSQLQuery("SELECT SetNo, DayName FROM StandInT_Order ORDER BY SetNo", rows))
+            Assert.Equal(days.Select(Function(d) "1|" & d & "|").Concat(days.Select(Function(d) "2|" & d & "|")).ToArray(), rows.Cast(Of String).ToArray())
+            ' The column that keeps the order stays out of SELECT * and information_schema.columns.
+            Dim ds As New DataSet
+            Assert.True(db.ExecuteSQLTable("SELECT * FROM StandInT_Order", ds))
+            Assert.Equal(2, ds.Tables(0).Columns.Count)
+            rows.Clear()
+            Assert.True(db.ExecuteSQLQuery("SELECT COUNT(*) FROM information_schema.columns WHERE table_name = 'StandInT_Order'", rows))
+            Assert.Equal("2|", rows(0))
+        Finally
+            db.ExecuteSQLCommand("DROP TABLE StandInT_Order")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TableFillsTypedColumns()
         Dim db As clsDB.clsDatabase = NewDb()
         Recreate("StandInT_Types", "Tag nchar(5), N int, Small smallint, Big bigint, Tiny tinyint, Flag bit, F float, R real, D datetime, M decimal(10,2), Txt ntext")
