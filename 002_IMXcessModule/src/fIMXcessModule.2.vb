@@ -191,6 +191,27 @@ Partial Public Class fIMXcessModule
         txtUser_Name.Text = dgvUser(1, SelectedRows).Value.ToString
     End Sub
 
+    Private Sub btnUser_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUser_Search.Click
+        ' The search box offers "CardNo | Name" or a name alone (CardInfoList): either gives the card
+        ' number; any other text is matched as card, staff, department or position.
+        Dim Criteria As String = Trim(txtUser_Search.Text)
+        If Criteria = "" Then
+            PopulateCardUserInformation(Nothing)
+            Exit Sub
+        End If
+        If Criteria.Contains(" | ") Then
+            Criteria = Trim(Criteria.Substring(0, Criteria.IndexOf(" | ")))
+        ElseIf CardInfoList IsNot Nothing Then
+            For Each Info As String In CardInfoList
+                If Info IsNot Nothing AndAlso Info.EndsWith(" | " & Criteria) Then
+                    Criteria = Trim(Info.Substring(0, Info.IndexOf(" | ")))
+                    Exit For
+                End If
+            Next
+        End If
+        PopulateCardUserInformation(Criteria)
+    End Sub
+
     Private Sub Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUser_Close.Click, _
         btnView_Close.Click, btnReport_Close.Click, btnMgmt_Close.Click, btnSettings_Close.Click
         ' Every Close button on every tab closes the whole form, not just the tab.

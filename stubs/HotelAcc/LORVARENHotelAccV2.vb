@@ -115,10 +115,16 @@ Friend Class LORVARENHotelAccV2
         Return 0
     End Function
 
-    ' The programming card: date, time, lock release time, a field not given here, then the timer
-    ' and timezone sets as the caller passes them.
+    ' The programming card: date, time, lock release time, a field not given here, then the eight
+    ' timer sets and the eight timezone sets, each 8 characters of the string the caller passes
+    ' (sets not given are written as zeros).
     Public Function ProgramCard_Programming(ByVal CustomerCode As String, ByVal CurrentDate As String, ByVal CurrentTime As String, ByVal LockReleaseTime As String, ByVal Timer As String, ByVal Timezone As String, ByVal Sector As Integer, ByVal WhichEncoder As Byte) As Integer
-        Return Program(CustomerCode, CardType.CardType_Program, "CP," & CurrentDate & "," & CurrentTime & "," & LockReleaseTime & ",," & Timer & "," & Timezone)
+        Return Program(CustomerCode, CardType.CardType_Program, "CP," & CurrentDate & "," & CurrentTime & "," & LockReleaseTime & ",," & Sets(Timer) & "," & Sets(Timezone))
+    End Function
+
+    Private Shared Function Sets(ByVal Data As String) As String
+        Data = (If(Data, "")).PadRight(64, "0"c)
+        Return String.Join(",", Enumerable.Range(0, 8).Select(Function(i) Data.Substring(i * 8, 8)))
     End Function
 
     Public Function ProgramCard_Security(ByVal CustomerCode As String, ByVal Sector As Integer, ByVal WhichEncoder As Byte) As Integer
