@@ -252,7 +252,9 @@ Public Class frmRptViewer_CP
 
     Private Sub frmRptViewer_CP_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Hide first so the empty window is not visible while the query and formatting run. Only a
-        ' successful load calls Show.
+        ' successful load calls Show. Mono raises Shown again on every Show after Hide, so the
+        ' handler unhooks itself to run the report once.
+        RemoveHandler Me.Shown, AddressOf frmRptViewer_CP_Shown
         Me.Hide()
         Select Case WhichReport
             Case 1 : Me.CP_CardsReport(RptQuery)

@@ -36,7 +36,7 @@ Partial Public Class frmMain
             ' The code is matched exactly. Messages beginning "XCCKEY" and "XCCRXS" have "KEY" and
             ' "RXS" here and reach Case Else only because no Case uses those codes. A new Case
             ' "KEY" or "RXS" would take them over.
-            strTransactionCode = Mid(Transaction, 5, 3)
+            strTransactionCode = Mid(Transaction, If(Mid(Transaction, 1, 3) = "XCC", 4, 5), 3)
 
             ' Fields start empty, so a case that never sets one, such as the card number in DRX,
             ' displays an empty value.

@@ -152,4 +152,223 @@ Public Class CarParkTests
             Assert.Equal("0", left.Text)
         End Using
     End Sub
+
+    ' ---- the other jobs: their rows carry the 99002 card prefix, Q02 tags and the date 15 Mar 2001 ----
+    Private Const Day As String = "20010315"
+    Private Shared ReadOnly Expired As String = Date.Today.AddDays(-1).ToString("yyyyMMdd")
+    Private Shared ReadOnly Extended As Date = Date.Today.AddYears(1)
+
+    Private Shared Sub Cleanup()
+        Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99002%'", "DELETE FROM Cards WHERE CardNo LIKE '99002%'",
+             "DELETE FROM Personnel WHERE StaffNo LIKE 'Q02%'", "DELETE FROM Department WHERE DeptTag = 'Q02D'",
+             "DELETE FROM Reader WHERE ReaderTag LIKE 'Q02%'", "DELETE FROM CP_Bay_Group WHERE DevGrpTag LIKE 'Q02%'",
+             "DELETE FROM TransRecord WHERE TransData LIKE '99002%'", "DELETE FROM CP_IncompProcData WHERE CardNo LIKE '99002%'",
+             "DELETE FROM ExtCardExpDateHist WHERE CardNo LIKE '99002%'")
+    End Sub
+
+    ' Two car-park cards held by staff of department Q02D.
+    Private Shared Sub AddTwoCards()
+        Cleanup()
+        Exec("INSERT INTO Department (DeptTag, DeptDesc) VALUES ('Q02D', 'Q02 Dept')")
+        For Each n In {"1", "2"}
+            AddCardHolder("990020" & n, "Q02S" & n, "Q02 Holder " & n, "")
+            Exec("UPDATE Personnel SET DeptTag = 'Q02D' WHERE StaffNo = 'Q02S" & n & "'",
+                 "INSERT INTO CP_Card (CardNo, StartDate, ExpiryDate, Car1, Car2, Car3, ParkingLotNo, SendBit, Description, SkipAPB, Blocked) " &
+                 "VALUES ('990020" & n & "', '20000101', '" & Expired & "', 'WQP" & n & "', '', '', 'Q2L" & n & "', '1', '', '0', '0')")
+        Next
+    End Sub
+
+    Private Shared Sub Pick(ByVal cbo As ComboBox, ByVal text As String)
+        Dim i = cbo.FindStringExact(text)
+        If i >= 0 Then cbo.SelectedIndex = i Else cbo.Text = text
+    End Sub
+
+    ' The info tab, where the bay board and the reports are.
+    Private Shared Sub InfoTab(ByVal frm As Form)
+        Ctl(Of TabControl)(frm, "tabCPark").SelectedTab = CType(Member(frm, "tpgCP_Info"), TabPage)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Listed(ByVal grid As DataGridView) As List(Of String)
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value).Trim).ToList()
+    End Function
+
+    ' Search by car plate lists only the card that has the plate.
+    <Fact>
+    Public Sub SearchByCarPlateListsTheCard()
+        AddTwoCards()
+        Try
+            Using mb As New MsgBoxAnswerer(), frm = Open(New List(Of String), "0")
+                Click(frm, "tsmiCP_SearchCard")
+                Ctl(Of RadioButton)(frm, "Rbtn_CarPlate").Checked = True
+                Ctl(Of TextBox)(frm, "txtSearch").Text = "WQP2"
+                Ctl(Of Button)(frm, "BtnSearch_CarPark").PerformClick()
+                Assert.Equal({"9900202"}, Listed(Ctl(Of DataGridView)(frm, "dgvCP_Info")))
+                Assert.Equal("9900202", Ctl(Of TextBox)(frm, "txtCP_CardNo").Text.Trim)
+            End Using
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' Remove a range of cards from the ticked car-park unit: one CCD per card through SndRemCardCmd.
+    <Fact>
+    Public Sub RemoveRangeSendsCcdPerCard()
+        AddTwoCards()
+        AddReader("Q02CP1", "21", "03")
+        Dim sent As New List(Of String)
+        Try
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(sent, "0")
+                Using OnDialog(Of CarPark.frmDownload_CPCard)(
+                    Sub(d)
+                        Ctl(Of RadioButton)(d, "rdoDL_CPCard_Remove").Checked = True
+                        Ctl(Of ComboBox)(d, "cboDL_CPCard_Options").SelectedIndex = 1
+                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_From"), "9900201")
+                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_To"), "9900202")
+                        Dim readers = Ctl(Of CheckedListBox)(d, "clbDL_CPCard_Readers")
+                        readers.SetItemChecked(readers.Items.IndexOf("Q02CP1"), True)
+                        Ctl(Of Button)(d, "btnDL_CPCard_Send").PerformClick()
+                    End Sub)
+                    Click(frm, "tsbtnCP_Upload")
+                End Using
+            End Using
+            Assert.Equal({"3,021CCD9900201", "3,021CCD9900202"}, sent.Where(Function(c) c.StartsWith("3,021")).ToArray())
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' Extend expiry: the date chosen in the extension dialog becomes the card's expiry, and the
+    ' grid shows it once the dialog closes.
+    <Fact>
+    Public Sub ExtendExpiryUpdatesCard()
+        AddTwoCards()
+        Try
+            Using mb As New MsgBoxAnswerer(), frm = Open(New List(Of String), "0")
+                Using OnDialog(Of frmExtension.frmExtDate)(
+                    Sub(d)
+                        Dim g = Ctl(Of DataGridView)(d, "dgvInfo_ExtDate")
+                        g.ClearSelection()
+                        g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "9900201").Selected = True
+                        Ctl(Of RadioButton)(d, "rbtnDate_ExtDate").Checked = True
+                        Ctl(Of DateTimePicker)(d, "dtpEDate_ExtDate").Value = Extended
+                        Ctl(Of Button)(d, "btnSave_ExtDate").PerformClick()
+                    End Sub)
+                    Click(frm, "tsmiCP_ExtExpDate")
+                End Using
+                Dim row = Ctl(Of DataGridView)(frm, "dgvCP_Info").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "9900201")
+                Assert.Contains(Extended.ToString("yyyyMMdd"), String.Join("|", row.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value))))
+            End Using
+            Assert.Equal({Extended.ToString("yyyyMMdd"), Expired}, Rows("SELECT ExpiryDate FROM CP_Card WHERE CardNo LIKE '99002%' ORDER BY CardNo").Select(Function(r) r(0)).ToArray())
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' Bay groups: a new group with one car-park unit is stored as CP_Bay_Group (group, unit number).
+    <Fact>
+    Public Sub BayGroupStoresUnits()
+        Cleanup()
+        AddReader("Q02CP2", "22", "03")
+        ' the board with its group button shows only with the bay counter enabled
+        Dim enabled = Rows("SELECT EnableCPBayCounter FROM SystemInformation")(0)(0)
+        Exec("UPDATE SystemInformation SET EnableCPBayCounter = '1'")
+        Try
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(New List(Of String), "0")
+                InfoTab(frm)
+                Using OnDialog(Of CarPark.frmPBGrpInfo)(
+                    Sub(d)
+                        CType(Member(d, "tsbtnNew"), ToolStripItem).PerformClick()
+                        Ctl(Of TextBox)(d, "txtGrpTag").Text = "Q02GRP"
+                        Pick(Ctl(Of ComboBox)(d, "cboDevice"), "Q02CP2")
+                        Ctl(Of Button)(d, "btnAddDev").PerformClick()
+                        CType(Member(d, "tsbtnSave"), ToolStripItem).PerformClick()
+                    End Sub)
+                    Ctl(Of Button)(frm, "btnCPInfo_CfgPB").PerformClick()
+                End Using
+            End Using
+            Assert.Equal({"Q02GRP,22"}, Rows("SELECT DevGrpTag, DevUnitNo FROM CP_Bay_Group WHERE DevGrpTag LIKE 'Q02%'").Select(Function(r) String.Join(",", r)).ToArray())
+        Finally
+            Exec("UPDATE SystemInformation SET EnableCPBayCounter = '" & enabled & "'")
+            Cleanup()
+        End Try
+    End Sub
+
+    Private Shared Sub AddSwipes()
+        For Each t In {"0800|01", "1700|02", "1800|01"}
+            Exec("INSERT INTO TransRecord (TransDate, TransTime, DevType, DevTag, TransCode, TransData, TransPrio, TransUser, TransTSecond) " &
+                 "VALUES ('" & Day & "', '" & t.Split("|"c)(0) & "', '03', 'Q02CP3', '" & t.Split("|"c)(1) & "', '9900201', '1', 'Q02S1', '00')")
+        Next
+    End Sub
+
+    ' Processing a day pairs the car-park in/out swipes: 08:00-17:00 complete, the 18:00 entry incomplete.
+    <Fact>
+    Public Sub ProcessIncompleteRecordsPairsSwipes()
+        AddTwoCards()
+        AddSwipes()
+        Try
+            Using mb As New MsgBoxAnswerer(), frm = Open(New List(Of String), "0")
+                InfoTab(frm)
+                Using OnDialog(Of CarPark.frmProcessIncompleteRecords)(
+                    Sub(d)
+                        CType(d.Controls.Find("mtcDaily_Date", True)(0), MonthCalendar).SetDate(New Date(2001, 3, 15))
+                        Ctl(Of Button)(d, "btnProcess").PerformClick()
+                    End Sub)
+                    Ctl(Of Button)(frm, "btnCP_IncompProcData_Process_Data").PerformClick()
+                End Using
+            End Using
+            Assert.Equal({"20010315,Q02S1,9900201,00080000,00170000,0", "20010315,Q02S1,9900201,00180000,,1"},
+                         Rows("SELECT SDate, StaffNo, CardNo, VInTime, VOutTime, Status FROM CP_IncompProcData WHERE CardNo LIKE '99002%' ORDER BY VInTime").Select(Function(r) String.Join(",", r)).ToArray())
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' The three reports open in frmRptViewer_CP with the rows their filters pick: cards, activity, incomplete records.
+    <Fact>
+    Public Sub ReportsHoldTheirRows()
+        AddTwoCards()
+        AddSwipes()
+        Exec("INSERT INTO CP_IncompProcData VALUES ('" & Day & "', 'Q02S1', '9900201', '00180000', '', '1', '')")
+        Dim counts As New List(Of String)
+        Try
+            Using mb As New MsgBoxAnswerer(), frm = Open(New List(Of String), "0")
+                InfoTab(frm)
+                Dim d15 = New Date(2001, 3, 15)
+                Dim sel = Ctl(Of ComboBox)(frm, "cboCPRpt_RptSelect")
+                For i = 0 To 2
+                    sel.SelectedIndex = i
+                    Select Case i
+                        Case 0
+                            Ctl(Of CheckBox)(frm, "chkCPRpt_CardRpt_Dept").Checked = True
+                            Pick(Ctl(Of ComboBox)(frm, "cboCPRpt_CardRpt_SDept"), "Q02 Dept")
+                            Pick(Ctl(Of ComboBox)(frm, "cboCPRpt_CardRpt_EDept"), "Q02 Dept")
+                        Case 1
+                            Ctl(Of DateTimePicker)(frm, "dtpCPRpt_ActSelect_SDate").Value = d15
+                            Ctl(Of DateTimePicker)(frm, "dtpCPRpt_ActSelect_EDate").Value = d15
+                            Ctl(Of CheckBox)(frm, "chkCPRpt_CardNo").Checked = True
+                            Pick(Ctl(Of ComboBox)(frm, "cboCPRpt_SCardNo"), "9900201")
+                            Pick(Ctl(Of ComboBox)(frm, "cboCPRpt_ECardNo"), "9900201")
+                        Case 2
+                            Ctl(Of DateTimePicker)(frm, "dtpCP_IncompProcData_SDate_F").Value = d15
+                            Ctl(Of DateTimePicker)(frm, "dtpCP_IncompProcData_SDate_T").Value = d15
+                            Ctl(Of CheckBox)(frm, "chkCP_IncompProcData_CardNo").Checked = True
+                            Pick(Ctl(Of ComboBox)(frm, "cboCP_IncompProcData_CardNo_F"), "9900201")
+                            Pick(Ctl(Of ComboBox)(frm, "cboCP_IncompProcData_CardNo_T"), "9900201")
+                    End Select
+                    Using OnDialog(Of CarPark.frmRptViewer_CP)(
+                        Sub(v)
+                            Dim rv = CType(Member(v, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer)
+                            Dim src = CType(rv.LocalReport.DataSources(0).Value, BindingSource)
+                            counts.Add(rv.LocalReport.ReportEmbeddedResource & "=" & src.Count)
+                        End Sub)
+                        Ctl(Of Button)(frm, "btnCPRpt_ViewRpt").PerformClick()
+                    End Using
+                Next
+            End Using
+            Assert.Equal({"CarPark.rptCP_CardCust.rdlc=2", "CarPark.rptActivity.rdlc=3", "CarPark.CP_IncompProcData.rdlc=1"}, counts)
+        Finally
+            Cleanup()
+        End Try
+    End Sub
 End Class
