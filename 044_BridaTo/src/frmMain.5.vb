@@ -363,6 +363,8 @@ Partial Public Class frmMain
             If ds.Tables(0).Rows.Count > 0 Then
                 Dim i As Integer
                 For i = 0 To ds.Tables(0).Rows.Count - 1
+                    ' The outer join also returns terminal servers that no mapped reader uses.
+                    If ds.Tables(0).Rows(i).Item(2) Is DBNull.Value Then Continue For
                     UnitNo.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(0))))
                     FloorPlanTag.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(1))))
                     ReaderTag.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(2))))

@@ -85,9 +85,9 @@ Partial Public Class frmMain
 
 
             If CurrentFlrPlanMode = "N" Then
-                ' Nodes(key) gives Nothing for an unknown key, and IndexOf(Nothing) is -1, so only
-                ' an existing tag blocks a new map. Edit mode skips the check and overwrites.
-                If Not tvMain_Map.Nodes.IndexOf(tvMain_Map.Nodes(txtMain_TV_MapID.Text)) < 0 Then
+                ' Nodes(key) gives Nothing for an unknown key (Mono's IndexOf(Nothing) finds an empty
+                ' slot), so only an existing tag blocks a new map. Edit mode skips the check and overwrites.
+                If tvMain_Map.Nodes(txtMain_TV_MapID.Text) IsNot Nothing Then
                     MsgBox("Floor plan is already been used! Please use another tag name.", MsgBoxStyle.Exclamation, "")
                     Exit Sub
                 End If
