@@ -180,8 +180,10 @@ Partial Public Class fIMXcessModule
     Private Sub dgvUser_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvUser.SelectionChanged
         Dim SelectedRows As Integer
 
-        ' This skips the selection events raised while the grid is being rebound or cleared.
-        If RefreshCardData Then Exit Sub
+        ' This skips the selection events raised while the grid is being rebound or cleared, and
+        ' those Mono raises with no cell selected (on a click, before the new row is selected, and
+        ' when the grid is disposed).
+        If RefreshCardData OrElse dgvUser.SelectedCells.Count = 0 Then Exit Sub
 
         SelectedRows = dgvUser.SelectedCells(0).RowIndex
         ' Column 0 is the card number and column 1 the name, following the column order of the

@@ -393,10 +393,11 @@ Partial Public Class fIMXcessModule
 
         ' While RefreshCardData is set, selection changes leave the chosen card and holder
         ' unchanged.
-        If RefreshCardData Then Return
+        ' Mono also raises it with no cell selected (on a click, before the new row is selected,
+        ' and when the grid is disposed): that leaves them unchanged too.
+        If RefreshCardData OrElse dgvBlock.SelectedCells.Count = 0 Then Return
 
-        ' Assumes at least one cell is selected. Card number and holder are read from fixed column
-        ' positions 3 and 4 in this grid.
+        ' Card number and holder are read from fixed column positions 3 and 4 in this grid.
         iRow = dgvBlock.SelectedCells(0).RowIndex
         SelectedBlockCard = dgvBlock.Item(3, iRow).Value.ToString        'Card No
         BlockCardUser = dgvBlock.Item(4, iRow).Value.ToString          'Card holder
@@ -405,7 +406,7 @@ Partial Public Class fIMXcessModule
     Private Sub dgvUnblock_SelectionChanged(sender As System.Object, e As System.EventArgs) Handles dgvUnblock.SelectionChanged
         Dim iRow As Integer
 
-        If RefreshCardData Then Return
+        If RefreshCardData OrElse dgvUnblock.SelectedCells.Count = 0 Then Return
 
         ' The unblock grid holds the card number and holder in columns 5 and 6.
         iRow = dgvUnblock.SelectedCells(0).RowIndex

@@ -30,6 +30,9 @@ Public Class fRptViewer
     ''' ReportType outside 1 to 6 just shows an empty viewer.
     ''' </summary>
     Private Sub fRptViewer_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' Shown comes once per form; Mono raises it again on every Show after Hide, so the handler
+        ' unhooks itself to load the report once.
+        RemoveHandler Me.Shown, AddressOf fRptViewer_Shown
         Me.Hide()
         Select Case (ReportType)
             Case 1 : Call Report_CardIssued() 'Card Issued
