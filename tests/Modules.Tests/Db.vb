@@ -49,3 +49,38 @@ Public Module Db
         Return obj.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(obj, args)
     End Function
 End Module
+
+''' <summary>Acts once on the first visible form of type T (a dialog the code opens modally), from
+''' a timer that the dialog's own message loop runs.</summary>
+Public NotInheritable Class OnDialog(Of T As Form)
+    Implements IDisposable
+    Private ReadOnly act As Action(Of T)
+    Public Done As Boolean
+    Private WithEvents tmr As New Timer With {.Interval = 50}
+
+    Public Sub New(ByVal act As Action(Of T))
+        Me.act = act
+        tmr.Start()
+    End Sub
+
+    Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+        ' Not from a DoEvents inside the dialog's own Load/Shown (it is not ready yet).
+        If New StackTrace().GetFrames().Any(Function(s) s.GetMethod().Name = "OnLoad" OrElse s.GetMethod().Name = "OnShown") Then Exit Sub
+        For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+            If TypeOf f Is T AndAlso f.Visible AndAlso Not Done Then
+                Done = True
+                tmr.Stop()
+                Application.DoEvents()
+                act(CType(f, T))
+                ' A dialog the action left open is closed, so the test fails rather than hangs.
+                If f.Visible Then f.Close()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmr.Stop()
+        tmr.Dispose()
+    End Sub
+End Class

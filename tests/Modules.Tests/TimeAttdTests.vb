@@ -105,4 +105,33 @@ Public Class TimeAttdTests
         Assert.Single(Rows("SELECT DeviceTag FROM TimeAttd_Device WHERE DeviceTag = 'Q37R2'"))
         Exec("DELETE FROM TimeAttd_Device WHERE DeviceTag = 'Q37R2'", "DELETE FROM Reader WHERE ReaderTag = 'Q37R2'")
     End Sub
+
+    ' Remarks: the editor's link opens the remarks manager; a remark deleted there (after the
+    ' confirmation) leaves TimeAttd_Remarks and the list, the other stays.
+    <Fact>
+    Public Sub RemarkDeletedInManager()
+        Try
+            Exec("DELETE FROM TimeAttd_Remarks WHERE Description LIKE 'Q37%'",
+                 "INSERT INTO TimeAttd_Remarks VALUES ('Q37 remark A')", "INSERT INTO TimeAttd_Remarks VALUES ('Q37 remark B')")
+            Dim listed As String() = Nothing
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(3)
+                Using d As New OnDialog(Of frmTimeAttd.frmRemarksManagment)(
+                        Sub(f)
+                            Dim lst = Ctl(Of ListBox)(f, "lstRemarks")
+                            lst.SelectedItem = "Q37 remark A"
+                            Press(Ctl(Of Button)(f, "btnDelete"))
+                            listed = lst.Items.Cast(Of String)().Where(Function(x) x.StartsWith("Q37")).ToArray()
+                            Press(Ctl(Of Button)(f, "btnCLose"))
+                        End Sub)
+                    CallPrivate(frm, "lnkAttd_AttdEditor_RemarksMngt_LinkClicked", Nothing, Nothing)
+                    Assert.True(d.Done)
+                End Using
+                Assert.Equal({"Are you sure you want to delete?"}, mb.Texts.ToArray())
+            End Using
+            Assert.Equal({"Q37 remark B"}, listed)
+            Assert.Equal({"Q37 remark B"}, Rows("SELECT Description FROM TimeAttd_Remarks WHERE Description LIKE 'Q37%'").Select(Function(r) r(0)).ToArray())
+        Finally
+            Exec("DELETE FROM TimeAttd_Remarks WHERE Description LIKE 'Q37%'")
+        End Try
+    End Sub
 End Class
