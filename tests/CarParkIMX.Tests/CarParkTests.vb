@@ -2,6 +2,14 @@
 ' going to a list instead of the client's QueueCommand.
 <Collection("CarParkIMX")>
 Public Class CarParkTests
+    Implements IDisposable
+
+    ' What the Q01 tests add goes again after each test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'", "DELETE FROM Reader WHERE ReaderTag LIKE 'Q01%'",
+             "DELETE FROM Cards WHERE CardNo LIKE '99001%'", "DELETE FROM Personnel WHERE StaffNo LIKE 'Q01%'",
+             "DELETE FROM Accessibility WHERE AccTag = 'Q01ACC'", "DELETE FROM ReaderTimezone WHERE ReaderTag LIKE 'Q01%'")
+    End Sub
 
     Private Const MF As String = " WHERE (ControllerType < 'A%') "
     Private Const CP As String = " (ControllerType = '03' OR ControllerType = '06' OR ControllerType = '09') "
@@ -38,7 +46,8 @@ Public Class CarParkTests
     ' and the delete removes the card from the car-park unit (CCD).
     <Fact>
     Public Sub AddListEditDeleteCardsWithCars()
-        Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'", "DELETE FROM Reader WHERE ReaderTag LIKE 'Q01%'")
+        Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'", "DELETE FROM Reader WHERE ReaderTag LIKE 'Q01%'",
+             "DELETE FROM Cards WHERE CardNo LIKE '99001%'", "DELETE FROM Personnel WHERE StaffNo LIKE 'Q01%'")
         AddReader("Q01CP1", "12", "03")
         Dim sent As New List(Of String)
         Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(sent, "0")
@@ -83,6 +92,7 @@ Public Class CarParkTests
     <Fact>
     Public Sub UploadSendsCcaAndCaeToCarParkUnit()
         Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'", "DELETE FROM Reader WHERE ReaderTag LIKE 'Q01%'",
+             "DELETE FROM Cards WHERE CardNo LIKE '99001%'", "DELETE FROM Personnel WHERE StaffNo LIKE 'Q01%'",
              "DELETE FROM Accessibility WHERE AccTag = 'Q01ACC'", "DELETE FROM ReaderTimezone WHERE ReaderTag LIKE 'Q01%'")
         AddReader("Q01CP2", "13", "03")
         AddCardHolder("9900111", "Q01S1", "Holder One", "Q01ACC")
@@ -114,7 +124,8 @@ Public Class CarParkTests
     ' car-park unit, with the card number in hex when the system uses hex card numbers.
     <Fact>
     Public Sub BatchDeleteSendsHexCardNumber()
-        Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'", "DELETE FROM Reader WHERE ReaderTag LIKE 'Q01%'")
+        Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'", "DELETE FROM Reader WHERE ReaderTag LIKE 'Q01%'",
+             "DELETE FROM Cards WHERE CardNo LIKE '99001%'", "DELETE FROM Personnel WHERE StaffNo LIKE 'Q01%'")
         AddReader("Q01CP3", "14", "03")
         AddCardHolder("9900121", "Q01S2", "Holder Two", "")
         Exec("INSERT INTO CP_Card (CardNo, StartDate, ExpiryDate, Car1, Car2, Car3, ParkingLotNo, SendBit, Description, SkipAPB, Blocked) " &

@@ -2,10 +2,14 @@
 Public Class JobsTests
     Implements IDisposable
 
-    ' The readers the tests add (units within the 1..128 the reader form allows) go again after each
+    ' The readers, staff and cards the tests add (units within the 1..128 the reader form allows) go again after each
     ' test, so that the server and other parts never meet them.
     Public Sub Dispose() Implements IDisposable.Dispose
         Exec("DELETE FROM Reader WHERE ReaderTag IN ('D17A','D17B','D17G','C17G','D17K','D17M')")
+        Exec("DELETE FROM Cards WHERE CardNo IN ('C17E','C17K','C17M')")
+        Exec("DELETE FROM Personnel WHERE StaffNo IN ('S17E','S17K','S17M')")
+        Exec("DELETE FROM Accessibility WHERE AccTag IN ('AC17','AC17K','AC17M')")
+        Exec("DELETE FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17'")
     End Sub
 
     <Fact>
