@@ -133,22 +133,17 @@ Partial Public Class fMSvr2
 
     ''' <summary>
     ''' Text from the visitor (VMS) link: CR-separated commands in the client format, queued as
-    ''' client 5. The reply acknowledges how many were taken.
+    ''' client 5 (its slot). No reply of its own is known: an empty one sends nothing.
     ''' </summary>
     Private Function ProcessVMSData(ByVal Data As String) As String
-        Dim Count As Integer = 0
         For Each Piece As String In Data.Split(ChrW(13))
-            If Piece.Trim <> "" Then
-                QueueClientCommand("5," & Piece.Trim)
-                Count += 1
-            End If
+            If Piece.Trim <> "" Then QueueClientCommand("5," & Piece.Trim)
         Next
-        Return "XCCVMS" & Count.ToString
+        Return ""
     End Function
 
-    ''' <summary>The VMS link gets device events only, not the server's own XCC replies.</summary>
+    ''' <summary>The VMS link gets what the clients get.</summary>
     Private Function ProcessVMSCommand(ByVal Message As String, ByRef Command As String) As Boolean
-        If Message.StartsWith("XCC") Then Return False
         Command = Message
         Return True
     End Function

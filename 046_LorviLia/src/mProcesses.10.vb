@@ -134,6 +134,8 @@ Partial Module MProcesses
             ' the last read or write left it.
             strmReader = New StreamReader(strmFile)
             strmWriter = New StreamWriter(strmFile)
+            ' The replay splits on CR: lines end with CrLf on every platform.
+            strmWriter.NewLine = vbCrLf
         Catch exp As Exception
             MLog.WriteLog(2, "<MProcesses : OpenTransactionFile> Error : " & exp.Message)
         End Try
