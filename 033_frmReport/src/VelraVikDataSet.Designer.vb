@@ -460,7 +460,7 @@ Partial Public Class VelraVikDataSet
     Public Class New_TimeAttd_DailyWorkDataTable
         Inherits VelraVikDataTable
         Public Sub New()
-            MyBase.New("New_TimeAttd_DailyWork", "StaffNo,Name,DeptDesc,Dates,WorkIn,WorkOut,WorkHours:Double,WorkOT:Double,Remarks,UsrModified:Int32,TWorkHoursPerStaff,TWorkOTPerStaff")
+            MyBase.New("New_TimeAttd_DailyWork", "StaffNo,Name,DeptDesc,Dates,WorkIn,WorkOut,WorkHours:Double,WorkOT:Double,Remarks,UsrModified:Int32,TWorkHoursPerStaff:Double,TWorkOTPerStaff:Double")
         End Sub
     End Class
 
