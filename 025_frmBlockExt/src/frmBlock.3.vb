@@ -391,12 +391,12 @@ Partial Public Class frmBlock
 
         For i As Integer = 0 To dgvExtend.RowCount - 1
             cardNo = dgvExtend.Rows(i).Cells(0).Value.ToString.Trim
-            ' Every row gets a Cards expiry update from cell 3; no "-" check is made here.
+            ' Cell 3 holds the door expiry; "-" (no door expiry) leaves Cards as it is.
             doorExp = dgvExtend.Rows(i).Cells(3).Value.ToString.Trim
 
             cardExp = Mid(doorExp, 7, 4) & Mid(doorExp, 4, 2) & Mid(doorExp, 1, 2)
             sqlCard = "UPDATE Cards SET Expiry_Date = '" & SqlText(cardExp) & "' WHERE CardNo = '" & SqlText(cardNo) & "'"
-            If objDB.ExecuteSQLCommand(sqlCard) = False Then
+            If doorExp <> "-" AndAlso objDB.ExecuteSQLCommand(sqlCard) = False Then
                 MsgBox("Unable to save info into the database", MsgBoxStyle.Exclamation, frmTitle)
                 LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveExtendInfo : Failed to insert info into Cards table <" & sqlCard & ">")
                 ' Stops at the first failed row; earlier rows remain saved, and the caller skips

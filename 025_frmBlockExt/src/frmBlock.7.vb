@@ -62,10 +62,10 @@ Partial Public Class frmBlock
     Private Function GetDoorAccess(ByVal CardNo As String) As String
         Dim DB As New clsDB.clsDatabase
         Dim Data As New ArrayList
-        Dim Sql As String = "SELECT AccTag FROM Cards WHERE CardNo = '" & SqlText(CardNo) & "'"
+        Dim Sql As String = "SELECT AccTag FROM Cards WHERE CardNo = @CardNo"
         DB.DBServer = DBPath
         Try
-            If DB.ExecuteSQLQuery(Sql, Data) = False Then
+            If DB.ExecuteSQLQuery(Sql, Data, New System.Data.SqlClient.SqlParameter("@CardNo", CardNo)) = False Then
                 LOG.WriteErrLog(ErrorLog, "frmBlock - GetDoorAccess : Failed to retrieve info from Cards table <" & Sql & ">")
                 Return "-"
             End If

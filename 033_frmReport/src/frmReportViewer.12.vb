@@ -86,7 +86,7 @@ Partial Public Class frmReportViewer
                     ReportViewer1.LocalReport.DataSources.Add(rptTypeName)
                     ReportViewer1.LocalReport.ReportEmbeddedResource = "frmReport.RptAPBTransaction.rdlc"
                     APBTransactionBindingSource.DataSource = VelraVikDataSet.APBTransaction
-                    Me.Text = "Report : System Group"
+                    Me.Text = "Report : APB Status"
                     ReportViewer1.RefreshReport()
                     Me.Show()
                 End If
@@ -158,9 +158,9 @@ Partial Public Class frmReportViewer
                                     If j = 0 Then
                                         .Rows(i)(j) = GetFormattedDate(Trim(.Rows(i)(j)))
                                     ElseIf j = 1 Then
-                                        ' Column 1 is joined with column 7 before the delimiter is
-                                        ' applied, so the time shown is built from both.
-                                        .Rows(i)(j) = SetTimeDelimiter(Trim(.Rows(i)(j)) & Trim(.Rows(i)(7)))
+                                        ' Column 1 is joined with the seconds in column 6
+                                        ' (TransTSecond) before the delimiter is applied.
+                                        .Rows(i)(j) = SetTimeDelimiter(Trim(.Rows(i)(j)) & Trim(.Rows(i)(6)))
                                     ElseIf j = 5 Then 'display the status of Security
                                         strStatus = Trim(.Rows(i)(j))
                                         ' Only an exact "00" is ON; anything else, including an

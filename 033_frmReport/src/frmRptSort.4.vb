@@ -401,7 +401,7 @@ Partial Public Class frmRptSort
     ''' </summary>
     Private Sub CreateDoorTimerQuery()
 
-        QueryString = "SELECT ReaderTimer.ReaderTag, ReaderTimer.RdrTmrSetNo, ReaderTimer.RdrTmrTag, Timer.StartTime01, Timer.EndTime01, Timer.StartTime02, Timer.EndTime02 FROM ReaderTimer INNER JOIN Timer ON ReaderTimer.TimerTag = Timer.TimerTag WHERE (ReaderTimer.ReaderTag >= '" & Replace(cboRptSort_DoorTmrStart.Text, "'", "''") & "' AND ReaderTimer.ReaderTag <= '" & Replace(cboRptSort_DoorTmrEnd.Text, "'", "''") & "') ORDER BY ReaderTimer.ReaderTag, ReaderTimer.RdrTmrSetNo"
+        QueryString = "SELECT ReaderTimer.ReaderTag, ReaderTimer.RdrTmrSetNo, ReaderTimer.TimerTag AS RdrTmrTag, Timer.StartTime01, Timer.EndTime01, Timer.StartTime02, Timer.EndTime02 FROM ReaderTimer INNER JOIN Timer ON ReaderTimer.TimerTag = Timer.TimerTag WHERE (ReaderTimer.ReaderTag >= '" & Replace(cboRptSort_DoorTmrStart.Text, "'", "''") & "' AND ReaderTimer.ReaderTag <= '" & Replace(cboRptSort_DoorTmrEnd.Text, "'", "''") & "') ORDER BY ReaderTimer.ReaderTag, ReaderTimer.RdrTmrSetNo"
 
     End Sub
 

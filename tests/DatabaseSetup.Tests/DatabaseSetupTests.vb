@@ -33,13 +33,24 @@ Public Class DatabaseSetupTests
                 Regex.Match(json, """AdminPassword""\s*:\s*""([^""]*)""").Groups(1).Value}
     End Function
 
-    ' Steps expected to fail: only the floor-plan seed, when MainMap.jpg is not beside the running
-    ' program (under the test host, Application.StartupPath is the host's folder).
-    Private Shared ReadOnly ExpectedErrors As Integer = If(File.Exists(Path.Combine(Application.StartupPath, "MainMap.jpg")), 0, 1)
+    ' No step may fail. The floor-plan seed reads MainMap.jpg beside the running program; under the
+    ' test host Application.StartupPath is the host's folder, so the program's copy is put there.
+    Private Const ExpectedErrors As Integer = 0
 
     ' Fills the form's server, login and password boxes and runs its CreateDatabase; returns its result
     ' and the number of failed steps (ErrCount).
     Private Shared Function RunSetup(password As String, ByRef errCount As Integer) As Boolean
+        Dim map As String = Path.Combine(Application.StartupPath, "MainMap.jpg")
+        Dim placed As Boolean = Not File.Exists(map)
+        If placed Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MainMap.jpg"), map)
+        Try
+            Return RunSetupForm(password, errCount)
+        Finally
+            If placed Then File.Delete(map)
+        End Try
+    End Function
+
+    Private Shared Function RunSetupForm(password As String, ByRef errCount As Integer) As Boolean
         Using frm As New IxtaVel.frmSQLSetup
             frm.Controls.Find("cbo_SvrName", True)(0).Text = "127.0.0.1"
             frm.Controls.Find("txt_Slogin", True)(0).Text = Admin()(0)

@@ -8,7 +8,7 @@ Public Class ReportViewerTests
     Private Const Server As String = "127.0.0.1"
     Private Const ConnStr As String = "Data Source=127.0.0.1;Initial Catalog=VelraVik;User ID=LORVARENSol08;Password=<SERVICE_LOGIN_PASSWORD>"
 
-    Private Shared Sub Exec(sql As String, ParamArray values() As Object)
+    Friend Shared Sub Exec(sql As String, ParamArray values() As Object)
         Using c As New SqlConnection(ConnStr)
             c.Open()
             Using cmd As New SqlCommand(sql, c)
@@ -22,10 +22,11 @@ Public Class ReportViewerTests
 
     ''' <summary>Opens the viewer and pumps messages until it shows itself again (or 20 s pass);
     ''' a sort dialog that opens meanwhile gets its View button pressed.</summary>
-    Private Shared Function OpenReport(which As Integer, Optional viewButton As String = Nothing, Optional setFilter As Action(Of Form) = Nothing) As frmReportViewer
+    Friend Shared Function OpenReport(which As Integer, Optional viewButton As String = Nothing, Optional setFilter As Action(Of Form) = Nothing, Optional configure As Action(Of frmReportViewer) = Nothing) As frmReportViewer
         Dim v As New frmReportViewer()
         v.DBPath = Server
         v.WhichReport = which
+        If configure IsNot Nothing Then configure(v)
         Dim clicker As New Timer() With {.Interval = 300}
         AddHandler clicker.Tick, Sub()
                                      If viewButton Is Nothing Then Return
@@ -52,7 +53,7 @@ Public Class ReportViewerTests
         Return v
     End Function
 
-    Private Shared Function GridRows(v As frmReportViewer, source As String) As List(Of String)
+    Friend Shared Function GridRows(v As frmReportViewer, source As String) As List(Of String)
         Dim found = v.Controls.Find(source, True)
         Assert.True(found.Length > 0, "no grid for " & source)
         Dim grid = CType(found(0), DataGridView)
