@@ -80,10 +80,10 @@ Partial Public Class fCPark
             "CP_Card.Car1, CP_Card.Car2, CP_Card.Car3, CP_Card.StartDate, CP_Card.ExpiryDate, CP_Card.SkipAPB " & _
             "FROM CP_Card LEFT JOIN Cards ON CP_Card.CardNo = Cards.CardNo " & _
             "LEFT JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo " & _
-            "LEFT JOIN Department ON Personnel.DeptTag = Department.DeptTag WHERE CP_Card.CardNo = '" & Replace(sCardNo, "'", "''") & "'"
+            "LEFT JOIN Department ON Personnel.DeptTag = Department.DeptTag WHERE CP_Card.CardNo = @CardNo"
         Try
             SQL.DBServer = DBPath
-            If Not SQL.ExecuteSQLQuery(strSQL, arr) Then
+            If Not SQL.ExecuteSQLQuery(strSQL, arr, New SqlParameter("@CardNo", sCardNo)) Then
                 LOG.WriteErrLog(0, "fCPark - ShowInfo : Failed to retrieve info from CP_Card table <" & strSQL & ">")
                 Exit Sub
             End If
@@ -281,11 +281,11 @@ Partial Public Class fCPark
     Friend Sub InsertCardNo(ByVal sCardNo As String)
         Dim arr As New ArrayList
         Dim strSQL As String = "SELECT Personnel.Name, Department.DeptDesc FROM Cards LEFT JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo " & _
-            "LEFT JOIN Department ON Personnel.DeptTag = Department.DeptTag WHERE Cards.CardNo = '" & Replace(sCardNo.Trim, "'", "''") & "'"
+            "LEFT JOIN Department ON Personnel.DeptTag = Department.DeptTag WHERE Cards.CardNo = @CardNo"
         txtCP_CardNo.Text = sCardNo.Trim
         Try
             SQL.DBServer = DBPath
-            If SQL.ExecuteSQLQuery(strSQL, arr) AndAlso arr.Count > 0 Then
+            If SQL.ExecuteSQLQuery(strSQL, arr, New SqlParameter("@CardNo", sCardNo.Trim)) AndAlso arr.Count > 0 Then
                 Dim d() As String = Split(arr(0), "|")
                 txtCP_Name.Text = d(0).Trim
                 txtCP_Dept.Text = d(1).Trim

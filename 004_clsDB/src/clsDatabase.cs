@@ -162,7 +162,7 @@ namespace clsDB
 		}
 
 		//	Function For Executing SQL Query
-		public bool ExecuteSQLQuery(string Query, ref ArrayList AResult)
+		public bool ExecuteSQLQuery(string Query, ref ArrayList AResult, params SqlParameter[] Parameters)
 		{
 			const string Delim = "|";
 			System.Data.SqlClient.SqlCommand cmd = null;
@@ -180,6 +180,7 @@ namespace clsDB
 				try
 				{
 					cmd = new System.Data.SqlClient.SqlCommand(Query, DBconn);
+					if (Parameters != null) cmd.Parameters.AddRange(Parameters);
 					// A timeout of zero means the command waits with no time limit.
 					cmd.CommandTimeout = 0;
 					dr = cmd.ExecuteReader();

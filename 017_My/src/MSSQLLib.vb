@@ -141,8 +141,9 @@ Public Class MSSQLLib
     ''' </summary>
     ''' <param name="Querystring">Query String to be used</param>
     ''' <param name="Result">Array list containing the row(s) returned</param>
+    ''' <param name="Parameters">The values the query names, one SqlParameter each</param>
     ''' <returns>True for a successful query, False on error</returns>
-    Public Function ExecuteSQLQuery(ByVal Querystring As String, ByRef Result As ArrayList) As Boolean
+    Public Function ExecuteSQLQuery(ByVal Querystring As String, ByRef Result As ArrayList, ByVal ParamArray Parameters() As SqlParameter) As Boolean
 
         Dim retval As Boolean = True
         Dim rowtext As String = ""
@@ -154,6 +155,7 @@ Public Class MSSQLLib
             Try
 
                 SQLCmd = New SqlCommand(Querystring, SQLConn)
+                SQLCmd.Parameters.AddRange(Parameters)
                 SQLReader = SQLCmd.ExecuteReader()
 
                 NumCol = SQLReader.FieldCount

@@ -91,10 +91,10 @@ Partial Module MSvr2
 
 #Region "Database"
     ' mSQL keeps one connection and reader per instance, so the threads take turns on it.
-    Public Function DBQuery(ByVal Query As String, ByRef Result As ArrayList) As Boolean
+    Public Function DBQuery(ByVal Query As String, ByRef Result As ArrayList, ByVal ParamArray Params() As SqlParameter) As Boolean
         Try
             SyncLock mSQL
-                Return mSQL.ExecuteSQLQuery(Query, Result)
+                Return mSQL.ExecuteSQLQuery(Query, Result, Params)
             End SyncLock
         Catch ex As Exception
             MLog.WriteLog(2, "<MSvr2 : DBQuery> Error : " & ex.Message & " <" & Query & ">")
@@ -141,9 +141,14 @@ Partial Module MSvr2
         End Try
     End Function
 
-    Private Function FirstField(ByVal Query As String) As String
+    ' The values go in as @p0, @p1, ...
+    Private Function AsParams(ByVal Values() As Object) As SqlParameter()
+        Return Array.ConvertAll(Enumerable.Range(0, Values.Length).ToArray, Function(i) New SqlParameter("@p" & i, Values(i)))
+    End Function
+
+    Private Function FirstField(ByVal Query As String, ByVal ParamArray Values() As Object) As String
         Dim Rows As New ArrayList
-        If Not DBQuery(Query, Rows) Then Return Nothing
+        If Not DBQuery(Query, Rows, AsParams(Values)) Then Return Nothing
         If Rows.Count = 0 Then Return ""
         Return Split(CStr(Rows(0)), "|")(0).Trim
     End Function
@@ -198,10 +203,10 @@ Partial Module MSvr2
         Return CardNo
     End Function
 
-    Private Function Rows(ByVal Query As String) As List(Of String())
+    Private Function Rows(ByVal Query As String, ByVal ParamArray Values() As Object) As List(Of String())
         Dim Data As New ArrayList
         Dim L As New List(Of String())
-        If DBQuery(Query, Data) Then
+        If DBQuery(Query, Data, AsParams(Values)) Then
             For Each r As Object In Data
                 L.Add(Array.ConvertAll(Split(CStr(r), "|"), Function(s) s.Trim))
             Next
@@ -218,10 +223,10 @@ Partial Module MSvr2
         Dim Groups = Rows("SELECT FireEvacGroupTag FROM FireEvacGroup")
         Dim List(Groups.Count - 1) As FireEvacDevice
         For g As Integer = 0 To Groups.Count - 1
-            Dim Tag As String = Groups(g)(0).Replace("'", "''")
+            Dim Tag As String = Groups(g)(0)
             List(g).FireEvacGroup = Groups(g)(0)
-            List(g).TriggerDev = Rows("SELECT DevInput_UnitNo FROM FireEvacGroupConfig_Input WHERE FireEvacGroupTag = '" & Tag & "'").ConvertAll(Function(r) r(0)).ToArray
-            List(g).OutputDev = Rows("SELECT DevOutput_UnitNo FROM FireEvacGroupConfig_Output WHERE FireEvacGroupTag = '" & Tag & "'").ConvertAll(Function(r) r(0)).ToArray
+            List(g).TriggerDev = Rows("SELECT DevInput_UnitNo FROM FireEvacGroupConfig_Input WHERE FireEvacGroupTag = @p0", Tag).ConvertAll(Function(r) r(0)).ToArray
+            List(g).OutputDev = Rows("SELECT DevOutput_UnitNo FROM FireEvacGroupConfig_Output WHERE FireEvacGroupTag = @p0", Tag).ConvertAll(Function(r) r(0)).ToArray
         Next
         FireEvacDeviceGroup = List
     End Sub
@@ -247,8 +252,8 @@ Partial Module MSvr2
     ''' <summary>Loads CP_Info for one group, or for all groups when DevGrpTag is "".</summary>
     Public Sub LoadCPBayInfo(ByVal DevGrpTag As String)
         Dim Sql As String = "SELECT DevGrpTag, Total_CarPark, Reserved, CurrentIn, Exceeded FROM CP_Info"
-        If DevGrpTag <> "" Then Sql &= " WHERE DevGrpTag = '" & DevGrpTag.Replace("'", "''") & "'"
-        Dim Data = Rows(Sql)
+        If DevGrpTag <> "" Then Sql &= " WHERE DevGrpTag = @p0"
+        Dim Data = Rows(Sql, DevGrpTag)
         Dim Info(Math.Max(Data.Count, 1) - 1) As CPBayInfo
         If DevGrpTag <> "" AndAlso CPBayInf IsNot Nothing Then Info = CPBayInf
         For Each r In Data
@@ -343,7 +348,7 @@ Partial Module MSvr2
     Public Sub ProcessExpiredCards()
         If Not AutoExpiryCardChecking Then Exit Sub
         Dim TodayStr As String = Today.ToString("yyyyMMdd")
-        For Each r In Rows("SELECT CardNo FROM Cards WHERE Expiry_Date < '" & TodayStr & "' AND Expiry_Date <> '' AND (ExpiryCheckBit IS NULL OR ExpiryCheckBit = 0)")
+        For Each r In Rows("SELECT CardNo FROM Cards WHERE Expiry_Date < @p0 AND Expiry_Date <> '' AND (ExpiryCheckBit IS NULL OR ExpiryCheckBit = 0)", TodayStr)
             DeleteCardFromSystem(r(0))
             DBCommandParams("UPDATE Cards SET ExpiryCheckBit = 1 WHERE CardNo = @p0", r(0))
             MLog.WriteLog(1, "<MSvr2 : ProcessExpiredCards> Expired card removed from the units : " & r(0))
@@ -369,7 +374,7 @@ Partial Module MSvr2
     Public Function CardSkipAPB(ByVal CardNo As String, ByVal GroupIndex As Integer, ByVal DevModel As String) As Boolean
         If GAPBExcludeCardList IsNot Nothing AndAlso GroupIndex <= GAPBExcludeCardList.GetUpperBound(0) AndAlso _
            GAPBExcludeCardList(GroupIndex) IsNot Nothing AndAlso GAPBExcludeCardList(GroupIndex).Contains(CardNo) Then Return True
-        Return FirstField("SELECT SkipAPB FROM Cards WHERE CardNo = '" & CardNo.Replace("'", "''") & "'") = "1"
+        Return FirstField("SELECT SkipAPB FROM Cards WHERE CardNo = @p0", CardNo) = "1"
     End Function
 
     ''' <summary>

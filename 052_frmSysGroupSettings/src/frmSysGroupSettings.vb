@@ -122,7 +122,7 @@ Public Class frmSysGroupSettings
         If lstGroup.SelectedIndex < 0 Then Return
         Dim Tag As String = lstGroup.SelectedItem
         Dim Result As New ArrayList
-        SQL.ExecuteSQLQuery("SELECT GroupFunction FROM SystemGroup WHERE SysGroupTag = '" & Replace(Tag, "'", "''") & "'", Result)
+        SQL.ExecuteSQLQuery("SELECT GroupFunction FROM SystemGroup WHERE SysGroupTag = @p0", Result, New SqlParameter("@p0", Tag))
         Dim Codes As List(Of String) = Result.Cast(Of String)().Select(Function(r) Split(r, "|")(0).Trim.ToUpper).ToList()
         For i As Integer = 0 To Rights.Count - 1
             clbRights.SetItemChecked(i, Codes.Contains(Rights(i).Key))
@@ -158,8 +158,9 @@ Public Class frmSysGroupSettings
             Return
         End If
         ' The rights not offered here (modules not licensed) stay as they are.
-        Dim Offered As String = String.Join(",", Rights.Select(Function(r) "'" & r.Key & "'"))
-        If Not RunCommand("DELETE FROM SystemGroup WHERE SysGroupTag = @p0 AND GroupFunction IN (" & Offered & ")", Tag) Then
+        Dim Offered As String = String.Join(",", Rights.Select(Function(r, i) "@p" & (i + 1)))
+        If Not RunCommand("DELETE FROM SystemGroup WHERE SysGroupTag = @p0 AND GroupFunction IN (" & Offered & ")", _
+                          New Object() {Tag}.Concat(Rights.Select(Function(r) CObj(r.Key))).ToArray) Then
             MsgBox("Unable to save to the database.", MsgBoxStyle.Exclamation, FrmTitle)
             Return
         End If
@@ -187,7 +188,7 @@ Public Class frmSysGroupSettings
             Return
         End If
         Dim Used As New ArrayList
-        If SQL.ExecuteSQLQuery("SELECT Username FROM SystemUser WHERE SysGroupTag = '" & Replace(Tag, "'", "''") & "'", Used) AndAlso Used.Count > 0 Then
+        If SQL.ExecuteSQLQuery("SELECT Username FROM SystemUser WHERE SysGroupTag = @p0", Used, New SqlParameter("@p0", Tag)) AndAlso Used.Count > 0 Then
             MsgBox("The system group is being used. Delete will not be proceeded.", MsgBoxStyle.Exclamation, FrmTitle)
             Return
         End If

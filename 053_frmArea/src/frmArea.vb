@@ -62,7 +62,7 @@ Public Class frmArea
         If lstArea.SelectedIndex < 0 Then Return
         Dim Tag As String = lstArea.SelectedItem
         Dim Result As New ArrayList
-        If SQL.ExecuteSQLQuery("SELECT AreaTag, AreaDesc, FlrPlanTag FROM Area WHERE AreaTag = '" & Replace(Tag, "'", "''") & "'", Result) AndAlso Result.Count > 0 Then
+        If SQL.ExecuteSQLQuery("SELECT AreaTag, AreaDesc, FlrPlanTag FROM Area WHERE AreaTag = @p0", Result, New SqlParameter("@p0", Tag)) AndAlso Result.Count > 0 Then
             Dim f() As String = Split(Result(0), "|")
             txtTag.Text = f(0).Trim
             txtDesc.Text = f(1).Trim
@@ -77,7 +77,7 @@ Public Class frmArea
     ''' <summary>Ticks the readers whose column (AreaIn or AreaOut) names the area.</summary>
     Private Sub CheckReaders(ByVal clb As CheckedListBox, ByVal Column As String, ByVal Tag As String)
         Dim Result As New ArrayList
-        SQL.ExecuteSQLQuery("SELECT ReaderTag FROM Reader WHERE " & Column & " = '" & Replace(Tag, "'", "''") & "'", Result)
+        SQL.ExecuteSQLQuery("SELECT ReaderTag FROM Reader WHERE " & Column & " = @p0", Result, New SqlParameter("@p0", Tag))
         Dim Tags As List(Of String) = Result.Cast(Of String)().Select(Function(r) Split(r, "|")(0).Trim).ToList()
         For i As Integer = 0 To clb.Items.Count - 1
             clb.SetItemChecked(i, Tags.Contains(clb.Items(i)))

@@ -36,7 +36,7 @@ Public Class frmTermSvr
     Private Sub lstTermSvr_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstTermSvr.SelectedIndexChanged
         If lstTermSvr.SelectedIndex < 0 Then Return
         Dim Result As New ArrayList
-        If SQL.ExecuteSQLQuery("SELECT TermSvrTag, IPAddr, Description FROM TerminalServer WHERE TermSvrTag = '" & Replace(lstTermSvr.SelectedItem, "'", "''") & "'", Result) AndAlso Result.Count > 0 Then
+        If SQL.ExecuteSQLQuery("SELECT TermSvrTag, IPAddr, Description FROM TerminalServer WHERE TermSvrTag = @p0", Result, New SqlParameter("@p0", lstTermSvr.SelectedItem)) AndAlso Result.Count > 0 Then
             Dim f() As String = Split(Result(0), "|")
             txtTag.Text = f(0).Trim
             txtIP.Text = f(1).Trim
@@ -96,7 +96,7 @@ Public Class frmTermSvr
         End If
         Dim Tag As String = lstTermSvr.SelectedItem
         Dim Used As New ArrayList
-        If SQL.ExecuteSQLQuery("SELECT ReaderTag FROM Reader WHERE TermSvrTag = '" & Replace(Tag, "'", "''") & "'", Used) AndAlso Used.Count > 0 Then
+        If SQL.ExecuteSQLQuery("SELECT ReaderTag FROM Reader WHERE TermSvrTag = @p0", Used, New SqlParameter("@p0", Tag)) AndAlso Used.Count > 0 Then
             MsgBox("The terminal server is being used by a reader. Delete will not be proceeded.", MsgBoxStyle.Exclamation, FrmTitle)
             Return
         End If
