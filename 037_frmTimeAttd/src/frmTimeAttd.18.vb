@@ -136,6 +136,22 @@ Partial Public Class frmTimeAttd
                                 ' A stamp in and stamp out at the same time write no record.
                                 If InTime <> OutTime Then
                                     If Not InTime = "" Then
+                                        ' Worked minutes, by the rule of CalcNormalWorkSchd2 for a day without a
+                                        ' lunch window: the pair counts from SchdWorkIn at the earliest up to
+                                        ' EndWorkIn at the latest, and a stamp out before EndWorkIn is checked for
+                                        ' early out below. As in CalcFlexibleWorkSchd, the break comes off a span
+                                        ' over 4 hours. A pair cleared from the overtime window counts nothing.
+                                        Dim WorkFrom As String = StampInSWP
+                                        If WorkFrom <> "" AndAlso DateDiff(DateInterval.Minute, Convert.ToDateTime(SchdWorkIn), Convert.ToDateTime(WorkFrom)) < 0 Then WorkFrom = SchdWorkIn
+                                        If WorkFrom = "" OrElse DateDiff(DateInterval.Minute, Convert.ToDateTime(SchdWorkIn), Convert.ToDateTime(OutTime)) <= 0 Then
+                                        ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkIn), Convert.ToDateTime(OutTime)) < 0 Then
+                                            CalWorkHours = DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkFrom), Convert.ToDateTime(StampOutSWP))
+                                            HadIDOutGrasePeriod = True
+                                        ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkFrom), Convert.ToDateTime(EndWorkIn)) >= 0 Then
+                                            CalWorkHours = DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkFrom), Convert.ToDateTime(EndWorkIn))
+                                        End If
+                                        If CalWorkHours > 240 Then CalWorkHours -= BreakDur
+
                                         If DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkIn), Convert.ToDateTime(OutTime)) >= 0 Then
                                             ' No overtime is counted when either window bound is
                                             ' "00:00" or both bounds are equal.
