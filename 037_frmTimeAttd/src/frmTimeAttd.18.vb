@@ -94,9 +94,9 @@ Partial Public Class frmTimeAttd
                                 ' overtime window, or cleared when no window applies.
                                 If DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkIn), Convert.ToDateTime(InTime)) >= 0 Then
                                     If Not StartWorkOT = EndWorkOT Then
-                                        If InTime > EndWorkOT Then
+                                        If DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkOT), Convert.ToDateTime(InTime)) > 0 Then
                                             StampInSWP = ""
-                                        ElseIf InTime <= StartWorkOT Then
+                                        ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(StartWorkOT), Convert.ToDateTime(InTime)) <= 0 Then
                                             StampInSWP = StartWorkOT
                                         End If
                                     Else
@@ -157,20 +157,20 @@ Partial Public Class frmTimeAttd
                                             ' "00:00" or both bounds are equal.
                                             If Not (Not StartWorkOT = "00:00" And Not EndWorkOT = "00:00" And Not StartWorkOT = EndWorkOT) Then
                                             ElseIf Convert.ToDateTime(StartWorkOT) < Convert.ToDateTime(EndWorkOT) Then
-                                                If OutTime > StartWorkOT Then
-                                                    If OutTime > EndWorkOT Then StampOutSWP = EndWorkOT
-                                                    If InTime < StartWorkOT Then StampInSWP = StartWorkOT
+                                                If DateDiff(DateInterval.Minute, Convert.ToDateTime(StartWorkOT), Convert.ToDateTime(OutTime)) > 0 Then
+                                                    If DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkOT), Convert.ToDateTime(OutTime)) > 0 Then StampOutSWP = EndWorkOT
+                                                    If DateDiff(DateInterval.Minute, Convert.ToDateTime(StartWorkOT), Convert.ToDateTime(InTime)) < 0 Then StampInSWP = StartWorkOT
                                                     ' Overtime is the minutes between the two stamps
                                                     ' after they are clamped to the window.
                                                     CalWorkOTHours = DateDiff(DateInterval.Minute, Convert.ToDateTime(StampInSWP), Convert.ToDateTime(StampOutSWP))
                                                 End If
                                             Else
-                                                If OutTime > StartWorkOT Then
-                                                    If InTime < StartWorkOT Then StampInSWP = StartWorkOT
+                                                If DateDiff(DateInterval.Minute, Convert.ToDateTime(StartWorkOT), Convert.ToDateTime(OutTime)) > 0 Then
+                                                    If DateDiff(DateInterval.Minute, Convert.ToDateTime(StartWorkOT), Convert.ToDateTime(InTime)) < 0 Then StampInSWP = StartWorkOT
                                                     If OutTime <= "23:59" Then
                                                         CalWorkOTHours = DateDiff(DateInterval.Minute, Convert.ToDateTime(StampInSWP), Convert.ToDateTime(StampOutSWP))
                                                     Else
-                                                        If OutTime <= EndWorkOT Then
+                                                        If DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkOT), Convert.ToDateTime(OutTime)) <= 0 Then
                                                             ' The count runs up to 23:59, adds 1 minute for
                                                             ' midnight, then adds the minutes after 0:00. For
                                                             ' example, 23:00 to 01:30 gives 59 + 1 + 90 = 150.

@@ -127,10 +127,9 @@ Public Class TimeAttdTests
             Assert.Equal({"20240304,0900,1830,8,0.5,0,Valid", "20240305,0930,1730,7,0,1,Late In & Early Out"}, Daily("Q37C"))
             ' Month (minutes): Valid, EarlyOut, LateIn, EarlyOut_LateIn, work, OT, short.
             Assert.Equal("1,1,0,0,960,60,60", String.Join(",", Rows("SELECT Valid, EarlyOut, LateIn, EarlyOut_LateIn, TotalWorkHours, TotalWorkOT, TotalWorkShort FROM TimeAttd_Month WHERE StaffNo = 'Q37B' AND AttdMonth = '03' AND AttdYear = '2024'").Single()))
-            ' Flexible month (second pass, minutes): Monday 0900-1800 less the break = 480; Tuesday
-            ' 0930-1730 less the break = 420, 60 short, late in and early out. Its OT is not checked:
-            ' that pass compares its OT bounds (DateTime text) with "HH:mm" times as strings.
-            Assert.Equal("1,0,0,1,900,60", String.Join(",", Rows("SELECT Valid, EarlyOut, LateIn, EarlyOut_LateIn, TotalWorkHours, TotalWorkShort FROM TimeAttd_Month WHERE StaffNo = 'Q37C' AND AttdMonth = '03' AND AttdYear = '2024'").Single()))
+            ' Flexible month (second pass, minutes): Monday 0900-1800 less the break = 480, OT 1800-1830
+            ' = 30; Tuesday 0930-1730 less the break = 420, 60 short, late in and early out.
+            Assert.Equal("1,0,0,1,900,30,60", String.Join(",", Rows("SELECT Valid, EarlyOut, LateIn, EarlyOut_LateIn, TotalWorkHours, TotalWorkOT, TotalWorkShort FROM TimeAttd_Month WHERE StaffNo = 'Q37C' AND AttdMonth = '03' AND AttdYear = '2024'").Single()))
         Finally
             Cleanup()
         End Try
