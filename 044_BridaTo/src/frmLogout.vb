@@ -12,7 +12,8 @@ Public Class frmLogout
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
-        Me.Dispose()
+        ' Disposed once ShowDialog has returned: Mono's modal loop never ends for a dialog disposed inside it.
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     Private Sub BtnLogout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLogout.Click
@@ -73,13 +74,13 @@ Public Class frmLogout
                         Case 0
                             Call AuditTrail(0)
                             Me.Close()
-                            Me.Dispose()
+                            BeginInvoke(New MethodInvoker(AddressOf Dispose))
                             frmMain.Logout_ShutDown("L"c)
 
                         Case 1
                             Call AuditTrail(1)
                             Me.Close()
-                            Me.Dispose()
+                            BeginInvoke(New MethodInvoker(AddressOf Dispose))
                             frmMain.Logout_ShutDown("X"c)
                     End Select
 

@@ -174,7 +174,9 @@ Partial Public Class frmMain
 
                     Case "X"c    'shut down program
                         Shutdown = True
-                        Close()
+                        ' Closed once the logout dialog's loop has returned: under Mono a main form
+                        ' closed inside a modal loop posts no quit to the program's own loop.
+                        BeginInvoke(New MethodInvoker(AddressOf Close))
 
                 End Select
             End If
