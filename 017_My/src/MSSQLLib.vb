@@ -225,47 +225,9 @@ Public Class MSSQLLib
     ''' Execute a non query command in the database
     ''' </summary>
     ''' <param name="Commands">SQL string including Command and Select Statements</param>
+    ''' <param name="Parameters">The values the command names, one SqlParameter each</param>
     ''' <returns>True if command was exec, false error performing the command</returns>
-    Public Function ExecuteSQLCommand(ByVal Commands As String) As Boolean
-
-        Dim retval As Boolean = True
-
-        Try
-
-            If OpenSQLConnection() Then
-
-                SQLCmd = New SqlCommand(Commands, SQLConn)
-                ' An open failure returns False, while a failing command is logged and rethrown.
-                SQLCmd.ExecuteNonQuery()
-
-            Else
-                retval = False
-            End If
-
-
-        Catch ex As Exception
-
-            MLog.WriteLog(LogFileType.ErrorMessage, "<MSSQL Library - ExecuteSQLCommand: Error>" & ex.Message)
-
-            retval = False
-            Throw ex
-
-        Finally
-
-            Call CloseSQLConnection()
-
-        End Try
-
-        Return retval
-
-    End Function
-
-    ''' <summary>
-    ''' Execute a non query command whose values go in as parameters
-    ''' </summary>
-    ''' <param name="Commands">SQL string naming the parameters</param>
-    ''' <param name="Parameters">The values, one SqlParameter each</param>
-    Public Function ExecuteSQLCommand(ByVal Commands As String, ByVal Parameters() As SqlParameter) As Boolean
+    Public Function ExecuteSQLCommand(ByVal Commands As String, ByVal ParamArray Parameters() As SqlParameter) As Boolean
 
         Dim retval As Boolean = True
 
@@ -275,11 +237,13 @@ Public Class MSSQLLib
 
                 SQLCmd = New SqlCommand(Commands, SQLConn)
                 SQLCmd.Parameters.AddRange(Parameters)
+                ' An open failure returns False, while a failing command is logged and rethrown.
                 SQLCmd.ExecuteNonQuery()
 
             Else
                 retval = False
             End If
+
 
         Catch ex As Exception
 
