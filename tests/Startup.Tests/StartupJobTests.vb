@@ -3,9 +3,9 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports MAIS_Startup
 
-' The startup manager's jobs, run through the Startup form's own handlers. The wait for the
-' MSSQL$SQLEXPRESS service cannot pass under Mono (no service manager), so each test begins
-' behind it: CheckConnectToDB and LoadConfig, as CheckSerMSSQL calls them once the service runs.
+' The startup manager's jobs, run through the Startup form's own handlers. Each test begins
+' behind the wait for the MSSQL$SQLEXPRESS service: CheckConnectToDB and LoadConfig, as
+' CheckSerMSSQL calls them once the service runs.
 ' Needs the SQL Server stand-in (stubs/start.sh) with VelraVik created by the database setup.
 ' Application.StartupPath is the test host's folder here: the files the program keeps beside
 ' itself (StartUp.xml, MServerConfig.xml, Logs) go there and are removed again afterwards.
