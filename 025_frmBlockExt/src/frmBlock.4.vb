@@ -451,9 +451,8 @@ Partial Public Class frmBlock
             If dgvExtend.RowCount > 0 Then
                 For i = 0 To dgvExtend.RowCount - 1
                     Mth = Convert.ToInt32(nudMonth_ExtDate.Value)
-                    ' Converted with the current culture, so the cell must hold a date in the
-                    ' dd/MM/yyyy form written back below.
-                    CDate1 = dgvExtend.Rows(i).Cells(3).Value.ToString.Trim
+                    ' The cell holds a date in the dd/MM/yyyy form written back below.
+                    CDate1 = Date.ParseExact(dgvExtend.Rows(i).Cells(3).Value.ToString.Trim, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
                     CDate3 = CDate1.Date
                     ' AddMonths clamps to month end: 31/01/2025 plus one month gives 28/02/2025.
                     CDate4 = CDate3.AddMonths(Mth)
@@ -461,7 +460,7 @@ Partial Public Class frmBlock
                     dgvExtend.Rows(i).Cells(3).Value = NewDate1.Trim
                     If Trim(dgvExtend.Rows(i).Cells(6).Value.ToString) = "Yes" Then
 
-                        CDate2 = dgvExtend.Rows(i).Cells(7).Value.ToString.Trim
+                        CDate2 = Date.ParseExact(dgvExtend.Rows(i).Cells(7).Value.ToString.Trim, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
 
                         CDate4 = CDate2.Date
                         CDate3 = CDate4.AddMonths(Mth)

@@ -1061,9 +1061,8 @@ Public Class frmAdvCards
             End If
 
             txtBatchPIN.Text = "0000"
-            ' Ten years ahead is set through Text. The date is converted to a string and parsed
-            ' back by the picker.
-            ComboExpiry.Text = Now.AddYears(10)
+            ' Ten years ahead.
+            ComboExpiry.Value = Now.AddYears(10)
             chkStaffNo.Checked = False
 
         Catch ex As Exception

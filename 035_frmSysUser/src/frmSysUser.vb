@@ -460,7 +460,7 @@ Public Class frmSysUser
     Private Sub MoveToFirstRowOnGrid()
         Try
             If dgvSysUsr.RowCount > 0 Then
-                dgvSysUsr.CurrentCell = dgvSysUsr.FirstDisplayedCell
+                dgvSysUsr.CurrentCell = If(dgvSysUsr.FirstDisplayedCell, dgvSysUsr.Rows(0).Cells(0))
                 LoadSystemUserInfo(dgvSysUsr.CurrentRow.Cells(0).Value)
             End If
         Catch ex As Exception
