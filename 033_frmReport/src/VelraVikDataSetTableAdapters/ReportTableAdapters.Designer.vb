@@ -1,5 +1,5 @@
 ' The report viewer's designer creates these TableAdapters and sets ClearBeforeFill; its reports
-' fill their tables through clsDB instead, so that is all they carry.
+' fill their tables through clsDB instead, so that is all the ones 025 does not hold carry.
 Namespace VelraVikDataSetTableAdapters
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code"), Global.System.ComponentModel.ToolboxItem(True)>
@@ -26,10 +26,15 @@ Namespace VelraVikDataSetTableAdapters
         Public Property ClearBeforeFill As Boolean = True
     End Class
 
+    ' The TableAdapters 025 holds for the one DataSet, under the names the report viewer's designer uses.
     <Global.System.ComponentModel.DesignerCategoryAttribute("code"), Global.System.ComponentModel.ToolboxItem(True)>
     Public Class TimeAttd_DailyTableAdapter
-        Inherits Global.System.ComponentModel.Component
-        Public Property ClearBeforeFill As Boolean = True
+        Inherits Global.frmBlockExt.VelraVikDataSetTableAdapters.TimeAttd_DailyTableAdapter
+    End Class
+
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code"), Global.System.ComponentModel.ToolboxItem(True)>
+    Public Class TimerTableAdapter
+        Inherits Global.frmBlockExt.VelraVikDataSetTableAdapters.TimerTableAdapter
     End Class
 
     <Global.System.ComponentModel.DesignerCategoryAttribute("code"), Global.System.ComponentModel.ToolboxItem(True)>
