@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ' The car-park card screen's own routines that its toolbar, grid, search and extension code call:
 ' load, list, show, add/edit (save), delete, the change check before cancel, and the command
 ' pass-through for the upload dialog.

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ' Levels the server code passes to cLogWritter.WriteLog: 1 is a warning, 2 an error.
 Public Module LogLevelConst
     Public Const LOG_WARNING As Integer = 1

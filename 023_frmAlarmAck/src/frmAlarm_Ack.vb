@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The alarm acknowledge list of the client: the alarms acknowledged from the triggered-alarm
 ''' popup (AlarmAcknowledgeList). The user records the action taken and the feedback (which marks

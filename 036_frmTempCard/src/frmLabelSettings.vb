@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Edits the four caption labels (Personnel, Staff, Department, Position) that the client reads
 ''' from CPResource.xml beside the program at start-up. Opened from System Setup's "Label

@@ -1,4 +1,3 @@
-Imports frmReport
 Namespace VelraVikDataSetTableAdapters
     
     '''<summary>
