@@ -5,9 +5,9 @@
 ' write returns it, until another serial number is put in the file. Results are the driver's codes
 ' (0 done, 1 card not found, 4 authentication, 20 invalid card type).
 ' Opening and closing the device is not needed by it.
-' Linked into the parts that use it as source.
+' Built once as its own library, which 002 and 026 reference.
 
-Friend Class LORVARENHotelAccV2
+Public Class LORVARENHotelAccV2
 
     Public Enum CardType
         CardType_Invalid = 0

@@ -3,11 +3,10 @@
 ' the reader is the file MyKadCard.txt beside the program, lines "Field=Value" with the fields
 ' Name, IC, Gender, DOB (yyyy-MM-dd), BirthPlace, IssueDate, Citizenship, Race, Religion, OldIC,
 ' Address and Photo (an image file, relative to the program folder). No file means no card.
-' Linked into 026 frmCards as source.
-Imports System.IO
+' Built once as its own library, which 026 and 034 reference.
 
 Namespace frmMyKad
-    Friend Class GetMyKadInfo
+    Public Class GetMyKadInfo
         Public Const CardFileName As String = "MyKadCard.txt"
         Private Shared ReadOnly Fields() As String = {"Name", "IC", "Gender", "DOB", "BirthPlace", "IssueDate", _
             "Citizenship", "Race", "Religion", "OldIC", "Address"}
