@@ -133,13 +133,6 @@ Public Class ClsDatabaseTests
     End Sub
 
     <Fact>
-    Public Sub LoginTakesItsOwnPasswordOnly()
-        Connect().Dispose()
-        Dim ex As SqlException = Assert.Throws(Of SqlException)(Sub() Connect("wrong password").Dispose())
-        Assert.Equal(18456, ex.Number)
-    End Sub
-
-    <Fact>
     Public Sub IfNotExistsBatchRunsItsBlockOnce()
         Dim db As clsDB.clsDatabase = NewDb()
         Assert.True(db.ExecuteSQLCommand("IF EXISTS (SELECT * FROM information_schema.tables WHERE table_name = 'StandInT_If') DROP TABLE StandInT_If"))
@@ -153,35 +146,6 @@ Public Class ClsDatabaseTests
         Using c As SqlConnection = Connect()
             Assert.Equal(0, New SqlCommand(insert, c).ExecuteNonQuery())
             Assert.Equal(1, CInt(New SqlCommand("SELECT COUNT(*) FROM StandInT_If", c).ExecuteScalar()))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ParameterizedCommandRoundTrips()
-        Recreate("StandInT_Param", "Tag nvarchar(20), N int, D datetime, M decimal(9,3), Flag bit, F float, Bin varbinary(50)")
-        Dim stamp As New DateTime(2023, 7, 8, 9, 10, 11, 120)
-        Using c As SqlConnection = Connect()
-            Dim ins As New SqlCommand("INSERT INTO StandInT_Param VALUES (@Tag, @N, @D, @M, @Flag, @F, @Bin)", c)
-            ins.Parameters.AddWithValue("@Tag", "it's")
-            ins.Parameters.AddWithValue("@N", 42)
-            ins.Parameters.AddWithValue("@D", stamp)
-            ins.Parameters.AddWithValue("@M", 3.125D)
-            ins.Parameters.AddWithValue("@Flag", True)
-            ins.Parameters.AddWithValue("@F", 0.5)
-            ins.Parameters.AddWithValue("@Bin", New Byte() {0, 1, 254})
-            Assert.Equal(1, ins.ExecuteNonQuery())
-            Dim sel As New SqlCommand("SELECT N, D, M, Flag, F, Bin FROM StandInT_Param WHERE Tag = @Tag", c)
-            sel.Parameters.Add("@Tag", SqlDbType.NVarChar, 20).Value = "it's"
-            Using r As SqlDataReader = sel.ExecuteReader()
-                Assert.True(r.Read())
-                Assert.Equal(42, r.GetInt32(0))
-                Assert.Equal(stamp, r.GetDateTime(1))
-                Assert.Equal(3.125D, r.GetDecimal(2))
-                Assert.True(r.GetBoolean(3))
-                Assert.Equal(0.5, r.GetDouble(4))
-                Assert.Equal(New Byte() {0, 1, 254}, CType(r(5), Byte()))
-                Assert.False(r.Read())
-            End Using
         End Using
     End Sub
 

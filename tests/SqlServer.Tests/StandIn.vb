@@ -19,9 +19,9 @@ Friend Module StandIn
     End Function
 
     ''' <summary>An open connection as the service login, for the tests that use SqlClient directly.</summary>
-    Friend Function Connect(Optional password As String = "<SERVICE_LOGIN_PASSWORD>") As SqlConnection
+    Friend Function Connect() As SqlConnection
         Dim unused As Boolean = Ready.Value
-        Dim c As New SqlConnection("SERVER=" & Server & ";DATABASE=VelraVik;User ID=LORVARENSol08;Password=" & password)
+        Dim c As New SqlConnection("SERVER=" & Server & ";DATABASE=VelraVik;User ID=LORVARENSol08;Password=<SERVICE_LOGIN_PASSWORD>")
         c.Open()
         Return c
     End Function
