@@ -515,13 +515,13 @@ Partial Public Class Visitor
 
     ' Column: the Cards column holding the access tag (LiftAccTag, or AccTag for a door access).
     Private Function IsLiftAccUsed(ByVal WhichLiftAcc As String, Optional ByVal Column As String = "LiftAccTag") As Boolean
-        Dim sqlCmd As String = "SELECT " & Column & " FROM Cards WHERE " & Column & " = '" & SqlText(WhichLiftAcc) & "'"
+        Dim sqlCmd As String = "SELECT " & Column & " FROM Cards WHERE " & Column & " = @AccTag"
         Dim Data As New ArrayList
         Dim DB As New clsDatabase
         DB.DBServer = DBPath
 
         Try
-            If DB.ExecuteSQLQuery(sqlCmd, Data) = False Then
+            If DB.ExecuteSQLQuery(sqlCmd, Data, New System.Data.SqlClient.SqlParameter("@AccTag", WhichLiftAcc)) = False Then
                 MsgBox("Unable to retrieve the status of the lift accessibility", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "Visitor - IsLiftAccUsed : Failed to retrieve info from Cards table <" & sqlCmd & ">")
                 ' A failed lookup or an error reports the profile as in use.

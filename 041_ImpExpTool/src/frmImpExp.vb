@@ -394,8 +394,8 @@ Public Class frmImpExp
                     Replace(DateJoined, "'", "''") & "', '" & _
                     Replace(ExpDate, "'", "''") & "', '" & _
                     Replace(AccTag, "'", "''") & "', '" & _
-                    Replace(LiftAccTag, "'", "''") & "', '" & _
-                    Replace(CardType, "'", "''") & "', '" & _
+                    Replace(LiftAccTag, "'", "''") & "', " & _
+                    "@CardType, '" & _
                     "000000" & "', '" & _
                     SkipAPB & "', '" & _
                     "0" & "', '" & _
@@ -405,7 +405,7 @@ Public Class frmImpExp
 
             Flag = False
 
-            If Not SQL.ExecuteSQLCommand(sSql) Then
+            If Not SQL.ExecuteSQLQuery(sSql, New ArrayList, New System.Data.SqlClient.SqlParameter("@CardType", CardType)) Then
                 'LOG Error
                 Flag = False
             Else
@@ -471,13 +471,13 @@ Public Class frmImpExp
                    Name & "', '', " & _
                    "'', '', '', '', '', '" & _
                    sDeptTag & "', '" & _
-                   sPostTag & "', '" & _
-                   Replace(DateJoined, "'", "''") & "', '', '1') END"
+                   sPostTag & "', " & _
+                   "@DateJoined, '', '1') END"
 
 
             Flag = False
 
-            If Not SQL.ExecuteSQLCommand(sSql) Then
+            If Not SQL.ExecuteSQLQuery(sSql, New ArrayList, New System.Data.SqlClient.SqlParameter("@DateJoined", DateJoined)) Then
                 'LOG
                 Flag = False
             Else

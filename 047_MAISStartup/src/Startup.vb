@@ -208,10 +208,11 @@ Partial Public Class Startup
         Dim TimeNow As String = DateTime.Now.ToString("HHmm")
         ' Values follow the AuditTrail column order: date as yyyyMMdd, time as HHmm, user,
         ' message, workstation, form name and action. Single quotes are doubled so a quote inside the user or message stays inside
-        ' the SQL literal.
-        SQLString = "INSERT INTO AuditTrail VALUES ('" & DateNow & "', '" & TimeNow & "', '" & Replace(User, "'", "''") & "', '" & Replace(Message, "'", "''") & "', '" & Replace(My.Computer.Name, "'", "''") & "', 'MAIS Startup', '')"
+        ' the SQL literal; the workstation, form name and action are passed as parameters.
+        SQLString = "INSERT INTO AuditTrail VALUES ('" & DateNow & "', '" & TimeNow & "', '" & Replace(User, "'", "''") & "', '" & Replace(Message, "'", "''") & "', @Workstation, @FormName, @Action)"
         Try
-            If Not SQLDBConnect.ExecuteSQLCommand(SQLString) Then
+            If Not SQLDBConnect.ExecuteSQLQuery(SQLString, New ArrayList, New System.Data.SqlClient.SqlParameter("@Workstation", My.Computer.Name), _
+                    New System.Data.SqlClient.SqlParameter("@FormName", "MAIS Startup"), New System.Data.SqlClient.SqlParameter("@Action", "")) Then
                 StartUpCfg.WriteSummaryLog(MsgLog, "Startup - AuditTrail(): Unable to insert audit record into database")
                 Return
             Else
