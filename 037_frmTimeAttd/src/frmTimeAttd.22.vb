@@ -73,6 +73,10 @@ Partial Public Class frmTimeAttd
                 GetStaffAttd2(cboTA_AttdEditor_StaffNo.Text)
 
         End Select
+        ' The designer makes these columns read-only; the grid's flag alone does not open them.
+        For Each col As DataGridViewColumn In New DataGridViewColumn() {colWorkIN, colWorkOUT, colRemarks}
+            col.ReadOnly = (mode <> "E")
+        Next
     End Sub
     Private Sub StoreAllCurrentValue()
 

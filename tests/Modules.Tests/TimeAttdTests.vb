@@ -40,12 +40,7 @@ Public Class TimeAttdTests
                  "INSERT INTO TimeAttd_Device VALUES ('Q37R1')")
             Swipe("Q37A", "20240304", "0825", "01") : Swipe("Q37A", "20240304", "1800", "02")
             Swipe("Q37A", "20240305", "0845", "01") : Swipe("Q37A", "20240305", "1730", "02")
-            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(1)
-                Ctl(Of RadioButton)(frm, "rdoTA_PAD_Range").Checked = True
-                Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_SDate").Value = New Date(2024, 3, 4)
-                Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_EDate").Value = New Date(2024, 3, 6)
-                Ctl(Of Button)(frm, "btnTA_PAD_Process").PerformClick()
-            End Using
+            ProcessMarch4To(6)
             Dim daily = Rows("SELECT SDate, WorkIN, WorkOUT, WorkHours, WorkOT, WorkShort, Remarks FROM TimeAttd_Daily WHERE StaffNo = 'Q37A' ORDER BY SDate").Select(Function(r) String.Join(",", r)).ToArray()
             Assert.Equal({"20240304,0825,1800,8.5,0,0,Valid", "20240305,0845,1730,7.75,0,0.75,Late In & Early Out", "20240306,0000,0000,0,0,0,Absent"}, daily)
             ' Month: Valid, Absent, EarlyOut, LateIn, EarlyOut_LateIn, Incomplete, work/OT/short minutes.
@@ -81,12 +76,7 @@ Public Class TimeAttdTests
         Swipe("Q37B", "20240305", "0830", "01") : Swipe("Q37B", "20240305", "1700", "02")
         Swipe("Q37C", "20240304", "0850", "01") : Swipe("Q37C", "20240304", "1830", "02")
         Swipe("Q37C", "20240305", "0930", "01") : Swipe("Q37C", "20240305", "1730", "02")
-        Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(1)
-            Ctl(Of RadioButton)(frm, "rdoTA_PAD_Range").Checked = True
-            Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_SDate").Value = New Date(2024, 3, 4)
-            Ctl(Of DateTimePicker)(frm, "dtpTA_PAD_EDate").Value = New Date(2024, 3, 5)
-            Ctl(Of Button)(frm, "btnTA_PAD_Process").PerformClick()
-        End Using
+        ProcessMarch4To(5)
     End Sub
 
     Private Shared Sub Cleanup()
@@ -142,12 +132,9 @@ Public Class TimeAttdTests
     Public Sub EditedDayKeptInDailyAndMonth()
         Try
             TwoStaffProcessed()
-            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(3)
-                Ctl(Of DateTimePicker)(frm, "dtpTimeAttdEditor").Value = New Date(2024, 3, 5)
-                Ctl(Of ComboBox)(frm, "cboTA_AttdEditor_StaffNo").SelectedItem = "Q37B"
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = EditQ37BTuesday()
                 Dim grid = Ctl(Of DataGridView)(frm, "dgvTA_AttdEditor_Data")
                 Assert.Equal("1700", CStr(grid.Rows(0).Cells(2).Value))
-                Press(Ctl(Of Button)(frm, "btnTA_AttdEditor_Edit"))
                 grid.CurrentCell = grid.Rows(0).Cells(2)
                 grid.Rows(0).Cells(2).Value = "1800"
                 CallPrivate(frm, "dgvTA_AttdEditor_Data_CellEndEdit", grid, New DataGridViewCellEventArgs(2, 0))
