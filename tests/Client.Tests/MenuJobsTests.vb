@@ -1,4 +1,4 @@
-Imports System.Net
+﻿Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
 
@@ -224,6 +224,11 @@ Public Class MenuJobsTests
             End Using
             Assert.Empty(Rows("SELECT Workstation FROM SystemUserLogin WHERE SystemUser = '" & Q46User & "'"))
             Assert.Contains("Successfully exit MAIS", Rows("SELECT Description FROM AuditTrail WHERE SystemUser = '" & Q46User & "'"))
+            ' The main form closes from the program's own loop, once the dialog's loop has returned.
+            Dim until = Now.AddSeconds(5)
+            While main.Visible AndAlso Now < until
+                Application.DoEvents()
+            End While
             Assert.False(main.Visible)
         Finally
             slot.SetValue(forms, Nothing)
