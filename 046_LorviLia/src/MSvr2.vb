@@ -293,7 +293,7 @@ Partial Module MSvr2
         ' 0 is left unused. TerminalSvrList is filled by PopulateDeviceList, which must run first.
         ReDim DeviceTerminalSvr(TerminalSvrList.Count)
         ' The join returns one row per reader, so a terminal server serving several readers
-        ' appears once per reader.
+        ' appears once per reader; only its first row takes a slot.
         Dim Query As String = "SELECT TerminalServer.TermSvrTag, TerminalServer.IPAddr, Reader.UnitNo FROM TerminalServer INNER JOIN Reader ON TerminalServer.TermSvrTag = Reader.TermSvrTag"
         Dim resData As New ArrayList
         Dim acData() As String
@@ -324,9 +324,9 @@ Partial Module MSvr2
                         End If
                     Next
 
-                    ' Rows whose tag was not collected by PopulateDeviceList are skipped and do
-                    ' not advance DevIdx.
-                    If FoundTSTag Then
+                    ' Rows whose tag was not collected by PopulateDeviceList, or whose terminal
+                    ' server already has a slot, are skipped and do not advance DevIdx.
+                    If FoundTSTag AndAlso Not Array.Exists(DeviceTerminalSvr, Function(t) t.TermSvrTag = acData(0).Trim) Then
                         With DeviceTerminalSvr(DevIdx)
                             .TermSvrTag = acData(0).ToString.Trim
                             .IP = acData(1).ToString.Trim

@@ -1,0 +1,53 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports LorviLia
+
+' The server's device-list load (046) with several readers on one terminal server. Rows carry
+' the tags T31*; logical units 1-3 are this class's own.
+Public Class ServerTerminalServerTests
+
+    Private Shared Sub AddReader(ByVal Tag As String, ByVal Unit As String, ByVal TermSvr As String)
+        Assert.True(MSvr2.DBCommand("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, CommType, TermSvrTag, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, CardDatabase, CardPIN, DoorSensor, FloorPlan) " &
+                                    "VALUES ('" & Tag & "', '" & Unit & "', '01', '2', '" & TermSvr & "', '0', '05', '00', '0', '00', '0', '0', '0', '0', '0', '')"))
+    End Sub
+
+    <Fact>
+    Public Sub EveryTerminalServerGetsOneSlotWhenOneServesTwoReaders()
+        Dim CfgFile = Path.Combine(Application.StartupPath, "MServerConfig.xml")
+        Dim Saved As String = If(File.Exists(CfgFile), File.ReadAllText(CfgFile), Nothing)
+        Dim f As fMSvr2 = Nothing
+        Try
+            Dim C As New ServerConfig
+            If Not File.Exists(CfgFile) Then C.CreateConfigFile(Application.StartupPath)
+            C.SaveInitial(Application.StartupPath, False)
+            C.SaveDatabasePath(Application.StartupPath, "127.0.0.1")
+            f = New fMSvr2
+            Dim h = f.Handle
+            MSvr2.DBSetPath("127.0.0.1")
+            Assert.True(MSvr2.DBConnectionTest(), "SQL Server stand-in not reachable")
+            Assert.True(MSvr2.DBCommand("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('T31A', '127.0.0.32', '')"))
+            Assert.True(MSvr2.DBCommand("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('T31B', '127.0.0.20', '')"))
+            ' The join lists T31A's two readers first, so the slots overflow unless T31A takes one.
+            AddReader("T31D1", "02", "T31A")
+            AddReader("T31D2", "03", "T31A")
+            AddReader("T31D3", "01", "T31B")
+
+            ' As the server's start and its reload (XCCRRL) load the devices.
+            GetType(fMSvr2).GetMethod("InitVariables", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+            MSvr2.InitDevices()
+            MSvr2.PopulateDeviceList()
+            MSvr2.PopulateTerminalServer()
+
+            Assert.Equal(2, MSvr2.TotalTermSvr)
+            Dim Slots = MSvr2.DeviceTerminalSvr.Skip(1).Select(Function(t) t.TermSvrTag & "=" & t.IP).OrderBy(Function(s) s).ToArray()
+            Assert.Equal({"T31A=127.0.0.32", "T31B=127.0.0.20"}, Slots)
+        Finally
+            MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag IN ('T31D1', 'T31D2', 'T31D3')")
+            MSvr2.DBCommand("DELETE FROM TerminalServer WHERE TermSvrTag IN ('T31A', 'T31B')")
+            MSvr2.InitDevices()
+            If f IsNot Nothing Then f.Dispose()
+            If Saved Is Nothing Then File.Delete(CfgFile) Else File.WriteAllText(CfgFile, Saved)
+        End Try
+    End Sub
+
+End Class
