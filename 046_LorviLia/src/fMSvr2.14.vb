@@ -179,7 +179,7 @@ Partial Public Class fMSvr2
         Loop
     End Sub
 
-    Private Function CheckCardCommandValues(ByVal Command As String, ByRef ErrorParam As Byte, ByVal CardNo As String, ByVal StaffNo As String, ByVal StartDate As String, ByVal ExpiryDate As String, ByVal Accessibility As String, ByVal LiftAccessibility As String, ByVal SkipAPB As String, ByVal PIN As String, ByVal CardType As String) As Boolean
+    Private Function CheckCardCommandValues(ByVal Command As String, ByRef ErrorParam As Byte, ByVal CardNo As String, ByVal StaffNo As String, ByVal StartDate As String, ByVal ExpiryDate As String, ByVal Accessibility As String, ByVal LiftAccessibility As String, ByVal SkipAPB As String, ByRef PIN As String, ByVal CardType As String) As Boolean
         Dim GotCardInfoError As Boolean = False
         ' The checks run in a fixed order and stop at the first failure, so ErrorParam names only
         ' that one failure. The caller turns each code into a message per command.
