@@ -113,7 +113,7 @@ Public Class CardsJobsTests
     Public Sub AddPersonnel_WithPhotoDepartmentAndPosition()
         Cleanup()
         Try
-            Using f = Open(New List(Of String), 2), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String), 2)
                 Click(f, "tsbtnDepartment_Add")
                 Ctl(Of TextBox)(f, "txtDept_DeptID").Text = "T14DN"
                 Ctl(Of TextBox)(f, "txtDept_DeptDesc").Text = "T14 Dept N"
@@ -132,7 +132,7 @@ Public Class CardsJobsTests
                 post.SelectedIndex = post.Items.IndexOf("T14 Post N")
                 Ctl(Of PictureBox)(f, "picboxPersonnel_StfPhoto").Image = New Bitmap(4, 4)
                 Click(f, "tsbtnPersonnel_Save")
-                Assert.Contains(mb.Texts, Function(t) t.Contains("New Personnel <T14 Person> added successfully."))
+                Assert.Equal({"New Department <T14DN> created successfully.", "New position <T14PN>created successfully.", "New Personnel <T14 Person> added successfully."}, mb.Texts.ToArray())
             End Using
             Assert.Equal("T14 Person|T14DN|T14PN|Photo_T14P1", String.Join("|", CardsTests.Rows("SELECT Name, DeptTag, PostTag, PhotoTag FROM Personnel WHERE StaffNo = 'T14P1'")(0).ToString.Split("|"c).Take(4).Select(Function(s) s.Trim)))
             Assert.Equal("T14 Dept N", Cell("SELECT DeptDesc FROM Department WHERE DeptTag = 'T14DN'"))
@@ -149,11 +149,12 @@ Public Class CardsJobsTests
         Try
             CardsTests.AddCardRow("914002")
             Dim sent As New List(Of String)
-            Using f = Open(sent), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = Open(sent)
                 Find(f, "914002")
                 Click(f, "tsbtnCard_Edit")
                 Ctl(Of TextBox)(f, "txtCards_DoorAcc").Text = "T14ACC2"
                 Click(f, "tsbtnCard_Save")
+                Assert.Equal({"Card saved successful! Please remember to send the card to reader"}, mb.Texts.ToArray())
             End Using
             Assert.Equal({"3,141CCD914002", "3,142CCA914002123403", "3,142CAE91400203"}, sent.ToArray())
             Assert.Equal("T14ACC2", Cell("SELECT AccTag FROM Cards WHERE CardNo = '914002'"))
@@ -169,7 +170,7 @@ Public Class CardsJobsTests
         Try
             CardsTests.AddCardRow("914003")
             CardsTests.AddCardRow("914004")
-            Using f = Open(New List(Of String)), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String))
                 Ctl(Of ComboBox)(f, "cboCards_ShowAs").SelectedItem = "Show User Cards"
                 Application.DoEvents()
                 Assert.Contains("914004", GridCards(f))
@@ -177,6 +178,7 @@ Public Class CardsJobsTests
                 Assert.Equal({"914003"}, GridCards(f).ToArray())
                 Assert.Equal("T14 Staff One", Ctl(Of TextBox)(f, "txtCards_Name").Text)
                 Assert.Equal("T14 Dept A", Ctl(Of TextBox)(f, "txtCards_Dept").Text)
+                Assert.Empty(mb.Texts)
             End Using
         Finally
             Cleanup()
@@ -189,7 +191,7 @@ Public Class CardsJobsTests
         Try
             CardsTests.AddCardRow("914005")
             Exec("UPDATE Cards SET Expiry_Date = '20300115' WHERE CardNo = '914005'")
-            Using f = Open(New List(Of String)), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String))
                 Find(f, "914005")
                 Dim ext = Ctl(Of Button)(f, "BtnExt_Cards")
                 ext.Enabled = True ' as after choosing the row with the keys
@@ -197,6 +199,7 @@ Public Class CardsJobsTests
                 Ctl(Of NumericUpDown)(f, "nudMonth_Cards").Value = 6
                 Ctl(Of Button)(f, "btnOK_Cards").PerformClick()
                 Application.DoEvents()
+                Assert.Equal({"Card saved successful! Please remember to send the card to reader"}, mb.Texts.ToArray())
             End Using
             Assert.Equal("20300715", Cell("SELECT Expiry_Date FROM Cards WHERE CardNo = '914005'"))
         Finally
@@ -211,9 +214,10 @@ Public Class CardsJobsTests
             CardsTests.AddCardRow("914006")
             Exec("UPDATE Cards SET SkipAPB = '0' WHERE CardNo = '914006'")
             Dim sent As New List(Of String)
-            Using f = Open(sent), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = Open(sent)
                 Find(f, "914006")
                 Ctl(Of Button)(f, "btnCards_ResetSkipAPB").PerformClick()
+                Assert.Empty(mb.Texts)
             End Using
             Assert.Contains(sent, Function(s) s.StartsWith("3,141CAE91400600"))
             Assert.Contains(sent, Function(s) s.StartsWith("3,142CAE91400600"))
@@ -256,10 +260,11 @@ Public Class CardsJobsTests
             CardsTests.AddCardRow("914007")
             Exec("INSERT INTO CardLocation VALUES ('914007', '20240101', '0800', 'Unknown')")
             Dim sent As New List(Of String)
-            Using f = Open(sent), mb As New MsgBoxAnswerer(DialogResult.Yes), d As New Driver("frmDelProcess", AddressOf TypeDelete)
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), f = Open(sent), d As New Driver("frmDelProcess", AddressOf TypeDelete)
                 Find(f, "914007")
                 Click(f, "tsbtnCard_Del")
                 Assert.True(d.Done)
+                Assert.Equal({"There is a staff assigned to this card. Do you want to continue?", "Delete successful"}, mb.Texts.ToArray())
             End Using
             Assert.Contains("3,141CCD914007", sent)
             Assert.Contains("3,142CCD914007", sent)
@@ -278,7 +283,7 @@ Public Class CardsJobsTests
             CardsTests.AddCardRow("914009")
             CardsTests.AddCardRow("914010")
             Dim sent As New List(Of String)
-            Using f = Open(sent), mb As New MsgBoxAnswerer(DialogResult.Yes), p As New Driver("frmDelProcess", AddressOf TypeDelete),
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), f = Open(sent), p As New Driver("frmDelProcess", AddressOf TypeDelete),
                   d As New Driver("frmDelCards", Sub(dc)
                                                      Dim actual = Ctl(Of DataGridView)(dc, "dgvActualCards_Info")
                                                      actual.CurrentCell = actual.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells(0).Value).Trim = "914008").Cells(0)
@@ -289,6 +294,7 @@ Public Class CardsJobsTests
                                                  End Sub)
                 Click(f, "tsbtnDelCard_batch")
                 Assert.True(d.Done)
+                Assert.Equal({"Confirm to delete the cards from database", "Delete successful"}, mb.Texts.ToArray())
             End Using
             Assert.Contains("3,141CCD914008", sent)
             Assert.Contains("3,142CCD914008", sent)
@@ -304,7 +310,7 @@ Public Class CardsJobsTests
     Public Sub TemporaryCards_ARangeIsCreatedFromAdvancedCards()
         Cleanup()
         Try
-            Using f = Open(New List(Of String)), mb As New MsgBoxAnswerer(DialogResult.Yes),
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), f = Open(New List(Of String)),
                   d As New Driver("frmAdvCards", Sub(a)
                                                       Ctl(Of RadioButton)(a, "rbtnRangeTempCard").Checked = True
                                                       Ctl(Of TextBox)(a, "txtFrm_CardNo").Text = "914101"
@@ -314,6 +320,7 @@ Public Class CardsJobsTests
                                                   End Sub)
                 Click(f, "tsbtnCard_AdvCard")
                 Assert.True(d.Done)
+                Assert.Equal({"Create temporary card(s)?", "Cards created successfully!"}, mb.Texts.ToArray())
             End Using
             Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914101'"))
             Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914102'"))
@@ -326,7 +333,7 @@ Public Class CardsJobsTests
     Public Sub AdvancedCards_BatchCreateMakesUserCardsWithTheAccess()
         MakeSite()
         Try
-            Using f = Open(New List(Of String)), mb As New MsgBoxAnswerer(DialogResult.Yes),
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), f = Open(New List(Of String)),
                   d As New Driver("frmAdvCards", Sub(a)
                                                       Ctl(Of TabControl)(a, "tabAdvCard").SelectedIndex = 1
                                                       Ctl(Of RadioButton)(a, "RbCreateBatch").Checked = True
@@ -342,7 +349,7 @@ Public Class CardsJobsTests
                                                   End Sub)
                 Click(f, "tsbtnCard_AdvCard")
                 Assert.True(d.Done)
-                Assert.Contains("Create card process completed!", mb.Texts)
+                Assert.Equal({"Create card process completed!"}, mb.Texts.ToArray())
             End Using
             Assert.Equal(3, CardsTests.Rows("SELECT CardNo FROM Cards WHERE CardNo IN ('914201', '914202', '914203') AND AccTag = 'T14ACC' AND PIN = '4321' AND CardType = 'USR'").Count)
         Finally
@@ -355,7 +362,7 @@ Public Class CardsJobsTests
         MakeSite()
         Try
             CardsTests.AddCardRow("914011")
-            Using f = Open(New List(Of String)), mb As New MsgBoxAnswerer(),
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String)),
                   d As New Driver("frmUserDefField", Sub(u)
                                                          Dim boxes = AllOf(Of TextBox)(u).ToList
                                                          Assert.Equal("914011", boxes(0).Text)
@@ -366,6 +373,7 @@ Public Class CardsJobsTests
                 Item(f, "tsbtnCard_UsrDefFields").Enabled = True ' as once titles are defined
                 Click(f, "tsbtnCard_UsrDefFields")
                 Assert.True(d.Done)
+                Assert.Empty(mb.Texts)
             End Using
             Assert.Equal("914011|Blue|Level 3|", String.Join("|", CardsTests.Rows("SELECT CardNo, UserDefined1, UserDefined2, UserDefined3 FROM UserDefinedFields WHERE CardNo = '914011'")(0).ToString.Split("|"c).Take(4).Select(Function(x) x.Trim)))
         Finally
@@ -377,14 +385,14 @@ Public Class CardsJobsTests
     Public Sub CardNumberOver24Bits_IsRefused()
         MakeSite()
         Try
-            Using f = Open(New List(Of String), 0, "1"), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String), 0, "1")
                 Click(f, "tsbtnCard_Add")
                 Ctl(Of TextBox)(f, "txtCards_CardNo").Text = "16777216"
                 Ctl(Of TextBox)(f, "txtCards_StfNo").Text = "T14S1"
                 Ctl(Of TextBox)(f, "txtCards_DoorAcc").Text = "T14ACC"
                 Ctl(Of TextBox)(f, "txtCards_PIN").Text = "1234"
                 Click(f, "tsbtnCard_Save")
-                Assert.Contains("Please enter 24-bit card number.", mb.Texts)
+                Assert.Equal({"Please enter 24-bit card number."}, mb.Texts.ToArray())
             End Using
             Assert.Null(Cell("SELECT CardNo FROM Cards WHERE CardNo = '0016777216'"))
         Finally
@@ -396,15 +404,14 @@ Public Class CardsJobsTests
     Public Sub NewCardWithoutStaff_AsksForOneAndOpensTheStaffList()
         MakeSite()
         Try
-            Using f = Open(New List(Of String)), mb As New MsgBoxAnswerer(),
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String)),
                   d As New Driver("frmSelect_CardInfo", Sub(s) s.Close())
                 Click(f, "tsbtnCard_Add")
                 Ctl(Of TextBox)(f, "txtCards_CardNo").Text = "914012"
                 Ctl(Of TextBox)(f, "txtCards_DoorAcc").Text = "T14ACC"
                 Click(f, "tsbtnCard_Save")
-                Assert.Contains("Please assign a staff for the card", mb.Texts)
                 Assert.True(d.Done)
-                Assert.Contains("Pin number must be 4-digit long", mb.Texts)
+                Assert.Equal({"Please assign a staff for the card", "Pin number must be 4-digit long"}, mb.Texts.ToArray())
             End Using
             Assert.Null(Cell("SELECT CardNo FROM Cards WHERE CardNo = '914012'"))
         Finally
@@ -414,7 +421,7 @@ Public Class CardsJobsTests
 
     ' 030 as the client opens it (ButtonUploadRemove), with reader 141 ticked.
     Private Shared Function Run030(sent As List(Of String), upload As Boolean, [option] As Integer, Optional setUp As Action(Of Form) = Nothing) As List(Of String)
-        Using f As New frmDownloadCard.frmDownloadCard, mb As New MsgBoxAnswerer(DialogResult.Yes)
+        Using mb As New MsgBoxAnswerer(DialogResult.Yes), f As New frmDownloadCard.frmDownloadCard
             f.DBPath = Server : f.User = "T14User"
             f.QueuePrioLow = 1 : f.QueuePrioMed = 3 : f.QueuePrioHigh = 5
             f.QueryCtrlType_CP = " (ControllerType = '03' OR ControllerType = '06' OR ControllerType = '09') "
@@ -431,6 +438,7 @@ Public Class CardsJobsTests
             If setUp IsNot Nothing Then setUp(f)
             Ctl(Of Button)(f, "btnDLCard_Send").PerformClick()
             Application.DoEvents()
+            Assert.Empty(mb.Texts)
             Return mb.Texts
         End Using
     End Function

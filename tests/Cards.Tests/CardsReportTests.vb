@@ -66,7 +66,7 @@ Public Class CardsReportTests
     Public Sub CardReport_ViewerListsTheCardsOfTheRange()
         MakeRows()
         Try
-            Using f = CardsJobsTests.Open(New List(Of String)), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = CardsJobsTests.Open(New List(Of String))
                 Dim rows = RunReport(f, "tsbtnCard_Report_Click",
                                      Sub(s)
                                          CardsTests.Ctl(Of CheckBox)(s, "chkRptSort_CardsCard").Checked = True
@@ -76,6 +76,7 @@ Public Class CardsReportTests
                 Assert.NotNull(rows)
                 Assert.Equal({"914101|T14R1|T14 Report 1|T14 Report Dept|T14 Report Post|01 Jan 2024|31 Dec 2099|||No",
                               "914102|T14R2|T14 Report 2|T14 Report Dept|T14 Report Post|01 Jan 2024|31 Dec 2099|||No"}, rows.ToArray())
+                Assert.Empty(mb.Texts)
             End Using
         Finally
             Cleanup()
@@ -86,7 +87,7 @@ Public Class CardsReportTests
     Public Sub PersonnelReport_ViewerListsThePersonnelOfTheRange()
         MakeRows()
         Try
-            Using f = CardsJobsTests.Open(New List(Of String), 1), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = CardsJobsTests.Open(New List(Of String), 1)
                 Dim rows = RunReport(f, "tsbtnPersonnel_StfReport_Click",
                                      Sub(s)
                                          CardsTests.Ctl(Of CheckBox)(s, "chkRptSort_PersonStfNo").Checked = True
@@ -97,6 +98,7 @@ Public Class CardsReportTests
                 Assert.Equal(2, rows.Count)
                 Assert.StartsWith("T14R1|T14 Report 1|", rows(0))
                 Assert.Contains("|T14 Report Dept|T14 Report Post|", rows(1))
+                Assert.Empty(mb.Texts)
             End Using
         Finally
             Cleanup()

@@ -56,6 +56,8 @@ Public Class CardsTests
         f.DBPath = Server
         f.QueuePrioMed = 3
         f.QueryCtrlType_MFR = " WHERE (Reader.ControllerType < 'A%') "
+        f.QueryCtrlType_MF = " WHERE (ControllerType < 'A%') "
+        f.QueryCtrlType_L = " (ControllerType = '04' OR ControllerType = '07' OR ControllerType = '0A') "
         f.SendCmd = Sub(s As String) sent.Add(s)
         Return f
     End Function
@@ -66,8 +68,9 @@ Public Class CardsTests
         Try
             AddCardRow("914001")
             Dim sent As New List(Of String)
-            Using f = NewCardsForm(sent), mb As New MsgBoxAnswerer()
+            Using mb As New MsgBoxAnswerer(), f = NewCardsForm(sent)
                 Invoke(f, "SendNewCards", "914001", "T14ACC")
+                Assert.Empty(mb.Texts)
             End Using
             Assert.Equal({"3,141CCA914001123403", "3,141CAE91400103"}, sent.ToArray())
             Assert.Equal("1", Rows("SELECT SendBit FROM Cards WHERE CardNo = '914001'")(0).ToString.Split("|"c)(0).Trim)
@@ -81,12 +84,13 @@ Public Class CardsTests
         Dim file As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MyKadCard.txt")
         IO.File.WriteAllLines(file, {"Name=Aminah binti Yusof", "IC=850312-14-5566", "DOB=1985-03-12", "Address=12 Jalan Mawar, Kuala Lumpur"})
         Try
-            Using f As New frmCards.frmCards
+            Using mb As New MsgBoxAnswerer(), f As New frmCards.frmCards
                 Invoke(f, "LoadMyKadInfo")
                 Assert.Equal("Aminah binti Yusof", Ctl(Of TextBox)(f, "txtPersonnel_StfName").Text)
                 Assert.Equal("850312-14-5566", Ctl(Of TextBox)(f, "txtPersonnel_StfICNo").Text)
                 Assert.Equal(New Date(1985, 3, 12), Ctl(Of DateTimePicker)(f, "dtpPersonnel_DOB").Value.Date)
                 Assert.Equal("12 Jalan Mawar, Kuala Lumpur", Ctl(Of TextBox)(f, "txtPersonnel_StfAdd").Text)
+                Assert.Empty(mb.Texts)
             End Using
         Finally
             IO.File.Delete(file)
@@ -96,9 +100,9 @@ Public Class CardsTests
     <Fact>
     Public Sub GetMyKadDataWithoutACardSaysSo()
         IO.File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MyKadCard.txt"))
-        Using f As New frmCards.frmCards, mb As New MsgBoxAnswerer()
+        Using mb As New MsgBoxAnswerer(), f As New frmCards.frmCards
             Invoke(f, "LoadMyKadInfo")
-            Assert.Contains(mb.Texts, Function(t) t.Contains("Unabled to get the data from MyKad"))
+            Assert.Equal({"Unabled to get the data from MyKad! Please check the MyKad device."}, mb.Texts.ToArray())
             Assert.Equal("", Ctl(Of TextBox)(f, "txtPersonnel_StfName").Text)
         End Using
     End Sub
