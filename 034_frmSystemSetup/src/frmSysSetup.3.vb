@@ -188,7 +188,7 @@ Partial Public Class frmSysSetup
             MsgBox("Unable to save settings!")
         Else
             ' Success
-            myConfig = mycc.LoadConfigParam(Application.StartupPath)
+            myConfig = mycc.LoadConfigParam(CurrentAppPath)
         End If
     End Sub
 
