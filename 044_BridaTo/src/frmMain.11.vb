@@ -397,8 +397,10 @@ Partial Public Class frmMain
                 'Change fire decommission form status
                 If TTransCode = "Security On" Then
                     fFireDec.ChangeStatus(TDevice, "ON")
+                    fEventSetup.ChangeStatus(TDevice, "ON")
                 ElseIf TTransCode = "Security Off" Then
                     fFireDec.ChangeStatus(TDevice, "OFF")
+                    fEventSetup.ChangeStatus(TDevice, "OFF")
                 End If
 
                 'No need to add reader down results into transaction report

@@ -145,6 +145,7 @@ Partial Public Class frmMain
         Visitor = New ArrayList
         CountReaderDown = 1
         fFireDec = New frmDevEventConfig.frmFireEvac
+        fEventSetup = New frmDevEventConfig.frmEventSetup
         MsgRunning = True
         LicenseMode = "0000000"
         arrModule = New ArrayList

@@ -368,6 +368,24 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub tsmMain_EventSetup_Click(sender As System.Object, e As System.EventArgs) Handles tsmMain_EventSetup.Click
+        ButtonEventSetup()
+    End Sub
+
+    Private Sub ButtonEventSetup()
+        fEventSetup.DBPath = SQL.DBServer
+        fEventSetup.SendCmd = New frmDevEventConfig.frmEventSetup.SendCmdDelegate(AddressOf QueueCommand)
+        fEventSetup.PrioLow = CStr(1)
+        fEventSetup.PrioMed = CStr(3)
+        fEventSetup.PrioHgh = CStr(5)
+        fEventSetup.QueryCtrlType_MFR = CtrlType_MFR
+        fEventSetup.QueryCtrlType_CP = CtrlType_CP
+        fEventSetup.QueryCtrlType_L = CtrlType_L
+        fEventSetup.QueryCtrlType_MF = CtrlType_MF
+        fEventSetup.User = User
+        fEventSetup.ShowDialog(Me)
+    End Sub
+
 #Region "Staff Info"
     ''' <summary>
     ''' With CardDigit "1" the card number is zero-padded to 10 digits ("12345" becomes

@@ -183,6 +183,7 @@ Partial Public Class frmMain
         tsbtnUpDownLoad.Visible = True
         tsmMain_PINCode.Visible = True
         tsmiFireEvacuation.Visible = True
+        tsmMain_EventSetup.Visible = True
         tsmiAlarm.Visible = True
         tsmMain_PINCode.Visible = True
         tsmMain_GAPB.Visible = True
@@ -242,6 +243,7 @@ Partial Public Class frmMain
         ttssMAIN_Timer.Visible = False
         tsmMain_Timezone.Visible = False
         tsmiFireEvacuation.Visible = False
+        tsmMain_EventSetup.Visible = False
         tssFireEvacualtion.Visible = False
         tsmDevLiftSep.Visible = False
         tsmMain_ModuleLift.Visible = False

@@ -28,6 +28,7 @@ Partial Class frmMain
     Friend WithEvents tsmMain_DoorAcc As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmMain_DoorTZ As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmMain_Holiday As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMain_EventSetup As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmDevLiftSep As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ttssMAIN_Timer As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsmMain_Timer As System.Windows.Forms.ToolStripMenuItem

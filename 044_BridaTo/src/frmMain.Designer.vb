@@ -41,6 +41,7 @@ Partial Class frmMain
         Me.tsmMain_DoorAcc = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmMain_DoorTZ = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmMain_Holiday = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmMain_EventSetup = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmDevLiftSep = New System.Windows.Forms.ToolStripSeparator
         Me.tsmMain_ModuleLift = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmMain_FlrAcc = New System.Windows.Forms.ToolStripMenuItem
@@ -417,7 +418,7 @@ Partial Class frmMain
         '
         'DoorToolStripMenuItem
         '
-        Me.DoorToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmMain_DoorParam, Me.tsmMain_DevSettings, Me.tsmMain_PINCode, Me.tsmMain_DoorAcc, Me.tsmMain_DoorTZ, Me.tsmMain_Holiday})
+        Me.DoorToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmMain_DoorParam, Me.tsmMain_DevSettings, Me.tsmMain_PINCode, Me.tsmMain_DoorAcc, Me.tsmMain_DoorTZ, Me.tsmMain_Holiday, Me.tsmMain_EventSetup})
         Me.DoorToolStripMenuItem.Name = "DoorToolStripMenuItem"
         Me.DoorToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
         Me.DoorToolStripMenuItem.Text = "Door"
@@ -457,6 +458,12 @@ Partial Class frmMain
         Me.tsmMain_Holiday.Name = "tsmMain_Holiday"
         Me.tsmMain_Holiday.Size = New System.Drawing.Size(168, 22)
         Me.tsmMain_Holiday.Text = "Holiday"
+        '
+        'tsmMain_EventSetup
+        '
+        Me.tsmMain_EventSetup.Name = "tsmMain_EventSetup"
+        Me.tsmMain_EventSetup.Size = New System.Drawing.Size(168, 22)
+        Me.tsmMain_EventSetup.Text = "Event Setup"
         '
         'tsmDevLiftSep
         '

@@ -176,6 +176,7 @@ Partial Public Class frmMain
     Const DevType_CP As String = " (DevType = '03' OR DevType = '06' OR DevType = '09') "
     Const DevType_D As String = " (DevType = '01' OR DevType = '02' OR DevType = '05' OR DevType = '08') "
     Dim fFireDec As frmDevEventConfig.frmFireEvac
+    Dim fEventSetup As frmDevEventConfig.frmEventSetup
 
     ' Class level flag that prevents a re-entrant MsgBox.
     Private MsgRunning As Boolean
