@@ -49,11 +49,19 @@ Public Class frmTermSvr
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdd.Click
         Mode = "N"
         lstTermSvr.ClearSelected()
-        txtTag.ReadOnly = False
+        ' Named as the reader form names the terminal servers it creates, "LAN/TCP 00" to "LAN/TCP 64":
+        ' for a reader on a terminal server it offers only tags of that form. Empty when all are taken.
+        txtTag.ReadOnly = True
         txtTag.Text = ""
+        For n As Integer = 0 To 64
+            If Not lstTermSvr.Items.Contains("LAN/TCP " & n.ToString("00")) Then
+                txtTag.Text = "LAN/TCP " & n.ToString("00")
+                Exit For
+            End If
+        Next
         txtIP.Text = ""
         txtDesc.Text = ""
-        txtTag.Focus()
+        txtIP.Focus()
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click

@@ -35,7 +35,7 @@ Public Class ClientFormsTests
             SelectItem(f, "lstTermSvr", "Q12B")
             Click(f, "btnDelete")
             f.Close()
-            Assert.Contains(mb.Texts, Function(m) m.StartsWith("Tag of the terminal server cannot be left empty"))
+            Assert.Contains(mb.Texts, Function(m) m.StartsWith("Enter a valid IP address"))
         End Using
         Assert.Equal({"Q12A|127.0.0.33|Lobby"}, Rows("SELECT TermSvrTag, IPAddr, Description FROM TerminalServer WHERE TermSvrTag LIKE 'Q12%'"))
         Assert.Equal({"Terminal server <Q12A> added", "Terminal server <Q12B> added", "Terminal server <Q12A> editted", "Terminal server <Q12B> deleted"},

@@ -1,0 +1,156 @@
+''' <summary>The client's Reports menu to a report's rows, Device > Door > Event Setup to the controller's command, and a
+''' terminal server from its own dialog to a new reader (044 frmMain with 033, 027, 054 and 029), with Q32 rows.</summary>
+Public Class ReportsEventSetupTermSvrTests
+    Implements IDisposable
+
+    Public Sub New()
+        Cleanup()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Cleanup()
+    End Sub
+
+    Private Sub Cleanup()
+        Exec("DELETE FROM Cards WHERE CardNo LIKE 'Q32%'", "DELETE FROM Personnel WHERE StaffNo LIKE 'Q32%'",
+             "DELETE FROM Department WHERE DeptTag LIKE 'Q32%'", "DELETE FROM Position WHERE PostTag LIKE 'Q32%'",
+             "DELETE FROM Reader WHERE ReaderTag LIKE 'Q32%'", "DELETE FROM FloorDeviceMap WHERE DeviceTag LIKE 'Q32%'",
+             "DELETE FROM ReaderTimezone WHERE ReaderTag LIKE 'Q32%'", "DELETE FROM ReaderTimer WHERE ReaderTag LIKE 'Q32%'",
+             "DELETE FROM FireEvacDeviceGroup WHERE DevGrpTag LIKE 'Q32%'", "DELETE FROM TerminalServer WHERE IPAddr = '127.0.0.32'",
+             "DELETE FROM AuditTrail WHERE SystemUser = '" & User & "'")
+    End Sub
+
+    <Fact>
+    Public Sub ReportsMenuShowsTheRowsTheChosenReportsSortFormSelects()
+        Exec("INSERT INTO Department VALUES ('Q32D', 'Q32 Dept')", "INSERT INTO Position VALUES ('Q32P', 'Q32 Post')",
+             "INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set, PhotoTag) VALUES ('Q32S', 'Q32 Reported', 'Q32D', 'Q32P', '1', '')",
+             "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, LiftAccTag, CardType, TmpCardNo, SkipAPB, SendBit, ExpiryCheckBit, IMX_Mgmt, Blocked) " &
+             "VALUES ('Q32C1', 'Q32S', '0000', '20240101', '20991231', '', '', 'USR', '000000', '0', '0', '0', '0', '0'), " &
+             "('Q32C2', 'Q32S', '0000', '20240101', '20991231', '', '', 'USR', '000000', '0', '0', '0', '0', '0')")
+        Dim main = NewMain()
+        Dim rows As New List(Of String), stage = 0, t0 = Now
+        ' One driver for the nested dialogs: the report list, the sort form, the viewer.
+        Dim drv As New Timer With {.Interval = 200}
+        AddHandler drv.Tick, Sub()
+                                 Dim shown = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x IsNot main).ToList()
+                                 Dim list = shown.FirstOrDefault(Function(x) x.GetType().Name = "frmRptViewer")
+                                 Dim sort = shown.FirstOrDefault(Function(x) x.Controls.Find("btnRptSort_View", True).Length > 0)
+                                 Dim viewer = shown.FirstOrDefault(Function(x) x.GetType().Name = "frmReportViewer" AndAlso x.Text.StartsWith("Report :"))
+                                 If (Now - t0).TotalSeconds > 60 Then
+                                     shown.Reverse()
+                                     shown.ForEach(Sub(x) x.Close())
+                                 ElseIf stage = 0 AndAlso list IsNot Nothing Then
+                                     stage = 1
+                                     Dim lbox = Ctl(Of ListBox)(list, "lboxRpt_All")
+                                     lbox.SelectedItem = "Card Report"
+                                     ' The click opens the report as a dialog: posted, so that this timer goes on ticking in its loop.
+                                     list.BeginInvoke(Sub() Call0(list, "lboxRpt_All_MouseClick", lbox, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+                                 ElseIf stage = 1 AndAlso sort IsNot Nothing Then
+                                     stage = 2
+                                     CType(sort.Controls.Find("chkRptSort_CardsCard", True)(0), CheckBox).Checked = True
+                                     sort.Controls.Find("cboRptSort_CardsCardStart", True)(0).Text = "Q32C1"
+                                     sort.Controls.Find("cboRptSort_CardsCardEnd", True)(0).Text = "Q32C1"
+                                     CType(sort.Controls.Find("btnRptSort_View", True)(0), Button).PerformClick()
+                                 ElseIf stage = 2 AndAlso viewer IsNot Nothing Then
+                                     stage = 3
+                                     For Each grid In AllControls(viewer).OfType(Of DataGridView)()
+                                         rows.AddRange(From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow
+                                                       Select String.Join("|", From c As DataGridViewCell In r.Cells Select Convert.ToString(c.Value).Trim()))
+                                     Next
+                                     viewer.Close()
+                                 ElseIf stage = 3 AndAlso list IsNot Nothing AndAlso viewer Is Nothing Then
+                                     stage = 4
+                                     list.Close()
+                                 End If
+                             End Sub
+        Try
+            Using mb As New MsgBoxAnswerer()
+                drv.Start()
+                Call0(main, "tsmMain_ReportGen_Click", Nothing, EventArgs.Empty)
+                drv.Stop()
+                Assert.Empty(mb.Texts)
+            End Using
+            Assert.Equal(4, stage)
+            ' The card grid holds the one card in the chosen range (the viewer's other sources are not cards).
+            Dim cards = rows.Where(Function(r) r.StartsWith("Q32")).ToList()
+            Assert.Single(cards)
+            Assert.StartsWith("Q32C1|Q32S|Q32 Reported|Q32 Dept|Q32 Post|", cards(0))
+        Finally
+            drv.Dispose()
+            main.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    <Fact>
+    Public Sub EventSetupFromTheDoorMenuSavesTheGroupAndQueuesItsSecurityCommand()
+        Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, Description, AreaIn, AreaOut, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
+             "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
+             "VALUES ('Q32D', '32', '02', '', '', '', '0', '05', 'FreeAccTZ', '0', 'NoAccTZ', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '2', 'TS1', '0', '00', '00')")
+        Dim main = NewMain()
+        SetField(main, "fEventSetup", New frmDevEventConfig.frmEventSetup)
+        Try
+            Using mb As New MsgBoxAnswerer(),
+                  drv As New WhenShown("frmEventSetup", Sub(f)
+                                                            Dim bar = Ctl(Of ToolStrip)(f, "tsEventBar")
+                                                            bar.Items("tsbtnNew").PerformClick()
+                                                            Ctl(Of TextBox)(f, "txtGrpTag").Text = "Q32G"
+                                                            Ctl(Of ComboBox)(f, "cboDevice").SelectedItem = "Q32D"
+                                                            Click(f, "btnAddDev")
+                                                            bar.Items("tsbtnSave").PerformClick()
+                                                            Click(f, "btnSecurity")
+                                                            bar.Items("tsbtnClose").PerformClick()
+                                                        End Sub)
+                Call0(main, "tsmMain_EventSetup_Click", Nothing, EventArgs.Empty)
+                Assert.True(drv.Seen)
+                Assert.Empty(mb.Texts)
+            End Using
+            Assert.Equal({"Q32G|32"}, Rows("SELECT DevGrpTag, UnitNo FROM FireEvacDeviceGroup WHERE DevGrpTag LIKE 'Q32%'"))
+            ' All its doors are on, so the button sends Security OFF (SSC01) at medium priority, unit 32 as hex 20.
+            Assert.Equal({"3,20SSC01" & User.PadLeft(25), "XCCRFE"}, CType(GetField(main, "CmdToServer"), Queue).Cast(Of String)())
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TerminalServerAddedInItsDialogIsOfferedToANewReader()
+        Dim main = NewMain()
+        SetField(main, "MaxReader", "99")
+        SetField(main, "CurrentFlrPlan", "Main")
+        Dim tag As String = Nothing, offered As New List(Of String)
+        Try
+            Using mb As New MsgBoxAnswerer(),
+                  drv As New WhenShown("frmTermSvr", Sub(f)
+                                                         Click(f, "btnAdd")
+                                                         tag = Ctl(Of TextBox)(f, "txtTag").Text
+                                                         Ctl(Of TextBox)(f, "txtIP").Text = "127.0.0.32"
+                                                         Click(f, "btnSave")
+                                                     End Sub)
+                Call0(main, "TerminalServerToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                Assert.True(drv.Seen)
+            End Using
+            Assert.Matches("^LAN/TCP \d\d$", tag)
+            Using mb As New MsgBoxAnswerer(),
+                  drv As New WhenShown("frmDevReader", Sub(f)
+                                                           Ctl(Of TextBox)(f, "txtDevRdr_RdrTag").Text = "Q32T"
+                                                           Ctl(Of NumericUpDown)(f, "nudDevRdr_UnitNo").Value = 32
+                                                           Ctl(Of ComboBox)(f, "cboDevRdr_CommType").SelectedItem = "Terminal Server"
+                                                           offered.AddRange(Ctl(Of ComboBox)(f, "cboDevRdr_TS").Items.Cast(Of String)())
+                                                           Ctl(Of ComboBox)(f, "cboDevRdr_TS").SelectedItem = tag
+                                                           Ctl(Of ComboBox)(f, "cboDevRdr_RdrType").SelectedItem = "DAC200"
+                                                           Click(f, "btnDevRdr_Save")
+                                                       End Sub)
+                Call0(main, "tsmiMain_AddDoor_Click", Nothing, EventArgs.Empty)
+                Assert.True(drv.Seen)
+            End Using
+            Assert.Contains(tag, offered)
+            Assert.Equal({"Q32T|32|02|2|" & tag}, Rows("SELECT ReaderTag, UnitNo, ControllerType, CommType, TermSvrTag FROM Reader WHERE ReaderTag = 'Q32T'"))
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+End Class
