@@ -17,6 +17,9 @@ Partial Public Class frmRptSort
         ' This runs at the end of Load, so any width set earlier in Load is replaced by 465
         ' pixels.
         Me.Width = 465
+        ' That width and the heights ShowWhichSortView sets are the designer's pixels (AutoScaleDimensions
+        ' 6 x 13): scale them as the controls were scaled for this font, so View and Cancel stay inside the form.
+        Me.Size = New Size(CInt(Me.Width * CurrentAutoScaleDimensions.Width / 6), CInt(Me.Height * CurrentAutoScaleDimensions.Height / 13))
     End Sub
 
 End Class
