@@ -94,6 +94,7 @@ Partial Public Class frmReportViewer
         ' The sort dialog runs before the Try, so an exception raised while it is open is not
         ' logged here.
         frmSortLift.ShowDialog(Me)
+        frmSortLift.Dispose()
 
         Try
             If frmSortLift.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -178,6 +179,7 @@ Partial Public Class frmReportViewer
         frmSortLift.IsVisitorRpt = IsVisitorRpt
         frmSortLift.WhichLiftReport = 2 'For Lift Accessibility Report
         frmSortLift.ShowDialog(Me)
+        frmSortLift.Dispose()
 
         Try
             If frmSortLift.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -282,6 +284,7 @@ Partial Public Class frmReportViewer
         frmSortAck.QueryCtrlType_MF = Me.QueryCtrlType_MF
         frmSortAck.DBPath = DBPath
         frmSortAck.ShowDialog(Me)
+        frmSortAck.Dispose()
 
         Try
             If frmSortAck.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -373,6 +376,7 @@ Partial Public Class frmReportViewer
         Dim frmSortReader As New frmRptSortReader
         frmSortReader.DBPath = DBPath
         frmSortReader.ShowDialog(Me)
+        frmSortReader.Dispose()
 
         Try
             If frmSortReader.DialogResult = Windows.Forms.DialogResult.OK Then

@@ -236,6 +236,7 @@ Partial Public Class frmReportViewer
         rptSort.QueryCtrlType_MF = QueryCtrlType_MF
         rptSort.QueryCtrlType_MFR = QueryCtrlType_MFR
         rptSort.ShowDialog(Me)
+        rptSort.Dispose()
 
         Try
             ' Any result other than OK cancels and closes the viewer without running a query.
@@ -342,6 +343,7 @@ Partial Public Class frmReportViewer
         rptSort.QueryCtrlType_MF = QueryCtrlType_MF
         rptSort.QueryCtrlType_MFR = QueryCtrlType_MFR
         rptSort.ShowDialog(Me)
+        rptSort.Dispose()
 
         Try
             If rptSort.DialogResult = Windows.Forms.DialogResult.OK Then

@@ -31,6 +31,7 @@ Partial Public Class frmReportViewer
         fSort.DBPath = DBPath
         fSort.SortWhichReport = 13
         fSort.ShowDialog(Me)
+        fSort.Dispose()
 
         Try
             If fSort.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -132,6 +133,7 @@ Partial Public Class frmReportViewer
         fSort.DBPath = DBPath
         fSort.SortWhichReport = 14
         fSort.ShowDialog(Me)
+        fSort.Dispose()
 
         Try
             If fSort.DialogResult = Windows.Forms.DialogResult.OK Then

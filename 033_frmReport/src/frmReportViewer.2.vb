@@ -29,6 +29,7 @@ Partial Public Class frmReportViewer
         SortForm.QueryDevType_CP = QueryDevType_CP
         SortForm.QueryCtrlType_MF = QueryCtrlType_MF
         SortForm.ShowDialog(Me)
+        SortForm.Dispose()
         Try
             If Not odb.ExecuteSQLQuery("SELECT StaffNo, Name FROM Personnel", CommRs) Then
                 Call MsgBox("Unable to get staff information", MsgBoxStyle.OkOnly, FrmTitle)

@@ -30,6 +30,7 @@ Partial Public Class frmReportViewer
         Sorting.SortWhichReport = 10
         '// Display criterias for selection
         Sorting.ShowDialog(Me)
+        Sorting.Dispose()
 
         Try
             If Sorting.DialogResult = Windows.Forms.DialogResult.OK Then

@@ -390,6 +390,7 @@ Partial Public Class frmReportViewer
 
         ' The dialog is modal, so CPAcc and the dialog result are read only after it closes.
         MyfrmRptSort.ShowDialog(Me)
+        MyfrmRptSort.Dispose()
 
         Try
             ' This runs before the row loop that reads arslt_CP, and it runs even when the dialog

@@ -23,6 +23,7 @@ Partial Public Class frmReportViewer
         ' The dialog is modal, and its result decides the branch below. It runs before the Try, so
         ' an exception raised inside it is not logged by this method's Catch.
         frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
             If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -340,6 +341,7 @@ Partial Public Class frmReportViewer
         PWSetting.SortWhichReport = Enum_case.DoorTimers
 
         PWSetting.ShowDialog(Me)
+        PWSetting.Dispose()
 
         Try
             If PWSetting.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -418,6 +420,7 @@ Partial Public Class frmReportViewer
         PWSetting.arrModule = arrModule
 
         PWSetting.ShowDialog(Me)
+        PWSetting.Dispose()
 
         Try
             If PWSetting.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -497,6 +500,7 @@ Partial Public Class frmReportViewer
         PWSetting.SortWhichReport = Enum_case.DoorAcc
 
         PWSetting.ShowDialog(Me)
+        PWSetting.Dispose()
 
         Try
             If PWSetting.DialogResult = Windows.Forms.DialogResult.OK Then

@@ -100,6 +100,7 @@ Partial Public Class frmReportViewer
         frmSort.SortWhichReport = 6
         ' Modal with this form as owner; nothing below runs until the dialog closes.
         frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
             ' Any result other than OK marks this form Cancel and closes it.
@@ -197,6 +198,7 @@ Partial Public Class frmReportViewer
         frmSort.DBPath = DBPath
         frmSort.SortWhichReport = 7
         frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
             If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -274,6 +276,7 @@ Partial Public Class frmReportViewer
         frmSort.DBPath = DBPath
         frmSort.SortWhichReport = 8
         frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
             If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -342,6 +345,7 @@ Partial Public Class frmReportViewer
         frmSort.DBPath = DBPath
         frmSort.SortWhichReport = 9
         frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
             If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then

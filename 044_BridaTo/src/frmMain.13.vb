@@ -255,6 +255,8 @@ Partial Public Class frmMain
                     End If
                 End If
             End While
+            ' Disposed here, on this thread, like the report list (see ButtonReport).
+            frmLogin.Dispose()
 
             Call LoadFloorPlanReader()
             Call LoadCardsPersonnel()
@@ -549,19 +551,9 @@ Partial Public Class frmMain
         ReportViewer.CDepartment = CDepartment
         ReportViewer.CStaff = CStaff
         ReportViewer.ShowDialog(Me)
-        DisposeWithOwned(ReportViewer)
-    End Sub
-
-    ''' <summary>
-    ''' Disposes a closed dialog with the dialogs it showed (the reports and their sort forms), on this
-    ''' thread: under Mono a dialog left to the finalizer lays out its owner from the finalizer thread,
-    ''' which ends the client.
-    ''' </summary>
-    Private Sub DisposeWithOwned(ByVal Dialog As Form)
-        For Each Owned As Form In Dialog.OwnedForms
-            DisposeWithOwned(Owned)
-        Next
-        Dialog.Dispose()
+        ' Disposed here, on this thread: under Mono a dialog left to the finalizer lays out its owner
+        ' from the finalizer thread, which ends the client.
+        ReportViewer.Dispose()
     End Sub
 
     Private Sub tsbtnLogout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnLogout.Click

@@ -220,6 +220,7 @@ Public Class frmRptViewer
                     frmAttd.CStaff = Me.CStaff
                     frmAttd.QueryDevType_D = Me.QueryDevType_D
                     frmAttd.ShowDialog(Me)
+                    frmAttd.Dispose()
                 Case "Audit Trail Report"
                     NumOfBar = 16
 
@@ -265,6 +266,8 @@ Public Class frmRptViewer
                 frmRpt.WhichReport = NumOfBar
                 frmRpt.ShowDialog(Me)
             End If
+            ' Disposed here, as frmMain disposes this list (see ButtonReport).
+            frmRpt.Dispose()
 
         Catch ex As Exception
             ' Failures are only logged, with code 0; the user sees nothing.

@@ -28,7 +28,7 @@ Public Class ReportsEventSetupTermSvrTests
              "VALUES ('Q32C1', 'Q32S', '0000', '20240101', '20991231', '', '', 'USR', '000000', '0', '0', '0', '0', '0'), " &
              "('Q32C2', 'Q32S', '0000', '20240101', '20991231', '', '', 'USR', '000000', '0', '0', '0', '0', '0')")
         Dim main = NewMain()
-        Dim rows As New List(Of String), stage = 0, t0 = Now
+        Dim rows As New List(Of String), stage = 0, t0 = Now, shownForms As New List(Of Form)
         ' One driver for the nested dialogs: the report list, the sort form, the viewer.
         Dim drv As New Timer With {.Interval = 200}
         AddHandler drv.Tick, Sub()
@@ -36,6 +36,7 @@ Public Class ReportsEventSetupTermSvrTests
                                  Dim list = shown.FirstOrDefault(Function(x) x.GetType().Name = "frmRptViewer")
                                  Dim sort = shown.FirstOrDefault(Function(x) x.Controls.Find("btnRptSort_View", True).Length > 0)
                                  Dim viewer = shown.FirstOrDefault(Function(x) x.GetType().Name = "frmReportViewer" AndAlso x.Text.StartsWith("Report :"))
+                                 shownForms.AddRange(shown.Except(shownForms))
                                  If (Now - t0).TotalSeconds > 60 Then
                                      shown.Reverse()
                                      shown.ForEach(Sub(x) x.Close())
@@ -71,6 +72,10 @@ Public Class ReportsEventSetupTermSvrTests
                 Assert.Empty(mb.Texts)
             End Using
             Assert.Equal(4, stage)
+            ' The list, the viewer and the sort form are disposed once closed, not left to Mono's finalizer (which
+            ' ends the client when it finalizes a form).
+            Assert.Equal(3, shownForms.Count)
+            Assert.All(shownForms, Sub(f) Assert.True(f.IsDisposed, f.GetType().Name))
             ' The card grid holds the one card in the chosen range (the viewer's other sources are not cards).
             Dim cards = rows.Where(Function(r) r.StartsWith("Q32")).ToList()
             Assert.Single(cards)
