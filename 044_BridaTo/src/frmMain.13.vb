@@ -145,6 +145,7 @@ Partial Public Class frmMain
         Visitor = New ArrayList
         CountReaderDown = 1
         fFireDec = New frmDevEventConfig.frmFireEvac
+        fEventSetup = New frmDevEventConfig.frmEventSetup
         MsgRunning = True
         LicenseMode = "0000000"
         arrModule = New ArrayList
@@ -254,6 +255,8 @@ Partial Public Class frmMain
                     End If
                 End If
             End While
+            ' Disposed here, on this thread, like the report list (see ButtonReport).
+            frmLogin.Dispose()
 
             Call LoadFloorPlanReader()
             Call LoadCardsPersonnel()
@@ -548,6 +551,9 @@ Partial Public Class frmMain
         ReportViewer.CDepartment = CDepartment
         ReportViewer.CStaff = CStaff
         ReportViewer.ShowDialog(Me)
+        ' Disposed here, on this thread: under Mono a dialog left to the finalizer lays out its owner
+        ' from the finalizer thread, which ends the client.
+        ReportViewer.Dispose()
     End Sub
 
     Private Sub tsbtnLogout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnLogout.Click
