@@ -8,14 +8,11 @@ Public Class VisitorTests
     Private Const MF As String = " WHERE (ControllerType < 'A%') "
     Private Const L As String = " (ControllerType = '04' OR ControllerType = '07' OR ControllerType = '0A') "
 
-    Private Shared madeConfig As String
+    Private Shared config As ClientConfigBeside
 
     Private Shared Function Open(ByVal selTab As Integer) As frmVisitor.Visitor
         ' Its floor-access tab reads ClientConfig.xml beside the program.
-        Dim cfg As New LORVARENSecureClientConfig
-        If Not File.Exists(Path.Combine(Application.StartupPath, "ClientConfig.xml")) AndAlso cfg.CreateConfigFile(Application.StartupPath) Then
-            madeConfig = Path.Combine(Application.StartupPath, "ClientConfig.xml")
-        End If
+        If config Is Nothing Then config = New ClientConfigBeside
         Dim frm As New frmVisitor.Visitor With {.DBPath = Server, .Visitor = Rights, .SelTab = selTab, .User = "admin",
             .QueryCtrlType_MF = MF, .QueryCtrlType_MFR = MF, .QueryCtrlType_L = L}
         frm.arrModule = New ArrayList From {"Visitor"}
@@ -48,7 +45,7 @@ Public Class VisitorTests
     End Sub
 
     Private Shared Sub Cleanup()
-        If madeConfig IsNot Nothing Then File.Delete(madeConfig) : madeConfig = Nothing
+        If config IsNot Nothing Then config.Dispose() : config = Nothing
         Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'Q40L1'", "DELETE FROM ReaderTimer WHERE ReaderTag = 'Q40L1'",
              "DELETE FROM Reader WHERE ReaderTag = 'Q40L1'", "DELETE FROM Timer WHERE TimerTag LIKE 'Q40%'",
              "DELETE FROM Timezone WHERE TZTag LIKE 'Q40%'", "DELETE FROM FlrSelection WHERE FlrSelTag LIKE 'Q40%'",

@@ -56,7 +56,7 @@ Public Class ServerFeaturesTests
     End Sub
 
     ' The server window as the tests of ServerJobsTests make it (config beside the test host).
-    Private Shared Function NewServerWindow(ByRef SavedCfg As String) As fMSvr2
+    Friend Shared Function NewServerWindow(ByRef SavedCfg As String) As fMSvr2
         Dim CfgFile = Path.Combine(Application.StartupPath, "MServerConfig.xml")
         SavedCfg = If(File.Exists(CfgFile), File.ReadAllText(CfgFile), Nothing)
         Dim C As New ServerConfig
@@ -69,7 +69,7 @@ Public Class ServerFeaturesTests
         Return f
     End Function
 
-    Private Shared Sub CloseServerWindow(ByVal f As fMSvr2, ByVal SavedCfg As String)
+    Friend Shared Sub CloseServerWindow(ByVal f As fMSvr2, ByVal SavedCfg As String)
         If f IsNot Nothing Then f.Dispose()
         Dim CfgFile = Path.Combine(Application.StartupPath, "MServerConfig.xml")
         If SavedCfg Is Nothing Then File.Delete(CfgFile) Else File.WriteAllText(CfgFile, SavedCfg)

@@ -13,18 +13,10 @@ Public Class ServerTerminalServerTests
 
     <Fact>
     Public Sub EveryTerminalServerGetsOneSlotWhenOneServesTwoReaders()
-        Dim CfgFile = Path.Combine(Application.StartupPath, "MServerConfig.xml")
-        Dim Saved As String = If(File.Exists(CfgFile), File.ReadAllText(CfgFile), Nothing)
+        Dim Saved As String = Nothing
         Dim f As fMSvr2 = Nothing
         Try
-            Dim C As New ServerConfig
-            If Not File.Exists(CfgFile) Then C.CreateConfigFile(Application.StartupPath)
-            C.SaveInitial(Application.StartupPath, False)
-            C.SaveDatabasePath(Application.StartupPath, "127.0.0.1")
-            f = New fMSvr2
-            Dim h = f.Handle
-            MSvr2.DBSetPath("127.0.0.1")
-            Assert.True(MSvr2.DBConnectionTest(), "SQL Server stand-in not reachable")
+            f = ServerFeaturesTests.NewServerWindow(Saved)
             Assert.True(MSvr2.DBCommand("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('T31A', '127.0.0.32', '')"))
             Assert.True(MSvr2.DBCommand("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('T31B', '127.0.0.20', '')"))
             ' The join lists T31A's two readers first, so the slots overflow unless T31A takes one.
@@ -45,8 +37,7 @@ Public Class ServerTerminalServerTests
             MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag IN ('T31D1', 'T31D2', 'T31D3')")
             MSvr2.DBCommand("DELETE FROM TerminalServer WHERE TermSvrTag IN ('T31A', 'T31B')")
             MSvr2.InitDevices()
-            If f IsNot Nothing Then f.Dispose()
-            If Saved Is Nothing Then File.Delete(CfgFile) Else File.WriteAllText(CfgFile, Saved)
+            ServerFeaturesTests.CloseServerWindow(f, Saved)
         End Try
     End Sub
 

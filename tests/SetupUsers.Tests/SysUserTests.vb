@@ -9,8 +9,6 @@ Public Class SysUserTests
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Next
-        Dim g = Kit.Ctl(Of DataGridView)(f, "dgvSysUsr")
-        If g.CurrentRow Is Nothing AndAlso g.RowCount > 0 Then g.CurrentCell = g.Rows(0).Cells(0)
         Return f
     End Function
 
@@ -137,6 +135,28 @@ Public Class SysUserTests
             tmr.Dispose()
             f.Dispose()
             Kit.Exec("DELETE FROM SystemUser WHERE Username IN ('t35r1','t35r2')")
+        End Try
+    End Sub
+
+    ' Opened fresh as the client's Settings > System Users opens it: Add, fill in, Save, with no row
+    ' of the grid clicked first.
+    <Fact>
+    Public Sub AddUserRightAfterOpening_IsSaved()
+        Kit.Exec("DELETE FROM SystemUser WHERE Username = 't33u'")
+        Dim f = Open()
+        Try
+            Kit.Ctl(Of ToolStripButton)(f, "TsNew").PerformClick()
+            Kit.Ctl(Of TextBox)(f, "txtSysUsr_UsrName").Text = "t33u"
+            Kit.Ctl(Of TextBox)(f, "txtSysUsr_Name").Text = "Fresh User"
+            Kit.Ctl(Of TextBox)(f, "txtSysUsr_Pwd").Text = "pw"
+            Kit.Ctl(Of TextBox)(f, "txtSysUsr_ConPwd").Text = "pw"
+            Using New MsgBoxAnswerer(DialogResult.Yes)
+                Kit.Ctl(Of ToolStripButton)(f, "TsSave").PerformClick()
+            End Using
+            Assert.Equal({"t33u|Fresh User|Administrator"}, Kit.Rows("SELECT Username, Name, SysGroupTag FROM SystemUser WHERE Username = 't33u'"))
+        Finally
+            f.Dispose()
+            Kit.Exec("DELETE FROM SystemUser WHERE Username = 't33u'")
         End Try
     End Sub
 End Class

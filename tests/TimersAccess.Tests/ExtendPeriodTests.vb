@@ -5,10 +5,7 @@ Public Class ExtendPeriodTests
     <Fact>
     Public Sub ExtendByOneMonth_MovesTheGridAndTheCardsExpiry()
         StartAnswering()
-        Exec("DELETE FROM Personnel WHERE StaffNo = 'S33P'")
-        Exec("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('S33P', 'Staff S33P', '', '', '')")
-        Exec("DELETE FROM Cards WHERE CardNo = 'C33P'")
-        Exec("INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, Blocked, SendBit) VALUES ('C33P', 'S33P', '1234', '20200101', '20370214', 'AC33P', 'STF', '0', '1')")
+        JobsTests.SeedCard("S33P", "C33P", "20370214", "AC33P")
         Dim f As New frmBlockExt.frmBlock With {.DBPath = Server, .User = "t33", .CardDigit = "0", .QueuePrioMed = 3,
             .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ", .QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "}
         f.SendCmd = Sub(s)

@@ -120,7 +120,7 @@ Public Class JobsTests
         f.Close()
     End Sub
 
-    Private Shared Sub SeedCard(staff As String, card As String, expiry As String, accTag As String)
+    Friend Shared Sub SeedCard(staff As String, card As String, expiry As String, accTag As String)
         Exec("DELETE FROM Personnel WHERE StaffNo = @p0", staff)
         Exec("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES (@p0, 'Staff ' + @p0, '', '', '')", staff)
         Exec("DELETE FROM Cards WHERE CardNo = @p0", card)
