@@ -212,9 +212,9 @@ Partial Public Class fMSvr2
                     ErrorParam = 6
                     GotCardInfoError = True
                 ElseIf PIN = "" Then
-                    PIN = Mid(CardNo, CardNo.Length - 4, 4)
+                    PIN = Mid(CardNo, CardNo.Length - 3, 4)
                 Else
-                    If PIN.Length > 4 Then PIN = Mid(PIN, PIN.Length - 4, 4)
+                    If PIN.Length > 4 Then PIN = Mid(PIN, PIN.Length - 3, 4)
                     If IsPINValid(PIN) = False Then
                         ErrorParam = 8
                         GotCardInfoError = True
@@ -230,9 +230,9 @@ Partial Public Class fMSvr2
                 ErrorParam = 6
                 GotCardInfoError = True
             ElseIf PIN = "" Then
-                PIN = Mid(CardNo, CardNo.Length - 4, 4)
+                PIN = Mid(CardNo, CardNo.Length - 3, 4)
             Else
-                If PIN.Length > 4 Then PIN = Mid(PIN, PIN.Length - 4, 4)
+                If PIN.Length > 4 Then PIN = Mid(PIN, PIN.Length - 3, 4)
                 If IsPINValid(PIN) = False Then
                     ErrorParam = 8
                     GotCardInfoError = True

@@ -52,10 +52,10 @@ Partial Public Class fMSvrSettings
                     ErrorParam = 6
                     bGotValue = False
                 ElseIf PIN = "" Then
-                    PIN = Mid(CardNo, CardNo.Length - 4, 4)
+                    PIN = Mid(CardNo, CardNo.Length - 3, 4)
                 Else
                     If PIN.Length > 4 Then
-                        PIN = Mid(PIN, PIN.Length - 4, 4)
+                        PIN = Mid(PIN, PIN.Length - 3, 4)
                     End If
 
                     ' Code 8 only comes from a PIN the caller supplied; an empty PIN is never
@@ -76,10 +76,10 @@ Partial Public Class fMSvrSettings
                     ErrorParam = 6
                     bGotValue = False
                 ElseIf PIN = "" Then
-                    PIN = Mid(CardNo, CardNo.Length - 4, 4)
+                    PIN = Mid(CardNo, CardNo.Length - 3, 4)
                 Else
                     If PIN.Length > 4 Then
-                        PIN = Mid(PIN, PIN.Length - 4, 4)
+                        PIN = Mid(PIN, PIN.Length - 3, 4)
                     End If
 
                     If Not IsPINValid(PIN) Then

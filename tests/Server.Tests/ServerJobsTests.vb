@@ -40,7 +40,7 @@ Public Class ServerJobsTests
     End Function
 
     Private Shared Sub Cleanup()
-        MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo IN ('460001', '460002', '460003', '460004')")
+        MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo IN ('460001', '460002', '460003', '460004', '460005')")
         MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag = 'T46D1'")
         MSvr2.DBCommand("DELETE FROM Accessibility WHERE AccTag = 'T46ACC'")
         MSvr2.DBCommand("DELETE FROM Personnel WHERE StaffNo = 'T46S1'")
@@ -72,7 +72,8 @@ Public Class ServerJobsTests
                 "CU|460001|20301231",
                 "CM|460002|T46S1|20301130|T46ACC||1",
                 "CA|460003|T46S1|4321|20250101|20301031|T46ACC||USR|0",
-                "CA|460004|T46S1||20250101|20301031|T46ACC||USR|0"})
+                "CA|460004|T46S1||20250101|20301031|T46ACC||USR|0",
+                "CA|460005|T46S1|123456|20250101|20301031|T46ACC||USR|0"})
             MSvr2.MSvrCfgParam.EnableCardCommand = True
             MSvr2.MSvrCfgParam.PathSaveCardCommand = Dir
             MSvr2.MSvrCfgParam.CardCommandFilename = "cards.txt"
@@ -90,7 +91,8 @@ Public Class ServerJobsTests
             Assert.Equal("1", Field("SELECT SkipAPB FROM Cards WHERE CardNo = '460002'"))
             Assert.Equal("4321", Field("SELECT PIN FROM Cards WHERE CardNo = '460003'"))
             Assert.Equal("20250101", Field("SELECT Start_Date FROM Cards WHERE CardNo = '460003'"))
-            Assert.Equal("6000", Field("SELECT PIN FROM Cards WHERE CardNo = '460004'"))     ' no PIN: the one the check works out
+            Assert.Equal("0004", Field("SELECT PIN FROM Cards WHERE CardNo = '460004'"))     ' no PIN: the card's last four digits
+            Assert.Equal("3456", Field("SELECT PIN FROM Cards WHERE CardNo = '460005'"))     ' a longer PIN keeps its last four
             Dim q As List(Of String)
             SyncLock MSvr2.CommandQ
                 q = MSvr2.CommandQ.ToArray().Select(Function(o) CStr(o)).ToList()
@@ -99,7 +101,7 @@ Public Class ServerJobsTests
             For Each Card In {"460001", "460002", "460003"}
                 Assert.Contains(q, Function(c) c.Contains("05CCA") And c.Contains(Card))
             Next
-            Assert.Contains(q, Function(c) c.Contains("05CCA4600046000"))
+            Assert.Contains(q, Function(c) c.Contains("05CCA4600040004"))
         Finally
             MSvr2.mProcActive = False
             MSvr2.MSvrCfgParam.EnableCardCommand = False

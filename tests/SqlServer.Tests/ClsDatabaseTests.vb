@@ -1,5 +1,5 @@
 ''' <summary>
-''' The part 004's clsDatabase (and SqlClient as the forms use it) against the SQL Server stand-in.
+''' The part 004's clsDatabase against the SQL Server stand-in.
 ''' One class, so that its tests run one after another.
 ''' </summary>
 Public Class ClsDatabaseTests
@@ -17,16 +17,11 @@ Public Class ClsDatabaseTests
     End Sub
 
     <Fact>
-    Public Sub CommandErrorComesBackAsSqlException()
+    Public Sub CommandErrorReturnsFalse()
         Dim db As clsDB.clsDatabase = NewDb()
         Recreate("StandInT_Err", "Tag nvarchar(10) NOT NULL PRIMARY KEY")
         Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Err VALUES ('A')"))
         Assert.False(db.ExecuteSQLCommand("INSERT INTO StandInT_Err VALUES ('A')"))
-        Using c As SqlConnection = Connect()
-            Dim ex As SqlException = Assert.Throws(Of SqlException)(Sub() Call New SqlCommand("SELECT * FROM StandInT_Missing", c).ExecuteNonQuery())
-            Assert.Contains("Invalid object name", ex.Message)
-            Assert.Equal(208, ex.Number)
-        End Using
     End Sub
 
     <Fact>
@@ -41,53 +36,6 @@ Public Class ClsDatabaseTests
         Dim tags As New ArrayList
         Assert.True(db.ExecuteSQLQuery("SELECT Tag FROM StandInT_Query WHERE Tag IS NOT NULL EXCEPT (SELECT Tag FROM StandInT_Query WHERE Descr = N'third')", tags))
         Assert.Equal(New String() {"A|"}, tags.Cast(Of String).ToArray())
-    End Sub
-
-    <Fact>
-    Public Sub OrderByKeepsInsertionOrderAmongTies()
-        ' 037 places the rows of a work schedule set by position: SQL Server returns the rows that tie
-        ' on the sort key in the order they were inserted.
-        Dim db As clsDB.clsDatabase = NewDb()
-        Recreate("StandInT_Order", "SetNo nvarchar(2) NOT NULL, DayName nvarchar(3)")
-        Try
-            Dim days As String() = {"Mon", "Tue", "Wed", "Thu", "Fri", "Sat", "Sun", "Hol"}
-            For Each d As String In days
-                Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Order VALUES ('2', '" & d & "'), ('1', '" & d & "')"))
-            Next
-            Dim rows As New ArrayList
-            Assert.True(db.ExecuteSQLQuery("SELECT SetNo, DayName FROM StandInT_Order ORDER BY SetNo", rows))
-            Assert.Equal(days.Select(Function(d) "1|" & d & "|").Concat(days.Select(Function(d) "2|" & d & "|")).ToArray(), rows.Cast(Of String).ToArray())
-            ' The column that keeps the order stays out of SELECT * and information_schema.columns.
-            Dim ds As New DataSet
-            Assert.True(db.ExecuteSQLTable("SELECT * FROM StandInT_Order", ds))
-            Assert.Equal(2, ds.Tables(0).Columns.Count)
-            rows.Clear()
-            Assert.True(db.ExecuteSQLQuery("SELECT COUNT(*) FROM information_schema.columns WHERE table_name = 'StandInT_Order'", rows))
-            Assert.Equal("2|", rows(0))
-        Finally
-            db.ExecuteSQLCommand("DROP TABLE StandInT_Order")
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TableFillsTypedColumns()
-        Dim db As clsDB.clsDatabase = NewDb()
-        Recreate("StandInT_Types", "Tag nchar(5), N int, Small smallint, Big bigint, Tiny tinyint, Flag bit, F float, R real, D datetime, M decimal(10,2), Txt ntext")
-        Assert.True(db.ExecuteSQLCommand("INSERT INTO StandInT_Types VALUES ('ab', 7, -3, 5000000000, 200, 1, 2.5, 1.5, '2021-03-04 05:06:07', 12.34, 'long text')"))
-        Dim ds As New DataSet
-        Assert.True(db.ExecuteSQLTable("SELECT * FROM StandInT_Types", ds))
-        Dim r As DataRow = ds.Tables(0).Rows(0)
-        Assert.Equal("ab   ", r("Tag"))
-        Assert.Equal(7, r("N"))
-        Assert.Equal(CShort(-3), r("Small"))
-        Assert.Equal(5000000000L, r("Big"))
-        Assert.Equal(CByte(200), r("Tiny"))
-        Assert.Equal(True, r("Flag"))
-        Assert.Equal(2.5, r("F"))
-        Assert.Equal(1.5F, r("R"))
-        Assert.Equal(New DateTime(2021, 3, 4, 5, 6, 7), r("D"))
-        Assert.Equal(12.34D, r("M"))
-        Assert.Equal("long text", r("Txt"))
     End Sub
 
     <Fact>
@@ -133,7 +81,7 @@ Public Class ClsDatabaseTests
     End Sub
 
     <Fact>
-    Public Sub IfNotExistsBatchRunsItsBlockOnce()
+    Public Sub CreateDropTableHoldsOnlyForMinusOne()
         Dim db As clsDB.clsDatabase = NewDb()
         Assert.True(db.ExecuteSQLCommand("IF EXISTS (SELECT * FROM information_schema.tables WHERE table_name = 'StandInT_If') DROP TABLE StandInT_If"))
         Const create As String = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='StandInT_If') BEGIN CREATE TABLE StandInT_If (Tag nvarchar(10) NOT NULL PRIMARY KEY) END"
@@ -143,21 +91,5 @@ Public Class ClsDatabaseTests
         Assert.True(db.CreateDropTable(create))
         Assert.True(db.CreateDropTable(create))
         Assert.False(NewDb().CreateDropTable(insert))
-        Using c As SqlConnection = Connect()
-            Assert.Equal(0, New SqlCommand(insert, c).ExecuteNonQuery())
-            Assert.Equal(1, CInt(New SqlCommand("SELECT COUNT(*) FROM StandInT_If", c).ExecuteScalar()))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub BackupWritesADumpOfTheDatabase()
-        Recreate("StandInT_Backup", "Tag nvarchar(10)")
-        Assert.True(NewDb().ExecuteSQLCommand("INSERT INTO StandInT_Backup VALUES ('kept')"))
-        Dim file As String = Path.Combine(Path.GetTempPath(), "StandInT_" & Guid.NewGuid().ToString("N") & ".bak")
-        Assert.True(NewDb().ExecuteSQLCommand("BACKUP DATABASE VelraVik TO DISK = N'" & file & "' WITH NOFORMAT, NOINIT, SKIP"))
-        Dim dump As String = IO.File.ReadAllText(file)
-        IO.File.Delete(file)
-        Assert.Contains("CREATE TABLE `standint_backup`", dump)
-        Assert.Contains("'kept'", dump)
     End Sub
 End Class

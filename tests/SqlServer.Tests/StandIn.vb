@@ -18,14 +18,6 @@ Friend Module StandIn
         Return db
     End Function
 
-    ''' <summary>An open connection as the service login, for the tests that use SqlClient directly.</summary>
-    Friend Function Connect() As SqlConnection
-        Dim unused As Boolean = Ready.Value
-        Dim c As New SqlConnection("SERVER=" & Server & ";DATABASE=VelraVik;User ID=LORVARENSol08;Password=<SERVICE_LOGIN_PASSWORD>")
-        c.Open()
-        Return c
-    End Function
-
     ''' <summary>Drops the test table if a former run left it, then creates it.</summary>
     Friend Sub Recreate(table As String, columns As String)
         Dim db As clsDB.clsDatabase = NewDb()
