@@ -1162,7 +1162,7 @@ Partial Public Class frmMain
 
                 Case "SSC"
 
-                    If Transaction.Length = 22 Then
+                    If Transaction.Length = 47 Then
 
                         strDeviceCode = Convert.ToInt32(strDeviceCode, 16)
 
@@ -1180,9 +1180,8 @@ Partial Public Class frmMain
 
                         End If
 
-                        ' The four characters from position 19, trimmed, go to the extra column.
-                        ' Because of the appended carriage return, this extra field is never
-                        ' empty.
+                        ' The reply carries the padded user after the time, as in CCX; the text from
+                        ' position 19, trimmed, goes to the extra column.
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 19)))
 
                         Application.DoEvents()

@@ -3,6 +3,7 @@ Imports System.Runtime.CompilerServices
 Imports System.Threading
 
 <Assembly: InternalsVisibleTo("Server.Tests")>
+<Assembly: InternalsVisibleTo("Client.Tests")>
 
 Partial Module MSvr2
 

@@ -11,6 +11,7 @@
 //                              "2PT" + status + ss + yyMMdd + HHmm + card(6) + code(2) + checksum
 //   move pointer (MP)       -> drops the event last reported by PT
 //   information (IF)        -> 20 characters + checksum; card count (TC), pointer (DP) -> 4 digits + checksum
+//   security (SC)           -> the bare code; the unit stores a Security ON (21, data 00) or OFF (22, data 01) transaction
 //   everything else         -> the bare code (the server reports it as OK)
 // A frame whose checksum is wrong gets no answer, so the server times out and retries.
 using System;
@@ -263,6 +264,7 @@ namespace ControllerSim
                     return code;
                 case "SC":
                     if (data.EndsWith("1")) unit.Status |= Unit.StatusSecurity; else unit.Status &= ~Unit.StatusSecurity;
+                    unit.AddEvent(data.EndsWith("1") ? "22" : "21", "000000");
                     return code;
                 default:
                     return code;

@@ -1,5 +1,8 @@
-''' <summary>The client's Reports menu to a report's rows, Device > Door > Event Setup to the controller's command, and a
-''' terminal server from its own dialog to a new reader (044 frmMain with 033, 027, 054 and 029), with Q32 rows.</summary>
+Imports System.Reflection
+
+''' <summary>The client's Reports menu to a report's rows, Device > Door > Event Setup's Security OFF through the server
+''' (046) and the controller stand-in back to the live monitor, and a terminal server from its own dialog to a new
+''' reader (044 frmMain with 033, 027, 054 and 029), with Q32 rows.</summary>
 Public Class ReportsEventSetupTermSvrTests
     Implements IDisposable
 
@@ -16,7 +19,7 @@ Public Class ReportsEventSetupTermSvrTests
              "DELETE FROM Department WHERE DeptTag LIKE 'Q32%'", "DELETE FROM Position WHERE PostTag LIKE 'Q32%'",
              "DELETE FROM Reader WHERE ReaderTag LIKE 'Q32%'", "DELETE FROM FloorDeviceMap WHERE DeviceTag LIKE 'Q32%'",
              "DELETE FROM ReaderTimezone WHERE ReaderTag LIKE 'Q32%'", "DELETE FROM ReaderTimer WHERE ReaderTag LIKE 'Q32%'",
-             "DELETE FROM FireEvacDeviceGroup WHERE DevGrpTag LIKE 'Q32%'", "DELETE FROM TerminalServer WHERE IPAddr = '127.0.0.32'",
+             "DELETE FROM FireEvacDeviceGroup WHERE DevGrpTag LIKE 'Q32%'", "DELETE FROM TransRecord WHERE DevTag LIKE 'Q32%'", "DELETE FROM TerminalServer WHERE IPAddr = '127.0.0.32'",
              "DELETE FROM AuditTrail WHERE SystemUser = '" & User & "'")
     End Sub
 
@@ -91,12 +94,21 @@ Public Class ReportsEventSetupTermSvrTests
     End Function
 
     <Fact>
-    Public Sub EventSetupFromTheDoorMenuSavesTheGroupAndQueuesItsSecurityCommand()
+    Public Sub EventSetupFromTheDoorMenuSavesTheGroupAndTheReplyToItsSecurityOffReachesTheMonitor()
         Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, Description, AreaIn, AreaOut, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
              "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
              "VALUES ('Q32D', '32', '02', '', '', '', '0', '05', 'FreeAccTZ', '0', 'NoAccTZ', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '2', 'TS1', '0', '00', '00')")
         Dim main = NewMain()
         SetField(main, "fEventSetup", New frmDevEventConfig.frmEventSetup)
+        For Each p In {"ReaderTag|Q32D", "UnitNo|32", "ControllerType|02"}
+            CType(GetField(main, p.Split("|"c)(0)), ArrayList).Add(p.Split("|"c)(1))
+        Next
+        ' The server (046) holds unit 32 as unit 16 of bus 2, a DAC200 of the controller stand-in.
+        LorviLia.MSvr2.DBSetPath(Server)
+        LorviLia.MSvr2.DeviceController(32) = New LorviLia.MSvr2.Door With {.DoorUnitNo = 32, .DoorTag = "Q32D", .DoorModel = "02", .DoorActive = True}
+        LorviLia.MSvr2.BusUnitNo(2) = New ArrayList From {16}
+        Dim ts As New ControllerSim.TerminalServer("127.0.0.32", New Object, Sub(x) Return)
+        ts.Units(16) = New ControllerSim.Unit(16, "02")
         Try
             Using mb As New MsgBoxAnswerer(),
                   drv As New WhenShown("frmEventSetup", Sub(f)
@@ -107,6 +119,12 @@ Public Class ReportsEventSetupTermSvrTests
                                                             Click(f, "btnAddDev")
                                                             bar.Items("tsbtnSave").PerformClick()
                                                             Click(f, "btnSecurity")
+                                                            ' The server frames the queued command for the unit and reads its answer; the client reads the reply.
+                                                            Dim frame = GetType(LorviLia.fMSvr2).Assembly.GetType("LorviLia.MProcesses").GetMethod("GetDeviceCommand", BindingFlags.NonPublic Or BindingFlags.Static).
+                                                                Invoke(Nothing, {2, CStr(CType(GetField(main, "CmdToServer"), Queue).Peek()).Split(","c)(1)})
+                                                            LorviLia.MProcesses.ProcessDeviceData("2," & ts.Handle(CStr(frame).TrimEnd(ChrW(13))), 2, ts.Address)
+                                                            main.InsertIntoMsgQueue(CStr(LorviLia.MSvr2.ClientDataBuffer.Dequeue()))
+                                                            main.UpdateTransactionList(CStr(CType(GetField(main, "MsgFromServer"), Queue).Dequeue()))
                                                             bar.Items("tsbtnClose").PerformClick()
                                                         End Sub)
                 Call0(main, "tsmMain_EventSetup_Click", Nothing, EventArgs.Empty)
@@ -116,7 +134,11 @@ Public Class ReportsEventSetupTermSvrTests
             Assert.Equal({"Q32G|32"}, Rows("SELECT DevGrpTag, UnitNo FROM FireEvacDeviceGroup WHERE DevGrpTag LIKE 'Q32%'"))
             ' All its doors are on, so the button sends Security OFF (SSC01) at medium priority, unit 32 as hex 20.
             Assert.Equal({"3,20SSC01" & User.PadLeft(25), "XCCRFE"}, CType(GetField(main, "CmdToServer"), Queue).Cast(Of String)())
+            ' The unit's answer, with the user the server keeps for it, reaches the live monitor.
+            Assert.Equal({"Security Send Successful|Q32D"},
+                         From r As DataGridViewRow In Ctl(Of DataGridView)(main, "dgvMain_Trans_All").Rows Where Not r.IsNewRow Select r.Cells(7).Value & "|" & r.Cells(8).Value)
         Finally
+            LorviLia.MSvr2.DeviceController(32) = Nothing
             main.Dispose()
         End Try
     End Sub
