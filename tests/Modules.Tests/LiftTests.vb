@@ -131,4 +131,30 @@ Public Class LiftTests
             clean()
         End Try
     End Sub
+
+    ' Lift access: the floor-selection tree lists Monday to Sunday, then Holiday, each day under
+    ' its own floors from the lift zone (FS_LevelNN is floor NN).
+    <Fact>
+    Public Sub FloorTreeShowsEachDaysFloors()
+        Dim clean = Sub() Exec("DELETE FROM LiftFlrZone WHERE LiftTag = 'Q43L3'", "DELETE FROM FlrZone WHERE FlrZoneTag = 'Q43ZD'",
+                               "DELETE FROM Reader WHERE ReaderTag = 'Q43L3'")
+        clean()
+        Try
+            AddReader("Q43L3", "10", "04")
+            Exec("INSERT INTO FlrZone VALUES ('Q43ZD', 'FS_Level01', 'FS_Level02', 'FS_Level03', 'FS_Level04', 'FS_Level05', 'FS_Level06', 'FS_Level07', 'FS_Level08')",
+                 "INSERT INTO LiftFlrZone (LiftTag, LiftZoneSetNo, FlrZoneTag) VALUES ('Q43L3', '03', 'Q43ZD')")
+            Using mb As New MsgBoxAnswerer(DialogResult.OK), frm As New Lift.frmLift With {.DBPath = Server, .QueryCtrlType_MF = MF, .QueryCtrlType_L = L, .Lift = Rights, .SelTab = 2}
+                frm.arrModule = New ArrayList
+                frm.Show()
+                Application.DoEvents()
+                Press(Ctl(Of Button)(frm, "btnLiftAcc_New"))
+                Ctl(Of ListBox)(frm, "lstLiftAcc_Lift").SelectedItem = "Q43L3"
+                Ctl(Of ListBox)(frm, "lstLiftAcc_LZone").SelectedItem = "Q43ZD"
+                Dim days = Ctl(Of TreeView)(frm, "tvLiftAcc_FlrSel").Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & "=" & n.Nodes(0).Nodes(0).Text).ToArray()
+                Assert.Equal({"Monday=1", "Tuesday=2", "Wednesday=3", "Thursday=4", "Friday=5", "Saturday=6", "Sunday=7", "Holiday=8"}, days)
+            End Using
+        Finally
+            clean()
+        End Try
+    End Sub
 End Class
