@@ -134,6 +134,7 @@ Partial Public Class fCPark
     Private Sub btnCP_IncompProcData_Process_Data_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCP_IncompProcData_Process_Data.Click
         Dim frmProcessIncompleteRecordCarPark As frmProcessIncompleteRecords = New frmProcessIncompleteRecords
         frmProcessIncompleteRecordCarPark.ShowDialog(Me)
+        frmProcessIncompleteRecordCarPark.Dispose()
 
         ' ShowDialog blocks, so the reload runs only after the processing dialog has closed.
         GetCP_IncompProcData()

@@ -113,6 +113,7 @@ Partial Public Class fCPark
         If xfrmExtension.ShowDialog(Me) = DialogResult.Abort Then
             PopulateDataGrid(Nothing)
         End If
+        xfrmExtension.Dispose()
     End Sub
 
     Private Sub tsmiCP_SearchCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_SearchCard.Click
@@ -163,6 +164,7 @@ Partial Public Class fCPark
         ' Controller commands from the dialog go out through SndRemCardCmd on this form.
         xfrmDwnCPCard.SendCmd = New frmDownload_CPCard.SendCmdDelegate(AddressOf SndRemCardCmd)
         xfrmDwnCPCard.ShowDialog(Me)
+        xfrmDwnCPCard.Dispose()
         ' After the dialog closes, the grid is reloaded in full whatever the result, and any
         ' search filter is dropped.
         SearchCar = Nothing
@@ -233,6 +235,7 @@ Partial Public Class fCPark
         If xDeleteCPCard.ShowDialog(Me) = DialogResult.Abort Then
             PopulateDataGrid(Nothing)
         End If
+        xDeleteCPCard.Dispose()
     End Sub
 
     ''' <summary>
@@ -292,6 +295,7 @@ Partial Public Class fCPark
         xfrmPB.QueryCtrlType_CP = QueryCtrlType_CP
         xfrmPB.QueryCtrltype_MF = QueryCtrlType_MF
         xfrmPB.ShowDialog()
+        xfrmPB.Dispose()
     End Sub
     ''' <summary>
     ''' Shows the used and exceeded bay counts; it may be called from any thread.

@@ -299,6 +299,7 @@ Partial Public Class fCPark
         Dim xfrm As New frmSlctCardData
         xfrm.DBPath = DBPath
         xfrm.ShowDialog(Me)
+        xfrm.Dispose()
     End Sub
 
     Private Sub btnCP_CardAddCar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCP_CardAddCar.Click
@@ -405,6 +406,7 @@ Partial Public Class fCPark
         xfrm.CPosition = CPosition
         xfrm.CDepartment = CDepartment
         xfrm.ShowDialog(Me)
+        xfrm.Dispose()
     End Sub
 
 End Class

@@ -51,6 +51,7 @@ Public Class frmDelCPCard
         frmCPSort.CDepartment = Me.CDepartment
 
         vResultSort = frmCPSort.ShowDialog(Me)
+        frmCPSort.Dispose()
 
         ' Only an Abort result reloads the grids; any other result leaves both lists as they are.
         If vResultSort = Windows.Forms.DialogResult.Abort Then

@@ -119,6 +119,7 @@ Public Class frmDownload_CPCard
 
             frm.CardNo = "All"
             frm.ShowDialog(Me)
+            frm.Dispose()
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLevel.Critical, "frmDownload_CPCard - Select Button : " & ex.Message)
         End Try

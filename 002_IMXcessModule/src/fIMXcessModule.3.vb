@@ -223,6 +223,7 @@ Partial Public Class fIMXcessModule
         fSelectUsr = New fSelectUser
         fSelectUsr.DBPath = DBPath
         oResult = fSelectUsr.ShowDialog(Me)
+        fSelectUsr.Dispose()
         If oResult = Windows.Forms.DialogResult.OK Then
             If SelectedUser <> "" Then
                 txtMgmt_IssueTo.Text = SelectedUser
@@ -243,6 +244,7 @@ Partial Public Class fIMXcessModule
         fSelectUsr = New fSelectUser
         fSelectUsr.DBPath = DBPath
         oResult = fSelectUsr.ShowDialog(Me)
+        fSelectUsr.Dispose()
         If oResult = Windows.Forms.DialogResult.OK Then
             If SelectedUser <> "" Then
                 txtBlock_IssueTo.Text = SelectedUser
@@ -263,6 +265,7 @@ Partial Public Class fIMXcessModule
         fSelectUsr = New fSelectUser
         fSelectUsr.DBPath = DBPath
         oResult = fSelectUsr.ShowDialog(Me)
+        fSelectUsr.Dispose()
         If oResult = Windows.Forms.DialogResult.OK Then
             If SelectedUser <> "" Then
                 txtUnblock_IssueTo.Text = SelectedUser

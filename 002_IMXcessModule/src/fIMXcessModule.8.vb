@@ -102,6 +102,7 @@ Partial Public Class fIMXcessModule
 
         ' load report obj
         fReportViewer.ShowDialog(Me)
+        fReportViewer.Dispose()
     End Sub
 
     Private Sub cboReport_CardNoFrom_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboReport_CardNoFrom.SelectedIndexChanged

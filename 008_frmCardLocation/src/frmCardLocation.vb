@@ -31,6 +31,7 @@ Public Class frmCardLocation
         R.DBPath = SQL.DBServer
         R.WhichReport = 11
         R.ShowDialog(Me)
+        R.Dispose()
     End Sub
 
     Private Sub btnCardLocTrace_ShowMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCardLocTrace_ShowMap.Click

@@ -136,6 +136,7 @@ Public Class frmCardType
         x.DBPath = SQL.DBServer
         x.WhichReport = 9
         x.ShowDialog(Me)
+        x.Dispose()
     End Sub
 
 #End Region

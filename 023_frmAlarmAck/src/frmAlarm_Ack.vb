@@ -94,6 +94,7 @@ Public Class frmAlarm_Ack
         frm.SysUser = SysUsr
         frm.QueryCtrlType_MF = QueryCtrlType_MF
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

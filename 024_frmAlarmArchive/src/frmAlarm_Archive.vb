@@ -936,6 +936,7 @@ Public Class frmAlarm_Archive
         Dim frm As New frmRestore
         frm.Text = "Restore Archived Alarm"
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
 #Region "tsbtnView Event handle"
@@ -971,6 +972,7 @@ Public Class frmAlarm_Archive
         Dim frm As New frmRestore
         frm.Text = "Purge Archived Alarm"
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
 #End Region

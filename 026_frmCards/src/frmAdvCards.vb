@@ -478,6 +478,7 @@ Public Class frmAdvCards
         fNewCard.DBPath = DBPath
         fNewCard.mode = "S_AdvDoorAcc"
         fNewCard.ShowDialog(Me)
+        fNewCard.Dispose()
 
 
     End Sub
@@ -491,6 +492,7 @@ Public Class frmAdvCards
         fNewCard.DBPath = DBPath
         fNewCard.mode = "S_AdvLiftAcc"
         fNewCard.ShowDialog(Me)
+        fNewCard.Dispose()
 
 
     End Sub
@@ -1210,6 +1212,7 @@ Public Class frmAdvCards
         form.DBPath = DBPath
         form.mode = "S_AdvStaff"
         form.ShowDialog(Me)
+        form.Dispose()
 
     End Sub
 

@@ -413,6 +413,7 @@ Partial Public Class frmCards
             ' of its own.
             Delete_Cards.SendCmd = New frmDelCards.SendCmdDelegate(AddressOf DelCardFromController)
             Delete_Cards.ShowDialog(Me)
+            Delete_Cards.Dispose()
             ' Totals are recounted after the dialog closes, because it may have removed cards.
             TotalCards(Nothing)
             CountUploadedCard(Nothing)
@@ -437,6 +438,7 @@ Partial Public Class frmCards
         Delete_Staff.CPosition = CPosition
         Delete_Staff.SendCmd = New frmDelCards.SendCmdDelegate(AddressOf DelCardFromController)
         Delete_Staff.ShowDialog(Me)
+        Delete_Staff.Dispose()
     End Sub
 
     Private Sub tsbtnDelDept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDelDept.Click
@@ -451,6 +453,7 @@ Partial Public Class frmCards
         Delete_Dept.CPosition = CPosition
         Delete_Dept.SendCmd = New frmDelCards.SendCmdDelegate(AddressOf DelCardFromController)
         Delete_Dept.ShowDialog(Me)
+        Delete_Dept.Dispose()
     End Sub
 
     Private Sub tsbtnDelPost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDelPost.Click
@@ -465,6 +468,7 @@ Partial Public Class frmCards
         Delete_Post.CPosition = CPosition
         Delete_Post.SendCmd = New frmDelCards.SendCmdDelegate(AddressOf DelCardFromController)
         Delete_Post.ShowDialog(Me)
+        Delete_Post.Dispose()
     End Sub
 
     Private Sub tsbtnDept_Sort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDept_Sort.Click
@@ -483,6 +487,7 @@ Partial Public Class frmCards
         Sort_Dept.GrpBoxPersonnel.Visible = False
         Sort_Dept.GrpBoxPost.Visible = False
         Sort_Dept.ShowDialog(Me)
+        Sort_Dept.Dispose()
     End Sub
 
     Private Sub tsbtnPost_Sorting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnPost_Sorting.Click
@@ -499,6 +504,7 @@ Partial Public Class frmCards
         Sort_Post.GrpBoxPersonnel.Visible = False
         Sort_Post.GrpBoxPost.Visible = True
         Sort_Post.ShowDialog(Me)
+        Sort_Post.Dispose()
     End Sub
 
     Private Sub tsbtnPersonnel_Sorting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnPersonnel_Sorting.Click
@@ -515,6 +521,7 @@ Partial Public Class frmCards
         Sort_Personnel.GrpBoxPersonnel.Visible = True
         Sort_Personnel.GrpBoxPost.Visible = False
         Sort_Personnel.ShowDialog(Me)
+        Sort_Personnel.Dispose()
     End Sub
 
     Private Sub tsbtnCard_Sorting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCard_Sorting.Click
@@ -531,6 +538,7 @@ Partial Public Class frmCards
         Sort_Cards.GrpBoxPersonnel.Visible = False
         Sort_Cards.GrpBoxPost.Visible = False
         Sort_Cards.ShowDialog(Me)
+        Sort_Cards.Dispose()
     End Sub
 
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPersonnel_StfCon1.KeyPress, txtPersonnel_StfMobile.KeyPress
@@ -563,6 +571,7 @@ Partial Public Class frmCards
         If CardsDateExtension.ShowDialog(Me) = DialogResult.Abort Then
             PopulateCardGrid(Nothing)
         End If
+        CardsDateExtension.Dispose()
     End Sub
 
     Private Sub nudMonth_Cards_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudMonth_Cards.KeyPress

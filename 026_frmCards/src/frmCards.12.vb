@@ -607,6 +607,7 @@ Partial Public Class frmCards
         CardISS.DBPath = DBPath
         CardISS.CurrentLoginUser = User
         CardISS.ShowDialog(Me)
+        CardISS.Dispose()
     End Sub
 
     Private Sub chkCards_IMX_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCards_IMX.CheckedChanged

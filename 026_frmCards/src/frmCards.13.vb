@@ -26,6 +26,7 @@ Partial Public Class frmCards
             frmSelCard.DBPath = DBPath
             frmSelCard.arrModule = arrModule
             frmSelCard.ShowDialog(Me)
+            frmSelCard.Dispose()
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLogging.LogType.ERR, "frmCards - btnCards_FlrSelTag_Click(): " & ex.Message)
@@ -616,6 +617,7 @@ Partial Public Class frmCards
             frmDLCard.QueryCtrlType_MF = QueryCtrlType_MF
             frmDLCard.SendCmd = New frmDownloadCard.frmDownloadCard.SendCmdDelegate(AddressOf Upload_Rmove_Card)
             frmDLCard.ShowDialog(Me)
+            frmDLCard.Dispose()
             ' The dialog is modal, so the grid and counts refresh only after it closes.
             PopulateCardGrid(Nothing)
             CountUploadedCard(Nothing)

@@ -102,6 +102,7 @@ Partial Public Class frmCards
             ' Shown modally with this form as owner, so this form waits until the report is
             ' closed.
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 
@@ -410,6 +411,7 @@ Partial Public Class frmCards
             .CStaff = CStaff
             .CDepartment = CDepartment
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 

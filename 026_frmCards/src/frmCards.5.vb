@@ -84,6 +84,7 @@ Partial Public Class frmCards
         fr.CStaff = CStaff
         fr.CDepartment = CDepartment
         fr.ShowDialog(Me)
+        fr.Dispose()
 
     End Sub
 
@@ -98,6 +99,7 @@ Partial Public Class frmCards
                 DeletePersonnelInfo()
             End If
         End If
+        Del.Dispose()
 
     End Sub
 
@@ -272,6 +274,7 @@ Partial Public Class frmCards
         End Select
 
         fr.ShowDialog(Me)
+        fr.Dispose()
 
     End Sub
 

@@ -186,6 +186,7 @@ Partial Public Class frmCards
         ' The current card number is passed as shown and may be empty if no card is selected.
         frmNewUsrDefFld.CrtCard = txtCards_CardNo.Text
         frmNewUsrDefFld.ShowDialog(Me)
+        frmNewUsrDefFld.Dispose()
     End Sub
 #End Region
 
@@ -199,6 +200,7 @@ Partial Public Class frmCards
             ' Titles may have changed, so the field button's state is rechecked.
             RefreshUsrDefControl()
         End If
+        usrDefTitle.Dispose()
     End Sub
 #End Region
 
@@ -342,6 +344,7 @@ Partial Public Class frmCards
             addTempCard.CPosition = CPosition
             addTempCard.CDepartment = CDepartment
             addTempCard.ShowDialog()
+            addTempCard.Dispose()
             ' The grid is refreshed after the dialog closes, whatever result it returns.
             RefreshCardGrid()
         Catch ex As System.Exception
@@ -437,6 +440,7 @@ Partial Public Class frmCards
                     frmSelectCard.DBPath = DBPath
                     frmSelectCard.arrModule = arrModule
                     frmSelectCard.ShowDialog(Me)
+                    frmSelectCard.Dispose()
                     ' After the door selection dialog the save is abandoned, so the operator must
                     ' press Save again with the new accessibility.
                     Exit Sub
@@ -619,6 +623,7 @@ Partial Public Class frmCards
             SelStaff.CStaff = CStaff
             SelStaff.CDepartment = CDepartment
             SelStaff.ShowDialog(Me)
+            SelStaff.Dispose()
         Catch ex As System.Exception
             LOG.WriteErrLog(0, "frmCards - btnCards_StfNoSel_Click : " & ex.Message)
         End Try

@@ -16,6 +16,7 @@ Partial Public Class frmCards
             frmSelect_CardInfo.mode = "S_Temp"
             frmSelect_CardInfo.arrModule = arrModule
             frmSelect_CardInfo.ShowDialog(Me)
+            frmSelect_CardInfo.Dispose()
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrLevel.Errs, "frmCards - btnCards_SelTmpCard_Click : " & ex.Message)
@@ -29,6 +30,7 @@ Partial Public Class frmCards
             frmSelect_CardInfo.arrModule = arrModule
             frmSelect_CardInfo.DBPath = DBPath
             frmSelect_CardInfo.ShowDialog(Me)
+            frmSelect_CardInfo.Dispose()
         Catch ex As Exception
             LOG.WriteErrLog(ErrLevel.Errs, "frmCards - btnCards_AccSel_Click : " & ex.Message)
         End Try
@@ -42,6 +44,7 @@ Partial Public Class frmCards
             frmSelect_CardInfo.DBPath = DBPath
 
             frmSelect_CardInfo.ShowDialog(Me)
+            frmSelect_CardInfo.Dispose()
         Catch ex As Exception
             LOG.WriteErrLog(ErrLevel.Errs, "frmCards - btnCards_SelFlr_Click : " & ex.Message)
         End Try
@@ -57,6 +60,7 @@ Partial Public Class frmCards
         frm.CStaff = CStaff
         frm.CDepartment = CDepartment
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub btnCards_ResetSkipAPB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCards_ResetSkipAPB.Click

@@ -1852,6 +1852,7 @@ Public Class frmDelCards
         End If
 
         Sort.ShowDialog(Me)
+        Sort.Dispose()
 
     End Sub
 

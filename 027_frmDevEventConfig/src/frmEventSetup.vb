@@ -848,6 +848,7 @@ Public Class frmEventSetup
 
         frm.WhichReport = 27
         frm.ShowDialog(Me)
+        frm.Dispose()
 
     End Sub
 

@@ -441,6 +441,7 @@ Partial Public Class frmDeviceSettings
         sel.CDepartment = CDepartment
         sel.CPosition = CPosition
         sel.ShowDialog(Me)
+        sel.Dispose()
         ' StaffName is read after ShowDialog returns, so the box shows whatever value the field
         ' holds then, including an earlier one.
         txtDevSet_PIN_StaffName.Text = StaffName

@@ -512,6 +512,7 @@ Partial Public Class frmDeviceSettings
                 frmTZ.DBPath = DBPath
                 frmTZ.User = User
                 frmTZ.ShowDialog(Me)
+                frmTZ.Dispose()
                 MsgBox("Make sure to resend the new setting to all cards for changes to take effect!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
                 ' The grid is reloaded however the dialog was closed. Controllers do not pick up
                 ' the change until the settings are resent.

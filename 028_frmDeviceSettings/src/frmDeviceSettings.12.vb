@@ -43,6 +43,7 @@ Partial Public Class frmDeviceSettings
                 Next
                 frmDoorTZDet.DoorTag = dgvDevSet_DoorTZ.CurrentRow.Cells(0).Value
                 frmDoorTZDet.ShowDialog(Me)
+                frmDoorTZDet.Dispose()
             Else
                 MsgBox("There is nothing to be shown", , "MAIS Client")
             End If
@@ -232,6 +233,7 @@ Partial Public Class frmDeviceSettings
         frmRptVer.QueryDevType_CP = QueryCtrlType_CP
 
         frmRptVer.ShowDialog(Me)
+        frmRptVer.Dispose()
     End Sub
 
     Private Sub btnDevSet_DoorAcc_Save_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDevSet_DoorAcc_Save.Click

@@ -16,6 +16,7 @@ Partial Public Class frmDeviceSettings
         frmRptDevSet.DBPath = DBPath
         frmRptDevSet.WhichReport = eReports.RptHolidayDev
         frmRptDevSet.ShowDialog(Me)
+        frmRptDevSet.Dispose()
     End Sub
     ''' <summary>
     ''' Checks the entry for the current mode, saves it, then reloads the list and returns to

@@ -89,6 +89,7 @@ Partial Public Class frmDeviceSettings
         Report.WhichReport = 3
         ' The dialog is modal and owned by this form, so it blocks input here until it is closed.
         Report.ShowDialog(Me)
+        Report.Dispose()
     End Sub
 
     Private Sub txtBoxNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

@@ -73,6 +73,7 @@ Public Class frmDownloadCard
             Dim frm As New frmCardSelect_Download
             frm.AccTag = cboDLCard_AccGrp.Text
             frm.ShowDialog(Me)
+            frm.Dispose()
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog.ErrLevel.Err1, "frmDownloadCard - Select Button : " & ex.Message)
         End Try

@@ -389,6 +389,7 @@ Public Class RptSorting
             Report.WhichReport = frmReport.eReports.ExtCardExpDateHist
             ' Modal and owned by this form, so this form waits until the report is closed.
             Report.ShowDialog(Me)
+            Report.Dispose()
         Catch ex As Exception
 
             Dim LOG As New clsLogs.clsLogs

@@ -542,6 +542,7 @@ Public Class frmExtDate
         End If
 
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub dtpEDate_ExtDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpEDate_ExtDate.ValueChanged

@@ -136,6 +136,7 @@ Public Class frmGAPB
                         txtGAPB_Name.Focus()
                         tsbtnGAPB_ExcludeCard.Enabled = False
                     End If
+                    myNew.Dispose()
                 Case "E"c
                     ' Locked because the name is the key in the UPDATE's WHERE clause.
                     txtGAPB_Name.Enabled = False
@@ -739,6 +740,7 @@ Public Class frmGAPB
         ExcludeForm.QueryCtrlType_MF = QueryCtrlType_MF
         ExcludeForm.CStaff = CStaff
         ExcludeForm.ShowDialog(Me)
+        ExcludeForm.Dispose()
     End Sub
 
     Private Sub DeleteExcludedCard()

@@ -390,6 +390,7 @@ Partial Public Class frmSysSetup
         frmLabel.CrtUser = CrtUser
 
         frmLabel.ShowDialog(Me)
+        frmLabel.Dispose()
     End Sub
 #End Region
 

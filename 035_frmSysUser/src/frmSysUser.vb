@@ -648,6 +648,7 @@ Public Class frmSysUser
         SystemUserReport.DBPath = SQL.DBServer
         SystemUserReport.WhichReport = frmReport.eReports.SystemUsers
         SystemUserReport.ShowDialog(Me)
+        SystemUserReport.Dispose()
     End Sub
 
     Private Sub AuditTrail(ByVal WhichMode As Integer, ByVal sUser As String, ByVal Action As String)

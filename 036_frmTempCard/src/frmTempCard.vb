@@ -46,6 +46,7 @@ Public Class frmTempCard
         Try
             Dim TempSelCard As New frmTemp_SelCard
             TempSelCard.ShowDialog(Me)
+            TempSelCard.Dispose()
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog.ActivityLog, "frmTempCard - Attach Temp. Card Button : " & ex.Message)
         End Try
@@ -94,6 +95,7 @@ Public Class frmTempCard
         frmReportview.CStaff = CStaff
         frmReportview.CDepartment = CDepartment
         frmReportview.ShowDialog(Me)
+        frmReportview.Dispose()
     End Sub
 
     Private Sub GetTempCardDate()

@@ -33,6 +33,7 @@ Partial Public Class frmTimeAttd
         frmRM.DBPath = DBPath
         frmRM.User = User
         frmRM.ShowDialog(Me)
+        frmRM.Dispose()
         ' Remarks are reloaded before the records so any edited or removed description is
         ' reflected in the combo list.
         LoadRemarks()

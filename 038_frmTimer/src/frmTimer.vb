@@ -176,6 +176,7 @@ Public Class frmTimer
         ' Shown modally with this form as owner, so the timer list cannot change while the report
         ' is open.
         Report.ShowDialog(Me)
+        Report.Dispose()
     End Sub
 
     ' Name: SetControl

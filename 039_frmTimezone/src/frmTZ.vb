@@ -51,6 +51,7 @@ Public Class frmTZ
         Info.TZTagInfo = Tag
         Info.User = User
         If Info.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then PopulateTZ()
+        Info.Dispose()
     End Sub
 
     Private Sub tsbtnTZ_New_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnTZ_New.Click

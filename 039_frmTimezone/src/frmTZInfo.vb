@@ -622,6 +622,7 @@ Public Class frmTZInfo
         ' A value of 0 tells the selector to apply to all days.
         selFrm.WhichDay = 0 'Indicates to modify all
         selFrm.ShowDialog(Me)
+        selFrm.Dispose()
     End Sub
 
     Private Sub btnTZInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTZInfo_ModThu.Click, btnTZInfo_ModFri.Click, btnTZInfo_ModHol.Click, btnTZInfo_ModMon.Click, btnTZInfo_ModSat.Click, btnTZInfo_ModSun.Click, btnTZInfo_ModTue.Click, btnTZInfo_ModWed.Click
@@ -651,6 +652,7 @@ Public Class frmTZInfo
         selFrm.WhichMode = 1    'Sending the which mode to frmTimerSelect
         selFrm.WhichDay = WhichDay
         selFrm.ShowDialog(Me)
+        selFrm.Dispose()
     End Sub
 
     ''' <summary>

@@ -150,6 +150,7 @@ Partial Public Class Visitor
                 If CurrentTZTag <> txtTZTag_VS.Text Then
                     lstAccLiftTag_VS.Items.Clear()
                     PopulateTimeAccLiftTag()
+                    frm.Dispose()
                     Exit Sub
                 End If
             End If
@@ -158,6 +159,7 @@ Partial Public Class Visitor
                 PopulateTimeAccLiftTag()
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub tsbtnTimeAccSave_VS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnTimeAccSave_VS.Click
@@ -390,6 +392,7 @@ Partial Public Class Visitor
                 Next
                 details.DoorTag = dgvLiftTZ_VS.CurrentRow().Cells(0).Value
                 details.ShowDialog(Me)
+                details.Dispose()
             Else
                 MsgBox("There is nothing to be shown", vbOKOnly, FrmTitle)
             End If
@@ -409,6 +412,7 @@ Partial Public Class Visitor
                     frm.DoorTZ.Add(row(i))
                 Next
                 frm.ShowDialog(Me)
+                frm.Dispose()
                 ' The grid is reloaded after the dialog closes, whatever its result.
                 LoadDoorTZ()
             End If

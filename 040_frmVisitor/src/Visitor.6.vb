@@ -165,6 +165,7 @@ Partial Public Class Visitor
         ' The viewer opens modally with this form as owner, so the filters cannot change while it
         ' is open.
         ViewRptFrm.ShowDialog(Me)
+        ViewRptFrm.Dispose()
 
     End Sub
 

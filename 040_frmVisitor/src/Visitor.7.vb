@@ -469,6 +469,7 @@ Partial Public Class Visitor
         ' ShowDialog(Me) makes the viewer modal and owned by this form. Each click builds a new
         ' viewer with this form's DBPath and privilege list.
         RptFrm.ShowDialog(Me)
+        RptFrm.Dispose()
     End Sub
 
     '********************************************
@@ -486,6 +487,7 @@ Partial Public Class Visitor
         RptFrm.arrModule = arrModule
         RptFrm.WhichReport = frmReport.eReports.RPT_VISITOR_FLRACC
         RptFrm.ShowDialog(Me)
+        RptFrm.Dispose()
     End Sub
 
     '********************************************
@@ -505,6 +507,7 @@ Partial Public Class Visitor
         RptFrm.QueryCtrlType_L = QueryCtrlType_L
         RptFrm.WhichReport = frmReport.eReports.RPT_VISITOR_LIFTACC_CTRLTYPE
         RptFrm.ShowDialog(Me)
+        RptFrm.Dispose()
     End Sub
 
 #End Region

@@ -772,6 +772,7 @@ Public Class frmTZInfo_VS
         frmTZSelTmr.WhichMode = 2                   'All Modes
         frmTZSelTmr.WhichDay = 0                    'All days
         frmTZSelTmr.ShowDialog(Me)
+        frmTZSelTmr.Dispose()
     End Sub
 
     Private Sub btnTZInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTZInfo_ModMon.Click, btnTZInfo_ModTue.Click, btnTZInfo_ModWed.Click, btnTZInfo_ModThu.Click, btnTZInfo_ModFri.Click, btnTZInfo_ModSat.Click, btnTZInfo_ModSun.Click, btnTZInfo_ModHol.Click
@@ -804,6 +805,7 @@ Public Class frmTZInfo_VS
         frmTZSelTmr.WhichMode = 1   ' Modify mode
         frmTZSelTmr.WhichDay = WhichDay
         frmTZSelTmr.ShowDialog(Me)
+        frmTZSelTmr.Dispose()
     End Sub
 
     ''' <summary>

@@ -137,6 +137,7 @@ Public Class frmImpExp
             fSummary.DisplaySummary(TotalRecords, TotalSkip, TotalRepeat, PersonnelFail, DeptFail, PostFail, TotalFail, TotalSuccess, 1)
 
             fSummary.ShowDialog(Me)
+            fSummary.Dispose()
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrLev.L0_Major, "frmImpExp - btnImpCards_Click : " & ex.Message)
@@ -1184,6 +1185,7 @@ Public Class frmImpExp
                 Next
             End If
         End If
+        fSelTrType.Dispose()
     End Sub
 
     Private Function GetTransType(ByVal TransType As Integer) As String
@@ -1430,6 +1432,7 @@ Public Class frmImpExp
                     Next
                 End If
             End If
+            fSelTrType.Dispose()
         Catch ex As Exception
             LOG.WriteErrLog(ErrLev.L0_Major, "frmImpExp - Button1_Click : " & ex.Message)
         End Try
@@ -1578,6 +1581,7 @@ Public Class frmImpExp
         fDF.DBPath = DBPath
         fDF.arrModule = arrModule
         fDF.ShowDialog(Me)
+        fDF.Dispose()
     End Sub
 
     Private Sub CheckCardNumDigit()

@@ -20,6 +20,7 @@ Public Class frmFloorZone
         frm.DBPath = DBPath
 
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub tsbtnFlrZone_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnFlrZone_Delete.Click
@@ -216,6 +217,7 @@ Public Class frmFloorZone
         If frm.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             AuditTrail("User add new floor zone", "Add Floorzone")
         End If
+        frm.Dispose()
         ' The grid is reloaded even when the dialog is cancelled.
         PopulateFlrZData()
     End Sub
@@ -246,6 +248,7 @@ Public Class frmFloorZone
             If frm.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
                 AuditTrail("User updated floor zone <" + CurrentSelectedFlrZ + ">", "Update Floorzone")
             End If
+            frm.Dispose()
             PopulateFlrZData()
 
         Else

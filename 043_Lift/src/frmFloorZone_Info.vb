@@ -644,6 +644,7 @@ Public Class frmFloorZone_Info
             .WhichMode = 1
             .WhichDay = WhichDay
             .ShowDialog(Me) 'Display child form
+            .Dispose()
         End With
     End Sub
 
@@ -658,6 +659,7 @@ Public Class frmFloorZone_Info
             .WhichMode = 2
             .WhichDay = 0
             .ShowDialog(Me) 'Display child form
+            .Dispose()
         End With
     End Sub
 

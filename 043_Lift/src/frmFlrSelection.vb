@@ -139,6 +139,7 @@ Public Class frmFlrSelection
         FrmReportView.DBPath = DBPath
         FrmReportView.WhichReport = frmReport.eReports.FloorSelection
         FrmReportView.ShowDialog(Me)
+        FrmReportView.Dispose()
     End Sub
 
     ''' <summary>

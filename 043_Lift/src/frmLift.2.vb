@@ -187,6 +187,7 @@ Partial Public Class frmLift
         frmReportViewer.DBPath = DBPath
 
         frmReportViewer.ShowDialog(Me)
+        frmReportViewer.Dispose()
     End Sub
 
     Private Sub btnFloorzone_Edit_Click(sender As System.Object, e As System.EventArgs) Handles btnFloorzone_Edit.Click
@@ -205,6 +206,7 @@ Partial Public Class frmLift
                 Next
                 frmSelLiftZone.arrModule = arrModule
                 frmSelLiftZone.ShowDialog(Me)
+                frmSelLiftZone.Dispose()
 
                 ' This reloads after the dialog closes so saved changes appear; selection returns
                 ' to the first row.

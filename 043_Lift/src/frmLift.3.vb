@@ -17,6 +17,7 @@ Partial Public Class frmLift
             frmLiftzoneDetails.LiftTag = dgvLiftzone.CurrentRow.Cells(0).Value.ToString
 
             frmLiftzoneDetails.ShowDialog(Me)
+            frmLiftzoneDetails.Dispose()
 
         End If
 
@@ -32,6 +33,7 @@ Partial Public Class frmLift
 
         frmReportViewer.WhichReport = 22 'LIFT ACCESSIBILITY
         frmReportViewer.ShowDialog(Me)
+        frmReportViewer.Dispose()
     End Sub
 
     Private Sub btnLiftAcc_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLiftAcc_Close.Click

@@ -387,6 +387,7 @@ Partial Public Class frmLift
             ' form.
             fDetail.LiftTag = dgvLiftzone.CurrentRow.Cells(0).Value.ToString
             fDetail.ShowDialog(Me)
+            fDetail.Dispose()
         End If
     End Sub
 

@@ -180,6 +180,7 @@ Partial Public Class frmMain
                 fSysSetup.CurrentAppPath = Application.StartupPath
                 fSysSetup.ShowDialog(Me)
                 fSysSetup.BringToFront()
+                fSysSetup.Dispose()
 
                 ' The config file is read only after the setup dialog closes, so the server path
                 ' saved there is the one used.
@@ -211,6 +212,7 @@ Partial Public Class frmMain
                     fSysSetup.InitialLogin = True
                     fSysSetup.CurrentAppPath = Application.StartupPath
                     fSysSetup.ShowDialog(Me)
+                    fSysSetup.Dispose()
 
                     SecureCliCfg = mycc.LoadConfigParam(Application.StartupPath)
                     SQL.DBServer = SecureCliCfg.VelraVikSQLPath
@@ -490,6 +492,7 @@ Partial Public Class frmMain
         NewCard.CardDigit = CardDigit
         Call PrepareLoadCardSet(NewCard, 1)
         NewCard.ShowDialog(Me)
+        NewCard.Dispose()
         ' Reloaded after the dialog closes so the cached cards and personnel reflect any edits.
         Call LoadCardsPersonnel()
     End Sub
@@ -516,6 +519,7 @@ Partial Public Class frmMain
         Call PrepareLoadDevSet(NewDeviceSet, 1)
         NewDeviceSet.arrModule = arrModule
         NewDeviceSet.ShowDialog(Me)
+        NewDeviceSet.Dispose()
     End Sub
 
     Private Sub tsbtnDoorParam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDoorParam.Click
@@ -526,6 +530,7 @@ Partial Public Class frmMain
         NewDeviceSet.User = User
         Call PrepareLoadDevSet(NewDeviceSet, 0)
         NewDeviceSet.ShowDialog(Me)
+        NewDeviceSet.Dispose()
     End Sub
 
     Private Sub tsbtnArea_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnArea.Click

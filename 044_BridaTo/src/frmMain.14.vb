@@ -588,6 +588,7 @@ Partial Public Class frmMain
         ' access level, 3 visitor report.
         PrepareLoadVisitorSet(VS, 0)
         VS.ShowDialog(Me)
+        VS.Dispose()
     End Sub
 
 #End Region
@@ -600,6 +601,7 @@ Partial Public Class frmMain
         VS.DBPath = SQL.DBServer
         PrepareLoadVisitorSet(VS, 1)
         VS.ShowDialog(Me)
+        VS.Dispose()
     End Sub
 
 #End Region
@@ -611,6 +613,7 @@ Partial Public Class frmMain
         VS.DBPath = SQL.DBServer
         PrepareLoadVisitorSet(VS, 2)
         VS.ShowDialog(Me)
+        VS.Dispose()
     End Sub
 
 #End Region
@@ -623,6 +626,7 @@ Partial Public Class frmMain
         VS.DBPath = SQL.DBServer
         PrepareLoadVisitorSet(VS, 3)
         VS.ShowDialog(Me)
+        VS.Dispose()
     End Sub
 
 #End Region

@@ -103,6 +103,7 @@ Partial Public Class frmMain
         tempForm.sReaderTag = CurrentDevTag
         tempForm.arrModule = Me.arrModule
         tempForm.ShowDialog(Me)
+        tempForm.Dispose()
     End Sub
 
     Private Sub tsmiMain_LiftSendDT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiMain_CPSendDT.Click, tsmiMain_LiftSendDT.Click, tsmiMain_SendDT.Click

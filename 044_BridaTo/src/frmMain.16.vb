@@ -78,6 +78,7 @@ Partial Public Class frmMain
         ManualForm.QueuePrioMed = QueuePrio.MedPrio
         ManualForm.SendCmd = AddressOf QueueCommand
         ManualForm.ShowDialog(Me)
+        ManualForm.Dispose()
     End Sub
 
     ''' <summary>

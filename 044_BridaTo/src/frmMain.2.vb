@@ -121,6 +121,7 @@ Partial Public Class frmMain
         frmSysUsr.Sys = Sys
         With frmSysUsr
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 
@@ -141,6 +142,7 @@ Partial Public Class frmMain
             ByPassDlgBox = True
             Application.Restart()
         End If
+        frmSysConfig.Dispose()
 
         ' Reloads the settings the setup dialog may have changed: alarm alerts, trigger list, auto
         ' logout, car park tags and card digit count.
@@ -164,6 +166,7 @@ Partial Public Class frmMain
         frmSysGroup.arrModule = arrModule
         With frmSysGroup
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 
@@ -176,6 +179,7 @@ Partial Public Class frmMain
             ' The dialog calls back into RefreshColor, so transaction colours here update.
             .TransColor = AddressOf RefreshColor
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 #End Region
@@ -194,6 +198,7 @@ Partial Public Class frmMain
             'Prepare Load Card list
             PrepareLoadCardSet(frmCard, 0)
             frmCard.ShowDialog(Me)
+            frmCard.Dispose()
             ' Reloads the card list after the dialog closes, because cards may have been added,
             ' changed or removed there.
             LoadCardsPersonnel()
@@ -221,6 +226,7 @@ Partial Public Class frmMain
             .SendCmd = AddressOf QueueCommand
             .CardDigit = CardDigit
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
     Private Sub tsmMain_CardType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_CardType.Click
@@ -233,6 +239,7 @@ Partial Public Class frmMain
             .DBPath = SQL.DBServer
             .Card = Card
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 
@@ -248,6 +255,7 @@ Partial Public Class frmMain
             ' The dialog calls ShowLocation through this delegate to show a located card's area.
             .Area = AddressOf ShowLocation
             .ShowDialog()
+            .Dispose()
         End With
 
     End Sub
@@ -277,6 +285,7 @@ Partial Public Class frmMain
             .CPosition = CPosition
             .CDepartment = CDepartment
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
     Private Sub tsmMain_Department_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_Department.Click
@@ -288,6 +297,7 @@ Partial Public Class frmMain
         ' reloaded.
         PrepareLoadCardSet(frmCard, 2)
         frmCard.ShowDialog(Me)
+        frmCard.Dispose()
         LoadCardsPersonnel()
 
     End Sub
@@ -301,6 +311,7 @@ Partial Public Class frmMain
         ' reloaded.
         PrepareLoadCardSet(frmCard, 3)
         frmCard.ShowDialog(Me)
+        frmCard.Dispose()
         LoadCardsPersonnel()
 
     End Sub
@@ -317,6 +328,7 @@ Partial Public Class frmMain
             .QueuePrioMed = 3
             .SendCmd = AddressOf QueueCommand
             .ShowDialog(Me)
+            .Dispose()
         End With
 
     End Sub
@@ -341,6 +353,7 @@ Partial Public Class frmMain
 
         frmDevSet.arrModule = arrModule
         frmDevSet.ShowDialog(Me)
+        frmDevSet.Dispose()
     End Sub
     Private Sub tsmMain_DoorAcc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_DoorAcc.Click
         Dim frmDevSet As New frmDeviceSettings.frmDeviceSettings
@@ -356,6 +369,7 @@ Partial Public Class frmMain
 
         frmDevSet.arrModule = arrModule
         frmDevSet.ShowDialog(Me)
+        frmDevSet.Dispose()
     End Sub
     Private Sub tsmMain_DoorTZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_DoorTZ.Click
 
@@ -368,6 +382,7 @@ Partial Public Class frmMain
         End If
         frmDevSet.arrModule = arrModule
         frmDevSet.ShowDialog(Me)
+        frmDevSet.Dispose()
     End Sub
     Private Sub tsmMain_Holiday_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_Holiday.Click
 
@@ -379,6 +394,7 @@ Partial Public Class frmMain
         End If
         frmDevSet.arrModule = arrModule
         frmDevSet.ShowDialog(Me)
+        frmDevSet.Dispose()
     End Sub
 #End Region
 
@@ -389,6 +405,7 @@ Partial Public Class frmMain
         frmTmr.User = User
         frmTmr.DBPath = SQL.DBServer
         frmTmr.ShowDialog(Me)
+        frmTmr.Dispose()
 
     End Sub
     Private Sub tsmMain_Timezone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_Timezone.Click
@@ -396,6 +413,7 @@ Partial Public Class frmMain
         Dim frmTmz As New frmTimezone.frmTZ  'With SQL
         frmTmz.DBPath = SQL.DBServer
         frmTmz.ShowDialog(Me)
+        frmTmz.Dispose()
 
     End Sub
     Private Sub tsmMain_GAPB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_GAPB.Click
@@ -411,6 +429,7 @@ Partial Public Class frmMain
             .CStaff = CStaff
             .arrModule = arrModule
             .ShowDialog(Me)
+            .Dispose()
         End With
         ' Queued every time the dialog closes, whatever the user did in it.
         QueueCommand("XCCRGP")
@@ -432,6 +451,7 @@ Partial Public Class frmMain
             .SelTab = 1
             .arrModule = arrModule
             .ShowDialog(Me)
+            .Dispose()
 
         End With
     End Sub
@@ -450,6 +470,7 @@ Partial Public Class frmMain
             ' this one can queue commands.
             .SendCmd = AddressOf QueueCommand
             .ShowDialog(Me)
+            .Dispose()
 
         End With
 
@@ -462,6 +483,7 @@ Partial Public Class frmMain
             .Lift = Me.Lift
             .arrModule = arrModule
             .ShowDialog(Me)
+            .Dispose()
         End With
 
     End Sub
@@ -473,6 +495,7 @@ Partial Public Class frmMain
             .arrModule = arrModule
             .Lift = Me.Lift
             .ShowDialog(Me)
+            .Dispose()
         End With
 
     End Sub
@@ -488,6 +511,7 @@ Partial Public Class frmMain
             .arrModule = arrModule
             .SelTab = 2
             .ShowDialog(Me)
+            .Dispose()
 
         End With
 
@@ -513,6 +537,7 @@ Partial Public Class frmMain
             .QueryCtrlType_MF = CtrlType_MF
             .QueryCtrlType_MFR = CtrlType_MFR
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
     Private Sub tsmMain_ProcData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_ProcData.Click
@@ -531,6 +556,7 @@ Partial Public Class frmMain
             .QueryCtrlType_MF = CtrlType_MF
             .QueryCtrlType_MFR = CtrlType_MFR
             .ShowDialog(Me)
+            .Dispose()
         End With
 
     End Sub
@@ -551,6 +577,7 @@ Partial Public Class frmMain
             .QueryCtrlType_MF = CtrlType_MF
             .QueryCtrlType_MFR = CtrlType_MFR
             .ShowDialog(Me)
+            .Dispose()
         End With
 
     End Sub
@@ -570,6 +597,7 @@ Partial Public Class frmMain
             .QueryCtrlType_MF = CtrlType_MF
             .QueryCtrlType_MFR = CtrlType_MFR
             .ShowDialog(Me)
+            .Dispose()
         End With
 
     End Sub
@@ -589,6 +617,7 @@ Partial Public Class frmMain
             .QueryCtrlType_MF = CtrlType_MF
             .QueryCtrlType_MFR = CtrlType_MFR
             .ShowDialog(Me)
+            .Dispose()
         End With
 
     End Sub
@@ -611,6 +640,7 @@ Partial Public Class frmMain
             .UsrAccRght = Map
 
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
     Private Sub tsmMain_MapDesign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmMain_MapDesign.Click
@@ -702,6 +732,7 @@ Partial Public Class frmMain
                 .TransCode = TransCode
                 .QueryCtrlType_MF = CtrlType_MF
                 .ShowDialog(Me)
+                .Dispose()
             End With
         End With
     End Sub
@@ -713,6 +744,7 @@ Partial Public Class frmMain
             .SysUsr = User
             .TransCode = TransCode
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 #End Region
@@ -726,6 +758,7 @@ Partial Public Class frmMain
                 .DBPath = SQL.DBServer
                 .CrtUser = User
                 .ShowDialog(Me)
+                .Dispose()
             End With
         End With
 
@@ -741,6 +774,7 @@ Partial Public Class frmMain
         frmImpExp.User = User
         frmImpExp.arrModule = arrModule
         frmImpExp.ShowDialog(Me)
+        frmImpExp.Dispose()
 
     End Sub
 #End Region
@@ -754,6 +788,7 @@ Partial Public Class frmMain
         frmAbt.arrModule = arrModule
         frmAbt.LicenseType = SWLicense
         frmAbt.ShowDialog(Me)
+        frmAbt.Dispose()
     End Sub
 #End Region
 

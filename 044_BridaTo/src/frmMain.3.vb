@@ -26,6 +26,7 @@ Partial Public Class frmMain
         frmEditRdr.MaxReader = CInt(MaxReader)
         frmEditRdr.SendCmd = AddressOf QueueCommand
         Dim dlgResult = frmEditRdr.ShowDialog(Me)
+        frmEditRdr.Dispose()
         ' Status, icons and readers are reloaded only when the dialog returns OK. A cancelled edit
         ' leaves the display as it was.
         If dlgResult = Windows.Forms.DialogResult.OK Then
@@ -130,6 +131,7 @@ Partial Public Class frmMain
         fTransColor.crtUser = User
         fTransColor.TransColor = AddressOf RefreshColor
         fTransColor.ShowDialog(Me)
+        fTransColor.Dispose()
     End Sub
 
     Private Sub dgvMain_Trans_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvMain_Trans_All.MouseDown, dgvMain_Trans_Door.MouseDown, dgvMain_Trans_System.MouseDown, dgvMain_Trans_Alert.MouseDown

@@ -144,6 +144,7 @@ Partial Public Class frmMain
                     LoadDeviceIcon()
                     LoadFloorPlanReader()
                 End If
+                frmCreateReader.Dispose()
             Else
                 MsgBox("Only allow " & MaxReader & " doors to be created for this licence.")
             End If

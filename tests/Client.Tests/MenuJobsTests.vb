@@ -202,6 +202,62 @@ Public Class MenuJobsTests
     End Sub
 
     <Fact>
+    Public Sub DialogsOpenedAndClosedFromTheMenusAreDisposedAndTheClientOutlivesFinalization()
+        Dim main = MainWithReader()
+        CType(GetField(main, "arrModule"), ArrayList).Add("Demo")
+        Dim shown As New List(Of WeakReference), undisposed As New List(Of String), picked = 0
+        ' One driver: on the card form the Staff and Door Acc pickers are opened first, as a user adding a card does;
+        ' every other dialog is closed as soon as it shows.
+        Dim drv As New Timer With {.Interval = 150}
+        AddHandler drv.Tick, Sub()
+                                 Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Visible AndAlso x IsNot main AndAlso x.GetType().Name <> "MessageBoxForm")
+                                 If top Is Nothing Then Return
+                                 If Not shown.Any(Function(w) w.Target Is top) Then shown.Add(New WeakReference(top))
+                                 If top.GetType().Name = "frmCards" AndAlso picked < 2 Then
+                                     picked += 1
+                                     Dim handler = If(picked = 1, "btnCards_StfNoSel_Click", "btnCards_AccSel_Click")
+                                     top.BeginInvoke(Sub() Call0(top, handler, Nothing, EventArgs.Empty))
+                                 Else
+                                     top.Close()
+                                 End If
+                             End Sub
+        Try
+            main.Show()
+            Using mb As New MsgBoxAnswerer()
+                drv.Start()
+                For Each m In MenusWithDialogs
+                    Call0(main, m, Nothing, EventArgs.Empty)
+                    undisposed.AddRange(From w In shown Let f = CType(w.Target, Form) Where f IsNot Nothing AndAlso Not f.IsDisposed Select m & ":" & f.GetType().Name)
+                    shown.Clear()
+                    ' A dialog left undisposed would be finalized here, on Mono's finalizer thread, while the client runs.
+                    GC.Collect()
+                    GC.WaitForPendingFinalizers()
+                    Application.DoEvents()
+                Next
+                drv.Stop()
+            End Using
+            Assert.Equal(2, picked)
+            Assert.Empty(undisposed)
+            ' The client still runs and answers: its menu opens and closes a dialog again.
+            Assert.True(main.Visible)
+            drv.Start()
+            Call0(main, "tsmMain_About_Click", Nothing, EventArgs.Empty)
+            Assert.Single(shown)
+        Finally
+            drv.Dispose()
+            main.Dispose()
+        End Try
+    End Sub
+
+    Private Shared ReadOnly MenusWithDialogs As String() =
+        {"tsmMain_Card_Click", "tsmMain_SysUser_Click", "tsmMain_SysConfig_Click", "tsmMain_SysGroup_Click", "tsmMain_TransColor_Click",
+         "tsmMain_UploadRemove_Click", "tsmMain_CardType_Click", "tsmMain_LocateCard_Click", "tsmMain_Personnel_Click", "tsmMain_TempCard_Click",
+         "tsmMain_Department_Click", "tsmMain_Position_Click", "tsmBlock_Ext_Click", "tsmMain_PINCode_Click", "tsmMain_DoorAcc_Click",
+         "tsmMain_DoorTZ_Click", "tsmMain_Holiday_Click", "tsmMain_Timer_Click", "tsmMain_Timezone_Click", "tsmMain_GAPB_Click",
+         "tsmMain_Area_Click", "tsmMain_AlmAck_Click", "AlarmArchiveToolStripMenuItem_Click", "TerminalServerToolStripMenuItem_Click",
+         "ImportExportToolStripMenuItem_Click", "tsmMain_About_Click"}
+
+    <Fact>
     Public Sub ShutDownFromTheMenuRemovesTheLoginRowAndClosesTheClient()
         Exec("INSERT INTO SystemUser (Username, Name, Password, SysGroupTag) VALUES ('" & Q46User & "', 'q46', 'pw46', 'Administrator')",
              "INSERT INTO SystemUserLogin (SystemUser, Workstation) VALUES ('" & Q46User & "', '" & Environment.MachineName & "')")
