@@ -165,8 +165,6 @@ Partial Public Class frmMain
                             UpdateIconStatus(strDeviceCode, Mid(Transaction, 3, 2), "0"c)
                         End If
 
-                        ' Lets the form repaint the new row before the next message is handled.
-                        Application.DoEvents()
 
                     ElseIf Transaction.Length = 22 Then
 
@@ -186,7 +184,6 @@ Partial Public Class frmMain
                         ' number, and the icon is then set to "X".
                         DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, 3)
 
-                        Application.DoEvents()
 
                         UpdateIconStatus(strDeviceCode, Mid(Transaction, 3, 2), "X"c)
 
@@ -200,7 +197,6 @@ Partial Public Class frmMain
                             ' icon bit.
                             strBinaryReader = String.Format("{0:0000000}", CInt(Convert.ToString(Convert.ToInt32(Mid(Transaction, 8, 2), 16), 2)))
 
-                            Application.DoEvents()
 
 
                             strDeviceCode = strDeviceCode.PadLeft(2, "0"c)
@@ -261,7 +257,6 @@ Partial Public Class frmMain
                         ' time-outs.
                         DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -300,7 +295,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -331,7 +325,6 @@ Partial Public Class frmMain
                         ' passed empty.
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -357,7 +350,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -383,7 +375,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -409,7 +400,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -435,7 +425,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -461,7 +450,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -489,7 +477,6 @@ Partial Public Class frmMain
                         ' column.
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 22)))
 
-                        Application.DoEvents()
 
                         ' Display Pulse Lock Release icon in status bar
                         UpdateIconStatus(strDeviceCode, Mid(Transaction, 3, 2), "1"c)
@@ -518,7 +505,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 22)))
 
-                        Application.DoEvents()
 
                         ' Display Pulse Lock Release icon in status bar
                         UpdateIconStatus(strDeviceCode, Mid(Transaction, 3, 2), "1"c)
@@ -547,7 +533,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -573,7 +558,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -599,7 +583,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -653,7 +636,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -696,7 +678,6 @@ Partial Public Class frmMain
                         ' return.
                         DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2, Trim(Mid(Transaction, 28)))
 
-                        Application.DoEvents()
 
                     End If
 
@@ -722,7 +703,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -748,7 +728,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -797,7 +776,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -824,7 +802,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -850,7 +827,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -901,7 +877,6 @@ Partial Public Class frmMain
                         ' The extra column here starts at position 19, the same as in SSC and SUI.
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 19)))
 
-                        Application.DoEvents()
 
                     End If
 
@@ -951,7 +926,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -978,7 +952,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1005,7 +978,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1031,7 +1003,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1057,7 +1028,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1083,7 +1053,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1129,7 +1098,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1156,7 +1124,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1185,7 +1152,6 @@ Partial Public Class frmMain
                         ' empty.
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 19)))
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1211,7 +1177,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1237,7 +1202,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1263,7 +1227,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1289,7 +1252,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1315,7 +1277,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1341,7 +1302,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1388,7 +1348,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1414,7 +1373,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
                     End If
 
@@ -1437,7 +1395,6 @@ Partial Public Class frmMain
                     ' No card field is parsed here, so the card column is always empty.
                     DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2)
 
-                    Application.DoEvents()
 
                 Case "RCI"
 
@@ -1499,7 +1456,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
 
-                        Application.DoEvents()
 
 
                     End If
@@ -1526,7 +1482,6 @@ Partial Public Class frmMain
 
                         DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 19)))
 
-                        Application.DoEvents()
 
                     End If
 

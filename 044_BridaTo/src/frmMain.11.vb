@@ -80,8 +80,7 @@ Partial Public Class frmMain
         ' An unknown unit still calls UpdateIcon, but with an empty name.
         UpdateIcon(DeviceName, DeviceStatus)
 
-        ' Pumping messages and pausing 10 ms lets the icon repaint between rapid status updates.
-        Application.DoEvents()
+        ' A 10 ms pause spaces out rapid status updates.
         Thread.Sleep(10)
 
     End Sub
@@ -466,9 +465,9 @@ Partial Public Class frmMain
 
         End If
 
-        ' This runs on both the calling thread and the UI thread. A burst of calls therefore costs
-        ' at least 10 ms each on the caller.
-        Application.DoEvents()
+        ' The pause runs on both the calling thread and the UI thread, messages are pumped on the UI
+        ' thread only. A burst of calls therefore costs at least 10 ms each on the caller.
+        If Not InvokeRequired Then Application.DoEvents()
         Thread.Sleep(10)
 
     End Sub

@@ -82,7 +82,7 @@ Partial Public Class frmMain
                     'do nothing at the moment
                 End If
             End If
-            Application.DoEvents()
+            If Not InvokeRequired Then Application.DoEvents()
         Catch ex As Exception
             WriteErrLog(0, "frmMain - UpdateIcon : " & ex.Message)
         End Try
@@ -136,12 +136,11 @@ Partial Public Class frmMain
     ''' <param name="mode">'L' logout, 'X' shutdown</param>
     Public Sub Logout_ShutDown(ByVal mode As Char)
         Try
-            ' From a worker thread the logout is only queued; this thread returns after pumping
-            ' messages and a 10 ms pause, not after the logout has run.
+            ' From a worker thread the logout is only queued; this thread returns after a 10 ms
+            ' pause, not after the logout has run.
             If InvokeRequired Then
                 Dim cb As New Logout_ShutDownDelegate(AddressOf Logout_ShutDown)
                 BeginInvoke(cb, mode)
-                Application.DoEvents()
                 Thread.Sleep(10)
             Else
                 'remove user credentials

@@ -352,7 +352,6 @@ Partial Public Class frmMain
                         Monitor.Exit(MsgFromServer)
                     End Try
                 End If
-                Application.DoEvents()
                 System.Threading.Thread.Sleep(10)
             End While
         Catch ex As Exception
@@ -377,8 +376,7 @@ Partial Public Class frmMain
                         ' is retried on the next pass, keeping the original order.
                         sCmd = CmdToServer.Peek
                         If SendDataToServer(sCmd) Then
-                            tmrMsgBox.Stop()
-                            tmrMsgBox.Enabled = False
+                            BeginInvoke(New MethodInvoker(AddressOf tmrMsgBox.Stop))
                             frmMsgBox.Close()
                             CmdToServer.Dequeue()
                             If CountMsgInQ > 0 Then CountMsgInQ -= 1
@@ -390,18 +388,14 @@ Partial Public Class frmMain
                                     CountMsgInQ = 0
                                     CmdToServer.Clear()
                                     frmMsgBox.MsgBoxFlag = True
-                                    tmrMsgBox.Stop()
-                                    tmrMsgBox.Enabled = False
+                                    BeginInvoke(New MethodInvoker(AddressOf tmrMsgBox.Stop))
                                 End If
 
                                 If frmMsgBox.StopDisplay = True Then
-                                    tmrMsgBox.Stop()
-                                    tmrMsgBox.Enabled = False
+                                    BeginInvoke(New MethodInvoker(AddressOf tmrMsgBox.Stop))
                                 Else
-                                    tmrMsgBox.Start()
-                                    tmrMsgBox.Enabled = True
+                                    BeginInvoke(New MethodInvoker(AddressOf tmrMsgBox.Start))
                                 End If
-                                Application.DoEvents()
                             End If
                         End If
                     Catch ex As Exception
@@ -416,7 +410,6 @@ Partial Public Class frmMain
                         Monitor.Exit(CmdToServer)
                     End Try
                 End If
-                Application.DoEvents()
                 ' Polls every 150 ms. The message loops below poll every 10 ms.
                 System.Threading.Thread.Sleep(150)
             End While
@@ -449,7 +442,6 @@ Partial Public Class frmMain
                     End If
                     objLastInputTime.Close()
                 End If
-                Application.DoEvents()
                 System.Threading.Thread.Sleep(500)
             End While
         Catch ex As Exception

@@ -1,5 +1,5 @@
 ''' <summary>Live monitor and door menu of 044 frmMain: a decoded swipe in the grids with its colour, its row
-''' opening frmTranSummary, and enable/disable of a door.</summary>
+''' opening frmTranSummary, enable/disable of a door, and the map scrolling while the monitor threads run.</summary>
 Public Class MonitorTests
     Implements IDisposable
 
@@ -70,5 +70,33 @@ Public Class MonitorTests
         Assert.Equal({"1"}, Rows("SELECT DevEnable FROM FloorDeviceMap WHERE DeviceTag = 'Q11MR'"))
         Assert.Equal({"XCCRXS00300", "XCCRXS00301"}, CType(GetField(main, "CmdToServer"), Queue).Cast(Of String)())
         Assert.Equal(2, Audit("Main Form").Count)
+    End Sub
+
+    <Fact>
+    Public Sub MapScrollsWhileTheMonitorThreadsRun()
+        ' A scroll of the map waits for its own X event (NoExpose). The monitor threads of frmMain.9 run beside the
+        ' window's thread, as StartUp starts them; one that reads the X connection can take that event, and the
+        ' window's thread then waits for good.
+        Dim main As BridaTo.frmMain = Nothing, scrolled As Integer
+        Dim ui As New Threading.Thread(Sub()
+                                           main = NewMain()
+                                           main.Show()
+                                           SetField(main, "SysRunning", True)
+                                           For Each loopName In {"ProcessMessage", "ProcessMessageQueue", "MonitorLastInputActivity"}
+                                               Dim n = loopName
+                                               Call New Threading.Thread(Sub() Call0(main, n)) With {.IsBackground = True}.Start()
+                                           Next
+                                           Dim pnl = Ctl(Of Panel)(main, "pnlMain_PicBox")
+                                           For scrolled = 1 To 1000
+                                               pnl.AutoScrollPosition = New Drawing.Point(0, (scrolled Mod 2) * 100)
+                                           Next
+                                           SetField(main, "SysRunning", False)
+                                           main.Dispose()
+                                       End Sub) With {.IsBackground = True}
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        Dim ended = ui.Join(TimeSpan.FromSeconds(60))
+        If Not ended AndAlso main IsNot Nothing Then SetField(main, "SysRunning", False)
+        Assert.True(ended, "the window's thread stopped at scroll " & scrolled & " of 1000")
     End Sub
 End Class
