@@ -298,7 +298,9 @@ Partial Public Class fCPark
     Private Sub btnCP_CardSel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCP_CardSel.Click
         Dim xfrm As New frmSlctCardData
         xfrm.DBPath = DBPath
-        xfrm.ShowDialog(Me)
+        If xfrm.ShowDialog(Me) = DialogResult.Abort Then
+            PopulateDataGrid(Nothing)
+        End If
         xfrm.Dispose()
     End Sub
 

@@ -61,8 +61,8 @@ Public Class frmDelCPCard
     End Sub
 
     Private Sub BtnCP_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCP_Cancel.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub frmDelCPCard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -146,6 +146,40 @@ Public Class CarParkTests
         Assert.Empty(Cards())
     End Sub
 
+    ' Batch delete's Cancel, pressed inside its modal loop, leaves Car Park enabled, and its Close
+    ' then closes it.
+    <Fact>
+    Public Sub BatchDeleteCancelLeavesCarParkAnswering()
+        Using mb As New MsgBoxAnswerer(), frm = Open(New List(Of String), "0")
+            Using OnDialog(Of CarPark.frmDelCPCard)(Sub(d) Ctl(Of Button)(d, "BtnCP_Cancel").PerformClick())
+                Click(frm, "tsbtnCP_BatchDel")
+            End Using
+            Assert.True(frm.Enabled)
+            Click(frm, "tsbtnCP_Close")
+            Assert.False(frm.Visible)
+        End Using
+    End Sub
+
+    ' Card Sel's Add registers the picked card, and the grid lists it once the picker closes.
+    <Fact>
+    Public Sub CardSelAddListsNewCard()
+        Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'")
+        AddCardHolder("9900131", "Q01S3", "Holder Three", "")
+        Using mb As New MsgBoxAnswerer(), frm = Open(New List(Of String), "0")
+            Click(frm, "tsmiCP_AddCard")
+            Using OnDialog(Of CarPark.frmSlctCardData)(
+                Sub(d)
+                    Dim g = Ctl(Of DataGridView)(d, "dgv_CP")
+                    g.ClearSelection()
+                    g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = "9900131").Selected = True
+                    Ctl(Of Button)(d, "btnAdd").PerformClick()
+                End Sub)
+                Ctl(Of Button)(frm, "btnCP_CardSel").PerformClick()
+            End Using
+            Assert.Contains("9900131", Listed(Ctl(Of DataGridView)(frm, "dgvCP_Info")))
+        End Using
+    End Sub
+
     ' Bay counter: with 50 bays, 10 reserved (CP_Info), in/out counts from the live monitor show the
     ' bays left; any exceeded bay shows none left.
     <Fact>
