@@ -267,6 +267,14 @@ Partial Public Class fMSvr2
                     ' Clears the per-bus send and reply flags, so no bus waits on a reply from
                     ' before the pause.
                     ResetPollFlag(intCount)
+                    ' The wire queue and the send/reply state start clean too, as InitVariables
+                    ' sets them, so a command in flight at the pause is not left at the head.
+                    SyncLock DeviceCommandQBuffer(intCount)
+                        DeviceCommandQBuffer(intCount).Clear()
+                    End SyncLock
+                    mFTimeout(intCount) = False
+                    mFDataReply(intCount) = False
+                    SendingData(intCount) = True
                 Next
                 If InitSerialPorts() = False Then
                     MsgBox("One or more buses could not be activated. Only those that are active will be able to communicate.", MsgBoxStyle.Exclamation, "MAIS Server")

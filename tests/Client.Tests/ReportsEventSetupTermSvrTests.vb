@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>The client's Reports menu to a report's rows, Device > Door > Event Setup's Security OFF through the server
-''' (046) and the controller stand-in back to the live monitor, and a terminal server from its own dialog to a new
+''' (046) and the controller stand-in back to the live monitor (for a group also after a reader save's reload), and a terminal server from its own dialog to a new
 ''' reader (044 frmMain with 033, 027, 054 and 029), with Q32 rows.</summary>
 Public Class ReportsEventSetupTermSvrTests
     Implements IDisposable
@@ -95,9 +95,7 @@ Public Class ReportsEventSetupTermSvrTests
 
     <Fact>
     Public Sub EventSetupFromTheDoorMenuSavesTheGroupAndTheReplyToItsSecurityOffReachesTheMonitor()
-        Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, Description, AreaIn, AreaOut, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
-             "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
-             "VALUES ('Q32D', '32', '02', '', '', '', '0', '05', 'FreeAccTZ', '0', 'NoAccTZ', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '2', 'TS1', '0', '00', '00')")
+        AddDoor("Q32D", "32", "02", "TS1")
         Dim main = NewMain()
         SetField(main, "fEventSetup", New frmDevEventConfig.frmEventSetup)
         For Each p In {"ReaderTag|Q32D", "UnitNo|32", "ControllerType|02"}
@@ -110,27 +108,13 @@ Public Class ReportsEventSetupTermSvrTests
         Dim ts As New ControllerSim.TerminalServer("127.0.0.32", New Object, Sub(x) Return)
         ts.Units(16) = New ControllerSim.Unit(16, "02")
         Try
-            Using mb As New MsgBoxAnswerer(),
-                  drv As New WhenShown("frmEventSetup", Sub(f)
-                                                            Dim bar = Ctl(Of ToolStrip)(f, "tsEventBar")
-                                                            bar.Items("tsbtnNew").PerformClick()
-                                                            Ctl(Of TextBox)(f, "txtGrpTag").Text = "Q32G"
-                                                            Ctl(Of ComboBox)(f, "cboDevice").SelectedItem = "Q32D"
-                                                            Click(f, "btnAddDev")
-                                                            bar.Items("tsbtnSave").PerformClick()
-                                                            Click(f, "btnSecurity")
-                                                            ' The server frames the queued command for the unit and reads its answer; the client reads the reply.
-                                                            Dim frame = GetType(LorviLia.fMSvr2).Assembly.GetType("LorviLia.MProcesses").GetMethod("GetDeviceCommand", BindingFlags.NonPublic Or BindingFlags.Static).
-                                                                Invoke(Nothing, {2, CStr(CType(GetField(main, "CmdToServer"), Queue).Peek()).Split(","c)(1)})
-                                                            LorviLia.MProcesses.ProcessDeviceData("2," & ts.Handle(CStr(frame).TrimEnd(ChrW(13))), 2, ts.Address)
-                                                            main.InsertIntoMsgQueue(CStr(LorviLia.MSvr2.ClientDataBuffer.Dequeue()))
-                                                            main.UpdateTransactionList(CStr(CType(GetField(main, "MsgFromServer"), Queue).Dequeue()))
-                                                            bar.Items("tsbtnClose").PerformClick()
-                                                        End Sub)
-                Call0(main, "tsmMain_EventSetup_Click", Nothing, EventArgs.Empty)
-                Assert.True(drv.Seen)
-                Assert.Empty(mb.Texts)
-            End Using
+            GroupSecurity(main, {"Q32D"}, Sub()
+                                              ' The server frames the queued command for the unit and reads its answer; the client reads the reply.
+                                              Dim frame = GetType(LorviLia.fMSvr2).Assembly.GetType("LorviLia.MProcesses").GetMethod("GetDeviceCommand", BindingFlags.NonPublic Or BindingFlags.Static).
+                                                  Invoke(Nothing, {2, CStr(CType(GetField(main, "CmdToServer"), Queue).Peek()).Split(","c)(1)})
+                                              LorviLia.MProcesses.ProcessDeviceData("2," & ts.Handle(CStr(frame).TrimEnd(ChrW(13))), 2, ts.Address)
+                                              ToMonitor(main, CStr(LorviLia.MSvr2.ClientDataBuffer.Dequeue()))
+                                          End Sub)
             Assert.Equal({"Q32G|32"}, Rows("SELECT DevGrpTag, UnitNo FROM FireEvacDeviceGroup WHERE DevGrpTag LIKE 'Q32%'"))
             ' All its doors are on, so the button sends Security OFF (SSC01) at medium priority, unit 32 as hex 20.
             Assert.Equal({"3,20SSC01" & User.PadLeft(25), "XCCRFE"}, CType(GetField(main, "CmdToServer"), Queue).Cast(Of String)())
@@ -141,6 +125,114 @@ Public Class ReportsEventSetupTermSvrTests
             LorviLia.MSvr2.DeviceController(32) = Nothing
             main.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub GroupSecurityOffAfterAReaderSaveReloadReachesEveryDoorOfTheGroup()
+        Exec("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('Q32TS', '127.0.0.32', '')")
+        AddDoor("Q32D01", "01", "01", "Q32TS")
+        AddDoor("Q32D03", "03", "01", "Q32TS")
+        ' The server window starts as the program starts it, with its config beside the test host.
+        Dim cfg = Path.Combine(Application.StartupPath, "MServerConfig.xml"), saved = If(File.Exists(cfg), File.ReadAllText(cfg), Nothing)
+        Dim sc As New ServerConfig
+        If saved Is Nothing Then sc.CreateConfigFile(Application.StartupPath)
+        sc.SaveInitial(Application.StartupPath, False)
+        sc.SaveDatabasePath(Application.StartupPath, Server)
+        ' The terminal server takes the link but has no units yet, so the server's first poll stays in flight.
+        Dim gate As New Object, ts As New ControllerSim.TerminalServer("127.0.0.32", gate, Sub(x) Return)
+        ts.Start()
+        Dim srv As New LorviLia.fMSvr2, main = NewMain(), got As New Text.StringBuilder
+        For Each p In {"ReaderTag|Q32D01|Q32D03", "UnitNo|01|03", "ControllerType|01|01"}
+            CType(GetField(main, p.Split("|"c)(0)), ArrayList).AddRange(p.Split("|"c).Skip(1).ToArray())
+        Next
+        SetField(main, "fEventSetup", New frmDevEventConfig.frmEventSetup)
+        Try
+            Using mb As New MsgBoxAnswerer(), cl As New Net.Sockets.TcpClient
+                srv.Show()
+                Pump(Function() LorviLia.MSvr2.mProcActive AndAlso LorviLia.MSvr2.DeviceCommandQBuffer(1).Count > 0, 30)
+                cl.Connect(Server, 18444)
+                Dim send = Sub(c As String) cl.GetStream().Write(Text.Encoding.ASCII.GetBytes(c & vbCr), 0, c.Length + 1)
+                ' What a reader's save sends; the server pauses, reloads its devices and starts again.
+                send("XCCRRL")
+                Pump(Function() Not LorviLia.MSvr2.mProcActive, 10)
+                Pump(Function() LorviLia.MSvr2.mProcActive, 20)
+                SyncLock gate
+                    ts.Units(1) = New ControllerSim.Unit(1, "01")
+                    ts.Units(3) = New ControllerSim.Unit(3, "01")
+                End SyncLock
+                GroupSecurity(main, {"Q32D01", "Q32D03"}, Sub()
+                                                              ' The client's queue goes to the server as its socket sends it; the server's answers come back to the monitor.
+                                                              For Each c In CType(GetField(main, "CmdToServer"), Queue)
+                                                                  send(CStr(c))
+                                                              Next
+                                                              Pump(Function()
+                                                                       While cl.Available > 0
+                                                                           got.Append(ChrW(cl.GetStream().ReadByte()))
+                                                                       End While
+                                                                       Return got.ToString().Split(ChrW(13)).Count(Function(m) m.Contains("SSC")) = 2
+                                                                   End Function, 60)
+                                                              For Each m In got.ToString().Split(ChrW(13)).Where(Function(x) x.Contains("SSC"))
+                                                                  ToMonitor(main, m & vbCr)
+                                                              Next
+                                                          End Sub)
+                Assert.Empty(mb.Texts)
+            End Using
+            Assert.Equal({"Q32D01|1", "Q32D03|1"}, Rows("SELECT ReaderTag, SecurityStatus FROM Reader WHERE ReaderTag LIKE 'Q32%' ORDER BY ReaderTag"))
+            Assert.Equal({"Q32D01|A5|" & User, "Q32D03|A5|" & User}, Rows("SELECT DevTag, TransCode, TransUser FROM TransRecord WHERE DevTag LIKE 'Q32%' ORDER BY DevTag"))
+            Assert.Equal({"Security Send Successful|Q32D01", "Security Send Successful|Q32D03"},
+                         From r As DataGridViewRow In Ctl(Of DataGridView)(main, "dgvMain_Trans_All").Rows Where Not r.IsNewRow Select x = r.Cells(7).Value & "|" & r.Cells(8).Value Order By x)
+        Finally
+            Call0(srv, "StopServer")
+            ts.Stop()
+            srv.Dispose()
+            main.Dispose()
+            If saved Is Nothing Then File.Delete(cfg) Else File.WriteAllText(cfg, saved)
+        End Try
+    End Sub
+
+    ''' <summary>A door on a terminal server, with its security on.</summary>
+    Private Shared Sub AddDoor(ByVal Tag As String, ByVal Unit As String, ByVal Model As String, ByVal TermSvr As String)
+        Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, Description, AreaIn, AreaOut, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
+             "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
+             "VALUES ('" & Tag & "', '" & Unit & "', '" & Model & "', '', '', '', '0', '05', 'FreeAccTZ', '0', 'NoAccTZ', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '2', '" & TermSvr & "', '0', '00', '00')")
+    End Sub
+
+    ''' <summary>Device > Door > Event Setup: a new group Q32G of the doors, saved, then its Security button; ThenDo runs
+    ''' before the dialog's Close.</summary>
+    Private Shared Sub GroupSecurity(ByVal main As BridaTo.frmMain, ByVal Doors() As String, ByVal ThenDo As Action)
+        Using mb As New MsgBoxAnswerer(),
+              drv As New WhenShown("frmEventSetup", Sub(f)
+                                                        Dim bar = Ctl(Of ToolStrip)(f, "tsEventBar")
+                                                        bar.Items("tsbtnNew").PerformClick()
+                                                        Ctl(Of TextBox)(f, "txtGrpTag").Text = "Q32G"
+                                                        For Each d In Doors
+                                                            Ctl(Of ComboBox)(f, "cboDevice").SelectedItem = d
+                                                            Click(f, "btnAddDev")
+                                                        Next
+                                                        bar.Items("tsbtnSave").PerformClick()
+                                                        Click(f, "btnSecurity")
+                                                        ThenDo()
+                                                        bar.Items("tsbtnClose").PerformClick()
+                                                    End Sub)
+            Call0(main, "tsmMain_EventSetup_Click", Nothing, EventArgs.Empty)
+            Assert.True(drv.Seen)
+            Assert.Null(drv.Failure)
+            Assert.Empty(mb.Texts)
+        End Using
+    End Sub
+
+    ''' <summary>A server message as the client's socket hands it on, to the live monitor.</summary>
+    Private Shared Sub ToMonitor(ByVal main As BridaTo.frmMain, ByVal Msg As String)
+        main.InsertIntoMsgQueue(Msg)
+        main.UpdateTransactionList(CStr(CType(GetField(main, "MsgFromServer"), Queue).Dequeue()))
+    End Sub
+
+    ''' <summary>Runs the message loop until the condition holds or the seconds are over.</summary>
+    Private Shared Sub Pump(ByVal Until As Func(Of Boolean), ByVal Seconds As Integer)
+        Dim T = Now.AddSeconds(Seconds)
+        Do Until Until() OrElse Now > T
+            Application.DoEvents()
+        Loop
     End Sub
 
     <Fact>
