@@ -154,8 +154,7 @@ Public Class ReportsEventSetupTermSvrTests
                 Dim send = Sub(c As String) cl.GetStream().Write(Text.Encoding.ASCII.GetBytes(c & vbCr), 0, c.Length + 1)
                 ' What a reader's save sends; the server pauses, reloads its devices and starts again.
                 send("XCCRRL")
-                Pump(Function() Not LorviLia.MSvr2.mProcActive, 10)
-                Pump(Function() LorviLia.MSvr2.mProcActive, 20)
+                Pump(Function() CStr(GetField(srv, "ServerState")) = "Pause" AndAlso LorviLia.MSvr2.mProcActive, 30)
                 SyncLock gate
                     ts.Units(1) = New ControllerSim.Unit(1, "01")
                     ts.Units(3) = New ControllerSim.Unit(3, "01")
