@@ -528,7 +528,7 @@ Partial Public Class fMSvrSettings
         ' a listed one.
         DbConnection = _
             "SERVER=" & cboDBLoc.Text & _
-            ";DATABASE=VelraVik; USER ID=<db_user>; Password=<db_password>;" & _
+            ";DATABASE=VelraVik; USER ID=LORVARENSol08; Password=<SERVICE_LOGIN_PASSWORD>;" & _
             "Trusted_Connection=False"
         ADOSQLConn = New SqlClient.SqlConnection()
         ' Controls are disabled and the panel is shown before Open, because Open blocks the UI

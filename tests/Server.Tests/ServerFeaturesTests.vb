@@ -265,4 +265,24 @@ Public Class ServerFeaturesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub MinimisedWindowIsRestoredByDoubleClickOnItsTrayIcon()
+        Dim Saved As String = Nothing
+        Dim f As fMSvr2 = Nothing
+        Try
+            f = NewServerWindow(Saved)
+            Assert.True(f.noiMAIS.Visible)
+            Assert.NotNull(f.noiMAIS.Icon)
+            f.WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+            Assert.False(f.ShowInTaskbar)
+            ' The tray window's double-click, as Mono raises it from the X events on the icon.
+            Dim Tray = GetType(NotifyIcon).GetField("window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.noiMAIS)
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Tray, {EventArgs.Empty})
+            Assert.Equal(FormWindowState.Normal, f.WindowState)
+        Finally
+            CloseServerWindow(f, Saved)
+        End Try
+    End Sub
+
 End Class

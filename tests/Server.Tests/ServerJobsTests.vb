@@ -143,6 +143,29 @@ Public Class ServerJobsTests
     End Sub
 
     <Fact>
+    Public Sub SettingsDialogTestLogsInAsTheServerDoes()
+        Dim Saved = PrepareConfig()
+        Try
+            Using mb As New MsgBoxAnswerer()
+                Dim d As New fMSvrSettings
+                d.Show()
+                Application.DoEvents()
+                Assert.False(d.pnlDBSearching.Visible)
+                For Each Host In {"127.0.0.1", "127.0.0.53"}   ' the SQL stand-in, then nothing listening
+                    d.cboDBLoc.Text = Host
+                    d.btnTestDB.PerformClick()
+                Next
+                d.Close()
+                Assert.Equal(2, mb.Texts.Count)
+                Assert.StartsWith("Database connection is successful", mb.Texts(0))
+                Assert.StartsWith("Database connection cannot be established", mb.Texts(1))
+            End Using
+        Finally
+            RestoreConfig(Saved)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TraceViewerShowsTheLast300Frames()
         Dim v As New fTranViewer
         Try
