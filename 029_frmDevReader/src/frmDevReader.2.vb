@@ -265,9 +265,9 @@ Partial Public Class frmDevReader
 
                     MsgBox("Reader has successfully updated.", MsgBoxStyle.Information, FrmTitle)
 
+                    ' The caller disposes the form once ShowDialog has returned.
                     DialogResult = System.Windows.Forms.DialogResult.OK
                     Me.Close()
-                    Me.Dispose()
 
                 End If
 

@@ -30,6 +30,10 @@ Partial Public Class frmMain
             ' plan was deleted changes the buttons but not the map.
             For i As Integer = 0 To tvMain_Map.Nodes(0).Nodes.Count - 1
                 If tvMain_Map.Nodes(0).Nodes(i).Text.Trim = CurrentFlrPlan Then
+                    ' The tree follows the plan; AfterSelect does not record it in the history again.
+                    bBackFwdButton = True
+                    tvMain_Map.SelectedNode = tvMain_Map.Nodes(0).Nodes(i)
+                    bBackFwdButton = False
                     If Not CurrentFlrPlan Is Nothing Then
                         RetrieveFloorPlanMap(CurrentFlrPlan)
                         LoadDevStat()
@@ -51,7 +55,9 @@ Partial Public Class frmMain
             If Not CurrentHistory Is Nothing Then
                 For i As Integer = 0 To tvMain_Map.Nodes(0).Nodes.Count - 1
                     If tvMain_Map.Nodes(0).Nodes(i).Text.Trim = CurrentHistory Then
+                        bBackFwdButton = True
                         tvMain_Map.SelectedNode = tvMain_Map.Nodes(0).Nodes(i)
+                        bBackFwdButton = False
                         RetrieveFloorPlanMap(CurrentHistory)
                         LoadDevStat()
                         LoadDeviceIcon()
@@ -306,6 +312,9 @@ Partial Public Class frmMain
 
             ' When the query returns no rows, the existing door nodes are not cleared.
             If colQueryResult.Count > 0 Then
+                ' A selected door node is cleared below, and Mono then moves the selection on to the
+                ' next node or to none: its floor plan is selected first.
+                If tvMain_Map.SelectedNode.Level = 2 Then tvMain_Map.SelectedNode = tvMain_Map.SelectedNode.Parent
                 With tvMain_Map.Nodes(0).Nodes
                     For i As Integer = 0 To .Count - 1
                         .Item(i).Nodes.Clear()

@@ -190,7 +190,7 @@ Public Class ReportsEventSetupTermSvrTests
     End Sub
 
     ''' <summary>A door on a terminal server, with its security on.</summary>
-    Private Shared Sub AddDoor(ByVal Tag As String, ByVal Unit As String, ByVal Model As String, ByVal TermSvr As String)
+    Friend Shared Sub AddDoor(ByVal Tag As String, ByVal Unit As String, ByVal Model As String, ByVal TermSvr As String)
         Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, Description, AreaIn, AreaOut, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
              "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
              "VALUES ('" & Tag & "', '" & Unit & "', '" & Model & "', '', '', '', '0', '05', 'FreeAccTZ', '0', 'NoAccTZ', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '2', '" & TermSvr & "', '0', '00', '00')")

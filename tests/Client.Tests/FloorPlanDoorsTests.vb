@@ -1,0 +1,117 @@
+''' <summary>Doors on two floor plans of the client (044 frmMain with 029): Edit Reader's Save, a door's right-click after
+''' New Door, and Back / History, with Q52 rows.</summary>
+Public Class FloorPlanDoorsTests
+    Implements IDisposable
+
+    Private ReadOnly main As BridaTo.frmMain
+    Private ReadOnly Tree As TreeView
+
+    ''' <summary>Plans Q52P1 (a 2x2 image, doors Q52D1 and Q52D2) and Q52P2 (3x3, door Q52D3), then the client's tree.</summary>
+    Public Sub New()
+        Cleanup()
+        Exec("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('LAN/TCP 52', '127.0.0.52', '')")
+        For Each d In {"Q52D1|1|Q52P1", "Q52D2|2|Q52P1", "Q52D3|3|Q52P2"}
+            Dim p = d.Split("|"c)
+            ReportsEventSetupTermSvrTests.AddDoor(p(0), p(1), "01", "LAN/TCP 52")
+            Exec("INSERT INTO FloorDeviceMap (FlrPlanTag, DeviceTag, DeviceType, FlrCoX, FlrCoY, DevEnable) VALUES ('" & p(2) & "', '" & p(0) & "', 'R', '" & p(1) & "0', '10', '1')")
+        Next
+        main = NewMain()
+        Tree = Ctl(Of TreeView)(main, "tvMain_Map")
+        SetField(main, "MaxReader", "99")
+        For Each p In {"Q52P1|2", "Q52P2|3"}
+            Using bmp As New Drawing.Bitmap(CInt(p.Split("|"c)(1)), 2), outp As New MemoryStream
+                bmp.Save(outp, Drawing.Imaging.ImageFormat.Bmp)
+                Call0(main, "SaveFloorPlan", p.Split("|"c)(0), "", outp.ToArray())
+            End Using
+        Next
+        main.Show()
+        Call0(main, "LoadFloorPlan")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.Dispose()
+        Cleanup()
+    End Sub
+
+    Private Sub Cleanup()
+        Exec("DELETE FROM Reader WHERE ReaderTag LIKE 'Q52%'", "DELETE FROM FloorDeviceMap WHERE DeviceTag LIKE 'Q52%'",
+             "DELETE FROM FloorPlan WHERE FlrPlanTag LIKE 'Q52%'", "DELETE FROM TerminalServer WHERE IPAddr = '127.0.0.52'",
+             "DELETE FROM AuditTrail WHERE SystemUser = '" & User & "'")
+    End Sub
+
+    <Fact>
+    Public Sub EditReadersSaveReturnsToTheClientWhichReloadsItsReaders()
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
+        SetField(main, "CurrentDevTag", "Q52D1")
+        Dim saved As Date
+        ' Edit, lock release 07, Save; a dialog loop still running 15 s after Save is ended by an exception from this timer.
+        Dim drv As New Timer With {.Interval = 200}
+        AddHandler drv.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "frmDevReader" AndAlso x.Visible AndAlso x.Text = "Edit Reader")
+                                 If saved = Nothing AndAlso f IsNot Nothing Then
+                                     saved = Now
+                                     Ctl(Of TextBox)(f, "txtDevRdr_LRTime").Text = "07"
+                                     Click(f, "btnDevRdr_Save")
+                                 ElseIf saved <> Nothing AndAlso (Now - saved).TotalSeconds > 15 Then
+                                     drv.Stop()
+                                     Throw New TimeoutException("ShowDialog did not return after Save")
+                                 End If
+                             End Sub
+        Try
+            Using mb As New MsgBoxAnswerer()
+                drv.Start()
+                Call0(main, "tsmiMain_EditRdr_Click", Nothing, EventArgs.Empty)
+                drv.Stop()
+                Assert.Equal({"Reader has successfully updated."}, mb.Texts)
+            End Using
+            Assert.Equal({"07"}, Rows("SELECT LockReleaseTime FROM Reader WHERE ReaderTag = 'Q52D1'"))
+            Assert.Contains("Q52D1", CType(GetField(main, "ReaderTag"), ArrayList).Cast(Of String))
+        Finally
+            drv.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AfterNewDoorARightClickedIconIsTheDoorDeleteReaderRemoves()
+        Call0(main, "tsmMain_MapDesign_Click", Nothing, EventArgs.Empty)
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
+        Call0(main, "tvMain_Map_TreeNodeMouseClick", Tree, New TreeNodeMouseClickEventArgs(Tree.SelectedNode.Nodes(0), MouseButtons.Right, 1, 0, 0))
+        ' New Door, closed again: the door list is rebuilt.
+        Using drv As New WhenShown("frmDevReader", Sub(f) Return)
+            Call0(main, "btnMain_Map_NewDoor_Click", Nothing, EventArgs.Empty)
+            Assert.True(drv.Seen)
+        End Using
+        Assert.Equal("Q52P1", Tree.SelectedNode?.Text)
+        Dim icon = Ctl(Of PictureBox)(main, "picboxMain").Controls.OfType(Of PictureBox)().Single(Function(c) CStr(c.Tag) = "Q52D2")
+        Dim right As New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)
+        Call0(main, "DevIconMouseDown", icon, right)
+        Call0(main, "DevIconMouseUp", icon, right)
+        Assert.Equal("Q52D2", GetField(main, "CurrentDevTag"))
+        Using mb As New MsgBoxAnswerer(DialogResult.Yes)
+            Call0(main, "tsmiMain_DelRdr_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal({"Q52D1", "Q52D3"}, Rows("SELECT ReaderTag FROM Reader WHERE ReaderTag LIKE 'Q52%' ORDER BY ReaderTag"))
+    End Sub
+
+    <Fact>
+    Public Sub BackAndAHistoryPickMoveTheTreeTheMapAndItsIconsToOnePlan()
+        For Each p In {"Q52P1", "Q52P2", "Q52P1"}
+            Tree.SelectedNode = Tree.Nodes(0).Nodes(p)
+        Next
+        Call0(main, "PicMain_Map_Back_Click", Nothing, EventArgs.Empty)
+        Assert.Equal({"Q52P2", "Q52P2", "3", "Q52D3"}, OnPlan())
+        Dim history = Ctl(Of ToolStripDropDownButton)(main, "tsddbtn_History")
+        history.DropDownItems(2).Select()
+        Call0(main, "tsddbtn_History_DropDownItemClicked", history, New ToolStripItemClickedEventArgs(history.DropDownItems(2)))
+        Assert.Equal({"Q52P1", "Q52P1", "2", "Q52D1", "Q52D2"}, OnPlan())
+        ' Neither is recorded in the history again.
+        Assert.Equal({"Q52P1", "Q52P2", "Q52P1"}, From i As ToolStripItem In history.DropDownItems Select i.Text)
+    End Sub
+
+    ''' <summary>The tree's selected plan, CurrentFlrPlan, the image's width and the icons drawn.</summary>
+    Private Function OnPlan() As String()
+        Dim map = Ctl(Of PictureBox)(main, "picboxMain")
+        Return {Tree.SelectedNode.Text, CStr(GetField(main, "CurrentFlrPlan")), CStr(map.Image.Width)}.Concat(
+            From c In map.Controls.OfType(Of PictureBox)() Let t = CStr(c.Tag) Order By t Select t).ToArray()
+    End Function
+End Class
