@@ -314,7 +314,7 @@ Partial Public Class frmMain
             If colQueryResult.Count > 0 Then
                 ' A selected door node is cleared below, and Mono then moves the selection on to the
                 ' next node or to none: its floor plan is selected first.
-                If tvMain_Map.SelectedNode.Level = 2 Then tvMain_Map.SelectedNode = tvMain_Map.SelectedNode.Parent
+                If Not tvMain_Map.SelectedNode Is Nothing AndAlso tvMain_Map.SelectedNode.Level = 2 Then tvMain_Map.SelectedNode = tvMain_Map.SelectedNode.Parent
                 With tvMain_Map.Nodes(0).Nodes
                     For i As Integer = 0 To .Count - 1
                         .Item(i).Nodes.Clear()
