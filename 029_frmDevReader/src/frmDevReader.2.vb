@@ -192,10 +192,10 @@ Partial Public Class frmDevReader
 
 
                 MsgBox("Reader has successfully saved.", MsgBoxStyle.Information, FrmTitle)
-                ' DialogResult is set before closing so the caller can tell a completed save.
+                ' DialogResult is set before closing so the caller can tell a completed save. The
+                ' caller disposes the form once ShowDialog has returned.
                 DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
-                Me.Dispose()
 
             ElseIf RdrMode = "E" Then
 

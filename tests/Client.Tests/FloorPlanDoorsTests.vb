@@ -39,36 +39,38 @@ Public Class FloorPlanDoorsTests
              "DELETE FROM AuditTrail WHERE SystemUser = '" & User & "'")
     End Sub
 
-    <Fact>
-    Public Sub EditReadersSaveReturnsToTheClientWhichReloadsItsReaders()
-        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
-        SetField(main, "CurrentDevTag", "Q52D1")
+    ''' <summary>Fills the reader dialog with that title and presses Save, from a timer; a dialog loop still running 15 s after Save
+    ''' is ended by an exception from the timer.</summary>
+    Private Shared Function SaveReader(ByVal Title As String, ByVal Fill As Action(Of Form)) As Timer
         Dim saved As Date
-        ' Edit, lock release 07, Save; a dialog loop still running 15 s after Save is ended by an exception from this timer.
         Dim drv As New Timer With {.Interval = 200}
         AddHandler drv.Tick, Sub()
-                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "frmDevReader" AndAlso x.Visible AndAlso x.Text = "Edit Reader")
+                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "frmDevReader" AndAlso x.Visible AndAlso x.Text = Title)
                                  If saved = Nothing AndAlso f IsNot Nothing Then
                                      saved = Now
-                                     Ctl(Of TextBox)(f, "txtDevRdr_LRTime").Text = "07"
+                                     Fill(f)
                                      Click(f, "btnDevRdr_Save")
+                                     ' A transaction shown meanwhile pumps the window's messages, as DisplayTransaction does.
+                                     Application.DoEvents()
                                  ElseIf saved <> Nothing AndAlso (Now - saved).TotalSeconds > 15 Then
                                      drv.Stop()
                                      Throw New TimeoutException("ShowDialog did not return after Save")
                                  End If
                              End Sub
-        Try
-            Using mb As New MsgBoxAnswerer()
-                drv.Start()
-                Call0(main, "tsmiMain_EditRdr_Click", Nothing, EventArgs.Empty)
-                drv.Stop()
-                Assert.Equal({"Reader has successfully updated."}, mb.Texts)
-            End Using
-            Assert.Equal({"07"}, Rows("SELECT LockReleaseTime FROM Reader WHERE ReaderTag = 'Q52D1'"))
-            Assert.Contains("Q52D1", CType(GetField(main, "ReaderTag"), ArrayList).Cast(Of String))
-        Finally
-            drv.Dispose()
-        End Try
+        drv.Start()
+        Return drv
+    End Function
+
+    <Fact>
+    Public Sub EditReadersSaveReturnsToTheClientWhichReloadsItsReaders()
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
+        SetField(main, "CurrentDevTag", "Q52D1")
+        Using mb As New MsgBoxAnswerer(), drv = SaveReader("Edit Reader", Sub(f) Ctl(Of TextBox)(f, "txtDevRdr_LRTime").Text = "07")
+            Call0(main, "tsmiMain_EditRdr_Click", Nothing, EventArgs.Empty)
+            Assert.Equal({"Reader has successfully updated."}, mb.Texts)
+        End Using
+        Assert.Equal({"07"}, Rows("SELECT LockReleaseTime FROM Reader WHERE ReaderTag = 'Q52D1'"))
+        Assert.Contains("Q52D1", CType(GetField(main, "ReaderTag"), ArrayList).Cast(Of String))
     End Sub
 
     <Fact>
@@ -76,10 +78,16 @@ Public Class FloorPlanDoorsTests
         Call0(main, "tsmMain_MapDesign_Click", Nothing, EventArgs.Empty)
         Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
         Call0(main, "tvMain_Map_TreeNodeMouseClick", Tree, New TreeNodeMouseClickEventArgs(Tree.SelectedNode.Nodes(0), MouseButtons.Right, 1, 0, 0))
-        ' New Door, closed again: the door list is rebuilt.
-        Using drv As New WhenShown("frmDevReader", Sub(f) Return)
+        ' New Door Q52D4 on the same terminal server, saved: the door list is rebuilt.
+        Using mb As New MsgBoxAnswerer(), drv = SaveReader("New Reader", Sub(f)
+                                                                             Ctl(Of TextBox)(f, "txtDevRdr_RdrTag").Text = "Q52D4"
+                                                                             Ctl(Of ComboBox)(f, "cboDevRdr_CommType").SelectedItem = "Terminal Server"
+                                                                             Ctl(Of ComboBox)(f, "cboDevRdr_TS").SelectedItem = "LAN/TCP 52"
+                                                                             Ctl(Of ComboBox)(f, "cboDevRdr_RdrType").SelectedItem = "DAC100"
+                                                                         End Sub)
             Call0(main, "btnMain_Map_NewDoor_Click", Nothing, EventArgs.Empty)
-            Assert.True(drv.Seen)
+            Assert.Equal({"Reader has successfully saved."}, mb.Texts)
+            Assert.True(drv.Enabled, "ShowDialog did not return after Save")   ' CreateReader's Catch takes the timer's exception
         End Using
         Assert.Equal("Q52P1", Tree.SelectedNode?.Text)
         Dim icon = Ctl(Of PictureBox)(main, "picboxMain").Controls.OfType(Of PictureBox)().Single(Function(c) CStr(c.Tag) = "Q52D2")
@@ -90,7 +98,7 @@ Public Class FloorPlanDoorsTests
         Using mb As New MsgBoxAnswerer(DialogResult.Yes)
             Call0(main, "tsmiMain_DelRdr_Click", Nothing, EventArgs.Empty)
         End Using
-        Assert.Equal({"Q52D1", "Q52D3"}, Rows("SELECT ReaderTag FROM Reader WHERE ReaderTag LIKE 'Q52%' ORDER BY ReaderTag"))
+        Assert.Equal({"Q52D1", "Q52D3", "Q52D4"}, Rows("SELECT ReaderTag FROM Reader WHERE ReaderTag LIKE 'Q52%' ORDER BY ReaderTag"))
     End Sub
 
     <Fact>
