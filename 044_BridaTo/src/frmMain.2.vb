@@ -660,6 +660,8 @@ Partial Public Class frmMain
         ' Door list and context menus are loaded after the mode flag is set.
         LoadFlrPlanDoorList()
         ChangeCMS()
+        ' The Map Information panel shows the plan already on screen.
+        If Not CurrentFlrPlan Is Nothing Then RetrieveFloorMapInfo(CurrentFlrPlan)
 
     End Sub
 #End Region

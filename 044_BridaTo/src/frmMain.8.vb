@@ -502,6 +502,11 @@ Partial Public Class frmMain
             ' The node is selected first so the context menu acts on the node that was clicked.
             tvMain_Map.SelectedNode = e.Node
             CurrentDevTag = e.Node.Text
+            ' The selection has drawn the node's plan, so a door node records its own icon's position,
+            ' as the icon's right-click does.
+            For Each ctr As Control In picboxMain.Controls
+                If TypeOf ctr Is PictureBox AndAlso CStr(ctr.Tag) = CurrentDevTag Then cursorLocation = ctr.Location
+            Next
 
             tnc = tvMain_Map.Nodes(0).Nodes
             For i = 0 To tnc.Count - 1

@@ -1,12 +1,12 @@
 ''' <summary>Doors on two floor plans of the client (044 frmMain with 029): Edit Reader's Save, a door's right-click after
-''' New Door, and Back / History, with Q52 rows.</summary>
+''' New Door, Back / History, a door node's Edit Reader and Map Design's plan description, with Q52 rows.</summary>
 Public Class FloorPlanDoorsTests
     Implements IDisposable
 
     Private ReadOnly main As BridaTo.frmMain
     Private ReadOnly Tree As TreeView
 
-    ''' <summary>Plans Q52P1 (a 2x2 image, doors Q52D1 and Q52D2) and Q52P2 (3x3, door Q52D3), then the client's tree.</summary>
+    ''' <summary>Plans Q52P1 ("First", a 2x2 image, doors Q52D1 and Q52D2) and Q52P2 ("Second", 3x3, door Q52D3), then the client's tree.</summary>
     Public Sub New()
         Cleanup()
         Exec("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('LAN/TCP 52', '127.0.0.52', '')")
@@ -18,10 +18,10 @@ Public Class FloorPlanDoorsTests
         main = NewMain()
         Tree = Ctl(Of TreeView)(main, "tvMain_Map")
         SetField(main, "MaxReader", "99")
-        For Each p In {"Q52P1|2", "Q52P2|3"}
+        For Each p In {"Q52P1|2|First", "Q52P2|3|Second"}
             Using bmp As New Drawing.Bitmap(CInt(p.Split("|"c)(1)), 2), outp As New MemoryStream
                 bmp.Save(outp, Drawing.Imaging.ImageFormat.Bmp)
-                Call0(main, "SaveFloorPlan", p.Split("|"c)(0), "", outp.ToArray())
+                Call0(main, "SaveFloorPlan", p.Split("|"c)(0), p.Split("|"c)(2), outp.ToArray())
             End Using
         Next
         main.Show()
@@ -114,6 +114,32 @@ Public Class FloorPlanDoorsTests
         Assert.Equal({"Q52P1", "Q52P1", "2", "Q52D1", "Q52D2"}, OnPlan())
         ' Neither is recorded in the history again.
         Assert.Equal({"Q52P1", "Q52P2", "Q52P1"}, From i As ToolStripItem In history.DropDownItems Select i.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EditReaderFromADoorNodeAfterAnotherDoorsIconKeepsTheDoorWhereItStands()
+        Call0(main, "tsmMain_MapDesign_Click", Nothing, EventArgs.Empty)
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
+        Dim icon = Ctl(Of PictureBox)(main, "picboxMain").Controls.OfType(Of PictureBox)().Single(Function(c) CStr(c.Tag) = "Q52D1")
+        Call0(main, "DevIconMouseUp", icon, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Call0(main, "tvMain_Map_TreeNodeMouseClick", Tree, New TreeNodeMouseClickEventArgs(Tree.Nodes(0).Nodes("Q52P2").Nodes(0), MouseButtons.Right, 1, 0, 0))
+        Using mb As New MsgBoxAnswerer(), drv = SaveReader("Edit Reader", Sub(f) Ctl(Of TextBox)(f, "txtDevRdr_LRTime").Text = "07")
+            Call0(main, "tsmiMain_EditRdr_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal({"07|Q52P2|30|10"}, Rows("SELECT r.LockReleaseTime, m.FlrPlanTag, m.FlrCoX, m.FlrCoY FROM Reader r JOIN FloorDeviceMap m ON m.DeviceTag = r.ReaderTag WHERE r.ReaderTag = 'Q52D3'"))
+    End Sub
+
+    <Fact>
+    Public Sub MapDesignShowsThePlanOnScreenWhoseDescriptionEditSaveKeeps()
+        Call0(main, "tsmMain_MapDesign_Click", Nothing, EventArgs.Empty)
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P2")
+        Call0(main, "btnMain_TV_Exit_Click", Nothing, EventArgs.Empty)
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
+        Call0(main, "btnMain_Map_DesignMap_Click", Nothing, EventArgs.Empty)
+        Assert.Equal({"Q52P1", "First"}, {Ctl(Of TextBox)(main, "txtMain_TV_MapID").Text, Ctl(Of TextBox)(main, "txtMain_TV_MapDesc").Text})
+        Call0(main, "btnMain_TV_Edit_Click", Nothing, EventArgs.Empty)
+        Call0(main, "btnMain_TV_Save_Click", Nothing, EventArgs.Empty)
+        Assert.Equal({"Q52P1|First", "Q52P2|Second"}, Rows("SELECT FlrPlanTag, FlrPlanDesc FROM FloorPlan WHERE FlrPlanTag LIKE 'Q52%' ORDER BY FlrPlanTag"))
     End Sub
 
     ''' <summary>The tree's selected plan, CurrentFlrPlan, the image's width and the icons drawn.</summary>
