@@ -139,11 +139,18 @@ namespace clsDB
 				// logged by OpenSQLConn, and no rows are copied.
 				if (bcon)
 				{
-					// The connection is not closed here, so DBconn stays open after the copy.
-					using (System.Data.SqlClient.SqlBulkCopy mBC = new System.Data.SqlClient.SqlBulkCopy(DBconn))
+					// The connection is closed once the copy ends.
+					try
 					{
-						mBC.DestinationTableName = TableName;
-						mBC.WriteToServer(DataTable);
+						using (System.Data.SqlClient.SqlBulkCopy mBC = new System.Data.SqlClient.SqlBulkCopy(DBconn))
+						{
+							mBC.DestinationTableName = TableName;
+							mBC.WriteToServer(DataTable);
+						}
+					}
+					finally
+					{
+						CloseSQLConn();
 					}
 				}
 			}
@@ -310,7 +317,7 @@ namespace clsDB
 		public bool ExecuteSQLImage(string Query, ref MemoryStream Image)
 		{
 			System.Data.SqlClient.SqlCommand DBcmd;
-			System.Data.SqlClient.SqlDataReader DBData;
+			System.Data.SqlClient.SqlDataReader DBData = null;
 			bool bcon = true;
 			byte[] FaceImg;
 			if (OpenSQLConn())
@@ -338,6 +345,14 @@ namespace clsDB
 				{
 					DBLogs.WriteErrLog(2, "<Execute sql image error>" + ex.Message + "\r\n" + "(Query : " + Query + ")");
 					bcon = false;
+				}
+				finally
+				{
+					if (DBData != null)
+					{
+						DBData.Close();
+					}
+					CloseSQLConn();
 				}
 			}
 			else
@@ -377,6 +392,10 @@ namespace clsDB
 				DBLogs.WriteErrLog(2, "<Save photo image error>" + ex.Message + "\r\n" + "(Query : " + Query + ")");
 				bcon = false;
 			}
+			finally
+			{
+				CloseSQLConn();
+			}
 			return bcon;
 		}
 
@@ -410,6 +429,10 @@ namespace clsDB
 				DBLogs.WriteErrLog(2, "<Save map image error>" + ex.Message + "\r\n" + "(Query : " + Query + ")");
 				bcon = false;
 			}
+			finally
+			{
+				CloseSQLConn();
+			}
 			return bcon;
 		}
 
@@ -437,6 +460,10 @@ namespace clsDB
 				catch (System.Exception)
 				{
 					return false;
+				}
+				finally
+				{
+					CloseSQLConn();
 				}
 			}
 

@@ -92,4 +92,24 @@ Public Class ClsDatabaseTests
         Assert.True(db.CreateDropTable(create))
         Assert.False(NewDb().CreateDropTable(insert))
     End Sub
+    <Fact>
+    Public Sub EveryCallGivesItsConnectionBack()
+        Dim db As clsDB.clsDatabase = NewDb()
+        Recreate("StandInT_Pool", "Tag nvarchar(25) NOT NULL, Descr nvarchar(255), Img image")
+        Dim t As New DataTable
+        t.Columns.Add("Tag", GetType(String))
+        t.Rows.Add("B")
+        Dim image As MemoryStream = Nothing
+        For i As Integer = 1 To 30
+            Assert.True(db.SavePhotoToDB("INSERT INTO StandInT_Pool (Tag, Img) VALUES (@PhotoTag, @Photo)", "P", New Byte() {1}))
+            Assert.True(db.SaveMapToDB("INSERT INTO StandInT_Pool VALUES (@FlrPlanTag, @FlrPlanDesc, @FlrPlanMap)", "M", "Plan", New Byte() {2}))
+            Assert.True(db.ExecuteSQLImage("SELECT Img FROM StandInT_Pool WHERE Tag = 'M'", image))
+            Assert.True(db.ExecuteSQLBulkCopy(t, "StandInT_Pool"))
+            Assert.True(db.CreateDropTable("IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='StandInT_Pool') BEGIN CREATE TABLE StandInT_Pool (Tag nvarchar(25)) END"))
+        Next
+        ' A connection given back is lent again, so the calls share a few; one a call kept stays open.
+        Dim open As Integer = Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpConnections().Count(
+            Function(c) c.RemoteEndPoint.Port = 1433 AndAlso c.State = Net.NetworkInformation.TcpState.Established)
+        Assert.InRange(open, 1, 5)
+    End Sub
 End Class
