@@ -258,6 +258,8 @@ public class LORVARENSecureClientConfig
 
         //Load Parameter
         LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return CreateConfigFile(LORVARENFilePath);
         // Assign Default Values
 
         LORVARENParam.VelraVikServerIP = "127.0.0.1";
