@@ -1,4 +1,4 @@
-' One test per job of issue 17, each through the forms' own code as the client opens them.
+' One test per job of the timer, timezone, GAPB and card block/expiry forms, each through the forms' own code as the client opens them.
 Public Class JobsTests
     Implements IDisposable
 
