@@ -116,7 +116,7 @@ Partial Public Class frmTimeAttd
             'updated to add TransTSecond in distinct on 7-May-09
 
             If Not DBMSSQL.ExecuteSQLTable(SQLStr, DBTransData) Then
-                MsgBox("Unable to load transactions from database", 48, "MAIS Client")
+                MsgBox("Unable to load transactions from database", MsgBoxStyle.Exclamation, "MAIS Client")
                 LOG.WriteErrLog(0, "frmTimeAttd - CalculateWorkingHours : Failed to retrieve info from TransRecord table <" & SQLStr & ">")
                 CalculateWorkingHours2 = False
                 Exit Function

@@ -266,9 +266,9 @@ Partial Public Class frmTimeAttd
             If sender.Name = dtpTimeAttdEditor.Name Then
                 Dim cultId As New System.Globalization.CultureInfo("en-US", False)
                 Dim dateTimeFormates As Globalization.DateTimeFormatInfo = cultId.DateTimeFormat
-                Dim range As DateInterval = 2 'interval value is stated as "m" in DateDiff fn. but 2 is used in declaration
+                Dim range As DateInterval = DateInterval.Month 'interval value is stated as "m" in DateDiff fn.
 
-                ' Interval 2 counts calendar-month boundaries from the first of the current month
+                ' The month interval counts calendar-month boundaries from the first of the current month
                 ' to the picked date. A pick more than six months ahead is moved to today's day,
                 ' six months on.
                 If DateDiff(range, Convert.ToDateTime(Date.Now.Month & "/1/" & Date.Now.Year, dateTimeFormates), Convert.ToDateTime(dtpTimeAttdEditor.Value.ToString("MM/d/yyyy"), dateTimeFormates)) > 6 Then

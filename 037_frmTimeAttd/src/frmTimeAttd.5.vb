@@ -221,7 +221,7 @@ Partial Public Class frmTimeAttd
 #Region "Validation"
 
     Private Sub Warning()
-        MsgBox("Time value cannot be greater than the next time or lesser then the previous time", 0, "MAIS")
+        MsgBox("Time value cannot be greater than the next time or lesser then the previous time", MsgBoxStyle.OkOnly, "MAIS")
     End Sub
 
     ''' <summary>
@@ -239,12 +239,12 @@ Partial Public Class frmTimeAttd
             obj.SelectAll()
             Return False
         ElseIf obj.text > "2359" Then
-            MsgBox("Time value is in between 0000 - 2359", 0, "MAIS")
+            MsgBox("Time value is in between 0000 - 2359", MsgBoxStyle.OkOnly, "MAIS")
             obj.Focus()
             obj.SelectAll()
             Return False
         ElseIf Mid(obj.Text, 3, 2) > 59 Then
-            MsgBox("Minute cannot be over 59", 0, "MAIS")
+            MsgBox("Minute cannot be over 59", MsgBoxStyle.OkOnly, "MAIS")
             obj.Focus()
             obj.SelectAll()
             Return False
@@ -448,7 +448,7 @@ Partial Public Class frmTimeAttd
             ' A wrong length returns focus and skips clamping, since the digit positions would not
             ' line up.
             If txtAttd_WS_Flex_StartWorkTime.Text.Length <> 4 Then
-                MsgBox("Must be in 4-digit format", 0, "MAIS Client")
+                MsgBox("Must be in 4-digit format", MsgBoxStyle.OkOnly, "MAIS Client")
                 txtAttd_WS_Flex_StartWorkTime.Focus()
                 Exit Sub
             End If
