@@ -409,10 +409,8 @@ Partial Public Class frmRptSort
         Dim nLiftAccCnt As Integer
 
         Dim gCfg As New LORVARENSecureClientConfig
-        Dim gParam As New LORVARENSecureClientConfig.LORVARENCliParam
-
         ' The client settings are read from the application's startup folder.
-        gParam = gCfg.LoadConfigParam(System.Windows.Forms.Application.StartupPath)
+        Dim gParam As LORVARENSecureClientConfig.LORVARENCliParam = gCfg.LoadConfigParam(System.Windows.Forms.Application.StartupPath)
 
         SQL.DBServer = DBPath
         Try

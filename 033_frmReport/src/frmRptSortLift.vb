@@ -135,8 +135,7 @@ Public Class frmRptSortLift
         ' '34'. Without it the cap is '30'.
         If (arrModule.IndexOf("Visitor") >= 0) Then
             Dim config As New LORVARENSecureClientConfig
-            Dim cfg As New LORVARENSecureClientConfig.LORVARENCliParam
-            cfg = config.LoadConfigParam(Application.StartupPath)
+            Dim cfg As LORVARENSecureClientConfig.LORVARENCliParam = config.LoadConfigParam(Application.StartupPath)
             lvl = cfg.BuildingFloor
             lvl = lvl + 30
             sAddBFlrClause = " LiftZoneSetNo <= '" & lvl & "' AND "
@@ -160,8 +159,7 @@ Public Class frmRptSortLift
         Dim ArrResults() As String
         Dim floorlvl As Integer
         Dim config As New LORVARENSecureClientConfig
-        Dim cfg As New LORVARENSecureClientConfig.LORVARENCliParam
-        cfg = config.LoadConfigParam(Application.StartupPath)
+        Dim cfg As LORVARENSecureClientConfig.LORVARENCliParam = config.LoadConfigParam(Application.StartupPath)
         floorlvl = 0
         Dim cntr As Integer
 
@@ -248,8 +246,7 @@ Public Class frmRptSortLift
 
         Dim sAddInnerJoin As String
         Dim config As New LORVARENSecureClientConfig
-        Dim cfg As New LORVARENSecureClientConfig.LORVARENCliParam
-        cfg = config.LoadConfigParam(Application.StartupPath)
+        Dim cfg As LORVARENSecureClientConfig.LORVARENCliParam = config.LoadConfigParam(Application.StartupPath)
         sAddInnerJoin = Nothing
 
         ' The visitor join is added only when the Visitor module is present and this is a visitor
