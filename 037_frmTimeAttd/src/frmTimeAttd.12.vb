@@ -16,9 +16,7 @@ Partial Public Class frmTimeAttd
     ''' </summary>
     Private Function RemoveTimeFormat(ByVal sTime As String) As String
         Try
-            Dim strTime As String
-            strTime = Mid(sTime, 1, 2) & Mid(sTime, 4, 2)
-            Return strTime
+            Return Mid(sTime, 1, 2) & Mid(sTime, 4, 2)
         Catch ex As Exception
             Return "0000"
         End Try
