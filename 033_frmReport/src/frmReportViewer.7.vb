@@ -233,7 +233,6 @@ Partial Public Class frmReportViewer
     Private Function GetFloorSelection(ByVal FlrSelectionTag As String) As String
         Dim strsql As String
         Dim arrSelection As ArrayList = Nothing
-        Dim SelString As String
         Dim db As New clsDB.clsDatabase
         Dim arr_string() As String
 
@@ -250,8 +249,7 @@ Partial Public Class frmReportViewer
                     ' Rows come back as "|"-separated strings, and only the first field of the
                     ' first row is used.
                     arr_string = Split(arrSelection(0), "|")
-                    SelString = arr_string(0)
-                    GetFloorSelection = SelString
+                    GetFloorSelection = arr_string(0)
                 End If
             Else
                 LOG.WriteErrLog(0, "frmReportViewer - GetFloorSelection : Failed to retrieve info from FlrSelection table <" & strsql & ">")
