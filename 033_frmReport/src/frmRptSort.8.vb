@@ -416,7 +416,7 @@ Partial Public Class frmRptSort
         Try
             Dim tblsql As String
             Dim tblResult As ArrayList
-            Dim controlletStr As String
+            Dim liftAccTag As String
 
             Try
                 tblsql = "SELECT DISTINCT LiftAccTag FROM LiftAccessibility ORDER BY LiftAccTag"
@@ -447,17 +447,17 @@ Partial Public Class frmRptSort
                     Dim nIdxCnt As Integer
                     For nIdxCnt = 0 To tblResult.Count - 1
                         chkstr = Split(tblResult(nIdxCnt), "|")
-                        controlletStr = chkstr(0)
+                        liftAccTag = chkstr(0)
 
                         ' The ORDER BY on LiftAccTag is what brings the level tags in ascending
                         ' order. A gap in the numbering stops the skipping, and every later level
                         ' tag is listed. From 100 on, the format gives three digits.
-                        If controlletStr.IndexOf("FlrAcc_Level" + String.Format("{0:00}", nLiftAccCnt)) >= 0 Then
+                        If liftAccTag.IndexOf("FlrAcc_Level" + String.Format("{0:00}", nLiftAccCnt)) >= 0 Then
                             nLiftAccCnt = nLiftAccCnt + 1
 
                         Else
-                            cboRptSort_LiftAccS.Items.Add(controlletStr)
-                            cboRptSort_LiftAccE.Items.Add(controlletStr)
+                            cboRptSort_LiftAccS.Items.Add(liftAccTag)
+                            cboRptSort_LiftAccE.Items.Add(liftAccTag)
 
                         End If
 
