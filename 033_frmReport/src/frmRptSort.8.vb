@@ -409,16 +409,14 @@ Partial Public Class frmRptSort
         Dim nLiftAccCnt As Integer
 
         Dim gCfg As New LORVARENSecureClientConfig
-        Dim gParam As New LORVARENSecureClientConfig.LORVARENCliParam
-
         ' The client settings are read from the application's startup folder.
-        gParam = gCfg.LoadConfigParam(System.Windows.Forms.Application.StartupPath)
+        Dim gParam As LORVARENSecureClientConfig.LORVARENCliParam = gCfg.LoadConfigParam(System.Windows.Forms.Application.StartupPath)
 
         SQL.DBServer = DBPath
         Try
             Dim tblsql As String
             Dim tblResult As ArrayList
-            Dim controlletStr As String
+            Dim liftAccTag As String
 
             Try
                 tblsql = "SELECT DISTINCT LiftAccTag FROM LiftAccessibility ORDER BY LiftAccTag"
@@ -449,17 +447,17 @@ Partial Public Class frmRptSort
                     Dim nIdxCnt As Integer
                     For nIdxCnt = 0 To tblResult.Count - 1
                         chkstr = Split(tblResult(nIdxCnt), "|")
-                        controlletStr = chkstr(0)
+                        liftAccTag = chkstr(0)
 
                         ' The ORDER BY on LiftAccTag is what brings the level tags in ascending
                         ' order. A gap in the numbering stops the skipping, and every later level
                         ' tag is listed. From 100 on, the format gives three digits.
-                        If controlletStr.IndexOf("FlrAcc_Level" + String.Format("{0:00}", nLiftAccCnt)) >= 0 Then
+                        If liftAccTag.IndexOf("FlrAcc_Level" + String.Format("{0:00}", nLiftAccCnt)) >= 0 Then
                             nLiftAccCnt = nLiftAccCnt + 1
 
                         Else
-                            cboRptSort_LiftAccS.Items.Add(controlletStr)
-                            cboRptSort_LiftAccE.Items.Add(controlletStr)
+                            cboRptSort_LiftAccS.Items.Add(liftAccTag)
+                            cboRptSort_LiftAccE.Items.Add(liftAccTag)
 
                         End If
 
