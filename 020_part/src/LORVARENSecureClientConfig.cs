@@ -139,11 +139,8 @@ public class LORVARENSecureClientConfig
     /// <ServerIP>IP Address of LORVAREN Solutions Server</ServerIP>
     public bool SaveServerIP(string LORVARENFilePath, string ServerIP)
     {
-        // This instance is replaced straight away by the object LoadConfigParam returns.
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change IP Address
         LORVARENParam.VelraVikServerIP = ServerIP;
         //Save Change
@@ -156,10 +153,8 @@ public class LORVARENSecureClientConfig
     /// <SQLPath>Path of LORVAREN Solutions Server</SQLPath>
     public bool SaveSQLPath(string LORVARENFilePath, string SQLPath)
     {
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change SQL Path
         LORVARENParam.VelraVikSQLPath = SQLPath;
         //Save Change
@@ -170,10 +165,8 @@ public class LORVARENSecureClientConfig
 
     public bool SaveIndividualCardColor(string LORVARENFilePath, bool IndividualCardColor)
     {
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change Option
         LORVARENParam.LORVARENIndividualCardColor = IndividualCardColor;
         //Save Change
@@ -184,10 +177,8 @@ public class LORVARENSecureClientConfig
 
     public bool SaveMaxReconnect(string LORVARENFilePath, int MaxReconnect)
     {
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change Option
         LORVARENParam.MaxReconnect = MaxReconnect;
         //Save Change
@@ -197,10 +188,8 @@ public class LORVARENSecureClientConfig
     }
     public bool SaveReconnectDelay(string LORVARENFilePath, int ReconnectDelay)
     {
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change Option
         LORVARENParam.ReconnectDelay = ReconnectDelay;
         //Save Change
@@ -211,10 +200,8 @@ public class LORVARENSecureClientConfig
 
     public bool SaveEnableMyCardReader(string LORVARENFilePath, bool EnableMyCardReader)
     {
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change Option
         LORVARENParam.EnableMyCardReader = EnableMyCardReader ? -1 : 0;
         //Save Change
@@ -225,10 +212,8 @@ public class LORVARENSecureClientConfig
 
     public bool SaveEnableCarParkIOBoard(string LORVARENFilePath, bool EnableCarParkIOBoard)
     {
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change Option
         LORVARENParam.EnableCarParkIOBoard = EnableCarParkIOBoard ? -1 : 0;
         //Save Change
@@ -239,10 +224,8 @@ public class LORVARENSecureClientConfig
 
     public bool SaveBuildingFloor(string LORVARENFilePath, bool BuildingFloor)
     {
-        LORVARENCliParam LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change Option
         LORVARENParam.BuildingFloor = BuildingFloor ? -1 : 0;
         //Save Change
@@ -254,10 +237,8 @@ public class LORVARENSecureClientConfig
     /// <LORVARENFilePath>File Path Portion of the Configuration File Name (With "\")</LORVARENFilePath>
     public bool DefaultSettings(string LORVARENFilePath)
     {
-        LORVARENCliParam  LORVARENParam = new LORVARENCliParam();
-
         //Load Parameter
-        LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         if (LORVARENParam == null)
             return CreateConfigFile(LORVARENFilePath);
         // Assign Default Values
