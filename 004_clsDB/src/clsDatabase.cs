@@ -438,11 +438,9 @@ namespace clsDB
 
 		public object CreateDropTable(string sCmd)
 		{
-			object result;
 			System.Data.SqlClient.SqlCommand lDBCmd;
 			if (OpenSQLConn())
 			{
-				lDBCmd = new System.Data.SqlClient.SqlCommand();
 				lDBCmd = new System.Data.SqlClient.SqlCommand(sCmd, DBconn);
 				try
 				{
@@ -451,8 +449,7 @@ namespace clsDB
 					// DROP TABLE; any other count gives false.
 					if (~lDBCmd.ExecuteNonQuery() != 0)
 					{
-						result = false;
-						return result;
+						return false;
 					}
 
 					return true;
