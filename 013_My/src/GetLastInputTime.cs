@@ -54,8 +54,7 @@ public class GetLastInputTime
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception exc = ex;
-            LOG.WriteErrLog(0, "GetLastInputTime - GetLastInputTime() : " + exc.Message);
+            LOG.WriteErrLog(0, "GetLastInputTime - GetLastInputTime() : " + ex.Message);
             returnValue = 0;
             ProjectData.ClearProjectError();
         }
