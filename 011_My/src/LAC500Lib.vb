@@ -368,188 +368,188 @@ Public Class LAC500Lib
     ''' payload, checksum and CR. Anything unmatched returns an empty string.
     ''' </summary>
     Public Function GenerateWELBETRAProtocol(ByVal Protocol As String) As String
-        Dim MAnalyte As String = ""
+        Dim ReplyPrefix As String = ""
 
         Select Case Protocol
             Case "1XS"
-                MAnalyte = "SCS" '	Cold start reply	"SCS" & ack code 
+                ReplyPrefix = "SCS" '	Cold start reply	"SCS" & ack code 
 
             Case "1DT"
-                MAnalyte = "TDT" '	Set date and time 	"TDT" & ack code 
+                ReplyPrefix = "TDT" '	Set date and time 	"TDT" & ack code 
 
             Case "1TZ"
-                MAnalyte = "TTZ" '	Set timezone 	"TTZ" & ack code 
+                ReplyPrefix = "TTZ" '	Set timezone 	"TTZ" & ack code 
 
             Case "1AF"
-                MAnalyte = "CCA" '	Add card 	"CCA" & card number & ack code 
+                ReplyPrefix = "CCA" '	Add card 	"CCA" & card number & ack code 
 
             Case "1DC"
-                MAnalyte = "CCD" '	Delete card 	"CCD" & ack code 
+                ReplyPrefix = "CCD" '	Delete card 	"CCD" & ack code 
 
             Case "1OC"
-                MAnalyte = "CCR" '	Read card & configuration pointer (Response to 1PT)	"CCR" & card no & ask code 
+                ReplyPrefix = "CCR" '	Read card & configuration pointer (Response to 1PT)	"CCR" & card no & ask code 
 
             Case "1XC"
-                MAnalyte = "CCC" '	Clear card database 	"CCC" & ack code 
+                ReplyPrefix = "CCC" '	Clear card database 	"CCC" & ack code 
 
             Case "1PT"
-                MAnalyte = "ATP" '	Poll for transaction 	"ATP" & transaction data & ack code 
+                ReplyPrefix = "ATP" '	Poll for transaction 	"ATP" & transaction data & ack code 
 
             Case "1MP"
-                MAnalyte = "APM" '	Move pointer 	"APM" & ack code 
+                ReplyPrefix = "APM" '	Move pointer 	"APM" & ack code 
 
             Case "1DP"
-                MAnalyte = "APD" '	Download pointer 	"APD" & Transaction pointer(hex) 
+                ReplyPrefix = "APD" '	Download pointer 	"APD" & Transaction pointer(hex) 
 
             Case "1EP"
-                MAnalyte = "APE" '	Edit pointer 	"APE" & ack code 
+                ReplyPrefix = "APE" '	Edit pointer 	"APE" & ack code 
 
             Case "1PA"
-                MAnalyte = "ATA" '	Poll history 	"ATA" & transaction data & ack code 
+                ReplyPrefix = "ATA" '	Poll history 	"ATA" & transaction data & ack code 
 
             Case "1XT"
-                MAnalyte = "ATX" '	Clear transaction 	"ATX" & ack code 
+                ReplyPrefix = "ATX" '	Clear transaction 	"ATX" & ack code 
 
             Case "1RT"
-                MAnalyte = "LRT" '	Set door release time	"LRT" & ack code 
+                ReplyPrefix = "LRT" '	Set door release time	"LRT" & ack code 
 
             Case "1IF"
-                MAnalyte = "SDI" '	Get device type and firmware version number 	"SDI" & device type & firmware version number & ack code 
+                ReplyPrefix = "SDI" '	Get device type and firmware version number 	"SDI" & device type & firmware version number & ack code 
 
             ' 1EO and 1FU have reply mappings here, but no builder in this class produces them.
             Case "1EO"
-                MAnalyte = "SSE" '	Controller service excited to debug mode 	"SSE" & ack code 
+                ReplyPrefix = "SSE" '	Controller service excited to debug mode 	"SSE" & ack code 
 
             Case "1FU"
-                MAnalyte = "SSF" '	Release door 	"SSF" & ack code 
+                ReplyPrefix = "SSF" '	Release door 	"SSF" & ack code 
 
             Case "1HO"
-                MAnalyte = "THO" '	Set holiday 	"THO" & ack code 
+                ReplyPrefix = "THO" '	Set holiday 	"THO" & ack code 
 
             Case "1XZ"
-                MAnalyte = "TTX" '	Clear timezone 	"TTX" & ack code 
+                ReplyPrefix = "TTX" '	Clear timezone 	"TTX" & ack code 
 
             Case "1XH"
-                MAnalyte = "THX" '	Clear holiday 	"THX" & ack code 
+                ReplyPrefix = "THX" '	Clear holiday 	"THX" & ack code 
 
             Case "1CD"
-                MAnalyte = "CCX" '	Set card database to be used 	"CCX" & ack code 
+                ReplyPrefix = "CCX" '	Set card database to be used 	"CCX" & ack code 
 
             Case "1FC"
-                MAnalyte = "SCC" '	Set customer code 	"SCC" & ack code 
+                ReplyPrefix = "SCC" '	Set customer code 	"SCC" & ack code 
 
             Case "1TM"
-                MAnalyte = "TTM" '	Set timer 	"TTM" & ack code 
+                ReplyPrefix = "TTM" '	Set timer 	"TTM" & ack code 
 
             Case "1SC"
-                MAnalyte = "SSC" '	Set security on/off 	"SSC" & ack code 
+                ReplyPrefix = "SSC" '	Set security on/off 	"SSC" & ack code 
 
             Case "1ZT"
-                MAnalyte = "TTN" '	Set new timezone 	"TTN" & ack code 
+                ReplyPrefix = "TTN" '	Set new timezone 	"TTN" & ack code 
 
             Case "1FZ"
-                MAnalyte = "LFZ" '	Set floorzone 	"LFZ" & timezone no & floorzone & ack code 
+                ReplyPrefix = "LFZ" '	Set floorzone 	"LFZ" & timezone no & floorzone & ack code 
 
             Case "1FS"
-                MAnalyte = "LFS" '	Set floor selection 	"LFS" & floor selection & ack code 
+                ReplyPrefix = "LFS" '	Set floor selection 	"LFS" & floor selection & ack code 
 
             Case "1UZ"
-                MAnalyte = "TUZ" '	Set/Clear unlock timezone 	"TUZ" & ack code 
+                ReplyPrefix = "TUZ" '	Set/Clear unlock timezone 	"TUZ" & ack code 
 
             Case "1UN"
-                MAnalyte = "CUE" '	Enable/disable unlock timezone 	"CUE" & ack code 
+                ReplyPrefix = "CUE" '	Enable/disable unlock timezone 	"CUE" & ack code 
 
             Case "1TC"
-                MAnalyte = "CCT" '	Get card count 	"CCT" & card count & database no 
+                ReplyPrefix = "CCT" '	Get card count 	"CCT" & card count & database no 
 
             Case "1CF"
-                MAnalyte = "CFT" '	Set card format 	"CFT" & ack code 
+                ReplyPrefix = "CFT" '	Set card format 	"CFT" & ack code 
 
             Case "1AX"
-                MAnalyte = "CAX" '	Add card & its expiry date	"CAX" & card number & expiry date & ack code 
+                ReplyPrefix = "CAX" '	Add card & its expiry date	"CAX" & card number & expiry date & ack code 
 
             Case "1UI"
-                MAnalyte = "SUI" 'Enable controller to unlock door at particular floor 
+                ReplyPrefix = "SUI" 'Enable controller to unlock door at particular floor 
 
 
             Case Else
-                MAnalyte = ""
+                ReplyPrefix = ""
         End Select
 
-        Return MAnalyte
+        Return ReplyPrefix
     End Function
 
     Public Function GetTransactionCodeDescription(ByVal TransactionCode As String) As String
-        Dim MAnalyte As String = ""
+        Dim Description As String = ""
 
         ' Matches the decimal text exactly. "7" gives the door-forced alarm, but "07" or " 7" fall
         ' through to "Invalid Transaction", as do the unassigned codes 30 to 98.
         Select Case TransactionCode
         Case "1"
-            MAnalyte = "Valid IN"
+            Description = "Valid IN"
         Case "2"
-            MAnalyte = "Valid OUT"
+            Description = "Valid OUT"
         Case "3"
-            MAnalyte = "Invalid IN"
+            Description = "Invalid IN"
         Case "4"
-            MAnalyte = "Invalid OUT"
+            Description = "Invalid OUT"
         Case "5"
-            MAnalyte = "Valid PIN"
+            Description = "Valid PIN"
         Case "6"
-            MAnalyte = "Invalid PIN"
+            Description = "Invalid PIN"
         Case "7"
-            MAnalyte = "Door Forced Open Alarm"
+            Description = "Door Forced Open Alarm"
         Case "8"
-            MAnalyte = "Door Left Open Alarm"
+            Description = "Door Left Open Alarm"
         Case "9"
-            MAnalyte = "Push Button"
+            Description = "Push Button"
         Case "10"
-            MAnalyte = "Buffer Overwrite"
+            Description = "Buffer Overwrite"
         Case "11"
-            MAnalyte = "Add Card"
+            Description = "Add Card"
         Case "12"
-            MAnalyte = "Delete Card"
+            Description = "Delete Card"
         Case "13"
-            MAnalyte = "Reset"
+            Description = "Reset"
         Case "14"
-            MAnalyte = "Cold Start"
+            Description = "Cold Start"
         Case "15"
-            MAnalyte = "Wrong Timezone"
+            Description = "Wrong Timezone"
         Case "16"
-            MAnalyte = "Anti-passback Error"
+            Description = "Anti-passback Error"
         Case "17"
-            MAnalyte = "Wrong Customer Code"
+            Description = "Wrong Customer Code"
         Case "18"
-            MAnalyte = "Error Read"
+            Description = "Error Read"
         Case "19"
-            MAnalyte = "Zone Alarm"
+            Description = "Zone Alarm"
         Case "20"
-            MAnalyte = "Duress Alarm"
+            Description = "Duress Alarm"
         Case "21"
-            MAnalyte = "Security ON"
+            Description = "Security ON"
         Case "22"
-            MAnalyte = "Security OFF"
+            Description = "Security OFF"
         Case "23"
-            MAnalyte = "Interlock"
+            Description = "Interlock"
         Case "24"
-            MAnalyte = "Zone 2 Alarm"
+            Description = "Zone 2 Alarm"
         Case "25"
-            MAnalyte = "AC Failed"
+            Description = "AC Failed"
         Case "26"
-            MAnalyte = "AC Back"
+            Description = "AC Back"
         Case "27"
-            MAnalyte = "Card Expired"
+            Description = "Card Expired"
         Case "28"
-            MAnalyte = "Card Database Off - Valid IN"
+            Description = "Card Database Off - Valid IN"
         Case "29"
-            MAnalyte = "Card Database Off - Valid OUT"
+            Description = "Card Database Off - Valid OUT"
         Case "99"
-            MAnalyte = "Default"
+            Description = "Default"
         Case Else
-            MAnalyte = "Invalid Transaction"
+            Description = "Invalid Transaction"
         End Select
 
-        Return MAnalyte
+        Return Description
     End Function
 
 #End Region
