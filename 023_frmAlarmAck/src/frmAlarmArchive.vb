@@ -100,7 +100,7 @@ Public Class frmAlarmArchive
         Dim ct As Integer
         ' Entries pair by position with the chklstAlarmType items set in the designer, so adding,
         ' removing or reordering a list item needs the same change here.
-        Dim Allowance() As String = {"7", "8", "19", "20", "24", "25"}
+        Dim arrAlarm() As String = {"7", "8", "19", "20", "24", "25"}
         Dim loop1 As Boolean = True
         Try
             If (Not chkDate.Checked And Not chkTime.Checked And Not chkDevice.Checked And Not chkAlarmType.Checked) Then
@@ -161,12 +161,12 @@ Public Class frmAlarmArchive
                             If loop1 Then
                                 ' The item text is looked up again with IndexOf, so two items with
                                 ' the same text would both map to the first one's code.
-                                SQLStr = SQLStr & "AlmType = '" & Allowance(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
-                                SQLStr1 = SQLStr1 & "AlmType = '" & Allowance(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
+                                SQLStr = SQLStr & "AlmType = '" & arrAlarm(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
+                                SQLStr1 = SQLStr1 & "AlmType = '" & arrAlarm(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
                                 loop1 = False
                             Else
-                                SQLStr = SQLStr & " OR AlmType = '" & Allowance(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
-                                SQLStr1 = SQLStr1 & " OR AlmType = '" & Allowance(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
+                                SQLStr = SQLStr & " OR AlmType = '" & arrAlarm(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
+                                SQLStr1 = SQLStr1 & " OR AlmType = '" & arrAlarm(chklstAlarmType.Items.IndexOf(chklstAlarmType.Items(ct).ToString)) & "'"
                             End If
                         Next
                         SQLStr = SQLStr & ")"
