@@ -164,11 +164,11 @@ Public Class frmTZSelectTimer
 
     'Purpose   :  Update and Close function
     Private Sub UpdateAndClose(ByVal TimerTag As String)
-        ' The dialog must be shown with a frmTZInfo as its owner. With no owner tempz is Nothing,
+        ' The dialog must be shown with a frmTZInfo as its owner. With no owner frmInfo is Nothing,
         ' and any other owner type fails the cast. There is no handler here, so either error
         ' reaches the grid click event.
-        Dim tempz As frmTZInfo = Me.Owner
-        Call tempz.UpdateSelection(WhichDay, TimerTag)
+        Dim frmInfo As frmTZInfo = Me.Owner
+        Call frmInfo.UpdateSelection(WhichDay, TimerTag)
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -304,27 +304,27 @@ Public Class frmTZSelectTimer
             ' Same owner rule as UpdateAndClose. If a call throws partway, the earlier days have
             ' already been passed to the owner, the error is only logged and the dialog stays
             ' open.
-            Dim tempz As frmTZInfo = Me.Owner
+            Dim frmInfo As frmTZInfo = Me.Owner
             ' The day numbers sent match those used for WhichDay: 1 is Monday through 7 Sunday,
             ' and 8 is Holiday.
             For day As Integer = 1 To 8
                 Select Case day
                     Case 1
-                        tempz.UpdateSelection(day, txtTmrSel_TmrMon.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrMon.Text)
                     Case 2
-                        tempz.UpdateSelection(day, txtTmrSel_TmrTue.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrTue.Text)
                     Case 3
-                        tempz.UpdateSelection(day, txtTmrSel_TmrWed.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrWed.Text)
                     Case 4
-                        tempz.UpdateSelection(day, txtTmrSel_TmrThu.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrThu.Text)
                     Case 5
-                        tempz.UpdateSelection(day, txtTmrSel_TmrFri.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrFri.Text)
                     Case 6
-                        tempz.UpdateSelection(day, txtTmrSel_TmrSat.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrSat.Text)
                     Case 7
-                        tempz.UpdateSelection(day, txtTmrSel_TmrSun.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrSun.Text)
                     Case 8
-                        tempz.UpdateSelection(day, txtTmrSel_TmrHol.Text)
+                        frmInfo.UpdateSelection(day, txtTmrSel_TmrHol.Text)
                 End Select
             Next
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
