@@ -72,10 +72,9 @@ Public Class CPTagResource
     ''' </summary>
     Public Function SaveCPResource(ByVal FilePath As String, ByVal Personnel As String, ByVal Staff As String, ByVal Department As String, ByVal Position As String) As Boolean
         SaveCPResource = True
-        Dim Resource As New TagResource
         ' All four fields are overwritten below, so this load only makes saving throw when the
         ' file does not exist yet.
-        Resource = LoadCPResource(FilePath)
+        Dim Resource As TagResource = LoadCPResource(FilePath)
         Resource.Personnel = Personnel
         Resource.Staff = Staff
         Resource.Department = Department
