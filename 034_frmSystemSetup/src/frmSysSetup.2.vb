@@ -49,7 +49,7 @@ Partial Public Class frmSysSetup
             End If
 
             'update now
-            Result = MsgBox("Are you sure you want to update?", 4, "")
+            Result = MsgBox("Are you sure you want to update?", MsgBoxStyle.YesNo, "")
 
             If Result = MsgBoxResult.Yes Then
 
@@ -88,7 +88,7 @@ Partial Public Class frmSysSetup
                 ' CrtDBPath is the path in use. A different saved path only takes full effect
                 ' after a restart, and DialogResult.OK carries the Yes answer back to ShowDialog.
                 If cboConfig_SQLSvr.Text <> CrtDBPath Then
-                    Result = MsgBox("You have change the database location. It is recommended that you restart the application. Do you wish to restart now?", 4, FrmTitle)
+                    Result = MsgBox("You have change the database location. It is recommended that you restart the application. Do you wish to restart now?", MsgBoxStyle.YesNo, FrmTitle)
                     If Result = MsgBoxResult.Yes Then
                         Me.DialogResult = Windows.Forms.DialogResult.OK
                     Else
