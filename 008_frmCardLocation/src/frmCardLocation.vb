@@ -29,7 +29,7 @@ Public Class frmCardLocation
     Private Sub btnCardLocTrace_Report_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCardLocTrace_Report.Click
         Dim R As New frmReportViewer
         R.DBPath = SQL.DBServer
-        R.WhichReport = 11
+        R.WhichReport = frmReport.eReports.CardLocation
         R.ShowDialog(Me)
         R.Dispose()
     End Sub
