@@ -134,7 +134,7 @@ Public Class frmCardType
 
         ' The report reads the same database as this form, taken from DBPath on load.
         x.DBPath = SQL.DBServer
-        x.WhichReport = 9
+        x.WhichReport = frmReport.eReports.CardCategory
         x.ShowDialog(Me)
         x.Dispose()
     End Sub
