@@ -89,7 +89,7 @@ Public Class frmTempCard
     Private Sub tsbtnTempCard_Report_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnTempCard_Report.Click
         Dim frmReportview As New frmReport.frmReportViewer
         frmReportview.DBPath = SQL.DBServer
-        frmReportview.WhichReport = 10
+        frmReportview.WhichReport = frmReport.eReports.TempCard
         frmReportview.CPersonnel = CPersonnel
         frmReportview.CPosition = CPosition
         frmReportview.CStaff = CStaff
