@@ -184,8 +184,7 @@ Public Class frmCardLocation
             If Photo Is Nothing Then
                 Me.picCardLocTrace_Photo.Image = Me.picCardLocTrace_Photo.InitialImage
             Else
-                Dim TempPhoto As Image = Image.FromStream(Photo)
-                Me.picCardLocTrace_Photo.Image = TempPhoto
+                Me.picCardLocTrace_Photo.Image = Image.FromStream(Photo)
             End If
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmCardLocation - LoadPhoto : " & ex.Message)
