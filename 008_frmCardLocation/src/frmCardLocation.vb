@@ -29,7 +29,7 @@ Public Class frmCardLocation
     Private Sub btnCardLocTrace_Report_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCardLocTrace_Report.Click
         Dim R As New frmReportViewer
         R.DBPath = SQL.DBServer
-        R.WhichReport = 11
+        R.WhichReport = frmReport.eReports.CardLocation
         R.ShowDialog(Me)
         R.Dispose()
     End Sub
@@ -184,8 +184,7 @@ Public Class frmCardLocation
             If Photo Is Nothing Then
                 Me.picCardLocTrace_Photo.Image = Me.picCardLocTrace_Photo.InitialImage
             Else
-                Dim TempPhoto As Image = Image.FromStream(Photo)
-                Me.picCardLocTrace_Photo.Image = TempPhoto
+                Me.picCardLocTrace_Photo.Image = Image.FromStream(Photo)
             End If
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmCardLocation - LoadPhoto : " & ex.Message)
