@@ -10,8 +10,8 @@ Partial Public Class fIMXcessModule
         Dim iError As Integer = 0
         Dim StaffID As String = SelectedUserID
         Dim CardWiegand26, CardWiegand20 As String
-        Dim ucb As Boolean
-        Dim icb As Boolean
+        Dim bCheckError As Boolean
+        Dim bIsEmpty As Boolean
 
         If txtMgmt_IssueTo.Text = "" Then
             MsgBox("Please select the person that this card is issue to", MsgBoxStyle.Exclamation, "")
@@ -35,20 +35,20 @@ Partial Public Class fIMXcessModule
                 ' record below, not the raw Mifare serial.
                 CardWiegand20 = ConvertWiegand26To20Bit(CardWiegand26)
 
-                Dim ncb As Integer = 0
-                ' When the check fails with ucb set, no message is shown here. The method returns
+                Dim iCardCheck As Integer = 0
+                ' When the check fails with bCheckError set, no message is shown here. The method returns
                 ' in either case.
-                If Not IsIMXcessCard(CardWiegand20, ucb) Then
-                    If Not ucb Then MsgBox("This card is not registered for use with IMXcess on MAIS system. Please use a card that is register for use with IMXcess", MsgBoxStyle.Exclamation, "")
+                If Not IsIMXcessCard(CardWiegand20, bCheckError) Then
+                    If Not bCheckError Then MsgBox("This card is not registered for use with IMXcess on MAIS system. Please use a card that is register for use with IMXcess", MsgBoxStyle.Exclamation, "")
                     Return
                 End If
 
-                ' A False result with ncb 0 means the card is not registered, and ncb 1 means a
-                ' database failure. Any other ncb shows an empty message. A True result with ncb 0
-                ' marks a MAIS-only card, so only a nonzero ncb lets the issue go on.
-                If Not IsCardRegister(CardWiegand20, ncb) Then
+                ' A False result with iCardCheck 0 means the card is not registered, and iCardCheck 1 means a
+                ' database failure. Any other iCardCheck shows an empty message. A True result with iCardCheck 0
+                ' marks a MAIS-only card, so only a nonzero iCardCheck lets the issue go on.
+                If Not IsCardRegister(CardWiegand20, iCardCheck) Then
                     Dim msg As String = ""
-                    Select Case ncb
+                    Select Case iCardCheck
                         Case 0
                             msg = "The card inserted into the encoder is not registered for IMXcess management card. Please insert a registered card to issue the Unblock All card"
                         Case 1
@@ -57,32 +57,32 @@ Partial Public Class fIMXcessModule
                     MsgBox(msg, MsgBoxStyle.Exclamation, "")
                     Return
                 Else
-                    If ncb = 0 Then
+                    If iCardCheck = 0 Then
                         MsgBox("The card in the encoder is registered for use with the MAIS system only. Please insert a card that is registered for standalone Management cards usage", MsgBoxStyle.Exclamation, "")
                         Return
                     End If
                 End If
 
-                ' icb is preset True because a failed emptiness check is only reported here and
-                ' does not stop the issue. Only icb = False blocks it.
-                icb = True
-                iError = IsCardEmpty(icb)
+                ' bIsEmpty is preset True because a failed emptiness check is only reported here and
+                ' does not stop the issue. Only bIsEmpty = False blocks it.
+                bIsEmpty = True
+                iError = IsCardEmpty(bIsEmpty)
                 If iError <> 0 Then
                     MsgBox(ErrorVal(iError), MsgBoxStyle.Exclamation, "")
                     mLog.WriteErrLog(0, "fIMXcessModule - IssueUnblockAll : " & ErrorVal(iError))
                 End If
 
-                If icb = False Then
+                If bIsEmpty = False Then
                     MsgBox("The card still has information in it. Please recycle this card or insert another card that is empty", MsgBoxStyle.Exclamation, "")
                     Return
                 End If
 
                 Dim SerialNo As String = ""
                 ' For Unblock All, the serial lookup is made on the card in the encoder itself. It
-                ' requires that card to have an IMX_CardSerial row. ncb is reused, so 0 means no
+                ' requires that card to have an IMX_CardSerial row. iCardCheck is reused, so 0 means no
                 ' row and 1 means a failure that was already reported.
-                If Not RetrieveCardSerial(CardWiegand20, SerialNo, ncb) Then
-                    If ncb = 0 Then
+                If Not RetrieveCardSerial(CardWiegand20, SerialNo, iCardCheck) Then
+                    If iCardCheck = 0 Then
                         MsgBox("This card is not register with the MAIS-IMXcess system therefore it cannot be block until it is register", MsgBoxStyle.Exclamation, "")
                     End If
                     Return
@@ -115,8 +115,8 @@ Partial Public Class fIMXcessModule
         Dim iError As Integer = 0
         Dim StaffID As String = SelectedUserID
         Dim CardWiegand26, CardWiegand20 As String
-        Dim ucb As Boolean
-        Dim icb As Boolean
+        Dim bCheckError As Boolean
+        Dim bIsEmpty As Boolean
 
         If txtBlock_IssueTo.Text = "" Then
             MsgBox("Please select the person that this card is issue to", MsgBoxStyle.Exclamation, "")
@@ -142,15 +142,15 @@ Partial Public Class fIMXcessModule
                 CardWiegand26 = ConvertMifareToWiegand26(MifareSN)
                 CardWiegand20 = ConvertWiegand26To20Bit(CardWiegand26)
 
-                Dim ncb As Integer = 0
-                If Not IsIMXcessCard(CardWiegand20, ucb) Then
-                    If Not ucb Then MsgBox("This card is not registered for use with IMXcess on MAIS system. Please use a card that is register for use with IMXcess", MsgBoxStyle.Exclamation, "")
+                Dim iCardCheck As Integer = 0
+                If Not IsIMXcessCard(CardWiegand20, bCheckError) Then
+                    If Not bCheckError Then MsgBox("This card is not registered for use with IMXcess on MAIS system. Please use a card that is register for use with IMXcess", MsgBoxStyle.Exclamation, "")
                     Return
                 End If
 
-                If Not IsCardRegister(CardWiegand20, ncb) Then
+                If Not IsCardRegister(CardWiegand20, iCardCheck) Then
                     Dim msg As String = ""
-                    Select Case ncb
+                    Select Case iCardCheck
                         Case 0
                             msg = "The card inserted into the encoder is not registered for IMXcess management card. Please insert a registered card to issue the Block card"
                         Case 1
@@ -159,22 +159,22 @@ Partial Public Class fIMXcessModule
                     MsgBox(msg, MsgBoxStyle.Exclamation, "")
                     Return
                 Else
-                    If ncb = 0 Then
+                    If iCardCheck = 0 Then
                         MsgBox("The card in the encoder is registered for use with the MAIS system only. Please insert a card that is registered for standalone Management cards usage", MsgBoxStyle.Exclamation, "")
                         Return
                     End If
                 End If
 
                 ' As in IssueUnblockAll, an error from IsCardEmpty is reported but the flow
-                ' continues unless icb comes back False.
-                icb = True
-                iError = IsCardEmpty(icb)
+                ' continues unless bIsEmpty comes back False.
+                bIsEmpty = True
+                iError = IsCardEmpty(bIsEmpty)
                 If iError <> 0 Then
                     MsgBox(ErrorVal(iError), MsgBoxStyle.Exclamation, "")
                     mLog.WriteErrLog(0, "fIMXcessModule - IssueBlock : " & ErrorVal(iError))
                 End If
 
-                If icb = False Then
+                If bIsEmpty = False Then
                     MsgBox("The card still has information in it. Please recycle this card or insert another card that is empty", MsgBoxStyle.Exclamation, "")
                     Return
                 End If
@@ -182,8 +182,8 @@ Partial Public Class fIMXcessModule
                 Dim SerialNo As String = ""
                 ' Block uses the serial of the card chosen in the grid, not of the card in the
                 ' encoder. That serial is what Issue_BlockCard writes.
-                If Not RetrieveCardSerial(SelectedBlockCard, SerialNo, ncb) Then
-                    If ncb = 0 Then
+                If Not RetrieveCardSerial(SelectedBlockCard, SerialNo, iCardCheck) Then
+                    If iCardCheck = 0 Then
                         MsgBox("This card is not register with the MAIS-IMXcess system therefore it cannot be block until it is register", MsgBoxStyle.Exclamation, "")
                     End If
                     Return
@@ -423,8 +423,8 @@ Partial Public Class fIMXcessModule
         Dim iError As Integer = 0
         Dim StaffID As String = SelectedUserID
         Dim CardWiegand26, CardWiegand20 As String
-        Dim ucb As Boolean
-        Dim icb As Boolean
+        Dim bCheckError As Boolean
+        Dim bIsEmpty As Boolean
 
         If txtUnblock_IssueTo.Text = "" Then
             MsgBox("Please select the person that this card is issue to", MsgBoxStyle.Exclamation, "")
@@ -452,15 +452,15 @@ Partial Public Class fIMXcessModule
                 CardWiegand26 = ConvertMifareToWiegand26(MifareSN)
                 CardWiegand20 = ConvertWiegand26To20Bit(CardWiegand26)
 
-                Dim ncb As Integer = 0
-                If Not IsIMXcessCard(CardWiegand20, ucb) Then
-                    If Not ucb Then MsgBox("This card is not registered for use with IMXcess on MAIS system. Please use a card that is register for use with IMXcess", MsgBoxStyle.Exclamation, "")
+                Dim iCardCheck As Integer = 0
+                If Not IsIMXcessCard(CardWiegand20, bCheckError) Then
+                    If Not bCheckError Then MsgBox("This card is not registered for use with IMXcess on MAIS system. Please use a card that is register for use with IMXcess", MsgBoxStyle.Exclamation, "")
                     Return
                 End If
 
-                If Not IsCardRegister(CardWiegand20, ncb) Then
+                If Not IsCardRegister(CardWiegand20, iCardCheck) Then
                     Dim msg As String = ""
-                    Select Case ncb
+                    Select Case iCardCheck
                         Case 0
                             msg = "The card inserted into the encoder is not registered for IMXcess management card. Please insert a registered card to issue the Unblock card"
                         Case 1
@@ -469,14 +469,14 @@ Partial Public Class fIMXcessModule
                     MsgBox(msg, MsgBoxStyle.Exclamation, "")
                     Return
                 Else
-                    If ncb = 0 Then
+                    If iCardCheck = 0 Then
                         MsgBox("The card in the encoder is registered for use with the MAIS system only. Please insert a card that is registered for standalone Management cards usage", MsgBoxStyle.Exclamation, "")
                         Return
                     End If
                 End If
 
-                icb = True
-                iError = IsCardEmpty(icb)
+                bIsEmpty = True
+                iError = IsCardEmpty(bIsEmpty)
                 ' Unlike the block and unblock-all paths, an emptiness-check error here ends the
                 ' issue.
                 If iError <> 0 Then
@@ -485,14 +485,14 @@ Partial Public Class fIMXcessModule
                     Return
                 End If
 
-                If icb = False Then
+                If bIsEmpty = False Then
                     MsgBox("The card still has information in it. Please recycle this card or insert another card that is empty", MsgBoxStyle.Exclamation, "")
                     Return
                 End If
 
                 Dim SerialNo As String = ""
-                If Not RetrieveCardSerial(SelectedUnblockCard, SerialNo, ncb) Then
-                    If ncb = 0 Then
+                If Not RetrieveCardSerial(SelectedUnblockCard, SerialNo, iCardCheck) Then
+                    If iCardCheck = 0 Then
                         MsgBox("This card is not register with the MAIS-IMXcess system therefore it cannot be block until it is register", MsgBoxStyle.Exclamation, "")
                     End If
                     Return
