@@ -386,25 +386,25 @@ Public Class fRptViewer
     ''' </summary>
     Private Function RetrieveStaffName(ByVal StaffID As String) As String
         Dim Name, sSQL As String
-        Dim dbl As ArrayList
+        Dim ResultList As ArrayList
         Dim selInfo As String()
         Name = ""
 
         ' Single quotes are doubled so a staff number keeps to one SQL string literal, for example
         ' AB'1 is sent as 'AB''1'.
         sSQL = "SELECT Name FROM Personnel WHERE StaffNo = '" & Replace(StaffID, "'", "''") & "'"
-        dbl = New ArrayList
+        ResultList = New ArrayList
 
         Try
-            If Not cDB.ExecuteSQLQuery(sSQL, dbl) Then
+            If Not cDB.ExecuteSQLQuery(sSQL, ResultList) Then
                 MsgBox("Failed to retrieve staff information from database", MsgBoxStyle.Exclamation, "")
                 mLog.WriteErrLog(0, "fRptViewer - RetrieveStaffName : Failed to retrieve staff information <" & sSQL & ">")
             End If
 
-            If dbl.Count > 0 Then
+            If ResultList.Count > 0 Then
                 ' Each result row comes back as one string with fields separated by "|", and the
                 ' first field is Name.
-                selInfo = dbl.Item(0).ToString.Split("|"c)
+                selInfo = ResultList.Item(0).ToString.Split("|"c)
                 Name = selInfo(0).Trim
             End If
 
