@@ -457,7 +457,7 @@ Partial Public Class fIMXcessModule
                 ' 0 and 1 are fixed functions
                 ' However database requir Timer number between 01 and 99.
                 ' Minus 2 before returning the value as reader need 8 timer numbers.  0-9.
-                iTimerNo = CInt(iSetNo.ToString)
+                iTimerNo = iSetNo
                 ' Set number 1 maps to F, set number 2 to 0, and any set number n from 3 upward to
                 ' n minus 2, so set 5 gives 3. A failed query, a missing row and an exception all
                 ' return the default 0, which is the same code as set number 2.
