@@ -121,7 +121,7 @@ Public Class frmFloorZone
         'add on 20070804 if specific condition exist, floor at which zone has to be altered
         Dim idxFZV As Integer
         Dim CFG As New LORVARENSecureClientConfig
-        Dim param As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim param As LORVARENSecureClientConfig.LORVARENCliParam
         param = CFG.LoadConfigParam(System.Windows.Forms.Application.StartupPath)
         'end add
 

@@ -220,7 +220,7 @@ Public Class frmFlrSelection
     Private Sub PopulateFlrSelectionInfo()
         Dim Start As Integer
         Dim clsConfig As New LORVARENSecureClientConfig
-        Dim ConfigParam As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim ConfigParam As LORVARENSecureClientConfig.LORVARENCliParam
 
         ConfigParam = clsConfig.LoadConfigParam(Application.StartupPath)
         ' The tag is selected twice: column 0 keeps the name and column 1 is overwritten below

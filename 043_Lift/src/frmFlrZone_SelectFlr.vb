@@ -115,7 +115,7 @@ Public Class frmFlrZone_SelectFlr
         Dim LSQLDataSet As DataSet
         Dim FloorsToInsert As Integer
         Dim DBConfig As New LORVARENSecureClientConfig()           'Retrieve critical information
-        Dim ConfigFileInfo As New LORVARENSecureClientConfig.LORVARENCliParam()
+        Dim ConfigFileInfo As LORVARENSecureClientConfig.LORVARENCliParam
         ConfigFileInfo = DBConfig.LoadConfigParam(Application.StartupPath) 'Load the parameters
         ' The tag is selected twice on purpose. Column 0 keeps the tag, and column 1 is
         ' overwritten row by row with the floor description for that tag.

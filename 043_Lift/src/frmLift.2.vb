@@ -106,7 +106,7 @@ Partial Public Class frmLift
         Dim i As Integer
 
         Dim conf As New LORVARENSecureClientConfig
-        Dim LORVARENConf As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim LORVARENConf As LORVARENSecureClientConfig.LORVARENCliParam
 
         ' The configuration is read again for every lift listed, so BuildingFloor reflects the
         ' file at the time of each call.

@@ -133,7 +133,7 @@ Partial Public Class frmLift
     Private Sub GetLiftAcc()
 
         Dim LORVARENCliConfig As New LORVARENSecureClientConfig
-        Dim LORVARENCliParam As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim LORVARENCliParam As LORVARENSecureClientConfig.LORVARENCliParam
         LORVARENCliParam = LORVARENCliConfig.LoadConfigParam(Application.StartupPath())
 
         Dim sSql As String = "SELECT DISTINCT LiftAccTag FROM LiftAccessibility ORDER BY LiftAccTag"
@@ -271,7 +271,7 @@ Partial Public Class frmLift
     Private Sub LoadLiftzone(ByVal WhichTag As String)
 
         Dim LORVARENCliConfig As New LORVARENSecureClientConfig
-        Dim LORVARENCliParam As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim LORVARENCliParam As LORVARENSecureClientConfig.LORVARENCliParam
         LORVARENCliParam = LORVARENCliConfig.LoadConfigParam(Application.StartupPath())
 
         Dim sSql As String = "SELECT FlrZoneTag FROM LiftFlrZone WHERE LiftTag = '" & Replace(WhichTag, "'", "''") & "'"

@@ -50,7 +50,7 @@ Public Class frmLiftzoneSelect
     Private Sub PopulateFlrZone()
 
         Dim err As New LORVARENSecureClientConfig
-        Dim err_param As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim err_param As LORVARENSecureClientConfig.LORVARENCliParam
 
         err_param = err.LoadConfigParam(Application.StartupPath)
 
@@ -582,7 +582,7 @@ Public Class frmLiftzoneSelect
     End Sub
     Private Sub GetDefVisitorValue()
         Dim err As New LORVARENSecureClientConfig
-        Dim err_param As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim err_param As LORVARENSecureClientConfig.LORVARENCliParam
         Dim ind As Integer
 
         err_param = err.LoadConfigParam(Application.StartupPath)
@@ -612,7 +612,7 @@ Public Class frmLiftzoneSelect
             Else
                 If arrModule.IndexOf("Visitor") >= 0 Then
                     Dim err As New LORVARENSecureClientConfig
-                    Dim err_param As New LORVARENSecureClientConfig.LORVARENCliParam
+                    Dim err_param As LORVARENSecureClientConfig.LORVARENCliParam
                     Dim ind As Integer
 
                     err_param = err.LoadConfigParam(Application.StartupPath)
