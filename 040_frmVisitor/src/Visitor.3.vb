@@ -8,7 +8,7 @@ Partial Public Class Visitor
     Private Sub PopulateLiftAcc()
 
         Dim ITGSCliConfig As LORVARENSecureClientConfig = New LORVARENSecureClientConfig
-        Dim ITGSParam As LORVARENSecureClientConfig.LORVARENCliParam = New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim ITGSParam As LORVARENSecureClientConfig.LORVARENCliParam
         ITGSParam = ITGSCliConfig.LoadConfigParam(Application.StartupPath)
         Dim SelCommand As String = "SELECT LiftAccTag FROM Visitor_LiftAccessibility ORDER BY LiftAccTag"
         Dim arrData As New ArrayList
@@ -253,7 +253,7 @@ Partial Public Class Visitor
 
     Private Sub LoadLiftzone(ByVal WhichTag As String)
         Dim ITGSCliConfig As LORVARENSecureClientConfig = New LORVARENSecureClientConfig
-        Dim ITGSParam As LORVARENSecureClientConfig.LORVARENCliParam = New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim ITGSParam As LORVARENSecureClientConfig.LORVARENCliParam
         ITGSParam = ITGSCliConfig.LoadConfigParam(Application.StartupPath)
         Dim SelCommand As String = "SELECT FlrZoneTag FROM LiftFlrZone WHERE LiftTag = '" & SqlText(WhichTag) & "'"
         Dim arrData As New ArrayList
