@@ -49,10 +49,10 @@ Public Class frmLiftzoneSelect
 
     Private Sub PopulateFlrZone()
 
-        Dim err As New LORVARENSecureClientConfig
-        Dim err_param As LORVARENSecureClientConfig.LORVARENCliParam
+        Dim CliConfig As New LORVARENSecureClientConfig
+        Dim CliParam As LORVARENSecureClientConfig.LORVARENCliParam
 
-        err_param = err.LoadConfigParam(Application.StartupPath)
+        CliParam = CliConfig.LoadConfigParam(Application.StartupPath)
 
 
         Dim strSQL As String = "SELECT FlrZoneTag FROM FlrZone ORDER BY FlrZoneTag"
@@ -70,7 +70,7 @@ Public Class frmLiftzoneSelect
         ' starts at 1; with it and BuildingFloor = 5 it starts at 6, so FZ_VisitorLV01 to 05 stay
         ' in the list.
         If arrModule.IndexOf("Visitor") >= 0 Then
-            idx_fz = err_param.BuildingFloor
+            idx_fz = CliParam.BuildingFloor
         End If
 
         idx_fz = idx_fz + 1
@@ -85,7 +85,7 @@ Public Class frmLiftzoneSelect
             Else
                 If arrFlrZone.Count > 0 Then
                     If arrFlrZone.Count > UserMaxFlrSetNo Then
-                        TotalFZ = arrFlrZone.Count - UserMaxFlrSetNo + err_param.BuildingFloor
+                        TotalFZ = arrFlrZone.Count - UserMaxFlrSetNo + CliParam.BuildingFloor
                     Else
                         TotalFZ = arrFlrZone.Count
                     End If
@@ -581,12 +581,12 @@ Public Class frmLiftzoneSelect
 
     End Sub
     Private Sub GetDefVisitorValue()
-        Dim err As New LORVARENSecureClientConfig
-        Dim err_param As LORVARENSecureClientConfig.LORVARENCliParam
+        Dim CliConfig As New LORVARENSecureClientConfig
+        Dim CliParam As LORVARENSecureClientConfig.LORVARENCliParam
         Dim ind As Integer
 
-        err_param = err.LoadConfigParam(Application.StartupPath)
-        ind = err_param.BuildingFloor
+        CliParam = CliConfig.LoadConfigParam(Application.StartupPath)
+        ind = CliParam.BuildingFloor
 
         ' sFlrZone keeps these visitor zones out of select all and out of the zone save.
         For i As Integer = 1 To 30
@@ -611,15 +611,15 @@ Public Class frmLiftzoneSelect
                 MsgBox("Selected floorzone is being used by this lift therefore cannot be removed", MsgBoxStyle.Exclamation, "MAIS Client")
             Else
                 If arrModule.IndexOf("Visitor") >= 0 Then
-                    Dim err As New LORVARENSecureClientConfig
-                    Dim err_param As LORVARENSecureClientConfig.LORVARENCliParam
+                    Dim CliConfig As New LORVARENSecureClientConfig
+                    Dim CliParam As LORVARENSecureClientConfig.LORVARENCliParam
                     Dim ind As Integer
 
-                    err_param = err.LoadConfigParam(Application.StartupPath)
+                    CliParam = CliConfig.LoadConfigParam(Application.StartupPath)
                     ' With the Visitor module, BuildingFloor is subtracted before the limit of
                     ' UserMaxFlrSetNo + 1 is applied. With BuildingFloor = 10 and 72 items
                     ' checked, 62 is above 61, so the item is unchecked again.
-                    ind = clbLiftzoneSelect.CheckedItems.Count - err_param.BuildingFloor
+                    ind = clbLiftzoneSelect.CheckedItems.Count - CliParam.BuildingFloor
                     If ind > UserMaxFlrSetNo + 1 Then
                         clbLiftzoneSelect.SetItemChecked(clbLiftzoneSelect.SelectedIndex, False)
                         MsgBox("The maximum floor zone is " & UserMaxFlrSetNo, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "MAIS Client")
