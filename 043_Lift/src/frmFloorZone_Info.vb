@@ -521,7 +521,7 @@ Public Class frmFloorZone_Info
                                 ' is free and slot 6 holds the tag, so 6 is used.
                                 If LiftFlrSelectionList(i, 0) = FlrSelectionList(y) Then
                                     'Find the duplicate: Use the existing column 
-                                    iLiftColumn = CInt(String.Format("{0:00}", i))
+                                    iLiftColumn = i
                                     Exit For
                                 End If
 
