@@ -217,7 +217,7 @@ Public Class frmLiftTZSel
                             ' 3=A, 4 empty, 5=B; saving A and C gives A 03 and C 04.
                             For j As Integer = 3 To 80
                                 If DoorTmrList(j, 0) = TmrList(i) Then
-                                    TmrSetNo = CInt(String.Format("{0:00}", j))
+                                    TmrSetNo = j
                                     Exit For
                                 ElseIf DoorTmrList(j, 0) = Nothing Then
                                     If TmrSetNo > j Then TmrSetNo = j
@@ -310,7 +310,7 @@ Public Class frmLiftTZSel
                             ' its set number and a new one fills the lowest empty slot.
                             For i As Integer = 3 To 30
                                 If DoorTZList(i, 0) = clbLiftTZSel_TZ.Items(index).ToString Then
-                                    TZSetNo = CInt(String.Format("{0:00}", i))
+                                    TZSetNo = i
                                     Exit For
                                 ElseIf DoorTZList(i, 0) = Nothing Then
                                     If TZSetNo > i Then TZSetNo = i

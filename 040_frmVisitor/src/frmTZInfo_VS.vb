@@ -428,9 +428,7 @@ Public Class frmTZInfo_VS
                                 ' If the new lists of timer are not exist then it check for the empty or previous door timer
                                 ' Find a empty position that is smaller the next loop would be faster to find
                                 If DoorTmrList(k, 0) = TmrList(j) Then
-                                    ' Formatting and parsing back returns k unchanged: 5 gives
-                                    ' "05" gives 5.
-                                    TmrPosn = CType(String.Format("{0:00}", k), Integer)
+                                    TmrPosn = k
                                     Exit For
                                 ElseIf DoorTmrList(k, 0) = Nothing Then
                                     If TmrPosn > k Then
