@@ -722,8 +722,7 @@ Public Class frmImpExp
     End Function
     Private Function ExportToLocation() As Boolean
 
-        Dim fResult As New DialogResult
-        fResult = Nothing
+        Dim fResult As DialogResult
 
         DeleteExistingFile = False
         sfdExpCard.FileName = ""
@@ -1364,8 +1363,7 @@ Public Class frmImpExp
 
             Dim Result As Boolean = False
 
-            Dim fResult As New DialogResult
-            fResult = Nothing
+            Dim fResult As DialogResult
 
             sfdExpTrans.FileName = ""
 
