@@ -162,7 +162,7 @@ Partial Public Class Visitor
     Private Sub PopulateLiftZone(ByVal strLiftTag As String)
         Dim sqlStr As String
         Dim _myDB As New clsDatabase
-        Dim T1() As String
+        Dim RowFields() As String
         Dim TempList As ArrayList
         Dim i As Integer
 
@@ -180,8 +180,8 @@ Partial Public Class Visitor
                 For i = 0 To TempList.Count - 1
                     ' Each row comes back pipe-separated. Only the first field is used, with
                     ' spaces trimmed.
-                    T1 = Split(TempList(i), "|")
-                    Me.lstboxFZ_VS.Items.Add(T1(0).Trim)
+                    RowFields = Split(TempList(i), "|")
+                    Me.lstboxFZ_VS.Items.Add(RowFields(0).Trim)
                 Next
             Else
                 ' With no zones, the list stays empty and nothing is selected.
@@ -201,7 +201,7 @@ Partial Public Class Visitor
     Private Sub PopulateLiftTag()
         Dim sqlStr As String
         Dim _myDB As New clsDatabase
-        Dim T1() As String
+        Dim RowFields() As String
         Dim TempList As ArrayList
         Dim i As Integer
         Dim j As Integer
@@ -228,18 +228,18 @@ Partial Public Class Visitor
 
             Me.lstboxLiftTag_VS.Items.Clear()
             For i = 0 To TempList.Count - 1
-                T1 = Split(TempList(i), "|")
+                RowFields = Split(TempList(i), "|")
                 ' Lift tags already in column 0 of dgvFlrAcc_VS are skipped, so a lift cannot be
                 ' listed twice. The comparison is exact and untrimmed.
                 If Me.dgvFlrAcc_VS.RowCount > 0 Then
                     For j = 0 To Me.dgvFlrAcc_VS.RowCount - 1
-                        If T1(0) = Me.dgvFlrAcc_VS.Rows(j).Cells(0).Value Then
+                        If RowFields(0) = Me.dgvFlrAcc_VS.Rows(j).Cells(0).Value Then
                             chk = True
                             Exit For
                         End If
                     Next
                 End If
-                If chk = False Then Me.lstboxLiftTag_VS.Items.Add(T1(0))
+                If chk = False Then Me.lstboxLiftTag_VS.Items.Add(RowFields(0))
                 ' chk is reset for every tag, so one match does not hide the tags that follow.
                 chk = False
                 ' DoEvents keeps the form responsive, but other events can run while this loop is
