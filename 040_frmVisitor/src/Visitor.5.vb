@@ -549,27 +549,27 @@ Partial Public Class Visitor
 
             If Not chkRptActSort_AllTrans.Checked Then
                 Dim alTransType As New ArrayList(GetSelectedTrans)
-                Dim Tmp1 As String
-                Dim Tmp2 As String
+                Dim JoinText As String
+                Dim CloseText As String
 
                 ' The selected codes form one OR group. For codes A, B and C it gives " AND
                 ' (TransCode = 'A' OR TransCode = 'B' OR TransCode = 'C')". An empty selection
                 ' adds no clause at all.
                 For i = 0 To alTransType.Count - 1
-                    Tmp1 = ""
-                    Tmp2 = ""
+                    JoinText = ""
+                    CloseText = ""
 
                     If i = 0 Then
-                        Tmp1 = " AND ("
+                        JoinText = " AND ("
                     Else
-                        Tmp1 = " OR "
+                        JoinText = " OR "
                     End If
 
                     If i = (alTransType.Count - 1) Then
-                        Tmp2 = ")"
+                        CloseText = ")"
                     End If
 
-                    QueryString = QueryString & Tmp1 & "TransCode = '" & alTransType(i) & "'" & Tmp2
+                    QueryString = QueryString & JoinText & "TransCode = '" & alTransType(i) & "'" & CloseText
                 Next
             End If
 
