@@ -51,7 +51,7 @@ Partial Public Class frmLift
         Dim arrResults As ArrayList
         Dim sRow As String()
         Dim i As Integer
-        Dim sLifzZone As String
+        Dim sLiftZone As String
 
         sSql = "SELECT ReaderTag " & _
                "FROM Reader " & _
@@ -77,9 +77,9 @@ Partial Public Class frmLift
                     ' Each result row is pipe-delimited, and column 0 is the ReaderTag.
                     sRow = Split(arrResults(i), "|")
                     ' This is reset per lift because GetLiftZone appends to it.
-                    sLifzZone = ""
-                    GetLiftZone(sRow(0), sLifzZone)
-                    dgvLiftzone.Rows.Add(sRow(0), sLifzZone)
+                    sLiftZone = ""
+                    GetLiftZone(sRow(0), sLiftZone)
+                    dgvLiftzone.Rows.Add(sRow(0), sLiftZone)
                 Next
                 ' Selecting the first visible cell gives CurrentRow a value, so
                 ' CurrentSelectLiftTag is set before Edit can be used.
