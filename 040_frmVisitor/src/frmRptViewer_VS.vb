@@ -77,8 +77,7 @@ Public Class frmRptViewer_VS
     End Function
 
     Private Function SetTimeDelimiter(ByVal sTime As String) As String
-        Dim mTime As String = Mid(sTime, 1, 2) & ":" & Mid(sTime, 3, 2)
-        Return mTime
+        Return Mid(sTime, 1, 2) & ":" & Mid(sTime, 3, 2)
     End Function
 
     Private Function GetMonth(ByVal WhichMonth As Integer) As String
