@@ -524,9 +524,9 @@ Partial Public Class frmDevReader
             Dim aResult As New ArrayList
             Dim Row As String()
 
-            Dim Var As String = "SELECT COUNT(ReaderTag) FROM Reader"
+            Dim SQLQuery As String = "SELECT COUNT(ReaderTag) FROM Reader"
 
-            If Not SQL.ExecuteSQLQuery(Var, aResult) Then
+            If Not SQL.ExecuteSQLQuery(SQLQuery, aResult) Then
                 MsgBox("Unable to count the number of reader.")
                 Return -1
             End If
