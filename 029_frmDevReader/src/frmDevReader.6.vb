@@ -82,8 +82,8 @@ Partial Public Class frmDevReader
 
     Private Sub SendCardFormat(ByVal DevUnitNo As String)
         Try
-            Dim DBXcs As New clsDB.clsDatabase
-            DBXcs.DBServer = DBPath
+            Dim DB As New clsDB.clsDatabase
+            DB.DBServer = DBPath
             Dim sqlString As String
 
             ' The controller type is read from the saved Reader row, so the reader must already be
@@ -94,7 +94,7 @@ Partial Public Class frmDevReader
             Dim CtrlType As String = String.Empty
 
             'Check CtrlType
-            If Not DBXcs.ExecuteSQLQuery(sqlString, SetArr) Then
+            If Not DB.ExecuteSQLQuery(sqlString, SetArr) Then
                 Exit Sub
             End If
             ' With no Reader row for this unit, CtrlType stays empty and no card format command is
