@@ -501,7 +501,7 @@ Partial Public Class frmDevReader
         strAccTag = "FlrAcc_Level" & strFlrSelNo
         strAccDesc = "Only floor" & strFlrSelNo & " can be access."
         ''PART -2-
-        InsertLiftFlrSelection(strLiftTag, strFlrSelTag, CType(strLiftSelNo, String))
+        InsertLiftFlrSelection(strLiftTag, strFlrSelTag, strLiftSelNo)
         InsertLiftFlrZone(strLiftTag, strLiftZoneNo, strFlrZoneTag)
         InsertFlrAcc(strAccTag, strLiftTag, strLiftZoneNo, strAccDesc)
       Next
