@@ -172,7 +172,7 @@ Partial Public Class frmDeviceSettings
         Dim KeypadType As String = Nothing
         Dim DoorOpenTime As String = Nothing
         Dim PBTZ As String = Nothing
-        Dim geckoPB As String = Nothing
+        Dim EnabledPushBtn As String = Nothing
         Dim SQL As New clsDB.clsDatabase
 
         SQL.DBServer = DBPath
@@ -215,7 +215,7 @@ Partial Public Class frmDeviceSettings
             EventDuration = String.Format("{0:00}", nudDevSet_Param_EventDuration.Value)
             KeypadType = cboDevSet_Param_Keypad.SelectedIndex.ToString.Trim
 
-            geckoPB = cmbPushBtn.SelectedIndex.ToString.Trim
+            EnabledPushBtn = cmbPushBtn.SelectedIndex.ToString.Trim
             If cmbPushBtnTZ.Text.Trim = "" Then
                 PBTZ = "NoAccTZ"
             Else
@@ -236,7 +236,7 @@ Partial Public Class frmDeviceSettings
                          " EventType = '" & EventType & "'," & _
                          " EventDuration = '" & EventDuration & "'," & _
                          " KeypadType = '" & KeypadType & "'," & _
-                         " EnPBTZ='" & geckoPB & "'," & _
+                         " EnPBTZ='" & EnabledPushBtn & "'," & _
                          " UnPBTZ='" & Replace(PBTZ, "'", "''") & "'" & _
                      " WHERE ReaderTag = '" & Replace(txtDevSet_Param_Tag.Text.Trim, "'", "''") & "'"
 
