@@ -869,7 +869,7 @@ Public Class frmFireEvac
     ''' </summary>
     Private Function DeleteFireEvacGroup(ByVal FireEvacGroup As String) As Boolean
         Dim result As Boolean = True
-        Dim Result_A As New ArrayList
+        Dim DevUnitNoList As New ArrayList
         Dim DB As New clsDatabase
         Dim InputDev As New ArrayList
         Dim OutputDev As New ArrayList
@@ -881,33 +881,33 @@ Public Class frmFireEvac
         Try
             'backup current fire evacuation group information
             CmdStr = "SELECT DevInput_UnitNo FROM FireEvacGroupConfig_Input WHERE FireEvacGroupTag = '" & SqlText(txtFireEvacGroupTag.Text) & "' ORDER BY DevInput_UnitNo"
-            If DB.ExecuteSQLQuery(CmdStr, Result_A) = False Then
+            If DB.ExecuteSQLQuery(CmdStr, DevUnitNoList) = False Then
                 MsgBox("Failed to retrieve Fire Evacuation Group Input devices from database", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "")
                 Return False
             End If
 
-            If Result_A.Count > 0 Then
-                For idx = 0 To Result_A.Count - 1
-                    info = Result_A(idx).ToString.Split(CType("|", Char))
+            If DevUnitNoList.Count > 0 Then
+                For idx = 0 To DevUnitNoList.Count - 1
+                    info = DevUnitNoList(idx).ToString.Split(CType("|", Char))
                     InputDev.Add(info(0))
                 Next
             End If
 
-            Result_A.Clear()
+            DevUnitNoList.Clear()
             CmdStr = "SELECT DevOutput_UnitNo FROM FireEvacGroupConfig_Output WHERE FireEvacGroupTag = '" & SqlText(txtFireEvacGroupTag.Text) & "' ORDER BY DevOutput_UnitNo"
-            If DB.ExecuteSQLQuery(CmdStr, Result_A) = False Then
+            If DB.ExecuteSQLQuery(CmdStr, DevUnitNoList) = False Then
                 MsgBox("Failed to retrieve Fire Evacuation Group Output devices from database", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "")
                 Return False
             End If
 
-            If Result_A.Count > 0 Then
-                For idx = 0 To Result_A.Count - 1
-                    info = Result_A(idx).ToString.Split(CType("|", Char))
+            If DevUnitNoList.Count > 0 Then
+                For idx = 0 To DevUnitNoList.Count - 1
+                    info = DevUnitNoList(idx).ToString.Split(CType("|", Char))
                     OutputDev.Add(info(0))
                 Next
             End If
 
-            Result_A.Clear()
+            DevUnitNoList.Clear()
 
             'delete fire evacuation group information from database
             CmdStr = "DELETE FROM FireEvacGroupConfig_Input WHERE FireEvacGroupTag = '" & SqlText(FireEvacGroup) & "'"
@@ -981,14 +981,14 @@ Public Class frmFireEvac
     Private Function IsFireEvacGroupExists(ByVal FireEvacGroup As String) As Boolean
         Dim CmdStr As String = "SELECT FireEvacGroupTag FROM FireEvacGroup WHERE FireEvacGroupTag = '" & SqlText(FireEvacGroup) & "'"
         Dim Result As New ArrayList
-        Dim result_B As Boolean = False
+        Dim GroupExists As Boolean = False
         Dim DB As New clsDatabase
 
         Try
             DB.DBServer = DBPath
             'IF return result has any record ie. the passed through FireEvacGroup aleady exists, return true
             If DB.ExecuteSQLQuery(CmdStr, Result) Then
-                If Result.Count > 0 Then result_B = True
+                If Result.Count > 0 Then GroupExists = True
             End If
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmFireEvac - IsFireEvacGroupExists : " & ex.Message)
@@ -996,7 +996,7 @@ Public Class frmFireEvac
             DB.Close()
         End Try
 
-        Return result_B
+        Return GroupExists
 
     End Function
 
