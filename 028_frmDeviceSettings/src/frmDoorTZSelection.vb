@@ -632,7 +632,6 @@ Public Class frmDoorTZSelection
     ''' yields False, which also blocks the save.
     ''' </summary>
     Private Function CheckDoorTimer() As Boolean
-        Dim Timer80 As Integer = LimitTmrSetNo
         Try
             TmrList.Clear()
             For Each x As Integer In clbDoorTZSel_TZ.CheckedIndices
