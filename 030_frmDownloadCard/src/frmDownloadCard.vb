@@ -1204,7 +1204,6 @@ Public Class frmDownloadCard
     ''' It does nothing if the number is already listed.
     ''' </summary>
     Private Sub AddCardNo(ByVal sCardNo As String)
-        Dim index As Integer = Me.lstDLCard_CardByAcc.Items.IndexOf(sCardNo)
         If Me.lstDLCard_CardByAcc.Items.IndexOf(sCardNo) < 0 Then
             Me.lstDLCard_CardByAcc.Items.Add(Trim(sCardNo))
             Me.cbbDLCard_Add.Items.Remove(sCardNo)
