@@ -12,7 +12,7 @@ Partial Module MProcesses
     ''' devices within a level.
     ''' </summary>
     Public Sub ProcessCommand3()
-        Dim HP As Integer = 0, Cmd As String = ""
+        Dim SendCmdCount As Integer = 0, Cmd As String = ""
         Dim DeviceNo As Integer
         Dim AllSent As Boolean = True, SendCmd As String = ""
         Dim PollCmd As Boolean = False
@@ -23,12 +23,12 @@ Partial Module MProcesses
             Try
                 Cmd = ""
                 If BusActivated(3) And (Not PollCmd) Then
-                    ' The HP < MaxSendCmd test caps how many queued commands go out in a row. Once
-                    ' HP reaches MaxSendCmd, the Else branch resets HP and gives polling one turn,
+                    ' The SendCmdCount < MaxSendCmd test caps how many queued commands go out in a row. Once
+                    ' SendCmdCount reaches MaxSendCmd, the Else branch resets SendCmdCount and gives polling one turn,
                     ' so a full queue cannot starve transaction polling. With MaxSendCmd 3, three
                     ' queued commands go out and then one unit is polled. If MaxSendCmd stays 0,
                     ' queued commands are never taken.
-                    If (HPrioBuffer(3).Count > 0 Or MPrioBuffer(3).Count > 0 Or LPrioBuffer(3).Count > 0) And HP < MaxSendCmd Then
+                    If (HPrioBuffer(3).Count > 0 Or MPrioBuffer(3).Count > 0 Or LPrioBuffer(3).Count > 0) And SendCmdCount < MaxSendCmd Then
                         ' The medium and low buffers are only read when the high buffer is empty.
                         If HPrioBuffer(3).Count > 0 Then    'High Priority
                             SyncLock HPrioBuffer(3)
@@ -98,11 +98,11 @@ Partial Module MProcesses
                         End If
                         If Cmd <> "" Then
                             AllSent = False
-                            HP += 1
+                            SendCmdCount += 1
                         End If
                     Else
                         AllSent = True
-                        HP = 0
+                        SendCmdCount = 0
                     End If
                 End If
 
@@ -251,7 +251,7 @@ Partial Module MProcesses
     ''' offset of 48.
     ''' </summary>
     Public Sub ProcessCommand4()
-        Dim HP As Integer = 0, Cmd As String = ""
+        Dim SendCmdCount As Integer = 0, Cmd As String = ""
         Dim DeviceNo As Integer
         Dim AllSent As Boolean = True, SendCmd As String = ""
         Dim PollCmd As Boolean = False
@@ -262,9 +262,9 @@ Partial Module MProcesses
             Try
                 Cmd = ""
                 If BusActivated(4) And (Not PollCmd) Then
-                    ' HP caps consecutive queued sends here too; reaching MaxSendCmd yields one
+                    ' SendCmdCount caps consecutive queued sends here too; reaching MaxSendCmd yields one
                     ' poll turn.
-                    If (HPrioBuffer(4).Count > 0 Or MPrioBuffer(4).Count > 0 Or LPrioBuffer(4).Count > 0) And HP < MaxSendCmd Then
+                    If (HPrioBuffer(4).Count > 0 Or MPrioBuffer(4).Count > 0 Or LPrioBuffer(4).Count > 0) And SendCmdCount < MaxSendCmd Then
                         If HPrioBuffer(4).Count > 0 Then    'High Priority
                             SyncLock HPrioBuffer(4)
                                 DeviceNo = CInt(HPrioBuffer(4).Item(CurrHPrioDev(4)).ToString)
@@ -328,11 +328,11 @@ Partial Module MProcesses
                         End If
                         If Cmd <> "" Then
                             AllSent = False
-                            HP += 1
+                            SendCmdCount += 1
                         End If
                     Else
                         AllSent = True
-                        HP = 0
+                        SendCmdCount = 0
                     End If
                 End If
 

@@ -8,13 +8,13 @@ Partial Module MProcesses
         ' command or polls one unit with ATP.
         Dim CmdToDB As String
         Dim tLoc As Integer
-        Dim ErrCount As Integer
+        Dim SendCmdCount As Integer
         Dim ErrFree As Boolean
         Dim Blocked As Boolean
         Dim DeviceCmd As String
         Dim DeviceNo As Integer
         Dim DevCardNo As Integer
-        ErrCount = 0
+        SendCmdCount = 0
         CmdToDB = ""
         ErrFree = True
         Blocked = False
@@ -29,7 +29,7 @@ Partial Module MProcesses
                 ' the previous pass.
                 If BusActivated(5) And Not Blocked Then
                     'check if cmd available and not exceed cmd per board
-                    If (HPrioBuffer(5).Count > 0 Or MPrioBuffer(5).Count > 0 Or LPrioBuffer(5).Count > 0) And ErrCount < MaxSendCmd Then
+                    If (HPrioBuffer(5).Count > 0 Or MPrioBuffer(5).Count > 0 Or LPrioBuffer(5).Count > 0) And SendCmdCount < MaxSendCmd Then
                         ' High priority always wins. The medium buffer is read only when the high
                         ' buffer is empty, and the low buffer only when both are empty. Within a
                         ' level, units are served round robin, one command per pass.
@@ -126,18 +126,18 @@ Partial Module MProcesses
                             End Try
                         End If
                         ' ErrFree is False only on a pass that dequeued a command, and that pass
-                        ' sends the command instead of polling. ErrCount counts consecutive
+                        ' sends the command instead of polling. SendCmdCount counts consecutive
                         ' dequeues.
                         If CmdToDB <> "" Then
                             ErrFree = False
-                            ErrCount += 1
+                            SendCmdCount += 1
                         End If
                     Else
                         ' This runs when all three buffers are empty or MaxSendCmd commands were
-                        ' taken in a row. Resetting ErrCount lets this same pass fall through to
+                        ' taken in a row. Resetting SendCmdCount lets this same pass fall through to
                         ' polling, so a run of queued commands gives way to a poll turn.
                         ErrFree = True
-                        ErrCount = 0
+                        SendCmdCount = 0
                     End If
                 End If
                 If ErrFree Then
@@ -306,13 +306,13 @@ Partial Module MProcesses
         ' offset 80 instead of 64, so unit 1 gives 81.
         Dim CmdToDB As String
         Dim tLoc As Integer
-        Dim ErrCount As Integer
+        Dim SendCmdCount As Integer
         Dim ErrFree As Boolean
         Dim Blocked As Boolean
         Dim DeviceCmd As String
-        Dim DevXX As Integer
+        Dim DeviceNo As Integer
         Dim DevCardNo As Integer
-        ErrCount = 0
+        SendCmdCount = 0
         CmdToDB = ""
         ErrFree = True
         Blocked = False
@@ -325,16 +325,16 @@ Partial Module MProcesses
                 CmdToDB = ""
                 If BusActivated(6) And Not Blocked Then
                     'check if cmd available and not exceed cmd per board
-                    If (HPrioBuffer(6).Count > 0 Or MPrioBuffer(6).Count > 0 Or LPrioBuffer(6).Count > 0) And ErrCount < MaxSendCmd Then
+                    If (HPrioBuffer(6).Count > 0 Or MPrioBuffer(6).Count > 0 Or LPrioBuffer(6).Count > 0) And SendCmdCount < MaxSendCmd Then
                         If HPrioBuffer(6).Count > 0 Then
                             Try
                                 Monitor.Enter(HPrioBuffer(6))
-                                DevXX = HPrioBuffer(6).Item(CurrHPrioDev(6)).ToString
-                                If QDeviceCmd(DevXX, 1).Count > 0 Then
+                                DeviceNo = HPrioBuffer(6).Item(CurrHPrioDev(6)).ToString
+                                If QDeviceCmd(DeviceNo, 1).Count > 0 Then
                                     Try
-                                        Monitor.Enter(QDeviceCmd(DevXX, 1))
-                                        CmdToDB = QDeviceCmd(DevXX, 1).Dequeue
-                                        If QDeviceCmd(DevXX, 1).Count = 0 Then
+                                        Monitor.Enter(QDeviceCmd(DeviceNo, 1))
+                                        CmdToDB = QDeviceCmd(DeviceNo, 1).Dequeue
+                                        If QDeviceCmd(DeviceNo, 1).Count = 0 Then
                                             'clear the high prio buffer
                                             RemoveUnitQueueBuffer(6, 1)
                                         Else
@@ -345,7 +345,7 @@ Partial Module MProcesses
                                             End If
                                         End If
                                     Finally
-                                        Monitor.Exit(QDeviceCmd(DevXX, 1))
+                                        Monitor.Exit(QDeviceCmd(DeviceNo, 1))
                                     End Try
                                 Else
                                     'remove from hprio buffer since no cmd in the queue 
@@ -357,12 +357,12 @@ Partial Module MProcesses
                         ElseIf MPrioBuffer(6).Count > 0 Then
                             Try
                                 Monitor.Enter(MPrioBuffer(6))
-                                DevXX = MPrioBuffer(6).Item(CurrMPrioDev(6)).ToString
-                                If QDeviceCmd(DevXX, 2).Count > 0 Then
+                                DeviceNo = MPrioBuffer(6).Item(CurrMPrioDev(6)).ToString
+                                If QDeviceCmd(DeviceNo, 2).Count > 0 Then
                                     Try
-                                        Monitor.Enter(QDeviceCmd(DevXX, 2))
-                                        CmdToDB = QDeviceCmd(DevXX, 2).Dequeue
-                                        If QDeviceCmd(DevXX, 2).Count = 0 Then
+                                        Monitor.Enter(QDeviceCmd(DeviceNo, 2))
+                                        CmdToDB = QDeviceCmd(DeviceNo, 2).Dequeue
+                                        If QDeviceCmd(DeviceNo, 2).Count = 0 Then
                                             RemoveUnitQueueBuffer(6, 2)
                                         Else
                                             If CurrMPrioDev(6) < MPrioBuffer(6).Count - 1 Then
@@ -372,7 +372,7 @@ Partial Module MProcesses
                                             End If
                                         End If
                                     Finally
-                                        Monitor.Exit(QDeviceCmd(DevXX, 2))
+                                        Monitor.Exit(QDeviceCmd(DeviceNo, 2))
                                     End Try
                                 Else
                                     'remove from mprio buffer since no cmd in the queue 
@@ -384,12 +384,12 @@ Partial Module MProcesses
                         ElseIf LPrioBuffer(6).Count > 0 Then
                             Try
                                 Monitor.Enter(LPrioBuffer(6))
-                                DevXX = LPrioBuffer(6).Item(CurrLPrioDev(6)).ToString
-                                If QDeviceCmd(DevXX, 3).Count > 0 Then
+                                DeviceNo = LPrioBuffer(6).Item(CurrLPrioDev(6)).ToString
+                                If QDeviceCmd(DeviceNo, 3).Count > 0 Then
                                     Try
-                                        Monitor.Enter(QDeviceCmd(DevXX, 3))
-                                        CmdToDB = QDeviceCmd(DevXX, 3).Dequeue
-                                        If QDeviceCmd(DevXX, 3).Count = 0 Then
+                                        Monitor.Enter(QDeviceCmd(DeviceNo, 3))
+                                        CmdToDB = QDeviceCmd(DeviceNo, 3).Dequeue
+                                        If QDeviceCmd(DeviceNo, 3).Count = 0 Then
                                             RemoveUnitQueueBuffer(6, 3)
                                         Else
                                             If CurrLPrioDev(6) < LPrioBuffer(6).Count - 1 Then
@@ -399,7 +399,7 @@ Partial Module MProcesses
                                             End If
                                         End If
                                     Finally
-                                        Monitor.Exit(QDeviceCmd(DevXX, 3))
+                                        Monitor.Exit(QDeviceCmd(DeviceNo, 3))
                                     End Try
                                 Else
                                     'remove from lprio buffer since no cmd in the queue 
@@ -411,11 +411,11 @@ Partial Module MProcesses
                         End If
                         If CmdToDB <> "" Then
                             ErrFree = False
-                            ErrCount += 1
+                            SendCmdCount += 1
                         End If
                     Else
                         ErrFree = True
-                        ErrCount = 0
+                        SendCmdCount = 0
                     End If
                 End If
                 If ErrFree Then
@@ -457,19 +457,19 @@ Partial Module MProcesses
                         End If
                     ElseIf SendingCommand(6) And ReplyFromDevice(6) Then
                         'previous transaction exist mean move pointer cmd failed
-                        DevXX = CurrMPUnitNo(6)
+                        DeviceNo = CurrMPUnitNo(6)
                         'need to check if space previous cmd is move pointer
-                        If MovePntCmd(6, DevXX) Then
+                        If MovePntCmd(6, DeviceNo) Then
                             ' Uses the same +80 offset as the poll.
-                            DeviceCmd = GetDeviceCommand(6, ConvertUnitNoDecToHex(DevXX + 80).PadLeft(2, "0") & MovePointerCmd)
+                            DeviceCmd = GetDeviceCommand(6, ConvertUnitNoDecToHex(DeviceNo + 80).PadLeft(2, "0") & MovePointerCmd)
                             If DeviceCmd <> "" Then
                                 'command found
                                 Blocked = True
-                                MovePntCmd(6, DevXX) = False
+                                MovePntCmd(6, DeviceNo) = False
                                 InsertIntoBusBuffer(6, DeviceCmd)
                             End If
                         End If
-                        If Not DevColdStart(6, DevXX) Then
+                        If Not DevColdStart(6, DeviceNo) Then
                             'unit not cold start, do not send the insert cmd to the
                             'current device but move to other device for command insert
                             If tLoc >= BusUnitNo(6).Count - 1 Then
