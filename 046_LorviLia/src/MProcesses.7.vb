@@ -14,7 +14,7 @@ Partial Module MProcesses
 
         Dim ReturnData As String = ""
 
-        Dim Timedate As String, Timezone As String, InputTZ As String, OpenTime As String, CloseTime As String, CardID As String
+        Dim MDate As String, MTime As String, InputTZ As String, OpenTime As String, CloseTime As String, CardID As String
         Dim Facility As String, Expiry As String, StrDay1 As String, StrEnable As String, StrLift As String
         Dim FmtCardNo As String, FmtFacility As String, FmtExpiry As String, FmtOption As String
         Dim TimeZoneUse As String, StrFloorZone As String, TimeZoneNo As String
@@ -29,9 +29,9 @@ Partial Module MProcesses
                 Case "TDT"
                     ' Mid is 1-based and returns a shorter or empty string when Data is too short,
                     ' so a short Data yields truncated fields rather than an error.
-                    Timedate = Mid(Data, 1, 7)
-                    Timezone = Mid(Data, 8, 6)
-                    ReturnData = MGetLAC500Cmd.SetDateTime(Timedate, Timezone)
+                    MDate = Mid(Data, 1, 7)
+                    MTime = Mid(Data, 8, 6)
+                    ReturnData = MGetLAC500Cmd.SetDateTime(MDate, MTime)
                 Case "TTZ"
                     TimeZoneUse = Mid(Data, 1, 2)
                     InputTZ = Mid(Data, 3, 1)
