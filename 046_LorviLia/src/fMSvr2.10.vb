@@ -162,8 +162,8 @@ Partial Public Class fMSvr2
 						ElseIf (FailCount = MaxCmdRetry) Then 'Set Hardprotocall
 							Dim tmpStr() As String
 							Dim tStr As String
-							Dim tempDstr1 As String '* "*" is to differentiate declared variables when they present here, name to distinguish
-							Dim tempDstr3 As String
+							Dim UnitAddr As String '* "*" is to differentiate declared variables when they present here, name to distinguish
+							Dim CmdCode As String
 							Dim StatStr As String 'Status Text
 							Dim tmpStr1 As String
 
@@ -174,9 +174,9 @@ Partial Public Class fMSvr2
 							' Mid is 1-based: characters 2-3 are the unit and 4-6 the command
 							' code. For example "#12ABC..." gives "12" and "ABC", so the status is
 							' "1,$12ABCTO".
-							tempDstr1 = Mid(tmpStr(0), 2, 2)
-							tempDstr3 = Mid(tmpStr(0), 4, 3)
-							StatStr = "1," & "$" & tempDstr1 & tempDstr3 & "TO"
+							UnitAddr = Mid(tmpStr(0), 2, 2)
+							CmdCode = Mid(tmpStr(0), 4, 3)
+							StatStr = "1," & "$" & UnitAddr & CmdCode & "TO"
 
 
 							' Only entries with a second "|" field name a device type. That field
@@ -186,7 +186,7 @@ Partial Public Class fMSvr2
 								tmpStr1 = tmpStr(1)
 								tStr = ConvertToSoftProtocal((tmpStr(0)), 1)
 
-								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
+								SyncLock QDeviceCmd(UnitAddr, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
 										QueueToBusBufferPriority(WhichBus:=1, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
@@ -197,11 +197,11 @@ Partial Public Class fMSvr2
 
 							' For these command codes, characters 7-12 of the first field are
 							' appended to the timeout status.
-							If (InStr(tempDstr3, "AC") > 0) Or (InStr(tempDstr3, "DC") > 0) Or (InStr(tempDstr3, "AU") > 0) Or (InStr(tempDstr3, "AE") > 0) Or (InStr(tempDstr3, "AF") > 0) Or (InStr(tempDstr3, "AX") > 0) Then
+							If (InStr(CmdCode, "AC") > 0) Or (InStr(CmdCode, "DC") > 0) Or (InStr(CmdCode, "AU") > 0) Or (InStr(CmdCode, "AE") > 0) Or (InStr(CmdCode, "AF") > 0) Or (InStr(CmdCode, "AX") > 0) Then
 								StatStr = StatStr & Mid(tmpStr(0), 7, 6)
 							End If
 
-							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech1> Timeout : Unit " & tempDstr1 & " failed to respond in a timely manner") ' Write In LOG FILE
+							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech1> Timeout : Unit " & UnitAddr & " failed to respond in a timely manner") ' Write In LOG FILE
 
 							QueueDeviceData(StatStr)
 
@@ -262,23 +262,23 @@ Partial Public Class fMSvr2
 						ElseIf (FailCount = MaxCmdRetry) Then 'Set Hardprotocall
 							Dim tmpStr() As String
 							Dim tStr As String
-							Dim tempDstr1 As String '* "*" is to differentiate declared variables when they present here, name to distinguish
-							Dim tempDstr3 As String
+							Dim UnitAddr As String '* "*" is to differentiate declared variables when they present here, name to distinguish
+							Dim CmdCode As String
 							Dim StatStr As String 'Status Text
 							Dim tmpStr1 As String
 
 							tmpStr = Split(DeviceCommandQBuffer(2)(0).ToString(), "|")
 
-							tempDstr1 = Mid(tmpStr(0), 2, 2)
-							tempDstr3 = Mid(tmpStr(0), 4, 3)
+							UnitAddr = Mid(tmpStr(0), 2, 2)
+							CmdCode = Mid(tmpStr(0), 4, 3)
 							' Same layout as bus 1, but the status begins with the bus number "2".
-							StatStr = "2," & "$" & tempDstr1 & tempDstr3 & "TO"
+							StatStr = "2," & "$" & UnitAddr & CmdCode & "TO"
 
 							If (tmpStr.Length > 1) Then 'To prevent error of Out of Bound
 								tmpStr1 = tmpStr(1)
 								tStr = ConvertToSoftProtocal((tmpStr(0)), 2)
 
-								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
+								SyncLock QDeviceCmd(UnitAddr, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
 										QueueToBusBufferPriority(WhichBus:=2, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
@@ -287,7 +287,7 @@ Partial Public Class fMSvr2
 								End SyncLock
 							End If
 
-							If (InStr(tempDstr3, "AC") > 0) Or (InStr(tempDstr3, "DC") > 0) Or (InStr(tempDstr3, "AU") > 0) Or (InStr(tempDstr3, "AE") > 0) Or (InStr(tempDstr3, "AF") > 0) Then
+							If (InStr(CmdCode, "AC") > 0) Or (InStr(CmdCode, "DC") > 0) Or (InStr(CmdCode, "AU") > 0) Or (InStr(CmdCode, "AE") > 0) Or (InStr(CmdCode, "AF") > 0) Then
 								' Unlike bus 1, this reads characters 7-12 of the whole queue
 								' entry, not of the first "|" field, and the code list has no
 								' "AX". It needs the head still in place, so RemoveAt must stay
@@ -295,7 +295,7 @@ Partial Public Class fMSvr2
 								StatStr = StatStr & (Mid(DeviceCommandQBuffer(2)(0).ToString(), 7, 6))
 							End If
 
-							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech2> Timeout : Unit " & tempDstr1 & " failed to respond in a timely manner") ' Write In LOG FILE
+							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech2> Timeout : Unit " & UnitAddr & " failed to respond in a timely manner") ' Write In LOG FILE
 
 							QueueDeviceData(StatStr)
 
@@ -352,23 +352,23 @@ Partial Public Class fMSvr2
 						ElseIf (FailCount = MaxCmdRetry) Then 'Set Hardprotocall
 							Dim tmpStr() As String
 							Dim tStr As String
-							Dim tempDstr1 As String '* "*" is to differentiate declared variables when they present here, name to distinguish
-							Dim tempDstr3 As String
+							Dim UnitAddr As String '* "*" is to differentiate declared variables when they present here, name to distinguish
+							Dim CmdCode As String
 							Dim StatStr As String 'Status Text
 							Dim tmpStr1 As String
 
 							tmpStr = Split(DeviceCommandQBuffer(3)(0).ToString(), "|")
 
-							tempDstr1 = Mid(tmpStr(0), 2, 2)
-							tempDstr3 = Mid(tmpStr(0), 4, 3)
-							StatStr = "3," & "$" & tempDstr1 & tempDstr3 & "TO"
+							UnitAddr = Mid(tmpStr(0), 2, 2)
+							CmdCode = Mid(tmpStr(0), 4, 3)
+							StatStr = "3," & "$" & UnitAddr & CmdCode & "TO"
 
 
 							If (tmpStr.Length > 1) Then
 								tmpStr1 = tmpStr(1)
 								tStr = ConvertToSoftProtocal((tmpStr(0)), 3)
 
-								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
+								SyncLock QDeviceCmd(UnitAddr, tmpStr1)
 									If tmpStr1 = CONTROLLINGDEVICE Then
 										QueueToBusBufferPriority(WhichBus:=3, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf tmpStr1 = UNCONTROLLINGDEVICE Then
@@ -377,13 +377,13 @@ Partial Public Class fMSvr2
 								End SyncLock
 							End If
 
-							If (InStr(tempDstr3, "AC") > 0) Or (InStr(tempDstr3, "DC") > 0) Or (InStr(tempDstr3, "AU") > 0) Or (InStr(tempDstr3, "AE") > 0) Or (InStr(tempDstr3, "AF") > 0) Then
+							If (InStr(CmdCode, "AC") > 0) Or (InStr(CmdCode, "DC") > 0) Or (InStr(CmdCode, "AU") > 0) Or (InStr(CmdCode, "AE") > 0) Or (InStr(CmdCode, "AF") > 0) Then
 								' Reads entry 0 again, so the removal below has to stay after this
 								' line.
 								StatStr = StatStr & (Mid(DeviceCommandQBuffer(3)(0).ToString(), 7, 6))
 							End If
 
-							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech3> Timeout : Unit " & tempDstr1 & " failed to respond in a timely manner") ' Write In LOG FILE
+							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech3> Timeout : Unit " & UnitAddr & " failed to respond in a timely manner") ' Write In LOG FILE
 
 							QueueDeviceData(StatStr)
 
@@ -440,23 +440,23 @@ Partial Public Class fMSvr2
 						ElseIf (FailCount = MaxCmdRetry) Then 'Set Hardprotocall
 							Dim tmpStr() As String
 							Dim tStr As String
-							Dim tempDstr1 As String '* "*" is to differentiate declared variables when they present here, name to distinguish
-							Dim tempDstr3 As String
+							Dim UnitAddr As String '* "*" is to differentiate declared variables when they present here, name to distinguish
+							Dim CmdCode As String
 							Dim StatStr As String 'Status Text
 							Dim tmpStr1 As String
 
 							tmpStr = Split(DeviceCommandQBuffer(4)(0).ToString(), "|")
 
-							tempDstr1 = Mid(tmpStr(0), 2, 2)
-							tempDstr3 = Mid(tmpStr(0), 4, 3)
-							StatStr = "4," & "$" & tempDstr1 & tempDstr3 & "TO"
+							UnitAddr = Mid(tmpStr(0), 2, 2)
+							CmdCode = Mid(tmpStr(0), 4, 3)
+							StatStr = "4," & "$" & UnitAddr & CmdCode & "TO"
 
 
 							If (tmpStr.Length > 1) Then
 								tmpStr1 = tmpStr(1)
 								tStr = ConvertToSoftProtocal((tmpStr(0)), 4)
 
-								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
+								SyncLock QDeviceCmd(UnitAddr, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
 										QueueToBusBufferPriority(WhichBus:=4, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
@@ -465,13 +465,13 @@ Partial Public Class fMSvr2
 								End SyncLock
 							End If
 
-							If (InStr(tempDstr3, "AC") > 0) Or (InStr(tempDstr3, "DC") > 0) Or (InStr(tempDstr3, "AU") > 0) Or (InStr(tempDstr3, "AE") > 0) Or (InStr(tempDstr3, "AF") > 0) Then
+							If (InStr(CmdCode, "AC") > 0) Or (InStr(CmdCode, "DC") > 0) Or (InStr(CmdCode, "AU") > 0) Or (InStr(CmdCode, "AE") > 0) Or (InStr(CmdCode, "AF") > 0) Then
 								' Reads entry 0 again, so the removal below has to stay after this
 								' line.
 								StatStr = StatStr & (Mid(DeviceCommandQBuffer(4)(0).ToString(), 7, 6))
 							End If
 
-							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech4> Timeout : Unit " & tempDstr1 & " failed to respond in a timely manner") ' Write In LOG FILE
+							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech4> Timeout : Unit " & UnitAddr & " failed to respond in a timely manner") ' Write In LOG FILE
 
 							QueueDeviceData(StatStr)
 
@@ -527,22 +527,22 @@ Partial Public Class fMSvr2
 						ElseIf (FailCount = MaxCmdRetry) Then 'Set Hardprotocall
 							Dim tmpStr() As String
 							Dim tStr As String
-							Dim tempDstr1 As String '* "*" is to differentiate declared variables when they present here, name to distinguish
-							Dim tempDstr3 As String
+							Dim UnitAddr As String '* "*" is to differentiate declared variables when they present here, name to distinguish
+							Dim CmdCode As String
 							Dim StatStr As String 'Status Text
 							Dim tmpStr1 As String
 
 							tmpStr = Split(DeviceCommandQBuffer(5)(0).ToString(), "|")
-							tempDstr1 = Mid(tmpStr(0), 2, 2)
-							tempDstr3 = Mid(tmpStr(0), 4, 3)
-							StatStr = "5," & "$" & tempDstr1 & tempDstr3 & "TO"
+							UnitAddr = Mid(tmpStr(0), 2, 2)
+							CmdCode = Mid(tmpStr(0), 4, 3)
+							StatStr = "5," & "$" & UnitAddr & CmdCode & "TO"
 
 
 							If (tmpStr.Length > 1) Then
 								tmpStr1 = tmpStr(1)
 								tStr = ConvertToSoftProtocal((tmpStr(0)), 5)
 
-								SyncLock QDeviceCmd(tempDstr1, tmpStr1)
+								SyncLock QDeviceCmd(UnitAddr, tmpStr1)
 									If (tmpStr1 = CONTROLLINGDEVICE) Then
 										QueueToBusBufferPriority(WhichBus:=5, WhichPriority:=Q_FIRST_PRIO, Command:=tStr)
 									ElseIf (tmpStr1 = UNCONTROLLINGDEVICE) Then
@@ -551,13 +551,13 @@ Partial Public Class fMSvr2
 								End SyncLock
 							End If
 
-							If (InStr(tempDstr3, "AC") > 0) Or (InStr(tempDstr3, "DC") > 0) Or (InStr(tempDstr3, "AU") > 0) Or (InStr(tempDstr3, "AE") > 0) Or (InStr(tempDstr3, "AF") > 0) Then
+							If (InStr(CmdCode, "AC") > 0) Or (InStr(CmdCode, "DC") > 0) Or (InStr(CmdCode, "AU") > 0) Or (InStr(CmdCode, "AE") > 0) Or (InStr(CmdCode, "AF") > 0) Then
 								' Reads entry 0 again, so the removal below has to stay after this
 								' line.
 								StatStr = StatStr & (Mid(DeviceCommandQBuffer(5)(0).ToString(), 7, 6))
 							End If
 
-							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech5> Timeout : Unit " & tempDstr1 & " failed to respond in a timely manner") ' Write In LOG FILE
+							MLog.WriteLog(LOG_WARNING, "<fMSvr2 : PollingMech5> Timeout : Unit " & UnitAddr & " failed to respond in a timely manner") ' Write In LOG FILE
 
 							QueueDeviceData(StatStr)
 
