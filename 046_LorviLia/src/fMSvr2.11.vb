@@ -48,18 +48,18 @@ Partial Public Class fMSvr2
                         ElseIf i = MaxCmdRetry Then
 
                             'SEND SOFT TIMEOUT TO CLIENT
-                            Dim cmdhaser() As String = Split(DeviceCommandQBuffer(6)(0).ToString, "|")
+                            Dim cmdParts() As String = Split(DeviceCommandQBuffer(6)(0).ToString, "|")
                             ' Queue entries are "command|priority". Characters 2-3 of the command
                             ' are the unit address and 4-6 the command code. For "$12ABC|1" on bus
                             ' 6 the reply starts "6,$12ABCTO".
-                            Dim dadd As String = Mid$(cmdhaser(0), 2, 2)
-                            Dim cmd2send As String = Mid$(cmdhaser(0), 4, 3)
+                            Dim dadd As String = Mid$(cmdParts(0), 2, 2)
+                            Dim cmd2send As String = Mid$(cmdParts(0), 4, 3)
                             Dim respReply As String = "6,$" & dadd & cmd2send & "TO"
                             ' An entry without a priority field is only reported and removed, not
                             ' requeued.
-                            If cmdhaser.Length > 1 Then
-                                Dim dPriority As String = cmdhaser(1)
-                                Dim cmd2insert As String = ConvertToSoftProtocal(cmdhaser(0), 6) 'Convert To SoftProtocal
+                            If cmdParts.Length > 1 Then
+                                Dim dPriority As String = cmdParts(1)
+                                Dim cmd2insert As String = ConvertToSoftProtocal(cmdParts(0), 6) 'Convert To SoftProtocal
                                 ' The requeue holds the lock object QDeviceCmd gives for this unit
                                 ' and priority. Other writers are only kept out if they lock the
                                 ' same object.
@@ -159,13 +159,13 @@ Partial Public Class fMSvr2
                         ElseIf i = MaxCmdRetry Then
 
                             'SEND SOFT TIMEOUT TO CLIENT
-                            Dim cmdhaser() As String = Split(DeviceCommandQBuffer(7)(0).ToString, "|")
-                            Dim dadd As String = Mid$(cmdhaser(0), 2, 2)
-                            Dim cmd2send As String = Mid$(cmdhaser(0), 4, 3)
+                            Dim cmdParts() As String = Split(DeviceCommandQBuffer(7)(0).ToString, "|")
+                            Dim dadd As String = Mid$(cmdParts(0), 2, 2)
+                            Dim cmd2send As String = Mid$(cmdParts(0), 4, 3)
                             Dim respReply As String = "7,$" & dadd & cmd2send & "TO"
-                            If cmdhaser.Length > 1 Then
-                                Dim dPriority As String = cmdhaser(1)
-                                Dim cmd2insert As String = ConvertToSoftProtocal(cmdhaser(0), 7) 'Convert To SoftProtocal
+                            If cmdParts.Length > 1 Then
+                                Dim dPriority As String = cmdParts(1)
+                                Dim cmd2insert As String = ConvertToSoftProtocal(cmdParts(0), 7) 'Convert To SoftProtocal
                                 SyncLock QDeviceCmd(dadd, dPriority)
                                     If dPriority = 1 Then
                                         QueueToBusBufferPriority(7, 3, cmd2insert)
@@ -244,13 +244,13 @@ Partial Public Class fMSvr2
                         ElseIf i = MaxCmdRetry Then
 
                             'SEND SOFT TIMEOUT TO CLIENT
-                            Dim cmdhaser() As String = Split(DeviceCommandQBuffer(8)(0).ToString, "|")
-                            Dim dadd As String = Mid$(cmdhaser(0), 2, 2)
-                            Dim cmd2send As String = Mid$(cmdhaser(0), 4, 3)
+                            Dim cmdParts() As String = Split(DeviceCommandQBuffer(8)(0).ToString, "|")
+                            Dim dadd As String = Mid$(cmdParts(0), 2, 2)
+                            Dim cmd2send As String = Mid$(cmdParts(0), 4, 3)
                             Dim respReply As String = "8,$" & dadd & cmd2send & "TO"
-                            If cmdhaser.Length > 1 Then
-                                Dim dPriority As String = cmdhaser(1)
-                                Dim cmd2insert As String = ConvertToSoftProtocal(cmdhaser(0), 8) 'Convert To SoftProtocal
+                            If cmdParts.Length > 1 Then
+                                Dim dPriority As String = cmdParts(1)
+                                Dim cmd2insert As String = ConvertToSoftProtocal(cmdParts(0), 8) 'Convert To SoftProtocal
                                 SyncLock QDeviceCmd(dadd, dPriority)
                                     If dPriority = 1 Then
                                         QueueToBusBufferPriority(8, 3, cmd2insert)
