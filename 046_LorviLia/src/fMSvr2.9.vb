@@ -704,7 +704,7 @@ Partial Public Class fMSvr2
     End Sub
 
     Private Sub tmrSendCmdTOCounter_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrSendCmdTOCounter.Tick
-        Dim mBError As String
+        Dim TimedOutUnit As String
         For mBusNo As Integer = 1 To 8
             ' The Try sits inside the loop, so an error on one bus does not stop the timeout check
             ' for the rest.
@@ -718,7 +718,7 @@ Partial Public Class fMSvr2
 
                         ' Characters 2 and 3 of the head queued command are the unit number shown
                         ' in the message. The command is not removed from the queue here.
-                        mBError = Mid(DeviceCommandQBuffer(mBusNo)(0).ToString, 2, 2)
+                        TimedOutUnit = Mid(DeviceCommandQBuffer(mBusNo)(0).ToString, 2, 2)
 
                         ' *** Reset the send duration parameter
                         mSendDuration(mBusNo) = 0
@@ -726,7 +726,7 @@ Partial Public Class fMSvr2
                         mFTimeout(mBusNo) = True
 
                         ' Update RTU status buffer here
-                        If DevColdStart(mBusNo, mBError) = False Then DisplayMsgStatus(mBusNo, "Receiving Error : Unit " + mBError + " Timed Out")
+                        If DevColdStart(mBusNo, TimedOutUnit) = False Then DisplayMsgStatus(mBusNo, "Receiving Error : Unit " + TimedOutUnit + " Timed Out")
 
                     End If
                 End If
