@@ -343,7 +343,7 @@ Partial Module MProcesses
                         End If
 
 
-                        pOrigTransactData = ConvertUnitNoDecToHex(pLUnitNo).PadLeft(2, "0"c) + DeviceModel + pRcvCmd + "OK" + pCardStatus + CStr(pCardNo) + SendCmdUser + ControlM
+                        pOrigTransactData = ConvertUnitNoDecToHex(pLUnitNo).PadLeft(2, "0"c) + DeviceModel + pRcvCmd + "OK" + pCardStatus + pCardNo + SendCmdUser + ControlM
                         ' SendCmdUser and CmdData belong to the command just answered. Clearing
                         ' them keeps the next reply from reusing them.
                         SendCmdUser = ""
