@@ -77,28 +77,28 @@ Partial Module MSvr2
     ''' <summary>
     ''' Bus arrays use upper bound 8 so buses can be indexed 1..8 directly.
     ''' </summary>
-    Public BusActivated(8) As Boolean
-    Public BusCommSettings(8) As BusPortSettings
+    Public BusActivated(MMaxBus) As Boolean
+    Public BusCommSettings(MMaxBus) As BusPortSettings
     Public CommandQ As New Queue
-    Public CommandBufLowQ(8) As Queue
-    Public CommandBufMedQ(8) As Queue
-    Public CommandBufHghQ(8) As Queue
+    Public CommandBufLowQ(MMaxBus) As Queue
+    Public CommandBufMedQ(MMaxBus) As Queue
+    Public CommandBufHghQ(MMaxBus) As Queue
     Public QDeviceCmd(MMaxDevice, 3) As Queue
-    Public DeviceCommandQBuffer(8) As ArrayList
-    Public DeviceInUse(8, 16) As Boolean
-    Public CorruptedDataReceived(8, 16) As Integer
-    Public CurrentSendingDevice(8) As Integer
+    Public DeviceCommandQBuffer(MMaxBus) As ArrayList
+    Public DeviceInUse(MMaxBus, 16) As Boolean
+    Public CorruptedDataReceived(MMaxBus, 16) As Integer
+    Public CurrentSendingDevice(MMaxBus) As Integer
     Public RcvDataQ As New Queue
     Public ClientDataBuffer As New Queue
     Public DelegSetSystemDeviceFlag As New DelegateSetSystemDevicesFlag(AddressOf SetSystemDeviceFlags)
     Private TerminalSvrList As New ArrayList
     Public DevicePriority(3) As String
-    Public HPrioBuffer(8) As ArrayList
-    Public MPrioBuffer(8) As ArrayList
-    Public LPrioBuffer(8) As ArrayList
-    Public CurrHPrioDev(8) As Integer
-    Public CurrMPrioDev(8) As Integer
-    Public CurrLPrioDev(8) As Integer
+    Public HPrioBuffer(MMaxBus) As ArrayList
+    Public MPrioBuffer(MMaxBus) As ArrayList
+    Public LPrioBuffer(MMaxBus) As ArrayList
+    Public CurrHPrioDev(MMaxBus) As Integer
+    Public CurrMPrioDev(MMaxBus) As Integer
+    Public CurrLPrioDev(MMaxBus) As Integer
     Public UpdateAPBDevice(MMaxDevice) As Boolean
     Public SendCmdUser As String = ""
     Public CmdData As String = ""
@@ -111,13 +111,13 @@ Partial Module MSvr2
     Public CurrentCmd6 As String = ""
     Public CurrentCmd7 As String = ""
     Public CurrentCmd8 As String = ""
-    Public sPortOpen(8) As Boolean
+    Public sPortOpen(MMaxBus) As Boolean
     ''' <summary>
     ''' Each entry must be created before ResetDeviceInUsed or PopulateDeviceList calls Clear or Add
     ''' on it; it holds unit numbers 1..16 within its bus.
     ''' </summary>
-    Friend BusUnitNo(8) As ArrayList
-    Friend LACDeviceVersion(8, 16) As String
+    Friend BusUnitNo(MMaxBus) As ArrayList
+    Friend LACDeviceVersion(MMaxBus, 16) As String
 
 #End Region
 
