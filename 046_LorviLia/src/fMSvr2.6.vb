@@ -94,10 +94,9 @@ Partial Public Class fMSvr2
                     If sBusCard <> "00" Then
                         MSvr2.RetrievePhysicalUnitAndBus(Mid(SysCommand, 4), Bus, Dev)
                         If CDbl(sAutoScan) = 1 Then ' In store server
-                            Dim L_sCmd As String = ""
                             ' The command is "$", the device number padded to two digits, then
                             ' GetDevInfoCmd, so device 7 gives "$07" plus that text.
-                            L_sCmd = "$" & Dev.ToString.PadLeft(2, "0") & GetDevInfoCmd()
+                            Dim L_sCmd As String = "$" & Dev.ToString.PadLeft(2, "0") & GetDevInfoCmd()
                             SendDeviceCommandCOM(Bus, L_sCmd)
                         ElseIf CDbl(sAutoScan) = 2 Then ' Queue from client
                             Dim Address, IPnPort As String
