@@ -39,7 +39,7 @@ Partial Public Class Startup
     Private bSystemShutDown As Boolean
 
     '// Convert time to system time format
-    Private m As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
+    Private UsDateFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
     '// A backup operation is in progress when the timer is ticking
     Private bBackingUP As Boolean = False
     Private bPurging As Boolean = False
@@ -470,7 +470,7 @@ Partial Public Class Startup
             Me.BeginInvoke(d)
         Else
             '// Convert time to system time format
-            Dim m As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
+            Dim UsDateFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
             '// Check the configurtation file
             Dim ConfigFileExist As Boolean = My.Computer.FileSystem.FileExists(Application.StartupPath & "\StartUp.xml")
             Try
@@ -505,7 +505,7 @@ Partial Public Class Startup
                 ' takes today's date, and only the time is shown.
                 TransBackupTime = Mid(BackupTime, 1, 2) & ":" & Mid(BackupTime, 3, 2)
                 LastBackup = myStartUp.LORVARENSolutionLastBackup
-                dtpTime_Backup.Value = Convert.ToDateTime(TransBackupTime, m)
+                dtpTime_Backup.Value = Convert.ToDateTime(TransBackupTime, UsDateFormat)
                 ' The stored date is yyyyMMdd and is shown as dd-MM-yyyy. SaveStartUpConfig cuts
                 ' the label back apart by position, so the label must keep exactly this layout.
                 lblLastBackup.Text = Mid(LastBackup, 7, 2) & "-" & Mid(LastBackup, 5, 2) & "-" & Mid(LastBackup, 1, 4)
@@ -536,7 +536,7 @@ Partial Public Class Startup
                 PurgeTime = myStartUp.LORVARENSolutionPurgeTime
                 TransPurgeTime = Mid(PurgeTime, 1, 2) & ":" & Mid(PurgeTime, 3, 2)
                 '// Convert string to time format
-                dtpTime_Purge.Value = Convert.ToDateTime(TransPurgeTime, m)
+                dtpTime_Purge.Value = Convert.ToDateTime(TransPurgeTime, UsDateFormat)
                 LastPurge = myStartUp.LORVARENSolutionLastPurge
                 lblLastPurge.Text = Mid(LastPurge, 7, 2) & "-" & Mid(LastPurge, 5, 2) & "-" & Mid(LastPurge, 1, 4)
 
@@ -546,7 +546,7 @@ Partial Public Class Startup
                 Dim RestartTime, Auto_RestartTime As String
                 RestartTime = myStartUp.LORVARENSolutionAutoRestartTime
                 Auto_RestartTime = Mid(RestartTime, 1, 2) & ":" & Mid(RestartTime, 3, 2)
-                dtpTime_Restart.Value = Convert.ToDateTime(Auto_RestartTime, m)
+                dtpTime_Restart.Value = Convert.ToDateTime(Auto_RestartTime, UsDateFormat)
 
                 If myStartUp.LORVARENSolutionEnableAutoRestart Then
                     tmrAutoRestart.Start()
@@ -577,7 +577,7 @@ Partial Public Class Startup
     '// ------------------------------------------------------
     Private Sub SaveStartUpConfig()
         '// Convert time to system time format
-        Dim m As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
+        Dim UsDateFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
         Dim AutoBackupTime As String = String.Empty
         Dim AutoBackupInterval As String = String.Empty
         Dim AutoBackupFreq As String = String.Empty
@@ -670,7 +670,7 @@ Partial Public Class Startup
             '// Get the start time and last backup date from configuration file
             BackupTime = myStartUp.LORVARENSolutionBackupTime
             '// Convert time to system time format
-            Dim m As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
+            Dim UsDateFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
             LastBackup = myStartUp.LORVARENSolutionLastBackup
             ' Reorders the stored yyyyMMdd into "MM/dd/yyyy" for the en-US parse.
             LastBackup = Mid(LastBackup, 5, 2) & "/" & Mid(LastBackup, 7, 2) & "/" & Mid(LastBackup, 1, 4)
@@ -678,10 +678,10 @@ Partial Public Class Startup
             ' counts as earlier than today in the check below.
             Select Case myStartUp.LORVARENSolutionBackupFrequency
                 Case "Month"
-                    myLastBackupDate = Convert.ToDateTime(LastBackup, m)
+                    myLastBackupDate = Convert.ToDateTime(LastBackup, UsDateFormat)
                     NextDate = myLastBackupDate.AddMonths(myStartUp.LORVARENSolutionBackupInterval)
                 Case "Year"
-                    myLastBackupDate = Convert.ToDateTime(LastBackup, m)
+                    myLastBackupDate = Convert.ToDateTime(LastBackup, UsDateFormat)
                     NextDate = myLastBackupDate.AddYears(myStartUp.LORVARENSolutionBackupInterval)
             End Select
 
@@ -1078,7 +1078,7 @@ Partial Public Class Startup
             LastPurge = myStartUp.LORVARENSolutionLastPurge
             LastPurge = Mid(LastPurge, 5, 2) & "/" & Mid(LastPurge, 7, 2) & "/" & Mid(LastPurge, 1, 4)
             ' Purge always counts its interval in months, whatever the backup frequency is.
-            NextPurgeDate = Convert.ToDateTime(LastPurge, m).AddMonths(myStartUp.LORVARENSolutionPurgeInterval)
+            NextPurgeDate = Convert.ToDateTime(LastPurge, UsDateFormat).AddMonths(myStartUp.LORVARENSolutionPurgeInterval)
             ' Uses the same fixed-width string comparison as the backup check.
             If NextPurgeDate.ToString("yyyyMMdd") < DateTime.Now.ToString("yyyyMMdd") Or (NextPurgeDate.ToString("yyyyMMdd") = DateTime.Now.ToString("yyyyMMdd") And PurgeTime <= DateTime.Now.ToString("HHmm")) Then
                 '// Stop purge timer when it start purging the database
@@ -1179,7 +1179,7 @@ Partial Public Class Startup
     Private Sub tmrAutoRestart_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrAutoRestart.Tick
         Try
             '// Load the current time for auto reset
-            Dim m As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
+            Dim UsDateFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
             Dim CurrentDay As String  '// Current day
             Dim SysTime As String  '// Current time
 
@@ -1189,7 +1189,7 @@ Partial Public Class Startup
             AutoRestartDay = myStartUp.LORVARENSolutionAutoRestartDay
             ' The en-US day name matches the English entries of cboDay_Restart. The comparison is
             ' exact and case-sensitive.
-            CurrentDay = Now.ToString("dddd", m)
+            CurrentDay = Now.ToString("dddd", UsDateFormat)
             SysTime = Now.ToString("HHmm")
 
             If myStartUp.LORVARENSolutionEnableAutoRestart Then
@@ -1306,7 +1306,7 @@ Partial Public Class Startup
         ' Builds "MM/01/yyyy" for the en-US parse, so month 3 becomes "03/01/" followed by the
         ' year.
         strDateFormat = String.Format("{0:00}", nudPMonth.Value) & "/01/" & nudPYear.Value
-        PurgeDate = Convert.ToDateTime(strDateFormat, m)
+        PurgeDate = Convert.ToDateTime(strDateFormat, UsDateFormat)
 
         ' Records are deleted only after a backup to PurgeMAIS_DB succeeds. A manual purge does
         ' not change the saved last-purge date.
@@ -1394,10 +1394,10 @@ Partial Public Class Startup
                 ' the label shows.
                 Select Case myStartUp.LORVARENSolutionBackupFrequency
                     Case "Month"
-                        dtBackupDate = Convert.ToDateTime(LastBackup, m)
+                        dtBackupDate = Convert.ToDateTime(LastBackup, UsDateFormat)
                         NextBackupDate = dtBackupDate.AddMonths(myStartUp.LORVARENSolutionBackupInterval)
                     Case "Year"
-                        dtBackupDate = Convert.ToDateTime(LastBackup, m)
+                        dtBackupDate = Convert.ToDateTime(LastBackup, UsDateFormat)
                         NextBackupDate = dtBackupDate.AddYears(myStartUp.LORVARENSolutionBackupInterval)
                 End Select
                 lblLastBackup.Text = Mid(CurrentLastBackup, 7, 2) & "-" & Mid(CurrentLastBackup, 5, 2) & "-" & Mid(CurrentLastBackup, 1, 4)
@@ -1412,7 +1412,7 @@ Partial Public Class Startup
                 Dim LastPurge As String = myStartUp.LORVARENSolutionLastPurge
                 Dim PurgeTime As String = Date.Today & " " & Mid(myStartUp.LORVARENSolutionPurgeTime, 1, 2) & ":" & Mid(myStartUp.LORVARENSolutionPurgeTime, 3, 2)
                 Dim CurrentLastPurge As String = Mid(LastPurge, 5, 2) & "/" & Mid(LastPurge, 7, 2) & "/" & Mid(LastPurge, 1, 4)
-                Dim dtPurgeDate As DateTime = Convert.ToDateTime(CurrentLastPurge, m)
+                Dim dtPurgeDate As DateTime = Convert.ToDateTime(CurrentLastPurge, UsDateFormat)
                 Dim NextPurgeDate As DateTime = dtPurgeDate.AddMonths(myStartUp.LORVARENSolutionPurgeInterval)
                 chkPurge.Checked = myStartUp.LORVARENSolutionEnablePurge
                 pnlPurge.Enabled = myStartUp.LORVARENSolutionEnablePurge
@@ -1438,7 +1438,7 @@ Partial Public Class Startup
                 cboDay_Restart.SelectedItem = Trim(RestartDay.ToString)
                 RestartTime = myStartUp.LORVARENSolutionAutoRestartTime
                 Auto_RestartTime = Mid(RestartTime, 1, 2) & ":" & Mid(RestartTime, 3, 2)
-                dtpTime_Restart.Value = Convert.ToDateTime(Auto_RestartTime, m)
+                dtpTime_Restart.Value = Convert.ToDateTime(Auto_RestartTime, UsDateFormat)
                 ' The manual purge picks reset to January of the current year each time the form
                 ' is shown. That cut-off removes everything up to the end of the previous year.
                 nudPMonth.Value = 1
