@@ -765,8 +765,8 @@ Partial Public Class Startup
                 ' A rejected restart time stops the whole save, so none of the other settings on
                 ' the form are saved either.
                 MsgBox("The restart computer timer cannot between 12:00AM and 03:00AM", MsgBoxStyle.Exclamation, "MAIS Startup Configuration")
-                Dim strday As String = myStartUp.LORVARENSolutionAutoRestartTime
-                dtpTime_Restart.Text = Mid(strday, 1, 2) & ":" & Mid(strday, 3, 2)
+                Dim SavedRestartTime As String = myStartUp.LORVARENSolutionAutoRestartTime
+                dtpTime_Restart.Text = Mid(SavedRestartTime, 1, 2) & ":" & Mid(SavedRestartTime, 3, 2)
                 Exit Sub
             End If
             '// Save the status into configuration parameter
