@@ -38,8 +38,6 @@ Partial Public Class fMSvrSettings
     End Sub
 
     Private Sub fMSvrSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim excp As Exception
-
         CrtAppPath = Application.StartupPath
         Call RetrieveAllSerialPort()
         Try
@@ -66,14 +64,12 @@ Partial Public Class fMSvrSettings
             ' value.
             RsltFormClose = Windows.Forms.DialogResult.Cancel
         Catch ex As Exception
-            excp = ex
-            Call WriteLog(2, "<fMSvrSettings : MyBase.Load> Error : " & excp.Message)
+            Call WriteLog(2, "<fMSvrSettings : MyBase.Load> Error : " & ex.Message)
         End Try
 
     End Sub
 
     Private Sub fMSvrSettings_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim excp As Exception
         Try
             Call SetBusControls()
             If LoadConfigSettings() Then
@@ -91,8 +87,7 @@ Partial Public Class fMSvrSettings
             End If
 
         Catch ex As Exception
-            excp = ex
-            Call WriteLog(2, "<fMSvrSettings : MyBase.Shown> Error : " & excp.Message)
+            Call WriteLog(2, "<fMSvrSettings : MyBase.Shown> Error : " & ex.Message)
         End Try
     End Sub
 
