@@ -46,7 +46,7 @@ Partial Module MProcesses
     Public Sub ProcessCommand1()
 
         Dim DevStr, s() As String
-        Dim TmpVar As Integer
+        Dim CurrBusUnit As Integer
         Dim QUnitNo As Integer
         Dim MPUnitNo As Integer
         ' This local hides the module-level PollSendCmd array, so this method never reads or
@@ -65,7 +65,7 @@ Partial Module MProcesses
         SendTrans = False
         DevStr = ""
         PollSendCmd = False
-        TmpVar = 0
+        CurrBusUnit = 0
         CurrentSendingDevice(1) = 1
 
         While mProcActive
@@ -166,22 +166,22 @@ Partial Module MProcesses
                 End If
 
                 If NewTransFound Then
-                    ' Both flags false means the bus is idle, so the unit at TmpVar can be polled.
+                    ' Both flags false means the bus is idle, so the unit at CurrBusUnit can be polled.
                     ' Sending true with reply false means a reply is still awaited, so neither
                     ' branch runs and the loop waits.
                     If Not SendingCommand(1) And Not ReplyFromDevice(1) Then
                         If BusUnitNo(1).Count > 0 Then
-                            If CheckDeviceInUsed(1, BusUnitNo(1).Item(TmpVar)) Then
+                            If CheckDeviceInUsed(1, BusUnitNo(1).Item(CurrBusUnit)) Then
                                 ' The unit number is written as a two-character address padded
                                 ' with a leading zero, followed by the poll command.
-                                DevStr = GetDeviceCommand(1, ConvertUnitNoDecToHex(BusUnitNo(1).Item(TmpVar)).PadLeft(2, "0") & PollTransactCmd)
+                                DevStr = GetDeviceCommand(1, ConvertUnitNoDecToHex(BusUnitNo(1).Item(CurrBusUnit)).PadLeft(2, "0") & PollTransactCmd)
                                 If DevStr <> "" Then
                                     CurrentSendingDevice(1) = Mid(DevStr, 2, 2)
                                     SendingCommand(1) = True
                                     ReplyFromDevice(1) = False
                                     PollSendCmd = True
                                     ' If the bus buffer rejects the poll, the flags are cleared
-                                    ' and TmpVar is left alone, so the same unit is polled again
+                                    ' and CurrBusUnit is left alone, so the same unit is polled again
                                     ' on the next pass.
                                     If Not InsertIntoBusBuffer(1, DevStr) Then
                                         SendingCommand(1) = False
@@ -191,19 +191,19 @@ Partial Module MProcesses
                                 Else
                                     PollSendCmd = False
                                     ' Units that are not in use, or have no command string, are
-                                    ' skipped. TmpVar wraps to 0 after the last unit on the bus.
-                                    If TmpVar >= BusUnitNo(1).Count - 1 Then
-                                        TmpVar = 0
+                                    ' skipped. CurrBusUnit wraps to 0 after the last unit on the bus.
+                                    If CurrBusUnit >= BusUnitNo(1).Count - 1 Then
+                                        CurrBusUnit = 0
                                     Else
-                                        TmpVar += 1
+                                        CurrBusUnit += 1
                                     End If
                                 End If
-                            Else 'Else of If CheckDeviceInUsed(1, BusUnitNo(1).Item(TmpVar)) Then
+                            Else 'Else of If CheckDeviceInUsed(1, BusUnitNo(1).Item(CurrBusUnit)) Then
                                 PollSendCmd = False
-                                If TmpVar >= BusUnitNo(1).Count - 1 Then
-                                    TmpVar = 0
+                                If CurrBusUnit >= BusUnitNo(1).Count - 1 Then
+                                    CurrBusUnit = 0
                                 Else
-                                    TmpVar += 1
+                                    CurrBusUnit += 1
                                 End If
                             End If
                         End If
@@ -220,13 +220,13 @@ Partial Module MProcesses
                                 Call InsertIntoBusBuffer(1, DevStr)
                             End If
                         End If
-                        ' While a cold start is flagged for the unit, TmpVar is not advanced, so
+                        ' While a cold start is flagged for the unit, CurrBusUnit is not advanced, so
                         ' the same unit is polled again.
                         If Not DevColdStart(1, MPUnitNo) Then
-                            If TmpVar >= BusUnitNo(1).Count - 1 Then
-                                TmpVar = 0
+                            If CurrBusUnit >= BusUnitNo(1).Count - 1 Then
+                                CurrBusUnit = 0
                             Else
-                                TmpVar += 1
+                                CurrBusUnit += 1
                             End If
                         End If
                         SendingCommand(1) = False
@@ -300,7 +300,7 @@ Partial Module MProcesses
                 PollSendCmd = False
                 ' After any error, all flags are cleared and polling restarts from the first unit
                 ' on the bus.
-                TmpVar = 0
+                CurrBusUnit = 0
             End Try
         End While
     End Sub
@@ -313,7 +313,7 @@ Partial Module MProcesses
         Dim s() As String
         Dim DevStr As String
         Dim CmdBuff As String
-        Dim TmpVar As Integer
+        Dim CurrBusUnit As Integer
         Dim QUnitNo As Integer
         Dim MPUnitNo As Integer
         ' This local hides the module-level PollSendCmd array. Only this local is used here.
@@ -328,7 +328,7 @@ Partial Module MProcesses
         SendTrans = False
         DevStr = ""
         PollSendCmd = False
-        TmpVar = 0
+        CurrBusUnit = 0
         CurrentSendingDevice(2) = 1
 
         While mProcActive
@@ -417,10 +417,10 @@ Partial Module MProcesses
                 If NewTransFound Then
                     If Not SendingCommand(2) And Not ReplyFromDevice(2) Then
                         If BusUnitNo(2).Count > 0 Then
-                            If CheckDeviceInUsed(2, BusUnitNo(2).Item(TmpVar)) Then
+                            If CheckDeviceInUsed(2, BusUnitNo(2).Item(CurrBusUnit)) Then
                                 ' Bus 2 addresses are unit number + 16. For example, list entry 5
                                 ' is sent as address 21 in hex, padded to two characters.
-                                DevStr = GetDeviceCommand(2, ConvertUnitNoDecToHex(BusUnitNo(2).Item(TmpVar) + 16).PadLeft(2, "0") & PollTransactCmd)
+                                DevStr = GetDeviceCommand(2, ConvertUnitNoDecToHex(BusUnitNo(2).Item(CurrBusUnit) + 16).PadLeft(2, "0") & PollTransactCmd)
                                 If DevStr <> "" Then
                                     CurrentSendingDevice(2) = Mid(DevStr, 2, 2)
                                     SendingCommand(2) = True
@@ -433,18 +433,18 @@ Partial Module MProcesses
                                     End If
                                 Else
                                     PollSendCmd = False
-                                    If TmpVar >= BusUnitNo(2).Count - 1 Then
-                                        TmpVar = 0
+                                    If CurrBusUnit >= BusUnitNo(2).Count - 1 Then
+                                        CurrBusUnit = 0
                                     Else
-                                        TmpVar += 1
+                                        CurrBusUnit += 1
                                     End If
                                 End If
-                            Else 'Else of If CheckDeviceInUsed(2, BusUnitNo(2).Item(TmpVar)) Then
+                            Else 'Else of If CheckDeviceInUsed(2, BusUnitNo(2).Item(CurrBusUnit)) Then
                                 PollSendCmd = False
-                                If TmpVar >= BusUnitNo(2).Count - 1 Then
-                                    TmpVar = 0
+                                If CurrBusUnit >= BusUnitNo(2).Count - 1 Then
+                                    CurrBusUnit = 0
                                 Else
-                                    TmpVar += 1
+                                    CurrBusUnit += 1
                                 End If
                             End If
                         End If
@@ -459,12 +459,12 @@ Partial Module MProcesses
                                 Call InsertIntoBusBuffer(2, DevStr)
                             End If
                         End If
-                        ' A flagged cold start keeps TmpVar on the same unit, as on bus 1.
+                        ' A flagged cold start keeps CurrBusUnit on the same unit, as on bus 1.
                         If Not DevColdStart(2, MPUnitNo) Then
-                            If TmpVar >= BusUnitNo(2).Count - 1 Then
-                                TmpVar = 0
+                            If CurrBusUnit >= BusUnitNo(2).Count - 1 Then
+                                CurrBusUnit = 0
                             Else
-                                TmpVar += 1
+                                CurrBusUnit += 1
                             End If
                         End If
                         SendingCommand(2) = False
@@ -526,7 +526,7 @@ Partial Module MProcesses
                 ReplyFromDevice(2) = False
                 PollSendCmd = False
                 ' After any error, polling restarts from the first unit on bus 2.
-                TmpVar = 0
+                CurrBusUnit = 0
             End Try
         End While
 
