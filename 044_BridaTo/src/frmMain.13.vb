@@ -164,7 +164,7 @@ Partial Public Class frmMain
             Dim SecureCliCfg As New LORVARENSecureClientConfig.LORVARENCliParam
             Dim frmLogin As New frmLogin
 
-            Dim endMyProject As Boolean = False
+            Dim VersionCheckDone As Boolean = False
             For Each str As String In My.Application.CommandLineArgs
                 CmdArgs.Add(str)
             Next
@@ -225,9 +225,9 @@ Partial Public Class frmMain
             frmLogin.Initial = True
             MyFirstLogin = True
             ' The version check repeats after a successful update, so the login dialog only opens
-            ' once the schema matches. endMyProject is set before the dialog, so the login is
+            ' once the schema matches. VersionCheckDone is set before the dialog, so the login is
             ' shown once, whatever its result.
-            While Not (endMyProject)
+            While Not (VersionCheckDone)
                 If Not CheckDBVersion() Then
                     Dim myReturn As MsgBoxResult = MsgBox("Database Version or Revision not compatible for this application. " & vbNewLine & "Do you want to update the database now?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, FrmTitle)
                     If myReturn = MsgBoxResult.Yes Then
@@ -236,7 +236,7 @@ Partial Public Class frmMain
                         If Not CheckDBVersion() Then
                             ' DB update failed
                             LoginOK = False
-                            endMyProject = True
+                            VersionCheckDone = True
                             Exit Sub
                         Else
                             ' DB update successfull
@@ -245,11 +245,11 @@ Partial Public Class frmMain
 
                     Else
                         LoginOK = False
-                        endMyProject = True
+                        VersionCheckDone = True
                         Exit Sub
                     End If
                 Else
-                    endMyProject = True
+                    VersionCheckDone = True
                     If frmLogin.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         LoginOK = True
                     Else

@@ -562,21 +562,21 @@ Partial Public Class frmMain
             sCardNo = String.Format("{0:0000000000}", CInt(sCardNo))
         End If
 
-        Dim tb1 As String = "SELECT CardType FROM Cards WHERE CardNo = '" & Replace(sCardNo, "'", "''") & "'"
+        Dim strSQL As String = "SELECT CardType FROM Cards WHERE CardNo = '" & Replace(sCardNo, "'", "''") & "'"
         Dim RSet As New ArrayList
-        Dim cdl() As String = Nothing
+        Dim CardData() As String = Nothing
         Dim sqlConn As New clsDB.clsDatabase
         sqlConn.DBServer = SQL.DBServer
 
         Try
-            If sqlConn.ExecuteSQLQuery(tb1, RSet) = False Then
-                Call LOG.WriteErrLog(0, "frmTempCard - CheckCardType : Failed to retrieve info from Cards table <" & tb1 & ">")
+            If sqlConn.ExecuteSQLQuery(strSQL, RSet) = False Then
+                Call LOG.WriteErrLog(0, "frmTempCard - CheckCardType : Failed to retrieve info from Cards table <" & strSQL & ">")
             Else
                 ' CdType keeps its previous value when the query fails or no card matches.
                 If RSet.Count > 0 Then
                     ' Rows come back as pipe-joined fields, and the first field is the card type.
-                    cdl = Split(RSet(0), "|")
-                    CdType = cdl(0)
+                    CardData = Split(RSet(0), "|")
+                    CdType = CardData(0)
                 End If
             End If
 
