@@ -379,7 +379,7 @@ Partial Public Class frmMain
                 Return Nothing
             End If
 
-            RecordCount = CInt(DBRst.Count)
+            RecordCount = DBRst.Count
 
             If RecordCount > 0 Then
                 Data = Split(DBRst(0), "|")
@@ -416,7 +416,7 @@ Partial Public Class frmMain
                 Return Nothing
             End If
 
-            RecordCount = CInt(DBRst.Count)
+            RecordCount = DBRst.Count
 
             If RecordCount > 0 Then
                 Data = Split(DBRst(0), "|")
@@ -451,7 +451,7 @@ Partial Public Class frmMain
                 Return Nothing
             End If
 
-            RecordCount = CInt(DBRst.Count)
+            RecordCount = DBRst.Count
 
             If RecordCount > 0 Then
                 Data = Split(DBRst(0), "|")
