@@ -129,14 +129,14 @@ Partial Public Class frmMain
                         ' description gets 3 whatever the status bits hold.
                         If strDesc = "Door Force Open Alarm" Or strDesc = "Door Left Open Alarm" Or strDesc = "Zone Alarm" Or strDesc = "Duress Alarm" Or strDesc = "Zone 2 Alarm" Then
 
-                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, 3)
+                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, TxnCategory.Alarm)
 
                         ElseIf strBinaryReader = "1100011" Then
 
                             ' This exact bit pattern gets level 1. It has positions 1 and 2 set,
                             ' so it must be tested before the next branch, which would otherwise
                             ' rate it 2.
-                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, 1)
+                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, TxnCategory.Door)
 
                         ElseIf Mid(strBinaryReader, 6, 1) = 1 Or _
                         Mid(strBinaryReader, 2, 1) = 1 Or _
@@ -146,11 +146,11 @@ Partial Public Class frmMain
 
                             ' Level 2 applies when status position 6, 2 or 1 is set, or when the
                             ' description is one of the listed system or card-maintenance events.
-                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, 2)
+                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, TxnCategory.System)
 
                         Else
 
-                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, 1)
+                            DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, TxnCategory.Door)
 
                         End If
 
@@ -182,7 +182,7 @@ Partial Public Class frmMain
 
                         ' A reader-down notice is always shown at alarm level 3 with no card
                         ' number, and the icon is then set to "X".
-                        DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, 3)
+                        DisplayTransaction(strDate, strTime, strCardNo, strDesc, strName, TxnCategory.Alarm)
 
 
                         UpdateIconStatus(strDeviceCode, Mid(Transaction, 3, 2), "X"c)
@@ -255,7 +255,7 @@ Partial Public Class frmMain
 
                         ' Card add and delete replies are always shown at level 2, including
                         ' time-outs.
-                        DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -293,7 +293,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -323,7 +323,7 @@ Partial Public Class frmMain
 
                         ' Device-level acknowledgements carry no card, so the card column is
                         ' passed empty.
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -348,7 +348,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -373,7 +373,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -398,7 +398,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -423,7 +423,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -448,7 +448,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -475,7 +475,7 @@ Partial Public Class frmMain
 
                         ' The text from position 22 to the end goes to the display as an extra
                         ' column.
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 22)))
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System, Trim(Mid(Transaction, 22)))
 
 
                         ' Display Pulse Lock Release icon in status bar
@@ -503,7 +503,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 22)))
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System, Trim(Mid(Transaction, 22)))
 
 
                         ' Display Pulse Lock Release icon in status bar
@@ -531,7 +531,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -556,7 +556,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -581,7 +581,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -634,7 +634,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -676,7 +676,7 @@ Partial Public Class frmMain
 
                         ' In a 28-character reply, the extra text is only the appended carriage
                         ' return.
-                        DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2, Trim(Mid(Transaction, 28)))
+                        DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, TxnCategory.System, Trim(Mid(Transaction, 28)))
 
 
                     End If
@@ -701,7 +701,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -726,7 +726,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -774,7 +774,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -800,7 +800,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -825,7 +825,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -875,7 +875,7 @@ Partial Public Class frmMain
                         End If
 
                         ' The extra column here starts at position 19, the same as in SSC and SUI.
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 19)))
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System, Trim(Mid(Transaction, 19)))
 
 
                     End If
@@ -924,7 +924,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -950,7 +950,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -976,7 +976,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1001,7 +1001,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1026,7 +1026,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1051,7 +1051,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1096,7 +1096,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1122,7 +1122,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1149,7 +1149,7 @@ Partial Public Class frmMain
 
                         ' The reply carries the padded user after the time, as in CCX; the text from
                         ' position 19, trimmed, goes to the extra column.
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 19)))
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System, Trim(Mid(Transaction, 19)))
 
 
                     End If
@@ -1174,7 +1174,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1199,7 +1199,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1224,7 +1224,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1249,7 +1249,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1274,7 +1274,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1299,7 +1299,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1345,7 +1345,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1370,7 +1370,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
                     End If
@@ -1392,7 +1392,7 @@ Partial Public Class frmMain
                     End If
 
                     ' No card field is parsed here, so the card column is always empty.
-                    DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, 2)
+                    DisplayTransaction(strDate, strTime, strCardNo, strStatus, strName, TxnCategory.System)
 
 
                 Case "RCI"
@@ -1453,7 +1453,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2)
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System)
 
 
 
@@ -1479,7 +1479,7 @@ Partial Public Class frmMain
 
                         End If
 
-                        DisplayTransaction(strDate, strTime, "", strStatus, strName, 2, Trim(Mid(Transaction, 19)))
+                        DisplayTransaction(strDate, strTime, "", strStatus, strName, TxnCategory.System, Trim(Mid(Transaction, 19)))
 
 
                     End If

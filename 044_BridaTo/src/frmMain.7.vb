@@ -37,7 +37,7 @@ Partial Public Class frmMain
     Private Sub CheckDevStatus()
         ' Types 3, 6 and 9 use the menu with two release items, 4, 7 and 10 use the menu without
         ' release, and all others use the single-release menu. DeviceEn mirrors the label shown.
-        If GetControllerType(CurrentDevTag) = 3 Or GetControllerType(CurrentDevTag) = 6 Or GetControllerType(CurrentDevTag) = 9 Then
+        If GetControllerType(CurrentDevTag) = CpDeviceType.CarParkReader Or GetControllerType(CurrentDevTag) = CpDeviceType.ParkingBarrier Or GetControllerType(CurrentDevTag) = CpDeviceType.Transmitter Then
             ' ArrayList.IndexOf matches whole entries, so only an entry exactly equal to tag &
             ' "|0|" marks the device disabled. Any other entry, or no entry, counts as enabled.
             If DevStat.IndexOf(CurrentDevTag & "|0|") >= 0 Then
@@ -51,7 +51,7 @@ Partial Public Class frmMain
                 tsmiMain2_PLRelease2.Enabled = True
                 DeviceEn = True
             End If
-        ElseIf GetControllerType(CurrentDevTag) = 4 Or GetControllerType(CurrentDevTag) = 7 Or GetControllerType(CurrentDevTag) = 10 Then
+        ElseIf GetControllerType(CurrentDevTag) = CpDeviceType.LiftReader Or GetControllerType(CurrentDevTag) = CpDeviceType.LiftButton Or GetControllerType(CurrentDevTag) = CpDeviceType.LiftController Then
             If DevStat.IndexOf(CurrentDevTag & "|0|") >= 0 Then
                 tsmiMain3_DisableOrEnable.Text = "Enable Device"
                 DeviceEn = False
