@@ -32,8 +32,7 @@ Module mCustomisationTables
 
             SqlCmd = New SqlClient.SqlCommand(StrSql, SqlConn)
             If Not SqlCmd.ExecuteNonQuery Then
-                Dim Ans As New MsgBoxResult
-                Ans = MsgBox("Failed to create Car Park Incomplete Processed Data table", MsgBoxStyle.OkOnly, "SQL Setup")
+                MsgBox("Failed to create Car Park Incomplete Processed Data table", MsgBoxStyle.OkOnly, "SQL Setup")
                 ErrCount = ErrCount + 1
                 ' Stop here when the table step fails, because every later ALTER needs the table
                 ' to exist.
@@ -50,8 +49,7 @@ Module mCustomisationTables
             ' A failed column step is shown and counted but does not stop the run, so the other
             ' columns are still tried.
             If Not SqlCmd.ExecuteNonQuery Then
-                Dim Ans As New MsgBoxResult
-                Ans = MsgBox("Failed to alter Car Park Incomplete Processed Data table add Staff No. column", MsgBoxStyle.OkOnly, "SQL Setup")
+                MsgBox("Failed to alter Car Park Incomplete Processed Data table add Staff No. column", MsgBoxStyle.OkOnly, "SQL Setup")
                 ErrCount = ErrCount + 1
             End If
             SqlCmd.Dispose()
@@ -61,8 +59,7 @@ Module mCustomisationTables
             StrSql = Str & "'CardNo') BEGIN ALTER TABLE CP_IncompProcData ADD CardNo nvarchar(12) END"
             SqlCmd = New SqlClient.SqlCommand(StrSql, SqlConn)
             If Not SqlCmd.ExecuteNonQuery Then
-                Dim Ans As New MsgBoxResult
-                Ans = MsgBox("Failed to alter Car Park Incomplete Processed Data table add Card No. column", MsgBoxStyle.OkOnly, "SQL Setup")
+                MsgBox("Failed to alter Car Park Incomplete Processed Data table add Card No. column", MsgBoxStyle.OkOnly, "SQL Setup")
                 ErrCount = ErrCount + 1
             End If
             SqlCmd.Dispose()
@@ -72,8 +69,7 @@ Module mCustomisationTables
             StrSql = Str & "'VInTime') BEGIN ALTER TABLE CP_IncompProcData ADD VInTime nvarchar(8) END"
             SqlCmd = New SqlClient.SqlCommand(StrSql, SqlConn)
             If Not SqlCmd.ExecuteNonQuery Then
-                Dim Ans As New MsgBoxResult
-                Ans = MsgBox("Failed to alter Car Park Incomplete Processed Data table add Valid In Time column", MsgBoxStyle.OkOnly, "SQL Setup")
+                MsgBox("Failed to alter Car Park Incomplete Processed Data table add Valid In Time column", MsgBoxStyle.OkOnly, "SQL Setup")
                 ErrCount = ErrCount + 1
             End If
             SqlCmd.Dispose()
@@ -83,8 +79,7 @@ Module mCustomisationTables
             StrSql = Str & "'VOutTime') BEGIN ALTER TABLE CP_IncompProcData ADD VOutTime nvarchar(8) END"
             SqlCmd = New SqlClient.SqlCommand(StrSql, SqlConn)
             If Not SqlCmd.ExecuteNonQuery Then
-                Dim Ans As New MsgBoxResult
-                Ans = MsgBox("Failed to alter Car Park Incomplete Processed Data table add Valid Out Time column", MsgBoxStyle.OkOnly, "SQL Setup")
+                MsgBox("Failed to alter Car Park Incomplete Processed Data table add Valid Out Time column", MsgBoxStyle.OkOnly, "SQL Setup")
                 ErrCount = ErrCount + 1
             End If
             SqlCmd.Dispose()
@@ -94,8 +89,7 @@ Module mCustomisationTables
             StrSql = Str & "'Status') BEGIN ALTER TABLE CP_IncompProcData ADD Status nvarchar(1) END"
             SqlCmd = New SqlClient.SqlCommand(StrSql, SqlConn)
             If Not SqlCmd.ExecuteNonQuery Then
-                Dim Ans As New MsgBoxResult
-                Ans = MsgBox("Failed to alter Car Park Incomplete Processed Data table add Status column", MsgBoxStyle.OkOnly, "SQL Setup")
+                MsgBox("Failed to alter Car Park Incomplete Processed Data table add Status column", MsgBoxStyle.OkOnly, "SQL Setup")
                 ErrCount = ErrCount + 1
             End If
             SqlCmd.Dispose()
@@ -105,8 +99,7 @@ Module mCustomisationTables
             StrSql = Str & "'Remarks') BEGIN ALTER TABLE CP_IncompProcData ADD Remarks nvarchar(50) END"
             SqlCmd = New SqlClient.SqlCommand(StrSql, SqlConn)
             If Not SqlCmd.ExecuteNonQuery Then
-                Dim Ans As New MsgBoxResult
-                Ans = MsgBox("Failed to alter Car Park Incomplete Processed Data table add remark column", MsgBoxStyle.OkOnly, "SQL Setup")
+                MsgBox("Failed to alter Car Park Incomplete Processed Data table add remark column", MsgBoxStyle.OkOnly, "SQL Setup")
                 ErrCount = ErrCount + 1
             End If
             SqlCmd.Dispose()
