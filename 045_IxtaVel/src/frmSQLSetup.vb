@@ -32,7 +32,7 @@ Partial Public Class frmSQLSetup
 
         ' This uses SQL Server authentication with the entered administrator login, starting in
         ' master, because the logins and the database are created from there.
-        strConnDataBaseTrial = "SERVER=" & cbo_SvrName.Text.ToString.Trim & ";DATABASE=Master;USER ID=" & txt_Slogin.Text & ";Password=" & txt_Spwd.Text & ";Trusted_Connection=False;MultipleActiveResultSets=True;"
+        strConnDataBaseTrial = "SERVER=" & cbo_SvrName.Text.Trim & ";DATABASE=Master;USER ID=" & txt_Slogin.Text & ";Password=" & txt_Spwd.Text & ";Trusted_Connection=False;MultipleActiveResultSets=True;"
         SqlConn = New SqlConnection(strConnDataBaseTrial)
         Dim ResultCmd As String = ""
 
