@@ -25,8 +25,8 @@ Public Class frmLogout
         CheckLogoutDetails()
     End Sub
 
-    Sub SetLogout(ByVal a As Char)
-        Select Case a
+    Sub SetLogout(ByVal mode As Char)
+        Select Case mode
             Case "L"c
                 Me.Text = "Logout System"
                 BtnLogout.Text = "Logout"
