@@ -229,8 +229,7 @@ Partial Public Class frmMain
             ' shown once, whatever its result.
             While Not (VersionCheckDone)
                 If Not CheckDBVersion() Then
-                    Dim myReturn As MsgBoxResult = MsgBox("Database Version or Revision not compatible for this application. " & vbNewLine & "Do you want to update the database now?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, FrmTitle)
-                    If myReturn = MsgBoxResult.Yes Then
+                    If MsgBox("Database Version or Revision not compatible for this application. " & vbNewLine & "Do you want to update the database now?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, FrmTitle) = MsgBoxResult.Yes Then
                         ' Perform DB update
                         Call PerformDBUpdate()
                         If Not CheckDBVersion() Then
