@@ -596,7 +596,7 @@ Public Class Form1
     Private Delegate Sub updatetxt(ByVal msg As String)
 
 
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles btnSendDirect.Click
+    Private Sub btnSendDirect_Click(sender As System.Object, e As System.EventArgs) Handles btnSendDirect.Click
         Dim SendCmd As String
         Dim Msg As String = ""
         Dim I As Integer
