@@ -509,11 +509,11 @@ Public Class Form1
     Private Sub AutoPollTrans()
         Dim Cmd As String
         Dim WhichType As Integer
-        Dim bP As Boolean
+        Dim bPollSent As Boolean
         Try
 
             Cmd = ""
-            bP = False
+            bPollSent = False
             WhichType = 1
 
             ' Alternates poll ("1PT", WhichType 1) and move pointer ("1MP", WhichType 2), starting
@@ -525,15 +525,15 @@ Public Class Form1
                     bSend = False
                     RcvRep = False
                     Windows.Forms.Application.DoEvents()
-                    If bP = True Then
+                    If bPollSent = True Then
                         '$1MP\r
                         Cmd = "$" + String.Format("{0:00}", nudUnitNo.Value) + "1MP" + Chr(13)
-                        bP = False
+                        bPollSent = False
                         WhichType = 2
                     Else
                         '$1PT\r
                         Cmd = "$" + String.Format("{0:00}", nudUnitNo.Value) + "1PT" + Chr(13)
-                        bP = True
+                        bPollSent = True
                         WhichType = 1
                     End If
 
