@@ -166,7 +166,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnSndData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSndData.Click
-        Dim SendCmd As String = "$" + String.Format("{0:00}", nudUnitNo.Value) + txtMsgSnd.Text + Chr(13)
+        Dim SendCmd As String
         Dim Msg As String = ""
         Dim I As Integer
         ' Frame is "$", the unit number as two digits, the protocol command, the data, the
