@@ -171,7 +171,7 @@ Partial Public Class fCPark
         PopulateDataGrid(SearchCar)
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_Save.Click
+    Private Sub tsbtnCP_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_Save.Click
         SaveCPData()
     End Sub
     Private Sub tsbtnCP_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCP_Close.Click
