@@ -36,7 +36,7 @@ Public Class frmProcessIncompleteRecords
     ''' Keeps the range inside one month, with the start day not after the end day. Setting the
     ''' other picker fires this handler again, which then finds the pair consistent and stops.
     ''' </summary>
-    Private Sub dtpdtpRange_SDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpRange_SDate.ValueChanged, dtpRange_EDate.ValueChanged
+    Private Sub dtpRange_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpRange_SDate.ValueChanged, dtpRange_EDate.ValueChanged
         Dim myFormatInfo As Globalization.DateTimeFormatInfo = _
                 New Globalization.CultureInfo("en-US", False).DateTimeFormat
         Dim MaxDate As String
