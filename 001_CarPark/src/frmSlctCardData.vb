@@ -137,7 +137,7 @@ Public Class frmSlctCardData
         Dim scnDB As New clsDB.clsDatabase
         scnDB.DBServer = DBPath
         Dim sSQL As String
-        Dim CastLot As String
+        Dim ExpiryDate As String
         Dim Now As Date
         Dim DateIssued As String
 
@@ -164,7 +164,7 @@ Public Class frmSlctCardData
 
                 ' Adding 100000 to the eight-digit yyyyMMdd number raises the year part by ten and
                 ' leaves month and day as they are. The sum fits in Integer and is stored as text.
-                CastLot = CInt(DateIssued) + 100000 'set the initial cast lot number
+                ExpiryDate = CInt(DateIssued) + 100000 'set the initial expiry date
                 sSQL = Nothing
 
                 ' List mode also comes through here, because rbtnCard_CP starts checked. Both
@@ -172,16 +172,16 @@ Public Class frmSlctCardData
                 If rbtnCard_CP.Checked = True Then
                     ' The COUNT guard turns a card already in CP_Card into a no-op, so a range may
                     ' include registered cards. VALUES is positional and must follow CP_Card's
-                    ' column order: card, issue date, cast lot, four blanks, '0', dept tag, '0',
+                    ' column order: card, issue date, expiry date, four blanks, '0', dept tag, '0',
                     ' '0'.
                     sSQL = "IF (SELECT COUNT(*) FROM CP_Card WHERE CardNo = '" & Replace(CardNo.Trim(), "'", "''") & "')=0 BEGIN " & _
-                        "INSERT INTO CP_Card VALUES ('" & Replace(CardNo, "'", "''") & "', '" & DateIssued & "', '" & CastLot & "', ' ', ' ', ' ', ' ', '0', '" & Replace(DeptTag, "'", "''") & "', '0', '0') " & _
+                        "INSERT INTO CP_Card VALUES ('" & Replace(CardNo, "'", "''") & "', '" & DateIssued & "', '" & ExpiryDate & "', ' ', ' ', ' ', ' ', '0', '" & Replace(DeptTag, "'", "''") & "', '0', '0') " & _
                         "END"
 
 
                 ElseIf rbtnName_CP.Checked = True Then
                     sSQL = "IF (SELECT COUNT(*) FROM CP_Card WHERE CardNo = '" & Replace(CardNo.Trim(), "'", "''") & "')=0 BEGIN " & _
-                        "INSERT INTO CP_Card VALUES ('" & Replace(CardNo, "'", "''") & "', '" & DateIssued & "', '" & CastLot & "', ' ', ' ', ' ', ' ', '0', '" & Replace(DeptTag, "'", "''") & "', '0', '0') " & _
+                        "INSERT INTO CP_Card VALUES ('" & Replace(CardNo, "'", "''") & "', '" & DateIssued & "', '" & ExpiryDate & "', ' ', ' ', ' ', ' ', '0', '" & Replace(DeptTag, "'", "''") & "', '0', '0') " & _
                         "END"
                 End If
 
