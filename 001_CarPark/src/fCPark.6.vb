@@ -131,7 +131,7 @@ Partial Public Class fCPark
         Dim now() As String = {Nothing, txtCP_CardNo.Text.Trim, txtCP_Desc.Text.Trim, txtCP_LotNo.Text.Trim, _
                                CarAt(0), CarAt(1), CarAt(2), dtpCP_SDate.Value.ToString("yyyyMMdd"), dtpCP_EDate.Value.ToString("yyyyMMdd")}
         For i As Integer = 1 To 8
-            If now(i) <> CStr(If(CurrentValues(i), "")) Then
+            If now(i) <> If(CurrentValues(i), "") Then
                 ChangedIndex = i
                 Return True
             End If

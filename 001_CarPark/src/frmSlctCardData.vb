@@ -239,7 +239,7 @@ Public Class frmSlctCardData
 
             ElseIf cbbSelOp_CP.SelectedIndex = 1 Then
                 If rbtnCard_CP.Checked = True Then
-                    If MsgBox("Are you sure you want to save the card in this range ? <" + cbbCardS_CP.Text.ToString() + "> to <" + cbbCardE_CP.Text.ToString() + "> ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    If MsgBox("Are you sure you want to save the card in this range ? <" + cbbCardS_CP.Text + "> to <" + cbbCardE_CP.Text + "> ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                         ' The range is inclusive. Typed text that matches no item leaves
                         ' SelectedIndex at -1, and aCard(-1) then throws into the Catch below.
@@ -254,7 +254,7 @@ Public Class frmSlctCardData
 
 
                 ElseIf rbtnName_CP.Checked = True Then
-                    If MsgBox("Are you sure you want to save the car park card in this range? <" + cbbNameS_CP.Text.ToString() + "> to <" + cbbNameE_CP.Text.ToString() + "> ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    If MsgBox("Are you sure you want to save the car park card in this range? <" + cbbNameS_CP.Text + "> to <" + cbbNameE_CP.Text + "> ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                         For i = cbbNameS_CP.SelectedIndex To cbbNameE_CP.SelectedIndex
                             InsertCPInfo(aCard(i), aName(i), aDeptTag(i))
