@@ -566,8 +566,8 @@ Partial Public Class frmCards
 
         Try
             Dim wiegand26CardSplit() As String = Wiegand26Cardno.Split("|"c)            'Split wiegand card No
-            Dim card16bit As String = Convert.ToString(CLng(wiegand26CardSplit(0).ToString.Trim), 16) 'Convert wiegand 26 facility code to 16bit
-            Dim card32bit As String = Convert.ToString(CLng(wiegand26CardSplit(1).ToString.Trim), 16) 'Convert wiegand 26 card code to 32bit
+            Dim card16bit As String = Convert.ToString(CLng(wiegand26CardSplit(0).Trim), 16) 'Convert wiegand 26 facility code to 16bit
+            Dim card32bit As String = Convert.ToString(CLng(wiegand26CardSplit(1).Trim), 16) 'Convert wiegand 26 card code to 32bit
 
             ' With input from ConvertMifareToWiegand26 the hex card code has at most 4 digits, so
             ' this branch always pads it to 4.

@@ -377,7 +377,7 @@ Partial Public Class frmCards
                     ' the stored form, e.g. "123" becomes "0000000123". A non-numeric or too-large
                     ' entry makes CLng throw, which is logged and ends the save.
                     txtCards_CardNo.Text = String.Format("{0:0000000000}", CLng(txtCards_CardNo.Text))
-                    If CDbl(txtCards_CardNo.Text) > CDbl(16777215) Then ' 16777215 = maximum 24-bit value
+                    If CDbl(txtCards_CardNo.Text) > 16777215 Then ' 16777215 = maximum 24-bit value
                         MsgBox("Please enter 24-bit card number.")
                         Exit Sub
                     End If
