@@ -362,7 +362,7 @@ Partial Public Class frmCards
 
     Private Sub EnableMyKadBtn()
         Dim LORVARENSecCli As New LORVARENSecureClientConfig
-        Dim LORVARENClientParam As New LORVARENSecureClientConfig.LORVARENCliParam
+        Dim LORVARENClientParam As LORVARENSecureClientConfig.LORVARENCliParam
 
         LORVARENClientParam = LORVARENSecCli.LoadConfigParam(Application.StartupPath)
         ' The button shows only when the setting is -1, which is True stored as a VB integer. Any

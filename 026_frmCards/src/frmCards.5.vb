@@ -323,7 +323,7 @@ Partial Public Class frmCards
                     tsbtnPersonnel_Cancel.Enabled = True
 
                     Dim oLORVARENSecureClientConfig As New LORVARENSecureClientConfig
-                    Dim tLORVARENSecureClientConfig As New LORVARENSecureClientConfig.LORVARENCliParam
+                    Dim tLORVARENSecureClientConfig As LORVARENSecureClientConfig.LORVARENCliParam
 
                     ' The configuration is reread from the startup folder on every entry to N or
                     ' E. Any nonzero EnableMyCardReader shows the card reader button.
@@ -378,7 +378,7 @@ Partial Public Class frmCards
                     tsbtnPersonnel_Cancel.Enabled = True
 
                     Dim oLORVARENSecureClientConfig As New LORVARENSecureClientConfig
-                    Dim tLORVARENSecureClientConfig As New LORVARENSecureClientConfig.LORVARENCliParam
+                    Dim tLORVARENSecureClientConfig As LORVARENSecureClientConfig.LORVARENCliParam
 
                     tLORVARENSecureClientConfig = oLORVARENSecureClientConfig.LoadConfigParam(Application.StartupPath)
 
