@@ -560,7 +560,7 @@ Partial Public Class frmCards
 
     End Sub
 
-    Private Sub DateExtensionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDateExp_Cards.Click
+    Private Sub tsbtnDateExp_Cards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDateExp_Cards.Click
         Dim CardsDateExtension As New frmExtension.frmExtDate
 
         CardsDateExtension.DBPath = DBPath
