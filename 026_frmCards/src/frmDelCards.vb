@@ -375,8 +375,8 @@ Public Class frmDelCards
 
                 ' Me.Owner is cast to frmCards, so the form has to be shown with such an owner.
                 ' Otherwise the refresh throws and the exception is only logged.
-                Dim form4 As frmCards = Me.Owner
-                form4.PopulateCardGrid(Condition)
+                Dim CardsForm As frmCards = Me.Owner
+                CardsForm.PopulateCardGrid(Condition)
 
             End If
 
@@ -750,9 +750,9 @@ Public Class frmDelCards
                     dgvRmvPersonnel_Info.Enabled = True
                 End If
 
-                Dim form4 As frmCards = Me.Owner
+                Dim CardsForm As frmCards = Me.Owner
 
-                form4.PopulatePersonnelGrid(Condition)
+                CardsForm.PopulatePersonnelGrid(Condition)
 
             End If
 
@@ -1159,9 +1159,9 @@ Public Class frmDelCards
                     dgvRmvDept_Info.Enabled = True
                 End If
 
-                Dim form4 As frmCards = Me.Owner
+                Dim CardsForm As frmCards = Me.Owner
 
-                form4.PopulateDeptDataGrid(Condition)
+                CardsForm.PopulateDeptDataGrid(Condition)
 
             End If
 
@@ -1524,9 +1524,9 @@ Public Class frmDelCards
                     dgvRmvPost_Info.Enabled = True
                 End If
 
-                Dim form4 As frmCards = Me.Owner
+                Dim CardsForm As frmCards = Me.Owner
 
-                form4.PopulateDataGridPosition(Condition)
+                CardsForm.PopulateDataGridPosition(Condition)
             End If
 
 
@@ -1715,10 +1715,10 @@ Public Class frmDelCards
 
             ' Priorities are copied from the owner on every click so the card commands use the
             ' owner's current values. The owner must be a frmCards.
-            Dim form4 As frmCards = Me.Owner
-            QueuePrioLow = form4.QueuePrioLow
-            QueuePrioMed = form4.QueuePrioMed
-            QueuePrioHigh = form4.QueuePrioHigh
+            Dim CardsForm As frmCards = Me.Owner
+            QueuePrioLow = CardsForm.QueuePrioLow
+            QueuePrioMed = CardsForm.QueuePrioMed
+            QueuePrioHigh = CardsForm.QueuePrioHigh
 
             Dim Process As New frmDelProcess
             ' Any result other than No from frmDelProcess goes on to the tab checks.
