@@ -710,11 +710,11 @@ Public Class frmDelCards
             Dim staffNo As String = Nothing
             Dim j As Integer = 0
             Dim i As Integer
-            Dim j3 As Integer = dgvRmvPersonnel_Info.RowCount - 1
+            Dim LastRow As Integer = dgvRmvPersonnel_Info.RowCount - 1
 
             ' This runs before the RowCount check, so with zero rows Item(0, -1) throws.
             ' BtnDelCards_Click only calls this when the grid has rows.
-            dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, j3)
+            dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, LastRow)
 
             If dgvRmvPersonnel_Info.RowCount > 0 Then
 
@@ -724,12 +724,12 @@ Public Class frmDelCards
 
                 While i >= 0
 
-                    ' CurrentCell is moved to row j3 - j, which equals i on every pass because
+                    ' CurrentCell is moved to row LastRow - j, which equals i on every pass because
                     ' both start at the last row and drop by one. IsPersonnelUsed removes the row
                     ' at CurrentCell.RowIndex, not at i. With only one row left the current cell
                     ' is not reassigned.
                     If dgvRmvPersonnel_Info.RowCount - 1 > 0 Then
-                        dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, j3 - j)
+                        dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, LastRow - j)
                     End If
 
                     ' A refused record stays in the grid but still advances the count, so the bar
@@ -1128,9 +1128,9 @@ Public Class frmDelCards
             Dim DeptTag As String = Nothing
             Dim j As Integer = 0
             Dim i As Integer
-            Dim j3 As Integer = dgvRmvDept_Info.RowCount - 1
+            Dim LastRow As Integer = dgvRmvDept_Info.RowCount - 1
 
-            dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, j3)
+            dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, LastRow)
 
             If dgvRmvDept_Info.Rows.Count > 0 Then
 
@@ -1141,7 +1141,7 @@ Public Class frmDelCards
                 While i >= 0
 
                     If dgvRmvDept_Info.RowCount - 1 > 0 Then
-                        dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, j3 - j)
+                        dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, LastRow - j)
                     End If
                     IsDeptUsed(dgvRmvDept_Info.Item(0, i).Value)
 
@@ -1493,9 +1493,9 @@ Public Class frmDelCards
             Dim PostTag As String = Nothing
             Dim j As Integer = 0
             Dim i As Integer
-            Dim j3 As Integer = dgvRmvPost_Info.RowCount - 1
+            Dim LastRow As Integer = dgvRmvPost_Info.RowCount - 1
 
-            dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, j3)
+            dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, LastRow)
 
             If dgvRmvPost_Info.Rows.Count > 0 Then
 
@@ -1506,7 +1506,7 @@ Public Class frmDelCards
                 While i >= 0
 
                     If dgvRmvPost_Info.RowCount - 1 > 0 Then
-                        dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, j3 - j)
+                        dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, LastRow - j)
                     End If
                     IsPostUsed(dgvRmvPost_Info.Item(0, i).Value)
 
