@@ -24,7 +24,7 @@ Partial Public Class frmCards
         Try
             ' With no rows there is no CurrentRow to read below.
             If dgvCards_CardInfo.RowCount = 0 Then
-                MsgBox("There are no card(s) for deletion!", 48, "MAIS - Cards") : Exit Sub
+                MsgBox("There are no card(s) for deletion!", MsgBoxStyle.Exclamation, "MAIS - Cards") : Exit Sub
             End If
 
             Dim itemList As ArrayList
@@ -40,7 +40,7 @@ Partial Public Class frmCards
             End If
             '//Load Array List with unit no from table Reader
             strResult = "SELECT UnitNo FROM Reader"
-            If DB.ExecuteSQLQuery(strResult, itemList) = False Then MsgBox("Unable load unit number from database", 48, FrmTitle) : Exit Sub
+            If DB.ExecuteSQLQuery(strResult, itemList) = False Then MsgBox("Unable load unit number from database", MsgBoxStyle.Exclamation, FrmTitle) : Exit Sub
 
             ' With no readers no commands are sent, but the database delete still goes ahead.
             If itemList.Count > 0 Then
@@ -91,7 +91,7 @@ Partial Public Class frmCards
             End If
 
             If Not DB.ExecuteSQLCommand(strResult) Then
-                MsgBox("Unable to delete record from database", 48, FrmTitle) : LOG.WriteErrLog(errLev.crtErr, "frmCards - DeleteCardInfo : Failed to delete info from Card table <" & strResult & ">") : Exit Sub
+                MsgBox("Unable to delete record from database", MsgBoxStyle.Exclamation, FrmTitle) : LOG.WriteErrLog(errLev.crtErr, "frmCards - DeleteCardInfo : Failed to delete info from Card table <" & strResult & ">") : Exit Sub
             Else
                 RefreshCardsInfo(2, dgvCards_CardInfo.CurrentRow.Cells(0).Value.ToString)
             End If
@@ -101,7 +101,7 @@ Partial Public Class frmCards
             ' A failure here is only reported. The Cards row is already gone and the steps below
             ' still run.
             If Not DB.ExecuteSQLCommand(strResult) Then
-                MsgBox("Unable to delete card location record from database", 48, FrmTitle)
+                MsgBox("Unable to delete card location record from database", MsgBoxStyle.Exclamation, FrmTitle)
             End If
 
             DeleteCPCard("D"c)
@@ -109,7 +109,7 @@ Partial Public Class frmCards
             '//Create Audit Trail : Card Delete
             AuditTrail(0, 2, dgvCards_CardInfo.CurrentRow.Cells(0).Value.ToString)
 
-            MsgBox("Delete successful", 48, FrmTitle)
+            MsgBox("Delete successful", MsgBoxStyle.Exclamation, FrmTitle)
 
             '//Refresh Personnel Control Info
             SetControl_Card("D"c)
@@ -147,7 +147,7 @@ Partial Public Class frmCards
             ' On failure the stream may hold no image. Image.FromStream then throws, the catch
             ' logs it, and the picture stays cleared.
             If Not DB.ExecuteSQLImage(strQuery, PhotoStrm) Then
-                MsgBox("Unable to load photo from database!", 48, FrmTitle)
+                MsgBox("Unable to load photo from database!", MsgBoxStyle.Exclamation, FrmTitle)
             End If
 
             picCards_CardPhoto.Image = Image.FromStream(PhotoStrm)
@@ -337,7 +337,7 @@ Partial Public Class frmCards
         Try
 
             If Not DB.ExecuteSQLQuery(strResult, Itemlist) Then
-                MsgBox("Unable to retrieve Position information from Personnel", 48, FrmTitle)
+                MsgBox("Unable to retrieve Position information from Personnel", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(errLev.crtErr, "frmCards - IsCardNoUsed : Failed to retrieve info from Cards table <" & strResult & ">")
                 ' A failed query returns False, so the caller cannot tell it apart from an unused
                 ' card number. An exception also ends with False.
@@ -395,7 +395,7 @@ Partial Public Class frmCards
             listResult = New ArrayList
 
             If Not DB.ExecuteSQLQuery(strResult, listResult) Then
-                MsgBox("Unable to count total IMXcess cards", 48, FrmTitle)
+                MsgBox("Unable to count total IMXcess cards", MsgBoxStyle.Exclamation, FrmTitle)
             Else
                 SpiltArg = Split(listResult(0), "|")
                 txtCards_TotalCards.Text = SpiltArg(0)
