@@ -256,8 +256,7 @@ Partial Public Class frmCards
             ' Same hex conversion as in DeleteCPCard. A 24-bit number, at most 16777215 (FFFFFF),
             ' always fits in the six-digit pad, e.g. 4660 becomes "1234" and then "001234".
             If CardDigit = "1" Then
-                Dim f_CardNo As Long = Convert.ToInt64(CardNo)
-                sStr = f_CardNo.ToString("X")
+                sStr = Convert.ToInt64(CardNo).ToString("X")
                 CardNo = sStr
                 If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
             End If

@@ -379,8 +379,7 @@ Partial Public Class frmCards
         ' today is kept. Setting Value raises this event again, but the new value passes the
         ' check, so it does not loop.
         If fCurrentCardMode = "E" Or fCurrentCardMode = "N" Then
-            Dim DateNow As Date = Now
-            Dim DateOnly As Date = DateNow.Date
+            Dim DateOnly As Date = Now.Date
             If DateOnly > dtpCards_ExpDate.Value Then
                 dtpCards_ExpDate.Value = DateOnly.AddDays(1)
             End If

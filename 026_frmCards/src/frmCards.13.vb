@@ -462,8 +462,7 @@ Partial Public Class frmCards
                 Dim d As New DelSoundBuzzer(AddressOf SoundBuzzer)
                 Me.BeginInvoke(d, New Object() {NumberOfBuzzer, WhichEncoder})
             Else
-                Dim i As Integer = mIAcc.SoundBuzzer(NumberOfBuzzer, WhichEncoder)
-                vRet = i
+                vRet = mIAcc.SoundBuzzer(NumberOfBuzzer, WhichEncoder)
             End If
         Catch ex As Exception
         End Try

@@ -499,8 +499,7 @@ Partial Public Class frmCards
                 ExpiryDate = Mid(SpiltArg(3), 3, 6)
 
                 If CardDigit = "1" Then
-                    Dim ConvertCardNo As Int64 = Convert.ToInt64(CardNo)
-                    strCardNo = ConvertCardNo.ToString("X")
+                    strCardNo = Convert.ToInt64(CardNo).ToString("X")
                     If strCardNo.Length < 6 Then strCardNo = strCardNo.PadLeft(6, "0")
                 Else
                     strCardNo = CardNo

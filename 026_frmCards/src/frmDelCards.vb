@@ -293,8 +293,7 @@ Public Class frmDelCards
                         ' digits are not cut. A value that is not a decimal number throws; the
                         ' outer Catch then ends the loop, and the rows not yet reached stay in the
                         ' grid.
-                        Dim Int64Convert As Int64 = Convert.ToInt64(dgvRmvCards_Info.Item(0, i).Value)
-                        CardNo = Int64Convert.ToString("X")
+                        CardNo = Convert.ToInt64(dgvRmvCards_Info.Item(0, i).Value).ToString("X")
                         CardNo = CardNo.PadLeft(6, "0")
                     Else
                         CardNo = dgvRmvCards_Info.Item(0, i).Value
