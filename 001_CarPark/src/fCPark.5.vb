@@ -62,8 +62,7 @@ Partial Public Class fCPark
                         strUnitNo = strTemp(0)
                     End If
 
-                    Dim SndCmdData As String = 3 & "," & strUnitNo & "CAE" & CardNo & "00" & GenerateUserCmdData()
-                    Call SndCmd(SndCmdData)
+                    Call SndCmd(3 & "," & strUnitNo & "CAE" & CardNo & "00" & GenerateUserCmdData())
                 Next
             End If
         Catch ex As Exception
