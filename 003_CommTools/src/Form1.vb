@@ -166,7 +166,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnSndData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSndData.Click
-        Dim SendCmd As String = "$" + String.Format("{0:00}", nudUnitNo.Value) + txtMsgSnd.Text + Chr(13)
+        Dim SendCmd As String
         Dim Msg As String = ""
         Dim I As Integer
         ' Frame is "$", the unit number as two digits, the protocol command, the data, the
@@ -509,11 +509,11 @@ Public Class Form1
     Private Sub AutoPollTrans()
         Dim Cmd As String
         Dim WhichType As Integer
-        Dim bP As Boolean
+        Dim bPollSent As Boolean
         Try
 
             Cmd = ""
-            bP = False
+            bPollSent = False
             WhichType = 1
 
             ' Alternates poll ("1PT", WhichType 1) and move pointer ("1MP", WhichType 2), starting
@@ -525,15 +525,15 @@ Public Class Form1
                     bSend = False
                     RcvRep = False
                     Windows.Forms.Application.DoEvents()
-                    If bP = True Then
+                    If bPollSent = True Then
                         '$1MP\r
                         Cmd = "$" + String.Format("{0:00}", nudUnitNo.Value) + "1MP" + Chr(13)
-                        bP = False
+                        bPollSent = False
                         WhichType = 2
                     Else
                         '$1PT\r
                         Cmd = "$" + String.Format("{0:00}", nudUnitNo.Value) + "1PT" + Chr(13)
-                        bP = True
+                        bPollSent = True
                         WhichType = 1
                     End If
 
@@ -596,7 +596,7 @@ Public Class Form1
     Private Delegate Sub updatetxt(ByVal msg As String)
 
 
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles btnSendDirect.Click
+    Private Sub btnSendDirect_Click(sender As System.Object, e As System.EventArgs) Handles btnSendDirect.Click
         Dim SendCmd As String
         Dim Msg As String = ""
         Dim I As Integer

@@ -256,8 +256,7 @@ Partial Public Class frmCards
             ' Same hex conversion as in DeleteCPCard. A 24-bit number, at most 16777215 (FFFFFF),
             ' always fits in the six-digit pad, e.g. 4660 becomes "1234" and then "001234".
             If CardDigit = "1" Then
-                Dim f_CardNo As Long = Convert.ToInt64(CardNo)
-                sStr = f_CardNo.ToString("X")
+                sStr = Convert.ToInt64(CardNo).ToString("X")
                 CardNo = sStr
                 If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
             End If
@@ -560,7 +559,7 @@ Partial Public Class frmCards
 
     End Sub
 
-    Private Sub DateExtensionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDateExp_Cards.Click
+    Private Sub tsbtnDateExp_Cards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDateExp_Cards.Click
         Dim CardsDateExtension As New frmExtension.frmExtDate
 
         CardsDateExtension.DBPath = DBPath

@@ -293,8 +293,7 @@ Public Class frmDelCards
                         ' digits are not cut. A value that is not a decimal number throws; the
                         ' outer Catch then ends the loop, and the rows not yet reached stay in the
                         ' grid.
-                        Dim Int64Convert As Int64 = Convert.ToInt64(dgvRmvCards_Info.Item(0, i).Value)
-                        CardNo = Int64Convert.ToString("X")
+                        CardNo = Convert.ToInt64(dgvRmvCards_Info.Item(0, i).Value).ToString("X")
                         CardNo = CardNo.PadLeft(6, "0")
                     Else
                         CardNo = dgvRmvCards_Info.Item(0, i).Value
@@ -375,8 +374,8 @@ Public Class frmDelCards
 
                 ' Me.Owner is cast to frmCards, so the form has to be shown with such an owner.
                 ' Otherwise the refresh throws and the exception is only logged.
-                Dim form4 As frmCards = Me.Owner
-                form4.PopulateCardGrid(Condition)
+                Dim CardsForm As frmCards = Me.Owner
+                CardsForm.PopulateCardGrid(Condition)
 
             End If
 
@@ -710,11 +709,11 @@ Public Class frmDelCards
             Dim staffNo As String = Nothing
             Dim j As Integer = 0
             Dim i As Integer
-            Dim j3 As Integer = dgvRmvPersonnel_Info.RowCount - 1
+            Dim LastRow As Integer = dgvRmvPersonnel_Info.RowCount - 1
 
             ' This runs before the RowCount check, so with zero rows Item(0, -1) throws.
             ' BtnDelCards_Click only calls this when the grid has rows.
-            dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, j3)
+            dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, LastRow)
 
             If dgvRmvPersonnel_Info.RowCount > 0 Then
 
@@ -724,12 +723,12 @@ Public Class frmDelCards
 
                 While i >= 0
 
-                    ' CurrentCell is moved to row j3 - j, which equals i on every pass because
+                    ' CurrentCell is moved to row LastRow - j, which equals i on every pass because
                     ' both start at the last row and drop by one. IsPersonnelUsed removes the row
                     ' at CurrentCell.RowIndex, not at i. With only one row left the current cell
                     ' is not reassigned.
                     If dgvRmvPersonnel_Info.RowCount - 1 > 0 Then
-                        dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, j3 - j)
+                        dgvRmvPersonnel_Info.CurrentCell = dgvRmvPersonnel_Info.Item(0, LastRow - j)
                     End If
 
                     ' A refused record stays in the grid but still advances the count, so the bar
@@ -750,9 +749,9 @@ Public Class frmDelCards
                     dgvRmvPersonnel_Info.Enabled = True
                 End If
 
-                Dim form4 As frmCards = Me.Owner
+                Dim CardsForm As frmCards = Me.Owner
 
-                form4.PopulatePersonnelGrid(Condition)
+                CardsForm.PopulatePersonnelGrid(Condition)
 
             End If
 
@@ -1128,9 +1127,9 @@ Public Class frmDelCards
             Dim DeptTag As String = Nothing
             Dim j As Integer = 0
             Dim i As Integer
-            Dim j3 As Integer = dgvRmvDept_Info.RowCount - 1
+            Dim LastRow As Integer = dgvRmvDept_Info.RowCount - 1
 
-            dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, j3)
+            dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, LastRow)
 
             If dgvRmvDept_Info.Rows.Count > 0 Then
 
@@ -1141,7 +1140,7 @@ Public Class frmDelCards
                 While i >= 0
 
                     If dgvRmvDept_Info.RowCount - 1 > 0 Then
-                        dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, j3 - j)
+                        dgvRmvDept_Info.CurrentCell = dgvRmvDept_Info.Item(0, LastRow - j)
                     End If
                     IsDeptUsed(dgvRmvDept_Info.Item(0, i).Value)
 
@@ -1159,9 +1158,9 @@ Public Class frmDelCards
                     dgvRmvDept_Info.Enabled = True
                 End If
 
-                Dim form4 As frmCards = Me.Owner
+                Dim CardsForm As frmCards = Me.Owner
 
-                form4.PopulateDeptDataGrid(Condition)
+                CardsForm.PopulateDeptDataGrid(Condition)
 
             End If
 
@@ -1493,9 +1492,9 @@ Public Class frmDelCards
             Dim PostTag As String = Nothing
             Dim j As Integer = 0
             Dim i As Integer
-            Dim j3 As Integer = dgvRmvPost_Info.RowCount - 1
+            Dim LastRow As Integer = dgvRmvPost_Info.RowCount - 1
 
-            dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, j3)
+            dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, LastRow)
 
             If dgvRmvPost_Info.Rows.Count > 0 Then
 
@@ -1506,7 +1505,7 @@ Public Class frmDelCards
                 While i >= 0
 
                     If dgvRmvPost_Info.RowCount - 1 > 0 Then
-                        dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, j3 - j)
+                        dgvRmvPost_Info.CurrentCell = dgvRmvPost_Info.Item(0, LastRow - j)
                     End If
                     IsPostUsed(dgvRmvPost_Info.Item(0, i).Value)
 
@@ -1524,9 +1523,9 @@ Public Class frmDelCards
                     dgvRmvPost_Info.Enabled = True
                 End If
 
-                Dim form4 As frmCards = Me.Owner
+                Dim CardsForm As frmCards = Me.Owner
 
-                form4.PopulateDataGridPosition(Condition)
+                CardsForm.PopulateDataGridPosition(Condition)
             End If
 
 
@@ -1715,10 +1714,10 @@ Public Class frmDelCards
 
             ' Priorities are copied from the owner on every click so the card commands use the
             ' owner's current values. The owner must be a frmCards.
-            Dim form4 As frmCards = Me.Owner
-            QueuePrioLow = form4.QueuePrioLow
-            QueuePrioMed = form4.QueuePrioMed
-            QueuePrioHigh = form4.QueuePrioHigh
+            Dim CardsForm As frmCards = Me.Owner
+            QueuePrioLow = CardsForm.QueuePrioLow
+            QueuePrioMed = CardsForm.QueuePrioMed
+            QueuePrioHigh = CardsForm.QueuePrioHigh
 
             Dim Process As New frmDelProcess
             ' Any result other than No from frmDelProcess goes on to the tab checks.
