@@ -92,6 +92,7 @@ Public Class ClsDatabaseTests
         Assert.True(db.CreateDropTable(create))
         Assert.False(NewDb().CreateDropTable(insert))
     End Sub
+
     <Fact>
     Public Sub EveryCallGivesItsConnectionBack()
         Dim db As clsDB.clsDatabase = NewDb()
