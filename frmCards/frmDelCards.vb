@@ -1800,8 +1800,8 @@ Public Class frmDelCards
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         Try
-            ' Dispose follows Hide to release the form, and any exception here is ignored.
-            Me.Hide()
+            ' Close comes before Dispose, and any exception here is ignored.
+            Me.Close()
             Me.Dispose()
 
         Catch ex As Exception

@@ -306,6 +306,32 @@ Public Class CardsJobsTests
         End Try
     End Sub
 
+    ' The batch delete's Cancel, pressed inside its modal loop after a card is moved to the removal
+    ' list, leaves the Cards form enabled, and its Close then closes it.
+    <Fact>
+    Public Sub BatchDeleteCancel_LeavesTheCardsFormAnswering()
+        MakeSite()
+        Try
+            CardsTests.AddCardRow("914019")
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String)),
+                  d As New Driver("frmDelCards", Sub(dc)
+                                                     Dim actual = Ctl(Of DataGridView)(dc, "dgvActualCards_Info")
+                                                     actual.CurrentCell = actual.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells(0).Value).Trim = "914019").Cells(0)
+                                                     CardsTests.Invoke(dc, "PicMoveOneToBtm_Click_1", Nothing, EventArgs.Empty)
+                                                     Ctl(Of Button)(dc, "BtnCancel").PerformClick()
+                                                 End Sub)
+                Click(f, "tsbtnDelCard_batch")
+                Assert.True(d.Done)
+                Assert.True(f.Enabled)
+                Click(f, "tsbtnCard_Close")
+                Assert.False(f.Visible)
+            End Using
+            Assert.Equal("914019", Cell("SELECT CardNo FROM Cards WHERE CardNo = '914019'"))
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TemporaryCards_ARangeIsCreatedFromAdvancedCards()
         Cleanup()
