@@ -349,13 +349,15 @@ Public Class frmTempCard
                 MsgBox("Unable to load send card information from database.")
                 LOG.WriteErrLog(ErrorLog.ActivityLog, "frmTempCard - RemoveCard : Failed to retrieve info from Reader table <" & CmdStr & ">")
             Else
-                ' With CardDigit "1" the controllers get the number in hex, e.g. 255 becomes FF.
+                ' With CardDigit "1" the controllers get the number in hex, zero-padded to six
+                ' digits, e.g. 255 becomes 0000FF.
                 ' DbCardNo keeps the original for the SendBit update. A non-numeric number throws
                 ' here, before any command is sent, and the Catch logs it.
                 If CardDigit = "1" Then
                     cardLeng = Convert.ToInt64(CardNo)
                     cardBin = cardLeng.ToString("X")
                     CardNo = cardBin
+                    If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
                 End If
 
                 If InfoFromDB.Count > 0 Then
@@ -366,8 +368,8 @@ Public Class frmTempCard
                             Info(0) = Info(0).PadLeft(3, "0"c)
                         End If
 
-                        ' With unit 7 and hex card FF this gives QueuePrioMed followed by
-                        ' ",007CCDFF".
+                        ' With unit 7 and hex card 0000FF this gives QueuePrioMed followed by
+                        ' ",007CCD0000FF".
                         addr = QueuePrioMed & "," & Info(0) & "CCD" & CardNo
                         SendCmd(addr)
                     Next
@@ -417,6 +419,7 @@ Public Class frmTempCard
                     cardLeng = Convert.ToInt64(CardNo)
                     cardBin = cardLeng.ToString("X")
                     CardNo = cardBin
+                    If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
                 End If
                 If InfoFromDB.Count > 0 Then
                     For i = 0 To InfoFromDB.Count - 1
@@ -428,8 +431,8 @@ Public Class frmTempCard
 
                         ' One add command is sent per reader and access set row: the unit number,
                         ' then the card, PIN and set number with no separators. With unit 7 and
-                        ' card FF the text after the comma starts 007CCAFF, followed by the PIN
-                        ' and set number.
+                        ' card 0000FF the text after the comma starts 007CCA0000FF, followed by
+                        ' the PIN and set number.
                         addr = QueuePrioMed & "," & Info(0) & "CCA" & CardNo & Info(1) & Info(2)
                         SendCmd(addr)
                     Next

@@ -106,4 +106,43 @@ Public Class CardsTests
             Assert.Equal("", Ctl(Of TextBox)(f, "txtPersonnel_StfName").Text)
         End Using
     End Sub
+
+    ' 10-digit mode (CardNumberDigit 1): attach takes user card 914001 off the doors and puts temporary
+    ' card 123456 on, detach the reverse; both go as six hex digits (0DF251, 01E240), as frmCards sends them.
+    <Fact>
+    Public Sub TempCardIn10DigitModeGoesToTheDoorsAsSixHexDigits()
+        MakeDoor()
+        Try
+            Exec("UPDATE SystemInformation SET CardNumberDigit = '1'")
+            Exec("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, PhotoTag, WorkSchd_Set) VALUES ('T14S1', 'T14 Staff One', '', '', '', '1')")
+            AddCardRow("0000914001")
+            AddCardRow("0000123456")
+            Exec("UPDATE Cards SET CardType = 'TMP', StaffNo = '' WHERE CardNo = '0000123456'")
+            Dim sent As New List(Of String)
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes, DialogResult.Yes), f As New frmTempCard.frmTempCard
+                f.DBPath = Server : f.User = "T14User" : f.QueuePrioMed = "3" : f.CStaff = "Staff"
+                f.QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' " : f.QueryCtrlType_MF = " WHERE (ControllerType < 'A%') "
+                f.SendCmd = Sub(s As String) sent.Add(s)
+                f.Show()
+                Dim pick = Sub()
+                               Dim grid = Ctl(Of DataGridView)(f, "dgvTempCard_Info")
+                               Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(r.Cells(0).Value) = "0000914001").Index
+                               grid.CurrentCell = grid.Rows(row).Cells(0)
+                               Invoke(f, "dgvTempCard_Info_CellClick", grid, New DataGridViewCellEventArgs(0, row))
+                           End Sub
+                pick()
+                Assert.True(f.TempCardAttach("0000123456"))
+                pick()
+                Ctl(Of ToolStrip)(f, "ToolStrip1").Items("tsbtnTempCard_Detach").PerformClick()
+            End Using
+            Assert.Equal({"3,141CCD0DF251", "3,141CCA01E240123403", "3,141CCD01E240", "3,141CCA0DF251123403"}, sent.ToArray())
+        Finally
+            Exec("UPDATE SystemInformation SET CardNumberDigit = '0'")
+            Exec("DELETE FROM Cards WHERE CardNo IN ('0000914001', '0000123456')")
+            Exec("DELETE FROM TempCard WHERE CardNo = '0000123456'")
+            Exec("DELETE FROM Personnel WHERE StaffNo = 'T14S1'")
+            Exec("DELETE FROM AuditTrail WHERE SystemUser = 'T14User'")
+            Cleanup()
+        End Try
+    End Sub
 End Class
