@@ -74,7 +74,7 @@ Public Class frmAlarm_Triggered
     Private Function AcknowledgeAlarm(ByVal Index As Integer, ByVal Action As String) As Boolean
         Dim f() As String = lvAlarm.Items(Index).Tag
         If Not RunCommand("INSERT INTO AlarmAcknowledgeList (SDate, STime, DevTag, AlmType, AlmAckUser, AlmActionDesc, AlmFdbackDesc, FeedbackDone) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)", _
-                          f(1), f(2), f(3), f(4), SysUsr, Action, "", "0") Then
+                          f(1), f(2), f(3), CInt(f(4)).ToString, SysUsr, Action, "", "0") Then
             MsgBox("Unable to acknowledge alarm", MsgBoxStyle.OkOnly, FrmTitle)
             Return False
         End If

@@ -41,8 +41,37 @@ Public Class AlarmsTests
         frm.Dispose()
 
         Assert.Empty(Query("SELECT AT_Index FROM AlarmTriggeredList WHERE SDate = '" & TDate & "'"))
-        Assert.Equal({"19990101|101500|TST13|07|tuser|Guard sent||0|"}, Query("SELECT * FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "'"))
+        Assert.Equal({"19990101|101500|TST13|7|tuser|Guard sent||0|"}, Query("SELECT * FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "'"))
         Assert.Equal(1, checked)
+    End Sub
+
+    <Fact>
+    Public Sub Triggered_AcknowledgedAlarm_IsArchivedByItsType()
+        Exec("INSERT INTO AlarmTriggeredList VALUES ('T1310000', '" & TDate & "', '101500', 'TST13', '07', '')")
+        Exec("INSERT INTO AlarmTriggeredList VALUES ('T1310001', '" & TDate & "', '111500', 'TST13', '08', '')")
+        Dim pop As New frmAlarm_Triggered.frmAlarm_Triggered
+        pop.DBPath = DB : pop.SysUsr = "tuser"
+        pop.Show()
+        Dim lv As ListView = Ctl(pop, "lvAlarm")
+        For n As Integer = 1 To 2
+            lv.SelectedItems.Clear()
+            lv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "TST13").Selected = True
+            CType(Ctl(pop, "btnAck"), Button).PerformClick()
+        Next
+        pop.Dispose()
+
+        Dim frm As New frmAlarm_Ack.frmAlarm_Ack
+        frm.DBPath = DB : frm.SysUsr = "archiver" : frm.QueryCtrlType_MF = ""
+        frm.Show()
+        WithDialogs(Sub() CType(Ctl(frm, "btnArchive"), Button).PerformClick(), DialogResult.Yes,
+                    Sub(dlg)
+                        CType(Ctl(dlg, "chkAlarmType"), CheckBox).Checked = True
+                        CType(Ctl(dlg, "chklstAlarmType"), CheckedListBox).SetItemChecked(0, True)
+                        CType(Ctl(dlg, "btnStart"), Button).PerformClick()
+                    End Sub)
+        frm.Dispose()
+        Assert.Equal({"101500|"}, Query("SELECT STime FROM AlarmArchive WHERE SDate = '" & TDate & "'"))
+        Assert.Equal({"111500|"}, Query("SELECT STime FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "'"))
     End Sub
 
     <Fact>
