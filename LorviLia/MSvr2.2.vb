@@ -244,8 +244,9 @@ Partial Module MSvr2
                     Monitor.Exit(CommandQ)
                 End Try
                 ' Each reader adds a 100 ms pause, so 20 readers hold this loop about 2 seconds.
-                ' DoEvents keeps the form's message loop running during that time.
-                System.Windows.Forms.Application.DoEvents()
+                ' On the window's thread DoEvents keeps the form's message loop running during that
+                ' time; the card command thread only pauses.
+                If System.Windows.Forms.Application.MessageLoop Then System.Windows.Forms.Application.DoEvents()
                 System.Threading.Thread.Sleep(100)
             Next
         End If

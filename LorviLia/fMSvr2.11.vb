@@ -536,9 +536,6 @@ Partial Public Class fMSvr2
                     Case 8
                         pboSend8.BackColor = Color.Black
                 End Select
-                ' Runs pending window messages so the indicator and status changes are processed.
-                ' Event handlers can run inside this call.
-                Application.DoEvents()
             End If
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : SendDeviceCommandTCP> Error : " + ex.Message + Command + ", IP " + mTCP(WhichTCP).HostIP)
@@ -609,9 +606,6 @@ Partial Public Class fMSvr2
                 End If
 
                 j += 1
-                ' Messages are run once per listed unit, so a long list keeps the window
-                ' responsive.
-                Application.DoEvents()
             Next
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : BroadcastCommandTCP> Error : " + ex.Message)

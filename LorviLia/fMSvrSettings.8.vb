@@ -53,7 +53,6 @@ Partial Public Class fMSvrSettings
                     Monitor.Exit(MSvr2.CommandQ)
                 End Try
                 ' Each reader adds a 100 ms pause, so 50 readers hold this call about 5 seconds.
-                Application.DoEvents()
                 Threading.Thread.Sleep(100)
             Next
         End If

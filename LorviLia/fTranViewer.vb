@@ -101,7 +101,6 @@ Public Class fTranViewer
                 If MSvr2.MSvrCfgParam.AutoSaveDebugLog Then ExportToFile()
                 BufferTrans.Clear()
             End If
-            Application.DoEvents()
             Thread.Sleep(50)
         Loop
     End Sub

@@ -28,8 +28,8 @@ Partial Module MProcesses
         ' InsertTransactionToFile.
         OpenTransactionFile()
 
-        ' The flag is cleared before the pass, so a restore requested while this pass runs
-        ' (DoEvents lets handlers run) is kept for the next call.
+        ' The flag is cleared before the pass, so a restore requested while this pass runs is kept
+        ' for the next call.
         Dim bRestore As Boolean = bPerformRestoreTransFromFile
         bPerformRestoreTransFromFile = False
 
@@ -70,8 +70,6 @@ Partial Module MProcesses
                             End If
                         End If
 
-                        Application.DoEvents()
-
                     Next I
 
                     ' The stream holds data.csv open, so it must be closed before MoveFile. After
@@ -105,8 +103,6 @@ Partial Module MProcesses
 
             strmWriter.WriteLine(TransactionRecord)
             strmWriter.Flush()
-
-            Application.DoEvents()
 
         Catch exp As Exception
             MLog.WriteLog(2, "<MProcesses : InsertTransactionToFile> Error : " & exp.Message)

@@ -185,4 +185,52 @@ Public Class ServerJobsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TraceViewerTakesLinesWhileTheServerPolls()
+        ' A scroll of the viewer's list waits for its own X event (NoExpose). The server polls three doors of the
+        ' controller stand-in, so its bus threads and the viewer's own thread run beside the window's thread; one
+        ' that reads the X connection can take that event, and the window's thread then waits for good.
+        Dim sim As New ControllerSim.Simulator()
+        sim.Add("127.0.0.63=1:01,2:01,3:01")
+        sim.Start()
+        Dim Saved As String = Nothing, added As Integer, listed As Boolean, swiped As String = Nothing
+        Dim ui As New Threading.Thread(Sub()
+                                           Dim f = ServerFeaturesTests.NewServerWindow(Saved)
+                                           MSvr2.DBCommand("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('T63TS', '127.0.0.63', '')")
+                                           For Each Unit In {"01", "02", "03"}
+                                               ServerTerminalServerTests.AddReader("T63D" & Unit, Unit, "T63TS")
+                                           Next
+                                           f.Show()        ' its Shown starts the server
+                                           Pump(Function() f.txtCommStat.Text = "Active", 20)
+                                           Dim v = CType(GetType(fMSvr2).GetField("fTrView", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), fTranViewer)
+                                           v.Show(f)
+                                           For added = 1 To 1000
+                                               v.DisplayTrans("<T63> line " & added)
+                                               Application.DoEvents()
+                                           Next
+                                           listed = v.lstDbgMsg.Items.Contains("<T63> line 1000")
+                                           sim.Inject("swipe 127.0.0.63 2 463001")
+                                           Pump(Function() Field("SELECT COUNT(*) FROM TransRecord WHERE TransData = '463001'") = "1", 20)
+                                           swiped = Field("SELECT DevTag FROM TransRecord WHERE TransData = '463001'")
+                                           f.btnStop.PerformClick()
+                                           ServerFeaturesTests.CloseServerWindow(f, Saved)
+                                       End Sub) With {.IsBackground = True}
+        Dim ended As Boolean
+        Try
+            ui.SetApartmentState(Threading.ApartmentState.STA)
+            ui.Start()
+            ended = ui.Join(TimeSpan.FromSeconds(90))
+            Assert.True(ended, "the window's thread stopped at line " & added & " of 1000")
+            Assert.True(listed)
+            Assert.Equal("T63D02", swiped)
+        Finally
+            If Not ended Then MSvr2.mProcActive = False
+            sim.Stop()
+            MSvr2.DBCommand("DELETE FROM TransRecord WHERE TransData = '463001'")
+            MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag IN ('T63D01', 'T63D02', 'T63D03')")
+            MSvr2.DBCommand("DELETE FROM TerminalServer WHERE TermSvrTag = 'T63TS'")
+            MSvr2.InitDevices()
+        End Try
+    End Sub
+
 End Class

@@ -6,7 +6,7 @@ Imports LorviLia
 ' the tags T31*; logical units 1-3 are this class's own.
 Public Class ServerTerminalServerTests
 
-    Private Shared Sub AddReader(ByVal Tag As String, ByVal Unit As String, ByVal TermSvr As String)
+    Friend Shared Sub AddReader(ByVal Tag As String, ByVal Unit As String, ByVal TermSvr As String)
         Assert.True(MSvr2.DBCommand("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, CommType, TermSvrTag, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, CardDatabase, CardPIN, DoorSensor, FloorPlan) " &
                                     "VALUES ('" & Tag & "', '" & Unit & "', '01', '2', '" & TermSvr & "', '0', '05', '00', '0', '00', '0', '0', '0', '0', '0', '')"))
     End Sub
