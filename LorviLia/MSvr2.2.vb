@@ -10,7 +10,7 @@ Imports ServerConfig
 
 Partial Module MSvr2
 
-    Private Sub PerformDeviceInterfaceProcessing(ByVal Command As String, ByVal FlrStatus As String, ByVal UnitNo As String)
+    Friend Sub PerformDeviceInterfaceProcessing(ByVal Command As String, ByVal FlrStatus As String, ByVal UnitNo As String)
         Dim Sql As String = String.Empty
         Dim Query_Sql As String = "SELECT ReaderTag FROM Reader WHERE UnitNo = '" & EscapeSql(UnitNo) & "'"
         Dim Result As Boolean
@@ -76,7 +76,7 @@ Partial Module MSvr2
         End If
     End Sub
 
-    Private Sub PerformCardCommandProcessing(ByVal Command As String, ByVal CardNo As String, ByVal StaffNo As String, ByVal StartDate As String, ByVal ExpiryDate As String, ByVal Accessibility As String, ByVal LiftAccessibility As String, ByVal SkipAPB As String, ByVal PIN As String, ByVal CardType As String, ByVal UnitNo As String)
+    Friend Sub PerformCardCommandProcessing(ByVal Command As String, ByVal CardNo As String, ByVal StaffNo As String, ByVal StartDate As String, ByVal ExpiryDate As String, ByVal Accessibility As String, ByVal LiftAccessibility As String, ByVal SkipAPB As String, ByVal PIN As String, ByVal CardType As String, ByVal UnitNo As String)
         Dim Result As Boolean
         Dim Sql As String = ""
         Dim Lift_Acc As String = ""

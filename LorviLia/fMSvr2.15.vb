@@ -170,6 +170,43 @@ Partial Public Class fMSvr2
         End Try
     End Sub
 
+    ''' <summary>
+    ''' CR-separated command lines from the interface program, fields split on "|". CA, CM and CU take
+    ''' the card-command file's fields; CD|CardNo, CS|CardNo|UnitNo and FR|FlrStatus|UnitNo come only
+    ''' this way. The text received is sent back once the lines are handled.
+    ''' </summary>
+    Private Sub wskListener3_DataArrival(ByVal sender As Object, ByVal e As AxMSWinsockLib.DMSWinsockControlEvents_DataArrivalEvent) Handles wskListener3.DataArrival
+        Dim b() As Byte = Nothing
+        Dim s As String
+
+        Try
+            wskListener3.GetData(b)
+            s = System.Text.Encoding.Default.GetString(b)
+            For Each Line As String In Split(s, ChrW(13))
+                If Line = "" Then Continue For
+                Dim Arr() As String = Line.Split("|"c)
+                If Arr(0) = "CD" And Arr.Length >= 2 Then
+                    MSvr2.PerformCardCommandProcessing("CD", Arr(1), "", "", "", "", "", "", "", "", "")
+                ElseIf Arr(0) = "CU" And Arr.Length >= 3 Then
+                    MSvr2.PerformCardCommandProcessing("CU", Arr(1), "", "", Arr(2), "", "", "", "", "", "")
+                ElseIf Arr(0) = "CS" And Arr.Length >= 3 Then
+                    MSvr2.PerformCardCommandProcessing("CS", Arr(1), "", "", "", "", "", "", "", "", Arr(2))
+                ElseIf Arr(0) = "FR" And Arr.Length >= 3 Then
+                    MSvr2.PerformDeviceInterfaceProcessing("FR", Arr(1), Arr(2))
+                ElseIf Arr(0) = "CM" And Arr.Length >= 7 Then
+                    MSvr2.PerformCardCommandProcessing("CM", Arr(1), Arr(2), "", Arr(3), Arr(4), Arr(5), Arr(6), "", "", "")
+                ElseIf Arr(0) = "CA" And Arr.Length >= 10 Then
+                    MSvr2.PerformCardCommandProcessing("CA", Arr(1), Arr(2), Arr(4), Arr(5), Arr(6), Arr(7), Arr(9), Arr(3), Arr(8), "")
+                Else
+                    MLog.WriteCardCommandLog(MSvrCfgParam.PathSaveCardCommand, 2, "<Process Command> Invalid Command : " & Line)
+                End If
+            Next
+            wskListener3.SendData(s)
+        Catch ex As Exception
+            MLog.WriteLog(2, "<fMSvr2 : wskListener3 Data Arrival> Error : " & ex.Message)
+        End Try
+    End Sub
+
     Private Sub wskListener3_Error(ByVal sender As Object, ByVal e As AxMSWinsockLib.DMSWinsockControlEvents_ErrorEvent) Handles wskListener3.Error
         MLog.WriteLog(2, "<fMSvr2 : wskListener3 Error> Error : " & e.number.ToString & " : " & e.description)
         pboxAuxPort.BackColor = Color.Red
@@ -178,6 +215,7 @@ Partial Public Class fMSvr2
 
     Private Sub wskListener3_SendComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles wskListener3.SendComplete
         Try
+            lstConnCli.Items.Remove("<" & wskListener3.RemoteHostIP & ">  <Interface>")
             wskListener3.Close()
             Application.DoEvents()
             StartSckListener3()

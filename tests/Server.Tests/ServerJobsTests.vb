@@ -233,4 +233,53 @@ Public Class ServerJobsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub InterfaceProgramDeletesACardOnPort18644()
+        ' The interface program's CD line takes the card out of Cards and off both doors of the controller
+        ' stand-in, after a line with too few fields; the server sends the text back, drops the link and
+        ' listens again.
+        Dim sim As New ControllerSim.Simulator()
+        Dim Units = sim.Add("127.0.0.67=1:01,2:01").Units
+        For Each u In Units.Values
+            u.Cards("467001") = "467001"
+        Next
+        sim.Start()
+        Dim Saved As String = Nothing
+        Dim f As fMSvr2 = Nothing
+        Try
+            f = ServerFeaturesTests.NewServerWindow(Saved)
+            MSvr2.DBCommand("INSERT INTO TerminalServer (TermSvrTag, IPAddr, Description) VALUES ('T67TS', '127.0.0.67', '')")
+            ServerTerminalServerTests.AddReader("T67D01", "01", "T67TS")
+            ServerTerminalServerTests.AddReader("T67D02", "02", "T67TS")
+            Assert.True(MSvr2.DBCommand("INSERT INTO Cards VALUES ('467001', '', '7001', '20240101', '20291231', '', '', 'USR', '', '0', 1, 0, '0', '0')"))
+            f.Show()        ' its Shown starts the server
+            Pump(Function() f.txtCommStat.Text = "Active", 20)
+
+            Dim Reply(99) As Byte, Got As Integer
+            Using c As New Net.Sockets.TcpClient("127.0.0.1", 18644)
+                Dim Line = Text.Encoding.ASCII.GetBytes("CD" & vbCr & "CD|467001" & vbCr)
+                c.GetStream().Write(Line, 0, Line.Length)
+                Pump(Function() c.Available > 0, 20)
+                If c.Available > 0 Then Got = c.GetStream().Read(Reply, 0, 100)
+            End Using
+            Assert.Equal("CD" & vbCr & "CD|467001" & vbCr, Text.Encoding.ASCII.GetString(Reply, 0, Got))
+            Assert.Equal("0", Field("SELECT COUNT(*) FROM Cards WHERE CardNo = '467001'"))
+            Pump(Function() Units.Values.All(Function(u) Not u.Cards.ContainsKey("467001")), 30)
+            Assert.All(Units.Values, Sub(u) Assert.DoesNotContain("467001", u.Cards.Keys))
+            Pump(Function() Not f.lstConnCli.Items.Contains("<127.0.0.1>  <Interface>"), 10)
+            Assert.DoesNotContain("<127.0.0.1>  <Interface>", f.lstConnCli.Items.Cast(Of String))
+            Using c2 As New Net.Sockets.TcpClient("127.0.0.1", 18644)
+                Assert.True(c2.Connected)
+            End Using
+        Finally
+            If f IsNot Nothing Then f.btnStop.PerformClick()
+            sim.Stop()
+            MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo = '467001'")
+            MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag IN ('T67D01', 'T67D02')")
+            MSvr2.DBCommand("DELETE FROM TerminalServer WHERE TermSvrTag = 'T67TS'")
+            MSvr2.InitDevices()
+            ServerFeaturesTests.CloseServerWindow(f, Saved)
+        End Try
+    End Sub
+
 End Class
