@@ -23,6 +23,19 @@ Public Class AlarmsTests
         Exec("INSERT INTO AlarmArchive VALUES ('" & TDate & "', '" & time & "', 'TST13', '8', 'tuser', 'went', 'ok', '" & done & "', 'archiver')")
     End Sub
 
+    ' The Alarm Acknowledgment form as "archiver": its Archive button opens the archive dialog, which
+    ' onDialog drives, and every prompt gets answer. Returns the prompts' texts.
+    Private Shared Function ArchiveFromAckForm(ByVal QueryCtrlType As String, ByVal answer As DialogResult, ByVal onDialog As Action(Of Form)) As List(Of String)
+        Dim frm As New frmAlarm_Ack.frmAlarm_Ack
+        frm.DBPath = DB : frm.SysUsr = "archiver" : frm.QueryCtrlType_MF = QueryCtrlType
+        frm.Show()
+        Try
+            Return WithDialogs(Sub() CType(Ctl(frm, "btnArchive"), Button).PerformClick(), answer, onDialog)
+        Finally
+            frm.Dispose()
+        End Try
+    End Function
+
     <Fact>
     Public Sub Triggered_Acknowledge_MovesAlarmToAcknowledgeList()
         Exec("INSERT INTO AlarmTriggeredList VALUES ('T1310000', '" & TDate & "', '101500', 'TST13', '07', '')")
@@ -60,16 +73,12 @@ Public Class AlarmsTests
         Next
         pop.Dispose()
 
-        Dim frm As New frmAlarm_Ack.frmAlarm_Ack
-        frm.DBPath = DB : frm.SysUsr = "archiver" : frm.QueryCtrlType_MF = ""
-        frm.Show()
-        WithDialogs(Sub() CType(Ctl(frm, "btnArchive"), Button).PerformClick(), DialogResult.Yes,
-                    Sub(dlg)
-                        CType(Ctl(dlg, "chkAlarmType"), CheckBox).Checked = True
-                        CType(Ctl(dlg, "chklstAlarmType"), CheckedListBox).SetItemChecked(0, True)
-                        CType(Ctl(dlg, "btnStart"), Button).PerformClick()
-                    End Sub)
-        frm.Dispose()
+        ArchiveFromAckForm("", DialogResult.Yes,
+                           Sub(dlg)
+                               CType(Ctl(dlg, "chkAlarmType"), CheckBox).Checked = True
+                               CType(Ctl(dlg, "chklstAlarmType"), CheckedListBox).SetItemChecked(0, True)
+                               CType(Ctl(dlg, "btnStart"), Button).PerformClick()
+                           End Sub)
         Assert.Equal({"101500|"}, Query("SELECT STime FROM AlarmArchive WHERE SDate = '" & TDate & "'"))
         Assert.Equal({"111500|"}, Query("SELECT STime FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "'"))
     End Sub
@@ -91,17 +100,13 @@ Public Class AlarmsTests
     <Fact>
     Public Sub Ack_ArchiveDialog_ArchivesAndDeletesSelectedAlarms()
         AddAck("101500", "1") : AddAck("111500", "0")
-        Dim frm As New frmAlarm_Ack.frmAlarm_Ack
-        frm.DBPath = DB : frm.SysUsr = "archiver" : frm.QueryCtrlType_MF = " WHERE (ControllerType < 'A%') "
-        frm.Show()
-        WithDialogs(Sub() CType(Ctl(frm, "btnArchive"), Button).PerformClick(), DialogResult.Yes,
-                    Sub(dlg)
-                        CType(Ctl(dlg, "chkDate"), CheckBox).Checked = True
-                        CType(Ctl(dlg, "dtpSDate"), DateTimePicker).Value = TDay
-                        CType(Ctl(dlg, "dtpEDate"), DateTimePicker).Value = TDay
-                        CType(Ctl(dlg, "btnStart"), Button).PerformClick()
-                    End Sub)
-        frm.Dispose()
+        ArchiveFromAckForm(" WHERE (ControllerType < 'A%') ", DialogResult.Yes,
+                           Sub(dlg)
+                               CType(Ctl(dlg, "chkDate"), CheckBox).Checked = True
+                               CType(Ctl(dlg, "dtpSDate"), DateTimePicker).Value = TDay
+                               CType(Ctl(dlg, "dtpEDate"), DateTimePicker).Value = TDay
+                               CType(Ctl(dlg, "btnStart"), Button).PerformClick()
+                           End Sub)
         Assert.Empty(Query("SELECT SDate FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "'"))
         Assert.Equal({"19990101|101500|TST13|7|tuser|went|ok|1|archiver|", "19990101|111500|TST13|7|tuser|went|ok|0|archiver|"},
                      Query("SELECT * FROM AlarmArchive WHERE SDate = '" & TDate & "' ORDER BY STime"))
@@ -110,15 +115,11 @@ Public Class AlarmsTests
     <Fact>
     Public Sub Ack_ArchiveDialog_WithNoFilter_AsksBeforeArchivingAll()
         AddAck("101500", "1")
-        Dim frm As New frmAlarm_Ack.frmAlarm_Ack
-        frm.DBPath = DB : frm.SysUsr = "archiver" : frm.QueryCtrlType_MF = ""
-        frm.Show()
-        Dim asked As List(Of String) = WithDialogs(Sub() CType(Ctl(frm, "btnArchive"), Button).PerformClick(), DialogResult.No,
-                    Sub(dlg)
-                        CType(Ctl(dlg, "btnStart"), Button).PerformClick()
-                        If dlg.Visible Then CType(Ctl(dlg, "btnClose"), Button).PerformClick()
-                    End Sub)
-        frm.Dispose()
+        Dim asked As List(Of String) = ArchiveFromAckForm("", DialogResult.No,
+                           Sub(dlg)
+                               CType(Ctl(dlg, "btnStart"), Button).PerformClick()
+                               If dlg.Visible Then CType(Ctl(dlg, "btnClose"), Button).PerformClick()
+                           End Sub)
         Assert.Contains(asked, Function(m) m.Contains("all alarms will be archived"))
         Assert.Single(Query("SELECT SDate FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "'"))
         Assert.Empty(Query("SELECT SDate FROM AlarmArchive WHERE SDate = '" & TDate & "'"))
