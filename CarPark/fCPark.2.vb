@@ -62,6 +62,8 @@ Partial Public Class fCPark
 
         Catch Ex As Exception
             LOG.WriteErrLog(ErrorLogType.SysErrLog, "fCPark - PopulateDeviceTag : " & Ex.Message)
+        Finally
+            objSQL.Close()
         End Try
     End Sub
 
@@ -138,7 +140,7 @@ Partial Public Class fCPark
             ' One name can come from several cards, so DISTINCT keeps each name once in the list.
             sqlstring = "SELECT DISTINCT Personnel.Name FROM CP_Card " & _
                         "INNER JOIN Cards ON CP_Card.CardNo = Cards.CardNo " & _
-                        "INNER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo"
+                        "INNER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo ORDER BY Personnel.Name"
             records = New ArrayList
             cboCPRpt_CardRpt_SName.Items.Clear()
             cboCPRpt_CardRpt_EName.Items.Clear()
