@@ -93,9 +93,9 @@ Partial Public Class fCPark
     End Sub
 
     Private Sub nudMonth_CP_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMonth_CP.ValueChanged
-        ' Values of 120 and above are pulled back to 120, so one extension adds at most 120
+        ' Values above 120 are pulled back to 120, so one extension adds at most 120
         ' months.
-        If nudMonth_CP.Value >= 120 Then
+        If nudMonth_CP.Value > 120 Then
             MsgBox("The extended month cannot over than 120", MsgBoxStyle.Critical, FrmTitle)
             nudMonth_CP.Value = 120
         End If

@@ -24,9 +24,8 @@ Partial Public Class frmBlock
 
     Private Sub nudMonth_ExtDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMonth_ExtDate.ValueChanged
         'to control the extended expiry date
-        If nudMonth_ExtDate.Value >= 120 Then
-            ' Any value of 120 months (ten years) or more is reset to 120, and the message also
-            ' shows when exactly 120 is reached.
+        If nudMonth_ExtDate.Value > 120 Then
+            ' Any value above 120 months (ten years) is reset to 120.
             MsgBox("The extended month cannot over than 120", MsgBoxStyle.Critical, frmTitle)
             nudMonth_ExtDate.Value = 120
         End If

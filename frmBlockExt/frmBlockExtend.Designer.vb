@@ -470,6 +470,7 @@ Partial Class frmBlock
         'nudMonth_ExtDate
         '
         Me.nudMonth_ExtDate.Location = New System.Drawing.Point(6, 5)
+        Me.nudMonth_ExtDate.Maximum = New Decimal(New Integer() {120, 0, 0, 0})
         Me.nudMonth_ExtDate.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nudMonth_ExtDate.Name = "nudMonth_ExtDate"
         Me.nudMonth_ExtDate.Size = New System.Drawing.Size(72, 20)
