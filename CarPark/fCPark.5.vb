@@ -43,12 +43,12 @@ Partial Public Class fCPark
             ' No reader rows means no command is sent and nothing is logged.
             If arrReaderData.Count > 0 Then
                 ' When CardDigit is "1", the decimal card number is sent as hex. For example 1234
-                ' becomes 4D2, with no zero padding here. Input that is not numeric throws and is
+                ' becomes 0004D2, zero-padded to six characters. Input that is not numeric throws and is
                 ' logged by the Catch.
                 If CardDigit = "1" Then
                     Dim lngdatatemp = Convert.ToInt64(CardNo)
                     FormatStr = lngdatatemp.ToString("X")
-                    CardNo = FormatStr
+                    CardNo = FormatStr.PadLeft(6, "0")
                 End If
 
                 For ctr As Integer = 0 To arrReaderData.Count - 1
@@ -118,7 +118,7 @@ Partial Public Class fCPark
                     'Will check for APB reader (ControllerType < 'A%'); Modified on 19.March.2015
                     strQuery = "SELECT DISTINCT Accessibility.DoorTag, Reader.ControllerType " & _
                                     "FROM Accessibility INNER JOIN Reader ON Accessibility.DoorTag = Reader.ReaderTag " & _
-                                    "WHERE AccTag = '" & strAccTag & "' AND Reader.ControllerType < 'A%' AND Reader.ControllerType = '03' OR Reader.ControllerType = '06' OR Reader.ControllerType = '09'"
+                                    "WHERE AccTag = '" & strAccTag & "' AND Reader.ControllerType < 'A%' AND (Reader.ControllerType = '03' OR Reader.ControllerType = '06' OR Reader.ControllerType = '09')"
 
                     ' The list is reused for the door rows, so the card row is cleared first.
                     arrCardData.Clear()
@@ -190,6 +190,7 @@ Partial Public Class fCPark
             End If
 
         Catch ex As Exception
+            LOG.WriteErrLog(0, "fCPark - UploadCards : " & ex.Message)
         Finally
             dbConn.Close()
         End Try

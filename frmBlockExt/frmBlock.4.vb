@@ -28,12 +28,12 @@ Partial Public Class frmBlock
 
         Try
 
-            ' "1" means card numbers are kept in decimal and sent as uppercase hex without
-            ' padding: "1193046" becomes "123456". A non-numeric number throws and is logged by
-            ' the Catch below, so nothing is sent.
+            ' "1" means card numbers are kept in decimal and sent as uppercase hex padded to six
+            ' digits: "1193046" becomes "123456" and "4660" becomes "001234". A non-numeric number
+            ' throws and is logged by the Catch below, so nothing is sent.
             If CardDigit = "1" Then
                 DecimalCard = Convert.ToInt64(CardNo)
-                HexCardNo = DecimalCard.ToString("X")
+                HexCardNo = DecimalCard.ToString("X").PadLeft(6, "0")
             Else
                 HexCardNo = CardNo
             End If
