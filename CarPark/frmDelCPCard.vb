@@ -55,6 +55,7 @@ Public Class frmDelCPCard
 
         ' Only an Abort result reloads the grids; any other result leaves both lists as they are.
         If vResultSort = Windows.Forms.DialogResult.Abort Then
+            Me.dgvActualCP_Info.Rows.Clear()
             Me.PopulateDataGrid("LOAD")
             Me.PopulateDataGrid("MATT")
         End If
