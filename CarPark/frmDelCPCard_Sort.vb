@@ -345,7 +345,7 @@ Public Class frmDelCPCard_Sort
 
                 ' The owner must be a frmDelCPCard. Any other owner type throws
                 ' InvalidCastException, and a missing owner throws on first use. Both are caught
-                ' below and only logged, so the query is silently dropped.
+                ' below, logged and reported to the user, and the query is dropped.
                 With CType(Me.Owner, frmDelCPCard)
                     .QueryString = QueryString
                     ' Both grids are left with no data source and no columns, so nothing from the
@@ -373,6 +373,7 @@ Public Class frmDelCPCard_Sort
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog.ErrType.InformationLog, "frmDelCPCard_Sort - CreateSortingQuery : " & ex.Message)
+            MsgBox("Unable to apply the filter. The previous list is unchanged.", MsgBoxStyle.Critical, FrmTitle)
         End Try
     End Sub
 
