@@ -43,7 +43,7 @@ Public Class frmPBGrpInfo
             ' PBGrpCol holds a row index, not a column. PopulatePBDataGrid uses it to restore the
             ' selected row.
             PBGrpCol = dgvPBInfo.CurrentCell.RowIndex
-            Call LoadPBInfo()
+            If Not txtGrpTag.Enabled Then Call LoadPBInfo()
         End If
     End Sub
 
@@ -54,7 +54,7 @@ Public Class frmPBGrpInfo
     End Sub
 
     Private Sub tsbtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnEdit.Click
-        If GrpTag.IndexOf("Default") >= 0 Then
+        If tvPBGrpTag.SelectedNode IsNot Nothing AndAlso tvPBGrpTag.SelectedNode.Text.Trim = "Default" Then
             MsgBox("The Default parking bay group tag  cannot be edited.", MsgBoxStyle.Critical, FrmTitle)
         Else
             If tvPBGrpTag.Nodes.Count = 0 Then
@@ -67,7 +67,7 @@ Public Class frmPBGrpInfo
     End Sub
 
     Private Sub tsbtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnDelete.Click
-        If GrpTag.IndexOf("Default") >= 0 Then
+        If tvPBGrpTag.SelectedNode IsNot Nothing AndAlso tvPBGrpTag.SelectedNode.Text.Trim = "Default" Then
             MsgBox("The Default parking bay group tag  cannot be deleted.", MsgBoxStyle.Critical, FrmTitle)
         Else
             If tvPBGrpTag.Nodes.Count = 0 Then
