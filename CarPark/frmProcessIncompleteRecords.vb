@@ -1,5 +1,6 @@
 Public Class frmProcessIncompleteRecords
     Dim fCP As fCPark
+    Dim ProcessFailed As Boolean
     ''' <summary>
     ''' This is a Gregorian calendar from a fixed culture, so DateTime values built with it ignore
     ''' the user's calendar setting.
@@ -87,16 +88,18 @@ Public Class frmProcessIncompleteRecords
 
 #Region "Supporting Module"
     ''' <summary>
-    ''' "P" shows progress and blocks Close during processing, and "D" restores both. Any other
-    ''' value changes nothing.
+    ''' "P" shows progress and blocks Close and Process during processing, and "D" restores them.
+    ''' Any other value changes nothing.
     ''' </summary>
     Private Sub SetPADControl(ByVal Mode As Char)
         If Mode = "P" Then
             Me.pnlPBar.Visible = True
             Me.btnClose.Enabled = False
+            Me.btnProcess.Enabled = False
         ElseIf Mode = "D" Then
             Me.pnlPBar.Visible = False
             Me.btnClose.Enabled = True
+            Me.btnProcess.Enabled = True
         End If
     End Sub
 
@@ -176,6 +179,7 @@ Public Class frmProcessIncompleteRecords
         Dim LastCardNo As String = "!@#$%^&*()_+"
 
         Try
+            ProcessFailed = True
             ' Stored results for the range are removed before reprocessing, so a rerun replaces
             ' them rather than duplicating them. If the delete fails, nothing is processed.
             If DeleteOldRecords(SDate, EDate) Then
@@ -311,6 +315,7 @@ Public Class frmProcessIncompleteRecords
                             System.Threading.Thread.Sleep(1)
                         Next I
                     End If
+                    ProcessFailed = False
                 End If
             End If
             TData.Clear()
@@ -350,13 +355,20 @@ Public Class frmProcessIncompleteRecords
                 Application.DoEvents()
                 pgbProcess.Value = 0
                 ProcessIncompleteRecords(SDate, EDate)
-                MsgBox("Process incomplete transactions completed successfully!", MsgBoxStyle.Information, "")
+                If ProcessFailed Then
+                    MsgBox("Process incomplete transactions did not complete. Please check the error log.", MsgBoxStyle.Exclamation, "")
+                Else
+                    MsgBox("Process incomplete transactions completed successfully!", MsgBoxStyle.Information, "")
+                End If
                 SetPADControl("D")
             ElseIf rdoPurgeRecords.Checked Then
                 ' Purge uses the same date bounds on the stored results' SDate column and shows no
                 ' progress panel.
-                DeleteOldRecords(SDate, EDate)
-                MsgBox("Purge old incomplete records completed successfully!", MsgBoxStyle.Information, "")
+                If DeleteOldRecords(SDate, EDate) Then
+                    MsgBox("Purge old incomplete records completed successfully!", MsgBoxStyle.Information, "")
+                Else
+                    MsgBox("Purge old incomplete records did not complete. Please check the error log.", MsgBoxStyle.Exclamation, "")
+                End If
             End If
         Catch ex As Exception
             fCP.LOG.WriteErrLog(cLogs.LogLevel.Err, "frmProcessIncompleteRecords - StartProcessing : " & ex.Message)
