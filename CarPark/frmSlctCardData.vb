@@ -88,6 +88,8 @@ Public Class frmSlctCardData
                     "ORDER BY CardNo"
 
                 CardList = New ArrayList
+                aCard.Clear()
+                aName.Clear()
                 aDeptTag.Clear()
                 If .ExecuteSQLQuery(sSQL, CardList) = False Then
                     MsgBox("Unable to retrieve card number from database.", MsgBoxStyle.Critical, FrmTitle)
