@@ -42,6 +42,7 @@ Partial Public Class fIMXcessModule
                 MsgBox("Failed to create configuration file for Standalone Device Settings", MsgBoxStyle.Exclamation)
                 'Perhaps a invalid customer number that cannot be obtained by a normal user?
                 IMXCustCode = "999999"
+                Exit Sub
             End If
 
             'Retrieve the customer code
@@ -150,7 +151,9 @@ Partial Public Class fIMXcessModule
                             End If
                         Next j
                     Next i
-                    txtUser_Search.AutoCompleteCustomSource.AddRange(CardInfoList)
+                    For Each CardEntry As String In CardInfoList
+                        If Not txtUser_Search.AutoCompleteCustomSource.Contains(CardEntry) Then txtUser_Search.AutoCompleteCustomSource.Add(CardEntry)
+                    Next
                 End If
             End With
             ' Pending messages processed by DoEvents and the selection changes raised by rebinding
