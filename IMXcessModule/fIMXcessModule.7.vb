@@ -196,6 +196,10 @@ Partial Public Class fIMXcessModule
                                     "', Recycled_By = '" & SqlEscape(CurrentLoginUser) & _
                                     "' WHERE Issued_Date = '" & SqlEscape(IssuedDate) & "' AND Issued_Time = '" & SqlEscape(IssuedTime) & "' AND CardNo = '" & SqlEscape(CurrCardNo) & "'"
                 Else
+                    If ErrorOccur = True Then
+                        Return False
+                    End If
+
                     ' VALUES are positional, so their order must match the IMX_CardsHistory
                     ' columns: issue and card fields, recycle stamp, block fields, then four
                     ' blanks. A plain recycle leaves the remark empty.
@@ -296,7 +300,7 @@ Partial Public Class fIMXcessModule
 
     ''' <summary>
     ''' Moves a card's live record into history with a deletion note. When the existence check
-    ''' returns False, the card goes to InsertDeletedCardToHistory instead.
+    ''' returns False, a lookup failed and False is returned.
     ''' </summary>
     Public Function DeleteCard(ByVal CardNoForDelete As String) As Boolean
         Dim ReturnValue As Boolean = True
@@ -317,9 +321,7 @@ Partial Public Class fIMXcessModule
                 End If
             End If
         Else
-            If InsertDeletedCardToHistory(CardNoForDelete) = False Then
-                ReturnValue = False
-            End If
+            ReturnValue = False
         End If
 
         Return ReturnValue
@@ -478,8 +480,8 @@ Partial Public Class fIMXcessModule
                 Else
                     If MainDB.ExecuteSQLCommand(DeleteSQL) = False Then
                         MsgBox("Failed to remove existing card information", MsgBoxStyle.Exclamation, "")
-                        mLog.WriteErrLog(0, "fIMXcessModule - MoveDeletedCardToHistory : <" & InsertSQL & ">")
-                        ReturnValue = False
+                        mLog.WriteErrLog(0, "fIMXcessModule - MoveDeletedCardToHistory : <" & DeleteSQL & ">")
+                        Return False
                     End If
 
                     Call AuditTrail("IMXcess Deleted Card <" & WhichCard & "> moved to history", "Deleted Card moved to history")
@@ -496,6 +498,7 @@ Partial Public Class fIMXcessModule
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
             mLog.WriteErrLog(0, "fIMXcessModule - MoveDeletedCardToHistory : " & ex.Message)
+            ReturnValue = False
 
         Finally
             MainDB.Close()
