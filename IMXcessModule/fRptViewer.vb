@@ -62,6 +62,7 @@ Public Class fRptViewer
                 MsgBox("Failed to retrieve card information from database for the report", MsgBoxStyle.Exclamation, "")
                 Me.DialogResult = Windows.Forms.DialogResult.Abort
                 Me.Close()
+                Exit Sub
             End If
 
             'Change data value to be displayed into report
@@ -107,6 +108,9 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_CardIssued : " & ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         End Try
     End Sub
 
@@ -124,6 +128,7 @@ Public Class fRptViewer
                 MsgBox("Failed to retrieve blocked card information from database for the report", MsgBoxStyle.Exclamation, "")
                 Me.DialogResult = Windows.Forms.DialogResult.Abort
                 Me.Close()
+                Exit Sub
             End If
 
             'Change data value to be displayed into report
@@ -165,6 +170,9 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_CardBlocked : " & ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         End Try
     End Sub
 
@@ -182,6 +190,7 @@ Public Class fRptViewer
                 MsgBox("Failed to retrieve card history information from database for the report", MsgBoxStyle.Exclamation, "")
                 Me.DialogResult = Windows.Forms.DialogResult.Abort
                 Me.Close()
+                Exit Sub
             End If
 
             'Change data value to be displayed into report
@@ -226,6 +235,9 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_CardHistory : " & ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         End Try
     End Sub
 
@@ -242,6 +254,7 @@ Public Class fRptViewer
                 MsgBox("Failed to retrieve registered user card information from database for the report", MsgBoxStyle.Exclamation, "")
                 Me.DialogResult = Windows.Forms.DialogResult.Abort
                 Me.Close()
+                Exit Sub
             End If
 
             'Change data value to be displayed into report
@@ -273,6 +286,9 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_RegisteredUserCards : " & ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         End Try
     End Sub
 
@@ -290,6 +306,7 @@ Public Class fRptViewer
                 MsgBox("Failed to retrieve registered management card information from database for the report", MsgBoxStyle.Exclamation, "")
                 Me.DialogResult = Windows.Forms.DialogResult.Abort
                 Me.Close()
+                Exit Sub
             End If
 
             'Change data value to be displayed into report
@@ -321,6 +338,9 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_RegisteredMgmtCards : " & ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         End Try
     End Sub
 
@@ -338,6 +358,7 @@ Public Class fRptViewer
                 MsgBox("Failed to retrieve card floor selection information from database for the report", MsgBoxStyle.Exclamation, "")
                 Me.DialogResult = Windows.Forms.DialogResult.Abort
                 Me.Close()
+                Exit Sub
             End If
 
             'Change data value to be displayed into report
@@ -377,6 +398,9 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_FloorSelection : " & ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         End Try
     End Sub
 
