@@ -43,8 +43,10 @@ Public Class Form1
         Next
 
         cboSPort.Sorted = True
-        ' With no serial ports the list is empty and setting index 0 throws during form load.
-        cboSPort.SelectedIndex = 0
+        ' With no serial ports the list is empty and no port is selected.
+        If cboSPort.Items.Count > 0 Then
+            cboSPort.SelectedIndex = 0
+        End If
     End Sub
 
     Private Sub cboCommType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCommType.SelectedIndexChanged
@@ -221,9 +223,9 @@ Public Class Form1
                     If InStr(Msg, "1MP") > 0 Then
                         WriteMsg("Receive : ACK Move Pointer")
                     Else
-                        ' Drops the first six characters of the line. A line shorter than six
-                        ' makes the length negative, and Mid throws.
-                        WriteMsg("Receive : " + Mid(Msg, 7, Msg.Length - 6))
+                        ' Drops the first six characters of the line. A line of six or fewer
+                        ' characters shows as empty.
+                        WriteMsg("Receive : " + Mid(Msg, 7))
                     End If
                 End If
                 bSend = True
@@ -249,7 +251,7 @@ Public Class Form1
         Else
             ' Clears the log once it holds 100 entries, so the list cannot grow without bound
             ' through this path.
-            If lsvMsg.Items.Count = 100 Then
+            If lsvMsg.Items.Count >= 100 Then
                 lsvMsg.Items.Clear()
             End If
             lsvMsg.Items.Add(msg)
@@ -459,7 +461,7 @@ Public Class Form1
                         If InStr(StrMsg, "1MP") > 0 Then
                             WriteMsg("Receive : ACK Move Pointer")
                         Else
-                            WriteMsg("Receive : " + Mid(StrMsg, 7, StrMsg.Length - 6))
+                            WriteMsg("Receive : " + Mid(StrMsg, 7))
                         End If
                     End If
                     ' Waits 200 ms for each complete line, on the thread that raised the event.
@@ -497,10 +499,12 @@ Public Class Form1
             ' next pass.
             If ThrdPoll.ThreadState = Threading.ThreadState.Unstarted Then
                 ThrdPoll = New System.Threading.Thread(AddressOf AutoPollTrans)
+                ThrdPoll.IsBackground = True
                 ThrdPoll.Start()
             Else
                 ThrdPoll.Abort()
                 ThrdPoll = New System.Threading.Thread(AddressOf AutoPollTrans)
+                ThrdPoll.IsBackground = True
                 ThrdPoll.Start()
             End If
         End If
