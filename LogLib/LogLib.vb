@@ -23,7 +23,7 @@ Public Class LogLib
     End Function
 
     Private Function GetLogDateTime() As String
-        Return DateTime.Now.ToString("yyyy-MM-dd hh:mm:ss")
+        Return DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
     End Function
 
     Private Function IsLogExists(ByVal MFile As String) As Boolean
