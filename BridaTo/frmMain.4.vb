@@ -15,7 +15,7 @@ Partial Public Class frmMain
         Dim SQLQuery As String
         Dim Count As Integer
 
-        SQLQuery = "SELECT TransColor FROM TransColor"
+        SQLQuery = "SELECT TransColor FROM TransColor ORDER BY CASE transType WHEN 'Alert' THEN 0 WHEN 'Device' THEN 1 WHEN 'System' THEN 2 ELSE 3 END"
 
         Dim db As New clsDB.clsDatabase
         db.DBServer = SQL.DBServer

@@ -3,7 +3,7 @@ Imports clsLogs
 
 ''' <summary>
 ''' Dialog that edits four transaction colours: Alert, Device, System and Card. They are read from
-''' the TransColor table by row position, saved by transType, written to the audit trail and handed
+''' the TransColor table and saved by transType, written to the audit trail and handed
 ''' back through TransColor.
 ''' </summary>
 Public Class frmTransColor
@@ -45,19 +45,19 @@ Public Class frmTransColor
 
     ''' <summary>
     ''' Setting Text on these DropDownList combos selects the matching item and fires
-    ''' SelectedIndexChanged, so the alert clash checks run here too. Red against White never
-    ''' clashes.
+    ''' SelectedIndexChanged; the alert clash check is skipped while IsSetToDefault is set. Red
+    ''' against White never clashes.
     ''' </summary>
     Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
         Dim ex As Exception
         Try
+            ' Set before the colours and the save so the alert clash check is skipped and the
+            ' audit entry records a reset to default rather than a user choice.
+            IsSetToDefault = True
             ComboAlert.Text = "Red"
             ComboDevice.Text = "White"
             ComboSystem.Text = "White"
             ComboCard.Text = "White"
-            ' Set before saving so the audit entry records a reset to default rather than a user
-            ' choice.
-            IsSetToDefault = True
             Call UpdateTransColor()
             btnClose.PerformClick()
         Catch ex
@@ -69,8 +69,7 @@ Public Class frmTransColor
 #Region "Load Colors"
 
     ''' <summary>
-    ''' Row 0 is taken as the alert colour. The other load routines read rows 1, 2 and 3, so the row
-    ''' order returned by this SELECT must stay Alert, Device, System, Card.
+    ''' Each load routine selects the row of its own transType and reads the first returned row.
     ''' </summary>
     Private Sub AlertColorLoad()
         Dim sqlCmd As String
@@ -79,7 +78,7 @@ Public Class frmTransColor
         Dim ex As Exception
 
         Try
-            sqlCmd = "SELECT TransColor FROM TransColor"
+            sqlCmd = "SELECT TransColor FROM TransColor WHERE transType = 'Alert'"
             MyArray = New ArrayList
 
             If Not SQL.ExecuteSQLQuery(sqlCmd, MyArray) Then
@@ -110,7 +109,7 @@ Public Class frmTransColor
         Dim RetVal As String()
         Dim ex As Exception
         Try
-            sqlCmd = "SELECT TransColor FROM TransColor"
+            sqlCmd = "SELECT TransColor FROM TransColor WHERE transType = 'Device'"
             MyArray = New ArrayList
 
             If Not SQL.ExecuteSQLQuery(sqlCmd, MyArray) Then
@@ -119,9 +118,9 @@ Public Class frmTransColor
                 Exit Sub
             End If
             If MyArray.Count > 0 Then
-                ' Fewer than two rows throws here. The exception is caught and logged, and the
-                ' combo keeps its current text.
-                RetVal = Split(MyArray(1), "|")
+                ' Only the first returned row is used; with no row the combo keeps its current
+                ' text.
+                RetVal = Split(MyArray(0), "|")
                 ComboDevice.Text = RetVal(0).Trim
             End If
             SQL.ExecuteSQLCommand(sqlCmd)
@@ -140,7 +139,7 @@ Public Class frmTransColor
         Dim RetVal As String()
         Dim ex As Exception
         Try
-            sqlCmd = "SELECT TransColor FROM TransColor"
+            sqlCmd = "SELECT TransColor FROM TransColor WHERE transType = 'System'"
             MyArray = New ArrayList
 
             If Not SQL.ExecuteSQLQuery(sqlCmd, MyArray) Then
@@ -149,7 +148,7 @@ Public Class frmTransColor
                 Exit Sub
             End If
             If MyArray.Count > 0 Then
-                RetVal = Split(MyArray(2), "|")
+                RetVal = Split(MyArray(0), "|")
                 ComboSystem.Text = RetVal(0).Trim
             End If
             SQL.ExecuteSQLCommand(sqlCmd)
@@ -168,7 +167,7 @@ Public Class frmTransColor
         Dim RetVal As String()
         Dim ex As Exception
         Try
-            sqlCmd = "SELECT TransColor FROM TransColor"
+            sqlCmd = "SELECT TransColor FROM TransColor WHERE transType = 'Card'"
             MyArray = New ArrayList
 
             If Not SQL.ExecuteSQLQuery(sqlCmd, MyArray) Then
@@ -177,7 +176,7 @@ Public Class frmTransColor
                 Exit Sub
             End If
             If MyArray.Count > 0 Then
-                RetVal = Split(MyArray(3), "|")
+                RetVal = Split(MyArray(0), "|")
                 ComboCard.Text = RetVal(0).Trim
             End If
             SQL.ExecuteSQLCommand(sqlCmd)
@@ -235,7 +234,7 @@ Public Class frmTransColor
 #Region "Update Colors"
     ''' <summary>
     ''' The audit row is written before any colour update, so it exists even when a later step
-    ''' fails. Only a failed flag update stops the success message and the callback.
+    ''' fails. A failed colour or flag update stops the success message and the callback.
     ''' </summary>
     Private Sub UpdateTransColor()
         Dim sqlCmd As String
@@ -258,21 +257,37 @@ Public Class frmTransColor
                 AuditTrail(AuditMsg)
 
                 sqlCmd = "UPDATE TransColor set transcolor = '" & ComboAlert.Text & "' where transType = 'Alert'"
-                SQL.ExecuteSQLCommand(sqlCmd)
+                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
+                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
+                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
+                    Exit Sub
+                End If
                 ' MyArray is filled in the same order as the updates, and the callback reads the
                 ' colours by that position.
                 MyArray.Add(ComboAlert.Text)
 
                 sqlCmd = "UPDATE TransColor set transcolor = '" & ComboDevice.Text & "' where transType = 'Device'"
-                SQL.ExecuteSQLCommand(sqlCmd)
+                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
+                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
+                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
+                    Exit Sub
+                End If
                 MyArray.Add(ComboDevice.Text)
 
                 sqlCmd = "UPDATE TransColor set transcolor = '" & ComboSystem.Text & "' where transType = 'System'"
-                SQL.ExecuteSQLCommand(sqlCmd)
+                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
+                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
+                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
+                    Exit Sub
+                End If
                 MyArray.Add(ComboSystem.Text)
 
                 sqlCmd = "UPDATE TransColor set transcolor = '" & ComboCard.Text & "' where transType = 'Card'"
-                SQL.ExecuteSQLCommand(sqlCmd)
+                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
+                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
+                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
+                    Exit Sub
+                End If
                 MyArray.Add(ComboCard.Text)
 
                 ' Exactly one of these two blocks runs, storing '1' or '0'. A failure exits before
@@ -331,7 +346,9 @@ Public Class frmTransColor
             'colored item
             ColorBox = New Rectangle(2, e.Bounds.Top + 2, e.Bounds.Height, e.Bounds.Height - 4)
             'fill rectangle with the selected color
-            e.Graphics.FillRectangle(New SolidBrush(color), ColorBox)
+            Using ColorBrush As New SolidBrush(color)
+                e.Graphics.FillRectangle(ColorBrush, ColorBox)
+            End Using
 
             'Text for the specific item
             Text = CType(Me.ComboAlert.Items.Item(e.Index), String)
@@ -341,9 +358,10 @@ Public Class frmTransColor
 
             ' The font is rebuilt at regular style so items never pick up a bold or italic form
             ' font.
-            Dim NewFont As New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular)
+            Using NewFont As New Font(Me.Font.Name, Me.Font.Size, FontStyle.Regular)
 
-            e.Graphics.DrawString(Text, NewFont, Brushes.Black, rect)
+                e.Graphics.DrawString(Text, NewFont, Brushes.Black, rect)
+            End Using
 
             e.DrawFocusRectangle()
         Catch ex
@@ -419,7 +437,9 @@ Public Class frmTransColor
 
             ' During form load the alert is loaded first, while the other combos are still empty,
             ' so none of these comparisons can match then.
-            If ComboAlert.Text = ComboDevice.Text Then
+            If IsSetToDefault Then
+                ' A reset to default sets all four colours, leaving no clash once it completes.
+            ElseIf ComboAlert.Text = ComboDevice.Text Then
                 MsgBox(" The alert transaction color cannot be same as the other transaction color", MsgBoxStyle.Exclamation, MsgTtl)
                 AlertColorLoad()
             ElseIf ComboAlert.Text = ComboCard.Text Then
