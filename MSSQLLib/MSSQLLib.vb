@@ -203,7 +203,9 @@ Public Class MSSQLLib
 
             Finally
 
-                SQLReader.Close()
+                If SQLReader IsNot Nothing Then
+                    SQLReader.Close()
+                End If
 
                 Call CloseSQLConnection()
 
