@@ -162,21 +162,21 @@ Public Class clsLogs
                 If IsFileExists(FileNameMsg) = False Then
                     CreateFile(FileNameMsg)
                 End If
-                WriteToText(FileNameMsg, fileContent)
+                Return WriteToText(FileNameMsg, fileContent)
             ElseIf MType = 1 Then ' Server
                 FileNameMsg = "SvrMsg_" & GetDateFormatTitle()
                 fileContent = GetDateFormatMessage() & " : " & Message
                 If IsFileExists(FileNameMsg) = False Then
                     CreateFile(FileNameMsg)
                 End If
-                WriteToText(FileNameMsg, fileContent)
+                Return WriteToText(FileNameMsg, fileContent)
             ElseIf MType = 2 Then ' DB
                 FileNameMsg = "DBMsg_" & GetDateFormatTitle()
                 fileContent = GetDateFormatMessage() & " : " & Message
                 If IsFileExists(FileNameMsg) = False Then
                     CreateFile(FileNameMsg)
                 End If
-                WriteToText(FileNameMsg, fileContent)
+                Return WriteToText(FileNameMsg, fileContent)
             End If
 
         Catch ex As Exception
@@ -203,7 +203,7 @@ Public Class clsLogs
                     CreateFile(FileNameMsg)
                 End If
 
-                WriteToText(FileNameMsg, fileContent)
+                Return WriteToText(FileNameMsg, fileContent)
             ElseIf MType = 1 Then ' Server
                 FileNameMsg = "SvrErr_" & GetDateFormatTitle()
                 fileContent = GetDateFormatMessage() & " : " & Message
@@ -211,7 +211,7 @@ Public Class clsLogs
                     CreateFile(FileNameMsg)
                 End If
 
-                WriteToText(FileNameMsg, fileContent)
+                Return WriteToText(FileNameMsg, fileContent)
             ElseIf MType = 2 Then ' DB
                 FileNameMsg = "DBErr_" & GetDateFormatTitle()
                 fileContent = GetDateFormatMessage() & " : " & Message
@@ -219,7 +219,7 @@ Public Class clsLogs
                     CreateFile(FileNameMsg)
                 End If
 
-                WriteToText(FileNameMsg, fileContent)
+                Return WriteToText(FileNameMsg, fileContent)
             End If
 
         Catch ex As Exception
