@@ -722,9 +722,9 @@ Public Class ServerConfig
         Dim RetVal As Boolean = True
         Dim newItem As New ServerConfig.SvrParam
 
-        Dim ConfigWritter As New cLogWritter
         ' The loaded object replaces newItem through the ByRef parameter.
         LoadConfigSettings(FilePath, newItem)
+        Dim ConfigWritter As New cLogWritter
         With newItem
             ' This is False here but True in CreateConfigFile, so restoring defaults does not
             ' bring back the initial-startup state.
@@ -1118,7 +1118,7 @@ Public Class ServerConfig
         ' example, "D:\Cmd" becomes "D:\Cmd\", and "D:\Cmd\" stays as it is. If either one is
         ' empty, the path is stored exactly as given.
         If (CardCommandFilePath <> "") And (CardCommandFileName <> "") Then
-            If Mid(Trim(CardCommandFilePath), CardCommandFilePath.Length, 1) <> "\" Then
+            If Right(Trim(CardCommandFilePath), 1) <> "\" Then
                 CardCommandFilePath = CardCommandFilePath & "\"
             End If
         End If
