@@ -20,6 +20,8 @@ Public Class frmDevTester
     Private CmdToSendList As New Queue 'queue to hold device command string
     Private CurrentUnit As Integer 'to hold current unit no
     Private DevCount As Integer = 0 'number of device tested.
+    Private bPending As Boolean = False 'sent command still waiting for its reply or timeout
+    Private ReadOnly CountLock As New Object 'guards bPending and DevCount
 
     ''' <summary>
     ''' Lets DisplayDeviceInformation re-invoke itself on the UI thread.
@@ -55,8 +57,8 @@ Public Class frmDevTester
         ' Setting Sorted after filling sorts the existing items, so index 0 is the lowest name in
         ' string order.
         cboBus.Sorted = True
-        ' Throws when no serial port exists, since index 0 is then out of range.
-        cboBus.SelectedIndex = 0
+        ' Nothing is selected when no serial port exists.
+        If cboBus.Items.Count > 0 Then cboBus.SelectedIndex = 0
 
     End Sub
 
@@ -177,20 +179,21 @@ Public Class frmDevTester
             DevRepliedData = cDat
         End If
         DevRepliedData = DevRepliedData & spCOM.ReadExisting
-        ' Keeps only the text from the first "$" after position 1 onward, so a new frame start
-        ' discards whatever preceded it in this chunk.
-        If InStr(2, DevRepliedData, "$") > 0 Then DevRepliedData = Mid(DevRepliedData, InStr(2, DevRepliedData, "$"), DevRepliedData.Length - 1)
         For iPos = 0 To DevRepliedData.Length - 1
             ' Each CR closes one frame. Several frames in one chunk are each processed, and text
             ' after the last CR is carried over in TempBufReply for the next event.
             If DevRepliedData(iPos) = ControlChars.Cr Then
                 'ok, it is the last char, can now parse the data set and display result.
                 bDatRec = True
-                ' One decrement per CR-terminated frame, whether or not it parses or passes the
-                ' checksum. DisplayDeviceInformation ends the run when this reaches 0.
-                DevCount -= 1
+                ' One decrement per sent command, by its first CR-terminated frame unless its timeout
+                ' came first, whether or not the frame parses or passes the checksum.
+                ' DisplayDeviceInformation ends the run when this reaches 0.
+                ClaimPending()
                 ProcessReply(TempRepliedData)
                 TempRepliedData = ""
+            ElseIf DevRepliedData(iPos) = "$"c Then
+                ' A "$" starts a new frame and drops any unfinished text before it.
+                TempRepliedData = "$"
             Else
                 TempRepliedData = TempRepliedData & DevRepliedData(iPos)
             End If
@@ -262,10 +265,10 @@ Public Class frmDevTester
         End Select
 
         spCOM.BaudRate = BaudVal
-        spCOM.PortName = cboBus.SelectedItem.ToString
         ' With ASCII encoding, characters above 127 are read and written as "?".
         spCOM.Encoding = System.Text.Encoding.ASCII
         Try
+            spCOM.PortName = cboBus.SelectedItem.ToString
             spCOM.Open()
         Catch ex As Exception
             ' A failure to open, such as a missing or busy port, reaches the caller only as False.
@@ -295,11 +298,12 @@ Public Class frmDevTester
 
         Dim iCnt As Integer
         Try
+            bPending = True
 
             ' The unit number is taken from characters 2-3 of a command such as "$051IF" & CR.
             CurrentUnit = CInt(Mid(sCmd, 2, 2))
             DisplayDeviceInformation(CurrentUnit, "Testing...", "")
-            tsslblStatus.Text = "Testing Device Unit : " & CurrentUnit
+            Me.Invoke(New MethodInvoker(Sub() tsslblStatus.Text = "Testing Device Unit : " & CurrentUnit))
             Application.DoEvents()
             If spCOM.IsOpen Then
                 ' slow down to workaround the Alarm board bug
@@ -309,14 +313,21 @@ Public Class frmDevTester
                 Next
                 ' The timeout count starts only after the whole command is written. At 50 ms per
                 ' character, a 7-character command takes about 350 ms.
-                tmrTO.Enabled = True
+                Me.Invoke(New MethodInvoker(Sub() tmrTO.Enabled = True))
                 bSend = False
                 ' Hands the wait back to SysProcesses. bSend stays False until a reply or timeout.
                 bReply = True
                 Application.DoEvents()
+            Else
+                Throw New InvalidOperationException("The port is not open")
             End If
         Catch ex As Exception
             Log.WriteErrLog(0, "frmDevTester - SendCmd() : " & ex.Message)
+            ' A failed send counts as a timeout so the run still ends.
+            ClaimPending()
+            bSend = False
+            bTO = True
+            bReply = True
         End Try
 
     End Sub
@@ -395,8 +406,8 @@ Public Class frmDevTester
         If tmrTO.Enabled Then tmrTO.Enabled = False
 
         ' Reply layout, 1-based: "$", unit at 2-3, command at 4-6, 20 data chars at 7-26, two hex
-        ' checksum chars at 27-28. CInt throws if the unit field is not numeric.
-        UnitNo = CInt(Mid(DevRepliedData, 2, 2))
+        ' checksum chars at 27-28. A unit field that is not numeric gives unit 0.
+        Integer.TryParse(Mid(DevRepliedData, 2, 2), UnitNo)
         RepCmd = Mid(DevRepliedData, 4, 3)
         DevData = Mid(DevRepliedData, 7, 20)
         DataMsg = Mid(DevRepliedData, 27, 2)
@@ -405,9 +416,10 @@ Public Class frmDevTester
         ' shown.
         DevMsg = Mid(DevData, 1, 9) & "  " & Mid(DevData, 10, 6) & "  " & Mid(DevData, 16, 4)
         CheckChar = vbNullChar
-        ' A reply to another command updates no text box, so that unit keeps "Testing...".
+        ' A reply to another command marks that unit as failed.
         If RepCmd <> CMD Then
             'failed, the reply should contain all the info
+            DisplayDeviceInformation(UnitNo, DevStat_Failed, DevMsg)
         ElseIf DataMsg <> CheckSum Then
             DevMsg = "Checksum Error..."
             DisplayDeviceInformation(UnitNo, DevStat_Error, DevMsg)
@@ -490,12 +502,23 @@ Public Class frmDevTester
         ' ranges from 1 to 10.
         If iCounter = nudTO.Value Then
             ' A timed-out unit counts as done, like a received frame, so DevCount still reaches 0.
-            DevCount -= 1
+            ClaimPending()
             bTO = True
             tmrTO.Enabled = False
         End If
         iCounter += 1
     End Sub
+
+    Private Function ClaimPending() As Boolean
+        ClaimPending = False
+        SyncLock CountLock
+            If bPending Then
+                bPending = False
+                DevCount -= 1
+                ClaimPending = True
+            End If
+        End SyncLock
+    End Function
 
     Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click
 
@@ -516,6 +539,8 @@ Public Class frmDevTester
             bDatRec = False
             bTO = False
             Application.DoEvents()
+        Else
+            CloseCOMPort()
         End If
     End Sub
 
