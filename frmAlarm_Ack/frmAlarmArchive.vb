@@ -66,7 +66,7 @@ Public Class frmAlarmArchive
     Private Sub LoadDevice()
         ' QueryCtrlType_MF is appended as raw SQL, so it must be empty or a complete clause, and
         ' it must be set before the form loads.
-        Dim SQLstr As String = "SELECT ReaderTag FROM Reader " & QueryCtrlType_MF
+        Dim SQLstr As String = "SELECT ReaderTag FROM Reader " & QueryCtrlType_MF & " ORDER BY ReaderTag"
         Dim dt As New ArrayList
         Dim myDB As New clsDB.clsDatabase
         myDB.DBServer = DBPath

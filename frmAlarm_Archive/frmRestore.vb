@@ -60,7 +60,7 @@ Public Class frmRestore
     End Sub
 
     Private Sub LoadDevice()
-        Dim strSQL As String = "SELECT ReaderTag FROM Reader"
+        Dim strSQL As String = "SELECT ReaderTag FROM Reader ORDER BY ReaderTag"
         Dim Result As New ArrayList
         Dim Temp As String()
         Dim cDB As New clsDB.clsDatabase
