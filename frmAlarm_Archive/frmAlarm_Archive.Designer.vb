@@ -439,7 +439,7 @@ Partial Class frmAlarm_Archive
         '
         'sfdExpAlarm
         '
-        Me.sfdExpAlarm.DefaultExt = "*.csv"
+        Me.sfdExpAlarm.DefaultExt = "csv"
         Me.sfdExpAlarm.Filter = "CSV Files|*.csv|All Files|*.*"
         Me.sfdExpAlarm.Title = "Export Alarm"
         '
