@@ -29,7 +29,7 @@ Public Class frmAlarm_Archive
     Public SysUsr As String
     Public TransCode() As String
     ''' <summary>
-    ''' Set by RestoreAlarm to the number of rows that left the unacknowledged view.
+    ''' Set by RestoreAlarm to the number of rows it removed from AlarmArchive.
     ''' </summary>
     Public ResRecords As Integer
     Dim FrmTitle As String = "MAIS 2 Client"
@@ -434,16 +434,15 @@ Public Class frmAlarm_Archive
             Dim ClsDb As New clsDB.clsDatabase
             ClsDb.DBServer = DBPath
             Try
+                iCurrentCount = GetTotalAlmArchInfo()
                 If Not ClsDb.ExecuteSQLCommand(sCmd) Then
                     MsgBox("Unable to restore alarm", MsgBoxStyle.OkOnly, FrmTitle)
                 End If
 
-                iCurrentCount = dgvInfo_AlmArch.RowCount
                 PopulateGV(1)
-                ' The count is the drop in visible rows after reloading mode 1. For example, 12
-                ' rows before and 9 after gives 3. If the grid was showing another view before,
-                ' the difference also includes the change of view.
-                ResRecords = iCurrentCount - dgvInfo_AlmArch.RowCount
+                ' The count is the drop in the AlarmArchive table count. For example, 12 rows
+                ' before and 9 after gives 3.
+                ResRecords = iCurrentCount - GetTotalAlmArchInfo()
 
                 AuditTrail("Restored " & ResRecords & " archived alarm transaction to active alarm list", "Restored archived alarm transaction")
             Catch ex As Exception
@@ -455,7 +454,7 @@ Public Class frmAlarm_Archive
         End If
     End Sub
     Public Sub DelArchive(ByVal sQuery As String)
-        ' Lock mode holds until the grid is reloaded below.
+        ' Lock mode holds until the grid is reloaded or the cancel flag is cleared below.
         SetControl(fModeLock)
 
         Dim iCurrentCount As Integer
@@ -465,15 +464,15 @@ Public Class frmAlarm_Archive
             Dim ClsDb As New clsDB.clsDatabase
             ClsDb.DBServer = DBPath
             Try
+                iCurrentCount = GetTotalAlmArchInfo()
                 If Not ClsDb.ExecuteSQLCommand(sQuery) Then
                     MsgBox("Unable to delete archive alarm", MsgBoxStyle.OkOnly, FrmTitle)
                 End If
 
-                iCurrentCount = dgvInfo_AlmArch.RowCount
                 PopulateGV(1)
-                ' Derived the same way as in RestoreAlarm. For example, 20 rows before and 15
-                ' after reports 5 purged.
-                iDeleteCount = iCurrentCount - dgvInfo_AlmArch.RowCount
+                ' Derived from the AlarmArchive table count before and after the delete. For
+                ' example, 20 rows before and 15 after reports 5 purged.
+                iDeleteCount = iCurrentCount - GetTotalAlmArchInfo()
 
                 'Insert into Audit trail
                 AuditTrail("Purge " & iDeleteCount & " archived alarm transaction from database", "Purged archived alarm transaction")
@@ -490,6 +489,11 @@ Public Class frmAlarm_Archive
             End Try
         Else
             bCancelArchive = False
+            If dgvInfo_AlmArch.RowCount <= 0 Then
+                SetControl(fModeUnlock)
+            Else
+                SetControl(fModeDefault)
+            End If
         End If
     End Sub
 
@@ -739,8 +743,7 @@ Public Class frmAlarm_Archive
         Return TotalRecords
     End Function
     Private Sub ReadAlarmInfo()
-        Dim RowLine As System.IO.StreamReader
-        RowLine = New StreamReader(txtBrows_AlmArch.Text)
+        Dim RowLine As System.IO.StreamReader = Nothing
         ' TotalRecords is overwritten by GetTotalAlarmInfo below. The other three counters are
         ' filled by ProcessAlarmInfo.
         TotalRecords = 0
@@ -749,6 +752,7 @@ Public Class frmAlarm_Archive
         TotalSuccess = 0
 
         Try
+            RowLine = New StreamReader(txtBrows_AlmArch.Text)
             Dim Line As String
             Dim ProgPercent As Integer
             Dim iCounter As Integer
@@ -788,8 +792,10 @@ Public Class frmAlarm_Archive
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmAlarm_Archive - ReadAlarmInfo : " & ex.Message)
         Finally
-            RowLine.Close()
-            RowLine.Dispose()
+            If RowLine IsNot Nothing Then
+                RowLine.Close()
+                RowLine.Dispose()
+            End If
         End Try
     End Sub
 
