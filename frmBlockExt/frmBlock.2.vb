@@ -47,7 +47,7 @@ Partial Public Class frmBlock
                                     .Rows(r).Item(c) = Mid(.Rows(r).Item(c), 7, 2) & "/" & Mid(.Rows(r).Item(c), 5, 2) & "/" & Mid(.Rows(r).Item(c), 1, 4)
                                 End If
                             ElseIf c = 3 Then
-                                If .Rows(r).Item(c) = "" Then
+                                If .Rows(r).Item(c) Is System.Convert.DBNull OrElse .Rows(r).Item(c) = "" Then
                                     .Rows(r).Item(c) = "-"
                                 ElseIf .Rows(r).Item(c) Is System.Convert.DBNull Then
                                     .Rows(r).Item(c) = "-"
@@ -71,7 +71,7 @@ Partial Public Class frmBlock
                                     .Rows(r).Item(c + 1) = GetCPAccess(Trim(.Rows(r).Item(0)))
                                 End If
                             Else
-                                If .Rows(r).Item(c) = "" Then
+                                If .Rows(r).Item(c) Is System.Convert.DBNull OrElse .Rows(r).Item(c) = "" Then
                                     .Rows(r).Item(c) = "-"
                                 ElseIf .Rows(r).Item(c) Is System.Convert.DBNull Then
                                     .Rows(r).Item(c) = "-"
@@ -392,8 +392,8 @@ Partial Public Class frmBlock
         Try
 
             For d As Integer = 0 To dgvBlock.RowCount - 1
-                ' The query uses the CardNo argument, not the row's own card number.
-                sSQL = "SELECT SendBit FROM Cards WHERE CardNO = '" & Replace(CardNo, "'", "''") & "' "
+                ' The query uses the row's own card number.
+                sSQL = "SELECT SendBit FROM Cards WHERE CardNO = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
 
                 If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
                     LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
@@ -416,7 +416,7 @@ Partial Public Class frmBlock
 
                 ' The car park query runs only for rows that show car park access rights.
                 If dgvBlock.Rows(d).Cells("Car Park Access Rights").Value <> "-" Then
-                    sSQL = "SELECT SendBit FROM CP_Card WHERE CardNo = '" & Replace(CardNo, "'", "''") & "' "
+                    sSQL = "SELECT SendBit FROM CP_Card WHERE CardNo = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
                     If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
                         LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
                         Exit Sub
