@@ -249,6 +249,9 @@ Partial Public Class frmBlock
                 End If
             End If
         Catch ex As Exception
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - Save New Expiry Date : " & ex.Message)
+        Finally
+            objDB.Close()
 
         End Try
     End Sub
@@ -273,9 +276,10 @@ Partial Public Class frmBlock
         If objDB.ExecuteSQLCommand(Sql) = False Then
             MsgBox("Unable to save into the database", MsgBoxStyle.Exclamation, frmTitle)
             LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into Cards table <" & Sql & ">")
+            objDB.Close()
             Exit Sub
         Else
-
+            objDB.Close()
         End If
     End Sub
 
@@ -295,9 +299,10 @@ Partial Public Class frmBlock
         If objDB.ExecuteSQLCommand(Sql) = False Then
             MsgBox("Unable to save into the database", MsgBoxStyle.Exclamation, frmTitle)
             LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & Sql & ">")
+            objDB.Close()
             Exit Sub
         Else
-
+            objDB.Close()
         End If
     End Sub
 
@@ -364,6 +369,7 @@ Partial Public Class frmBlock
                     LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & Sql_CP & ">")
                     ' Returns on the first failure; rows already processed keep their new Blocked
                     ' values.
+                    objDB.Close()
                     Return False
                 End If
             End If
@@ -372,11 +378,13 @@ Partial Public Class frmBlock
             If objDB.ExecuteSQLCommand(Sql) = False Then
                 MsgBox("Unable to save into the database", MsgBoxStyle.Exclamation, frmTitle)
                 LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & Sql & ">")
+                objDB.Close()
                 Return False
             End If
 
         Next
 
+        objDB.Close()
         Return True
     End Function
 #End Region
@@ -401,11 +409,12 @@ Partial Public Class frmBlock
                 LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveExtendInfo : Failed to insert info into Cards table <" & sqlCard & ">")
                 ' Stops at the first failed row; earlier rows remain saved, and the caller skips
                 ' the success message and upload.
+                objDB.Close()
                 Return False
             End If
 
             ' The car park expiry is taken from cell 7 when cell 6 reads "Yes".
-            If Trim(dgvExtend.Rows(i).Cells(6).Value.ToString) = "Yes" And Not Trim(dgvExtend.Rows(i).Cells(7).Value.ToString) Is System.Convert.DBNull Then
+            If Trim(dgvExtend.Rows(i).Cells(6).Value.ToString) = "Yes" And Not dgvExtend.Rows(i).Cells(7).Value Is System.Convert.DBNull Then
                 cpExp = dgvExtend.Rows(i).Cells(7).Value.ToString.Trim
 
                 cardExp = Mid(cpExp, 7, 4) & Mid(cpExp, 4, 2) & Mid(cpExp, 1, 2)
@@ -414,11 +423,13 @@ Partial Public Class frmBlock
                 If objDB.ExecuteSQLCommand(sqlCP) = False Then
                     MsgBox("Unable to save info into the database", MsgBoxStyle.Exclamation, frmTitle)
                     LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveExtendInfo : Failed to insert info into CP_Card Table <" & sqlCP & ">")
+                    objDB.Close()
                     Return False
                 End If
             End If
         Next
 
+        objDB.Close()
         Return True
     End Function
 
