@@ -71,10 +71,9 @@ Partial Public Class frmBlock
                     Dim CarparkExpDate As String
                     CarparkExpDate = Mid(ReaderTagArray(2), 3, 6)
 
-                    Today = Mid(Today, 3, 6)
-                    ' String arithmetic: the yyMMdd text is converted to a number and reduced by
-                    ' one. "250131" gives 250130, a car-park expiry one day before today.
-                    CarparkExpDate = Today - 1
+                    ' The calendar day before today in yyMMdd form: on 1 March 2025 it is
+                    ' "250228", a car-park expiry one day before today.
+                    CarparkExpDate = Date.Now.AddDays(-1).ToString("yyMMdd")
                     ' The car-park command is built only for readers on the FreeAccTZ timezone.
                     If ReaderTagArray(12) = "FreeAccTZ" Then
                         accCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & CarparkExpDate & LiftzoneNo
@@ -86,6 +85,7 @@ Partial Public Class frmBlock
                     accCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & ReaderTagArray(8) & "00"
                 End If
 
+                If accCommand IsNot Nothing Then
                 Dim temp As String
 
                 ' Characters 3-4 hold the unit number only because the queue priority before the
@@ -98,6 +98,7 @@ Partial Public Class frmBlock
                 accCommand = Mid(accCommand, 1, 2) & temp & Mid(accCommand, 5)
 
                 SendCmd(accCommand)
+                End If
             End If
             ' Lets the form repaint between commands.
             Application.DoEvents()
@@ -186,6 +187,7 @@ Partial Public Class frmBlock
                     End If
                 End If
 
+                If AccCommand IsNot Nothing Then
                 Dim temp As String
 
                 temp = Mid(AccCommand, 3, 2) 'UnitNo
@@ -195,6 +197,7 @@ Partial Public Class frmBlock
                 AccCommand = Mid(AccCommand, 1, 2) & temp & Mid(AccCommand, 5)
 
                 SendCmd(AccCommand)
+                End If
             End If
             Application.DoEvents()
 

@@ -85,8 +85,8 @@ Partial Public Class frmBlock
 
                     ' Characters 3 to 8 of the door expiry, e.g. 20251231 gives 251231.
                     sAcctag = Mid(Line(1), 3, 6)
-                    ' When lift is "00", no command is built and sCardLoad stays Nothing, yet the
-                    ' padding and send steps below still run.
+                    ' When lift is "00", no command is built and sCardLoad stays Nothing, so the
+                    ' padding and send steps below are skipped.
                     If Not lift = "00" Then
                         ' On the first tab the expiry date decides the command. On the other tab
                         ' the radio buttons and tick boxes decide it.
@@ -123,16 +123,15 @@ Partial Public Class frmBlock
                     sAcctag = Mid(Line(2), 3, 6)
                     sStartDate = LocalSystemDateTime
                     sStartYear = Mid(sStartDate, 3, 6)
-                    ' sStartYear is a string, so the minus turns it into a number and back: 250315
-                    ' gives 250314. The step is numeric, not a calendar day, so 250301 gives
-                    ' 250300.
-                    sSumDate = sStartYear - 1
+                    ' sSumDate is the calendar day before today in yyMMdd form: 250315 gives
+                    ' 250314 and 250301 gives 250228.
+                    sSumDate = DateTime.ParseExact(sStartDate, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture).AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
                     '   check the expiry date
                     If Line(12) = "FreeAccTZ" Then
                         If tabBlockExt.SelectedIndex = 0 Then
-                            If Line(1) >= sStartYear Then
+                            If Line(2) >= LocalSystemDateTime Then
                                 'sendcp
                                 sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sAcctag & UnitNo
                             End If
@@ -153,8 +152,8 @@ Partial Public Class frmBlock
                     ' check the expiry date
 
                     If tabBlockExt.SelectedIndex = 0 Then
-                        ' A card whose expiry equals today's date gets SetNo 00 here.
-                        If Line(1) <= LocalSystemDateTime Then
+                        ' Only a card whose expiry is before today's date gets SetNo 00 here.
+                        If Line(1) < LocalSystemDateTime Then
                             sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & "00"
                         Else
                             sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString
@@ -171,6 +170,7 @@ Partial Public Class frmBlock
 
                 End If
 
+                If sCardLoad IsNot Nothing Then
                 ' Ensure that the command is a 13 bytes
                 Dim sUnitCode As String = Mid(sCardLoad, 3, 2)
                 ' Slicing positions 3 and 4 widens the unit number to three digits, e.g.
@@ -185,6 +185,7 @@ Partial Public Class frmBlock
 
                 ' Send to controller
                 SendCmd.Invoke(sCardLoad)
+                End If
             End If
             ' This runs even when no reader row matched, but it is skipped after a query failure
             ' or an exception.
@@ -447,13 +448,13 @@ Partial Public Class frmBlock
                     sAcctag = Mid(Line(2), 3, 6)
                     sStartDate = LocalSystemDateTime
                     sStartYear = Mid(sStartDate, 3, 6)
-                    sSumDate = sStartYear - 1
+                    sSumDate = DateTime.ParseExact(sStartDate, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture).AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
                     '   check the expiry date
                     If Line(12) = "FreeAccTZ" Then
                         If tabBlockExt.SelectedIndex = 0 Then
-                            If Line(1) >= sStartYear Then
+                            If Line(2) >= LocalSystemDateTime Then
                                 'sendcp
                                 sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sAcctag & UnitNo
                             Else
@@ -505,6 +506,7 @@ Partial Public Class frmBlock
 
                 End If
 
+                If sCardLoad IsNot Nothing Then
                 ' Ensure that the command is a 13 bytes
                 Dim sUnitCode As String = Mid(sCardLoad, 3, 2)
                 If sUnitCode.Length < 3 Then
@@ -514,6 +516,7 @@ Partial Public Class frmBlock
 
 
                 SendCmd.Invoke(sCardLoad)
+                End If
             End If
         Catch ex As Exception
             LOG.WriteErrLog(0, "Block & Extend - Send Coontroller : " & ex.Message)
