@@ -96,7 +96,8 @@ Public Class frmManual
                 ' A text comparison is enough because yyyyMMdd sorts in date order. It is strictly
                 ' less than today, so a card expiring today is not listed.
                 strSQL = "SELECT CardNo AS [Card No],Expiry_Date AS [Expiry Date], StaffNo AS [Staff Num]," &
-                    "AccTag AS [Door Tag] FROM Cards WHERE Expiry_Date < '" & cardExp & "'"
+                    "AccTag AS [Door Tag] FROM Cards WHERE Expiry_Date < '" & cardExp & "'" &
+                    " AND (ExpiryCheckBit IS NULL OR ExpiryCheckBit <> '1')"
 
                 If Not SQL.ExecuteSQLTable(strSQL, ds) Then
                     MsgBox("Unable to retrieve information from database!", MsgBoxStyle.Exclamation, frmTitle)
