@@ -107,7 +107,7 @@ Public Class frmAdvCards
                     Exit Sub
                 End If
                 ' Compared as integers, so equal numbers are accepted and create a single card.
-                If CInt(txtTo_CardNo.Text) < CInt(txtFrm_CardNo.Text) Then
+                If CLng(txtTo_CardNo.Text) < CLng(txtFrm_CardNo.Text) Then
                     MsgBox("The value for 'To Card No' must be greater than 'From Card No.", MsgBoxStyle.Exclamation, FrmTitle)
                     txtTo_CardNo.Focus()
                     Exit Sub
@@ -329,7 +329,7 @@ Public Class frmAdvCards
             ExeSQL = ""
             ' Counts both ends of the range. From 000100 to 000104 this gives 104 - 100 + 1 = 5
             ' cards. Equal numbers give one card.
-            TotalCard = CInt(EndCardNo) - CInt(StartCardNo) + 1
+            TotalCard = CInt(CLng(EndCardNo) - CLng(StartCardNo) + 1)
             CurrentCardNo = StartCardNo
             CrdStartDT = Now
 
@@ -357,9 +357,9 @@ Public Class frmAdvCards
                         ' plus one. CheckCurrentCardNo may rewrite CurrentCardNo through ByRef,
                         ' but that cannot shift the sequence. With a start of 100 and six digits,
                         ' i = 1 gives "000101".
-                        CurrentCardNo = String.Format("{0:0000000000}", CInt(StartCardNo) + i)
+                        CurrentCardNo = String.Format("{0:0000000000}", CLng(StartCardNo) + i)
                     Else
-                        CurrentCardNo = String.Format("{0:000000}", CInt(StartCardNo) + i)
+                        CurrentCardNo = String.Format("{0:000000}", CLng(StartCardNo) + i)
                     End If
                 Else
                     ProgressBarTemp.Value = TotalCard
@@ -426,9 +426,9 @@ Public Class frmAdvCards
                     ' If that number already existed, only the "already exist" message shows.
                     If CurrentCardNo = EndCardNo Then
                         MsgBox("Cards created successfully!", MsgBoxStyle.Information, "")
-                        ' Unticking the range button raises CheckedChanged, which clears the range
-                        ' boxes.
-                        rbtnRangeTempCard.Checked = False
+                        ' Ticking the single button unticks the range button and raises
+                        ' CheckedChanged, which clears the range boxes.
+                        rbtnSingleTempCard.Checked = True
                     End If
 
                 End If
@@ -598,7 +598,7 @@ Public Class frmAdvCards
 
         Try
             ExeSQL = ""
-            TotalCard = CInt(EndCardNo) - CInt(StartCardNo) + 1
+            TotalCard = CInt(CLng(EndCardNo) - CLng(StartCardNo) + 1)
             CurrentCardNo = StartCardNo
             CrdStartDT = Now
 
@@ -632,9 +632,9 @@ Public Class frmAdvCards
                     End If
 
                     If CardDigit = "1" Then
-                        CurrentCardNo = String.Format("{0:0000000000}", CInt(StartCardNo) + i)
+                        CurrentCardNo = String.Format("{0:0000000000}", CLng(StartCardNo) + i)
                     Else
-                        CurrentCardNo = String.Format("{0:000000}", CInt(StartCardNo) + i)
+                        CurrentCardNo = String.Format("{0:000000}", CLng(StartCardNo) + i)
                     End If
                 Else
                     PrgBarBatch.Value = TotalCard
@@ -832,7 +832,7 @@ Public Class frmAdvCards
             Try
                 ' Counts both ends of the range, as in creation. 000100 to 000104 deletes five
                 ' numbers, one at a time.
-                TotalCard = CInt(EndCardNo) - CInt(StartCardNo) + 1
+                TotalCard = CInt(CLng(EndCardNo) - CLng(StartCardNo) + 1)
                 CurrentCardNo = StartCardNo
 
 
@@ -863,9 +863,9 @@ Public Class frmAdvCards
                     If CardDigit = "1" Then
                         ' The next number is always StartCardNo + i, padded to the configured
                         ' width, so each pass handles exactly one number in the range.
-                        CurrentCardNo = String.Format("{0:0000000000}", CInt(StartCardNo) + i)
+                        CurrentCardNo = String.Format("{0:0000000000}", CLng(StartCardNo) + i)
                     Else
-                        CurrentCardNo = String.Format("{0:000000}", CInt(StartCardNo) + i)
+                        CurrentCardNo = String.Format("{0:000000}", CLng(StartCardNo) + i)
                     End If
 
                     txtAdvBatchCard_PrgTxt.Text = "Deleting batch Card " & i & " of " & TotalCard
