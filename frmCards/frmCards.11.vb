@@ -585,7 +585,7 @@ Partial Public Class frmCards
 
     Private Sub nudMonth_Cards_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMonth_Cards.ValueChanged
         ' Caps the extension at 120 months, which is ten years.
-        If nudMonth_Cards.Value >= 120 Then
+        If nudMonth_Cards.Value > 120 Then
             MsgBox("The extended month cannot over than 120", MsgBoxStyle.Critical, FrmTitle)
             nudMonth_Cards.Value = 120
         End If

@@ -2310,6 +2310,7 @@ Partial Class frmCards
         'nudMonth_Cards
         '
         Me.nudMonth_Cards.Location = New System.Drawing.Point(41, 26)
+        Me.nudMonth_Cards.Maximum = New Decimal(New Integer() {120, 0, 0, 0})
         Me.nudMonth_Cards.Name = "nudMonth_Cards"
         Me.nudMonth_Cards.Size = New System.Drawing.Size(52, 20)
         Me.nudMonth_Cards.TabIndex = 107

@@ -525,7 +525,7 @@ Public Class frmExtDate
 
     Private Sub nudMonth_ExtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudMonth_ExtDate.ValueChanged
         ' 120 months matches the ten-year cap applied when saving.
-        If nudMonth_ExtDate.Value >= 120 Then
+        If nudMonth_ExtDate.Value > 120 Then
             MsgBox("The extended month cannot over than 120", MsgBoxStyle.Critical, FrmTitle)
             nudMonth_ExtDate.Value = 120
         End If
