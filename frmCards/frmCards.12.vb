@@ -496,7 +496,9 @@ Partial Public Class frmCards
         ' The grid is rebuilt with the same filter that produced it: the search filter in search
         ' mode, otherwise the one picked in the show-as combo.
         If Not IsSearchMode Then
-            If cboCards_ShowAs.SelectedItem = "Show Temp. Cards" Then
+            If cboCards_ShowAs.SelectedItem = "Show User Cards" Then
+                PopulateCardGrid("WHERE (CardType = 'USR') ")
+            ElseIf cboCards_ShowAs.SelectedItem = "Show Temp. Cards" Then
                 PopulateCardGrid(" WHERE (CardType = 'TMP') ")
             ElseIf cboCards_ShowAs.SelectedItem = "Show IMXcess Cards" Then
                 PopulateCardGrid(" INNER JOIN IMX_CardSerial ON Cards.CardNo = IMX_CardSerial.CardNo ")
