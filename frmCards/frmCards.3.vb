@@ -171,7 +171,7 @@ Partial Public Class frmCards
 
     Private Sub tsbtnDepartment_Del_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles tsbtnDepartment_Del.Click
 
-        Dim DelProcess As New frmDelProcess
+        Using DelProcess As New frmDelProcess
         DelProcess.GetProcessPart = "Department"
 
 
@@ -180,6 +180,7 @@ Partial Public Class frmCards
         If DelProcess.ShowDialog = Windows.Forms.DialogResult.OK Then
             If DelProcess.StartDelPart = "Department" Then DeleteDeptInfo()
         End If
+        End Using
 
     End Sub
 

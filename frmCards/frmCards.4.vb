@@ -381,6 +381,7 @@ Partial Public Class frmCards
         If frmPart.ShowDialog = Windows.Forms.DialogResult.OK Then
             If frmPart.StartDelPart = "Position" Then DeletePostInfo()
         End If
+        frmPart.Dispose()
     End Sub
 
     Private Sub tsbtnPosition_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnPosition_Edit.Click

@@ -128,6 +128,7 @@ Partial Public Class frmCards
                 DeleteCardInfo()
             End If
         End If
+        delData.Dispose()
     End Sub
 #End Region
 
