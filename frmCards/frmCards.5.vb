@@ -165,12 +165,13 @@ Partial Public Class frmCards
             End If
 
             ' The photo is saved before the record. Neither is saved if any check above failed.
-            ' Exceptions are only logged, with no message to the user.
+            ' Exceptions are logged and shown to the user.
             SavePersonnelPhoto()
             SavePersonnelInformation()
 
 
         Catch ex As Exception
+            MsgBox("Unable to save personnel information <" & ex.Message & ">", MsgBoxStyle.Exclamation, FrmTitle)
             LOG.WriteErrLog(ActLog, "frmCards - tsbtnPersonnel_Save_Click : " & ex.Message)
         End Try
 
@@ -190,7 +191,9 @@ Partial Public Class frmCards
                 dstream = opfdlgPersonnel_Photo.OpenFile()
                 If Not (dstream Is Nothing) Then
                     Try
-                        Me.picboxPersonnel_StfPhoto.Image = Image.FromStream(dstream)
+                        Using img As Image = Image.FromStream(dstream)
+                            Me.picboxPersonnel_StfPhoto.Image = New Bitmap(img)
+                        End Using
                     Catch ex As Exception
                         MsgBox("Error loading photo image <" & ex.Message & ">", MsgBoxStyle.Exclamation, "Error loading photo")
                         LOG.WriteErrLog(ActLog, "frmCards - btnPersonnel_StfPhoto_Click : Failed to load photo image <" & _

@@ -284,6 +284,7 @@ Partial Public Class frmCards
 
             SetPersonnelControl("D"c)
         Catch ex As Exception
+            MsgBox("Unable to save personnel information <" & ex.Message & ">", MsgBoxStyle.Exclamation, FrmTitle)
             LOG.WriteErrLog(0, "frmCards - SavePersonnelInformation : " & ex.Message)
         Finally
             UpdateDB.Close()
@@ -330,6 +331,7 @@ Partial Public Class frmCards
                 LOG.WriteErrLog(0, "frmCards - SavePersonnelPhoto : Failed to insert info to Photo table <" & sSQL & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to save personnel photo <" & ex.Message & ">", MsgBoxStyle.Exclamation, FrmTitle)
             LOG.WriteErrLog(0, "frmCards - SavePersonnelPhoto : " & ex.Message)
         Finally
             UpdateDB.Close()
