@@ -306,11 +306,11 @@ Partial Public Class frmCards
 
             Dim sChkSQL As String
 
-            sChkSQL = "SELECT PhotoTag FROM Photo WHERE PhotoTag = 'Photo_" & SqlText(txtPersonnel_StfNo.Text) & "'"
+            sChkSQL = "SELECT PhotoTag FROM Photo WHERE PhotoTag = 'Photo_" & SqlText(Trim(txtPersonnel_StfNo.Text)) & "'"
             Dim sarrTemp As New ArrayList
             UpdateDB.ExecuteSQLQuery(sChkSQL, sarrTemp)
             If sarrTemp.Count > 0 Then
-                sSQL = "DELETE FROM Photo WHERE PhotoTag = '" & "Photo_" & SqlText(txtPersonnel_StfNo.Text) & "'"
+                sSQL = "DELETE FROM Photo WHERE PhotoTag = '" & "Photo_" & SqlText(Trim(txtPersonnel_StfNo.Text)) & "'"
                 UpdateDB.ExecuteSQLCommand(sSQL)
             End If
 
@@ -321,12 +321,13 @@ Partial Public Class frmCards
             Dim memStream As New MemoryStream
             Dim saveImage As New Bitmap(picboxPersonnel_StfPhoto.Image)
             saveImage.Save(memStream, System.Drawing.Imaging.ImageFormat.Bmp)
+            saveImage.Dispose()
 
             ' Save to byte array
             picArray = memStream.GetBuffer()
             memStream.Close()
 
-            If UpdateDB.SavePhotoToDB(sSQL, "Photo_" & txtPersonnel_StfNo.Text, picArray) = False Then
+            If UpdateDB.SavePhotoToDB(sSQL, "Photo_" & Trim(txtPersonnel_StfNo.Text), picArray) = False Then
                 MsgBox("Unable to save personnel photo into database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmCards - SavePersonnelPhoto : Failed to insert info to Photo table <" & sSQL & ">")
             End If
@@ -351,6 +352,7 @@ Partial Public Class frmCards
                 LOG.WriteErrLog(0, "frmCards - LoadScheduleType : Failed to retrieve info to TimeAttd_Schedule table <" & sSQL & ">")
             Else
                 If sStoredPList.Count > 0 Then
+                    ReDim ScheduleType(Math.Max(10, sStoredPList.Count))
                     For i As Integer = 0 To sStoredPList.Count - 1
                         Dim sInfoArr() As String = Split(sStoredPList.Item(i), "|")
                         ScheduleType(i + 1) = sInfoArr(0)
