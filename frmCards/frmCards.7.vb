@@ -396,12 +396,18 @@ Partial Public Class frmCards
                     Dim frmSelCardInfoinfo As New frmSelect_CardInfo
                     MsgBox("Please assign a staff for the card")
                     btnCards_StfNoSel.PerformClick()
+                    If txtCards_StfNo.Text = "" Then
+                        Exit Sub
+                    End If
                 End If
                 'Make sure operator must SELECT value from accessibility
                 If Trim(txtCards_DoorAcc.Text) = "" Then
                     Dim frmSelCardInfoacc As New frmSelect_CardInfo
                     MsgBox("Please assign a door accessibility for this user", MsgBoxStyle.Exclamation, FrmTitle)
                     btnCards_AccSel.PerformClick()
+                    If Trim(txtCards_DoorAcc.Text) = "" Then
+                        Exit Sub
+                    End If
                 End If
             End If
             ' A PIN shorter than 4 characters, or all spaces, is refused. Four spaces pass the

@@ -437,7 +437,7 @@ Public Class CardsJobsTests
                 Ctl(Of TextBox)(f, "txtCards_DoorAcc").Text = "T14ACC"
                 Click(f, "tsbtnCard_Save")
                 Assert.True(d.Done)
-                Assert.Equal({"Please assign a staff for the card", "Pin number must be 4-digit long"}, mb.Texts.ToArray())
+                Assert.Equal({"Please assign a staff for the card"}, mb.Texts.ToArray())
             End Using
             Assert.Null(Cell("SELECT CardNo FROM Cards WHERE CardNo = '914012'"))
         Finally
