@@ -349,7 +349,7 @@ Partial Public Class frmCards
     ''' </summary>
     Private Function CheckDoorAccess() As Boolean
         Dim dbCon As New clsDatabase
-        Dim ReturnValue As Boolean = True
+        Dim ReturnValue As Boolean = False
         Dim str As String = "SELECT * FROM Accessibility"
         Dim rs As New ArrayList
 
@@ -604,9 +604,9 @@ Partial Public Class frmCards
                     Exit Sub
                 End If
 
-                ' Only a CardsCol of 0 is kept. Any other value, in range or not, moves the
-                ' selection to the last row, e.g. with 5 rows a CardsCol of 2 becomes 4.
-                If CardsCol >= dgvCards_CardInfo.RowCount Or CardsCol <> 0 Then
+                ' A CardsCol outside the grid's rows moves the selection to the last row,
+                ' e.g. with 5 rows a CardsCol of 7 becomes 4.
+                If CardsCol >= dgvCards_CardInfo.RowCount Or CardsCol < 0 Then
                     CardsCol = dgvCards_CardInfo.RowCount - 1
                 End If
 
