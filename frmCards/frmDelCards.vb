@@ -340,6 +340,8 @@ Public Class frmDelCards
                     ' refreshed.
                     If Not DB.ExecuteSQLCommand(sql) Then
                         MsgBox("Unable to delete cards from database", MsgBoxStyle.Critical, FrmTitle)
+                        Panel2.Visible = False
+                        dgvRmvCards_Info.Enabled = True
                         Exit Sub
                     End If
 
@@ -382,6 +384,9 @@ Public Class frmDelCards
         Catch ex As Exception
 
             LOG.WriteErrLog(0, "frmCards - DeleteCardInformation : " & ex.Message)
+            MsgBox("Unable to complete card deletion: " & ex.Message, MsgBoxStyle.Critical, FrmTitle)
+            Panel2.Visible = False
+            dgvRmvCards_Info.Enabled = True
 
         Finally
 
@@ -1720,8 +1725,10 @@ Public Class frmDelCards
             QueuePrioHigh = CardsForm.QueuePrioHigh
 
             Dim Process As New frmDelProcess
+            Dim ProcessResult As DialogResult = Process.ShowDialog
+            Process.Dispose()
             ' Any result other than No from frmDelProcess goes on to the tab checks.
-            If Process.ShowDialog = DialogResult.No Then Exit Sub
+            If ProcessResult = DialogResult.No Then Exit Sub
 
             ' Tab indexes 0 to 3 are Cards, Personnel, Department and Position, in the order
             ' SelTab adds them.
@@ -1733,7 +1740,7 @@ Public Class frmDelCards
                     ' Answering No leaves the grids and buttons as they were, since Exit Sub skips
                     ' SetDelCardsControl.
                     If MsgBox("Confirm to delete the cards from database", MsgBoxStyle.YesNo, "Confirm delete") = MsgBoxResult.No Then Exit Sub
-                    BtnDelCards.Enabled = True
+                    BtnDelCards.Enabled = False
                     Panel2.BringToFront()
                     Panel2.Visible = True
                     dgvActualCards_Info.ClearSelection()
@@ -1741,6 +1748,7 @@ Public Class frmDelCards
                     ' DeleteInformation after its closing message.
                     dgvRmvCards_Info.Enabled = False
                     DeleteInformation()
+                    BtnDelCards.Enabled = True
                 End If
                 ' Runs after the batch so the arrows and Delete button reflect the rows left in
                 ' each grid.
