@@ -346,7 +346,7 @@ Public Class frmDelCards_Sort
                     Dim CardNo As String = Trim(.Item(0, i).Value)
                     Dim StaffNo As String = Trim(.Item(1, i).Value)
                     Dim StaffName As String = Nothing
-                    If StaffNo = "000000" Then
+                    If StaffNo <> "000000" AndAlso Not IsDBNull(.Item(2, i).Value) Then
                         StaffName = Trim(.Item(2, i).Value)
                     Else
                         StaffName = "NULL"
