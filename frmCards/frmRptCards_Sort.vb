@@ -17,6 +17,10 @@ Public Class frmRptCards_Sort
     ''' loads.
     ''' </summary>
     Public DBPath As String
+    ''' <summary>
+    ''' Report query built by the view report button; valid when the dialog returns OK.
+    ''' </summary>
+    Public SQLQuery As String
     Dim CPersonnel As String
     Dim CStaff As String
     Dim CPosition As String
@@ -417,6 +421,8 @@ Public Class frmRptCards_Sort
             End If
         End If
 
+        SQLQuery = strSQLQuery
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
 
