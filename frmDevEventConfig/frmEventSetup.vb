@@ -356,13 +356,11 @@ Public Class frmEventSetup
                     ' Status "0" shows ON in green and "1" shows OFF in red. Any other value adds
                     ' no row and raises a message box for that reader.
                     If arrStr(1) = "0" Then
-                        dgvEventInfo.Rows.Add(arrStr(0), "ON")
                         'color green for SC = 0
-                        dgvEventInfo.Rows(I).Cells(1).Style.BackColor = Color.YellowGreen
+                        dgvEventInfo.Rows(dgvEventInfo.Rows.Add(arrStr(0), "ON")).Cells(1).Style.BackColor = Color.YellowGreen
                     ElseIf arrStr(1) = "1" Then
-                        dgvEventInfo.Rows.Add(arrStr(0), "OFF")
                         'color red for SC = 1
-                        dgvEventInfo.Rows(I).Cells(1).Style.BackColor = Color.FireBrick
+                        dgvEventInfo.Rows(dgvEventInfo.Rows.Add(arrStr(0), "OFF")).Cells(1).Style.BackColor = Color.FireBrick
                     Else
                         MsgBox("Unable to update security status", MsgBoxStyle.Critical, FrmTitle)
                         LOG.WriteErrLog(0, "frmEventSetup - PopulateEventDataGrid : Unable to retrieve security status info <" & sSQL & ">")
@@ -900,6 +898,7 @@ Public Class frmEventSetup
                 btnSecurity.BackColor = Color.FromKnownColor(KnownColor.Control)
             End If
         End If
+        DB.Close()
 
     End Sub
 
