@@ -68,7 +68,7 @@ Public Class frmDevSetRptSort
     End Sub
 
     Private Sub chkRptSort_DoorAccShowAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRptSort_DoorAccShowAll.CheckedChanged
-        If Me.chkRptSort_DoorAccShowAll.Checked = True Then
+        If Me.chkRptSort_DoorAccShowAll.Checked = True AndAlso Me.cboRptSort_DoorAccStart.Items.Count > 0 Then
             ' Needs at least one loaded item, since setting index 0 on an empty list raises an
             ' exception.
             Me.cboRptSort_DoorAccStart.SelectedIndex = 0
@@ -114,7 +114,7 @@ Public Class frmDevSetRptSort
     End Sub
  
     Private Sub chkRptSort_DoorTZShowAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRptSort_DoorTZShowAll.CheckedChanged
-        If Me.chkRptSort_DoorTZShowAll.Checked = True Then
+        If Me.chkRptSort_DoorTZShowAll.Checked = True AndAlso Me.cboRptSort_DoorTZStart.Items.Count > 0 Then
             Me.cboRptSort_DoorTZStart.SelectedIndex = 0
             Me.cboRptSort_DoorTZEnd.SelectedIndex = Me.cboRptSort_DoorTZEnd.Items.Count - 1
         End If
@@ -160,7 +160,7 @@ Public Class frmDevSetRptSort
         End Select
     End Sub
 
-    Private Sub cboRptSort_DoorTZStart_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRptSort_DoorTZStart.SelectedIndexChanged
+    Private Sub cboRptSort_DoorTZStart_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRptSort_DoorTZStart.SelectedIndexChanged, cboRptSort_DoorTZEnd.SelectedIndexChanged
         Select Case sender.name
             Case "cboRptSort_DoorTZStart"
                 If Me.cboRptSort_DoorTZStart.SelectedIndex > Me.cboRptSort_DoorTZEnd.SelectedIndex Then
