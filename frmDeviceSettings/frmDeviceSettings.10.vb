@@ -80,8 +80,9 @@ Partial Public Class frmDeviceSettings
                             If dbFZ.ExecuteSQLQuery(ReaderPort, arrSelInfo) = False Then
                                 MsgBox("Unable to retrieve lift floor selection set from database.", vbOKOnly, "MAIS Client")
                                 LOG.WriteErrLog(0, "frmDeviceSettings - SendLiftFloorZone : Failed to retrieve info from LiftFlrSelection table <" & ReaderPort & ">")
-                                ' This leaves only the day loop. The command built so far is still
-                                ' sent below.
+                                ' This leaves only the day loop. The command built so far is
+                                ' discarded and not sent below.
+                                sCmd = Nothing
                                 Exit For
                             End If
                             If arrSelInfo.Count > 0 Then
@@ -91,7 +92,7 @@ Partial Public Class frmDeviceSettings
                                 sCmd = sCmd & String.Format("{0:00}", CInt(arrStr(0).ToString.Trim))
                             End If
                         Next
-                        SendCmd(sCmd)
+                        If sCmd IsNot Nothing Then SendCmd(sCmd)
                         ' Lets the form handle pending messages between commands, because one
                         ' reader can produce many sends.
                         Application.DoEvents()
@@ -324,7 +325,7 @@ Partial Public Class frmDeviceSettings
         ' the duress PIN.
         For r = 1 To clbPinCode.Items.Count - 1
 
-            If Mid(clbPinCode.Items(r).ToString, 1, 4) = txtDevSet_PIN_Code.Text Then
+            If Mid(clbPinCode.Items(r).ToString, 1, 4) = txtDevSet_PIN_Code.Text AndAlso Not (PINMode = "E" AndAlso txtDevSet_PIN_Code.Text = CurrentPINCode) Then
                 MsgBox("The specified PIN code number has been used.", MsgBoxStyle.Exclamation, "MAIS Client")
                 txtDevSet_PIN_Code.Focus()
                 Exit Sub
