@@ -244,6 +244,7 @@ Partial Public Class frmDeviceSettings
         DB.DBServer = DBPath
         Try
             If Msgr = MsgBoxResult.No Then Exit Sub
+            Dim strSetNo As String = GetPinSetNo(txtDevSet_PIN_Code.Text)
 
             ' The reader list is loaded before the delete runs, so a failure here leaves the
             ' database row in place.
@@ -266,9 +267,9 @@ Partial Public Class frmDeviceSettings
                             strUnitNo = strRecord(0)
                         End If
 
-                        ' Example with QueuePrioMed = 5, unit "007" and PIN 1234:
-                        ' "5,007CPA12340000".
-                        Dim strCmd As String = QueuePrioMed & "," & strUnitNo & "CPA" & txtDevSet_PIN_Code.Text & "0000"
+                        ' Example with QueuePrioMed = 5, unit "007" and set 03:
+                        ' "5,007CPA030000".
+                        Dim strCmd As String = QueuePrioMed & "," & strUnitNo & "CPA" & strSetNo & "0000"
                         SendCmd(strCmd)
                         Application.DoEvents()
                     Next
@@ -408,9 +409,8 @@ Partial Public Class frmDeviceSettings
 
                         Msgr = CheckCmdCorrect("PINSendPINCode", ReaderTag)
                         If Msgr Then
-                            ' This branch always writes to set "01", whatever set the code is
-                            ' stored under.
-                            Dim strCmd As String = QueuePrioMed & "," & UnitNo & "CPA01" & txtDevSet_PIN_Code.Text.Trim
+                            ' This branch writes to the set the code is stored under.
+                            Dim strCmd As String = QueuePrioMed & "," & UnitNo & "CPA" & GetPinSetNo(txtDevSet_PIN_Code.Text.Trim) & txtDevSet_PIN_Code.Text.Trim
                             SendCmd(strCmd)
                         End If
                     Next
@@ -420,6 +420,8 @@ Partial Public Class frmDeviceSettings
             Call AuditTrail("Send PIN Codes to doors", "PIN Code", "Upload PIN Code")
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDeviceSettings - PINSendPINCode : " & ex.Message)
+        Finally
+            DB.Close()
         End Try
     End Sub
 
@@ -480,6 +482,8 @@ Partial Public Class frmDeviceSettings
             Call AuditTrail("PIN codes removed from doors", "PIN Codes", "Remove PIN Codes")
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDeviceSettings - PINRemovePINCode : " & ex.Message)
+        Finally
+            DB.Close()
         End Try
     End Sub
 
@@ -542,6 +546,7 @@ Partial Public Class frmDeviceSettings
                 ret = RetrieveControllerTag(Param(0).Trim())
             End If
         End If
+        DB.Close()
 
         Return ret
     End Function
