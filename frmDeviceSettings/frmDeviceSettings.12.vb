@@ -115,13 +115,13 @@ Partial Public Class frmDeviceSettings
                        QueryCtrlType_MF & " OR " & _
                        QueryCtrlType_CP
         Else
-            SQLquery = "SELECT ReaderTag FROM Reader "
+            SQLquery = "SELECT ReaderTag FROM Reader WHERE 1=1 "
         End If
 
         ' Lift readers are left out only when both the Lift and LiftLimit modules are present.
         If arrModule.IndexOf("Lift") >= 0 And arrModule.IndexOf("LiftLimit") >= 0 Then
-            ' Appended with AND, so the query must already hold a condition. Only the ModIMX =
-            ' False branch supplies one before this point.
+            ' Appended with AND, so the query must already hold a condition. Both ModIMX
+            ' branches supply one before this point.
             SQLquery += " AND NOT " & QueryCtrlType_L
         End If
         SQLquery += " ORDER BY ReaderTag"
