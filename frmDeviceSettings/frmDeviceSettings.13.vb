@@ -291,7 +291,7 @@ Partial Public Class frmDeviceSettings
     End Sub
 
     Private Sub lstDevSet_DoorAcc_TZ_SelectedIndexChanged_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles lstDevSet_DoorAcc_TZ.SelectedIndexChanged
-        LoadTZTmr(lstDevSet_DoorAcc_TZ.SelectedItem.ToString)
+        If Not lstDevSet_DoorAcc_TZ.SelectedItem Is Nothing Then LoadTZTmr(lstDevSet_DoorAcc_TZ.SelectedItem.ToString)
     End Sub
 
 #Region "Door Accessibility - Save / Delete"
