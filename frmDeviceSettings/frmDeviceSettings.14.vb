@@ -301,6 +301,8 @@ Partial Public Class frmDeviceSettings
         Catch ex As Exception
             WriteErrLog(ErrType.Err_, "fHoliday - IsHolDateUsed : " & ex.Message)
             Return True
+        Finally
+            db.Close()
         End Try
     End Function
     Private Function IsHolTagUsed(ByVal HolTag As String) As Boolean
@@ -523,6 +525,7 @@ Partial Public Class frmDeviceSettings
             Me.DialogResult = Windows.Forms.DialogResult.Abort
             Me.Close()
             Me.Dispose()
+            Exit Sub
         End If
 
         'add the parameters check here.
