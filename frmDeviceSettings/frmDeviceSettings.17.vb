@@ -95,7 +95,9 @@ Partial Public Class frmDeviceSettings
         Try
 
             If Not db.ExecuteSQLQuery(sSQLQuery, arrSQL) Then
-
+                MsgBox("Unable to read the reader list from the database.", MsgBoxStyle.Critical + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, FrmTitle)
+                LOG.WriteErrLog(0, "frmDeviceSettings - getUnitNoParam : Failed to read info from Reader table <" & sSQLQuery & ">")
+                Exit Sub
             End If
             If arrSQL.Count > 0 Then
                 For i = 0 To arrSQL.Count - 1
@@ -115,7 +117,8 @@ Partial Public Class frmDeviceSettings
                 Idx = 0
             End If
         Catch ex As Exception
-
+            MsgBox("Unable to read the reader list from the database.", MsgBoxStyle.Critical + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, FrmTitle)
+            LOG.WriteErrLog(0, "frmDeviceSettings - getUnitNoParam : " & ex.Message)
         End Try
 
 
@@ -171,7 +174,7 @@ Partial Public Class frmDeviceSettings
     End Sub
     ''' <summary>
     ''' All stays checked only while every box is checked. Holiday counts only when it is enabled,
-    ''' and both lift boxes are always counted.
+    ''' and both lift boxes count only when a Lift, Demo or LiftLimit module is present.
     ''' </summary>
     Private Sub chkDevSet_Dev_All_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDevSet_Dev_Sec.CheckedChanged, chkDevSet_Dev_Custcode.CheckedChanged, _
                 chkDevSet_Dev_PIN.CheckedChanged, chkDevSet_Dev_LRT.CheckedChanged, chkDevSet_Dev_ALRTZ.CheckedChanged, _
@@ -184,7 +187,7 @@ Partial Public Class frmDeviceSettings
             chkDevSet_Dev_CardPIN.Checked And chkDevSet_Dev_Custcode.Checked And chkDevSet_Dev_Date.Checked And _
             chkDevSet_Dev_DBCheck.Checked And chkDevSet_Dev_DoorOT.Checked And chkDevSet_Dev_DoorTmr.Checked And _
             chkDevSet_Dev_DoorTZ.Checked And chkDevSet_Dev_Event.Checked And chkDevSet_Dev_LAP.Checked And _
-            chkDevSet_Dev_LiftFlrSel.Checked And chkDevSet_Dev_LiftFlrZone.Checked And chkDevSet_Dev_LRT.Checked And _
+            (Not LiftBoxesCounted() Or (chkDevSet_Dev_LiftFlrSel.Checked And chkDevSet_Dev_LiftFlrZone.Checked)) And chkDevSet_Dev_LRT.Checked And _
             chkDevSet_Dev_PIN.Checked And chkDevSet_Dev_PushBtnTZ.Checked And chkDevSet_Dev_ResetAPB.Checked And _
             chkDevSet_Dev_Sec.Checked) Then
                 chkDevSet_Dev_All.Checked = False
@@ -195,7 +198,7 @@ Partial Public Class frmDeviceSettings
             chkDevSet_Dev_CardPIN.Checked And chkDevSet_Dev_Custcode.Checked And chkDevSet_Dev_Date.Checked And _
             chkDevSet_Dev_DBCheck.Checked And chkDevSet_Dev_DoorOT.Checked And chkDevSet_Dev_DoorTmr.Checked And _
             chkDevSet_Dev_DoorTZ.Checked And chkDevSet_Dev_Event.Checked And chkDevSet_Dev_Holiday.Checked And chkDevSet_Dev_LAP.Checked And _
-            chkDevSet_Dev_LiftFlrSel.Checked And chkDevSet_Dev_LiftFlrZone.Checked And chkDevSet_Dev_LRT.Checked And _
+            (Not LiftBoxesCounted() Or (chkDevSet_Dev_LiftFlrSel.Checked And chkDevSet_Dev_LiftFlrZone.Checked)) And chkDevSet_Dev_LRT.Checked And _
             chkDevSet_Dev_PIN.Checked And chkDevSet_Dev_PushBtnTZ.Checked And chkDevSet_Dev_ResetAPB.Checked And _
             chkDevSet_Dev_Sec.Checked) Then
                 chkDevSet_Dev_All.Checked = False
@@ -204,6 +207,9 @@ Partial Public Class frmDeviceSettings
         End If
         chkDevSet_Dev_All.Checked = True
     End Sub
+    Private Function LiftBoxesCounted() As Boolean
+        Return arrModule Is Nothing OrElse (arrModule.IndexOf("Lift") >= 0 Or arrModule.IndexOf("Demo") >= 0 Or arrModule.IndexOf("LiftLimit") >= 0)
+    End Function
     ''' <summary>
     ''' Item 0 acts as "all" for the rest of the list. ItemCheck fires before the state changes, so
     ''' e.NewValue is the state being applied. Calls on sender are late-bound.
@@ -219,17 +225,17 @@ Partial Public Class frmDeviceSettings
             ' inner branches.
             If sender.SelectedIndex = 0 Then
                 If e.NewValue = CheckState.Checked And e.Index = 0 Then
-                    ' PINCodeChecked goes up once for every item from index 1 up, whether or not
-                    ' that item was already checked.
+                    ' PINCodeChecked goes up once for every item from index 1 up that was not
+                    ' already checked.
                     For i = 1 To sender.Items.Count - 1
+                        If Not sender.GetItemChecked(i) Then PINCodeChecked = PINCodeChecked + 1
                         sender.SetItemChecked(i, True)
-                        PINCodeChecked = PINCodeChecked + 1
 
                     Next
                 ElseIf e.NewValue = CheckState.Unchecked And e.Index = 0 Then
                     For j = 1 To sender.Items.Count - 1
+                        If sender.GetItemChecked(j) Then PINCodeChecked = PINCodeChecked - 1
                         sender.SetItemChecked(j, False)
-                        PINCodeChecked = PINCodeChecked - 1
                     Next
                 End If
             Else
