@@ -23,6 +23,7 @@ Partial Public Class frmDeviceSettings
 		' Returning to display mode reloads the dataset and locks the editors before the changes
 		' are discarded.
 		SetRdrControl("D"c)
+		If Me.IsDisposed Then Exit Sub
 		CancelChanges()
 	End Sub
 
@@ -222,6 +223,7 @@ Partial Public Class frmDeviceSettings
 					Me.DialogResult = DialogResult.Abort
 					Me.Close()
 					Me.Dispose()
+					Exit Sub
 				End If
 
 				nudDevSet_Param_LRT.Enabled = False
