@@ -388,8 +388,9 @@ Partial Public Class frmDeviceSettings
             chkDevSet_Param_KeyPType.Checked = bDevSetChanges(Idx).bKeypadType
             chkDevSet_Param_LRT.Checked = bDevSetChanges(Idx).bLRT
             chkDevSet_Param_PDTZ.Checked = bDevSetChanges(Idx).bPDTZ
-            ' The push button checkbox follows only the enabled flag. bPushBtnTZ is not read here.
-            cbPushButton.Checked = bDevSetChanges(Idx).benabledPushBtn
+            ' The push button flag and its time zone go in one command, so a change to either one
+            ' ticks the push button checkbox.
+            cbPushButton.Checked = bDevSetChanges(Idx).benabledPushBtn Or bDevSetChanges(Idx).bPushBtnTZ
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog, "frmDeviceSettings - ApplyChanges : " & ex.Message)
