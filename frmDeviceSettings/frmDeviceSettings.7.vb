@@ -171,17 +171,17 @@ Partial Public Class frmDeviceSettings
         ' CommType codes are shown as text: 1 COM Port, 2 Terminal Server, 3 LAN/TCP. The terminal
         ' server field is shown only for 2.
         Select Case txtDevSet_Param_CommType.Text
-            Case 1
+            Case "1"
                 txtDevSet_Param_CommType.Text = "COM Port"
                 lblDevSet_Param_TermSvr.Visible = False
                 txtDevSet_Param_TermSvr.Visible = False
 
-            Case 2
+            Case "2"
                 txtDevSet_Param_CommType.Text = "Terminal Server"
                 lblDevSet_Param_TermSvr.Visible = True
                 txtDevSet_Param_TermSvr.Visible = True
 
-            Case 3
+            Case "3"
                 txtDevSet_Param_CommType.Text = "LAN/TCP"
                 lblDevSet_Param_TermSvr.Visible = False
                 txtDevSet_Param_TermSvr.Visible = False
@@ -224,7 +224,8 @@ Partial Public Class frmDeviceSettings
         If chkDevSet_Dev_LAP.Checked Then SendAPBEnable()
         If chkDevSet_Dev_Event.Checked Then SendEvent()
         ' Door timer sends both the timer and the door timezone.
-        If chkDevSet_Dev_DoorTmr.Checked Then SendDoorTimer() : SendDoorTimezone()
+        If chkDevSet_Dev_DoorTmr.Checked Then SendDoorTimer()
+        If chkDevSet_Dev_DoorTmr.Checked Or chkDevSet_Dev_DoorTZ.Checked Then SendDoorTimezone()
         If chkDevSet_Dev_DoorOT.Checked Then SendDoorOpenTime()
         If chkDevSet_Dev_ResetAPB.Checked Then
 
@@ -287,6 +288,7 @@ Partial Public Class frmDeviceSettings
                 If CheckReaderModule(sDevRdr) Then
                     If CheckCmdCorrect("Dev_PLR", sDevRdr) Then
                         sUnitNo = GetReaderUnitNo(sDevRdr)
+                        If String.IsNullOrEmpty(sUnitNo) Then Continue For
                         ' Unit numbers are sent as three digits, e.g. "7" becomes "007", giving
                         ' "007CPR" followed by the user data.
                         If sUnitNo.Length < 3 Then sUnitNo = sUnitNo.PadLeft(3, "0")
@@ -419,12 +421,14 @@ Partial Public Class frmDeviceSettings
         If Not oDB.ExecuteSQLQuery(sCmd, arrHolidaylist) Then
             MsgBox("Unable to retrieve holiday information from database", MsgBoxStyle.Exclamation, "MAIS Client")
             LOG.WriteErrLog(0, "frmDevSettings - HolidayExists : Failed to retrieve info from holiday table <" & sCmd & ">")
+            oDB.Close()
             Exit Function
         End If
 
         If arrHolidaylist.Count > 0 Then
             HolidayExists = True
         End If
+        oDB.Close()
     End Function
 
     ''' <summary>
@@ -521,6 +525,7 @@ Partial Public Class frmDeviceSettings
                             Date.Now.ToString("yyMMddHHmmss")
 
                     sUnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(i).ToString)
+                    If String.IsNullOrEmpty(sUnitNo) Then Continue For
 
                     ' Pad to three digits as in the pulse command, e.g. unit "12" is sent as
                     ' "012TDT".
