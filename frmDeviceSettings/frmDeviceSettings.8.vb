@@ -203,7 +203,7 @@ Partial Public Class frmDeviceSettings
 
                         End If
 
-                        SendCmd(SendCmdLRT)
+                        If SendCmdLRT <> "" Then SendCmd(SendCmdLRT)
                     End If
 
                 Catch ex As Exception
