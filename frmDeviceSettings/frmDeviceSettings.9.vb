@@ -429,18 +429,21 @@ Partial Public Class frmDeviceSettings
                                         ' sent.
                                         Exit Sub
                                     Else
-                                        ' If no matching ReaderTimer row exists, the slot adds
-                                        ' nothing, so the command comes out shorter and the later
-                                        ' slots move forward.
+                                        ' If no matching ReaderTimer row exists, the TTN for this
+                                        ' row is logged and not sent.
                                         If arrTimerset.Count > 0 Then
                                             arrData2 = Split(CStr(arrTimerset(0)), "|")
                                             AddCmd = AddCmd & String.Format("{0:00}", CInt(arrData2(0).ToString.Trim))
+                                        Else
+                                            LOG.WriteErrLog(0, "frmDeviceSettings - SendDoorTimezone : No ReaderTimer row found <" & sSQLCmd & ">")
+                                            AddCmd = ""
+                                            Exit For
                                         End If
                                     End If
                                     Application.DoEvents()
                                 Next Count2
 
-                                Me.SendCmd.Invoke(AddCmd)
+                                If AddCmd <> "" Then Me.SendCmd.Invoke(AddCmd)
 
                             Next
                         End If
