@@ -66,9 +66,8 @@ Public Class frmDeviceSettings_SelInfo
                 For iRow = 0 To dtPerson.Rows.Count - 1
                     For iCol = 0 To dtPerson.Columns.Count - 1
                         ' Values are trimmed before binding so the numbers and names handed back
-                        ' carry no padding. A DBNull makes CStr throw, which is caught and logged,
-                        ' and the grid is not rebound.
-                        dtPerson.Rows(iRow)(iCol) = Trim(CStr(dtPerson.Rows(iRow)(iCol)))
+                        ' carry no padding. A DBNull becomes an empty string.
+                        dtPerson.Rows(iRow)(iCol) = Trim(Convert.ToString(dtPerson.Rows(iRow)(iCol)))
                     Next
                     Application.DoEvents()
                 Next
