@@ -3,6 +3,7 @@ Public Class frmDoorTZDetails
     Public DoorTag As String
     Private fParent As frmDeviceSettings
     Private FrmTitle As String = "MAIS 2 Client"
+    Private loadGeneration As Integer = 0
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
@@ -50,6 +51,8 @@ Public Class frmDoorTZDetails
     End Sub
 
     Private Sub LoadTimersIntoDGV(ByVal DoorTZ As String)
+        loadGeneration += 1
+        Dim gen As Integer = loadGeneration
         Dim SqlQuery As String = "SELECT MonTmr, TueTmr, WedTmr, ThuTmr, FriTmr, SatTmr, SunTmr, HolTmr FROM Timezone" & _
                                  " WHERE TZTag = '" & Replace(DoorTZ, "'", "''") & "'"
         Dim colValue() As String
@@ -92,6 +95,7 @@ Public Class frmDoorTZDetails
                         ' Pending clicks are handled here, so AfterSelect can run again in the
                         ' middle of this loop.
                         Application.DoEvents()
+                        If gen <> loadGeneration Then Exit For
                     Next
                 End If
             End If
