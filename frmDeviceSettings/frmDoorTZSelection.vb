@@ -12,6 +12,8 @@ Public Class frmDoorTZSelection
     Dim DoorTmrList(,) As String
     Dim DoorTZList(,) As String
     Dim TotalTZ As Integer
+    Dim TmrLoadFailed As Boolean
+    Dim TmrSaveFailed As Boolean
     ''' <summary>
     ''' DoorTag and DoorTZ must be filled by the caller before Load. DoorTZ lists the zones ticked
     ''' at start.
@@ -140,6 +142,7 @@ Public Class frmDoorTZSelection
                 MsgBox("Unable to load timers", MsgBoxStyle.OkOnly, FrmTitle)
                 fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_SELECT, "frmDoorTZSelection - GetDoorTimer : " & _
                                         "Failed to retrieve info from Timezone table <" & cmd & ">")
+                TmrLoadFailed = True
                 Return
             End If
 
@@ -154,6 +157,7 @@ Public Class frmDoorTZSelection
             End If
         Catch ex As Exception
             fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_SELECT, "frmDoorTZSelection - GetDoorTimer : " & ex.Message)
+            TmrLoadFailed = True
         Finally
             DbTmp.Close()
         End Try
@@ -178,6 +182,7 @@ Public Class frmDoorTZSelection
     ''' </summary>
     Private Sub SaveDoorTimer()
         Dim SetNo As Integer = LimitTmrSetNo
+        TmrSaveFailed = False
 
         Dim DbTmp As New clsDatabase
         DbTmp.DBServer = fParent.DBPath
@@ -212,21 +217,25 @@ Public Class frmDoorTZSelection
                             MsgBox("Unable to save door timer", MsgBoxStyle.OkOnly, FrmTitle)
                             fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_INSERT, "frmDoorTZSelection - SaveDoorTimer : " & _
                                                     "Failed to insert info to ReaderTimer table <" & cmd & ">")
+                            TmrSaveFailed = True
                             Exit Sub
                         End If
 
                         ' Recording the slot keeps a later timer in this loop from taking the same
                         ' empty slot.
                         DoorTmrList(SetNo, 0) = TmrList(a)
-                        SetNo = 80
+                        SetNo = LimitTmrSetNo
                     End If
                 Next
+            Else
+                TmrSaveFailed = True
             End If
 
             TmrList.Clear()
 
         Catch ex As Exception
             fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_INSERT, "frmDoorTZSelection - SaveDoorTimer : " & ex.Message)
+            TmrSaveFailed = True
         Finally
             DbTmp.Close()
         End Try
@@ -307,6 +316,7 @@ Public Class frmDoorTZSelection
                 ' GetDoorTimer calls above add nothing twice, because tags already present are
                 ' skipped. SaveDoorTimer clears the list when it finishes.
                 SaveDoorTimer()
+                If TmrSaveFailed Then Return False
                 Application.DoEvents()
 
                 AuditTrail("Save Timezone for door <" & DoorTag & ">", "Timezone", "Modified Timezone")
@@ -391,7 +401,7 @@ Public Class frmDoorTZSelection
 
         Catch ex As Exception
             fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_SELECT, "frmDoorTZSelection - TZUsed : " & ex.Message)
-            Return False
+            Return True
         Finally
             DbTmp.Close()
         End Try
@@ -448,6 +458,7 @@ Public Class frmDoorTZSelection
     End Sub
 
     Private Sub clbDoorTZSel_TZ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles clbDoorTZSel_TZ.KeyPress
+        If clbDoorTZSel_TZ.SelectedItem Is Nothing Then Exit Sub
 
         If clbDoorTZSel_TZ.SelectedItem.ToString = "FreeAccTZ" Or clbDoorTZSel_TZ.SelectedItem.ToString = "NoAccTZ" Then
             clbDoorTZSel_TZ.SetItemCheckState(clbDoorTZSel_TZ.SelectedIndex, CheckState.Checked)
@@ -634,9 +645,11 @@ Public Class frmDoorTZSelection
     Private Function CheckDoorTimer() As Boolean
         Try
             TmrList.Clear()
+            TmrLoadFailed = False
             For Each x As Integer In clbDoorTZSel_TZ.CheckedIndices
                 GetDoorTimer(clbDoorTZSel_TZ.Items(x).ToString)
             Next
+            If TmrLoadFailed Then Return False
 
             CheckTmrChanges()
 
