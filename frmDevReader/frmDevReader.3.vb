@@ -172,10 +172,10 @@ Partial Public Class frmDevReader
             ' The unit number is padded to two digits to match the stored text, so 5 becomes "05"
             ' and 123 stays "123".
             Dim SQLQuery As String = "Select UnitNo from Reader where UnitNo='" & String.Format("{0:00}", NewUnitNo) & "'"
-            ' A failed query is only logged. The list then stays empty, and the number counts as
-            ' unused.
+            ' A failed query is logged and the number is not accepted.
             If SQL.ExecuteSQLQuery(SQLQuery, MyArrList) = False Then
                 LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - VerifyUnitNo : Failed to retrieve info from Reader table <" & SQLQuery & ">")
+                Return False
             End If
 
             If MyArrList.Count > 0 Then
@@ -201,9 +201,11 @@ Partial Public Class frmDevReader
                 Return False
             Else
                 Dim SQLQuery As String = "Select ReaderTag from Reader where ReaderTag='" & Replace(NewReaderTag, "'", "''") & "'"
-                ' The query result is not checked. A failure leaves the list empty, so the tag
-                ' counts as unused.
-                SQL.ExecuteSQLQuery(SQLQuery, MyArrList)
+                ' A failed query is logged and the tag is not accepted.
+                If SQL.ExecuteSQLQuery(SQLQuery, MyArrList) = False Then
+                    LOG.WriteErrLog(ErrLevel.DEBUG, "frmDevReader - VerifyReaderTag : Failed to retrieve info from Reader table <" & SQLQuery & ">")
+                    Return False
+                End If
 
                 If MyArrList.Count > 0 Then
                     Return False

@@ -104,7 +104,7 @@ Partial Public Class frmDevReader
 
             Dim sqlRes As New ArrayList
 
-            SQL.ExecuteSQLQuery(sSQL, sqlRes)
+            If SQL.ExecuteSQLQuery(sSQL, sqlRes) = False Then GoTo Invalid
 
             ' A single matching row is enough to reject the number.
             If sqlRes.Count > 0 Then GoTo Invalid
