@@ -43,6 +43,7 @@ Partial Public Class frmDevReader
             Dim strDefLiftFlrSelSQL As String = ""
             Dim strDefNoLiftFlrSelSQL As String = ""
             Dim strDefLiftFlrRelSQL As String = ""
+            Dim strDelTSSQL As String = ""
             Dim intCMT As Integer
             Dim strTSTag As String
             Dim CMT As String
@@ -193,7 +194,7 @@ Partial Public Class frmDevReader
                                 Dim IpArray() As String = Split(ListIp(0), "|")
                                 strSaved = ""
                                 strSaved = "DELETE FROM TerminalServer WHERE TermSvrTag = '" & IpArray(0) & "'"
-                                SQL.ExecuteSQLCommand(strSaved)
+                                strDelTSSQL = strSaved
                             End If
 
                             strRdrSQL = "UPDATE Reader SET " & _
@@ -204,9 +205,9 @@ Partial Public Class frmDevReader
                                          "AreaOUT = '" & cboDevRdr_AreaOut.Text.Replace("'", "''") & "', " & _
                                          "PINOffset = '00', " & _
                                          "LockReleaseTime = '" & String.Format("{0:00}", CInt(txtDevRdr_LRTime.Text.Trim)) & "', " & _
-                                         "ATZ_LockRelease = '" & cboDevRdr_LRTZ.Text.Replace("'", "''") & "', " & _
+                                         "ATZ_LockRelease = '" & strLRTZ.Replace("'", "''") & "', " & _
                                          "Enable_ATZLR = '" & cboDevRdr_AutoLR.SelectedIndex.ToString & "', " & _
-                                         "ATZ_PIN = '" & cboDevRdr_TZPin.Text.Replace("'", "''") & "', " & _
+                                         "ATZ_PIN = '" & strTZPin.Replace("'", "''") & "', " & _
                                          "AntiPassback = '" & cboDevRdr_LocalAPB.SelectedIndex.ToString & "', " & _
                                          "InhibitAccess = '0', " & _
                                          "CardDatabase = '" & cboDevRdr_CardDB.SelectedIndex.ToString & "', " & _
@@ -229,22 +230,22 @@ Partial Public Class frmDevReader
 
                             If (sReaderType(cboDevRdr_RdrType.SelectedItem) = "Lift") Then
 
-                                strDefLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE FlrZoneTag = 'AllFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
+                                strDefLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrZoneTag = 'AllFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
                                                "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                                "'01', " & _
                                                "'AllFloorZone')"
 
-                                strDefNoLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE FlrZoneTag = 'NoFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
+                                strDefNoLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrZoneTag = 'NoFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
                                                       "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                                       "'02', " & _
                                                       "'NoFloorZone')"
 
-                                strDefLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE FlrSelTag = 'AllFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
+                                strDefLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrSelTag = 'AllFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
                                                 "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                                 "'AllFloors', " & _
                                                 "'01')"
 
-                                strDefNoLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE FlrSelTag = 'NoFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
+                                strDefNoLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrSelTag = 'NoFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
                                                 "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                                 "'NoFloors', " & _
                                                 "'02')"
@@ -269,9 +270,9 @@ Partial Public Class frmDevReader
                                         "AreaOUT = '" & cboDevRdr_AreaOut.Text.Replace("'", "''") & "', " & _
                                         "PINOffset = '00', " & _
                                         "LockReleaseTime = '" & String.Format("{0:00}", CInt(txtDevRdr_LRTime.Text.Trim)) & "', " & _
-                                        "ATZ_LockRelease = '" & cboDevRdr_LRTZ.Text.Replace("'", "''") & "', " & _
+                                        "ATZ_LockRelease = '" & strLRTZ.Replace("'", "''") & "', " & _
                                         "Enable_ATZLR = '" & cboDevRdr_AutoLR.SelectedIndex.ToString & "', " & _
-                                        "ATZ_PIN = '" & cboDevRdr_TZPin.Text.Replace("'", "''") & "', " & _
+                                        "ATZ_PIN = '" & strTZPin.Replace("'", "''") & "', " & _
                                         "AntiPassback = '" & cboDevRdr_LocalAPB.SelectedIndex.ToString & "', " & _
                                         "InhibitAccess = '0', " & _
                                         "CardDatabase = '" & cboDevRdr_CardDB.SelectedIndex.ToString & "', " & _
@@ -294,22 +295,22 @@ Partial Public Class frmDevReader
 
                         If (sReaderType(cboDevRdr_RdrType.SelectedItem) = "Lift") Then
 
-                            strDefLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE FlrZoneTag = 'AllFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
+                            strDefLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrZoneTag = 'AllFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
                                            "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                            "'01', " & _
                                            "'AllFloorZone')"
 
-                            strDefNoLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE FlrZoneTag = 'NoFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
+                            strDefNoLiftFlrZoneSQL = "If ((SELECT Count(FlrZoneTag) FROM LiftFlrZone WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrZoneTag = 'NoFloorZone') = 0) INSERT INTO LiftFlrZone VALUES (" & _
                                                   "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                                   "'02', " & _
                                                   "'NoFloorZone')"
 
-                            strDefLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE FlrSelTag = 'AllFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
+                            strDefLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrSelTag = 'AllFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
                                             "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                             "'AllFloors', " & _
                                             "'01')"
 
-                            strDefNoLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE FlrSelTag = 'NoFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
+                            strDefNoLiftFlrSelSQL = "If ((SELECT Count(FlrSelTag) FROM LiftFlrSelection WHERE LiftTag = '" & txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") & "' AND FlrSelTag = 'NoFloors') = 0) INSERT INTO LiftFlrSelection VALUES (" & _
                                             "'" + txtDevRdr_RdrTag.Text.Trim.Replace("'", "''") + "', " & _
                                             "'NoFloors', " & _
                                             "'02')"
@@ -335,6 +336,15 @@ Partial Public Class frmDevReader
                                 "Failed to save info to Reader table <" & strRdrSQL & ">")
 
                 Return False
+            End If
+
+            ' Remove the terminal server no longer used by this reader
+            If (strDelTSSQL <> "") Then
+                If (SQL.ExecuteSQLCommand(strDelTSSQL) = False) Then
+                    ' Write fail processing information to the log
+                    LOG.WriteErrLog(0, "frmDevReader - SaveReader : " & _
+                                    "Failed to delete info from TerminalServer table <" & strDelTSSQL & ">")
+                End If
             End If
 
             ' Save reader location into database

@@ -75,18 +75,19 @@ Partial Public Class frmDevReader
             ' Lift records are cleared only when the reader type now selected differs from
             ' CurControlType. Each DELETE runs even if an earlier one failed, so a failure can
             ' leave some tables cleared and others not.
+            ' The default floor zones and selections SaveReader has just made stay.
             If Not CurControlType = CurrentType Then
                 SQL = "DELETE FROM LiftAccessibility WHERE LiftTag = '" & SafeLiftTag & "'"
                 If db.ExecuteSQLCommand(SQL) = False Then
                     MsgBox("Unable to remove the lift assigned to the lift accessibility", MsgBoxStyle.Exclamation, FrmTitle)
                 End If
 
-                SQL = "DELETE FROM LiftFlrZone WHERE LiftTag = '" & SafeLiftTag & "'"
+                SQL = "DELETE FROM LiftFlrZone WHERE LiftTag = '" & SafeLiftTag & "' AND NOT (FlrZoneTag = 'AllFloorZone' OR FlrZoneTag = 'NoFloorZone')"
                 If db.ExecuteSQLCommand(SQL) = False Then
                     MsgBox("Unable to remove the lift assigned to the lift floor zone", MsgBoxStyle.Exclamation, FrmTitle)
                 End If
 
-                SQL = "DELETE FROM LiftFlrSelection WHERE LiftTag = '" & SafeLiftTag & "'"
+                SQL = "DELETE FROM LiftFlrSelection WHERE LiftTag = '" & SafeLiftTag & "' AND NOT (FlrSelTag = 'AllFloors' OR FlrSelTag = 'NoFloors')"
                 If db.ExecuteSQLCommand(SQL) = False Then
                     MsgBox("Unable to remove the lift assigned to the lift floor selection", MsgBoxStyle.Exclamation, FrmTitle)
                 End If
