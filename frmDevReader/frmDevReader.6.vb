@@ -198,6 +198,7 @@ Partial Public Class frmDevReader
 
     Private Sub cboDevRdr_RdrType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDevRdr_RdrType.SelectedIndexChanged
         Try
+            SetMaxReader()
             If sReaderType(cboDevRdr_RdrType.SelectedItem) = "CarPark" Then
                 cboDevRdr_LRTZ.Text = Nothing
                 cboDevRdr_TZPin.Text = Nothing
@@ -273,7 +274,7 @@ Partial Public Class frmDevReader
                 cboDevRdr_CardDB.Enabled = False
 
                 ' This lowers the unit number limit for MF readers only. Choosing another type
-                ' here does not restore it.
+                ' restores it through SetMaxReader above.
                 nudDevRdr_UnitNo.Maximum = 32 'To change max Unit No
             End If
 
