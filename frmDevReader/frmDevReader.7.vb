@@ -430,6 +430,8 @@ Partial Public Class frmDevReader
       End If
     Catch Exp As Exception
       LOG.WriteErrLog(0, "frmDevReader - InsertFlrAcc : " & Exp.Message)
+    Finally
+      FlrAcc_DB.Close()
     End Try
   End Sub
 
@@ -538,6 +540,8 @@ Partial Public Class frmDevReader
     Catch Exp As Exception
       LOG.WriteErrLog(0, "frmDevReader - DeleteCurrentAcc : " & Exp.Message)
       Return False
+    Finally
+      Reader_DB.Close()
     End Try
 
     Return True
