@@ -508,6 +508,7 @@ Partial Public Class frmCards
                 '//Assign Card Lift Access
                 If IsLift(ReaderTag.Trim) = True Then
                     LiftzoneNo = GetLiftzoneNo(CardNo.Trim, ReaderTag.Trim)
+                    If LiftzoneNo = "" Then Exit Sub
                     ' Lift command: CCA, then card, expiry, set number and lift zone. It carries
                     ' no PIN and sends no anti-passback command.
                     strCmd = strCmd & strCardNo & ExpiryDate & SetNo & LiftzoneNo ' add 24/11/2016

@@ -554,8 +554,8 @@ Public Class frmDownloadCard
                                 Dim expiryDate As String = Mid(data(4), 3, 6)
                                 ' GetLiftzoneNo returns "00" when the card's lift group has no
                                 ' zone for this lift, and then nothing is queued for this reader.
-                                If Not liftgrp = "00" Then
-                                    If data(4) > currentDate Then
+                                If Not liftgrp = "00" AndAlso Not liftgrp = "" Then
+                                    If data(4) >= currentDate Then
                                         ' A lift card past its expiry keeps its date but has its
                                         ' SetNo replaced with "99".
                                         Command = QueuePrioMed & "," & data(0) & "CCA" & Key & expiryDate & data(2) & liftgrp
@@ -750,7 +750,7 @@ Public Class frmDownloadCard
 
         Try
             'Swap if CardFrom and CardTo is reversed
-            If CInt(cboDLCard_CardFrom.Text) > CInt(cboDLCard_CardTo.Text) Then
+            If CLng(cboDLCard_CardFrom.Text) > CLng(cboDLCard_CardTo.Text) Then
                 CardFrom = cboDLCard_CardTo.Text
                 CardTo = cboDLCard_CardFrom.Text
             End If
@@ -1170,9 +1170,9 @@ Public Class frmDownloadCard
                 Exit Sub
             End If
 
+            Me.cbbDLCard_Add.Items.Clear()
             If strResult.Count > 0 Then
                 ReDim arrCardNo(strResult.Count - 1)
-                Me.cbbDLCard_Add.Items.Clear()
                 Dim count As Integer = 0
 
 
