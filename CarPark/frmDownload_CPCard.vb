@@ -396,6 +396,7 @@ Public Class frmDownload_CPCard
             If rec.Count > 0 Then
                 ReDim arrCardNo(rec.Count - 1)
                 cbbDL_CPCard_No.Items.Clear()
+                cbbDL_CPCard_No.AutoCompleteCustomSource.Clear()
 
                 i = 0
                 For cn = 0 To rec.Count - 1

@@ -40,6 +40,8 @@ Public Class frmExcludeCard
 
     Private Sub tsbtnExCard_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnExCard_Edit.Click
         'Set control for edit mode
+        PopulateExCardDGV()
+        btn_Refresh.Visible = False
         SetCtrl_ExCard("E")
     End Sub
 
@@ -209,6 +211,7 @@ Public Class frmExcludeCard
                 LOG.WriteErrLog(0, "frmExcludeCard - PopulateCardNo_Card : Failed to retrieve info from Cards table <" & strSQL & ">")
             End If
             cbbExCard_SCardNo.Items.Clear()
+            cbbExCard_SCardNo.AutoCompleteCustomSource.Clear()
             cbbExCard_ECardNo.Items.Clear()
             If DTb.Count > 0 Then
                 ReDim sCardNo(DTb.Count - 1)
@@ -247,6 +250,7 @@ Public Class frmExcludeCard
                 LOG.WriteErrLog(0, "frmExcludeCard - PopulateCardNo_CP : Failed to retrieve info from Cards table <" & strSQL & ">")
             End If
             cbbExCard_SCardNo.Items.Clear()
+            cbbExCard_SCardNo.AutoCompleteCustomSource.Clear()
             cbbExCard_ECardNo.Items.Clear()
             If DTb.Count > 0 Then
                 ReDim sCardNo(DTb.Count - 1)
