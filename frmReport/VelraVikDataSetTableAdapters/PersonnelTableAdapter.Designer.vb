@@ -263,7 +263,7 @@ Namespace VelraVikDataSetTableAdapters
             Me._commandCollection(3).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(4) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(4).Connection = Me.Connection
-            Me._commandCollection(4).CommandText = "SELECT Name from Personnel"
+            Me._commandCollection(4).CommandText = "SELECT Address, BirthDate, BusinessNo, DateJoined, DeptTag, EmailAddr, ICNo, MobileNo, Name, PhotoTag, PostTag, StaffNo, WorkSchd_Set FROM Personnel ORDER BY Name"
             Me._commandCollection(4).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(5) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(5).Connection = Me.Connection
