@@ -62,12 +62,15 @@ Partial Public Class frmReportViewer
             FlrZoneBindingSource.DataSource = VelraVikDataSet.Floorzone
             ReportViewer1.RefreshReport()
 
-            ' The form is shown only when loading succeeds. After an exception, the error is only
-            ' logged and the window is never shown.
+            ' The form is shown only when loading succeeds. After an exception, the error is
+            ' logged and reported, and the form is closed with Abort.
             Me.Show()
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmReportViewer - FloorZoneReport : " & ex.Message)
+            MsgBox("Unable to load the floor zone report", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
 
         Finally
             db.Close()
