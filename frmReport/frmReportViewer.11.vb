@@ -57,6 +57,9 @@ Partial Public Class frmReportViewer
             ' Here a new logger is created for the error, apart from the LOG field.
             Dim LOG As New clsLogs.clsLogs
             LOG.WriteErrLog(0, "frmFireEvacReport - RptFireEvent " & ex.Message)
+            MsgBox("Unable to load the fire evacuate device group report.", MsgBoxStyle.Critical, FrmTitle)
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         End Try
     End Sub
 
@@ -78,17 +81,17 @@ Partial Public Class frmReportViewer
                     If .Rows.Count > 0 Then
                         For RCtr = 0 To .Rows.Count - 1
                             For FCtr = 0 To .Columns.Count - 1
+                                ' Nulls become an empty string first, because converting DBNull to
+                                ' a string for Trim below would throw.
+                                If .Rows(RCtr).Item(FCtr) Is DBNull.Value Then
+                                    .Rows(RCtr).Item(FCtr) = ""
                                 ' Columns 3 and 4 are expected to hold dates as yyyyMMdd text.
-                                If FCtr = 3 Or FCtr = 4 Then
+                                ElseIf FCtr = 3 Or FCtr = 4 Then
                                     ' Rebuilds a yyyyMMdd string as dd/MM/yyyy: characters 7-8
                                     ' become the day, 5-6 the month and 1-4 the year. A value
                                     ' shorter than eight characters gives empty parts.
                                     .Rows(RCtr).Item(FCtr) = _
                                     Mid(.Rows(RCtr).Item(FCtr), 7, 2) & "/" & Mid(.Rows(RCtr).Item(FCtr), 5, 2) & "/" & Mid(.Rows(RCtr).Item(FCtr), 1, 4)
-                                ' Nulls become an empty string first, because converting DBNull to
-                                ' a string for Trim below would throw.
-                                ElseIf .Rows(RCtr).Item(FCtr) Is DBNull.Value Then
-                                    .Rows(RCtr).Item(FCtr) = ""
                                 End If
                                 .Rows(RCtr).Item(FCtr) = Trim(.Rows(RCtr).Item(FCtr))
                             Next
