@@ -53,6 +53,7 @@ Partial Public Class frmReportViewer
                 VelraVikDataSet.Activity.DataSet.Tables("Activity").Merge(VelraVikDataSet.Activity.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
                 With VelraVikDataSet.Activity.DataSet.Tables("Activity")
                     For r As Integer = 0 To .Rows.Count - 1
+                        Dim StaffRaw As String = ""
                         ' The last column is not formatted on its own pass; column 7 is read only
                         ' as the tail of the time in column 1.
                         For i As Integer = 0 To .Columns.Count - 2
@@ -64,6 +65,7 @@ Partial Public Class frmReportViewer
                                     ' the delimiter is added.
                                     .Rows(r).Item(i) = SetTimeDelimiter(Trim(.Rows(r).Item(i)) & Trim(.Rows(r).Item(7)))
                                 Case 4
+                                    StaffRaw = Trim(.Rows(r).Item(i))
                                     ' IndexOf returns the first match, so with duplicate staff
                                     ' numbers the first name loaded wins.
                                     If Array.IndexOf(StaffNo, Trim(.Rows(r).Item(i))) >= 0 Then
@@ -101,13 +103,13 @@ Partial Public Class frmReportViewer
                                         .Rows(r).Item(6) = ""
                                         ' By this point column 4 already holds the staff name
                                         ' resolved in case 4, not the raw staff number.
-                                        If Trim(.Rows(r).Item(4)) = "ITGSYS" Then
+                                        If StaffRaw = "ITGSYS" Then
                                             .Rows(r).Item(4) = "System"
                                         Else
                                             .Rows(r).Item(4) = Trim(.Rows(r).Item(4))
                                         End If
                                     ElseIf Action = "" Then
-                                        If Trim(.Rows(r).Item(4)) = "ITGSYS" And .Rows(r).Item(3).ToString.Length = 8 Then
+                                        If StaffRaw = "ITGSYS" And .Rows(r).Item(3).ToString.Length = 8 Then
                                             .Rows(r).Item(4) = "System"
                                         Else
                                             .Rows(r).Item(4) = Trim(.Rows(r).Item(4))
@@ -139,8 +141,9 @@ Partial Public Class frmReportViewer
                 Me.Close()
             End If
         Catch ex As Exception
-            ' Errors are only logged, so the user sees no message when the report fails.
+            ' Errors are logged and the user is told the report could not be produced.
             LOG.WriteErrLog(ErrorCode.FATAL_ERR, "frmReportViewer - ActivityReport : " & ex.Message)
+            Call MsgBox("Unable to generate activity report", MsgBoxStyle.OkOnly, FrmTitle)
         Finally
             ' The connection is closed on every path, including errors and cancel.
             odb.Close()
