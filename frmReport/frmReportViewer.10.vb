@@ -16,7 +16,12 @@ Partial Public Class frmReportViewer
         db.DBServer = DBPath
 
         Try
-            db.ExecuteSQLTable(strSQL, VelraVikDataSet.Floorzone.DataSet)
+            If Not db.ExecuteSQLTable(strSQL, VelraVikDataSet.Floorzone.DataSet) Then
+                MsgBox("Unable to query floor zone data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+                Me.DialogResult = Windows.Forms.DialogResult.Abort
+                Me.Close()
+                Exit Sub
+            End If
 
             ' The query's result is taken to be the last table in the dataset; its rows are merged
             ' into the typed table that the report binds to. If the query adds its rows under

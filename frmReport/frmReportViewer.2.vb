@@ -47,7 +47,12 @@ Partial Public Class frmReportViewer
             End If
 
             If SortForm.DialogResult = Windows.Forms.DialogResult.OK Then
-                odb.ExecuteSQLTable(RptQuery, VelraVikDataSet.Activity.DataSet)
+                If Not odb.ExecuteSQLTable(RptQuery, VelraVikDataSet.Activity.DataSet) Then
+                    MsgBox("Unable to query activity data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+                    Me.DialogResult = Windows.Forms.DialogResult.Abort
+                    Me.Close()
+                    Exit Sub
+                End If
                 ' Copies the rows of the data set's last table into Activity, which is the table
                 ' bound to the report.
                 VelraVikDataSet.Activity.DataSet.Tables("Activity").Merge(VelraVikDataSet.Activity.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))

@@ -123,7 +123,11 @@ Partial Public Class frmReportViewer
 
         Try
             '//Call class to execute query statement that will return data table`
-            DB.ExecuteSQLTable(sQuery, Me.VelraVikDataSet.TransRecord.DataSet)
+            If Not DB.ExecuteSQLTable(sQuery, Me.VelraVikDataSet.TransRecord.DataSet) Then
+                MsgBox("Unable to query time sheet data from the database", vbExclamation, FrmTitle)
+                LOG.WriteErrLog(0, "frmReportViewer - TimeSheetReport : Failed to retrieve info from TransRecord table <" & sQuery & ">")
+                Exit Sub
+            End If
             Me.VelraVikDataSet.TransRecord.DataSet.Tables("TransRecord").Merge(Me.VelraVikDataSet.TransRecord.DataSet.Tables(Me.VelraVikDataSet.Tables.Count - 1))
 
             '//Loop through the data in the data table 
@@ -193,7 +197,11 @@ Partial Public Class frmReportViewer
 
         Try
             '//Call class to execute query statement that will return data table`
-            DB.ExecuteSQLTable(sQuery, Me.VelraVikDataSet.TimeAttd_Daily.DataSet)
+            If Not DB.ExecuteSQLTable(sQuery, Me.VelraVikDataSet.TimeAttd_Daily.DataSet) Then
+                MsgBox("Unable to query daily attendance data from the database", vbExclamation, FrmTitle)
+                LOG.WriteErrLog(0, "frmReportViewer - DailyReport : Failed to retrieve info from TimeAttd_Daily table <" & sQuery & ">")
+                Exit Sub
+            End If
             Me.VelraVikDataSet.TimeAttd_Daily.DataSet.Tables("TimeAttd_Daily").Merge(Me.VelraVikDataSet.TimeAttd_Daily.DataSet.Tables(Me.VelraVikDataSet.Tables.Count - 1))
 
             '//Loop through the data in the data table            
@@ -274,7 +282,10 @@ Partial Public Class frmReportViewer
 
         Try
             '//Call class to execute query statement that will return data table`
-            DB.ExecuteSQLTable(sQuery, Me.VelraVikDataSet.TimeAttd_Daily.DataSet)
+            If Not DB.ExecuteSQLTable(sQuery, Me.VelraVikDataSet.TimeAttd_Daily.DataSet) Then
+                MsgBox("Unable to query monthly attendance data from the database", vbExclamation, FrmTitle)
+                Exit Sub
+            End If
             Me.VelraVikDataSet.TimeAttd_Daily.DataSet.Tables("TimeAttd_Daily").Merge(Me.VelraVikDataSet.TimeAttd_Daily.DataSet.Tables(Me.VelraVikDataSet.Tables.Count - 1))
 
             '//Loop through the data in the data table            
@@ -315,7 +326,7 @@ Partial Public Class frmReportViewer
                                     ' Columns 7 to 9 have already been converted to hours.minutes
                                     ' above, so the sum is taken in minutes. Columns 17 to 19 of
                                     ' each row therefore hold a running total in minutes. Only the
-                                    ' row before a change of person gets the converted value.
+                                    ' last row of each person gets the converted value.
                                     TotalMonth(0) = CDec(TotalMonth(0)) + CDec(ConvertHoursMinutesToMinutes(.Rows(ctr).Item(ctr1).ToString))
                                 ElseIf ctr1 = 8 Then
                                     TotalMonth(1) = CDec(TotalMonth(1)) + CDec(ConvertHoursMinutesToMinutes(.Rows(ctr).Item(ctr1).ToString))
@@ -334,6 +345,9 @@ Partial Public Class frmReportViewer
                         Next
                         Application.DoEvents()
                     Next
+                    .Rows(.Rows.Count - 1).Item(17) = ConvertMinutesToHoursMinutes(TotalMonth(0))
+                    .Rows(.Rows.Count - 1).Item(18) = ConvertMinutesToHoursMinutes(TotalMonth(1))
+                    .Rows(.Rows.Count - 1).Item(19) = ConvertMinutesToHoursMinutes(TotalMonth(2))
                 End If
             End With
 

@@ -17,7 +17,10 @@ Partial Public Class frmReportViewer
         Dim oReportTagDS As New ReportDataSource
 
         Try
-            db.ExecuteSQLTable(sQuery, VelraVikDataSet.New_TimeAttd_Daily.DataSet)
+            If Not db.ExecuteSQLTable(sQuery, VelraVikDataSet.New_TimeAttd_Daily.DataSet) Then
+                MsgBox("Unable to query daily attendance data from the database", vbExclamation, FrmTitle)
+                Exit Sub
+            End If
             ' The rows are copied from the last table in the data set into the typed table,
             ' because the report binds to the typed table by name.
             VelraVikDataSet.New_TimeAttd_Daily.DataSet.Tables("New_TimeAttd_Daily").Merge(VelraVikDataSet.New_TimeAttd_Daily.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
@@ -141,7 +144,10 @@ Partial Public Class frmReportViewer
         Dim ALTimeAttdDailyWork As New ArrayList
 
         Try
-            db.ExecuteSQLTable(sAryQuery(0), VelraVikDataSet.New_TimeAttd_DailyWork.DataSet)
+            If Not db.ExecuteSQLTable(sAryQuery(0), VelraVikDataSet.New_TimeAttd_DailyWork.DataSet) Then
+                MsgBox("Unable to query daily attendance data from the database", vbExclamation, FrmTitle)
+                Exit Sub
+            End If
             VelraVikDataSet.New_TimeAttd_DailyWork.DataSet.Tables("New_TimeAttd_DailyWork").Merge(VelraVikDataSet.New_TimeAttd_DailyWork.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
 
             db.ExecuteSQLQuery(sAryQuery(1), ALTimeAttdDailyWork)
@@ -273,7 +279,10 @@ Partial Public Class frmReportViewer
         db = New clsDB.clsDatabase
         db.DBServer = DBPath
         Try
-            db.ExecuteSQLTable(sQuery, VelraVikDataSet.New_TimeAttd_Daily.DataSet)
+            If Not db.ExecuteSQLTable(sQuery, VelraVikDataSet.New_TimeAttd_Daily.DataSet) Then
+                MsgBox("Unable to query daily attendance data from the database", vbExclamation, FrmTitle)
+                Exit Sub
+            End If
             VelraVikDataSet.New_TimeAttd_Daily.DataSet.Tables("New_TimeAttd_Daily").Merge(VelraVikDataSet.New_TimeAttd_Daily.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
             With VelraVikDataSet.New_TimeAttd_Daily.DataSet.Tables("New_TimeAttd_Daily")
                 If .Rows.Count > 0 Then

@@ -26,7 +26,10 @@ Partial Public Class frmReportViewer
 
         DB.DBServer = DBPath
         Try
-            DB.ExecuteSQLTable(sQuery, VelraVikDataSet.TimeAttd_Month.DataSet)
+            If Not DB.ExecuteSQLTable(sQuery, VelraVikDataSet.TimeAttd_Month.DataSet) Then
+                MsgBox("Unable to query monthly summary data from the database", vbExclamation, FrmTitle)
+                Exit Sub
+            End If
             ' Rows are copied from the last table in VelraVikDataSet into the typed table, so the
             ' query result has to be that last table.
             VelraVikDataSet.TimeAttd_Month.DataSet.Tables("TimeAttd_Month").Merge(VelraVikDataSet.TimeAttd_Month.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
@@ -162,7 +165,10 @@ Partial Public Class frmReportViewer
 
         DB.DBServer = DBPath
         Try
-            DB.ExecuteSQLTable(sQuery, VelraVikDataSet.TimeAttd_Daily.DataSet)
+            If Not DB.ExecuteSQLTable(sQuery, VelraVikDataSet.TimeAttd_Daily.DataSet) Then
+                MsgBox("Unable to query attendance data from the database", vbExclamation, FrmTitle)
+                Exit Sub
+            End If
             VelraVikDataSet.TimeAttd_Daily.DataSet.Tables("TimeAttd_Daily").Merge(VelraVikDataSet.TimeAttd_Daily.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
 
             With VelraVikDataSet.TimeAttd_Daily.DataSet.Tables("TimeAttd_Daily")

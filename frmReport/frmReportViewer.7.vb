@@ -332,7 +332,12 @@ Partial Public Class frmReportViewer
 
         db.DBServer = DBPath
         Try
-            db.ExecuteSQLTable(SQLString, VelraVikDataSet.Timer.DataSet)
+            If Not db.ExecuteSQLTable(SQLString, VelraVikDataSet.Timer.DataSet) Then
+                MsgBox("Unable to query timer data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+                Me.DialogResult = Windows.Forms.DialogResult.Abort
+                Me.Close()
+                Exit Sub
+            End If
 
             ' The dataset's last table is taken to be the one just filled and is merged into Timer
             ' before trimming.
@@ -395,7 +400,12 @@ Partial Public Class frmReportViewer
             ' was cancelled.
             GetCPAccess()
             If MyfrmRptSort.DialogResult = DialogResult.OK Then
-                db.ExecuteSQLTable(RptQuery, VelraVikDataSet.CardsReport.DataSet)
+                If Not db.ExecuteSQLTable(RptQuery, VelraVikDataSet.CardsReport.DataSet) Then
+                    MsgBox("Unable to query card data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+                    Me.DialogResult = Windows.Forms.DialogResult.Abort
+                    Me.Close()
+                    Exit Sub
+                End If
 
                 ' The dataset's last table is taken to be the one just filled and is merged into
                 ' CardsReport.
