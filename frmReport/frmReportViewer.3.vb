@@ -226,7 +226,7 @@ Partial Public Class frmReportViewer
                                     ' left as it is. An empty or non-numeric value makes CDbl
                                     ' throw, and the outer Catch logs it without loading the
                                     ' report.
-                                    .Rows(ctr).Item(ctr1) = Temp(0) & "." & Format(CInt(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString) - CDec(Temp(0)), 2) * 60), "00")
+                                    .Rows(ctr).Item(ctr1) = CInt(Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) & "." & Format(CInt((Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2) - Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) * 60), "00")
                                 End If
                             Else
                                 Dim sVarHolder As String = Trim(.Rows(ctr).Item(ctr1).ToString)
@@ -320,7 +320,7 @@ Partial Public Class frmReportViewer
                                     Dim Temp() As String = Split(.Rows(ctr).Item(ctr1).ToString, ".")
                                     ' Only values that pass CheckDecimal are converted. Others
                                     ' stay as trimmed text and go into the totals unchanged.
-                                    .Rows(ctr).Item(ctr1) = Temp(0) & "." & Format(CInt(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString) - CDec(Temp(0)), 2) * 60), "00").PadLeft(2, "0"c)
+                                    .Rows(ctr).Item(ctr1) = CInt(Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) & "." & Format(CInt((Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2) - Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) * 60), "00").PadLeft(2, "0"c)
                                 End If
                                 If ctr1 = 7 Then
                                     ' Columns 7 to 9 have already been converted to hours.minutes

@@ -46,7 +46,7 @@ Partial Public Class frmReportViewer
                                     ' Columns 11 to 13 hold minutes, and the total is taken from
                                     ' the trimmed raw value before the cell is rewritten below. A
                                     ' blank or non-numeric cell makes CDec throw, and the whole
-                                    ' report then stops in the Catch, which only logs.
+                                    ' report then stops in the Catch, which logs and tells the user.
                                     TotalSummWorkHours(0) = CDec(TotalSummWorkHours(0)) + CDec(.Rows(row1)(col1).ToString)
                                 ElseIf col1 = 12 Then                                                          'if OT
                                     TotalSummWorkHours(1) = CDec(TotalSummWorkHours(1)) + CDec(.Rows(row1)(col1).ToString)
@@ -139,6 +139,7 @@ Partial Public Class frmReportViewer
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmReportViewer - MonthlySumReport : " & ex.Message)
+            MsgBox("Unable to generate the monthly summary report", MsgBoxStyle.Exclamation, FrmTitle)
         Finally
             ' Runs whether or not the report was built, including after a logged exception.
             DB.Close()
@@ -208,7 +209,7 @@ Partial Public Class frmReportViewer
                                     ' two places: "7.5" becomes "7.30", and "7.333" becomes "7.20"
                                     ' (0.33 * 60 = 19.8, rounded to 20). Values without a ".",
                                     ' such as "8", are left unchanged.
-                                    .Rows(row1)(col1) = ShortHours(0) & "." & Format(CInt(Round(CDec(.Rows(row1)(col1).ToString) - CDec(ShortHours(0)), 2) * 60), "00")
+                                    .Rows(row1)(col1) = CInt(Fix(Round(CDec(sCell), 2))) & "." & Format(CInt((Round(CDec(sCell), 2) - Fix(Round(CDec(sCell), 2))) * 60), "00")
 
                                 End If
 
@@ -234,7 +235,7 @@ Partial Public Class frmReportViewer
                                         ' total, with ":" as separator, so 15.5 becomes "15:30".
                                         ' Whole totals such as 8 fall to the Else branch and
                                         ' become "8:00".
-                                        TotalSummWorkHours(J) = sWorkMins(0) & ":" & Format(CInt(Round(CDec(TotalSummWorkHours(J)) - CDec(sWorkMins(0)), 2) * 60), "00")
+                                        TotalSummWorkHours(J) = CInt(Fix(Round(CDec(TotalSummWorkHours(J)), 2))) & ":" & Format(CInt((Round(CDec(TotalSummWorkHours(J)), 2) - Fix(Round(CDec(TotalSummWorkHours(J)), 2))) * 60), "00")
 
                                     ElseIf (CInt(TotalSummWorkHours(J)) = 0) Then
                                         TotalSummWorkHours(J) = "0:00"
