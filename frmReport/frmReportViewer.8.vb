@@ -28,7 +28,12 @@ Partial Public Class frmReportViewer
         Try
             If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then
                 'run query to obtain data from database
-                DBCon.ExecuteSQLTable(RptQuery, VelraVikDataSet.Personnel.DataSet)
+                If Not DBCon.ExecuteSQLTable(RptQuery, VelraVikDataSet.Personnel.DataSet) Then
+                    MsgBox("Unable to query personnel data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+                    Me.DialogResult = Windows.Forms.DialogResult.Abort
+                    Me.Close()
+                    Exit Sub
+                End If
 
                 Dim tblPersonnel As DataTable
                 Dim intCntRow, intCntCol As Integer
@@ -46,9 +51,11 @@ Partial Public Class frmReportViewer
                     ' lookup.
                     For intCntRow = 0 To tblPersonnel.Rows.Count - 1
                         For intCntCol = 0 To tblPersonnel.Columns.Count - 1
-                            ' A DBNull cell cannot be converted to String for Trim. The conversion
-                            ' throws, and the report stops at the Catch below without being shown.
-                            If intCntCol = 2 Or intCntCol = 10 Then
+                            ' A DBNull cell cannot be converted to String for Trim, so it is left
+                            ' as it is.
+                            If IsDBNull(tblPersonnel.Rows(intCntRow)(intCntCol)) Then
+                                ' nothing to translate
+                            ElseIf intCntCol = 2 Or intCntCol = 10 Then
                                 tblPersonnel.Rows(intCntRow)(intCntCol) = GetFormattedDate(Trim(tblPersonnel.Rows(intCntRow)(intCntCol)))
                             ElseIf intCntCol = 8 Then
                                 Dim strDeptDesc As String = GetDeptDesc(Trim(tblPersonnel.Rows(intCntRow)(intCntCol)))
@@ -111,6 +118,7 @@ Partial Public Class frmReportViewer
             LOG.WriteErrLog(clsDB.enuErrType.Generalization, "frmReportViewer - PersonnelReport : " & myerror.Message)
         Finally
             DBCon.Close()
+            frmSort.Dispose()
         End Try
     End Sub
 
