@@ -476,7 +476,12 @@ Partial Public Class frmReportViewer
         ReportDataSource = New ReportDataSource
 
         Try
-            dbPortal.ExecuteSQLTable(strSQl, VelraVikDataSet.Timezone.DataSet)
+            If Not dbPortal.ExecuteSQLTable(strSQl, VelraVikDataSet.Timezone.DataSet) Then
+                MsgBox("Unable to query timezone data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+                Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+                Me.Close()
+                Exit Sub
+            End If
             Call VelraVikDataSet.Timezone.DataSet.Tables("Timezone").Merge(VelraVikDataSet.Timezone.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
             DT = VelraVikDataSet.Timezone.DataSet.Tables("Timezone")
             If DT.Rows.Count > 0 Then
@@ -523,7 +528,12 @@ Partial Public Class frmReportViewer
         dbPortal = New clsDB.clsDatabase
         dbPortal.DBServer = DBPath
         Try
-            dbPortal.ExecuteSQLTable(strSQl, VelraVikDataSet.FlrSelection.DataSet)
+            If Not dbPortal.ExecuteSQLTable(strSQl, VelraVikDataSet.FlrSelection.DataSet) Then
+                MsgBox("Unable to query floor selection data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+                Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+                Me.Close()
+                Exit Sub
+            End If
             Call VelraVikDataSet.FlrSelection.DataSet.Tables("FlrSelection").Merge(VelraVikDataSet.FlrSelection.DataSet.Tables(VelraVikDataSet.Tables.Count - 1))
             DT = VelraVikDataSet.FlrSelection.DataSet.Tables("FlrSelection")
             If DT.Rows.Count > 0 Then
