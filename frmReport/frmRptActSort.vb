@@ -64,6 +64,10 @@ Public Class frmRptActSort
         ' the query is built before it is handed over. DialogResult OK tells the caller to run it,
         ' while Cancel leaves RptQuery untouched.
         GenerateQuery()
+        If QueryString Is Nothing Then
+            MsgBox("Unable to generate the report", MsgBoxStyle.OkOnly, FrmTitle)
+            Exit Sub
+        End If
         RptViewer.RptQuery = QueryString
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
@@ -130,8 +134,8 @@ Public Class frmRptActSort
         Dim CriteriaType As String
         Dim EndType As String
 
-        ' on any exception the text appended so far stays in QueryString. The error is only logged
-        ' and the View click still hands that text to the viewer.
+        ' on any exception QueryString is cleared to Nothing after the error is logged, and the
+        ' View click then keeps the form open instead of handing a query to the viewer.
         Try
             ' the inner joins drop any record whose TransUser has no Personnel row or whose
             ' department has no Department row. Both StaffName and StaffNo carry TransUser.
@@ -214,6 +218,7 @@ Public Class frmRptActSort
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrorType.General, "frmRptActSort - GenerateQuery : " & ex.Message)
+            QueryString = Nothing
         End Try
     End Sub
 
@@ -440,7 +445,7 @@ Public Class frmRptActSort
         Dim ReturnArray() As String
         Dim SQL As clsDB.clsDatabase
 
-        QueryString = "SELECT CardNo FROM Cards"
+        QueryString = "SELECT CardNo FROM Cards ORDER BY CardNo"
         RecordSet = New ArrayList
         SQL = New clsDB.clsDatabase
         SQL.DBServer = DBPath
@@ -465,8 +470,8 @@ Public Class frmRptActSort
                     CardNo(i) = Trim(ReturnArray(0))
                 Next i
 
-                ' card numbers keep the order the query returns, since it has no ORDER BY. The
-                ' range guard compares these positions while the query compares the text.
+                ' card numbers keep the order the query returns, sorted by CardNo, so the
+                ' positions the range guard compares follow the text the query compares.
                 cboRptActSort_SCardNo.Items.AddRange(CardNo)
                 cboRptActSort_ECardNo.Items.AddRange(CardNo)
                 ' both ends start on the first card, so ticking the card filter without changing
