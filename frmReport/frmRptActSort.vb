@@ -181,11 +181,10 @@ Public Class frmRptActSort
 
             'set the selected deparment
             If chkRptActSort_Department.Checked = True Then
-                ' DeptTagList runs parallel to the department combo items. The combo is sorted by
-                ' DeptDesc but the range compares DeptTag, so it covers every tag between the two
-                ' picked tags, not the rows shown between them.
-                QueryString = QueryString & " AND (Personnel.DeptTag >= '" & SqlText(DeptTagList.Item(cboRptActSort_SDepartment.SelectedIndex)) & "' AND " & _
-                                            "Personnel.DeptTag <= '" & SqlText(DeptTagList.Item(cboRptActSort_EDepartment.SelectedIndex)) & "')"
+                ' The combo is sorted by DeptDesc and the range compares DeptDesc, so it covers the
+                ' departments shown between the two picked ones.
+                QueryString = QueryString & " AND (Department.DeptDesc >= '" & SqlText(cboRptActSort_SDepartment.Text) & "' AND " & _
+                                            "Department.DeptDesc <= '" & SqlText(cboRptActSort_EDepartment.Text) & "')"
             End If
 
             'check if the checkbox is not all checked 
@@ -637,8 +636,7 @@ Public Class frmRptActSort
             End If
 
             If RecordSet.Count > 0 Then
-                ' DeptTagList is only created when rows come back. With none it stays Nothing and
-                ' a department filter fails inside GenerateQuery.
+                ' DeptTagList is only created when rows come back.
                 DeptTagList = New ArrayList
 
                 For i = 0 To RecordSet.Count - 1

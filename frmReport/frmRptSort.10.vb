@@ -14,7 +14,7 @@ Partial Public Class frmRptSort
 #Region "AdvanceProxyByCard Sort Query"
     ''' <summary>
     ''' Fills both department combos with descriptions. It stores each tag in aDept at the same
-    ''' index, because CreateAPBTrans looks tags up by SelectedIndex. aDept must already exist
+    ''' index as its description. aDept must already exist
     ''' before this runs.
     ''' </summary>
     Private Sub PopulateAPBDept()
@@ -53,8 +53,8 @@ Partial Public Class frmRptSort
 
                 ' The start combo defaults to the first item and the end combo to the last, so the
                 ' default range covers every department. With no rows the combos stay empty and
-                ' SelectedIndex is -1. A checked department filter then indexes aDept with -1,
-                ' which throws inside CreateAPBTrans.
+                ' SelectedIndex is -1. A checked department filter then compares against empty
+                ' text inside CreateAPBTrans.
                 cbbAPB_sDept.SelectedIndex = 0
                 cbbAPB_eDept.SelectedIndex = cbbAPB_eDept.Items.Count - 1
             End If
@@ -207,10 +207,9 @@ Partial Public Class frmRptSort
             End If
 
             If chkAPB_Dept.Checked = True Then
-                ' The combos show descriptions sorted by DeptDesc, but the filter compares DeptTag
-                ' values taken from aDept at the same index. So the range follows tag order, not
-                ' the order shown on screen.
-                query = query & " AND (Department.DeptTag >= '" & EscapeSQL(aDept(cbbAPB_sDept.SelectedIndex).ToString.Trim) & "' AND  Department.DeptTag <= '" & EscapeSQL(aDept(cbbAPB_eDept.SelectedIndex).ToString.Trim) & "') "
+                ' The combos show descriptions sorted by DeptDesc, and the filter compares DeptDesc
+                ' values, so the range follows the order shown on screen.
+                query = query & " AND (Department.DeptDesc >= '" & EscapeSQL(cbbAPB_sDept.Text.Trim) & "' AND  Department.DeptDesc <= '" & EscapeSQL(cbbAPB_eDept.Text.Trim) & "') "
             End If
 
             If chkAPB_Post.Checked = True Then
@@ -387,8 +386,8 @@ Partial Public Class frmRptSort
     End Sub
 
     Private Sub GetFireEventDevTag()
-        ' There is no DISTINCT here, so a reader tag is listed once for each matching group row.
-        Dim query As String = "SELECT Reader.ReaderTag FROM Reader INNER JOIN FireEvacDeviceGroup ON Reader.UnitNo = FireEvacDeviceGroup.UnitNo ORDER BY Reader.ReaderTag "
+        ' DISTINCT lists each reader tag once, even when its unit is in several group rows.
+        Dim query As String = "SELECT DISTINCT Reader.ReaderTag FROM Reader INNER JOIN FireEvacDeviceGroup ON Reader.UnitNo = FireEvacDeviceGroup.UnitNo ORDER BY Reader.ReaderTag "
         Dim db As New clsDB.clsDatabase
         db.DBServer = DBPath
         Dim list As New ArrayList
