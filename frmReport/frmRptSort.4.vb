@@ -26,6 +26,7 @@ Partial Public Class frmRptSort
                 Me.pnlRptSort_DoorTZ.Visible = False
                 Me.pnlRptSort_DoorAcc.Visible = False
                 Me.pnlRptSort_Person.Visible = False
+                Me.pnlRptSort_Cards.Visible = False
                 Me.pnlRptSort_TempCards.Visible = False
                 Me.pnlRptSort_CardLoc.Visible = False
                 Me.pnlRptSort_SysUsr.Visible = False
@@ -640,6 +641,8 @@ Partial Public Class frmRptSort
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ActLog.EventType.gErr, "frmRptSort - GetStaffNo : " & ex.Message)
+        Finally
+            SQL.Close()
         End Try
 
     End Sub
