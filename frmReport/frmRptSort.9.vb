@@ -52,6 +52,8 @@ Partial Public Class frmRptSort
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLevel.Value, "frmRptSort - PopulateDevInfo : " & ex.Message)
+        Finally
+            objDB.Close()
         End Try
 
 
@@ -193,6 +195,8 @@ Partial Public Class frmRptSort
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLevel.Value, "frmRptSort - PopulateCtrlType : " & ex.Message)
+        Finally
+            objDB.Close()
         End Try
     End Sub
 
