@@ -97,7 +97,7 @@ Public Class frmRptSortLift
     End Sub
 
     Private Sub chkRptSortLift_LiftZone_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRptSortLift_LiftZone.CheckedChanged
-        If (chkRptSortLift_LiftZone.Checked) Then
+        If (chkRptSortLift_LiftZone.Checked) AndAlso cboRptSortLift_LiftZone_Start.Items.Count > 0 Then
             cboRptSortLift_LiftZone_Start.SelectedIndex = 0
             cboRptSortLift_LiftZone_Until.SelectedIndex = cboRptSortLift_LiftZone_Until.Items.Count - 1
             ' The two index changes above raise SelectedIndexChanged, which clears this box.
@@ -220,7 +220,7 @@ Public Class frmRptSortLift
     End Sub
 
     Private Sub chkRptSortLift_LiftAcc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRptSortLift_LiftAcc.CheckedChanged
-        If (chkRptSortLift_LiftAcc.Checked) Then
+        If (chkRptSortLift_LiftAcc.Checked) AndAlso cboRptSortLift_LiftAcc_Start.Items.Count > 0 Then
             cboRptSortLift_LiftAcc_Start.SelectedIndex = 0
             cboRptSortLift_LiftAcc_Until.SelectedIndex = cboRptSortLift_LiftAcc_Until.Items.Count - 1
         End If
