@@ -585,12 +585,12 @@ Partial Public Class frmSysSetup
             Dim retVal As Boolean
 
             myObj = New GetMyKadInfo
-            Application.DoEvents()
 
             ' The panel stays up only while GetInfo runs and is hidden on both success and
             ' failure.
             pnlSysConfig_Testing.Visible = True
             pnlSysConfig_Testing.BringToFront()
+            Application.DoEvents()
             retVal = myObj.GetInfo("FT SCR2000 0")
             If retVal Then
                 MsgBox("Success to retrieved MyKad info .", MsgBoxStyle.Information, FrmTitle)
