@@ -25,8 +25,8 @@ Public Class frmRemarksManagment
                 MsgBox("Unable to load remarks", , FrmTitle)
                 LOG.WriteErrLog(0, "frmRemarksManagment - PopulateRemarks : Failed to retrieve info from TimeAttd_Remarks  <" & strSQLolah & ">")
             Else
+                lstRemarks.Items.Clear()
                 If arrList.Count > 0 Then
-                    lstRemarks.Items.Clear()
                     For i As Integer = 0 To arrList.Count - 1
                         ' Each row comes back as one string with fields joined by "|"; only the
                         ' first field, the description, is kept.
