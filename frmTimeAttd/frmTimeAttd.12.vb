@@ -531,11 +531,11 @@ Partial Public Class frmTimeAttd
                 Return False
             End If
 
-            If CDbl(Mid(TransTime, 1, 2)) < 0 Or CDbl(Mid(TransTime, 1, 2)) > 24 Then
+            If CDbl(Mid(TransTime, 1, 2)) < 0 Or CDbl(Mid(TransTime, 1, 2)) > 23 Then
                 Return False
             End If
 
-            If CDbl(Mid(TransTime, 4, 2)) < 0 Or CDbl(Mid(TransTime, 4, 2)) > 60 Then
+            If CDbl(Mid(TransTime, 4, 2)) < 0 Or CDbl(Mid(TransTime, 4, 2)) > 59 Then
                 Return False
             End If
 
