@@ -230,8 +230,8 @@ Partial Public Class frmTimeAttd
                         Else
                             ' The OT window runs past midnight because its start is later than its
                             ' end.
-                            If TransWorkOut >= SchdOTStart Then
-                                If TransWorkOut <= "23:59" Then
+                            If TransWorkOut >= SchdOTStart Or TransWorkOut < TransWorkIn Then
+                                If TransWorkOut >= SchdOTStart Then
                                     WorkOT = (DateDiff(DateInterval.Minute, Convert.ToDateTime(SchdOTStart), Convert.ToDateTime(TransWorkOut))) / 60
                                 ElseIf TransWorkOut <= SchdOTEnd Then
                                     ' Convert.ToDateTime puts every time on the same date, so a
