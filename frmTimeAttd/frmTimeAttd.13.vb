@@ -82,7 +82,7 @@ Partial Public Class frmTimeAttd
                     Else
                         AttendanceRemarks = SchdWorkType
                     End If
-                ElseIf TransWorkIn = TransWorkOut Then
+                ElseIf TransWorkIn = TransWorkOut Or TransWorkIn = "" Or TransWorkOut = "" Then
                     AttendanceRemarks = "Incomplete"
                 ElseIf SchdWorkType = "Work Day" Then
 

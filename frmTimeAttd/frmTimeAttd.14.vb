@@ -67,8 +67,8 @@ Partial Public Class frmTimeAttd
                     Else
                         AttendanceRemarks = SchdWorkType
                     End If
-                ElseIf TransWorkIn = TransWorkOut Then
-                    ' A single punch recorded as both in and out earns no hours.
+                ElseIf TransWorkIn = TransWorkOut Or TransWorkIn = "" Or TransWorkOut = "" Then
+                    ' A single punch, recorded as both in and out or with the other side empty, earns no hours.
                     AttendanceRemarks = "Incomplete"
                 Else
                     '- Shift worked out time by the minimum working hours
