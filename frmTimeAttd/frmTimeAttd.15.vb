@@ -205,8 +205,10 @@ Partial Public Class frmTimeAttd
                 pgbTA_PAD.Value += 1
 
             Next
+            Return True
         Catch ex As Exception
             LOG.WriteErrLog(clsLogs.clsLogs.LOGErrCode.E0001, "frmTimeAttd - CalculateWorkingHours : " & ex.Message)
+            Return False
         Finally
             ' This runs on every path, including the early Return False exits, so the connection
             ' is always closed.
@@ -244,12 +246,16 @@ Partial Public Class frmTimeAttd
                 pgbTA_PAD.Maximum = (StaffList.Count) * 4
                 ' CalculateWorkingHours clears the range's earlier records, so it runs before the
                 ' second pass.
-                CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, StartDate)
+                If Not CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, StartDate) Then
+                    Throw New ApplicationException("Processing of daily attendance data did not complete")
+                End If
 
                 '//-- Added on 2011/12/29
                 '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
                 '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
-                CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, StartDate)
+                If Not CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, StartDate) Then
+                    Throw New ApplicationException("Processing of daily attendance data did not complete")
+                End If
 
                 '//-- Added on 2013/01/03
                 AuditTrail("Process daily attendance data for <" & StartDate & ">", "Time Attendance", "Process Daily Data")
@@ -269,12 +275,16 @@ Partial Public Class frmTimeAttd
                 pgbTA_PAD.Maximum = (StaffList.Count) * (DateTime.DaysInMonth(CInt(TempYear), CInt(TempMonth)) + 1) * 2
 
                 '//=> For check in, half-day OT
-                CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate)
+                If Not CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate) Then
+                    Throw New ApplicationException("Processing of monthly attendance data did not complete")
+                End If
                 '//-- End of modification on 2014/06/04
                 '//-- Added on 2011/12/29
                 '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
                 '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
-                CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate)
+                If Not CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate) Then
+                    Throw New ApplicationException("Processing of monthly attendance data did not complete")
+                End If
 
                 '//-- Added on 2013/01/03
                 AuditTrail("Process monthly attendance data for <" & TempMonth & ">", "Time Attendance", "Process Monthly Data")
@@ -289,12 +299,16 @@ Partial Public Class frmTimeAttd
                 pgbTA_PAD.Maximum = (StaffList.Count) * (MDay + 2) * 2
 
                 '//--- CheckInOut Only for AdjustTimeAttendance and Half-day OT Only
-                CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate)
+                If Not CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate) Then
+                    Throw New ApplicationException("Processing of attendance data did not complete")
+                End If
 
                 '//-- Added on 2011/12/29
                 '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
                 '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
-                CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate)
+                If Not CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate) Then
+                    Throw New ApplicationException("Processing of attendance data did not complete")
+                End If
 
                 '//-- Added on 2013/01/03
                 AuditTrail("Process attendance data from <" & StartDate & "> to <" & EndDate & ">", "Time Attendance", "Process Range Data")
@@ -306,6 +320,9 @@ Partial Public Class frmTimeAttd
 
         Catch ex As Exception
             LOG.WriteErrLog(clsLogs.clsLogs.LOGErrCode.E0001, "frmTimeAttd - StartProcessing : " & ex.Message)
+            txtTA_PAD_BarMsg.Text = "Time attendance records process did not complete!"
+            MsgBox("Unable to process time attendance records", MsgBoxStyle.Exclamation, "MAIS Client")
+            SetPADControl("D"c)
         End Try
     End Sub
 
