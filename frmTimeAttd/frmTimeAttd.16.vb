@@ -251,10 +251,16 @@ Partial Public Class frmTimeAttd
             'Copy datatable into database...
             If Not DBMSSQL.ExecuteSQLBulkCopy(DBTable_DailyWork, "New_TimeAttd_DailyWork") Then
                 LOG.WriteErrLog(0, "frmTimeAttd - CalculateWorkingHours : Unable to save daily work attendance records")
+                MsgBox("Unable to save daily work attendance records", 48, "MAIS Client")
+                CalculateWorkingHours2 = False
+                Exit Function
             End If
 
             If Not DBMSSQL.ExecuteSQLBulkCopy(DBTable_Daily, "New_TimeAttd_Daily") Then
                 LOG.WriteErrLog(0, "frmTimeAttd - CalculateWorkingHours : Unable to save daily attendance records")
+                MsgBox("Unable to save daily attendance records", 48, "MAIS Client")
+                CalculateWorkingHours2 = False
+                Exit Function
             End If
 
             'Save summary attendance next...
@@ -265,6 +271,8 @@ Partial Public Class frmTimeAttd
                 End If
                 System.Windows.Forms.Application.DoEvents()
             Next i
+
+            CalculateWorkingHours2 = True
 
         Catch ex As Exception
             ' The error is logged and not rethrown.
