@@ -209,6 +209,7 @@ Partial Public Class frmTimeAttd
                                     tmpOT = 0
                                     remarks = "Incomplete"
                                     ProcessedData.Add(ThisDay & "|" & tmpIn & "|" & tmpOut & "|" & CStr(tmpWork) & "|" & CStr(tmpOT) & "|" & remarks)
+                                    remarks = ""
                                 Else
                                     If Not (tmpIn = tmpOut) Then
                                         ' A set LunchOut flag marks this pair to be dropped: when
@@ -304,9 +305,9 @@ Partial Public Class frmTimeAttd
 
                                                         End If
                                                     Else 'assuming that OT > midnight
-                                                        If tmpOut > SchdOTStart Then
+                                                        If tmpOut > SchdOTStart Or tmpOut < tmpIn Then
                                                             If tmpIn < SchdOTStart Then tmpInOT = SchdOTStart
-                                                            If tmpOut <= "23:59" Then
+                                                            If tmpOut >= tmpIn Then
                                                                 ' This covers an out punch on the same evening. For
                                                                 ' example, with a window of 22:00-02:00, in 21:00
                                                                 ' and out 23:30 give 90 minutes.
@@ -372,7 +373,11 @@ Partial Public Class frmTimeAttd
                                                 ' but nothing to the totals, and it replaces
                                                 ' AttendanceRemarks with Early Out.
                                                 If i = TransWork(iDay).InOutTime.Count - 1 Then
-                                                    remarks = remarks + "Incomplete & Out from Work Early"
+                                                    If remarks = "" Then
+                                                        remarks = "Incomplete & Out from Work Early"
+                                                    Else
+                                                        remarks = remarks & ", Incomplete & Out from Work Early"
+                                                    End If
                                                     AttendanceRemarks = "Early Out"
                                                 Else
                                                     Dim tmpstring2() As String
@@ -390,6 +395,7 @@ Partial Public Class frmTimeAttd
                                                     End If
                                                 End If
                                                 ProcessedData.Add(ThisDay & "|" & tmpIn & "|" & tmpOut & "|" & CStr(tmpWork) & "|" & CStr(tmpOT) & "|" & remarks)
+                                                remarks = ""
                                             End If
                                         Else
                                             LunchOut = False
