@@ -125,12 +125,12 @@ Partial Public Class frmTimeAttd
                             TransWorkHours2 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2))
                         End If
                     Else
-                        If TransWorkOut1 > ValBreakStart Then
+                        If (TransWorkOut1 > ValBreakStart) Or (TransWorkOut1 < TransWorkIn1) Then
                             If TransWorkIn1 < ValBreakStart Then
                                 TransWorkIn2 = ValBreakStart
                             End If
 
-                            If TransWorkOut1 <= "23:59" Then
+                            If TransWorkOut1 > ValBreakStart Then
                                 TransWorkHours2 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2))
                             ElseIf TransWorkOut1 <= ValBreakEnd Then
                                 ' This adds the minutes up to 23:59, plus 1 for the step to 0:00,
@@ -347,7 +347,7 @@ Partial Public Class frmTimeAttd
 
                     If Db1.ExecuteSQLCommand(sSQL2) = False Then
                         MsgBox("Unable to insert monthly processed attendance summary into the database", MsgBoxStyle.Exclamation, "MAIS Client")
-                        LOG.WriteErrLog(0, "frmTimeAttd - ProcessAttendanceSummary : Failed to insert info to TimeAttd_Month table <" & sSQL1 & ">")
+                        LOG.WriteErrLog(0, "frmTimeAttd - ProcessAttendanceSummary : Failed to insert info to TimeAttd_Month table <" & sSQL2 & ">")
                         Return False
                     End If
                 End If
