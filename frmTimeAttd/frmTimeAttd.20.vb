@@ -71,17 +71,17 @@ Partial Public Class frmTimeAttd
 
                     Dim iWidth As Integer = CInt(sDetail(0).Length * 5.6)
                     If Me.cboTA_Rpt_MonthSumm_Department_From.DropDownWidth < iWidth Then
-                        Me.cboTA_Rpt_MonthSumm_Department_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_MonthSumm_Department_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_MonthSumm_Department_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_MonthSumm_Department_To.DropDownWidth = iWidth
 
-                        Me.cboTA_Rpt_Daily_Department_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_Daily_Department_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_Daily_Department_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_Daily_Department_To.DropDownWidth = iWidth
 
-                        Me.cboTA_Rpt_Monthly_Dept_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_Monthly_Dept_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_Monthly_Dept_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_Monthly_Dept_To.DropDownWidth = iWidth
 
-                        Me.cboTA_Rpt_TS_Department_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_TS_Department_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_TS_Department_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_TS_Department_To.DropDownWidth = iWidth
                     End If
                 Next
 
@@ -241,25 +241,25 @@ Partial Public Class frmTimeAttd
 
                     Dim iWidth As Integer = CInt(sDetail(0).Length * 5.6)
                     If Me.cboTA_Rpt_Monthly_StaffNo_From.DropDownWidth < iWidth Then
-                        Me.cboTA_Rpt_Monthly_StaffNo_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_Monthly_StaffNo_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_Monthly_StaffNo_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_Monthly_StaffNo_To.DropDownWidth = iWidth
 
-                        Me.cboTA_Rpt_Daily_StaffNo_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_Daily_StaffNo_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_Daily_StaffNo_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_Daily_StaffNo_To.DropDownWidth = iWidth
 
-                        Me.cboTA_Rpt_TS_StaffNo_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_TS_StaffNo_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_TS_StaffNo_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_TS_StaffNo_To.DropDownWidth = iWidth
 
-                        Me.cboTA_Rpt_MonthSumm_StaffNo_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_MonthSumm_StaffNo_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_MonthSumm_StaffNo_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_MonthSumm_StaffNo_To.DropDownWidth = iWidth
                     End If
                     iWidth = CInt(sDetail(1).Length * 5.6)
                     If Me.cboTA_Rpt_Daily_Name_From.DropDownWidth < iWidth Then
-                        Me.cboTA_Rpt_Daily_Name_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_Daily_Name_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_Daily_Name_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_Daily_Name_To.DropDownWidth = iWidth
 
-                        Me.cboTA_Rpt_TS_Name_From.DropDownWidth += iWidth - 125
-                        Me.cboTA_Rpt_TS_Name_To.DropDownWidth += iWidth - 125
+                        Me.cboTA_Rpt_TS_Name_From.DropDownWidth = iWidth
+                        Me.cboTA_Rpt_TS_Name_To.DropDownWidth = iWidth
                     End If
                 Next
 
