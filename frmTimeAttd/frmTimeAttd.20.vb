@@ -379,6 +379,7 @@ Partial Public Class frmTimeAttd
             rptForm.Dispose()
 
         Catch ex As Exception
+            If rptForm IsNot Nothing Then rptForm.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - TimeSheetReport : " & ex.Message)
         End Try
     End Sub
@@ -435,6 +436,7 @@ Partial Public Class frmTimeAttd
             rptForm.Dispose()
 
         Catch ex As Exception
+            If rptForm IsNot Nothing Then rptForm.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - DailyReport : " & ex.Message)
         End Try
     End Sub

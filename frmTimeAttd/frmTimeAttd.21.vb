@@ -100,11 +100,14 @@ Partial Public Class frmTimeAttd
             Report.CDepartment = CDepartment
             Report.CStaff = CStaff
 
-            Report.MonthlyReport(SQLQuery, SelDays)
-            Report.ShowDialog(Me)
-            ' A form shown with ShowDialog is not disposed when it closes, so it is released here
-            ' once the modal viewer returns.
-            Report.Dispose()
+            Try
+                Report.MonthlyReport(SQLQuery, SelDays)
+                Report.ShowDialog(Me)
+            Finally
+                ' A form shown with ShowDialog is not disposed when it closes, so it is released here
+                ' once the modal viewer returns or loading fails.
+                Report.Dispose()
+            End Try
 
         Catch ex As Exception
             ' Errors are only logged here; nothing is shown to the user.
@@ -190,6 +193,7 @@ Partial Public Class frmTimeAttd
             Report.Dispose()
 
         Catch ex As Exception
+            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - MonthlySummReport : " & ex.Message)
         End Try
 
@@ -306,6 +310,11 @@ Partial Public Class frmTimeAttd
                 ' After the first pass, every later condition is prefixed with OR.
                 bAndOr = False
             Next
+            ' A remark range that adds no condition still needs one inside the opened group; like the
+            ' other ranges, it then matches no rows.
+            If SQLQuery.EndsWith("And (") Then
+                SQLQuery = SQLQuery & "1 = 0 "
+            End If
 
 
             ' Besides choosing the order, each case supplies the ")" that closes the remark group
@@ -332,6 +341,7 @@ Partial Public Class frmTimeAttd
             Report.Dispose()
 
         Catch ex As Exception
+            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - DailyReport : " & ex.Message)
         End Try
     End Sub
@@ -426,6 +436,7 @@ Partial Public Class frmTimeAttd
             Report.Dispose()
 
         Catch ex As Exception
+            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - NewDailyWorkAttdReport : " & ex.Message)
         End Try
     End Sub
@@ -516,6 +527,7 @@ Partial Public Class frmTimeAttd
             Report.Dispose()
 
         Catch ex As Exception
+            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - NewMonthlyReport : " & ex.Message)
         End Try
 
@@ -610,6 +622,7 @@ Partial Public Class frmTimeAttd
             Report.Dispose()
 
         Catch ex As Exception
+            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - CustReportWorkInWorkOut : " & ex.Message)
         End Try
 
