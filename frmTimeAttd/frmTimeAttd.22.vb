@@ -236,7 +236,7 @@ Partial Public Class frmTimeAttd
                             colRemarks.Items.Add(Trim(Str(3)))
                             StoreCurrentRemark(Trim(Str(3)))
                         End If
-                        dgvTA_AttdEditor_Data.Rows(i).Cells(3).Value = Str(3)
+                        dgvTA_AttdEditor_Data.Rows(i).Cells(3).Value = Trim(Str(3))
 
                         CurrStaffTWorkHours.Add(Str(4))
                         CurrStaffTWorkOT.Add(Str(5))
