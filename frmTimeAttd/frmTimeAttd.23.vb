@@ -165,8 +165,8 @@ Partial Public Class frmTimeAttd
                     ' The overtime window crosses midnight here. Convert.ToDateTime on a bare time
                     ' string puts every value on the same day, so a plain DateDiff cannot span
                     ' midnight.
-                    If TransWorkOut >= WorkOT1 Then
-                        If TransWorkOut <= "23:59" Then
+                    If TransWorkOut >= WorkOT1 Or TransWorkOut <= WorkOT2 Then
+                        If TransWorkOut >= WorkOT1 Then
                             WorkOT = DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkOT1), Convert.ToDateTime(TransWorkOut)) / 60
                         ElseIf TransWorkOut <= WorkOT2 Then
                             ' Counts minutes up to 23:59, plus one to reach midnight, plus minutes
@@ -202,7 +202,8 @@ Partial Public Class frmTimeAttd
             Application.DoEvents()
         Catch ex As Exception
             ' Any failure, such as a time string Convert.ToDateTime cannot parse, is only logged.
-            ' The ByRef outputs keep whatever was assigned before the error.
+            ' The ByRef outputs are reset to zero and an empty day name.
+            WorkHours = 0 : WorkOT = 0 : WorkShort = 0 : sDay = vbNullString
             LOG.WriteErrLog(0, "frmTimeAttd - CalculateEditedWorkingHours_Fix : " & ex.Message)
         End Try
     End Sub
