@@ -109,7 +109,7 @@ Partial Public Class frmTimeAttd
                         If (DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkHoursWithBrk), Convert.ToDateTime(TransWorkOut)) < 0) Then
 
                             WorkHours = Format(DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn), Convert.ToDateTime(TransWorkOut)) / 60, "0.00")
-                            WorkShort = CInt(WorkHrsWithBrk) - ((CInt(Mid(TransWorkOut, 1, 2)) * 60) + CInt(Mid(TransWorkOut, 4, 2)))
+                            WorkShort = ((CInt(Mid(TransWorkIn, 1, 2)) * 60) + CInt(Mid(TransWorkIn, 4, 2)) + WorkHrsAdjByMin) - ((CInt(Mid(TransWorkOut, 1, 2)) * 60) + CInt(Mid(TransWorkOut, 4, 2)))
                         Else
 
                             WorkHours = Format(DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn), Convert.ToDateTime(WorkHoursWithBrk)) / 60, "0.00")
