@@ -276,18 +276,15 @@ Partial Public Class frmTimeAttd
                     Dim DteDate As Date = Date.Now
                     Dim DteDate2 As Date
                     Dim DteDate3 As Date
-                    Dim DateStr As String
 
                     DteDate2 = DteDate.Date
 
                     DteDate3 = DteDate2.AddMonths(6)
 
-                    DateStr = DteDate3.ToString("yyyyMM")
-
-                    ' Setting Text raises ValueChanged again and re-enters this handler. On that
+                    ' Setting Value raises ValueChanged again and re-enters this handler. On that
                     ' pass the gap is exactly 6 months, not more than 6, so it does not reset
                     ' again.
-                    dtpTimeAttdEditor.Text = Date.Now.Day & "/" & Mid(DateStr, 5) & "/" & Mid(DateStr, 1, 4)
+                    dtpTimeAttdEditor.Value = DteDate3
 
                 End If
 
@@ -324,12 +321,12 @@ Partial Public Class frmTimeAttd
                     InStr(dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value, " ") = 0 Then
                         ' Times are HHmm, exactly 4 characters.
                         If dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value.ToString.Length = 4 Then
-                            ' Compared as numbers, so hours up to 24 and minutes up to 60 pass.
-                            If Mid(CStr(dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value), 1, 2) > 24 Then
+                            ' Compared as numbers, so hours up to 23 and minutes up to 59 pass.
+                            If Mid(CStr(dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value), 1, 2) > 23 Then
                                 MsgBox("Invalid time value, hour must be within 24 hours", MsgBoxStyle.OkOnly, "MAIS Client")
                                 dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value = AttdEditValue(dgvTA_AttdEditor_Data.CurrentRow.Index, e.ColumnIndex)
                                 Exit Sub
-                            ElseIf Mid(CStr(dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value), 3, 2) > 60 Then
+                            ElseIf Mid(CStr(dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value), 3, 2) > 59 Then
                                 MsgBox("Invalid time value, minute must be within 60 minutes", MsgBoxStyle.OkOnly, "MAIS Client")
                                 dgvTA_AttdEditor_Data.CurrentRow.Cells(e.ColumnIndex).Value = AttdEditValue(dgvTA_AttdEditor_Data.CurrentRow.Index, e.ColumnIndex)
                                 Exit Sub
@@ -339,7 +336,7 @@ Partial Public Class frmTimeAttd
                                     ' "0000" counts as unset and skips the order check.
                                     ' Equal-length digit strings compare in the same order as
                                     ' their numbers, for example "0930" < "1700".
-                                    If dgvTA_AttdEditor_Data.CurrentRow.Cells(2).Value <> "0000" And dgvTA_AttdEditor_Data.CurrentRow.Cells(1).Value <> "0000" And (dgvTA_AttdEditor_Data.CurrentRow.Cells(1).Value > dgvTA_AttdEditor_Data.CurrentRow.Cells(2).Value) Then
+                                    If dgvTA_AttdEditor_Data.CurrentRow.Cells(2).Value <> "" And dgvTA_AttdEditor_Data.CurrentRow.Cells(2).Value <> "0000" And dgvTA_AttdEditor_Data.CurrentRow.Cells(1).Value <> "0000" And (dgvTA_AttdEditor_Data.CurrentRow.Cells(1).Value > dgvTA_AttdEditor_Data.CurrentRow.Cells(2).Value) Then
                                         MsgBox("Work IN time cannot greater than Work OUT time", MsgBoxStyle.OkOnly, "MAIS Client")
                                         dgvTA_AttdEditor_Data.CurrentRow.Cells(1).Value = AttdEditValue(dgvTA_AttdEditor_Data.CurrentRow.Index, 1)
                                         Exit Sub
@@ -404,10 +401,12 @@ Partial Public Class frmTimeAttd
 
         If Not (DBFn.ExecuteSQLQuery(SQLStr, dtarray)) Then
             MsgBox("Unable to get Remarks count", MsgBoxStyle.Exclamation)
+            DBFn.Close()
         Else
             ' No more inserts once the query returns more than 50 entries, so the list tops out at
             ' 51.
             If dtarray.Count > 50 Then
+                DBFn.Close()
                 Exit Sub
             End If
             ' Blank remarks are never stored. There is no check for an identical existing remark,
@@ -427,6 +426,8 @@ Partial Public Class frmTimeAttd
                 Finally
                     DBFn.Close()
                 End Try
+            Else
+                DBFn.Close()
             End If
         End If
     End Sub
