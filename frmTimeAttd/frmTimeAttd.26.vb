@@ -328,8 +328,9 @@ Partial Public Class frmTimeAttd
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmTimeAttd-populateReaderTA : ")
-
+            LOG.WriteErrLog(0, "frmTimeAttd-populateReaderTA : " & ex.Message)
+        Finally
+            dbRead.Close()
         End Try
 
     End Sub
@@ -367,8 +368,9 @@ Partial Public Class frmTimeAttd
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmTimeAttd - populateSelectedReaderTA : ")
-
+            LOG.WriteErrLog(0, "frmTimeAttd - populateSelectedReaderTA : " & ex.Message)
+        Finally
+            dbRead.Close()
         End Try
 
     End Sub
@@ -408,7 +410,10 @@ Partial Public Class frmTimeAttd
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmTimeAttd - saveTimeAttd_Device : ")
+            LOG.WriteErrLog(0, "frmTimeAttd - saveTimeAttd_Device : " & ex.Message)
+            MsgBox("Unable to save TimeAttd_Device table.", MsgBoxStyle.Critical)
+        Finally
+            commandTranDB.Close()
         End Try
 
     End Sub
