@@ -55,7 +55,9 @@ Partial Public Class frmTimeAttd
     ''' WorkSchd as it was. The Finally block still closes the connection.
     ''' </summary>
     Private Sub LoadWorkSchedule()
-        Dim strSQLText As String = "SELECT WorkSchd_Set, WorkSchd_Type, WorkSchd_WorkIN, WorkSchd_LunchOUT, WorkSchd_LunchIN, WorkSchd_WorkOUT, WorkSchd_OTStart, WorkSchd_OTEnd FROM TimeAttd_WorkSchd ORDER BY WorkSchd_Set"
+        Dim strSQLText As String = "SELECT WorkSchd_Set, WorkSchd_Type, WorkSchd_WorkIN, WorkSchd_LunchOUT, WorkSchd_LunchIN, WorkSchd_WorkOUT, WorkSchd_OTStart, WorkSchd_OTEnd, WorkSchd_Day FROM TimeAttd_WorkSchd ORDER BY WorkSchd_Set"
+        Dim strDays() As String = {"Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday", "Sunday", "Holiday"}
+        Dim intSlot As Integer
         Dim arrList As New ArrayList
         Dim aryTemp() As String
         Dim X As Integer
@@ -78,17 +80,19 @@ Partial Public Class frmTimeAttd
                     aryTemp = Nothing
                     aryTemp = Split(arrList.Item(X), "|")
 
-                    ' The second index is the row's position modulo 8, not a column value. This
-                    ' relies on each set returning exactly 8 consecutive rows, which the ORDER BY
-                    ' groups together. Example: row 9 goes to index 1 of its set. aryTemp(0) is
-                    ' converted implicitly to an array index.
-                    WorkSchd(aryTemp(0), X Mod 8).WorkSchd_Type = aryTemp(1)
-                    WorkSchd(aryTemp(0), X Mod 8).WorkSchd_WorkIn = aryTemp(2)
-                    WorkSchd(aryTemp(0), X Mod 8).WorkSchd_LunchOut = aryTemp(3)
-                    WorkSchd(aryTemp(0), X Mod 8).WorkSchd_LunchIn = aryTemp(4)
-                    WorkSchd(aryTemp(0), X Mod 8).WorkSchd_WorkOut = aryTemp(5)
-                    WorkSchd(aryTemp(0), X Mod 8).WorkSchd_OTStart = aryTemp(6)
-                    WorkSchd(aryTemp(0), X Mod 8).WorkSchd_OTEnd = aryTemp(7)
+                    ' The second index is the row's day, Monday 0 to Sunday 6 and Holiday 7, so
+                    ' neither the row order nor a missing row moves a day into another slot.
+                    ' aryTemp(0) is converted implicitly to an array index.
+                    intSlot = Array.IndexOf(strDays, aryTemp(8))
+                    If intSlot >= 0 Then
+                        WorkSchd(aryTemp(0), intSlot).WorkSchd_Type = aryTemp(1)
+                        WorkSchd(aryTemp(0), intSlot).WorkSchd_WorkIn = aryTemp(2)
+                        WorkSchd(aryTemp(0), intSlot).WorkSchd_LunchOut = aryTemp(3)
+                        WorkSchd(aryTemp(0), intSlot).WorkSchd_LunchIn = aryTemp(4)
+                        WorkSchd(aryTemp(0), intSlot).WorkSchd_WorkOut = aryTemp(5)
+                        WorkSchd(aryTemp(0), intSlot).WorkSchd_OTStart = aryTemp(6)
+                        WorkSchd(aryTemp(0), intSlot).WorkSchd_OTEnd = aryTemp(7)
+                    End If
 
                 Next X
             Catch ex As Exception
