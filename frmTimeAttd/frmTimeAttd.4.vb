@@ -236,13 +236,14 @@ Partial Public Class frmTimeAttd
         objDBT = New clsDB.clsDatabase
         objDBT.DBServer = DBPath
         Try
-            ' A False result shows a message and logs the full SQL text. An exception is only
-            ' logged, with no message to the user. Close runs in both cases.
+            ' A False result shows a message and logs the full SQL text. An exception shows a
+            ' message and logs the exception text. Close runs in both cases.
             If objDBT.ExecuteSQLCommand(stSQLComm) = False Then
                 MsgBox("Unable to update Sunday work schedule", MsgBoxStyle.Information, "MAIS Client")
                 LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleSunday : " & "Failed to update info to TimeAttd_WorkSchd table <" & stSQLComm & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to update Sunday work schedule", MsgBoxStyle.Information, "MAIS Client")
             LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleSunday : " & ex.Message)
         Finally
             objDBT.Close()
@@ -272,6 +273,7 @@ Partial Public Class frmTimeAttd
                 LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleMonday : " & "Failed to update info to TimeAttd_WorkSchd table <" & stSQLComm & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to update Monday work schedule", MsgBoxStyle.Information, "MAIS Client")
             LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleMonday() : " & ex.Message)
         Finally
             objDBT.Close()
@@ -300,6 +302,7 @@ Partial Public Class frmTimeAttd
                 LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleTuesday : " & "Failed to update info to TimeAttd_WorkSchd table <" & stSQLComm & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to update Tuesday work schedule", MsgBoxStyle.Information, "MAIS Client")
             LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleTuesday : " & ex.Message)
         Finally
             objDBT.Close()
@@ -328,6 +331,7 @@ Partial Public Class frmTimeAttd
                 LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleWednesday : " & "Failed to update info to TimeAttd_WorkSchd table <" & stSQLComm & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to update Wednesday work schedule", MsgBoxStyle.Information, "MAIS Client")
             LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleWednesday : " & ex.Message)
         Finally
             objDBT.Close()
@@ -356,6 +360,7 @@ Partial Public Class frmTimeAttd
                 LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleThursday : " & "Failed to update info to TimeAttd_WorkSchd table <" & stSQLComm & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to update Thursday work schedule", MsgBoxStyle.Information, "MAIS Client")
             LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleThursday : " & ex.Message)
         Finally
             objDBT.Close()
@@ -384,6 +389,7 @@ Partial Public Class frmTimeAttd
                 LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleFriday : " & "Failed to update info to TimeAttd_WorkSchd table <" & stSQLComm & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to update Friday work schedule", MsgBoxStyle.Information, "MAIS Client")
             LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleFriday : " & ex.Message)
         Finally
             objDBT.Close()
@@ -412,6 +418,7 @@ Partial Public Class frmTimeAttd
                 LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleSaturday : " & "Failed to update info to TimeAttd_WorkSchd table <" & stSQLComm & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to update Saturday work schedule", MsgBoxStyle.Information, "MAIS Client")
             LOG.WriteErrLog(0, "frmTimeAttd - SaveWorkScheduleSaturday : " & ex.Message)
         Finally
             objDBT.Close()
