@@ -11,9 +11,9 @@ Partial Public Class frmTimeAttd
     ''' </summary>
     Private Sub SatTimeConditionChecking(sender As Object, e As EventArgs) Handles txtTA_WS_Sat_OTEnd.Leave, txtTA_WS_Sat_OTStart.Leave, txtTA_WS_Sat_WorkOut.Leave, txtTA_WS_Sat_LunchIn.Leave, txtTA_WS_Sat_LunchOut.Leave, txtTA_WS_Sat_WorkIn.Leave
         Try
-            ' An unset box is never checked or recorded. Because of this, the "0000" branches in
-            ' the OT cases below are not reached from this handler.
-            If sender.Text <> "0000" Then
+            ' An unset box is never checked or recorded, except an OT box, which also clears its
+            ' partner through the "0000" branches in the OT cases below.
+            If sender.Text <> "0000" Or sender.Name = txtTA_WS_Sat_OTStart.Name Or sender.Name = txtTA_WS_Sat_OTEnd.Name Then
                 If MonToSun_Value_Checking(sender) Then
                     Select Case sender.Name
                         Case txtTA_WS_Sat_WorkIn.Name

@@ -15,8 +15,8 @@ Partial Public Class frmTimeAttd
                                                  txtTA_WS_Sun_OTStart.Leave, txtTA_WS_Sun_OTEnd.Leave
         Try
             ' A box left at "0000" counts as unset, so no order check and no change tracking run
-            ' for it.
-            If sender.Text <> "0000" Then
+            ' for it, except an OT box, which also clears its partner.
+            If sender.Text <> "0000" Or sender.Name = txtTA_WS_Sun_OTStart.Name Or sender.Name = txtTA_WS_Sun_OTEnd.Name Then
                 ' The order checks run only when MonToSun_Value_Checking returns True for the
                 ' sender.
                 Dim TimeCheckingFlag = MonToSun_Value_Checking(sender)

@@ -141,6 +141,12 @@ Partial Public Class frmTimeAttd
                             CheckScheduleChanges(sender, 1, 6)
                     End Select
                 End If
+            ElseIf sender.Name = txtTA_WS_Mon_OTStart.Name Then
+                txtTA_WS_Mon_OTEnd.Text = "0000"
+                CheckScheduleChanges(sender, 1, 5)
+            ElseIf sender.Name = txtTA_WS_Mon_OTEnd.Name Then
+                txtTA_WS_Mon_OTStart.Text = "0000"
+                CheckScheduleChanges(sender, 1, 6)
             End If
         Catch ex As Exception
             ' Any failure in this handler, including a failed CInt, is only logged under the form
