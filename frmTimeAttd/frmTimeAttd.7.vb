@@ -12,8 +12,8 @@ Partial Public Class frmTimeAttd
 
         Try
             ' "0000" marks an empty time, so leaving a field set to "0000" is neither checked
-            ' nor recorded by this handler.
-            If Not sender.Text = "0000" Then
+            ' nor recorded by this handler, except an overtime box, which also clears its partner.
+            If Not sender.Text = "0000" Or sender.Name = txtTA_WS_Tue_OTStart.Name Or sender.Name = txtTA_WS_Tue_OTEnd.Name Then
                 ' The order checks run only when MonToSun_Value_Checking returns True for this
                 ' field.
                 If MonToSun_Value_Checking(sender) Then
