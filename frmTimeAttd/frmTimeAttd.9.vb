@@ -9,8 +9,8 @@ Partial Public Class frmTimeAttd
     Private Sub FriTimeConditionChecking(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTA_WS_Fri_WorkIn.Leave, txtTA_WS_Fri_LunchOut.Leave, txtTA_WS_Fri_LunchIn.Leave, txtTA_WS_Fri_WorkOut.Leave, txtTA_WS_Fri_OTStart.Leave, txtTA_WS_Fri_OTEnd.Leave
         Try
             ' "0000" means the entry is empty. Leaving a box at "0000" is neither checked nor
-            ' recorded.
-            If sender.Text <> "0000" Then
+            ' recorded, except for the two overtime boxes, whose clearing is recorded.
+            If sender.Text <> "0000" Or sender.Name = txtTA_WS_Fri_OTStart.Name Or sender.Name = txtTA_WS_Fri_OTEnd.Name Then
 
                 ' Entries that fail MonToSun_Value_Checking skip the order check and are not
                 ' recorded.
