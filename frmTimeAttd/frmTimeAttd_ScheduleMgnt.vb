@@ -8,8 +8,9 @@ Partial Public Class frmTimeAttd
     ' FIXED SCHEDULE CONDITION CHECKING - THURSDAY
     Private Sub ThuTimeConditionChecking(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTA_WS_Thu_WorkIn.Leave, txtTA_WS_Thu_LunchIn.Leave, txtTA_WS_Thu_LunchOut.Leave, txtTA_WS_Thu_WorkOut.Leave, txtTA_WS_Thu_OTStart.Leave, txtTA_WS_Thu_OTEnd.Leave
         Try
-            ' "0000" marks an unset time. Leaving a field that holds it does nothing, and in the
-            ' checks below any field holding "0000" is skipped.
+            ' "0000" marks an unset time. Leaving a field that holds it does nothing, except an OT
+            ' field, which also clears its partner, and in the checks below any field holding "0000"
+            ' is skipped.
             If Not sender.Text = "0000" Then
                 ' The order checks run only when MonToSun_Value_Checking returns True.
                 If MonToSun_Value_Checking(sender) = True Then
@@ -112,6 +113,12 @@ Partial Public Class frmTimeAttd
                             CheckScheduleChanges(sender, 4, 6)
                     End Select
                 End If
+            ElseIf sender Is txtTA_WS_Thu_OTStart Then
+                txtTA_WS_Thu_OTEnd.Text = "0000"
+                CheckScheduleChanges(sender, 4, 5)
+            ElseIf sender Is txtTA_WS_Thu_OTEnd Then
+                txtTA_WS_Thu_OTStart.Text = "0000"
+                CheckScheduleChanges(sender, 4, 6)
             End If
         Catch ex As Exception
             ' Any failure in the checks, including CInt on non-numeric text, ends here and is only
