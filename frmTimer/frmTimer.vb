@@ -110,9 +110,9 @@ Public Class frmTimer
         Dim TmrTxt2 As String
         Dim i As Integer
 
-        ' Only the placeholder is checked here. An empty tag is handled when the tag box loses
-        ' focus.
-        If txtTmr_Tag.Text = EnterTmrTag Then
+        ' Both the placeholder and an empty tag are rejected here, since Save can be clicked
+        ' without the tag box losing focus.
+        If txtTmr_Tag.Text = EnterTmrTag Or txtTmr_Tag.Text = "" Then
             'User did not enter the Tag name
             MsgBox("The timer tag is not entered, please enter a valid tag name", vbExclamation, "MAIS - Client")
             txtTmr_Tag.Focus()
@@ -127,6 +127,13 @@ Public Class frmTimer
             txtTmr_ET2.Text = EnterTmrMsg) Then
             'User did not enter the time fields
             MsgBox("One of the time for the timers is not enter, please enter the time and if not use then enter '0000'", vbExclamation, "MAIS - Client")
+            Exit Sub
+        End If
+
+        ' Each time must have 4 digits (HHmm), as checked when a time box loses focus.
+        If Not (txtTmr_ST1.Text.Length = 4 And txtTmr_ST2.Text.Length = 4 And _
+                txtTmr_ET1.Text.Length = 4 And txtTmr_ET2.Text.Length = 4) Then
+            MsgBox("Please enter time in 24-hour format (i.e. 1300, etc.)", vbExclamation, "MAIS - Timer")
             Exit Sub
         End If
 
