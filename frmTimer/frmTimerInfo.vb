@@ -335,11 +335,11 @@ Public Class frmTimerInfo
 
         Dim bAllowed As Char = e.KeyChar
 
-        'Only allow numeric, decimal point or control keys to be entered in the textbox
+        'Only allow numeric or control keys to be entered in the textbox
         If IsNumeric(e.KeyChar) Then
             e.Handled = False
         ElseIf e.KeyChar = "." Then
-            e.Handled = False
+            e.Handled = True
         ElseIf Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
         End If
