@@ -60,7 +60,7 @@ Public Class frmTZSelectTimer
                         For j As Integer = 0 To .Columns.Count - 1
                             ' Every cell is trimmed in place before binding, so tags handed back
                             ' to the owner carry no padding.
-                            .Rows(i)(j) = Trim(.Rows(i)(j))
+                            If Not IsDBNull(.Rows(i)(j)) Then .Rows(i)(j) = Trim(.Rows(i)(j))
                         Next
                     Next
                 End With
@@ -151,6 +151,7 @@ Public Class frmTZSelectTimer
     Private Sub dgvTmrSel_Timers_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvTmrSel_Timers.MouseClick
         ' Acts only when the current cell is in column 0, the tag button column. Clicks that land
         ' on the interval columns are ignored.
+        If dgvTmrSel_Timers.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         If dgvTmrSel_Timers.CurrentCell Is Nothing OrElse dgvTmrSel_Timers.CurrentCell.ColumnIndex > 0 Then Exit Sub
 
         'Mode 1 Selection
