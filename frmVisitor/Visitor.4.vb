@@ -377,7 +377,7 @@ Partial Public Class Visitor
 
     ''' <summary>
     ''' Returns the reader's time-zone set number as two digits, e.g. 3 gives "03" and 12 stays
-    ''' "12". If the query fails or throws, it returns "01".
+    ''' "12". If the query fails, throws or finds no row for the door, it returns "01".
     ''' </summary>
     Private Function GetTZSetNo(ByVal TZTag As String, ByVal DoorTag As String) As String
 
@@ -402,9 +402,10 @@ Partial Public Class Visitor
                 sRowItem = Split(dblResult.Item(0), "|")
                 ' rslt is a form field, not a local.
                 rslt = String.Format("{0:00}", CInt(sRowItem(0)))
+                GetTZSetNo = rslt
+            Else
+                GetTZSetNo = "01"
             End If
-
-            GetTZSetNo = rslt
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "Visitor - GetTZSetNo : " & ex.Message)
