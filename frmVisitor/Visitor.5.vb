@@ -43,7 +43,7 @@ Partial Public Class Visitor
             Return False
         Catch ex As Exception
             LOG.WriteErrLog(LogType.ErrorLog, "Visitor - IsDoorAccUsed : " & ex.Message)
-            Return False
+            Return True
         Finally
             DbCon.Close()
         End Try
@@ -537,9 +537,12 @@ Partial Public Class Visitor
             End If
 
             If ChkStaff.Checked Then
-                ' The combo text must match a loaded name. Otherwise the index lookup fails, the
-                ' exception is logged, and QueryString keeps only what was built before this step.
-                QueryString += " AND (TransUser = '" & Replace(CStr(aCardNo_VS(aName_VS.IndexOf(CbbStfName.Text.Trim))), "'", "''") & "')"
+                ' The combo text is mapped to its card through the loaded names. A name that is not
+                ' loaded is used as typed, so the staff filter is still applied.
+                Dim staffIdx As Integer = aName_VS.IndexOf(CbbStfName.Text.Trim)
+                Dim staffValue As String = CbbStfName.Text.Trim
+                If staffIdx >= 0 Then staffValue = CStr(aCardNo_VS(staffIdx))
+                QueryString += " AND (TransUser = '" & Replace(staffValue, "'", "''") & "')"
             End If
 
             If chkRptActSort_CardNo.Checked Then
