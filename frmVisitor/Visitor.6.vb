@@ -283,9 +283,9 @@ Partial Public Class Visitor
                                 End If
                             End If
                         Else
-                            ' The start month is earlier than the end month, so only the year is
-                            ' brought over from the start.
-                            Me.dtpRptActSort_EDate.Value = Convert.ToDateTime(Me.dtpRptActSort_EDate.Value.Month & "/" & Me.dtpRptActSort_EDate.Value.Day & "/" & Me.dtpRptActSort_SDate.Value.Year, usDTFI)
+                            ' The start month is earlier than the end month, so the year is
+                            ' brought over from the start and the day is kept within the month.
+                            Me.dtpRptActSort_EDate.Value = Convert.ToDateTime(Me.dtpRptActSort_EDate.Value.Month & "/" & Math.Min(Me.dtpRptActSort_EDate.Value.Day, Date.DaysInMonth(Me.dtpRptActSort_SDate.Value.Year, Me.dtpRptActSort_EDate.Value.Month)) & "/" & Me.dtpRptActSort_SDate.Value.Year, usDTFI)
                         End If
                     End If
                 End If
@@ -329,9 +329,9 @@ Partial Public Class Visitor
                                 End If
                             End If
                         Else
-                            ' The end month is later than the start month, so only the year is
-                            ' brought over from the end.
-                            Me.dtpRptActSort_SDate.Value = Convert.ToDateTime(Me.dtpRptActSort_SDate.Value.Month & "/" & Me.dtpRptActSort_SDate.Value.Day & "/" & Me.dtpRptActSort_EDate.Value.Year, usDTFI)
+                            ' The end month is later than the start month, so the year is
+                            ' brought over from the end and the day is kept within the month.
+                            Me.dtpRptActSort_SDate.Value = Convert.ToDateTime(Me.dtpRptActSort_SDate.Value.Month & "/" & Math.Min(Me.dtpRptActSort_SDate.Value.Day, Date.DaysInMonth(Me.dtpRptActSort_EDate.Value.Year, Me.dtpRptActSort_SDate.Value.Month)) & "/" & Me.dtpRptActSort_EDate.Value.Year, usDTFI)
                         End If
                     End If
 
