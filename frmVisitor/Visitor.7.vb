@@ -53,7 +53,7 @@ Partial Public Class Visitor
     ''' partner fires ValueChanged again, but the pair is then equal, so the change stops after one
     ''' step.
     ''' </summary>
-    Private Sub dtpVSRec_DateS_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVSRec_TimeE.ValueChanged, dtpVSRec_TimeS.ValueChanged, dtpVSRec_RetTimeE.ValueChanged, dtpVSRec_RetTimeS.ValueChanged, dtpVSRec_RetDateE.ValueChanged, dtpVSRec_RetDateS.ValueChanged, dtpVSRec_ExpDateE.ValueChanged, dtpVSRec_ExpDateS.ValueChanged
+    Private Sub dtpVSRec_DateS_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVSRec_DateE.ValueChanged, dtpVSRec_DateS.ValueChanged, dtpVSRec_TimeE.ValueChanged, dtpVSRec_TimeS.ValueChanged, dtpVSRec_RetTimeE.ValueChanged, dtpVSRec_RetTimeS.ValueChanged, dtpVSRec_RetDateE.ValueChanged, dtpVSRec_RetDateS.ValueChanged, dtpVSRec_ExpDateE.ValueChanged, dtpVSRec_ExpDateS.ValueChanged
         Dim DTFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
 
         Select Case sender.name
