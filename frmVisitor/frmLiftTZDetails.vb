@@ -7,6 +7,7 @@ Public Class frmLiftTZDetails
     Dim LOG As New clsLogs.clsLogs
     Private fParent As Visitor
     Private FrmTitle As String = "MAIS 2 Client"
+    Private loadGen As Integer = 0
 
     Private Sub LoadTZIntoTV()
         'Load list of TZ into the treeview
@@ -51,6 +52,8 @@ Public Class frmLiftTZDetails
         Dim strSQL As String = "SELECT MonTmr, TueTmr, WedTmr, ThuTmr, FriTmr, SatTmr, SunTmr, HolTmr FROM Timezone WHERE TZTag = '" & Replace(DoorTZ, "'", "''") & "'"
         Dim arrTZInfo As New ArrayList
         Dim clsDBLocal As New clsDB.clsDatabase
+        loadGen += 1
+        Dim myGen As Integer = loadGen
 
         clsDBLocal.DBServer = fParent.DBPath
         Try
@@ -91,6 +94,7 @@ Public Class frmLiftTZDetails
                         ' Lets the grid repaint between per-day queries; other UI events can also
                         ' run here.
                         Application.DoEvents()
+                        If myGen <> loadGen Then Exit For
                     Next
                 End If
             End If
