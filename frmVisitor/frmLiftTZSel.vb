@@ -387,7 +387,7 @@ Public Class frmLiftTZSel
 
             Catch ex As Exception
                 LOG.WriteErrLog(ErrorSource.DB, "frmDoorTZSelection - TZUsed : " & ex.Message)
-                Return False
+                Return True
 
             Finally
                 .Close()
