@@ -30,10 +30,9 @@ Public Class frmRptViewer_VS
                     For Ctr = 0 To .Columns.Count - 1
                         If .Rows(Ctr1).Item(Ctr) Is System.DBNull.Value Then
                             .Rows(Ctr1).Item(Ctr) = Nothing
-                        End If
                         ' Columns 0, 6 and 7 hold dates as yyyyMMdd and become "dd Mon yyyy";
                         ' columns 1 and 8 hold times as HHmm, so "0930" becomes "09:30".
-                        If Ctr = 0 Or Ctr = 6 Or Ctr = 7 Then     'formatting date for date and card expiry
+                        ElseIf Ctr = 0 Or Ctr = 6 Or Ctr = 7 Then     'formatting date for date and card expiry
                             .Rows(Ctr1).Item(Ctr) = GetFormattedDate(Trim(.Rows(Ctr1).Item(Ctr)))
                         ElseIf Ctr = 1 Or Ctr = 8 Then           'formatting date for time and logged time
                             .Rows(Ctr1).Item(Ctr) = SetTimeDelimiter(Trim(.Rows(Ctr1).Item(Ctr)))
@@ -63,6 +62,7 @@ Public Class frmRptViewer_VS
             ' Any failure, including a non-numeric month, ends here and is logged; the form is
             ' then not shown by this method.
             LOG.WriteErrLog(0, "frmRptViewer - VisitorRecordsReport : " & ex.Message)
+            MessageBox.Show("Unable to load the Visitor Records report: " & ex.Message, FrmTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' Runs on success and failure alike.
             DB.Close()
