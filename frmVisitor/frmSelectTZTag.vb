@@ -22,7 +22,7 @@ Public Class frmSelectTZTag
                 strSQL = "SELECT DISTINCT TZTag FROM Timezone WHERE TZTag <> 'NoAccTZ'"
             Else
                 ' Quotes are doubled so a tag such as O'Neil stays one SQL literal: 'O''Neil'.
-                strSQL = "SELECT DISTINCT TZTag FROM Timezone WHERE  TZTag <> 'NoAccTZ' OR TZTag = '" & strSearchTag.Trim.Replace("'", "''") & "' "
+                strSQL = "SELECT DISTINCT TZTag FROM Timezone WHERE  TZTag <> 'NoAccTZ' AND TZTag = '" & strSearchTag.Trim.Replace("'", "''") & "' "
             End If
 
             If LocalDB.ExecuteSQLTable(strSQL, DS) = False Then
@@ -65,6 +65,7 @@ Public Class frmSelectTZTag
         ' written into that form's txtTZTag_VS.
         Dim MainFrm As Visitor = Me.Owner
         Dim strTZTag As String
+        If Me.dgvSel_TZInfo.CurrentRow Is Nothing Then Exit Sub
         strTZTag = Trim(Me.dgvSel_TZInfo.CurrentRow.Cells(0).Value)
         MainFrm.txtTZTag_VS.Text = strTZTag
         Me.DialogResult = Windows.Forms.DialogResult.Abort
