@@ -367,7 +367,7 @@ Public Class frmTZInfo_VS
     End Sub
 
     Private Sub GetAllDoorTimer(ByVal DoorTag As String)
-        ' Rows 0 to 30 exist, but the loop below reads only rows 0 to 29.
+        ' Rows 0 to 30 exist, and the loop below reads all of them.
         Dim AllTZTag(30, 0) As String
         Dim i As Integer
 
@@ -375,7 +375,7 @@ Public Class frmTZInfo_VS
         'To get all door timezone
         ' Then call back to the function again to add all the possible timer tag list
         GetDoorTZ(DoorTag, AllTZTag)
-        For i = 0 To 29
+        For i = 0 To 30
             ' VB compares Nothing as equal to an empty string, so both tests skip the same unset
             ' rows.
             If (AllTZTag(i, 0) <> "" Or AllTZTag(i, 0) <> Nothing) Then
@@ -401,10 +401,11 @@ Public Class frmTZInfo_VS
 
         Try
             GetCurrentDoorTag()
-            ' TmrList is cleared only after all doors are processed, so timers gathered for one
-            ' door remain in the list for the doors after it.
-            GetCurrentDoorTimer()
+            ' TmrList is cleared before each door, so timers gathered for one door do not carry
+            ' over to the doors after it.
             For i = 0 To DoorTagList.Count - 1
+                TmrList.Clear()
+                GetCurrentDoorTimer()
                 'Get all possible timer for the door
                 GetAllDoorTimer(CType(DoorTagList(i), String))
 
@@ -419,7 +420,7 @@ Public Class frmTZInfo_VS
 
                     'Insert new door setting
                     For j = 0 To TmrList.Count - 1
-                        If Not (TmrList(j) = "FreeAccTimer" Or TmrList(j) = "NoAccTimer") Then
+                        If Not (TmrList(j) = "FreeAccTimer" Or TmrList(j) = "NoAccTimer" Or TmrList(j) = "") Then
                             ' Example: slots 3 = A, 4 empty, 5 = B. Timer B exits at k = 5 and
                             ' keeps set 05. Timer C finds no match, and the smallest empty slot 4
                             ' gives set 04.
@@ -635,7 +636,7 @@ Public Class frmTZInfo_VS
                     txtTZInfo_TagHol.Text = Trim(strAry(8))
 
                     For i = 1 To 8
-                        If RetrieveTimerInfo(i, Trim(strAry(i))) = False Then
+                        If Trim(strAry(i)) <> "" AndAlso RetrieveTimerInfo(i, Trim(strAry(i))) = False Then
                             MsgBox("Unable to retrieve timer <" & Trim(strAry(i)) & "> information from database", MsgBoxStyle.Exclamation, FrmTitle)
                         End If
                     Next i
