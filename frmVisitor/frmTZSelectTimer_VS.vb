@@ -74,7 +74,7 @@ Public Class frmTZSelectTimer_VS
                         For col = 0 To .Columns.Count - 1
                             ' Trimmed values are written back into the table, so the grid and any
                             ' tag passed on carry no padding.
-                            .Rows(row)(col) = Trim(.Rows(row)(col))
+                            If Not IsDBNull(.Rows(row)(col)) Then .Rows(row)(col) = Trim(.Rows(row)(col))
                         Next
                     Next
                 End With
@@ -156,7 +156,8 @@ Public Class frmTZSelectTimer_VS
     Private Sub dgvTmrSel_Timers_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvTmrSel_Timers.MouseClick
 
         ' If button column is selected (index = 0) ...
-        If dgvTmrSel_Timers.CurrentCell IsNot Nothing AndAlso dgvTmrSel_Timers.CurrentCell.ColumnIndex <= 0 Then
+        If dgvTmrSel_Timers.CurrentCell IsNot Nothing AndAlso dgvTmrSel_Timers.CurrentCell.ColumnIndex <= 0 AndAlso
+            dgvTmrSel_Timers.HitTest(e.X, e.Y).Type = Windows.Forms.DataGridViewHitTestType.Cell Then
 
             ' Any WhichMode other than 1 takes the step-through path.
             If WhichMode = 1 Then ' Individual day timer selection
