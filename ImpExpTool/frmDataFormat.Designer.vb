@@ -579,7 +579,7 @@ Partial Class frmDataFormat
         '
         'sfdExpCard
         '
-        Me.sfdExpCard.DefaultExt = "*.csv"
+        Me.sfdExpCard.DefaultExt = "csv"
         Me.sfdExpCard.Filter = "CSV Files|*.csv|All Files|*.*"
         Me.sfdExpCard.Title = "Export Card(s)"
         '

@@ -444,12 +444,12 @@ Partial Class frmImpExp
         '
         'sfdExpCard
         '
-        Me.sfdExpCard.DefaultExt = "*.csv"
+        Me.sfdExpCard.DefaultExt = "csv"
         resources.ApplyResources(Me.sfdExpCard, "sfdExpCard")
         '
         'sfdExpTrans
         '
-        Me.sfdExpTrans.DefaultExt = "*.csv"
+        Me.sfdExpTrans.DefaultExt = "csv"
         resources.ApplyResources(Me.sfdExpTrans, "sfdExpTrans")
         '
         'frmImpExp
