@@ -343,11 +343,12 @@ Public Class frmDataFormat
     End Function
     Private Sub ExportData()
         Dim FileName As String = ""
-        Dim sw As System.IO.StreamWriter
+        Dim sw As System.IO.StreamWriter = Nothing
         Dim StfTextData As String
         Dim AccTextData As String
         Dim IsSkipped As Integer
 
+        Try
         ' Must run before the writer is opened. DeleteExistingFile is set only when the user
         ' agreed to overwrite.
         If DeleteExistingFile Then
@@ -364,7 +365,6 @@ Public Class frmDataFormat
         ' Opened in append mode, so the delete above is what keeps the old contents out of an
         ' overwritten file; a new path is simply created.
         sw = New System.IO.StreamWriter(FileName, True)
-        Try
             ' Skip APB is written as 1 for Yes and 0 for No. Yes starts checked.
             If rbtnImp_Yes.Checked = True Then
                 IsSkipped = 1
@@ -405,8 +405,10 @@ Public Class frmDataFormat
         Catch ex As Exception
             LOG.WriteErrLog(LogType.ErrorLog, "frmDataFormat - ExportDate : " & ex.Message)
         Finally
-            sw.Close()
-            sw.Dispose()
+            If sw IsNot Nothing Then
+                sw.Close()
+                sw.Dispose()
+            End If
         End Try
 
 
