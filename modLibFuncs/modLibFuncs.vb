@@ -10,7 +10,7 @@ Friend Module modLibFuncs
     ''' EntryPointNotFoundException.
     ''' </summary>
     Public Declare Function RC500USB_init Lib "RC500USB.dll" () As Byte
-    Public Declare Function RC500USB_exit Lib "RC500USB.dll" () As Object
+    Public Declare Function RC500USB_exit Lib "RC500USB.dll" () As Byte
     Public Declare Function RC500USB_request Lib "RC500USB.dll" (ByVal mode As Byte, ByRef tagtype As Byte) As Byte
     Public Declare Function RC500USB_anticoll Lib "RC500USB.dll" (ByVal bcnt As Byte, ByRef snr As Long) As Byte
     Public Declare Function RC500USB_anticoll2 Lib "RC500USB.dll" (ByVal encoll As Byte, ByVal bcnt As Byte, ByRef snr As Long) As Byte
@@ -22,7 +22,7 @@ Friend Module modLibFuncs
     Public Declare Function RC500USB_authkey Lib "RC500USB.dll" (ByVal mode As Byte, ByRef key As Byte, ByVal secnr As Byte) As Byte
 
 
-    Public Declare Function RC500USB_halt Lib "RC500USB.dll" () As Object
+    Public Declare Function RC500USB_halt Lib "RC500USB.dll" () As Byte
 
     ''' <summary>
     ''' For ByRef Byte buffers the DLL receives the address of that one byte. Pass the first element
@@ -32,7 +32,7 @@ Friend Module modLibFuncs
 
     Public Declare Function RC500USB_write Lib "RC500USB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
 
-    Public Declare Function RC500USB_writeval Lib "RC500USB.dll" (ByVal addr As Byte, ByVal value As Long) As Byte
+    Public Declare Function RC500USB_writeval Lib "RC500USB.dll" (ByVal addr As Byte, ByVal value As Integer) As Byte
     Public Declare Function RC500USB_readval Lib "RC500USB.dll" (ByVal addr As Byte, ByRef value As Long) As Byte
 
 
@@ -64,10 +64,10 @@ Friend Module modLibFuncs
     Public Declare Function RC500USB_GetDllVer Lib "RC500USB.dll" (ByRef ver As Byte) As Byte
 
     Public Declare Function RC500USB_CaseAnticoll Lib "RC500USB.dll" (ByVal bcnt As Byte, ByVal code As Byte, ByRef snr As Long) As Byte
-    Public Declare Function RC500USB_CaseSelect Lib "RC500USB.dll" (ByVal code As Byte, ByVal snr As Long, ByRef sak As Byte) As Byte
+    Public Declare Function RC500USB_CaseSelect Lib "RC500USB.dll" (ByVal code As Byte, ByVal snr As Integer, ByRef sak As Byte) As Byte
 
     Public Declare Function RC500USB_ULwrite Lib "RC500USB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
-    Public Declare Function RC500USB_ValueDebit Lib "RC500USB.dll" (ByVal mode As Byte, ByVal addr As Byte, ByVal val As Long) As Byte
+    Public Declare Function RC500USB_ValueDebit Lib "RC500USB.dll" (ByVal mode As Byte, ByVal addr As Byte, ByVal val As Integer) As Byte
 
     Public Declare Function RC500USB_Lread Lib "RC500USB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
     Public Declare Function RC500USB_Lwrite Lib "RC500USB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
