@@ -9,7 +9,7 @@ Friend Module modLibFuncs_RCUSB
     ''' export shows up only then, as a DllNotFoundException or EntryPointNotFoundException.
     ''' </summary>
     Public Declare Function RC500USB_init Lib "RCUSB.dll" () As Byte
-    Public Declare Function RC500USB_exit Lib "RCUSB.dll" () As Object
+    Public Declare Function RC500USB_exit Lib "RCUSB.dll" () As Byte
     Public Declare Function RC500USB_request Lib "RCUSB.dll" (ByVal mode As Byte, ByRef tagtype As Byte) As Byte
     Public Declare Function RC500USB_anticoll Lib "RCUSB.dll" (ByVal bcnt As Byte, ByRef snr As Long) As Byte
     Public Declare Function RC500USB_anticoll2 Lib "RCUSB.dll" (ByVal encoll As Byte, ByVal bcnt As Byte, ByRef snr As Long) As Byte
@@ -21,7 +21,7 @@ Friend Module modLibFuncs_RCUSB
     Public Declare Function RC500USB_authkey Lib "RCUSB.dll" (ByVal mode As Byte, ByRef key As Byte, ByVal secnr As Byte) As Byte
 
 
-    Public Declare Function RC500USB_halt Lib "RCUSB.dll" () As Object
+    Public Declare Function RC500USB_halt Lib "RCUSB.dll" () As Byte
 
     ''' <summary>
     ''' Each ByRef Byte buffer passes only the address of one byte. Supply the first element of an
@@ -31,7 +31,7 @@ Friend Module modLibFuncs_RCUSB
 
     Public Declare Function RC500USB_write Lib "RCUSB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
 
-    Public Declare Function RC500USB_writeval Lib "RCUSB.dll" (ByVal addr As Byte, ByVal value As Long) As Byte
+    Public Declare Function RC500USB_writeval Lib "RCUSB.dll" (ByVal addr As Byte, ByVal value As Integer) As Byte
     Public Declare Function RC500USB_readval Lib "RCUSB.dll" (ByVal addr As Byte, ByRef value As Long) As Byte
 
 
@@ -62,10 +62,10 @@ Friend Module modLibFuncs_RCUSB
     Public Declare Function RC500USB_GetDllVer Lib "RCUSB.dll" (ByRef ver As Byte) As Byte
 
     Public Declare Function RC500USB_CaseAnticoll Lib "RCUSB.dll" (ByVal bcnt As Byte, ByVal code As Byte, ByRef snr As Long) As Byte
-    Public Declare Function RC500USB_CaseSelect Lib "RCUSB.dll" (ByVal code As Byte, ByVal snr As Long, ByRef sak As Byte) As Byte
+    Public Declare Function RC500USB_CaseSelect Lib "RCUSB.dll" (ByVal code As Byte, ByVal snr As Integer, ByRef sak As Byte) As Byte
 
     Public Declare Function RC500USB_ULwrite Lib "RCUSB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
-    Public Declare Function RC500USB_ValueDebit Lib "RCUSB.dll" (ByVal mode As Byte, ByVal addr As Byte, ByVal val As Long) As Byte
+    Public Declare Function RC500USB_ValueDebit Lib "RCUSB.dll" (ByVal mode As Byte, ByVal addr As Byte, ByVal val As Integer) As Byte
 
     Public Declare Function RC500USB_Lread Lib "RCUSB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
     Public Declare Function RC500USB_Lwrite Lib "RCUSB.dll" (ByVal addr As Byte, ByRef data As Byte) As Byte
