@@ -1,0 +1,66 @@
+' 037 Time attendance: a day's punches and schedule rows as processing and the editor read them.
+Partial Public Class TimeAttdTests
+
+    ' Q37B (fixed set 9) swipes out at 0800 before the 0830 in and 1930 out of Monday 4 March
+    ' 2024: the stray out is an Incomplete row of its own, and the pair after it has no remark.
+    <Fact>
+    Public Sub StrayOutBeforeTheDayLeavesThePairUnmarked()
+        Try
+            TwoStaffProcessed()
+            Swipe("Q37B", "20240304", "0800", "02")
+            ProcessMarch4To(5)
+            Assert.Equal({"Incomplete||0800", "|0830|1930"}, Rows("SELECT Remarks, WorkIn, WorkOut FROM New_TimeAttd_DailyWork WHERE StaffNo = 'Q37B' AND SDate = '20240304' ORDER BY WorkIn").Select(Function(r) String.Join("|", r)).ToArray())
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' Q37B clocks in at 0830 on Wednesday 6 March 2024 and never out; in the editor the in time
+    ' of that day is changed to 0845, which stands with no message.
+    <Fact>
+    Public Sub InTimeTypedOnADayWithNoOutStands()
+        Try
+            TwoStaffProcessed()
+            Swipe("Q37B", "20240306", "0830", "01")
+            ProcessMarch4To(6)
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(3)
+                Ctl(Of DateTimePicker)(frm, "dtpTimeAttdEditor").Value = New Date(2024, 3, 6)
+                Ctl(Of ComboBox)(frm, "cboTA_AttdEditor_StaffNo").SelectedItem = "Q37B"
+                Press(Ctl(Of Button)(frm, "btnTA_AttdEditor_Edit"))
+                Dim grid = Ctl(Of DataGridView)(frm, "dgvTA_AttdEditor_Data")
+                Assert.Equal("0830|", CStr(grid.Rows(0).Cells(1).Value) & "|" & CStr(grid.Rows(0).Cells(2).Value))
+                grid.CurrentCell = grid.Rows(0).Cells(1)
+                grid.Rows(0).Cells(1).Value = "0845"
+                CallPrivate(frm, "dgvTA_AttdEditor_Data_CellEndEdit", grid, New DataGridViewCellEventArgs(1, 0))
+                Assert.Equal("0845", CStr(grid.Rows(0).Cells(1).Value))
+                Assert.Empty(mb.Texts)
+            End Using
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' A database whose set 1 has no Holiday row (seven rows): Q37A on set 9, whose Tuesday is an
+    ' off day, works Monday 4 March 2024 from 0830 to 1800, a Valid Monday of 8.5 hours.
+    <Fact>
+    Public Sub ShortScheduleSetKeepsLaterSetsDays()
+        Try
+            Cleanup()
+            AddReader("Q37R1", "37", "01")
+            Exec("DELETE FROM TimeAttd_WorkSchd WHERE WorkSchd_Set = '1' AND WorkSchd_Day = 'Holiday'",
+                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 0, WorkSchd_WorkIN = '0830', WorkSchd_LunchOUT = '1230', WorkSchd_LunchIN = '1330', WorkSchd_WorkOUT = '1800', WorkSchd_OTStart = '0000', WorkSchd_OTEnd = '0000' WHERE WorkSchd_Set = '9'",
+                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 1 WHERE WorkSchd_Set = '9' AND WorkSchd_Day = 'Tuesday'",
+                 "UPDATE TimeAttd_Schedule SET Type = 'FIX' WHERE WorkSchd_Set = '9'",
+                 "INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('Q37A', 'Q37 Alpha', '', '', '9')",
+                 "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, TmpCardNo) VALUES ('9937A', 'Q37A', '0000', '20240101', '20301231', '', 'STAFF', '')",
+                 "INSERT INTO TimeAttd_Device VALUES ('Q37R1')")
+            Swipe("Q37A", "20240304", "0830", "01") : Swipe("Q37A", "20240304", "1800", "02")
+            ProcessMarch4To(4)
+            Assert.Equal({"20240304,0830,1800,8.5,0,0,Valid"}, Daily("Q37A"))
+        Finally
+            Exec("IF (SELECT COUNT(*) FROM TimeAttd_WorkSchd WHERE WorkSchd_Set = '1' AND WorkSchd_Day = 'Holiday') = 0 BEGIN INSERT INTO TimeAttd_WorkSchd VALUES ('1', 'Holiday', '1', '0000', '0000', '0000', '0000', '0000', '0000') END",
+                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 0 WHERE WorkSchd_Set = '9' AND WorkSchd_Day = 'Tuesday'")
+            Cleanup()
+        End Try
+    End Sub
+End Class
