@@ -70,4 +70,13 @@ Public Class TransColorTests
         Assert.Null(Given)
     End Sub
 
+    <Fact>
+    Public Sub DefaultStoresRedAlertWhileAnotherTypeIsRed()
+        Db.Exec("UPDATE TransColor SET TransColor = 'Blue' WHERE TransType = 'Alert'")
+        Db.Exec("UPDATE TransColor SET TransColor = 'Red' WHERE TransType = 'Device'")
+        Ui.Run(Sub() Ctl(Of Button)(Open(), "btnDefault").PerformClick())
+        Dim stored = Db.Rows("SELECT TransType, TransColor FROM TransColor").ToDictionary(Function(r) r(0), Function(r) r(1))
+        Assert.Equal({"Red", "White", "White", "White"}, {stored("Alert"), stored("Device"), stored("System"), stored("Card")})
+    End Sub
+
 End Class
