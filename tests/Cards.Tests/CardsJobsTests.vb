@@ -185,6 +185,60 @@ Public Class CardsJobsTests
         End Try
     End Sub
 
+    ' A grid refresh under "Show User Cards" keeps that filter and the card the user selected.
+    <Fact>
+    Public Sub RefreshUnderShowUserCards_KeepsTheFilterAndTheSelectedCard()
+        MakeSite()
+        Try
+            For Each c In {"914030", "914031", "914032", "914033"} : CardsTests.AddCardRow(c) : Next
+            Exec("UPDATE Cards SET CardType = 'TMP', StaffNo = '' WHERE CardNo = '914032'")
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String))
+                Ctl(Of ComboBox)(f, "cboCards_ShowAs").SelectedItem = "Show User Cards"
+                Application.DoEvents()
+                Dim grid = Ctl(Of DataGridView)(f, "dgvCards_CardInfo")
+                Dim row = GridCards(f).IndexOf("914031")
+                grid.CurrentCell = grid.Rows(row).Cells(0)
+                CardsTests.Invoke(f, "dgvCards_CardInfo_CellClick", grid, New DataGridViewCellEventArgs(0, row))
+                CardsTests.Invoke(f, "RefreshCardGrid")
+                Application.DoEvents()
+                Assert.DoesNotContain("914032", GridCards(f))
+                Assert.Equal("914031", Ctl(Of TextBox)(f, "txtCards_CardNo").Text.Trim)
+            End Using
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' The batch delete's sorting lists a card of a real staff member with the staff name, and a
+    ' temporary card with no staff too.
+    <Fact>
+    Public Sub BatchDeleteSorting_ShowsTheStaffNameOfEachCard()
+        MakeSite()
+        Try
+            CardsTests.AddCardRow("914021")
+            CardsTests.AddCardRow("914022")
+            Exec("UPDATE Cards SET CardType = 'TMP', StaffNo = '' WHERE CardNo = '914022'")
+            Dim names As New Dictionary(Of String, String)
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String)),
+                  s As New Driver("frmDelCards_Sort", Sub(ds) Ctl(Of Button)(ds, "BtnDone").PerformClick()),
+                  d As New Driver("frmDelCards", Sub(dc)
+                                                     Ctl(Of Button)(dc, "BtnSorting").PerformClick()
+                                                     For Each r As DataGridViewRow In Ctl(Of DataGridView)(dc, "dgvActualCards_Info").Rows
+                                                         names(Convert.ToString(r.Cells(0).Value)) = Convert.ToString(r.Cells(2).Value)
+                                                     Next
+                                                     dc.Close()
+                                                 End Sub)
+                Click(f, "tsbtnDelCard_batch")
+                Assert.True(d.Done)
+                Assert.True(s.Done)
+            End Using
+            Assert.Equal("T14 Staff One", names("914021"))
+            Assert.True(names.ContainsKey("914022"))
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ExtendExpiry_AddsTheMonthsToTheCard()
         MakeSite()
@@ -350,6 +404,30 @@ Public Class CardsJobsTests
             End Using
             Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914101'"))
             Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914102'"))
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' After a temporary range is created, the next Create (a single card) still creates it.
+    <Fact>
+    Public Sub TemporaryCards_ASingleCardAfterARangeIsCreated()
+        Cleanup()
+        Try
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes, DialogResult.OK, DialogResult.Yes), f = Open(New List(Of String)),
+                  d As New Driver("frmAdvCards", Sub(a)
+                                                      Ctl(Of RadioButton)(a, "rbtnRangeTempCard").Checked = True
+                                                      Ctl(Of TextBox)(a, "txtFrm_CardNo").Text = "914104"
+                                                      Ctl(Of TextBox)(a, "txtTo_CardNo").Text = "914105"
+                                                      Ctl(Of Button)(a, "btnTempCreateCard").PerformClick()
+                                                      Ctl(Of TextBox)(a, "txtSingle_CardNo").Text = "914106"
+                                                      Ctl(Of Button)(a, "btnTempCreateCard").PerformClick()
+                                                      a.Close()
+                                                  End Sub)
+                Click(f, "tsbtnCard_AdvCard")
+                Assert.True(d.Done)
+            End Using
+            Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914106'"))
         Finally
             Cleanup()
         End Try
