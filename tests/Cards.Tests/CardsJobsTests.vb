@@ -562,6 +562,34 @@ Public Class CardsJobsTests
         End Try
     End Sub
 
+    ' A lift card on its last valid day goes to the lift with its own set, as a door card does.
+    <Fact>
+    Public Sub Upload030_LiftCardOnItsExpiryDayKeepsItsSet()
+        MakeSite()
+        Try
+            Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
+                 "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
+                 "VALUES ('T14L', '143', '04', '0', '05', '00', '0', '00', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '3', 'LAN/TCP 14', '0', '00', '00')")
+            Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('T14ACC', 'T14L', '03')")
+            Exec("INSERT INTO ReaderTimezone (ReaderTag, SetNo, TZTag) VALUES ('T14L', '03', 'T14TZ')")
+            Exec("INSERT INTO LiftAccessibility (LiftAccTag, LiftTag, LiftZoneSetNo, Description) VALUES ('T14LA', 'T14L', '5', '')")
+            CardsTests.AddCardRow("914023")
+            Dim today = Now.ToString("yyyyMMdd")
+            Exec("UPDATE Cards SET LiftAccTag = 'T14LA', Expiry_Date = '" & today & "' WHERE CardNo = '914023'")
+            Dim sent As New List(Of String)
+            Run030(sent, True, 0, Sub(f)
+                                      Dim rdr = Ctl(Of CheckedListBox)(f, "clbDLCard_Rdr")
+                                      rdr.SetItemChecked(rdr.Items.IndexOf("T14L"), True)
+                                  End Sub)
+            Assert.Contains("3,143CCA914023" & today.Substring(2) & "0305", sent)
+        Finally
+            Exec("DELETE FROM Reader WHERE ReaderTag = 'T14L'")
+            Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'T14L'")
+            Exec("DELETE FROM LiftAccessibility WHERE LiftAccTag = 'T14LA'")
+            Cleanup()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Upload030_SelectedCardsOnly()
         MakeSite()
