@@ -339,6 +339,36 @@ Public Class CarParkTests
         End Try
     End Sub
 
+    ' With a group named Default stored, another group picked in the tree is deleted.
+    <Fact>
+    Public Sub BayGroupDeletesPickedGroupBesideDefault()
+        Cleanup()
+        AddReader("Q02CP2", "22", "03")
+        Dim hadDefault = Rows("SELECT DevGrpTag FROM CP_Bay_Group WHERE DevGrpTag = 'Default'").Count > 0
+        If Not hadDefault Then Exec("INSERT INTO CP_Bay_Group (DevGrpTag, DevUnitNo) VALUES ('Default', '22')")
+        Exec("INSERT INTO CP_Bay_Group (DevGrpTag, DevUnitNo) VALUES ('Q02GRP', '22')")
+        Dim enabled = Rows("SELECT EnableCPBayCounter FROM SystemInformation")(0)(0)
+        Exec("UPDATE SystemInformation SET EnableCPBayCounter = '1'")
+        Try
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(New List(Of String), "0")
+                InfoTab(frm)
+                Using OnDialog(Of CarPark.frmPBGrpInfo)(
+                    Sub(d)
+                        Dim tv = Ctl(Of TreeView)(d, "tvPBGrpTag")
+                        tv.SelectedNode = tv.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text.Trim = "Q02GRP")
+                        CType(Member(d, "tsbtnDelete"), ToolStripItem).PerformClick()
+                    End Sub)
+                    Ctl(Of Button)(frm, "btnCPInfo_CfgPB").PerformClick()
+                End Using
+            End Using
+            Assert.Empty(Rows("SELECT DevGrpTag FROM CP_Bay_Group WHERE DevGrpTag = 'Q02GRP'"))
+        Finally
+            Exec("UPDATE SystemInformation SET EnableCPBayCounter = '" & enabled & "'")
+            If Not hadDefault Then Exec("DELETE FROM CP_Bay_Group WHERE DevGrpTag = 'Default'")
+            Cleanup()
+        End Try
+    End Sub
+
     Private Shared Sub AddSwipes()
         For Each t In {"0800|01", "1700|02", "1800|01"}
             Exec("INSERT INTO TransRecord (TransDate, TransTime, DevType, DevTag, TransCode, TransData, TransPrio, TransUser, TransTSecond) " &

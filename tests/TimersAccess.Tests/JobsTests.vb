@@ -6,8 +6,8 @@ Public Class JobsTests
     ' test, so that the server and other parts never meet them.
     Public Sub Dispose() Implements IDisposable.Dispose
         Exec("DELETE FROM Reader WHERE ReaderTag IN ('D17A','D17B','D17G','C17G','D17K','D17M')")
-        Exec("DELETE FROM Cards WHERE CardNo IN ('C17E','C17K','C17M')")
-        Exec("DELETE FROM Personnel WHERE StaffNo IN ('S17E','S17K','S17M')")
+        Exec("DELETE FROM Cards WHERE CardNo IN ('C17E','C17F','C17K','C17M')")
+        Exec("DELETE FROM Personnel WHERE StaffNo IN ('S17E','S17F','S17K','S17M')")
         Exec("DELETE FROM Accessibility WHERE AccTag IN ('AC17','AC17K','AC17M')")
         Exec("DELETE FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17'")
     End Sub
@@ -120,6 +120,25 @@ Public Class JobsTests
         f.Close()
     End Sub
 
+    ' After a search shows one of the group's two excluded cards, Edit and Save keep both stored.
+    <Fact>
+    Public Sub ExcludeCard_EditAfterSearch_KeepsTheWholeList()
+        StartAnswering()
+        SeedCard("S17E", "C17E", "20991231", "AC17")
+        SeedCard("S17F", "C17F", "20991231", "AC17")
+        Exec("DELETE FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17'")
+        Exec("INSERT INTO AntiPassback_ExcludeCard (AntiPassbackTag, CardNo) VALUES ('G17', 'C17E'), ('G17', 'C17F')")
+        Dim f As New frmGAPB.frmExcludeCard With {.DBPath = Server, .GrpTag = "G17", .User = "t17", .CtrlType = " WHERE (ControllerType < 'A%') ", .CStaff = "Staff"}
+        f.Show() : Pump()
+        Ctl(Of RadioButton)(f, "rbtnSrchCardNo_Cards").Checked = True
+        Ctl(Of TextBox)(f, "txtSrch_Cards").Text = "C17E"
+        Invoke(f, "SearchCondition") : Pump()
+        Ctl(Of ToolStripButton)(f, "tsbtnExCard_Edit").PerformClick() : Pump()
+        Ctl(Of ToolStripButton)(f, "tsbtnExCard_Save").PerformClick() : Pump()
+        Assert.Equal({"G17|C17E", "G17|C17F"}, Rows("SELECT AntiPassbackTag, CardNo FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17' ORDER BY CardNo"))
+        f.Close()
+    End Sub
+
     Friend Shared Sub SeedCard(staff As String, card As String, expiry As String, accTag As String)
         Exec("DELETE FROM Personnel WHERE StaffNo = @p0", staff)
         Exec("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES (@p0, 'Staff ' + @p0, '', '', '')", staff)
@@ -176,6 +195,12 @@ Public Class JobsTests
         Ctl(Of Button)(f, "aplyChngeBtn").PerformClick() : Pump(1000)
         Assert.True(sent.Any(Function(s) s.Contains("CCA") AndAlso s.Contains("C17M")), String.Join(" / ", Messages) & " :: " & String.Join(",", sent))
         Assert.Equal("1", Rows("SELECT ExpiryCheckBit FROM Cards WHERE CardNo = 'C17M'").Single())
+        ' A handled card is left out of the reloaded list, so a second Apply sends it nothing.
+        Dim listed = Ctl(Of DataGridView)(f, "expiredDGV").Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value).Trim()).ToList()
+        Assert.DoesNotContain("C17M", listed)
+        sent.Clear()
+        Ctl(Of Button)(f, "aplyChngeBtn").PerformClick() : Pump(1000)
+        Assert.DoesNotContain(sent, Function(s) s.Contains("C17M"))
         f.Close()
     End Sub
 End Class
