@@ -179,6 +179,40 @@ Public Class DeviceFormsTests
         End Try
     End Sub
 
+    ' A door edited into a lift gets its own default floor zones and selections, though another
+    ' lift already holds rows of the same names.
+    <Fact>
+    Public Sub DoorEditedIntoALiftGetsItsOwnDefaultFloorRows()
+        MakeDoor()
+        Try
+            MakeReader("Q16L", "64", "04")
+            Exec("UPDATE Reader SET CommType = '1', TermSvrTag = '' WHERE ReaderTag = 'Q16D'",
+                 "INSERT INTO LiftFlrZone VALUES ('Q16L', '01', 'AllFloorZone')", "INSERT INTO LiftFlrZone VALUES ('Q16L', '02', 'NoFloorZone')",
+                 "INSERT INTO LiftFlrSelection VALUES ('Q16L', 'AllFloors', '01')", "INSERT INTO LiftFlrSelection VALUES ('Q16L', 'NoFloors', '02')")
+            Dim f As New frmDevReader.frmDevReader
+            f.ReaderTypeForm = "Edit" : f.ReaderTag = "Q16D" : f.DBPath = Server : f.User = "q16user" : f.FlrPlanTag = "Main"
+            f.QueuePrioLow = "1" : f.QueuePrioMed = "3" : f.QueuePrioHigh = "5" : f.MaxReader = 99
+            f.QueryCtrlType_L = L : f.arrModule = New ArrayList From {"Door", "Lift"} : f.CurrentLoc = New Drawing.Point(40, 50)
+            Dim sent As New List(Of String)
+            f.SendCmd = Sub(s As String) sent.Add(s)
+            Using mb As New MsgBoxAnswerer()
+                f.Show() : Application.DoEvents()
+                Ctl(Of ComboBox)(f, "cboDevRdr_CtrlType").SelectedItem = "Lift"
+                Ctl(Of ComboBox)(f, "cboDevRdr_RdrType").SelectedItem = "LAC500"
+                Ctl(Of Button)(f, "btnDevRdr_Save").PerformClick()
+                Application.DoEvents()
+                f.Dispose()
+                Assert.Contains("Reader has successfully updated.", mb.Texts)
+            End Using
+            Assert.Equal({"Q16D|01|AllFloorZone|", "Q16D|02|NoFloorZone|"}, Rows("SELECT LiftTag, LiftZoneSetNo, FlrZoneTag FROM LiftFlrZone WHERE LiftTag = 'Q16D' ORDER BY LiftZoneSetNo").Select(Function(r) r.Replace(" ", "")).ToArray())
+            Assert.Equal({"Q16D|AllFloors|01|", "Q16D|NoFloors|02|"}, Rows("SELECT LiftTag, FlrSelTag, LiftSelSetNo FROM LiftFlrSelection WHERE LiftTag = 'Q16D' ORDER BY LiftSelSetNo").Select(Function(r) r.Replace(" ", "")).ToArray())
+        Finally
+            Exec("DELETE FROM LiftFlrZone WHERE LiftTag LIKE 'Q16%'", "DELETE FROM LiftFlrSelection WHERE LiftTag LIKE 'Q16%'",
+                 "DELETE FROM LiftAccessibility WHERE LiftTag LIKE 'Q16%'", "DELETE FROM FloorRelease WHERE ReaderTag LIKE 'Q16%'")
+            Cleanup()
+        End Try
+    End Sub
+
     Private Shared Function Tab(f As Form) As TabControl
         Return Ctl(Of TabControl)(f, "tabDevSet")
     End Function
