@@ -162,10 +162,10 @@ Public Class VisitorTests
         End Try
     End Sub
 
-    Private Shared Function Shown(ByVal frm As frmVisitor.Visitor, ByVal report As Integer) As String()
+    Private Shared Function Shown(ByVal frm As frmVisitor.Visitor, ByVal report As Integer, Optional ByVal setDates As Boolean = True) As String()
         Dim seen As String() = Nothing
         Ctl(Of ComboBox)(frm, "cboCPRpt_RptSelect").SelectedIndex = report
-        For Each d In {"dtpVSRec_DateS", "dtpVSRec_DateE"}
+        For Each d In If(setDates, {"dtpVSRec_DateS", "dtpVSRec_DateE"}, New String() {})
             Ctl(Of DateTimePicker)(frm, d).Value = New Date(2024, 3, 4)
         Next
         Using d As New OnDialog(Of frmVisitor.frmRptViewer_VS)(
@@ -201,6 +201,48 @@ Public Class VisitorTests
             Using mb As New MsgBoxAnswerer(), frm = Open(3)
                 Assert.Equal({"04 Mar 2024,09:15,Q40V1,Q40 Guest,Q40LA1,Q40TA1,04 Mar 2024,04 Mar 2024,17:00"}, Shown(frm, 0))
             End Using
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' A register start date moved past the end date takes the end date along, so the day's
+    ' visitor is listed.
+    <Fact>
+    Public Sub VisitorRecordsReportListsTheDayAfterTheStartDatePassesTheEnd()
+        Try
+            Setup(True)
+            AddAccesses()
+            Exec("INSERT INTO Visitor_Records VALUES ('20240304', '0915', 'Q40V1', 'Q40 Guest', 'Q40LA1', 'Q40TA1', '20240304', '20240304', '1700')")
+            Using mb As New MsgBoxAnswerer(), frm = Open(3)
+                Ctl(Of DateTimePicker)(frm, "dtpVSRec_DateE").Value = New Date(2024, 3, 1)
+                Ctl(Of DateTimePicker)(frm, "dtpVSRec_DateS").Value = New Date(2024, 3, 4)
+                Assert.Equal({"04 Mar 2024,09:15,Q40V1,Q40 Guest,Q40LA1,Q40TA1,04 Mar 2024,04 Mar 2024,17:00"}, Shown(frm, 0, False))
+            End Using
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' The timezone search lists only the tag searched for.
+    <Fact>
+    Public Sub TimezoneSearchListsOnlyTheTagSearchedFor()
+        Try
+            Setup(True)
+            Dim seen As String() = Nothing
+            Using mb As New MsgBoxAnswerer(), frm = Open(1)
+                Item(frm, "tsbtnTimeAccNew_VS").PerformClick()
+                Using d As New OnDialog(Of frmVisitor.frmSelectTZTag)(
+                        Sub(f)
+                            Ctl(Of TextBox)(f, "txtSearch").Text = "Q40TZ2"
+                            Press(Ctl(Of Button)(f, "btnSearch"))
+                            seen = Ctl(Of DataGridView)(f, "dgvSel_TZInfo").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Trim(CStr(r.Cells(0).Value))).ToArray()
+                            f.Close()
+                        End Sub)
+                    Press(Ctl(Of Button)(frm, "btnTZAdd_VS"))
+                End Using
+            End Using
+            Assert.Equal({"Q40TZ2"}, seen)
         Finally
             Cleanup()
         End Try
