@@ -152,11 +152,12 @@ Public Class AlarmsTests
         Assert.Equal(before, Query("SELECT * FROM AlarmArchive WHERE SDate = '" & TDate & "' ORDER BY STime"))
     End Sub
 
-    Private Shared Sub RunRestoreDialog(ByVal title As String)
+    ' Returns the messages shown; restored is the form's count of restored rows.
+    Private Shared Function RunRestoreDialog(ByVal title As String, Optional ByRef restored As Integer = 0) As List(Of String)
         Dim frm As New frmAlarm_Archive.frmAlarm_Archive
         frm.DBPath = DB : frm.SysUsr = "tuser" : frm.TransCode = Enumerable.Range(0, 30).Select(Function(i) "T" & i).ToArray()
         frm.Show()
-        WithDialogs(Sub()
+        Dim texts = WithDialogs(Sub()
                         Dim dlg As New frmAlarm_Archive.frmRestore
                         dlg.Text = title
                         dlg.Show(frm)
@@ -165,13 +166,18 @@ Public Class AlarmsTests
                         CType(Ctl(dlg, "dtpEDate"), DateTimePicker).Value = TDay
                         CType(Ctl(dlg, "btnStart"), Button).PerformClick()
                     End Sub, DialogResult.OK)
+        restored = frm.ResRecords
         frm.Dispose()
-    End Sub
+        Return texts
+    End Function
 
     <Fact>
     Public Sub Archive_Restore_MovesRowsBackToAcknowledgeList()
         AddArchive("101500", "1") : AddArchive("111500", "0")
-        RunRestoreDialog("Restore Archived Alarm")
+        Dim restored As Integer
+        RunRestoreDialog("Restore Archived Alarm", restored)
+        ' The count takes the replied row too, though the grid shows only the unreplied one.
+        Assert.Equal(2, restored)
         Assert.Empty(Query("SELECT SDate FROM AlarmArchive WHERE SDate = '" & TDate & "'"))
         Assert.Equal({"19990101|101500|TST13|8|tuser|went|ok|1|", "19990101|111500|TST13|8|tuser|went|ok|0|"},
                      Query("SELECT * FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "' ORDER BY STime"))
@@ -180,7 +186,7 @@ Public Class AlarmsTests
     <Fact>
     Public Sub Archive_Purge_DeletesRows()
         AddArchive("101500", "1") : AddArchive("111500", "0")
-        RunRestoreDialog("Purge Archived Alarm")
+        Assert.Contains("2 archive alarm info was deleted. ", RunRestoreDialog("Purge Archived Alarm"))
         Assert.Empty(Query("SELECT SDate FROM AlarmArchive WHERE SDate = '" & TDate & "'"))
         Assert.Empty(Query("SELECT SDate FROM AlarmAcknowledgeList WHERE SDate = '" & TDate & "'"))
     End Sub
