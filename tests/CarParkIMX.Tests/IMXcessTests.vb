@@ -151,6 +151,22 @@ Public Class IMXcessTests
         End Try
     End Sub
 
+    ' The card list tab shown again offers each card once in the search box's suggestions.
+    <Fact>
+    Public Sub CardTabShownAgainOffersEachCardOnce()
+        Try
+            AddUserCards(5)
+            Using mb = Yes(), frm = OpenAs()
+                Tab(frm, 1) : Tab(frm, 0) : Tab(frm, 1)
+                Dim offered = Ctl(Of TextBox)(frm, "txtUser_Search").AutoCompleteCustomSource.Cast(Of String).ToList()
+                Assert.Single(offered.Where(Function(s) s = CardNo(5) & " | IMX Tester 5"))
+                Assert.Equal(offered.Distinct().Count(), offered.Count)
+            End Using
+        Finally
+            CleanUp()
+        End Try
+    End Sub
+
     Private Shared Sub IssueMgmt(ByVal frm As Form, ByVal radio As String, ByVal n As Integer)
         Insert(n)
         Tab(frm, 2)
