@@ -259,4 +259,13 @@ Partial Public Class frmReportViewer
         Return tempDuration
     End Function
 
+    ''' <summary>
+    ''' Decimal hours rounded to two places, as whole hours, Separator and two-digit minutes: "7.5"
+    ''' gives "7.30", and 0.995 rounds to 1.00 and gives "1.00". Input that is not a number throws.
+    ''' </summary>
+    Private Function DecimalHoursToHoursMinutes(ByVal Hours As String, ByVal Separator As String) As String
+        Dim Rounded As Decimal = Math.Round(CDec(Hours), 2)
+        Return CInt(Fix(Rounded)) & Separator & Format(CInt((Rounded - Fix(Rounded)) * 60), "00")
+    End Function
+
 End Class

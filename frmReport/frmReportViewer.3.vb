@@ -218,7 +218,6 @@ Partial Public Class frmReportViewer
                                 .Rows(ctr).Item(ctr1) = Trim(.Rows(ctr).Item(ctr1).ToString)
                                 Dim sVarHolder = Trim(.Rows(ctr).Item(ctr1).ToString)
                                 If CDbl(.Rows(ctr).Item(ctr1).ToString) <> 0 Then
-                                    Dim Temp() As String = Split(.Rows(ctr).Item(ctr1).ToString, ".")
                                     ' Decimal hours become hours.minutes. The fraction is rounded
                                     ' to two places and then multiplied by 60. For example, 7.5
                                     ' gives 0.5 × 60 = 30, so "7.30". A fraction of 0.333 rounds
@@ -226,7 +225,7 @@ Partial Public Class frmReportViewer
                                     ' left as it is. An empty or non-numeric value makes CDbl
                                     ' throw, and the outer Catch logs it without loading the
                                     ' report.
-                                    .Rows(ctr).Item(ctr1) = CInt(Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) & "." & Format(CInt((Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2) - Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) * 60), "00")
+                                    .Rows(ctr).Item(ctr1) = DecimalHoursToHoursMinutes(.Rows(ctr).Item(ctr1).ToString, ".")
                                 End If
                             Else
                                 Dim sVarHolder As String = Trim(.Rows(ctr).Item(ctr1).ToString)
@@ -317,10 +316,9 @@ Partial Public Class frmReportViewer
                             ElseIf ctr1 = 7 Or ctr1 = 8 Or ctr1 = 9 Then
                                 .Rows(ctr).Item(ctr1) = Trim(.Rows(ctr).Item(ctr1).ToString)
                                 If CDbl(.Rows(ctr).Item(ctr1).ToString) <> 0 And CheckDecimal(.Rows(ctr).Item(ctr1).ToString) Then
-                                    Dim Temp() As String = Split(.Rows(ctr).Item(ctr1).ToString, ".")
                                     ' Only values that pass CheckDecimal are converted. Others
                                     ' stay as trimmed text and go into the totals unchanged.
-                                    .Rows(ctr).Item(ctr1) = CInt(Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) & "." & Format(CInt((Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2) - Fix(Math.Round(CDec(.Rows(ctr).Item(ctr1).ToString), 2))) * 60), "00").PadLeft(2, "0"c)
+                                    .Rows(ctr).Item(ctr1) = DecimalHoursToHoursMinutes(.Rows(ctr).Item(ctr1).ToString, ".")
                                 End If
                                 If ctr1 = 7 Then
                                     ' Columns 7 to 9 have already been converted to hours.minutes

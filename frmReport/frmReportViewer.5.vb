@@ -162,7 +162,6 @@ Partial Public Class frmReportViewer
         Dim DB As New clsDB.clsDatabase
         Dim row1, col1, J As Integer
         Dim sCell As String
-        Dim ShortHours(), sWorkMins() As String       'For OverHours
 
         DB.DBServer = DBPath
         Try
@@ -203,13 +202,12 @@ Partial Public Class frmReportViewer
 
                                 If (.Rows(row1)(col1).ToString <> 0 And CheckDecimal(.Rows(row1)(col1).ToString)) Then
                                     sCell = .Rows(row1)(col1).ToString
-                                    ShortHours = Split(sCell, ".")
 
                                     ' Turns the decimal fraction into minutes after rounding to
                                     ' two places: "7.5" becomes "7.30", and "7.333" becomes "7.20"
                                     ' (0.33 * 60 = 19.8, rounded to 20). Values without a ".",
                                     ' such as "8", are left unchanged.
-                                    .Rows(row1)(col1) = CInt(Fix(Round(CDec(sCell), 2))) & "." & Format(CInt((Round(CDec(sCell), 2) - Fix(Round(CDec(sCell), 2))) * 60), "00")
+                                    .Rows(row1)(col1) = DecimalHoursToHoursMinutes(sCell, ".")
 
                                 End If
 
@@ -229,13 +227,11 @@ Partial Public Class frmReportViewer
                                 For J = 0 To 2
 
                                     If (TotalSummWorkHours(J) <> 0 And CheckDecimal(TotalSummWorkHours(J))) Then
-                                        sCell = TotalSummWorkHours(J)
-                                        sWorkMins = Split(sCell, ".")
                                         ' This is the same fraction-to-minutes step for the block
                                         ' total, with ":" as separator, so 15.5 becomes "15:30".
                                         ' Whole totals such as 8 fall to the Else branch and
                                         ' become "8:00".
-                                        TotalSummWorkHours(J) = CInt(Fix(Round(CDec(TotalSummWorkHours(J)), 2))) & ":" & Format(CInt((Round(CDec(TotalSummWorkHours(J)), 2) - Fix(Round(CDec(TotalSummWorkHours(J)), 2))) * 60), "00")
+                                        TotalSummWorkHours(J) = DecimalHoursToHoursMinutes(TotalSummWorkHours(J), ":")
 
                                     ElseIf (CInt(TotalSummWorkHours(J)) = 0) Then
                                         TotalSummWorkHours(J) = "0:00"
