@@ -509,16 +509,14 @@ Public Class frmDevTester
         iCounter += 1
     End Sub
 
-    Private Function ClaimPending() As Boolean
-        ClaimPending = False
+    Private Sub ClaimPending()
         SyncLock CountLock
             If bPending Then
                 bPending = False
                 DevCount -= 1
-                ClaimPending = True
             End If
         End SyncLock
-    End Function
+    End Sub
 
     Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click
 

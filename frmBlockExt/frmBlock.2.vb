@@ -49,8 +49,6 @@ Partial Public Class frmBlock
                             ElseIf c = 3 Then
                                 If .Rows(r).Item(c) Is System.Convert.DBNull OrElse .Rows(r).Item(c) = "" Then
                                     .Rows(r).Item(c) = "-"
-                                ElseIf .Rows(r).Item(c) Is System.Convert.DBNull Then
-                                    .Rows(r).Item(c) = "-"
                                 Else
                                     ' A non-empty tag is replaced with the text GetDoorAccess
                                     ' returns for this card number. The raw AccTag is not shown.
@@ -72,8 +70,6 @@ Partial Public Class frmBlock
                                 End If
                             Else
                                 If .Rows(r).Item(c) Is System.Convert.DBNull OrElse .Rows(r).Item(c) = "" Then
-                                    .Rows(r).Item(c) = "-"
-                                ElseIf .Rows(r).Item(c) Is System.Convert.DBNull Then
                                     .Rows(r).Item(c) = "-"
                                 Else
                                     .Rows(r).Item(c) = Trim(.Rows(r).Item(c))

@@ -114,7 +114,6 @@ Partial Public Class frmBlock
                     ' check for CP time zone
                     Dim sAcctag As String
                     Dim sStartDate As String
-                    Dim sStartYear As String
                     Dim sSumDate As String
 
                     UnitNo = "00"
@@ -122,7 +121,6 @@ Partial Public Class frmBlock
                     ' expiry.
                     sAcctag = Mid(Line(2), 3, 6)
                     sStartDate = LocalSystemDateTime
-                    sStartYear = Mid(sStartDate, 3, 6)
                     ' sSumDate is the calendar day before today in yyMMdd form: 250315 gives
                     ' 250314 and 250301 gives 250228.
                     sSumDate = DateTime.ParseExact(sStartDate, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture).AddDays(-1).ToString("yyMMdd")
@@ -441,13 +439,11 @@ Partial Public Class frmBlock
                     ' check for CP time zone
                     Dim sAcctag As String
                     Dim sStartDate As String
-                    Dim sStartYear As String
                     Dim sSumDate As String
 
                     UnitNo = "00"
                     sAcctag = Mid(Line(2), 3, 6)
                     sStartDate = LocalSystemDateTime
-                    sStartYear = Mid(sStartDate, 3, 6)
                     sSumDate = DateTime.ParseExact(sStartDate, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture).AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
