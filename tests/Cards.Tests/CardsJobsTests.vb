@@ -386,47 +386,29 @@ Public Class CardsJobsTests
         End Try
     End Sub
 
+    ' After the range, the next Create (a single card) still creates it.
     <Fact>
     Public Sub TemporaryCards_ARangeIsCreatedFromAdvancedCards()
         Cleanup()
         Try
-            Using mb As New MsgBoxAnswerer(DialogResult.Yes), f = Open(New List(Of String)),
+            Dim afterRange As String() = Nothing
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes, DialogResult.OK, DialogResult.Yes), f = Open(New List(Of String)),
                   d As New Driver("frmAdvCards", Sub(a)
                                                       Ctl(Of RadioButton)(a, "rbtnRangeTempCard").Checked = True
                                                       Ctl(Of TextBox)(a, "txtFrm_CardNo").Text = "914101"
                                                       Ctl(Of TextBox)(a, "txtTo_CardNo").Text = "914102"
                                                       Ctl(Of Button)(a, "btnTempCreateCard").PerformClick()
-                                                      a.Close()
-                                                  End Sub)
-                Click(f, "tsbtnCard_AdvCard")
-                Assert.True(d.Done)
-                Assert.Equal({"Create temporary card(s)?", "Cards created successfully!"}, mb.Texts.ToArray())
-            End Using
-            Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914101'"))
-            Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914102'"))
-        Finally
-            Cleanup()
-        End Try
-    End Sub
-
-    ' After a temporary range is created, the next Create (a single card) still creates it.
-    <Fact>
-    Public Sub TemporaryCards_ASingleCardAfterARangeIsCreated()
-        Cleanup()
-        Try
-            Using mb As New MsgBoxAnswerer(DialogResult.Yes, DialogResult.OK, DialogResult.Yes), f = Open(New List(Of String)),
-                  d As New Driver("frmAdvCards", Sub(a)
-                                                      Ctl(Of RadioButton)(a, "rbtnRangeTempCard").Checked = True
-                                                      Ctl(Of TextBox)(a, "txtFrm_CardNo").Text = "914104"
-                                                      Ctl(Of TextBox)(a, "txtTo_CardNo").Text = "914105"
-                                                      Ctl(Of Button)(a, "btnTempCreateCard").PerformClick()
+                                                      afterRange = mb.Texts.ToArray()
                                                       Ctl(Of TextBox)(a, "txtSingle_CardNo").Text = "914106"
                                                       Ctl(Of Button)(a, "btnTempCreateCard").PerformClick()
                                                       a.Close()
                                                   End Sub)
                 Click(f, "tsbtnCard_AdvCard")
                 Assert.True(d.Done)
+                Assert.Equal({"Create temporary card(s)?", "Cards created successfully!"}, afterRange)
             End Using
+            Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914101'"))
+            Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914102'"))
             Assert.Equal("TMP", Cell("SELECT CardType FROM Cards WHERE CardNo = '914106'"))
         Finally
             Cleanup()
