@@ -188,13 +188,14 @@ Public Class frmFloorZone
 
 
             End If
-            ' Any exception in this block, including one from an empty bound table, is only
-            ' logged.
+            ' Any exception in this block, including one from an empty bound table, is
+            ' logged and reported to the user.
             dt = Nothing
 
             'close the DB connection
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmFloorZone - PopulateFlrZData : " + ex.Message)
+            MsgBox("Unable to retrieve information from the database", MsgBoxStyle.Exclamation, FrmTitle)
         Finally
             db.Close()
         End Try
@@ -232,7 +233,7 @@ Public Class frmFloorZone
             lsFlrzone = dgvFloorzone.CurrentRow.Cells.Item(0).Value.ToString
 
             ' Same default-zone rule as delete. The tag sent to the edit form comes from
-            ' CurrentSelectedFlrZ, which is set on load and on cell click.
+            ' CurrentSelectedFlrZ, which is set here from the current row.
             If lsFlrzone.Length > 3 Then
                 If lsFlrzone = "AllFloorZone" Or lsFlrzone = "NoFloorZone" Or lsFlrzone.Substring(0, 3).ToUpper = "FZ_" Then
                     MsgBox("Default floor zone cannot be edited", MsgBoxStyle.Exclamation, FrmTitle)
@@ -240,6 +241,7 @@ Public Class frmFloorZone
                 End If
             End If
 
+            CurrentSelectedFlrZ = lsFlrzone
             frm = New frmFloorZone_Info
 
             frm.DBPath = DBPath
