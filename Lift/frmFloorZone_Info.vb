@@ -371,7 +371,7 @@ Public Class frmFloorZone_Info
         'Get the lift floor selection set with exclusion of the default 01-02
         'This record set will be used to identify column to be used for new set during insertion
 
-        Dim sSql As String = "SELECT LiftTag, LiftSelSetNo FROM LiftFlrSelection " & _
+        Dim sSql As String = "SELECT FlrSelTag, LiftSelSetNo FROM LiftFlrSelection " & _
                              "WHERE LiftTag = '" & SqlText(LiftTag) & "' AND " & _
                              "NOT (LiftSelSetNo = '01' OR LiftSelSetNo = '02')"
         Dim RecordSet As New ArrayList
@@ -787,7 +787,7 @@ Public Class frmFloorZone_Info
         Dim i As Integer
 
         GetLiftFZ(LiftTag, LiftFZSettings) 'Get all range of floor zone used
-        For i = 0 To 29
+        For i = 0 To 30
             'If the reference contains actual value, get further column reference for floor selection
             If LiftFZSettings(i, 0) <> "" Or _
                 LiftFZSettings(i, 0) <> Nothing Then GetFZFlrSelTag(LiftFZSettings(i, 0))
