@@ -343,9 +343,10 @@ Public Class frmFlrZone_SelectFlr
     ''' </remarks>
     Private Sub dgvFlrSel_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvFlrSel.MouseClick
         Try
-            ' Only clicks in the tag column act, and clicks on the floor description column are
-            ' ignored.
-            If dgvFlrSel.CurrentCell.ColumnIndex > 0 Then
+            ' Only clicks on a cell in the tag column act. Clicks on the floor description column,
+            ' on headers or on blank grid area are ignored.
+            Dim Hit As DataGridView.HitTestInfo = dgvFlrSel.HitTest(e.X, e.Y)
+            If Hit.Type <> DataGridViewHitTestType.Cell OrElse Hit.ColumnIndex > 0 Then
                 Exit Sub
             End If
 
