@@ -198,6 +198,7 @@ Partial Public Class frmLift
                 ' A lift with no zones has an empty cell, which Split turns into one empty string
                 ' that is still added to Liftzone.
                 arrLift = Split(dgvLiftzone.CurrentRow.Cells(1).Value.ToString, ", ")
+                CurrentSelectLiftTag = dgvLiftzone.CurrentRow.Cells(0).Value.ToString
                 frmSelLiftZone = New frmLiftzoneSelect
                 frmSelLiftZone.DBPath = DBPath
                 frmSelLiftZone.CurrentLiftTag = CurrentSelectLiftTag
