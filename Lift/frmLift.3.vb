@@ -331,7 +331,7 @@ Partial Public Class frmLift
     End Sub
 
     Private Sub lstLiftAcc_LZone_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstLiftAcc_LZone.SelectedIndexChanged
-        LoadFloorSelection(lstLiftAcc_LZone.SelectedItem.ToString)
+        If lstLiftAcc_LZone.SelectedItem IsNot Nothing Then LoadFloorSelection(lstLiftAcc_LZone.SelectedItem.ToString)
     End Sub
 
     Private Sub LoadFloorSelection(ByVal WhichFlrZone As String)
