@@ -22,11 +22,11 @@ Partial Public Class frmLift
             If Not oDB.ExecuteSQLCommand(sSQL) Then
                 MsgBox("Unable to remove the selected lift accessibility from the database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmLift - DeleteLiftAcc : Failed to delete info from LiftAccessibility table <" & sSQL & ">")
+            Else
+                ' The audit entry is written only when the delete reports success. An exception
+                ' thrown by the delete skips it.
+                AuditTrail("Lift Accessibility <" & WhichLiftAcc & ">", "Lift Accessibility", "Delete Lift Accessibility")
             End If
-
-            ' The audit entry is written even when the delete reported failure. An exception
-            ' thrown by the delete skips it.
-            AuditTrail("Lift Accessibility <" & WhichLiftAcc & ">", "Lift Accessibility", "Delete Lift Accessibility")
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmLift - DeleteLiftAcc : " & ex.Message)
         Finally
@@ -107,10 +107,11 @@ Partial Public Class frmLift
 
         Try
             ' Edit replaces the tag's settings: every row for the tag is deleted, then all rows
-            ' are inserted again. ClearLiftAccessibility returns no result, so the inserts run
-            ' even if the delete failed.
+            ' are inserted again. ClearLiftAccessibility returns no result, so the tag is looked
+            ' up again and the save stops if its rows could not be removed.
             If WhichFMode = "E" Then
                 ClearLiftAccessibility(txtLiftAcc_Tag.Text)
+                If IsLiftAccTagUsed(txtLiftAcc_Tag.Text) Then Exit Sub
             End If
             ' Each listed lift gets one row whose set number is that lift's "NoFloorZone" entry.
             ' If that entry is missing, an empty set number is inserted.
@@ -170,6 +171,7 @@ Partial Public Class frmLift
                 LOG.WriteErrLog(0, "frmFlrZone_SelectFlr - SaveLiftAccessibility : Failed to insert info to LiftAccessibility table <" & sSQL & ">")
             End If
         Catch ex As Exception
+            MsgBox("Unable to save the lift accessibility configuration into the database", MsgBoxStyle.Exclamation, FrmTitle)
             LOG.WriteErrLog(0, "frmLift - SaveLiftAccessibility : " & ex.Message)
         Finally
             oDB.Close()
@@ -448,6 +450,7 @@ Partial Public Class frmLift
     End Sub
 
     Private Sub dgvLiftAcc_Info_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvLiftAcc_Info.CellClick
+        If dgvLiftAcc_Info.CurrentRow Is Nothing OrElse dgvLiftAcc_Info.CurrentRow.Cells(1).Value Is Nothing Then Exit Sub
         LoadFloorSelection(dgvLiftAcc_Info.CurrentRow.Cells(1).Value.ToString)
         tvLiftAcc_FlrSel.ExpandAll()
     End Sub
