@@ -132,9 +132,13 @@ Partial Public Class frmLift
                     sSQL = "IF EXISTS (SELECT * FROM FloorRelease WHERE ReaderTag = '" & sTagSql & "') BEGIN UPDATE FloorRelease SET Floor01 = '" & sFlr01 & "', Floor02 = '" & sFlr02 & "', Floor03 = '" & sFlr03 & "', Floor04 = '" & sFlr04 & "' WHERE ReaderTag = '" & sTagSql & "' END" & _
                             " ELSE INSERT INTO FloorRelease VALUES ('" & sTagSql & "', '" & sFlr01 & "', '" & sFlr02 & "', '" & sFlr03 & "', '" & sFlr04 & "')"
 
-                    ' GetReaderUnitNo returns Nothing when the reader has no row. PadLeft then
-                    ' throws, and the catch below ends the loop for the remaining readers.
+                    ' GetReaderUnitNo returns Nothing when the reader has no row, or "" when the
+                    ' query fails. Such readers are logged and skipped without saving or sending.
                     sUnitNo = GetReaderUnitNo(sTagNo)
+                    If String.IsNullOrEmpty(sUnitNo) Then
+                        LOG.WriteErrLog(ErrorLogging.LogID.CustErr, "frmLift - SendIndividualFloorRelease : No unit no for reader <" & sTagNo & ">")
+                        Continue For
+                    End If
 
                     If Not db.ExecuteSQLCommand(sSQL) Then
                         MsgBox("Failed to save information into database", MsgBoxStyle.Exclamation, FrmTitle)
@@ -149,6 +153,8 @@ Partial Public Class frmLift
             Next
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLogging.LogID.CustErr, "frmLift - SendIndividualFloorRelease : " & ex.Message)
+        Finally
+            db.Close()
         End Try
     End Sub
 
