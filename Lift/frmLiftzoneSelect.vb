@@ -110,7 +110,7 @@ Public Class frmLiftzoneSelect
 
                         End If
 
-                        If Liftzone.IndexOf(FLZ_Tag(0)) >= 0 Then
+                        If Liftzone.IndexOf(FLZ_Tag(0)) >= 0 AndAlso clbLiftzoneSelect.Items.IndexOf(FLZ_Tag(0)) >= 0 Then
                             clbLiftzoneSelect.SetItemChecked(clbLiftzoneSelect.Items.IndexOf(FLZ_Tag(0)), True)
                         End If
 
@@ -167,7 +167,8 @@ Public Class frmLiftzoneSelect
     End Sub
     ''' <summary>
     ''' Frees slots 3 to 60 whose zone is no longer checked, so SaveLiftFloorZone can reuse them.
-    ''' With nothing checked the inner loop never runs and found stays False, freeing every slot.
+    ''' Visitor zones kept by ClearLiftZone keep their slots. With nothing checked the inner loop
+    ''' never runs and found stays False, freeing every other slot.
     ''' </summary>
     Private Sub CheckLiftFlrZoneChanges()
         Dim found As Boolean
@@ -183,7 +184,7 @@ Public Class frmLiftzoneSelect
                         found = False
                     End If
                 Next
-                If found = False Then LiftFlrZoneList(i, 0) = Nothing
+                If found = False And sFlrZone.IndexOf(LiftFlrZoneList(i, 0)) < 0 Then LiftFlrZoneList(i, 0) = Nothing
             Next
 
         Catch ex As Exception
@@ -281,11 +282,12 @@ Public Class frmLiftzoneSelect
     End Sub
     ''' <summary>
     ''' Frees slots 3 to 40 whose floor selection is not in LiftFlr; it has to run after the zones
-    ''' are saved, since LiftFlr is only filled then.
+    ''' are saved, since LiftFlr is only filled then. Visitor floor selections kept by
+    ''' ClearLiftFloorSelection keep their slots.
     ''' </summary>
     Private Sub CheckLiftFlrSelChanges()
         For i As Integer = 3 To 40
-            If LiftFlr.IndexOf(LiftFlrSelList(i, 0)) < 0 Then
+            If LiftFlr.IndexOf(LiftFlrSelList(i, 0)) < 0 And sFlrSelection.IndexOf(LiftFlrSelList(i, 0)) < 0 Then
                 LiftFlrSelList(i, 0) = Nothing
             End If
 
