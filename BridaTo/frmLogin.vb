@@ -78,10 +78,12 @@ Public Class frmLogin
                 Else
                     'If SQL query failed
                     LOG.WriteErrLog(0, "frmLogin - CheckLoginDetails : Failed to retrieve info from SystemUser table <" & SQLQuery & ">")
+                    MsgBox("Unable to load data from database", MsgBoxStyle.Exclamation, FrmTitle)
+                    Return False
                 End If
 
                 'Compare USERNAME if found
-                If CmbBoxUsrname.Text = Trim(ResultArr(0)) Then
+                If String.Compare(CmbBoxUsrname.Text, Trim(ResultArr(0)), True) = 0 Then
                     'Compare PASSWORD if found then proceed 
                     If txtPwd.Text = Trim(ResultArr(1)) Then
                         'Username and password match
@@ -146,6 +148,7 @@ Public Class frmLogin
                 MsgBox("Unable to retrieve login info from database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmMain - userLoginTimer_Tick() : Failed to retrieve info from table SystemUserLogin < " & SQLQuery & ">")
             End If
+            .Close()
         End With
     End Sub
 
@@ -164,6 +167,7 @@ Public Class frmLogin
                 MsgBox("Unable to retrieve login info from database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmMain - userLoginTimer_Tick() : Failed to retrieve info from table SystemUserLogin < " & SQLQuery & ">")
             End If
+            .Close()
         End With
     End Sub
 
@@ -200,9 +204,9 @@ Public Class frmLogin
                             ResultArr = Split(SQLresult(i), "|")
                             CmbBoxUsrname.Items.Add(Trim(ResultArr(0)))
                         Next
+                        'Select 1st item in the combobox
+                        CmbBoxUsrname.SelectedIndex = 0
                     End If
-                    'Select 1st item in the combobox
-                    CmbBoxUsrname.SelectedIndex = 0
                 Else
                     MsgBox("Unable to load data from database", MsgBoxStyle.Exclamation, FrmTitle)
                     LOG.WriteErrLog(0, "frmLogin - PopulateUsernameCombobox : Failed to retrieve info from SystemUser table <" & SQLQuery & ">")
