@@ -66,6 +66,10 @@ Public Class frmLogout
                     LOG.WriteErrLog(0, "frmLogout - CheckLogoutDetails : Failed to retrieve info from SystemUser table <" & SQL & ">")
                     Exit Sub
                 End If
+            Else
+                MsgBox("Failed to check user details!", MsgBoxStyle.Exclamation)
+                LOG.WriteErrLog(0, "frmLogout - CheckLogoutDetails : Failed to execute query on SystemUser table <" & SQL & ">")
+                Exit Sub
             End If
 
             If txtUsrname.Text = Trim(S(0)) Then
