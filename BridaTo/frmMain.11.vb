@@ -109,10 +109,10 @@ Partial Public Class frmMain
 
                 If TCardNo <> "" Then
                     If CardDigit = "1" Then
-                        ' CInt throws on a non-numeric value or one above Int32 range. The catch
+                        ' CLng throws on a non-numeric value or one above Int64 range. The catch
                         ' below then logs it, and the row keeps only the date and time cells. For
                         ' example, "12345" is shown as "0000012345".
-                        .Cells(2).Value = String.Format("{0:0000000000}", CInt(Trim(TCardNo)))
+                        .Cells(2).Value = String.Format("{0:0000000000}", CLng(Trim(TCardNo)))
                         TCardNo = TCardNo.PadLeft(10, "0")
                     Else
                         .Cells(2).Value = Trim(TCardNo)
