@@ -104,10 +104,12 @@ Partial Public Class frmMain
         If (SQL.ExecuteSQLQuery(Line, Result) = False) Then
             MsgBox("Unable to retrieve login info from database", MsgBoxStyle.Exclamation, FrmTitle)
             LOG.WriteErrLog(0, "frmMain - userLoginTimer_Tick() : Failed to retrieve info from table SystemUserLogin < " & Line & ">")
+            SQL.Close()
             ' A failed read shows a box and skips the check on every tick until the query
             ' succeeds.
             Exit Sub
         End If
+        SQL.Close()
 
         If (Result.Count > 0) Then
             For I = 0 To Result.Count - 1
@@ -136,6 +138,7 @@ Partial Public Class frmMain
         SQL1.DBServer = SQL.DBServer
         If (SQL1.ExecuteSQLQuery(Line, Result) = False) Then
             LOG.WriteErrLog(0, "frmMain - IsUnregisteredCardExists() : Failed to retrieve information from table Cards_Unregistered <" & Line & ">")
+            SQL1.Close()
             Return False
         End If
 
@@ -143,6 +146,7 @@ Partial Public Class frmMain
             Found = True
         End If
 
+        SQL1.Close()
         Return Found
     End Function
 
@@ -257,6 +261,8 @@ Partial Public Class frmMain
             End If
         Catch Ex As Exception
             LOG.WriteErrLog(0, "frmMain - CheckCardIsBlocked : " & Ex.Message)
+        Finally
+            SQL1.Close()
         End Try
         Return False
     End Function
@@ -287,6 +293,8 @@ Partial Public Class frmMain
         Catch Ex As Exception
             LOG.WriteErrLog(0, "frmMain - CheckDBVersion : " & Ex.Message)
             Return False
+        Finally
+            SQL1.Close()
         End Try
 
         Return True
@@ -303,15 +311,17 @@ Partial Public Class frmMain
                 .RedirectStandardOutput = True
                 .CreateNoWindow = True
                 .RedirectStandardError = True
-                .FileName = ".\MAIS 2 Database Setup.exe"
+                .FileName = Application.StartupPath & "\MAIS 2 Database Setup.exe"
                 .Arguments = Application.StartupPath & "\MAIS 2 Database Setup.exe"
             End With
 
             p.Start()
             ' Both outputs are read to the end before WaitForExit, so the caller waits until setup
             ' exits.
+            Dim ReadErr As Func(Of String) = AddressOf p.StandardError.ReadToEnd
+            Dim ErrRead As IAsyncResult = ReadErr.BeginInvoke(Nothing, Nothing)
             Output = p.StandardOutput.ReadToEnd()
-            ErrOutput = p.StandardError.ReadToEnd()
+            ErrOutput = ReadErr.EndInvoke(ErrRead)
             p.WaitForExit()
         Catch Ex As Exception
             LOG.WriteErrLog(0, "frmMain - PerformDBUpdate : " & Ex.Message)
