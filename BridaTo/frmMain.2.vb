@@ -32,12 +32,13 @@ Partial Public Class frmMain
                         FlrAcc(CardNo.IndexOf(sArray(0))) = sArray(4)
                         DeptDesc(CardNo.IndexOf(sArray(0))) = sArray(5)
                     Else
+                        Dim sDeptDesc As String = sArray(5)
                         CardNo.Add(sArray(0))
                         StaffNo.Add(sArray(1))
                         CardType.Add(sArray(2))
                         StaffName.Add(sArray(3))
                         FlrAcc.Add(sArray(4))
-                        DeptDesc.Add(sArray(5))
+                        DeptDesc.Add(sDeptDesc)
                     End If
                 Case 2
                     ' Here Value is a bare card number, not a pipe list. A card that is not in the
@@ -141,6 +142,8 @@ Partial Public Class frmMain
             ' while this form closes.
             ByPassDlgBox = True
             Application.Restart()
+            frmSysConfig.Dispose()
+            Exit Sub
         End If
         frmSysConfig.Dispose()
 
