@@ -331,9 +331,9 @@ Partial Public Class frmMain
         Dim mStaffName = ""
         Try
             ' With CardDigit "1", the card number is zero-padded to 10 digits, so "1234" becomes
-            ' "0000001234". A non-numeric value or one above Integer range throws, and the
+            ' "0000001234". A non-numeric value or one above Long range throws, and the
             ' function then returns "".
-            If CardDigit = "1" Then StaffCardNo = String.Format("{0:0000000000}", CInt(StaffCardNo))
+            If CardDigit = "1" Then StaffCardNo = String.Format("{0:0000000000}", CLng(StaffCardNo))
             If CdType = "TMP" Then
                 Call TempStaffName(StaffCardNo)
                 ' TempStaffName returns nothing directly. It leaves its result in StaffName2.
@@ -390,6 +390,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmMain - GetPINStaffNo : " & ex.Message)
         Finally
+            rDB.Close()
         End Try
 
         Return mStaffNo
@@ -425,6 +426,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmMain - GetPINStaffName : " & ex.Message)
         Finally
+            rDB.Close()
         End Try
 
         Return mStaffName
@@ -460,6 +462,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmMain - GetPINStaffDept : " & ex.Message)
         Finally
+            rDB.Close()
         End Try
 
         Return mDept
@@ -614,6 +617,7 @@ Partial Public Class frmMain
 
         Call RequestKey()
         Call SetAccessRights()
+        If Me.IsDisposed Then Exit Sub
         Call LoadColorList()
         Call LoadCardTypeColorList()
         Call GetEnIndivualCardType()
