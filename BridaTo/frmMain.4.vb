@@ -103,7 +103,7 @@ Partial Public Class frmMain
                 If result.Count > 0 Then
                     temp = Split(CStr(result(0)), "|")
                 End If
-                If temp(0) = "1" Then
+                If temp IsNot Nothing AndAlso temp(0) = "1" Then
                     IndividualColor = True
                 Else
                     IndividualColor = False
@@ -155,6 +155,7 @@ Partial Public Class frmMain
     Private Sub SetAccessRights()
         Try
             LoadSysGrp()
+            If Me.IsDisposed Then Exit Sub
 
             If Attd.IndexOf("ATD10") >= 0 Then
                 tsmMain_WorkSchd.Enabled = True
@@ -462,6 +463,7 @@ Partial Public Class frmMain
                 LOG.WriteErrLog(0, "frmMain - LoadSysGrp : Failed to retrieve info from SystemGroup table <" & SQLQuery & ">")
                 Close()
                 Dispose()
+                Exit Sub
             End If
             ' Every list is emptied before it is filled, so a second call for another user keeps
             ' none of the previous user's rights.
