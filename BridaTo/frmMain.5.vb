@@ -287,8 +287,12 @@ Partial Public Class frmMain
                     Car2.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(5))))
                     Car3.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(6))))
 
-                    ' These columns are converted without a DBNull check; a DBNull here raises an
-                    ' exception, which ends the load with the lists only partly filled.
+                    ' DBNull values in these columns are replaced with "" in the dataset first, so
+                    ' the lists stay index-aligned.
+                    For c As Integer = 7 To 9
+                        If ds.Tables(0).Rows(i).Item(c) Is DBNull.Value Then ds.Tables(0).Rows(i).Item(c) = ""
+                    Next
+
                     PhotoTag.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(7))))
                     DeptDesc.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(8))))
                     FlrAcc.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(9))))
@@ -589,7 +593,9 @@ Partial Public Class frmMain
 
             ' Resizes the image to fit into the picture box
             If ofdMain_Map.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                imgSize = Image.FromFile(ofdMain_Map.FileName).Size
+                Using imgCheck As Image = Image.FromFile(ofdMain_Map.FileName)
+                    imgSize = imgCheck.Size
+                End Using
                 ' Recommended size is 1024 x 768
                 If imgSize.Width < 600 Then
                     If imgSize.Height < 450 Then
