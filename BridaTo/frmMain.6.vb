@@ -462,6 +462,8 @@ Partial Public Class frmMain
                 While picboxMain.Controls.Count > 0
                     For Each ctr As Control In picboxMain.Controls
                         picboxMain.Controls.Remove(ctr)
+                        ' Disposed, except the form's own position marker, which ShowHere reuses.
+                        If ctr IsNot picboxMain_Here Then ctr.Dispose()
                         Application.DoEvents()
                     Next
                 End While
