@@ -97,7 +97,7 @@ Partial Public Class frmMain
             ' The image is stored as BMP whatever format it was loaded in. A missing image throws
             ' and is only logged.
             picboxMain.Image.Save(Stream, System.Drawing.Imaging.ImageFormat.Bmp)
-            FlrPlan = Stream.GetBuffer
+            FlrPlan = Stream.ToArray
 
             SaveFloorPlan(txtMain_TV_MapID.Text, txtMain_TV_MapDesc.Text, FlrPlan)
         Catch ex As Exception
@@ -313,6 +313,7 @@ Partial Public Class frmMain
                     If TypeOf ctl Is PictureBox Then
                         If CType(ctl, PictureBox).Tag = DeviceTag Then
                             picboxMain.Controls.Remove(ctl)
+                            CType(ctl, PictureBox).Dispose()
                         End If
                     End If
                 Next
@@ -321,6 +322,7 @@ Partial Public Class frmMain
                     If TypeOf ctl Is Label Then
                         If CType(ctl, Label).Tag = DeviceTag Then
                             picboxMain.Controls.Remove(ctl)
+                            CType(ctl, Label).Dispose()
                         End If
                     End If
                 Next
