@@ -436,6 +436,8 @@ Partial Public Class frmMain
                 Do While picboxMain.Controls.Count > 0
                     For Each ctr In picboxMain.Controls
                         picboxMain.Controls.Remove(ctr)
+                        ' Disposed, except the form's own position marker, which ShowHere reuses.
+                        If ctr IsNot picboxMain_Here Then CType(ctr, Control).Dispose()
                         Application.DoEvents()
                     Next
                 Loop
@@ -526,8 +528,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Returns True when any Accessibility row references the door. A failed query also returns
-    ''' True, while an exception returns False.
+    ''' Returns True when any Accessibility row references the door. A failed query or an
+    ''' exception also returns True.
     ''' </summary>
     Private Function UsedByDoorAccessibility(ByVal DoorTag As String) As Boolean
         ' The N prefix keeps the door tag a Unicode literal.
@@ -549,7 +551,7 @@ Partial Public Class frmMain
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ErrLvl.Critical, "frmMain - UsedByDoorAccessibility : " & ex.Message)
-            Return False
+            Return True
         Finally
             db.Close()
         End Try
