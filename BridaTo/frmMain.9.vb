@@ -7,7 +7,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region "Declare Variables"
-
+    Private sRecvBuffer As String = ""
 #End Region
 
 #Region "Process Event Selection"
@@ -65,6 +65,7 @@ Partial Public Class frmMain
             tsslMain_StatusMsg.Visible = False
             ' A successful connect clears the retry count so the next drop starts again from zero.
             ReconnectCounter = 0
+            sRecvBuffer = ""
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog, "frmMain - wsckClient_ConnectEvent : " & ex.Message)
         Finally
@@ -85,7 +86,14 @@ Partial Public Class frmMain
             End If
 
             If Not Msg Is Nothing Then
-                InsertIntoMsgQueue(Msg)
+                Msg = sRecvBuffer & Msg
+                Dim iLastCr As Integer = Msg.LastIndexOf(vbCr, StringComparison.Ordinal)
+                If iLastCr < 0 Then
+                    sRecvBuffer = Msg
+                Else
+                    sRecvBuffer = Msg.Substring(iLastCr + 1)
+                    InsertIntoMsgQueue(Msg.Substring(0, iLastCr + 1))
+                End If
             End If
 
         Catch ex As Exception
@@ -110,6 +118,7 @@ Partial Public Class frmMain
                 If My.Computer.Network.Ping(sClientConfig.VelraVikServerIP) = False Then
                     LOG.WriteErrLog(ErrorLog, "frmMain - <Unable to PING Server> : Server IP -> " & sClientConfig.VelraVikServerIP)
                     MsgBox("Unable to PING Server " & sClientConfig.VelraVikServerIP)
+                    Return False
                 Else
                     Try
                         'connect to server
