@@ -65,7 +65,7 @@ Public Class frmRptViewer
                 End If
                 If arrModule.IndexOf("Door") >= 0 Then
                     arrListing.Add("Alarm Acknowledge List Report")
-                    arrListing.Add("APB Status Report")
+                    If arrListing.IndexOf("APB Status Report") < 0 Then arrListing.Add("APB Status Report")
                     arrListing.Add("Time Attendance Report")
                 End If
 
