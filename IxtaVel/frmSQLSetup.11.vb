@@ -119,6 +119,7 @@ Partial Public Class frmSQLSetup
             CreateTableCmd.Dispose()
 
         Catch Ex As Exception
+            ErrCount = ErrCount + 1
             LOG.WriteErrLog(2, "frmSQLSetup - CreateTerminalServerTable() : " & Ex.Message)
             Return False
         End Try
@@ -293,6 +294,7 @@ Partial Public Class frmSQLSetup
                 ErrCount = ErrCount + 1
             End If
             CreateTableCmd.Dispose()
+            Return True
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
@@ -328,6 +330,7 @@ Partial Public Class frmSQLSetup
                 ErrCount = ErrCount + 1
             End If
             CreateTableCmd.Dispose()
+            Return True
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
@@ -364,6 +367,7 @@ Partial Public Class frmSQLSetup
                 ErrCount = ErrCount + 1
             End If
             CreateTableCmd.Dispose()
+            Return True
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
@@ -470,6 +474,7 @@ Partial Public Class frmSQLSetup
                 ErrCount = ErrCount + 1
             End If
             CreateTableCmd.Dispose()
+            Return True
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
