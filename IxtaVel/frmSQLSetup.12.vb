@@ -85,6 +85,8 @@ Partial Public Class frmSQLSetup
             Return False
         End Try
 
+        Return True
+
     End Function
 
     '----------------------------------------------------------------------------
@@ -117,6 +119,8 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - Visitor_DoorAccessibility() : " & ex.Message)
             Return False
         End Try
+
+        Return True
 
     End Function
 
@@ -151,6 +155,8 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateVisitor_LiftAccessibility() : " & ex.Message)
             Return False
         End Try
+
+        Return True
 
     End Function
 
@@ -202,6 +208,8 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateVisitor_LiftAccessibility() : " & ex.Message)
             Return False
         End Try
+
+        Return True
 
     End Function
 
@@ -284,6 +292,8 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateDeviceEventConfiguration() : " & ex.Message)
             Return False
         End Try
+
+        Return True
 
     End Function
 
@@ -381,6 +391,8 @@ Partial Public Class frmSQLSetup
             Return False
         End Try
 
+        Return True
+
     End Function
 
     '----------------------------------------------------------------------------
@@ -474,6 +486,8 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateIMX_Cards() : " & ex.Message)
             Return False
         End Try
+
+        Return True
     End Function
 
 #End Region
