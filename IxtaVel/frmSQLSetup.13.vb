@@ -157,6 +157,7 @@ Partial Public Class frmSQLSetup
             Return False
         Finally
         End Try
+        Return True
 
     End Function
 
@@ -381,6 +382,7 @@ Partial Public Class frmSQLSetup
             Return False
         Finally
         End Try
+        Return True
 
     End Function
 
@@ -432,6 +434,7 @@ Partial Public Class frmSQLSetup
             Return False
         Finally
         End Try
+        Return True
 
     End Function
 
@@ -483,6 +486,7 @@ Partial Public Class frmSQLSetup
             Return False
         Finally
         End Try
+        Return True
 
     End Function
 
@@ -537,6 +541,7 @@ Partial Public Class frmSQLSetup
             Return False
         Finally
         End Try
+        Return True
 
     End Function
 
