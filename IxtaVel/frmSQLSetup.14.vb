@@ -156,6 +156,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateNewTimeAttdDailyTable() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 #End Region
 
@@ -249,6 +250,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateNewTimeAttdDailyWorkTable() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 #End Region
 
@@ -288,6 +290,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateFireEvacGroup() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 
     ''' <summary>
@@ -327,6 +330,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateFireEvacGroupConfig_Input() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 
     ''' <summary>
@@ -365,6 +369,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateFireEvacGroupConfig_Output() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 #End Region
 
@@ -393,6 +398,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateCards_Unregistered() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 #End Region
 
