@@ -229,7 +229,7 @@ Partial Public Class frmSQLSetup
             ' The JPEG is re-encoded as BMP, so FlrPlanMap holds bitmap data, not the file's
             ' bytes.
             picMap.Image.Save(fsImage, Imaging.ImageFormat.Bmp)
-            bytImage = fsImage.GetBuffer()
+            bytImage = fsImage.ToArray()
             SqlCmd = New SqlCommand(SqlCmd1, SqlConn)
             With SqlCmd
                 .Parameters.Add(New SqlParameter("@FlrPlanTag", SqlDbType.NVarChar, 20)).Value = "FloorPlan"
@@ -378,6 +378,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateView_Accessibility() : " & ex.Message)
             Return False
         End Try
+        Return True
 
     End Function
 
@@ -437,6 +438,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - CreateView_LiftAccessibility() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 
     'Grant Select Access to View for LORVAREN_Guest
@@ -473,6 +475,7 @@ Partial Public Class frmSQLSetup
             LOG.WriteErrLog(2, "frmSQLSetup - GrantViewAccess() : " & ex.Message)
             Return False
         End Try
+        Return True
     End Function
 
     Private Sub btnSearchServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchServer.Click
