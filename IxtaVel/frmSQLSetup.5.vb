@@ -218,7 +218,7 @@ Partial Public Class frmSQLSetup
             'ATZ LR STARTS
             ' Create "ATZ Lock Release" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'ATZ_LockRelease') BEGIN ALTER TABLE Reader ADD ATZ_LockRelease nvarchar(25) NOT NULL END"
+            rc = Qry & "'ATZ_LockRelease') BEGIN ALTER TABLE Reader ADD ATZ_LockRelease nvarchar(25) NOT NULL DEFAULT '' END"
             SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
@@ -229,7 +229,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Enable ATZ Lock Release" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'Enable_ATZLR') BEGIN ALTER TABLE Reader ADD Enable_ATZLR nvarchar(1) NOT NULL END"
+            ' Existing rows get '0', the value the reader forms store for a disabled lock release.
+            rc = Qry & "'Enable_ATZLR') BEGIN ALTER TABLE Reader ADD Enable_ATZLR nvarchar(1) NOT NULL DEFAULT '0' END"
             SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
@@ -242,7 +243,7 @@ Partial Public Class frmSQLSetup
             'ATZ PIN STARTS
             ' Create "ATZ PIN" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'ATZ_PIN') BEGIN ALTER TABLE Reader ADD ATZ_PIN nvarchar(25) NOT NULL END"
+            rc = Qry & "'ATZ_PIN') BEGIN ALTER TABLE Reader ADD ATZ_PIN nvarchar(25) NOT NULL DEFAULT '' END"
             SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
