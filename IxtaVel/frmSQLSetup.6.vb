@@ -33,7 +33,7 @@ Partial Public Class frmSQLSetup
             Cmd.Dispose()
             Str = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='SystemGroup' AND column_name = "
             sqlStr = Str & _
-                     "'GroupFunction') BEGIN ALTER TABLE SystemGroup ADD GroupFunction nvarchar(25) NOT NULL END"
+                     "'GroupFunction') BEGIN ALTER TABLE SystemGroup ADD GroupFunction nvarchar(25) NOT NULL DEFAULT '' END"
             Cmd = New SqlCommand(sqlStr, SqlConn)
             If Not Cmd.ExecuteNonQuery Then
                 MsgBox("Failed to alter System Group table add Group Function column", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -260,7 +260,7 @@ Partial Public Class frmSQLSetup
             ' Same width, nvarchar(25), as SystemGroup.SysGroupTag, so a tag that fits one column
             ' fits the other.
             sqlStr = Str & _
-                     "'SysGroupTag') BEGIN ALTER TABLE SystemUser ADD SysGroupTag nvarchar(25) NOT NULL END"
+                     "'SysGroupTag') BEGIN ALTER TABLE SystemUser ADD SysGroupTag nvarchar(25) NOT NULL DEFAULT '' END"
             Cmd = New SqlCommand(sqlStr, SqlConn)
             If Not Cmd.ExecuteNonQuery Then
                 MsgBox("Failed to alter System User table add System Group Tag column", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -367,7 +367,7 @@ Partial Public Class frmSQLSetup
             ' still had Date ends up with SDate plus these columns.
             Str = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TempCard' AND column_name = "
             sqlStr = Str & _
-                     "'StaffNo') BEGIN ALTER TABLE TempCard ADD StaffNo nvarchar(20) NOT NULL END"
+                     "'StaffNo') BEGIN ALTER TABLE TempCard ADD StaffNo nvarchar(20) NOT NULL DEFAULT '' END"
             Cmd = New SqlCommand(sqlStr, SqlConn)
             If Not Cmd.ExecuteNonQuery Then
                 MsgBox("Failed to alter Temporary Card table add Staff No. column", MsgBoxStyle.OkOnly, "SQL Setup")
