@@ -70,10 +70,10 @@ Partial Public Class frmSQLSetup
 
             sSQL = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TimeAttd_Daily' AND column_name = "
             ' SQL Server adds a NOT NULL column with no default only while the table has no rows.
-            ' On a table that holds data this ALTER raises an error and the Catch skips every
-            ' later column. The same holds for SDate, SDay, WorkOUT, WorkHours, WorkOT, WorkShort
-            ' and Remarks.
-            sSQL2 = sSQL & "'WorkIN') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkIN nvarchar(4) NOT NULL END"
+            ' On a table that holds data such an ALTER raises an error and the Catch skips every
+            ' later column; this holds for SDate and SDay. WorkIN, WorkOUT, WorkHours, WorkOT,
+            ' WorkShort and Remarks carry a default, so existing rows are filled with it.
+            sSQL2 = sSQL & "'WorkIN') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkIN nvarchar(4) NOT NULL Default '' END"
             SqlComm = New SqlCommand(sSQL2, SqlConn)
             If Not SqlComm.ExecuteNonQuery Then
                 MsgBox("Failed to alter Time Attendance Daily table add Work IN column", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -82,7 +82,7 @@ Partial Public Class frmSQLSetup
             SqlComm.Dispose()
 
             sSQL = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TimeAttd_Daily' AND column_name = "
-            sSQL2 = sSQL & "'WorkOUT') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkOUT nvarchar(4) NOT NULL END"
+            sSQL2 = sSQL & "'WorkOUT') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkOUT nvarchar(4) NOT NULL Default '' END"
             SqlComm = New SqlCommand(sSQL2, SqlConn)
             If Not SqlComm.ExecuteNonQuery Then
                 MsgBox("Failed to alter Time Attendance Daily table add Work OUT column", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -91,7 +91,7 @@ Partial Public Class frmSQLSetup
             SqlComm.Dispose()
 
             sSQL = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TimeAttd_Daily' AND column_name = "
-            sSQL2 = sSQL & "'WorkHours') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkHours float NOT NULL END"
+            sSQL2 = sSQL & "'WorkHours') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkHours float NOT NULL Default 0 END"
             SqlComm = New SqlCommand(sSQL2, SqlConn)
             If Not SqlComm.ExecuteNonQuery Then
                 MsgBox("Failed to alter Time Attendance Daily table add Work Hours column", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -100,7 +100,7 @@ Partial Public Class frmSQLSetup
             SqlComm.Dispose()
 
             sSQL = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TimeAttd_Daily' AND column_name = "
-            sSQL2 = sSQL & "'WorkOT') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkOT float NOT NULL END"
+            sSQL2 = sSQL & "'WorkOT') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkOT float NOT NULL Default 0 END"
             SqlComm = New SqlCommand(sSQL2, SqlConn)
             If Not SqlComm.ExecuteNonQuery Then
                 MsgBox("Failed to alter Time Attendance Daily table add Work OT column", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -109,7 +109,7 @@ Partial Public Class frmSQLSetup
             SqlComm.Dispose()
 
             sSQL = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TimeAttd_Daily' AND column_name = "
-            sSQL2 = sSQL & "'WorkShort') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkShort float NOT NULL END"
+            sSQL2 = sSQL & "'WorkShort') BEGIN ALTER TABLE TimeAttd_Daily ADD WorkShort float NOT NULL Default 0 END"
             SqlComm = New SqlCommand(sSQL2, SqlConn)
             If Not SqlComm.ExecuteNonQuery Then
                 MsgBox("Failed to alter Time Attendance Daily table add Work Short column", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -118,7 +118,7 @@ Partial Public Class frmSQLSetup
             SqlComm.Dispose()
 
             sSQL = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TimeAttd_Daily' AND column_name = "
-            sSQL2 = sSQL & "'Remarks') BEGIN ALTER TABLE TimeAttd_Daily ADD Remarks nvarchar(255) NOT NULL END"
+            sSQL2 = sSQL & "'Remarks') BEGIN ALTER TABLE TimeAttd_Daily ADD Remarks nvarchar(255) NOT NULL Default '' END"
             SqlComm = New SqlCommand(sSQL2, SqlConn)
             If Not SqlComm.ExecuteNonQuery Then
                 MsgBox("Failed to alter Time Attendance Daily table add Remarks column", MsgBoxStyle.OkOnly, "SQL Setup")
