@@ -159,7 +159,9 @@ Partial Module MProcesses
                                 ' Clearing the flag sends the pointer move once. SendingCommand is
                                 ' cleared below, so no reply is awaited for it.
                                 MovePntCmd(3, DeviceNo) = False
-                                InsertIntoBusBuffer(3, SendCmd)
+                                If Not InsertIntoBusBuffer(3, SendCmd) Then
+                                    MovePntCmd(3, DeviceNo) = True
+                                End If
                             End If
                         End If
                         ' While a cold start is flagged for the unit, CurrBusUnit does not
@@ -217,7 +219,11 @@ Partial Module MProcesses
                                         AllSent = True
                                     End If
 
-                                    InsertIntoBusBuffer(3, SendCmd)
+                                    If Not InsertIntoBusBuffer(3, SendCmd) And InStr(Cmd, "CAG") <= 0 Then
+                                        SendingCommand(3) = False
+                                        ReplyFromDevice(3) = False
+                                        PollCmd = False
+                                    End If
                                 End If
                             End If
                         Else
@@ -379,7 +385,9 @@ Partial Module MProcesses
                             If SendCmd <> "" Then
                                 PollCmd = True
                                 MovePntCmd(4, DeviceNo) = False
-                                InsertIntoBusBuffer(4, SendCmd)
+                                If Not InsertIntoBusBuffer(4, SendCmd) Then
+                                    MovePntCmd(4, DeviceNo) = True
+                                End If
                             End If
                         End If
                         ' While a cold start is flagged, the same unit is polled again on its next
@@ -426,7 +434,11 @@ Partial Module MProcesses
                                         AllSent = True
                                     End If
 
-                                    InsertIntoBusBuffer(4, SendCmd)
+                                    If Not InsertIntoBusBuffer(4, SendCmd) And InStr(Cmd, "CAG") <= 0 Then
+                                        SendingCommand(4) = False
+                                        ReplyFromDevice(4) = False
+                                        PollCmd = False
+                                    End If
                                 End If
                             End If
                         Else
