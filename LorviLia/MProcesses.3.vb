@@ -198,9 +198,12 @@ Partial Module MProcesses
                                 'command found
                                 Blocked = True
                                 ' The flag is cleared before the resend, so each time MovePntCmd
-                                ' is set this branch resends at most once.
+                                ' is set this branch resends at most once. A failed insert sets it
+                                ' again.
                                 MovePntCmd(5, DeviceNo) = False
-                                InsertIntoBusBuffer(5, DeviceCmd)
+                                If Not InsertIntoBusBuffer(5, DeviceCmd) Then
+                                    MovePntCmd(5, DeviceNo) = True
+                                End If
                             End If
                         End If
                         ' If the unit is flagged as cold started, tLoc stays put and the next poll
@@ -269,7 +272,11 @@ Partial Module MProcesses
                                         Blocked = True
                                         ErrFree = True
                                     End If
-                                    InsertIntoBusBuffer(5, DeviceCmd)
+                                    If Not InsertIntoBusBuffer(5, DeviceCmd) And InStr(CmdToDB, "CAG") <= 0 Then
+                                        SendingCommand(5) = False
+                                        ReplyFromDevice(5) = False
+                                        Blocked = False
+                                    End If
                                 End If
                             End If
                         Else
@@ -466,7 +473,9 @@ Partial Module MProcesses
                                 'command found
                                 Blocked = True
                                 MovePntCmd(6, DeviceNo) = False
-                                InsertIntoBusBuffer(6, DeviceCmd)
+                                If Not InsertIntoBusBuffer(6, DeviceCmd) Then
+                                    MovePntCmd(6, DeviceNo) = True
+                                End If
                             End If
                         End If
                         If Not DevColdStart(6, DeviceNo) Then
@@ -513,7 +522,11 @@ Partial Module MProcesses
                                         Blocked = True
                                         ErrFree = True
                                     End If
-                                    InsertIntoBusBuffer(6, DeviceCmd)
+                                    If Not InsertIntoBusBuffer(6, DeviceCmd) And InStr(CmdToDB, "CAG") <= 0 Then
+                                        SendingCommand(6) = False
+                                        ReplyFromDevice(6) = False
+                                        Blocked = False
+                                    End If
                                 End If
                             End If
                         Else
