@@ -80,9 +80,9 @@ Partial Module MProcesses
                         Facility = Mid(Data, 7, 4)
                         Expiry = Mid(Data, 11, 2)
                         StrFloor = Mid(Data, 13, 2)
-                        If LACDeviceVersion(WhichBus, WhichUnit) >= 300 Then
-                            ' Firmware 300 and up expects a 6-character facility, so "01" is
-                            ' appended, turning ABCD into ABCD01.
+                        If LACDeviceVersion(WhichBus, WhichUnit) = "" OrElse LACDeviceVersion(WhichBus, WhichUnit) >= 300 Then
+                            ' Firmware 300 and up, or an unknown version, expects a 6-character
+                            ' facility, so "01" is appended, turning ABCD into ABCD01.
                             Facility = Facility & "01"
                             ReturnData = MGetLAC500Cmd.AddCardExpiry(CardID, Facility, Expiry, StrFloor)
                         Else
