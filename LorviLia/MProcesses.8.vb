@@ -231,7 +231,7 @@ Partial Module MProcesses
             ' While a unit is flagged as cold-started, its first poll reply is reported as "SCS"
             ' and clears the flag. Any other reply queues a poll at priority 5 so that a later
             ' reply can clear it.
-            If DevColdStart(DevBus, CInt(pUnitNo)) Then
+            If pUnitNo <> "" AndAlso DevColdStart(DevBus, CInt(pUnitNo)) Then
                 If pRcvCmd = PollTransactCmd Then
                     pRcvCmd = "SCS"
                     DevColdStart(DevBus, CInt(pUnitNo)) = False
@@ -296,7 +296,7 @@ Partial Module MProcesses
                         pOrigTransactData = ConvertUnitNoDecToHex(pLUnitNo).PadLeft(2, "0"c) + DeviceModel + pRcvCmd + Cmd + pCardHexNo + pDate + pTransactionNo + pTime + pTType + ControlM
 
                         If pLUnitNo <> String.Format("{0:00}", CurrentSendingDevice(DevBus) + (16 * (DevBus - 1))) Then
-                            CurrentSendingDevice(DevBus) = CInt(pLUnitNo)
+                            CurrentSendingDevice(DevBus) = CInt(pLUnitNo) - (16 * (DevBus - 1))
                         End If
 
                     ElseIf pRcvCmd = "CCT" Then
@@ -401,7 +401,7 @@ Partial Module MProcesses
                 Dim strQData As String = ""
                 ' A card number on a TO reply is forwarded only when it is six digits or hex
                 ' characters, and only when the unit is not still cold-started.
-                If TOFlag And Not DevColdStart(DevBus, CInt(pUnitNo)) Then
+                If TOFlag AndAlso Not DevColdStart(DevBus, CInt(pUnitNo)) Then
                     strQData = "TO"
 
                     If Result.Length = 6 Then
@@ -482,7 +482,9 @@ Partial Module MProcesses
                         ' The unit number is rebuilt from the device being polled, not from the
                         ' reply, which failed to parse.
                         pLUnitNo = String.Format("{0:00}", CurrentSendingDevice(DevBus) + (16 * (DevBus - 1)))
-                        CurrMPUnitNo(DevBus) = pUnitNo
+                        ' A reply whose unit could not be read leaves pUnitNo empty, and the
+                        ' device being polled then takes the pointer move.
+                        CurrMPUnitNo(DevBus) = If(pUnitNo <> "", pUnitNo, CStr(CurrentSendingDevice(DevBus)))
                         pOrigTransactData = ConvertUnitNoDecToHex(pLUnitNo).PadLeft(2, "0"c) & DeviceModel & pRcvCmd & strQData & pTimeHex & ControlM
                     Else
                         IncreaseCount(CorruptedDataReceived(DevBus, CInt(CurrentSendingDevice(DevBus))), 0)
