@@ -29,8 +29,7 @@ Partial Module MSvr2
                 MLog.WriteLog(2, "<MSvr2 : PerformDeviceInterfaceProcessing> Error : Failed to retrieve reader information from database.")
                 Exit Sub
             End If
-            ' If no reader matches UnitNo, ReaderTagAsgn and Floor01 stay empty and the statement
-            ' below still runs with those empty values.
+            ' If no reader matches UnitNo, nothing is saved and no device command is queued.
             If QueryResult.Count > 0 Then
                 'For each entries in the query results
                 QueryResult_F1_16 = Split(QueryResult.Item(0), "|")
@@ -46,6 +45,8 @@ Partial Module MSvr2
                         Floor01 = Floor01 & "0"
                     End If
                 Next
+            Else
+                Exit Sub
             End If
         Catch E As Exception
             MLog.WriteCardCommandLog(MSvrCfgParam.PathSaveCardCommand, 2, "<PerformDeviceInterfaceProcessing> Error : " & E.Message)
@@ -171,10 +172,10 @@ Partial Module MSvr2
                 AddCPResult = IsCardCPExist(CardNo)
                 If AddCPResult = True Then
                     Sql = "DELETE FROM CP_Card WHERE CardNo = '" & EscapeSql(CardNo) & "'"
-                End If
-                AddCPResult = DBCommand(Sql)
-                If AddCPResult = False Then
-                    MLog.WriteLog(2, "<ProcessCardCommandDevice> Error : Delete card information from CP_Card failed. Card No: " & CardNo)
+                    AddCPResult = DBCommand(Sql)
+                    If AddCPResult = False Then
+                        MLog.WriteLog(2, "<ProcessCardCommandDevice> Error : Delete card information from CP_Card failed. Card No: " & CardNo)
+                    End If
                 End If
             End If
         End If
