@@ -83,6 +83,7 @@ Partial Public Class fMSvr2
 					' client; one that was never created is only started.
 					If (mTCP(tcpIdx).PingTerminalServer()) Then
 						'Success
+                        mTCPNoRespondCount(tcpIdx) = 0
                         If (Not mTCP(tcpIdx).IsTCPCreated) Then
                             mTCP(tcpIdx).Start()
                         ElseIf (Not mTCP(tcpIdx).IsConnected) Then
