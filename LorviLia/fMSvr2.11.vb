@@ -575,7 +575,7 @@ Partial Public Class fMSvr2
                     ' Units without a terminal server tag are skipped.
                     If DeviceController(CInt(devStr)).TermSvrTag <> "" Then
                         For tcp As Integer = 1 To mTCP.GetUpperBound(0)
-                            If mTCP(tcp).Name = DeviceController(CInt(devStr)).TermSvrTag Then
+                            If mTCP(tcp) IsNot Nothing AndAlso mTCP(tcp).Name = DeviceController(CInt(devStr)).TermSvrTag Then
                                 ' The inner Try confines a send failure to this unit. The link is
                                 ' rebuilt and the rest of the list is still sent.
                                 Try
