@@ -168,9 +168,9 @@ Partial Public Class fMSvr2
 
     ''' <summary>
     ''' Same flow as SendCommandBus1, for bus 2 with its own queue, flags, CurrentCmd2 and error
-    ''' counter. This parameter is ByVal.
+    ''' counter. This parameter is ByRef.
     ''' </summary>
-    Private Function SendCommandBus2(ByVal IsCommandColdStart As Boolean) As Boolean
+    Private Function SendCommandBus2(ByRef IsCommandColdStart As Boolean) As Boolean
         ' Stays the result on every path that does not return False, the Catch blocks included.
         SendCommandBus2 = True
         Dim DeviceCommand As String = ""
@@ -299,9 +299,9 @@ Partial Public Class fMSvr2
 
     ''' <summary>
     ''' Same flow as SendCommandBus1, for bus 3 with its own queue, flags, CurrentCmd3 and error
-    ''' counter. This parameter is ByVal.
+    ''' counter. This parameter is ByRef.
     ''' </summary>
-    Private Function SendCommandBus3(ByVal IsCommandColdStart As Boolean) As Boolean
+    Private Function SendCommandBus3(ByRef IsCommandColdStart As Boolean) As Boolean
         SendCommandBus3 = True
         Dim DeviceCommand As String = ""
         Dim DeviceNo As Integer = 0
@@ -427,9 +427,9 @@ Partial Public Class fMSvr2
 
     ''' <summary>
     ''' Same flow as SendCommandBus1, for bus 4 with its own queue, flags, CurrentCmd4 and error
-    ''' counter. This parameter is ByVal.
+    ''' counter. This parameter is ByRef.
     ''' </summary>
-    Private Function SendCommandBus4(ByVal IsCommandColdStart As Boolean) As Boolean
+    Private Function SendCommandBus4(ByRef IsCommandColdStart As Boolean) As Boolean
         SendCommandBus4 = True
         Dim DeviceCommand As String = ""
         Dim DeviceNo As Integer = 0
