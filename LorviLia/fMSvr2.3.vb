@@ -453,7 +453,9 @@ Partial Public Class fMSvr2
                 pboxAuxPort.BackColor = Color.Red
                 MsgBox("Start MAIS Interface tcp port failed! Communication with Interface Software will be disabled.", MsgBoxStyle.Exclamation, "MAIS Communication Manager ")
             Else
-                pboxAuxPort.BackColor = Color.Lime
+                If Not (VisitorModule = True AndAlso pboxAuxPort.BackColor = Color.Red) Then
+                    pboxAuxPort.BackColor = Color.Lime
+                End If
             End If
 
         End If
