@@ -121,6 +121,13 @@ Partial Public Class fMSvr2
     Private Sub InitTCP()
         ' Slots run from 1, and index 0 is never used. Preserve keeps the connections that already
         ' exist across repeated calls.
+        If mTCP IsNot Nothing Then
+            For X As Integer = TotalTermSvr + 1 To mTCP.GetUpperBound(0)
+                If Not mTCP(X) Is Nothing Then
+                    DisposeTCP(X)
+                End If
+            Next X
+        End If
         ReDim Preserve mTCP(TotalTermSvr)
         ReDim Preserve mTCPNoRespondCount(TotalTermSvr)
 
@@ -307,14 +314,33 @@ Partial Public Class fMSvr2
             Else
                 Select Case WhichType
                     Case 0
-                        noiMAIS.Icon = Icon.FromHandle(New Bitmap(imlMAIS.Images(0)).GetHicon())
+                        SetTrayIconFromImage(0)
                     Case 1
-                        noiMAIS.Icon = Icon.FromHandle(New Bitmap(imlMAIS.Images(1)).GetHicon())
+                        SetTrayIconFromImage(1)
                 End Select
             End If
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : SetNotifyIconType> Error : " & ex.Message)
         End Try
+    End Sub
+
+    <DllImport("user32.dll")> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
+    Private Sub SetTrayIconFromImage(ByVal ImageIndex As Integer)
+        Dim hIcon As IntPtr
+        Using bmp As New Bitmap(imlMAIS.Images(ImageIndex))
+            hIcon = bmp.GetHicon()
+        End Using
+        Dim oldIcon As Icon = noiMAIS.Icon
+        Try
+            noiMAIS.Icon = CType(Icon.FromHandle(hIcon).Clone(), Icon)
+        Finally
+            ' DestroyIcon is a Windows call; elsewhere (Mono) user32 has no such entry point.
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+        End Try
+        If oldIcon IsNot Nothing Then oldIcon.Dispose()
     End Sub
 #End Region
 
