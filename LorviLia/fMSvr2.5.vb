@@ -12,6 +12,8 @@ Imports System.IO.Ports
 Partial Public Class fMSvr2
     Inherits System.Windows.Forms.Form
 
+    Private QCountMutex As Mutex = New Mutex
+
 #Region "Server Activation Module"
     ''' <summary>
     ''' Restarts only the workers of the given bus that have stopped. A Thread object cannot be
@@ -362,6 +364,8 @@ Partial Public Class fMSvr2
                 Me.BeginInvoke(d)
             Else
                 'update command queue count value
+                QCountMutex.WaitOne()
+                Try
                 If TotalQCommand < 0 Then TotalQCommand = 0
                 Dim CommandsCount As Integer = 0
                 Dim sCount As Integer = 0
@@ -409,6 +413,9 @@ Partial Public Class fMSvr2
                 Else
                     TotalQCommand = CommandsCount
                 End If
+                Finally
+                    QCountMutex.ReleaseMutex()
+                End Try
                 Try
                     txtCmdQ.Text = TotalQCommand
                 Catch ex As Exception
@@ -619,7 +626,7 @@ Partial Public Class fMSvr2
         Dim TmpStr() As String
         Dim TypeofCmd As Integer
         Dim TmpCmd As String
-        Dim BusMutex As Mutex = New Mutex
+        Dim BusMutex As Mutex = QCountMutex
         Data = ""
         While mProcActive
             Try
