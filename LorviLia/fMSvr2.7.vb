@@ -7,14 +7,16 @@ Partial Public Class fMSvr2
     Inherits System.Windows.Forms.Form
 
     ''Client Socket
+    ' Text after the last CR of each client's latest read, kept until the rest arrives.
+    Private mClientRcvBuf(4) As String
 
 
     ''Data Processing
 
     Private Sub wskListener1_ConnectionRequest(ByVal sender As Object, ByVal e As AxMSWinsockLib.DMSWinsockControlEvents_ConnectionRequestEvent) Handles wskListener1.ConnectionRequest
         ' MClientConnected also counts the VMS link added on listener 2. If the count allows a
-        ' connection but none of the four slots is closed, no branch matches and the request is
-        ' left unanswered.
+        ' connection but none of the four slots takes it, the request is refused as when full.
+        Dim accepted As Boolean = False
         If MClientConnected <= 4 Then
             If wskClient1.CtlState = MSWinsockLib.StateConstants.sckClosed Then
                 Try
@@ -23,51 +25,66 @@ Partial Public Class fMSvr2
                     mClientID(1) = "<" & wskListener1.RemoteHostIP & ">"
                     lstConnCli.Items.Add(mClientID(1))
                     MClientConnected += 1
+                    mClientRcvBuf(1) = ""
+                    accepted = True
                 Catch ex As Exception
                     MLog.WriteLog(2, "<fMSvr2 : wsckListener1_ConnectionRequest> Error : wskClient1 -->" & ex.Message)
-                    ' The exception is rethrown out of the event handler, so later slots are not
-                    ' tried. The count and list are not updated for the failed accept.
-                    Throw ex
+                    ' The failure is logged and the next closed slot is tried. The count and list
+                    ' are not updated for the failed accept.
                 End Try
-            ElseIf wskClient2.CtlState = MSWinsockLib.StateConstants.sckClosed Then
+            End If
+            If Not accepted AndAlso wskClient2.CtlState = MSWinsockLib.StateConstants.sckClosed Then
                 Try
                     wskClient2.LocalPort = 18402
                     wskClient2.Accept(e.requestID)
                     mClientID(2) = "<" & wskListener1.RemoteHostIP & ">"
                     lstConnCli.Items.Add(mClientID(2))
                     MClientConnected += 1
+                    mClientRcvBuf(2) = ""
+                    accepted = True
                 Catch ex As Exception
                     MLog.WriteLog(2, "<fMSvr2 : wsckListener1_ConnectionRequest> Error : wskClient2 -->" & ex.Message)
-                    Throw ex
                 End Try
-            ElseIf wskClient3.CtlState = MSWinsockLib.StateConstants.sckClosed Then
+            End If
+            If Not accepted AndAlso wskClient3.CtlState = MSWinsockLib.StateConstants.sckClosed Then
                 Try
                     wskClient3.LocalPort = 18403
                     wskClient3.Accept(e.requestID)
                     mClientID(3) = "<" & wskListener1.RemoteHostIP & ">"
                     lstConnCli.Items.Add(mClientID(3))
                     MClientConnected += 1
+                    mClientRcvBuf(3) = ""
+                    accepted = True
                 Catch ex As Exception
                     MLog.WriteLog(2, "<fMSvr2 : wsckListener1_ConnectionRequest> Error : wskClient3 -->" & ex.Message)
-                    Throw ex
                 End Try
-            ElseIf wskClient4.CtlState = MSWinsockLib.StateConstants.sckClosed Then
+            End If
+            If Not accepted AndAlso wskClient4.CtlState = MSWinsockLib.StateConstants.sckClosed Then
                 Try
                     wskClient4.LocalPort = 18404
                     wskClient4.Accept(e.requestID)
                     mClientID(4) = "<" & wskListener1.RemoteHostIP & ">"
                     lstConnCli.Items.Add(mClientID(4))
                     MClientConnected += 1
+                    mClientRcvBuf(4) = ""
+                    accepted = True
                 Catch ex As Exception
                     MLog.WriteLog(2, "<fMSvr2 : wsckListener1_ConnectionRequest> Error : wskClient4 -->" & ex.Message)
-                    Throw ex
                 End Try
             End If
-        Else
-            ' When full, the listener accepts the request itself to deliver the refusal text.
+        End If
+        If Not accepted Then
+            ' When no slot takes it, the listener accepts the request itself to deliver the refusal text.
             ' wskListener1_SendComplete then closes it and listens again.
-            wskListener1.Accept(e.requestID)
-            wskListener1.SendData(MMsgClientMax)
+            Try
+                wskListener1.Accept(e.requestID)
+                wskListener1.SendData(MMsgClientMax)
+            Catch ex As Exception
+                ' A request that cannot be taken at all is logged, and the listener listens again.
+                MLog.WriteLog(2, "<fMSvr2 : wsckListener1_ConnectionRequest> Error : wskListener1 -->" & ex.Message)
+                wskListener1.Close()
+                wskListener1.Listen()
+            End Try
         End If
     End Sub
 
@@ -143,11 +160,13 @@ Partial Public Class fMSvr2
         Try
             If e.bytesTotal > 0 Then
                 wskClient1.GetData(b)
-                s = s & System.Text.Encoding.Default.GetString(b)
+                s = mClientRcvBuf(1) & System.Text.Encoding.Default.GetString(b)
                 ' Commands are CR-separated. "A" & CR & "B" & CR splits into "A", "B", "" and
-                ' queues "1,A" and "1,B". Each event is parsed on its own, because s starts empty
-                ' every time.
+                ' queues "1,A" and "1,B". Text after the last CR is kept in mClientRcvBuf and
+                ' joined to the next read.
                 Dim sparr() As String = Split(s, ChrW(13))
+                mClientRcvBuf(1) = sparr(sparr.Length - 1)
+                sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
                     If cmd = "" Then Continue For
                     QueueClientCommand("1," & cmd)
@@ -189,8 +208,10 @@ Partial Public Class fMSvr2
         Try
             If e.bytesTotal > 0 Then
                 wskClient2.GetData(b)
-                s = s & System.Text.Encoding.Default.GetString(b)
+                s = mClientRcvBuf(2) & System.Text.Encoding.Default.GetString(b)
                 Dim sparr() As String = Split(s, ChrW(13))
+                mClientRcvBuf(2) = sparr(sparr.Length - 1)
+                sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
                     If cmd = "" Then Continue For
                     QueueClientCommand("2," & cmd)
@@ -231,8 +252,10 @@ Partial Public Class fMSvr2
         Try
             If e.bytesTotal > 0 Then
                 wskClient3.GetData(b)
-                s = s & System.Text.Encoding.Default.GetString(b)
+                s = mClientRcvBuf(3) & System.Text.Encoding.Default.GetString(b)
                 Dim sparr() As String = Split(s, ChrW(13))
+                mClientRcvBuf(3) = sparr(sparr.Length - 1)
+                sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
                     If cmd = "" Then Continue For
                     QueueClientCommand("3," & cmd)
@@ -274,8 +297,10 @@ Partial Public Class fMSvr2
         Try
             If e.bytesTotal > 0 Then
                 wskClient4.GetData(b)
-                s = s & System.Text.Encoding.Default.GetString(b)
+                s = mClientRcvBuf(4) & System.Text.Encoding.Default.GetString(b)
                 Dim sparr() As String = Split(s, ChrW(13))
+                mClientRcvBuf(4) = sparr(sparr.Length - 1)
+                sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
                     If cmd = "" Then Continue For
                     QueueClientCommand("4," & cmd)
