@@ -59,11 +59,12 @@ Partial Public Class fMSvr2
             ' This logs the characters exactly as read, before a "$" is inserted or leading
             ' characters are dropped.
             fTrView.DisplayTrans("<BUS 1 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            ' Everything before the first "$" found from the second character onward is dropped,
-            ' so a new packet start discards the leading characters of this read. The search
+            ' Everything before the first "$" found from the second character onward is dropped
+            ' when no carriage return comes before that "$", so a new packet start discards the
+            ' leading characters of this read only when they close no packet. The search
             ' starts at 2 so that a "$" in the first place, including one inserted above, never
             ' matches itself.
-            If InStr(2, newData, "$") > 0 Then
+            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
                 chkCRLPos = InStr(2, newData, "$")
                 ' The length keeps everything from that "$" to the end. Example: newData
                 ' "$12AB$34CD" gives chkCRLPos 6 and a length of 10 - 5 = 5, leaving "$34CD".
@@ -71,13 +72,15 @@ Partial Public Class fMSvr2
             End If
             ' The indicator is blue only while this handler runs. It is set back to black at the
             ' end, even after a caught exception.
-            pboRcv1.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv1, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
                 ' A carriage return closes a packet only when more than two characters are held.
                 ' That guarantees the "$" plus the two characters Mid(rdString, 2, 2) shows as the
                 ' unit. The carriage return itself is not queued, and the packet is queued with
-                ' the bus number in front, e.g. "1,$07AB".
+                ' the bus number in front, e.g. "1,$07AB". A "$" starts a new packet, so an
+                ' unfinished packet held before it is dropped.
+                If newData.Chars(i) = "$"c Then rdString = ""
                 If (newData.Chars(i) = ControlChars.Cr And rdString.Length > 2) Then
 
                     'data packet found 
@@ -114,7 +117,15 @@ Partial Public Class fMSvr2
         Else
             mBufSerPortReply(1) = rdString
         End If
-        pboRcv1.BackColor = Color.Black
+        SetRcvColor(pboRcv1, Color.Black)
+    End Sub
+
+    Private Sub SetRcvColor(ByVal pbo As Control, ByVal clr As Color)
+        If pbo.InvokeRequired Then
+            pbo.BeginInvoke(New Action(Of Control, Color)(AddressOf SetRcvColor), pbo, clr)
+        Else
+            pbo.BackColor = clr
+        End If
     End Sub
 
     ' ----------------------------------------------------------------------------------------------
@@ -194,16 +205,18 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 2 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            ' As on bus 1, everything before a "$" past the first character is dropped.
-            If InStr(2, newData, "$") > 0 Then
+            ' As on bus 1, everything before a "$" past the first character is dropped unless a
+            ' carriage return comes first.
+            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
                 chkCRLPos = InStr(2, newData, "$")
                 newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
             End If
-            pboRcv2.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv2, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
                 ' As on bus 1, the packet needs more than two characters before the carriage
                 ' return and is queued with "2," in front.
+                If newData.Chars(i) = "$"c Then rdString = ""
                 If (newData.Chars(i) = ControlChars.Cr And rdString.Length > 2) Then
 
                     'data packet found 
@@ -230,7 +243,7 @@ Partial Public Class fMSvr2
         Else
             mBufSerPortReply(2) = rdString
         End If
-        pboRcv2.BackColor = Color.Black
+        SetRcvColor(pboRcv2, Color.Black)
     End Sub
 
     ' ----------------------------------------------------------------------------------------------
@@ -306,15 +319,16 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 3 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 Then
+            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
                 chkCRLPos = InStr(2, newData, "$")
                 newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
             End If
-            pboRcv3.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv3, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
                 ' As on bus 1, the packet needs more than two characters before the carriage
                 ' return and is queued with "3," in front.
+                If newData.Chars(i) = "$"c Then rdString = ""
                 If (newData.Chars(i) = ControlChars.Cr And rdString.Length > 2) Then
 
                     'data packet found 
@@ -341,7 +355,7 @@ Partial Public Class fMSvr2
         Else
             mBufSerPortReply(3) = rdString
         End If
-        pboRcv3.BackColor = Color.Black
+        SetRcvColor(pboRcv3, Color.Black)
     End Sub
 
     ' ----------------------------------------------------------------------------------------------
@@ -417,15 +431,16 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 4 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 Then
+            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
                 chkCRLPos = InStr(2, newData, "$")
                 newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
             End If
-            pboRcv4.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv4, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
                 ' As on bus 1, the packet needs more than two characters before the carriage
                 ' return and is queued with "4," in front.
+                If newData.Chars(i) = "$"c Then rdString = ""
                 If (newData.Chars(i) = ControlChars.Cr And rdString.Length > 2) Then
 
                     'data packet found 
@@ -452,7 +467,7 @@ Partial Public Class fMSvr2
         Else
             mBufSerPortReply(4) = rdString
         End If
-        pboRcv4.BackColor = Color.Black
+        SetRcvColor(pboRcv4, Color.Black)
     End Sub
 
     ' ----------------------------------------------------------------------------------------------
@@ -528,15 +543,16 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 5 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 Then
+            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
                 chkCRLPos = InStr(2, newData, "$")
                 newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
             End If
-            pboRcv5.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv5, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
                 ' As on bus 1, the packet needs more than two characters before the carriage
                 ' return and is queued with "5," in front.
+                If newData.Chars(i) = "$"c Then rdString = ""
                 If (newData.Chars(i) = ControlChars.Cr And rdString.Length > 2) Then
 
                     'data packet found 
@@ -563,7 +579,7 @@ Partial Public Class fMSvr2
         Else
             mBufSerPortReply(5) = rdString
         End If
-        pboRcv5.BackColor = Color.Black
+        SetRcvColor(pboRcv5, Color.Black)
     End Sub
 
     ' ----------------------------------------------------------------------------------------------
@@ -639,15 +655,16 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 6 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 Then
+            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
                 chkCRLPos = InStr(2, newData, "$")
                 newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
             End If
-            pboRcv6.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv6, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
                 ' As on bus 1, the packet needs more than two characters before the carriage
                 ' return and is queued with "6," in front.
+                If newData.Chars(i) = "$"c Then rdString = ""
                 If (newData.Chars(i) = ControlChars.Cr And rdString.Length > 2) Then
 
                     'data packet found 
@@ -674,7 +691,7 @@ Partial Public Class fMSvr2
         Else
             mBufSerPortReply(6) = rdString
         End If
-        pboRcv6.BackColor = Color.Black
+        SetRcvColor(pboRcv6, Color.Black)
     End Sub
 
     ' ----------------------------------------------------------------------------------------------
