@@ -56,12 +56,12 @@ Partial Public Class fMSvr2
 
             fTrView.DisplayTrans("<BUS 7 : Raw Data Received> : " + mNextBuffer + " ~ " + mNextReadBuf)
 
-            ' If there is a start of data X"$", then get the latest data with "$" starting only
-            If InStr(2, mSerialPortBuf, "$") > 0 Then mSerialPortBuf = Mid(mSerialPortBuf, InStr(2, mSerialPortBuf, "$"), mSerialPortBuf.Length - (InStr(2, mSerialPortBuf, "$") - 1))
+            ' If there is a start of data X"$" and no terminator, then get the latest data with "$" starting only
+            If InStr(2, mSerialPortBuf, "$") > 0 And InStr(mSerialPortBuf, Chr(13)) = 0 Then mSerialPortBuf = Mid(mSerialPortBuf, InStr(2, mSerialPortBuf, "$"), mSerialPortBuf.Length - (InStr(2, mSerialPortBuf, "$") - 1))
 
             ' Lit while this event is being processed and reset to black at the end, so it flashes
             ' once per receive event.
-            pboRcv7.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv7, Color.DeepSkyBlue)
 
             ' Check for a terminator "/r", add to mTmp if terminator is not detected
             Dim Y As Integer
@@ -70,6 +70,8 @@ Partial Public Class fMSvr2
                 ' otherwise it is appended to mTmp like any other character. The CR itself is
                 ' never part of the queued frame. Example: pending "$01AB" plus "C" and CR gives
                 ' "$01ABC", which is queued as "7,$01ABC" and shown as unit "01".
+                ' A start marker begins a new frame.
+                If mSerialPortBuf.Chars(Y) = "$"c Then mTmp = ""
                 If (mSerialPortBuf.Chars(Y) = Chr(13)) And (mTmp.Length > 2) Then
                     mFDataReply(7) = True
                     ' NNN - XX - Unit Reply
@@ -91,7 +93,7 @@ Partial Public Class fMSvr2
         ' Also runs after a caught exception, so a partial frame collected before the error is
         ' kept for the next event.
         If mTmp = "" Then mBufSerPortReply(7) = "" Else mBufSerPortReply(7) = mTmp
-        pboRcv7.BackColor = Color.Black
+        SetRcvColor(pboRcv7, Color.Black)
     End Sub
 
     ''' <summary>
@@ -161,16 +163,17 @@ Partial Public Class fMSvr2
 
             fTrView.DisplayTrans("<BUS 8 : Raw Data Received> : " + mNextBuffer + " ~ " + mNextReadBuf)
 
-            ' If there is a start of data X"$", then get the latest data with "$" starting only
-            If InStr(2, mSerialPortBuf, "$") > 0 Then mSerialPortBuf = Mid(mSerialPortBuf, InStr(2, mSerialPortBuf, "$"), mSerialPortBuf.Length - (InStr(2, mSerialPortBuf, "$") - 1))
+            ' If there is a start of data X"$" and no terminator, then get the latest data with "$" starting only
+            If InStr(2, mSerialPortBuf, "$") > 0 And InStr(mSerialPortBuf, Chr(13)) = 0 Then mSerialPortBuf = Mid(mSerialPortBuf, InStr(2, mSerialPortBuf, "$"), mSerialPortBuf.Length - (InStr(2, mSerialPortBuf, "$") - 1))
 
-            pboRcv8.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv8, Color.DeepSkyBlue)
 
             ' Check for a terminator "/r", add to mTmp if terminator is not detected
             Dim Y As Integer
             For Y = 0 To (mSerialPortBuf.Length - 1)
                 ' A CR ends a frame only when more than 2 characters are pending. Shorter
-                ' fragments keep it.
+                ' fragments keep it. A start marker begins a new frame.
+                If mSerialPortBuf.Chars(Y) = "$"c Then mTmp = ""
                 If (mSerialPortBuf.Chars(Y) = Chr(13)) And (mTmp.Length > 2) Then
                     mFDataReply(8) = True
                     ' NNN - XX - Unit Reply
@@ -188,7 +191,7 @@ Partial Public Class fMSvr2
         End Try
 
         If mTmp = "" Then mBufSerPortReply(8) = "" Else mBufSerPortReply(8) = mTmp
-        pboRcv8.BackColor = Color.Black
+        SetRcvColor(pboRcv8, Color.Black)
     End Sub
 
     ''' <summary>
@@ -248,7 +251,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv1.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv1, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("1" + "," + DataBuf + "," + IPAddress)
@@ -260,7 +263,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(1) = True
             DataBuf = ""
-            pboRcv1.BackColor = Color.Black
+            SetRcvColor(pboRcv1, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus1_DataReceived> Error : " + ex.Message)
             mFDataReply(1) = True
@@ -293,7 +296,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv2.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv2, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("2" + "," + DataBuf + "," + IPAddress)
@@ -303,7 +306,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(2) = True
             DataBuf = ""
-            pboRcv2.BackColor = Color.Black
+            SetRcvColor(pboRcv2, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus2_DataReceived> Error : " + ex.Message)
             mFDataReply(2) = True
@@ -335,7 +338,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv3.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv3, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("3" + "," + DataBuf + "," + IPAddress)
@@ -345,7 +348,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(3) = True
             DataBuf = ""
-            pboRcv3.BackColor = Color.Black
+            SetRcvColor(pboRcv3, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus3_DataReceived> Error : " + ex.Message)
             mFDataReply(3) = True
@@ -377,7 +380,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv4.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv4, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("4" + "," + DataBuf + "," + IPAddress)
@@ -387,7 +390,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(4) = True
             DataBuf = ""
-            pboRcv4.BackColor = Color.Black
+            SetRcvColor(pboRcv4, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus4_DataReceived> Error : " + ex.Message)
             mFDataReply(4) = True
@@ -419,7 +422,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv5.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv5, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("5" + "," + DataBuf + "," + IPAddress)
@@ -429,7 +432,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(5) = True
             DataBuf = ""
-            pboRcv5.BackColor = Color.Black
+            SetRcvColor(pboRcv5, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus5_DataReceived> Error : " + ex.Message)
             mFDataReply(5) = True
@@ -461,7 +464,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv6.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv6, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("6" + "," + DataBuf + "," + IPAddress)
@@ -471,7 +474,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(6) = True
             DataBuf = ""
-            pboRcv6.BackColor = Color.Black
+            SetRcvColor(pboRcv6, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus6_DataReceived> Error : " + ex.Message)
             mFDataReply(6) = True
@@ -504,7 +507,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv7.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv7, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("7" + "," + DataBuf + "," + IPAddress)
@@ -514,7 +517,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(7) = True
             DataBuf = ""
-            pboRcv7.BackColor = Color.Black
+            SetRcvColor(pboRcv7, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus7_DataReceived> Error : " + ex.Message)
             mFDataReply(7) = True
@@ -547,7 +550,7 @@ Partial Public Class fMSvr2
             ' If the data does not contain "$" in first character, add "$" in front.
             If DataBuf.Chars(0) <> "$" Then DataBuf = "$" + DataBuf
 
-            pboRcv8.BackColor = Color.DeepSkyBlue
+            SetRcvColor(pboRcv8, Color.DeepSkyBlue)
 
             ' Add the Data to the Command Queueing System
             QueueReceivedData("8" + "," + DataBuf + "," + IPAddress)
@@ -557,7 +560,7 @@ Partial Public Class fMSvr2
             ' Reset Variables
             mFDataReply(8) = True
             DataBuf = ""
-            pboRcv8.BackColor = Color.Black
+            SetRcvColor(pboRcv8, Color.Black)
         Catch ex As Exception
             MLog.WriteLog(2, "<fMSvr2 : TCPBus8_DataReceived> Error : " + ex.Message)
             mFDataReply(8) = True
