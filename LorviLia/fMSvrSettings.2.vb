@@ -100,6 +100,7 @@ Partial Public Class fMSvrSettings
         SetControls(False)
         txtMsgDB.Text = SearchDB
         pnlDBSearching.Visible = True
+        pnlDBSearching.Refresh()
 
         Call RetrieveDatabases()
 
