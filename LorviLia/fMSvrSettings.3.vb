@@ -50,21 +50,21 @@ Partial Public Class fMSvrSettings
 #Region "Textbox"
 
     ''' <summary>
-    ''' Digits and "." are let through, and control keys such as Backspace pass untouched, so pasted
+    ''' Digits, "." and "-" are let through, and control keys such as Backspace pass untouched, so pasted
     ''' text is not filtered here.
     ''' </summary>
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBus1_SndTime.KeyPress, txtBus1_ReadTO.KeyPress, _
            txtBus8_SndTime.KeyPress, txtBus8_ReadTO.KeyPress, txtBus7_SndTime.KeyPress, txtBus7_ReadTO.KeyPress, _
-           txtBus6_SndTime.KeyPress, txtBus5_SndTime.KeyPress, _
+           txtBus6_SndTime.KeyPress, txtBus6_ReadTO.KeyPress, txtBus5_SndTime.KeyPress, _
            txtBus5_ReadTO.KeyPress, txtBus4_SndTime.KeyPress, txtBus4_ReadTO.KeyPress, _
            txtBus3_SndTime.KeyPress, txtBus3_ReadTO.KeyPress, txtBus2_SndTime.KeyPress, txtBus2_ReadTO.KeyPress
         ' Event raise dari object text1 ~ text8
         '-----------------------------------------------------
-        ' Check if the Key press is number and point, other key press is rejected
+        ' Check if the Key press is number, point or minus, other key press is rejected
         If IsNumeric(e.KeyChar) Then
             e.Handled = False
         Else
-            If e.KeyChar = "." Then
+            If e.KeyChar = "." OrElse e.KeyChar = "-" Then
                 e.Handled = False
             Else
                 If Not Char.IsControl(e.KeyChar) Then
@@ -100,7 +100,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus1SendTime.ToString Then
                     ParamChanged(5) = True
                 Else
-                    ParamChanged(5) = True
+                    ParamChanged(5) = False
                 End If
                 Updated = False
             ElseIf MySender.Tag = "Bus2SendTime" Then
@@ -115,7 +115,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus2SendTime.ToString Then
                     ParamChanged(10) = True
                 Else
-                    ParamChanged(10) = True
+                    ParamChanged(10) = False
                 End If
                 Updated = False
             ElseIf MySender.Tag = "Bus3SendTime" Then
@@ -130,7 +130,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus3SendTime.ToString Then
                     ParamChanged(15) = True
                 Else
-                    ParamChanged(15) = True
+                    ParamChanged(15) = False
                 End If
                 Updated = False
             ElseIf MySender.Tag = "Bus4SendTime" Then
@@ -145,7 +145,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus4SendTime.ToString Then
                     ParamChanged(20) = True
                 Else
-                    ParamChanged(20) = True
+                    ParamChanged(20) = False
                 End If
                 Updated = False
             ElseIf MySender.Tag = "Bus5SendTime" Then
@@ -160,7 +160,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus5SendTime.ToString Then
                     ParamChanged(25) = True
                 Else
-                    ParamChanged(25) = True
+                    ParamChanged(25) = False
                 End If
                 Updated = False
             ElseIf MySender.Tag = "Bus6SendTime" Then
@@ -175,7 +175,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus6SendTime.ToString Then
                     ParamChanged(30) = True
                 Else
-                    ParamChanged(30) = True
+                    ParamChanged(30) = False
                 End If
                 Updated = False
             ElseIf MySender.Tag = "Bus7SendTime" Then
@@ -190,7 +190,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus7SendTime.ToString Then
                     ParamChanged(35) = True
                 Else
-                    ParamChanged(35) = True
+                    ParamChanged(35) = False
                 End If
                 Updated = False
             ElseIf MySender.Tag = "Bus8SendTime" Then
@@ -205,7 +205,7 @@ Partial Public Class fMSvrSettings
                 ElseIf MySender.Text <> MOldParam.Bus8SendTime.ToString Then
                     ParamChanged(40) = True
                 Else
-                    ParamChanged(40) = True
+                    ParamChanged(40) = False
                 End If
                 Updated = False
             End If
@@ -213,19 +213,21 @@ Partial Public Class fMSvrSettings
             Updated = False
         Catch ex As Exception
             ' Text that CInt cannot convert, such as a lone ".", throws here; it is logged at
-            ' level 2 and no message is shown.
+            ' level 2, a message is shown and focus goes back to the box.
             MLog.WriteLog(2, "<fMSvrSettings : SendTime Leave> Error : " + ex.Message)
+            MsgBox("The value must be entered in the range of 5 to 500", MsgBoxStyle.Exclamation, "")
+            MySender.Focus()
             Exit Sub
         End Try
     End Sub
 
     ''' <summary>
-    ''' This check runs on every text change, so each keystroke is validated as the value is typed.
+    ''' This check runs when the box is left, so the value is validated once it has been typed.
     ''' </summary>
-    Private Sub ReadTO_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtBus1_ReadTO.TextChanged, txtBus8_ReadTO.TextChanged, _
-           txtBus7_ReadTO.TextChanged, txtBus6_ReadTO.TextChanged, txtBus5_ReadTO.TextChanged, _
-           txtBus4_ReadTO.TextChanged, txtBus3_ReadTO.TextChanged, txtBus2_ReadTO.TextChanged
-        ' Event Text changed object txt1 ~ txt8, Range
+    Private Sub ReadTO_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtBus1_ReadTO.Leave, txtBus8_ReadTO.Leave, _
+           txtBus7_ReadTO.Leave, txtBus6_ReadTO.Leave, txtBus5_ReadTO.Leave, _
+           txtBus4_ReadTO.Leave, txtBus3_ReadTO.Leave, txtBus2_ReadTO.Leave
+        ' Event Leave object txt1 ~ txt8, Range
         '-------------------------------------------
         Dim MySender As TextBox = CType(sender, TextBox)
         Try
@@ -352,9 +354,11 @@ Partial Public Class fMSvrSettings
                 Updated = False
             End If
         Catch ex As Exception
-            ' Conversion errors from partial entries end up here and are only logged, with no
-            ' message to the user.
-            MLog.WriteLog(2, "<fMSvrSettings : ReadTO Text Changed> Error : " + ex.Message)
+            ' Text that CInt cannot convert, such as a lone "-", throws here; it is logged at
+            ' level 2, a message is shown and focus goes back to the box.
+            MLog.WriteLog(2, "<fMSvrSettings : ReadTO Leave> Error : " + ex.Message)
+            MsgBox("Invalid value for the parameter. Set value = -1 for ignoring and any value above 0 for effective time out for reading", MsgBoxStyle.Exclamation, "")
+            MySender.Focus()
             Exit Sub
         End Try
     End Sub
