@@ -247,13 +247,13 @@ Partial Public Class fMSvrSettings
                 End If
             ElseIf ud.Name = "nudBus2_PollTO" Then
                 If ud.Value <> MOldParam.Bus2PollTimeout Then
-                    ParamChanged(9) = True
-                Else : ParamChanged(9) = False
+                    ParamChanged(8) = True
+                Else : ParamChanged(8) = False
                 End If
             ElseIf ud.Name = "nudBus3_PollTO" Then
                 If ud.Value <> MOldParam.Bus3PollTimeout Then
-                    ParamChanged(14) = True
-                Else : ParamChanged(14) = False
+                    ParamChanged(13) = True
+                Else : ParamChanged(13) = False
                 End If
             ElseIf ud.Name = "nudBus4_PollTO" Then
                 If ud.Value <> MOldParam.Bus4PollTimeout Then
