@@ -98,8 +98,16 @@ Public Class fTranViewer
             ' At 1000 entries the buffer is cleared even when auto-save is off, so those entries
             ' are lost.
             If BufferTrans.Count >= 1000 Then
-                If MSvr2.MSvrCfgParam.AutoSaveDebugLog Then ExportToFile()
-                BufferTrans.Clear()
+                SyncLock BufferTrans
+                    If MSvr2.MSvrCfgParam.AutoSaveDebugLog Then
+                        Try
+                            ExportToFile()
+                        Catch ex As Exception
+                            ' ExportToFile has already logged and reported the error.
+                        End Try
+                    End If
+                    BufferTrans.Clear()
+                End SyncLock
             End If
             Thread.Sleep(50)
         Loop
@@ -202,9 +210,14 @@ Public Class fTranViewer
             ' An empty buffer writes no file.
             If BufferTrans.Count > 0 Then
                 ExportingDebug = True
-                ExportToFile()
-                BufferTrans.Clear()
-                ExportingDebug = False
+                Try
+                    ExportToFile()
+                    BufferTrans.Clear()
+                Catch ex As Exception
+                    ' ExportToFile has already logged and reported the error.
+                Finally
+                    ExportingDebug = False
+                End Try
             End If
         End If
     End Sub
