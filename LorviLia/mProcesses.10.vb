@@ -91,6 +91,7 @@ Partial Module MProcesses
 
             Catch exp As Exception
                 MLog.WriteLog(2, "<MProcesses: ProcessTransactionFromFile> Error : " & exp.Message)
+                bRestore = False
             End Try
 
         Loop
@@ -101,8 +102,11 @@ Partial Module MProcesses
 
         Try
 
+            Dim ReadPos As Long = strmFile.Position
+            strmFile.Seek(0, SeekOrigin.End)
             strmWriter.WriteLine(TransactionRecord)
             strmWriter.Flush()
+            strmFile.Position = ReadPos
 
         Catch exp As Exception
             MLog.WriteLog(2, "<MProcesses : InsertTransactionToFile> Error : " & exp.Message)
@@ -126,8 +130,8 @@ Partial Module MProcesses
             End If
 
 
-            ' Reader and writer share one FileStream and its position, so a write lands wherever
-            ' the last read or write left it.
+            ' Reader and writer share one FileStream and its position. InsertTransactionToFile
+            ' appends at the end and then puts the position back for the reader.
             strmReader = New StreamReader(strmFile)
             strmWriter = New StreamWriter(strmFile)
             ' The replay splits on CR: lines end with CrLf on every platform.
@@ -320,7 +324,7 @@ Partial Module MProcesses
                 Next
 
                 'UI has set the door to pulse (door unlocked). Saved the transaction as to log into the device.
-                Command = "INSERT INTO TransRecord VALUES ('" & SqlText(TransDate) & "', '" & SqlText(TransTime) & "', '" & SqlText(DevType) & "', '" & SqlText(DevTag) & "', '" & SqlText(TransCode) & "', '" & SqlText(TransData) & "', '0', '" & SqlText(TransUser) & "')"
+                Command = "INSERT INTO TransRecord VALUES ('" & SqlText(TransDate) & "', '" & SqlText(TransTime) & "', '" & SqlText(DevType) & "', '" & SqlText(DevTag) & "', '" & SqlText(TransCode) & "', '" & SqlText(TransData) & "', '0', '" & SqlText(TransUser) & "', '" & String.Format("{0:00}", Now.Second) & "')"
                 If Not DBCommand(Command) Then
                     MLog.WriteLog(2, "<MProcesses : UpdatePulseLockRelease> Error : Unable to update record into table TransRecord. Query : " & Command)
                 End If
@@ -480,10 +484,10 @@ Partial Module MProcesses
                 Try
                     HPrioBuffer(WhichBus).RemoveAt(CurrHPrioDev(WhichBus))
                     ' After RemoveAt the current index points at the entry that followed the
-                    ' removed one. It goes back to 0 once it is at or past the new last entry.
-                    ' Example: count 3, index 1 leaves count 2, and 1 >= 1 resets to 0. An
+                    ' removed one. It goes back to 0 once it is past the new last entry.
+                    ' Example: count 3, index 2 leaves count 2, and 2 >= 2 resets to 0. An
                     ' out-of-range index throws, is logged, and leaves the index unchanged.
-                    If CurrHPrioDev(WhichBus) >= (HPrioBuffer(WhichBus).Count - 1) Then
+                    If CurrHPrioDev(WhichBus) >= HPrioBuffer(WhichBus).Count Then
                         CurrHPrioDev(WhichBus) = 0
                     End If
                 Catch exp As Exception
@@ -493,7 +497,7 @@ Partial Module MProcesses
             Case 2 : 'Medium Priority
                 Try
                     MPrioBuffer(WhichBus).RemoveAt(CurrMPrioDev(WhichBus))
-                    If CurrMPrioDev(WhichBus) >= (MPrioBuffer(WhichBus).Count - 1) Then
+                    If CurrMPrioDev(WhichBus) >= MPrioBuffer(WhichBus).Count Then
                         CurrMPrioDev(WhichBus) = 0
                     End If
                 Catch exp As Exception
@@ -503,7 +507,7 @@ Partial Module MProcesses
 
                 Try
                     LPrioBuffer(WhichBus).RemoveAt(CurrLPrioDev(WhichBus))
-                    If CurrLPrioDev(WhichBus) >= (LPrioBuffer(WhichBus).Count - 1) Then
+                    If CurrLPrioDev(WhichBus) >= LPrioBuffer(WhichBus).Count Then
                         CurrLPrioDev(WhichBus) = 0
                     End If
                 Catch exp As Exception
