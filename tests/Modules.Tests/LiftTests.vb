@@ -88,6 +88,32 @@ Public Class LiftTests
         End Try
     End Sub
 
+    ' Floor zones: saving a zone that a lift uses keeps each of the lift's floor selections in its
+    ' set number, also for the lift's zone in set 30.
+    <Fact>
+    Public Sub FloorZoneSaveKeepsLiftSelectionSets()
+        Dim clean = Sub() Exec("DELETE FROM LiftFlrSelection WHERE LiftTag = 'Q43L4'", "DELETE FROM LiftFlrZone WHERE LiftTag = 'Q43L4'",
+                               "DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'", "DELETE FROM FlrSelection WHERE FlrSelTag LIKE 'Q43%'",
+                               "DELETE FROM Reader WHERE ReaderTag = 'Q43L4'")
+        clean()
+        Try
+            AddReader("Q43L4", "9", "04")
+            For Each n In {"1", "2"}
+                Exec("INSERT INTO FlrSelection VALUES ('Q43S" & n & "', '1" & New String("0"c, 31) & "', '" & New String("0"c, 32) & "', '', '')",
+                     "INSERT INTO FlrZone VALUES ('Q43Z" & n & "'" & String.Concat(Enumerable.Repeat(", 'Q43S" & n & "'", 8)) & ")")
+            Next
+            Exec("INSERT INTO LiftFlrZone VALUES ('Q43L4', '30', 'Q43Z1')", "INSERT INTO LiftFlrZone VALUES ('Q43L4', '03', 'Q43Z2')",
+                 "INSERT INTO LiftFlrSelection VALUES ('Q43L4', 'Q43S1', '03')", "INSERT INTO LiftFlrSelection VALUES ('Q43L4', 'Q43S2', '04')")
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm As New Lift.frmFloorZone_Info With {.DBPath = Server, .WhichMode = 2, .FlrZoneTag = "Q43Z2"}
+                frm.Show()
+                Ctl(Of Button)(frm, "btnFloorZone_OK").PerformClick()
+            End Using
+            Assert.Equal({"Q43S1,03", "Q43S2,04"}, Rows("SELECT FlrSelTag, LiftSelSetNo FROM LiftFlrSelection WHERE LiftTag = 'Q43L4' AND FlrSelTag LIKE 'Q43%' ORDER BY FlrSelTag").Select(Function(r) String.Join(",", r)).ToArray())
+        Finally
+            clean()
+        End Try
+    End Sub
+
     ' Lift zones and lift access: two floor zones ticked for the lift reader get set numbers 03 and
     ' 04 in LiftFlrZone; a lift access per zone on that reader is saved with the zone's set number.
     <Fact>
