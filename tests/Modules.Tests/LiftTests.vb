@@ -114,6 +114,29 @@ Public Class LiftTests
         End Try
     End Sub
 
+    ' Floor zones: Edit opens the zone of the current row, also when that row was reached without a
+    ' click (with the keyboard).
+    <Fact>
+    Public Sub FloorZoneEditOpensCurrentRowsZone()
+        Exec("DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'")
+        Try
+            Exec("INSERT INTO FlrZone VALUES ('Q43Z1', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'NoFloors', 'NoFloors', 'NoFloors')")
+            Dim opened As String = Nothing
+            Using mb As New MsgBoxAnswerer(), dlg As New OnDialog(Of Lift.frmFloorZone_Info)(Sub(d) opened = d.FlrZoneTag),
+                  frm As New Lift.frmFloorZone With {.DBPath = Server, .Lift = Rights, .User = "admin"}
+                frm.arrModule = New ArrayList
+                frm.Show()
+                Application.DoEvents()
+                Dim grid = Ctl(Of DataGridView)(frm, "dgvFloorzone")
+                grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells(0).Value.ToString() = "Q43Z1").Cells(0)
+                CType(Ctl(Of ToolStrip)(frm, "tsFZ").Items("tsbtnFlrZone_Edit"), ToolStripButton).PerformClick()
+            End Using
+            Assert.Equal("Q43Z1", opened)
+        Finally
+            Exec("DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'")
+        End Try
+    End Sub
+
     ' Lift zones and lift access: two floor zones ticked for the lift reader get set numbers 03 and
     ' 04 in LiftFlrZone; a lift access per zone on that reader is saved with the zone's set number.
     <Fact>
