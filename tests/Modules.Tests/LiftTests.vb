@@ -181,6 +181,32 @@ Public Class LiftTests
         End Try
     End Sub
 
+    ' Lift zones: Edit opens the zone picker for the lift of the current row, also when that row was
+    ' reached without a click (with the keyboard).
+    <Fact>
+    Public Sub LiftZoneEditOpensCurrentRowsLift()
+        Dim clean = Sub() Exec("DELETE FROM Reader WHERE ReaderTag IN ('Q43L5', 'Q43L6')")
+        clean()
+        Try
+            AddReader("Q43L5", "11", "04")
+            AddReader("Q43L6", "12", "04")
+            Dim opened As String = Nothing
+            Using mb As New MsgBoxAnswerer(), dlg As New OnDialog(Of Lift.frmLiftzoneSelect)(Sub(d) opened = d.CurrentLiftTag),
+                  frm As New Lift.frmLift With {.DBPath = Server, .QueryCtrlType_MF = MF, .QueryCtrlType_L = L, .Lift = Rights, .SelTab = 1}
+                frm.arrModule = New ArrayList
+                frm.Show()
+                Application.DoEvents()
+                Dim grid = Ctl(Of DataGridView)(frm, "dgvLiftzone")
+                grid.CurrentCell = grid.Rows(grid.RowCount - 1).Cells(0)
+                Dim lift As String = grid.CurrentCell.Value.ToString()
+                Press(Ctl(Of Button)(frm, "btnFloorzone_Edit"))
+                Assert.Equal(lift, opened)
+            End Using
+        Finally
+            clean()
+        End Try
+    End Sub
+
     ' Lift access: the floor-selection tree lists Monday to Sunday, then Holiday, each day under
     ' its own floors from the lift zone (FS_LevelNN is floor NN).
     <Fact>
