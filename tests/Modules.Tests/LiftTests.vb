@@ -207,6 +207,26 @@ Public Class LiftTests
         End Try
     End Sub
 
+    ' Lift zones: a zone of the lift that the list hides as a visitor zone leaves the lift's other
+    ' zones listed and ticked.
+    <Fact>
+    Public Sub LiftZoneListGoesOnAfterHiddenVisitorZone()
+        Dim clean = Sub() Exec("DELETE FROM FlrZone WHERE FlrZoneTag IN ('FZ_VisitorLV01', 'FZ_VisitorLV02', 'Q43Z1')")
+        clean()
+        Try
+            For Each z In {"FZ_VisitorLV01", "FZ_VisitorLV02", "Q43Z1"}
+                Exec("INSERT INTO FlrZone VALUES ('" & z & "', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'NoFloors', 'NoFloors', 'NoFloors')")
+            Next
+            Using mb As New MsgBoxAnswerer(), sel As New Lift.frmLiftzoneSelect With {.DBPath = Server, .CurrentLiftTag = "Q43L2"}
+                sel.Liftzone.AddRange({"FZ_VisitorLV02", "Q43Z1"})
+                sel.Show()
+                Assert.Contains("Q43Z1", Ctl(Of CheckedListBox)(sel, "clbLiftzoneSelect").CheckedItems.Cast(Of Object)().Select(Function(x) x.ToString()))
+            End Using
+        Finally
+            clean()
+        End Try
+    End Sub
+
     ' Lift access: the floor-selection tree lists Monday to Sunday, then Holiday, each day under
     ' its own floors from the lift zone (FS_LevelNN is floor NN).
     <Fact>
