@@ -17,7 +17,7 @@ Public Class MonitorTests
     End Sub
 
     Private Sub Cleanup()
-        Exec("DELETE FROM Cards WHERE CardNo = '611077'", "DELETE FROM Personnel WHERE StaffNo = 'Q11MS'", "DELETE FROM Department WHERE DeptTag = 'Q11MD'",
+        Exec("DELETE FROM Cards WHERE CardNo IN ('611077', '611078')", "DELETE FROM Personnel WHERE StaffNo IN ('Q11MS', 'Q11MN')", "DELETE FROM Department WHERE DeptTag = 'Q11MD'",
              "DELETE FROM FloorDeviceMap WHERE DeviceTag = 'Q11MR'", "DELETE FROM AuditTrail WHERE SystemUser = '" & User & "' AND FormName = 'Main Form'")
     End Sub
 
@@ -55,6 +55,19 @@ Public Class MonitorTests
         Finally
             main.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub CardWithNoPhotoOrLiftAccessLoadsInStepWithTheOtherCards()
+        Exec("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('Q11MN', 'Q11 No Photo', 'Q11MD', '', '1')",
+             "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, TmpCardNo, SkipAPB, SendBit, ExpiryCheckBit, IMX_Mgmt, Blocked) " &
+             "VALUES ('611078', 'Q11MN', '0000', '20240101', '20991231', '', 'USR', '000000', '0', '0', '0', '0', '0')")
+        Dim main = MainWithReader()
+        Dim cards = CType(GetField(main, "CardNo"), ArrayList), depts = CType(GetField(main, "DeptDesc"), ArrayList)
+        For Each c In {"611077", "611078"}
+            Assert.Equal("q11 dept", depts(cards.IndexOf(c)))
+        Next
+        main.Dispose()
     End Sub
 
     <Fact>
