@@ -103,10 +103,12 @@ Module mCustomisationTables
                 ErrCount = ErrCount + 1
             End If
             SqlCmd.Dispose()
+            Return True
 
         Catch ex As Exception
-            ' An exception from any step lands here. It is neither shown nor added to ErrCount,
-            ' and the columns after the failing step are not tried.
+            ' An exception from any step lands here. It is counted in ErrCount but not shown, and
+            ' the columns after the failing step are not tried.
+            ErrCount = ErrCount + 1
             Return False
         End Try
     End Function
