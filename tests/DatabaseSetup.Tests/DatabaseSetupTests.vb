@@ -134,6 +134,24 @@ Public Class DatabaseSetupTests
     End Sub
 
     <Fact>
+    Public Sub FailedTerminalServerStepIsCounted()
+        Dim errCount As Integer
+        Assert.True(RunSetup(Admin()(1), errCount))
+        ' An old IPAdd beside IPAddr makes the rename fail, which ends the terminal server step.
+        Using c As SqlConnection = AdminConn(), cmd As New SqlCommand("ALTER TABLE TerminalServer ADD IPAdd nvarchar(15)", c)
+            cmd.ExecuteNonQuery()
+        End Using
+        Try
+            Assert.True(RunSetup(Admin()(1), errCount))
+            Assert.Equal(1, errCount)
+        Finally
+            Using c As SqlConnection = AdminConn(), cmd As New SqlCommand("ALTER TABLE TerminalServer DROP COLUMN IPAdd", c)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WrongAdminPasswordFails()
         Dim errCount As Integer
         Assert.False(RunSetup(Admin()(1) & "x", errCount))
