@@ -5,11 +5,12 @@ Partial Public Class fMSvr2
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Sends the command at the head of the bus 5 queue. Returns False only when the bus is
-    ''' inactive or the queue is empty. A skipped empty entry, a failed send and an unknown comm
-    ''' type all return True.
+    ''' Sends the command at the head of the bus 5 queue. Returns False when the bus is inactive,
+    ''' the queue is empty or an empty head entry was dropped. A failed send and an unknown comm
+    ''' type return True. IsCommandColdStart is ByRef, so the caller learns whether the head
+    ''' command is a cold start.
     ''' </summary>
-    Private Function SendCommandBus5(ByVal IsCommandColdStart As Boolean) As Boolean
+    Private Function SendCommandBus5(ByRef IsCommandColdStart As Boolean) As Boolean
         Dim cmd As String
         Dim AssignedDoorNo As Integer
         Dim DeviceCommGAtail As String
@@ -34,7 +35,7 @@ Partial Public Class fMSvr2
                 Try
 
                     ' An empty head entry is removed and nothing is sent. Exit Function releases
-                    ' the SyncLock and returns True.
+                    ' the SyncLock and returns False, as the return value is never set.
                     If DeviceCommandQBuffer(5)(0) = Nothing Then
                         DeviceCommandQBuffer(5).RemoveAt(0)
                         Exit Function
@@ -155,7 +156,7 @@ Partial Public Class fMSvr2
     ''' Same steps as SendCommandBus5 for bus 6, with the bus 6 queue, poll timeout, error tally and
     ''' CurrentCmd6.
     ''' </summary>
-    Private Function SendCommandBus6(ByVal IsCommandColdStart As Boolean) As Boolean
+    Private Function SendCommandBus6(ByRef IsCommandColdStart As Boolean) As Boolean
         Dim cmd As String
         Dim AssignedDoorNo As Integer
         Dim DeviceCommGAtail As String
@@ -279,7 +280,7 @@ Partial Public Class fMSvr2
     ''' Same steps as SendCommandBus5 for bus 7, with the bus 7 queue, poll timeout, error tally and
     ''' CurrentCmd7.
     ''' </summary>
-    Private Function SendCommandBus7(ByVal IsCommandColdStart As Boolean) As Boolean
+    Private Function SendCommandBus7(ByRef IsCommandColdStart As Boolean) As Boolean
         Dim cmd As String
         Dim AssignedDoorNo As Integer
         Dim DeviceCommGAtail As String
@@ -403,7 +404,7 @@ Partial Public Class fMSvr2
     ''' Same steps as SendCommandBus5 for bus 8, with the bus 8 queue, poll timeout, error tally and
     ''' CurrentCmd8.
     ''' </summary>
-    Private Function SendCommandBus8(ByVal IsCommandColdStart As Boolean) As Boolean
+    Private Function SendCommandBus8(ByRef IsCommandColdStart As Boolean) As Boolean
         Dim cmd As String
         Dim AssignedDoorNo As Integer
         Dim DeviceCommGAtail As String
