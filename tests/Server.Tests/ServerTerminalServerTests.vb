@@ -41,4 +41,34 @@ Public Class ServerTerminalServerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub BroadcastReachesAUnitBehindAnEmptyTerminalServerSlot()
+        ' Slot 1 is empty (a terminal server not yet created); unit 3's server is in slot 2.
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim t As New MTCPClient.TCP With {.HostIP = "127.0.0.1", .HostPort = CStr(CType(l.LocalEndpoint, Net.IPEndPoint).Port), .Name = "T31C", .UnitNo = 3}
+        Dim Saved As String = Nothing
+        Dim f As fMSvr2 = Nothing
+        Try
+            f = ServerFeaturesTests.NewServerWindow(Saved)
+            t.Start()
+            Dim peer = l.AcceptTcpClient()
+            GetType(fMSvr2).GetField("mTCP", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, New MTCPClient.TCP() {Nothing, Nothing, t})
+            MSvr2.DeviceController(3).TermSvrTag = "T31C"
+            MSvr2.mProcActive = True
+            GetType(fMSvr2).GetMethod("BroadcastCommandTCP", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {"$031GA" & vbCr, "03", 1})
+            Dim buf(15) As Byte
+            peer.GetStream().ReadTimeout = 5000
+            Dim n = peer.GetStream().Read(buf, 0, buf.Length)
+            Assert.Equal("$031GA" & vbCr, Text.Encoding.ASCII.GetString(buf, 0, n))
+            peer.Close()
+        Finally
+            MSvr2.mProcActive = False
+            MSvr2.DeviceController(3).TermSvrTag = Nothing
+            t.Close()
+            l.Stop()
+            ServerFeaturesTests.CloseServerWindow(f, Saved)
+        End Try
+    End Sub
+
 End Class
