@@ -214,10 +214,12 @@ Partial Module MProcesses
                             If DevStr <> "" Then
                                 PollSendCmd = True
                                 ' The flag is cleared before the insert, so the move-pointer
-                                ' command is queued at most once per request even if the insert
-                                ' fails.
+                                ' command is queued once per request. A failed insert sets it
+                                ' again.
                                 MovePntCmd(1, MPUnitNo) = False
-                                Call InsertIntoBusBuffer(1, DevStr)
+                                If Not InsertIntoBusBuffer(1, DevStr) Then
+                                    MovePntCmd(1, MPUnitNo) = True
+                                End If
                             End If
                         End If
                         ' While a cold start is flagged for the unit, CurrBusUnit is not advanced, so
@@ -277,7 +279,11 @@ Partial Module MProcesses
                                         NewTransFound = True
                                     End If
 
-                                    Call InsertIntoBusBuffer(1, DevStr)
+                                    If Not InsertIntoBusBuffer(1, DevStr) And InStr(CmdBuff, "CAG") <= 0 Then
+                                        SendingCommand(1) = False
+                                        ReplyFromDevice(1) = False
+                                        PollSendCmd = False
+                                    End If
 
                                 End If
                             End If
@@ -456,7 +462,9 @@ Partial Module MProcesses
                             If DevStr <> "" Then
                                 PollSendCmd = True
                                 MovePntCmd(2, MPUnitNo) = False
-                                Call InsertIntoBusBuffer(2, DevStr)
+                                If Not InsertIntoBusBuffer(2, DevStr) Then
+                                    MovePntCmd(2, MPUnitNo) = True
+                                End If
                             End If
                         End If
                         ' A flagged cold start keeps CurrBusUnit on the same unit, as on bus 1.
@@ -507,7 +515,11 @@ Partial Module MProcesses
                                         NewTransFound = True
                                     End If
 
-                                    Call InsertIntoBusBuffer(2, DevStr)
+                                    If Not InsertIntoBusBuffer(2, DevStr) And InStr(CmdBuff, "CAG") <= 0 Then
+                                        SendingCommand(2) = False
+                                        ReplyFromDevice(2) = False
+                                        PollSendCmd = False
+                                    End If
 
                                 End If
                             End If
