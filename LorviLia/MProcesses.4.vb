@@ -190,14 +190,17 @@ Partial Module MProcesses
                         End If
                     ElseIf SendingCommand(7) = True And ReplyFromDevice(7) = True Then
                         UnitNo = CInt(CurrMPUnitNo(7))
-                        ' The flag is cleared only when a frame was built. If GetDeviceCommand
-                        ' returns "", the move is tried again after the next reply from this unit.
+                        ' The flag is cleared only when a frame was built and queued. If
+                        ' GetDeviceCommand returns "" or the insert fails, the move is tried again
+                        ' after the next reply from this unit.
                         If MovePntCmd(7, UnitNo) = True Then
                             UnitNoStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(UnitNo + 96).PadLeft(2, "0"c) & MovePointerCmd)
                             If UnitNoStr <> "" Then
                                 PollingSent = True
                                 MovePntCmd(7, UnitNo) = False
-                                InsertIntoBusBuffer(7, UnitNoStr)
+                                If Not InsertIntoBusBuffer(7, UnitNoStr) Then
+                                    MovePntCmd(7, UnitNo) = True
+                                End If
                             End If
                         End If
                         ' A unit flagged as cold-started keeps the poll index, so it is polled
@@ -252,7 +255,11 @@ Partial Module MProcesses
                                         PollingSent = True
                                         GetNewPacket = True
                                     End If
-                                    InsertIntoBusBuffer(7, UnitNoStr)
+                                    If Not InsertIntoBusBuffer(7, UnitNoStr) And InStr(SendCmdStr, "CAG") <= 0 Then
+                                        SendingCommand(7) = False
+                                        ReplyFromDevice(7) = False
+                                        PollingSent = False
+                                    End If
                                 End If
                             End If
                         Else
@@ -442,7 +449,9 @@ Partial Module MProcesses
                             If UnitNoStr <> "" Then
                                 PollingSent = True
                                 MovePntCmd(8, UnitNo) = False
-                                InsertIntoBusBuffer(8, UnitNoStr)
+                                If Not InsertIntoBusBuffer(8, UnitNoStr) Then
+                                    MovePntCmd(8, UnitNo) = True
+                                End If
                             End If
                         End If
                         If DevColdStart(8, UnitNo) = False Then
@@ -481,7 +490,11 @@ Partial Module MProcesses
                                         PollingSent = True
                                         GetNewPacket = True
                                     End If
-                                    InsertIntoBusBuffer(8, UnitNoStr)
+                                    If Not InsertIntoBusBuffer(8, UnitNoStr) And InStr(SendCmdStr, "CAG") <= 0 Then
+                                        SendingCommand(8) = False
+                                        ReplyFromDevice(8) = False
+                                        PollingSent = False
+                                    End If
                                 End If
                             End If
                         Else
