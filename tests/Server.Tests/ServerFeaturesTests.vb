@@ -123,6 +123,32 @@ Public Class ServerFeaturesTests
     End Sub
 
     <Fact>
+    Public Sub TransactionsWhileTheDatabaseIsDownFollowTheStoredOnesInDataCsv()
+        ' data.csv still holds a record of an earlier outage when the database goes down again.
+        Dim Csv = Path.Combine(Application.StartupPath, "Data", "data.csv")
+        Dim SavedCsv As String = If(File.Exists(Csv), File.ReadAllText(Csv), Nothing)
+        Dim Stored = "20261213,0900,01,T46F13,01,461306,0,Unknown,05"
+        UseDb()
+        SetUnit(13, "01", True)
+        Try
+            Directory.CreateDirectory(Path.GetDirectoryName(Csv))
+            File.WriteAllText(Csv, Stored & vbCrLf)
+            MSvr2.bGlobalAPB = False
+            MSvr2.DBSetPath("127.0.0.1,1")             ' nothing listens there
+            Swipe("461307", "01")
+            Using s As New FileStream(Csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), r As New StreamReader(s)
+                Assert.Equal({Stored, "20261214,1045,01,T46F13,01,461307,0,Unknown,07"}, r.ReadToEnd().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
+            End Using
+        Finally
+            MSvr2.DBSetPath("127.0.0.1")
+            GetType(MSvr2).Assembly.GetType("LorviLia.MProcesses").GetMethod("CloseTransactionFile", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+            MProcesses.bPerformRestoreTransFromFile = False
+            If SavedCsv Is Nothing Then File.Delete(Csv) Else File.WriteAllText(Csv, SavedCsv)
+            SetUnit(13, Nothing, False)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AttendanceSwipesAreExportedToTheDayFile()
         Dim Dir = Path.Combine(Path.GetTempPath(), "t46attd" & Process.GetCurrentProcess().Id)
         UseDb()
