@@ -149,6 +149,29 @@ Public Class ServerFeaturesTests
     End Sub
 
     <Fact>
+    Public Sub RepliesWithAnUnreadableUnitAreCountedAsCorruptedData()
+        ' Three such replies are counted; the fourth goes to the clients as "XX" of the polled unit.
+        MSvr2.CurrentSendingDevice(1) = 13
+        MSvr2.CorruptedDataReceived(1, 13) = 0
+        SyncLock MSvr2.ClientDataBuffer
+            MSvr2.ClientDataBuffer.Clear()
+        End SyncLock
+        Try
+            For k As Integer = 1 To 4
+                MProcesses.ProcessDeviceData("1,$AB2PT0000000000000000000000", 1, "")
+            Next
+            SyncLock MSvr2.ClientDataBuffer
+                Assert.Equal({"0D00DRXXX"}, MSvr2.ClientDataBuffer.ToArray().Select(Function(o) Left(CStr(o), 9)))
+                MSvr2.ClientDataBuffer.Clear()
+            End SyncLock
+        Finally
+            MProcesses.SendingCommand(1) = False
+            MProcesses.ReplyFromDevice(1) = False
+            MProcesses.MovePntCmd(1, 13) = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AttendanceSwipesAreExportedToTheDayFile()
         Dim Dir = Path.Combine(Path.GetTempPath(), "t46attd" & Process.GetCurrentProcess().Id)
         UseDb()
