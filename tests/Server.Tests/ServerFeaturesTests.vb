@@ -307,8 +307,12 @@ Public Class ServerFeaturesTests
             m.Invoke(Nothing, {"FR", "1", "15"})        ' the second time the row is updated
             Assert.Equal("0", Field("SELECT Floor01 FROM FloorRelease WHERE ReaderTag = 'T46FLIFT'"))
             Assert.Equal("1", Field("SELECT COUNT(*) FROM FloorRelease WHERE ReaderTag = 'T46FLIFT'"))
+            TakeQueue()
+            m.Invoke(Nothing, {"FR", "0110", "16"})     ' no reader has unit 16: nothing is saved or sent
+            Assert.Equal("0", Field("SELECT COUNT(*) FROM FloorRelease WHERE ReaderTag = ''"))
+            Assert.Empty(TakeQueue())
         Finally
-            MSvr2.DBCommand("DELETE FROM FloorRelease WHERE ReaderTag = 'T46FLIFT'")
+            MSvr2.DBCommand("DELETE FROM FloorRelease WHERE ReaderTag IN ('T46FLIFT', '')")
             MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag = 'T46FLIFT'")
             TakeQueue()
         End Try
