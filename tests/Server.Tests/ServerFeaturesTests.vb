@@ -172,6 +172,19 @@ Public Class ServerFeaturesTests
     End Sub
 
     <Fact>
+    Public Sub LiftCardOfFourteenCharactersIsSentWhileTheFirmwareVersionIsUnknown()
+        ' As for 16 characters, the card goes out as the expiry-capable add with a 6-character facility.
+        Dim m = GetType(MSvr2).Assembly.GetType("LorviLia.MProcesses").GetMethod("GetDeviceCommand", BindingFlags.NonPublic Or BindingFlags.Static)
+        SetUnit(15, "04", True)
+        Try
+            MSvr2.LACDeviceVersion(1, 15) = ""
+            Assert.StartsWith("$151AX461315" & "261201" & "0102", CStr(m.Invoke(Nothing, {1, "0FCCA461315" & "2612" & "0102"})))
+        Finally
+            SetUnit(15, Nothing, False)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AttendanceSwipesAreExportedToTheDayFile()
         Dim Dir = Path.Combine(Path.GetTempPath(), "t46attd" & Process.GetCurrentProcess().Id)
         UseDb()
