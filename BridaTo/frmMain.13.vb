@@ -18,8 +18,8 @@ Partial Public Class frmMain
         Dim strArrData() As String = Nothing
 
         ' With CardDigit "1" the number is zero-padded to ten digits before lookup, e.g. "123"
-        ' becomes "0000000123". CInt throws on non-numeric text or values above 2147483647.
-        If CardDigit = "1" Then CardNo = String.Format("{0:0000000000}", CInt(CardNo))
+        ' becomes "0000000123". CLng throws on non-numeric text or values above Int64 range.
+        If CardDigit = "1" Then CardNo = String.Format("{0:0000000000}", CLng(CardNo))
 
         strSQL = "SELECT CardType FROM Cards WHERE CardNo = '" & Replace(CardNo, "'", "''") & "'"
         If SQL.ExecuteSQLQuery(strSQL, alResults) Then
