@@ -421,7 +421,7 @@ Partial Public Class frmMain
         Dim strDeptDesc As String = ""
         Try
             If CardDigit = "1" Then
-                StaffCardNo = String.Format("{0:0000000000}", CInt(StaffCardNo))
+                StaffCardNo = String.Format("{0:0000000000}", CLng(StaffCardNo))
             End If
 
             If CardNo.IndexOf(StaffCardNo) >= 0 Then
@@ -438,7 +438,7 @@ Partial Public Class frmMain
         Dim strFlrAcc As String = ""
         Try
             If CardDigit = "1" Then
-                StaffCardNo = String.Format("{0:0000000000}", CInt(StaffCardNo))
+                StaffCardNo = String.Format("{0:0000000000}", CLng(StaffCardNo))
             End If
 
             If CardNo.IndexOf(StaffCardNo) >= 0 Then
