@@ -21,6 +21,16 @@ Friend Module MainKit
         Return f
     End Function
 
+    ''' <summary>Shows the window and connects its server socket to the test's own listener; returns the listener's end.</summary>
+    Friend Function ConnectToListener(ByVal f As BridaTo.frmMain, ByVal listener As Net.Sockets.TcpListener) As Net.Sockets.TcpClient
+        f.Show()
+        Dim sock = Ctl(Of AxMSWinsockLib.AxWinsock)(f, "wsckClient")
+        sock.RemoteHost = "127.0.0.1"
+        sock.RemotePort = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        sock.Connect()
+        Return listener.AcceptTcpClient()
+    End Function
+
     Friend Sub SetField(ByVal o As Object, ByVal name As String, ByVal value As Object)
         Dim t = o.GetType()
         Do Until t.GetField(name, Flags) IsNot Nothing

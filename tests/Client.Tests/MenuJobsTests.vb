@@ -83,12 +83,8 @@ Public Class MenuJobsTests
         listener.Start()
         Dim main = MainWithReader()
         Try
-            main.Show()
-            Dim sock = Ctl(Of AxMSWinsockLib.AxWinsock)(main, "wsckClient")
-            sock.RemoteHost = "127.0.0.1"
-            sock.RemotePort = CType(listener.LocalEndpoint, IPEndPoint).Port
-            sock.Connect()
-            Using peer = listener.AcceptTcpClient()
+            Using peer = ConnectToListener(main, listener)
+                Dim sock = Ctl(Of AxMSWinsockLib.AxWinsock)(main, "wsckClient")
                 Dim t0 = Now
                 Do Until sock.CtlState = MSWinsockLib.StateConstants.sckConnected OrElse (Now - t0).TotalSeconds > 5
                     Application.DoEvents()

@@ -1,5 +1,6 @@
 ''' <summary>Live monitor and door menu of 044 frmMain: a decoded swipe in the grids with its colour, its row
-''' opening frmTranSummary, enable/disable of a door, and the map scrolling while the monitor threads run.</summary>
+''' opening frmTranSummary, enable/disable of a door, a server record that the socket gets in two pieces, and the map
+''' scrolling while the monitor threads run.</summary>
 Public Class MonitorTests
     Implements IDisposable
 
@@ -83,6 +84,29 @@ Public Class MonitorTests
         Assert.Equal({"1"}, Rows("SELECT DevEnable FROM FloorDeviceMap WHERE DeviceTag = 'Q11MR'"))
         Assert.Equal({"XCCRXS00300", "XCCRXS00301"}, CType(GetField(main, "CmdToServer"), Queue).Cast(Of String)())
         Assert.Equal(2, Audit("Main Form").Count)
+    End Sub
+
+    <Fact>
+    Public Sub ARecordTheSocketGetsInTwoPiecesIsQueuedWhole()
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim main = NewMain()
+        Try
+            Using peer = ConnectToListener(main, listener)
+                ' The server's "XCCKEY1234" + CR, cut by TCP after "XCCKEY12": each piece arrives on its own.
+                For Each piece In {"XCCKEY12", "34" & vbCr}
+                    peer.GetStream().Write(Text.Encoding.ASCII.GetBytes(piece), 0, piece.Length)
+                    Dim t0 = Now
+                    Do Until (Now - t0).TotalSeconds > 1
+                        Application.DoEvents()
+                    Loop
+                Next
+                Assert.Equal({"XCCKEY1234"}, CType(GetField(main, "MsgFromServer"), Queue).Cast(Of String)())
+            End Using
+        Finally
+            main.Dispose()
+            listener.Stop()
+        End Try
     End Sub
 
     <Fact>
