@@ -117,6 +117,18 @@ Public Class FloorPlanDoorsTests
     End Sub
 
     <Fact>
+    Public Sub ShowDoorLocationDisposesTheIconsItReplacesAndShowsTheMarkerEachTime()
+        Dim map = Ctl(Of PictureBox)(main, "picboxMain"), here = Ctl(Of PictureBox)(main, "picboxMain_Here")
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
+        Dim first = map.Controls.Cast(Of Control)().ToList()
+        For Each door In {"Q52D1", "Q52D3"}
+            Call0(main, "ShowLocation", door)
+            Assert.True(here.Visible AndAlso here.Parent Is map AndAlso Not here.IsDisposed, door)
+        Next
+        Assert.True(first.Count > 0 AndAlso first.All(Function(c) c.IsDisposed))
+    End Sub
+
+    <Fact>
     Public Sub EditReaderFromADoorNodeAfterAnotherDoorsIconKeepsTheDoorWhereItStands()
         Call0(main, "tsmMain_MapDesign_Click", Nothing, EventArgs.Empty)
         Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
