@@ -152,6 +152,10 @@ Public Class FloorPlanDoorsTests
         Call0(main, "btnMain_TV_Edit_Click", Nothing, EventArgs.Empty)
         Call0(main, "btnMain_TV_Save_Click", Nothing, EventArgs.Empty)
         Assert.Equal({"Q52P1|First", "Q52P2|Second"}, Rows("SELECT FlrPlanTag, FlrPlanDesc FROM FloorPlan WHERE FlrPlanTag LIKE 'Q52%' ORDER BY FlrPlanTag"))
+        ' The image is stored as one BMP file, whose header (bytes 2-5) holds its length, and nothing after it.
+        Dim stored As New MemoryStream
+        Assert.True(New clsDB.clsDatabase With {.DBServer = Server}.ExecuteSQLImage("SELECT FlrPlanMap FROM FloorPlan WHERE FlrPlanTag = 'Q52P1'", stored))
+        Assert.Equal(BitConverter.ToInt32(stored.ToArray(), 2), CInt(stored.Length))
     End Sub
 
     ''' <summary>The tree's selected plan, CurrentFlrPlan, the image's width and the icons drawn.</summary>
