@@ -436,9 +436,9 @@ Partial Public Class fMSvr2
             Else
                 If IsCardCPExist(CardNo) Then
                     SQLCmd = "DELETE FROM CP_Card WHERE CardNo = '" & SQLEscape(CardNo) & "'"
-                End If
-                If DBCommand(SQLCmd) = False Then
-                    MLog.WriteLog(2, "<ProcessCardCommandDevice> Error : Delete card information from CP_Card failed. Card No: " & CardNo)
+                    If DBCommand(SQLCmd) = False Then
+                        MLog.WriteLog(2, "<ProcessCardCommandDevice> Error : Delete card information from CP_Card failed. Card No: " & CardNo)
+                    End If
                 End If
             End If
         End If
