@@ -22,6 +22,7 @@ Public Class frmDevTest
     Dim SvrConnected As Boolean
 
     Dim CurrentUnit As Integer
+    Dim RecvBuffer As String = ""
     Private Function ConnectToServer() As Boolean
         Dim RC As Boolean = False
         SvrConnected = False
@@ -326,6 +327,7 @@ Public Class frmDevTest
 
     Private Sub wskConn_ConnectEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles wskConn.ConnectEvent
         Me.txtSvrStat.Text = MsgConnected
+        RecvBuffer = ""
         Me.btnReconnect.Enabled = False
         SetControls(True)
     End Sub
@@ -339,7 +341,11 @@ Public Class frmDevTest
                 Me.wskConn.GetData(ByteData)
                 ' Encoding.Default is the local ANSI code page, so multi-byte text depends on the
                 ' PC's settings.
-                StrBuffer = System.Text.Encoding.Default.GetString(ByteData)
+                ' Text after the last CR is kept in RecvBuffer and joined to the next read, so a
+                ' reply that arrives in two pieces is handled once, whole.
+                StrBuffer = RecvBuffer & System.Text.Encoding.Default.GetString(ByteData)
+                RecvBuffer = StrBuffer.Substring(StrBuffer.LastIndexOf(vbCr) + 1)
+                StrBuffer = StrBuffer.Substring(0, StrBuffer.LastIndexOf(vbCr) + 1)
             End If
 
             If Not StrBuffer Is Nothing Then
