@@ -123,14 +123,19 @@ Public Class ServerJobsTests
                 Application.DoEvents()
                 d.txtBus1_SndTime.Text = "73"
                 d.cboDBLoc.Text = "127.0.0.7"
+                For Each Typed In {"", "2", "20", "200", "2000"}     ' the old read timeout cleared, the new one typed
+                    d.txtBus1_ReadTO.Text = Typed
+                Next
                 d.btnSave.PerformClick()
                 Pump(Function() d.IsDisposed Or Not d.Visible, 5)
                 Assert.Contains(mb.Texts, Function(t) t.StartsWith("Save changes"))
+                Assert.All(mb.Texts, Sub(t) Assert.StartsWith("Save", t))        ' no warning while typing
             End Using
             Dim P As New ServerConfig.SvrParam
             Assert.True(New ServerConfig().LoadConfigSettings(Application.StartupPath, P))
             Assert.Equal("127.0.0.7", P.DatabasePath)
             Assert.Equal(73, CInt(P.Bus1SendTime))
+            Assert.Equal(2000, CInt(P.Bus1ReadTimeout))
             Dim d2 As New fMSvrSettings
             d2.Show()
             Application.DoEvents()
@@ -278,6 +283,45 @@ Public Class ServerJobsTests
             MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag IN ('T67D01', 'T67D02')")
             MSvr2.DBCommand("DELETE FROM TerminalServer WHERE TermSvrTag = 'T67TS'")
             MSvr2.InitDevices()
+            ServerFeaturesTests.CloseServerWindow(f, Saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientLineInTwoReadsIsQueuedWholeAndAFifthClientIsToldTheServerIsFull()
+        ' A client's line reaches port 18444 in two pieces and is queued once, whole. With four
+        ' clients connected, a fifth gets the server-full text.
+        Dim Saved As String = Nothing
+        Dim f As fMSvr2 = Nothing
+        Dim Clients As New List(Of Net.Sockets.TcpClient)
+        Try
+            f = ServerFeaturesTests.NewServerWindow(Saved)
+            MSvr2.DeviceController(5).DoorActive = True
+            SyncLock MSvr2.CommandQ
+                MSvr2.CommandQ.Clear()
+            End SyncLock
+            GetType(fMSvr2).GetMethod("StartSckListener", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+            For n As Integer = 1 To 4
+                Clients.Add(New Net.Sockets.TcpClient("127.0.0.1", 18444))
+                Pump(Function() f.lstConnCli.Items.Count = Clients.Count, 10)
+            Next
+            For Each Part In {"3,05CP", "R" & vbCr}
+                Clients(0).GetStream().Write(Text.Encoding.ASCII.GetBytes(Part), 0, Part.Length)
+                Pump(Function() False, 1)
+            Next
+            SyncLock MSvr2.CommandQ
+                Assert.Equal({"3,05CPR"}, MSvr2.CommandQ.ToArray().Select(Function(o) CStr(o)))
+                MSvr2.CommandQ.Clear()
+            End SyncLock
+            Dim Fifth As New Net.Sockets.TcpClient("127.0.0.1", 18444)
+            Clients.Add(Fifth)
+            Pump(Function() Fifth.Available > 0, 10)
+            Dim Reply(199) As Byte
+            Dim Got = If(Fifth.Available > 0, Fifth.GetStream().Read(Reply, 0, 200), 0)
+            Assert.StartsWith("The maximum number of client connection", Text.Encoding.ASCII.GetString(Reply, 0, Got))
+        Finally
+            MSvr2.DeviceController(5).DoorActive = False
+            Clients.ForEach(Sub(c) c.Close())
             ServerFeaturesTests.CloseServerWindow(f, Saved)
         End Try
     End Sub
