@@ -21,7 +21,6 @@ Partial Public Class fMSvr2
         Dim rdString As String = ""         ' hold buffer Data
         Dim chrOneChar As Char = ""         ' received Char
         Dim newData As String = ""
-        Dim chkCRLPos As Integer
         Dim newLine As String = ""
         Dim mRcbColor As Color
 
@@ -56,20 +55,8 @@ Partial Public Class fMSvr2
             newLine = sPortBus1.ReadExisting
             newData += newLine
 
-            ' This logs the characters exactly as read, before a "$" is inserted or leading
-            ' characters are dropped.
+            ' This logs the characters exactly as read, before a "$" is inserted.
             fTrView.DisplayTrans("<BUS 1 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            ' Everything before the first "$" found from the second character onward is dropped
-            ' when no carriage return comes before that "$", so a new packet start discards the
-            ' leading characters of this read only when they close no packet. The search
-            ' starts at 2 so that a "$" in the first place, including one inserted above, never
-            ' matches itself.
-            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
-                chkCRLPos = InStr(2, newData, "$")
-                ' The length keeps everything from that "$" to the end. Example: newData
-                ' "$12AB$34CD" gives chkCRLPos 6 and a length of 10 - 5 = 5, leaving "$34CD".
-                newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
-            End If
             ' The indicator is blue only while this handler runs. It is set back to black at the
             ' end, even after a caught exception.
             SetRcvColor(pboRcv1, Color.DeepSkyBlue)
@@ -178,7 +165,6 @@ Partial Public Class fMSvr2
         Dim rdString As String = ""         ' hold buffer Data
         Dim chrOneChar As Char = ""         ' received Char
         Dim newData As String = ""
-        Dim chkCRLPos As Integer
         Dim newLine As String = ""
         Dim mRcbColor As Color
 
@@ -205,12 +191,6 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 2 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            ' As on bus 1, everything before a "$" past the first character is dropped unless a
-            ' carriage return comes first.
-            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
-                chkCRLPos = InStr(2, newData, "$")
-                newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
-            End If
             SetRcvColor(pboRcv2, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
@@ -292,7 +272,6 @@ Partial Public Class fMSvr2
         Dim rdString As String = ""         ' hold buffer Data
         Dim chrOneChar As Char = ""         ' received Char
         Dim newData As String = ""
-        Dim chkCRLPos As Integer
         Dim newLine As String = ""
         Dim mRcbColor As Color
 
@@ -319,10 +298,6 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 3 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
-                chkCRLPos = InStr(2, newData, "$")
-                newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
-            End If
             SetRcvColor(pboRcv3, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
@@ -404,7 +379,6 @@ Partial Public Class fMSvr2
         Dim rdString As String = ""         ' hold buffer Data
         Dim chrOneChar As Char = ""         ' received Char
         Dim newData As String = ""
-        Dim chkCRLPos As Integer
         Dim newLine As String = ""
         Dim mRcbColor As Color
 
@@ -431,10 +405,6 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 4 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
-                chkCRLPos = InStr(2, newData, "$")
-                newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
-            End If
             SetRcvColor(pboRcv4, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
@@ -516,7 +486,6 @@ Partial Public Class fMSvr2
         Dim rdString As String = ""         ' hold buffer Data
         Dim chrOneChar As Char = ""         ' received Char
         Dim newData As String = ""
-        Dim chkCRLPos As Integer
         Dim newLine As String = ""
         Dim mRcbColor As Color
 
@@ -543,10 +512,6 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 5 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
-                chkCRLPos = InStr(2, newData, "$")
-                newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
-            End If
             SetRcvColor(pboRcv5, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 
@@ -628,7 +593,6 @@ Partial Public Class fMSvr2
         Dim rdString As String = ""         ' hold buffer Data
         Dim chrOneChar As Char = ""         ' received Char
         Dim newData As String = ""
-        Dim chkCRLPos As Integer
         Dim newLine As String = ""
         Dim mRcbColor As Color
 
@@ -655,10 +619,6 @@ Partial Public Class fMSvr2
             newData += newLine
 
             fTrView.DisplayTrans("<BUS 6 : Raw Data Received> : " & chrOneChar & " ~ " & newLine)
-            If InStr(2, newData, "$") > 0 AndAlso (InStr(newData, ControlChars.Cr) = 0 OrElse InStr(2, newData, "$") < InStr(newData, ControlChars.Cr)) Then
-                chkCRLPos = InStr(2, newData, "$")
-                newData = Mid(newData, chkCRLPos, newData.Length - (chkCRLPos - 1))
-            End If
             SetRcvColor(pboRcv6, Color.DeepSkyBlue)
             For i As Integer = 0 To newData.Length - 1
 

@@ -56,9 +56,6 @@ Partial Public Class fMSvr2
 
             fTrView.DisplayTrans("<BUS 7 : Raw Data Received> : " + mNextBuffer + " ~ " + mNextReadBuf)
 
-            ' If there is a start of data X"$" and no terminator, then get the latest data with "$" starting only
-            If InStr(2, mSerialPortBuf, "$") > 0 And InStr(mSerialPortBuf, Chr(13)) = 0 Then mSerialPortBuf = Mid(mSerialPortBuf, InStr(2, mSerialPortBuf, "$"), mSerialPortBuf.Length - (InStr(2, mSerialPortBuf, "$") - 1))
-
             ' Lit while this event is being processed and reset to black at the end, so it flashes
             ' once per receive event.
             SetRcvColor(pboRcv7, Color.DeepSkyBlue)
@@ -162,9 +159,6 @@ Partial Public Class fMSvr2
             mSerialPortBuf = mSerialPortBuf + mNextReadBuf
 
             fTrView.DisplayTrans("<BUS 8 : Raw Data Received> : " + mNextBuffer + " ~ " + mNextReadBuf)
-
-            ' If there is a start of data X"$" and no terminator, then get the latest data with "$" starting only
-            If InStr(2, mSerialPortBuf, "$") > 0 And InStr(mSerialPortBuf, Chr(13)) = 0 Then mSerialPortBuf = Mid(mSerialPortBuf, InStr(2, mSerialPortBuf, "$"), mSerialPortBuf.Length - (InStr(2, mSerialPortBuf, "$") - 1))
 
             SetRcvColor(pboRcv8, Color.DeepSkyBlue)
 
