@@ -98,22 +98,27 @@ Public Class fTranViewer
             ' At 1000 entries the buffer is cleared even when auto-save is off, so those entries
             ' are lost.
             If BufferTrans.Count >= 1000 Then
-                SyncLock BufferTrans
-                    If MSvr2.MSvrCfgParam.AutoSaveDebugLog Then
-                        Try
-                            ExportToFile()
-                        Catch ex As Exception
-                            ' ExportToFile has already logged and reported the error.
-                        End Try
-                    End If
-                    BufferTrans.Clear()
-                End SyncLock
+                If MSvr2.MSvrCfgParam.AutoSaveDebugLog Then
+                    Try
+                        ExportToFile(True)
+                    Catch ex As Exception
+                        ' ExportToFile has already logged and reported the error.
+                    End Try
+                Else
+                    SyncLock BufferTrans
+                        BufferTrans.Clear()
+                    End SyncLock
+                End If
             End If
             Thread.Sleep(50)
         Loop
     End Sub
 
-    Private Sub ExportToFile()
+    ''' <summary>
+    ''' With TakeLines the buffer is cleared together with the copy, so the lines copied leave it
+    ''' even when the write then fails, and lines added during the write stay for the next export.
+    ''' </summary>
+    Private Sub ExportToFile(Optional ByVal TakeLines As Boolean = False)
         Dim Fname As String = "\Debug_" + Date.Now.ToString("yyyyMMdd hhmmss")
         Dim Fext As String = ".log"
         Dim DbgFile As FileStream = Nothing
@@ -130,6 +135,7 @@ Public Class fTranViewer
             ' becomes "".
             Monitor.Enter(BufferTrans)
             Dim StrBuffer As String = SerializeArrayList(BufferTrans)
+            If TakeLines Then BufferTrans.Clear()
             Monitor.Exit(BufferTrans)
             WriteBuffer = DeserializeArrayList(StrBuffer)
             DbgFile = New FileStream(Path + FolderName + Fname, FileMode.Create)
