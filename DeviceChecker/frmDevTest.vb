@@ -344,8 +344,9 @@ Public Class frmDevTest
                 ' Text after the last CR is kept in RecvBuffer and joined to the next read, so a
                 ' reply that arrives in two pieces is handled once, whole.
                 StrBuffer = RecvBuffer & System.Text.Encoding.Default.GetString(ByteData)
-                RecvBuffer = StrBuffer.Substring(StrBuffer.LastIndexOf(vbCr) + 1)
-                StrBuffer = StrBuffer.Substring(0, StrBuffer.LastIndexOf(vbCr) + 1)
+                Dim Cut As Integer = StrBuffer.LastIndexOf(vbCr) + 1
+                RecvBuffer = StrBuffer.Substring(Cut)
+                StrBuffer = StrBuffer.Substring(0, Cut)
             End If
 
             If Not StrBuffer Is Nothing Then
