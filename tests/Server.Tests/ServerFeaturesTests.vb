@@ -82,23 +82,23 @@ Public Class ServerFeaturesTests
         Dim OldDir = Path.Combine(DataDir, "Old")
         Dim OldBefore = If(Directory.Exists(OldDir), Directory.GetFiles(OldDir), New String() {})
         Dim HadDataDir = Directory.Exists(DataDir)
-        Dim SavedCsv As String = Nothing
-        If File.Exists(Csv) Then
-            SavedCsv = File.ReadAllText(Csv)
-            File.Delete(Csv)
-        End If
+        Dim SavedCsv As String = If(File.Exists(Csv), File.ReadAllText(Csv), Nothing)
+        ' data.csv still holds a record of an earlier outage when the database goes down again.
+        Dim Stored = "20261213,0900,01,T46F13,01,461306,0,Unknown,05"
         UseDb()
         SetUnit(13, "01", True)
         Try
+            Directory.CreateDirectory(DataDir)
+            File.WriteAllText(Csv, Stored & vbCrLf)
             MSvr2.bGlobalAPB = False
             MSvr2.DBSetPath("127.0.0.1,1")             ' nothing listens there
             Swipe("461301", "01")
             Swipe("461302", "02")
             Dim Lines As String()
             Using s As New FileStream(Csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), r As New StreamReader(s)
-                Lines = r.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                Lines = r.ReadToEnd().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
             End Using
-            Assert.Equal({"20261214,1045,01,T46F13,01,461301,0,Unknown,07", "20261214,1045,01,T46F13,02,461302,0,Unknown,07"}, Lines)
+            Assert.Equal({Stored, "20261214,1045,01,T46F13,01,461301,0,Unknown,07", "20261214,1045,01,T46F13,02,461302,0,Unknown,07"}, Lines)
 
             MSvr2.DBSetPath("127.0.0.1")                ' back: the next swipe replays the file
             Swipe("461303", "01")
@@ -110,7 +110,7 @@ Public Class ServerFeaturesTests
         Finally
             MSvr2.DBSetPath("127.0.0.1")
             Pump(Function() Not MProcesses.bPerformRestoreTransFromFile, 5)
-            DeleteTrans("461301", "461302", "461303")
+            DeleteTrans("461301", "461302", "461303", "461306")
             If Directory.Exists(OldDir) Then
                 For Each f In Directory.GetFiles(OldDir).Except(OldBefore)
                     File.Delete(f)
@@ -118,32 +118,6 @@ Public Class ServerFeaturesTests
             End If
             If SavedCsv IsNot Nothing Then File.WriteAllText(Csv, SavedCsv)
             If Not HadDataDir AndAlso Directory.Exists(DataDir) Then Directory.Delete(DataDir, True)
-            SetUnit(13, Nothing, False)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TransactionsWhileTheDatabaseIsDownFollowTheStoredOnesInDataCsv()
-        ' data.csv still holds a record of an earlier outage when the database goes down again.
-        Dim Csv = Path.Combine(Application.StartupPath, "Data", "data.csv")
-        Dim SavedCsv As String = If(File.Exists(Csv), File.ReadAllText(Csv), Nothing)
-        Dim Stored = "20261213,0900,01,T46F13,01,461306,0,Unknown,05"
-        UseDb()
-        SetUnit(13, "01", True)
-        Try
-            Directory.CreateDirectory(Path.GetDirectoryName(Csv))
-            File.WriteAllText(Csv, Stored & vbCrLf)
-            MSvr2.bGlobalAPB = False
-            MSvr2.DBSetPath("127.0.0.1,1")             ' nothing listens there
-            Swipe("461307", "01")
-            Using s As New FileStream(Csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), r As New StreamReader(s)
-                Assert.Equal({Stored, "20261214,1045,01,T46F13,01,461307,0,Unknown,07"}, r.ReadToEnd().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
-            End Using
-        Finally
-            MSvr2.DBSetPath("127.0.0.1")
-            GetType(MSvr2).Assembly.GetType("LorviLia.MProcesses").GetMethod("CloseTransactionFile", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
-            MProcesses.bPerformRestoreTransFromFile = False
-            If SavedCsv Is Nothing Then File.Delete(Csv) Else File.WriteAllText(Csv, SavedCsv)
             SetUnit(13, Nothing, False)
         End Try
     End Sub
