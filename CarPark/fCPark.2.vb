@@ -62,8 +62,6 @@ Partial Public Class fCPark
 
         Catch Ex As Exception
             LOG.WriteErrLog(ErrorLogType.SysErrLog, "fCPark - PopulateDeviceTag : " & Ex.Message)
-        Finally
-            objSQL.Close()
         End Try
     End Sub
 

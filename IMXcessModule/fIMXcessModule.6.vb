@@ -263,8 +263,6 @@ Partial Public Class fIMXcessModule
             mLog.WriteErrLog(0, "fIMXcessModule - SaveIMXCardInfo : Save to database failed <" & sSQL & ">")
             blnValue = False
         End If
-
-        db.Close()
     End Sub
 
     Private Sub btnView_Read_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnView_Read.Click

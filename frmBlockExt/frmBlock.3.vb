@@ -250,8 +250,6 @@ Partial Public Class frmBlock
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLog, "Block & Extend - Save New Expiry Date : " & ex.Message)
-        Finally
-            objDB.Close()
 
         End Try
     End Sub
@@ -276,10 +274,7 @@ Partial Public Class frmBlock
         If objDB.ExecuteSQLCommand(Sql) = False Then
             MsgBox("Unable to save into the database", MsgBoxStyle.Exclamation, frmTitle)
             LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into Cards table <" & Sql & ">")
-            objDB.Close()
             Exit Sub
-        Else
-            objDB.Close()
         End If
     End Sub
 
@@ -299,10 +294,7 @@ Partial Public Class frmBlock
         If objDB.ExecuteSQLCommand(Sql) = False Then
             MsgBox("Unable to save into the database", MsgBoxStyle.Exclamation, frmTitle)
             LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & Sql & ">")
-            objDB.Close()
             Exit Sub
-        Else
-            objDB.Close()
         End If
     End Sub
 
@@ -369,7 +361,6 @@ Partial Public Class frmBlock
                     LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & Sql_CP & ">")
                     ' Returns on the first failure; rows already processed keep their new Blocked
                     ' values.
-                    objDB.Close()
                     Return False
                 End If
             End If
@@ -378,13 +369,11 @@ Partial Public Class frmBlock
             If objDB.ExecuteSQLCommand(Sql) = False Then
                 MsgBox("Unable to save into the database", MsgBoxStyle.Exclamation, frmTitle)
                 LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveNewInfo : Failed to insert info into CP_Card table <" & Sql & ">")
-                objDB.Close()
                 Return False
             End If
 
         Next
 
-        objDB.Close()
         Return True
     End Function
 #End Region
@@ -409,7 +398,6 @@ Partial Public Class frmBlock
                 LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveExtendInfo : Failed to insert info into Cards table <" & sqlCard & ">")
                 ' Stops at the first failed row; earlier rows remain saved, and the caller skips
                 ' the success message and upload.
-                objDB.Close()
                 Return False
             End If
 
@@ -423,13 +411,11 @@ Partial Public Class frmBlock
                 If objDB.ExecuteSQLCommand(sqlCP) = False Then
                     MsgBox("Unable to save info into the database", MsgBoxStyle.Exclamation, frmTitle)
                     LOG.WriteErrLog(ErrorLog, "frmBlockExt - SaveExtendInfo : Failed to insert info into CP_Card Table <" & sqlCP & ">")
-                    objDB.Close()
                     Return False
                 End If
             End If
         Next
 
-        objDB.Close()
         Return True
     End Function
 

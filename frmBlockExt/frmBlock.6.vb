@@ -53,8 +53,6 @@ Partial Public Class frmBlock
       End If
     Catch ex As Exception
       LOG.WriteErrLog(0, "frmDownloadCard - UploadCards : " & ex.Message)
-    Finally
-      DB.Close()
     End Try
   End Sub
 
