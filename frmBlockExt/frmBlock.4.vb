@@ -19,7 +19,6 @@ Partial Public Class frmBlock
     Private Sub BlockAllCard(ByVal CardNo As String, ByVal AccTag As String, ByVal DoorTag As String)
         Dim accCommand, CardExpDate As String
         Dim AccTagArr As System.Collections.ArrayList
-        Dim Today As String = (Date.Now.ToString("yyyyMMdd"))
         Dim Db As New clsDB.clsDatabase
         Dim DecimalCard As Long, HexCardNo, QuerySql As String
 
@@ -68,12 +67,9 @@ Partial Public Class frmBlock
 
                 ElseIf ReaderTagArray(10) = "03" Or ReaderTagArray(10) = "06" Or ReaderTagArray(10) = "09" Then
                     Dim LiftzoneNo As String = "00"
-                    Dim CarparkExpDate As String
-                    CarparkExpDate = Mid(ReaderTagArray(2), 3, 6)
-
                     ' The calendar day before today in yyMMdd form: on 1 March 2025 it is
                     ' "250228", a car-park expiry one day before today.
-                    CarparkExpDate = Date.Now.AddDays(-1).ToString("yyMMdd")
+                    Dim CarparkExpDate As String = Date.Now.AddDays(-1).ToString("yyMMdd")
                     ' The car-park command is built only for readers on the FreeAccTZ timezone.
                     If ReaderTagArray(12) = "FreeAccTZ" Then
                         accCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & CarparkExpDate & LiftzoneNo
