@@ -16,7 +16,6 @@ Public Class frmPBGrpInfo
     Private ReaderTagList As New ArrayList
     Private UnitNoList As New ArrayList
     Private ControllerList As New ArrayList
-    Private GrpTag As New ArrayList
     Public QueryCtrlType_CP As String
     Public QueryCtrltype_MF As String
     Private FrmTitle As String = "MAIS 2 Client"
@@ -223,7 +222,7 @@ Public Class frmPBGrpInfo
     End Sub
 
     ''' <summary>
-    ''' Reloads the group tree and the GrpTag list from the distinct tags in CP_Bay_Group.
+    ''' Reloads the group tree from the distinct tags in CP_Bay_Group.
     ''' </summary>
     Private Sub LoadGrpTagInfo()
         Dim clsDB As New clsDB.clsDatabase
@@ -237,10 +236,9 @@ Public Class frmPBGrpInfo
         clsDB.DBServer = DBPath
 
         Try
-            ' Both are cleared before the query, so a failed query leaves an empty tree rather
-            ' than stale groups.
+            ' The tree is cleared before the query, so a failed query leaves an empty tree
+            ' rather than stale groups.
             tvPBGrpTag.Nodes.Clear()
-            GrpTag.Clear()
 
             If clsDB.ExecuteSQLQuery(SQLstr, results) = False Then
                 MsgBox("Unable to retrieve parking bay group tag from database.", vbOKOnly + vbCritical, FrmTitle)
@@ -253,7 +251,6 @@ Public Class frmPBGrpInfo
                     ' Each result row is one string with its fields separated by "|". That is why
                     ' the group tag text box rejects that character.
                     Info = Split(results.Item(i), "|")
-                    GrpTag.Add(Info(0))
                     tvPBGrpTag.Nodes.Add(Info(0))
                 Next
             End If
