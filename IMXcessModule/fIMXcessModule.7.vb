@@ -303,28 +303,20 @@ Partial Public Class fIMXcessModule
     ''' returns False, a lookup failed and False is returned.
     ''' </summary>
     Public Function DeleteCard(ByVal CardNoForDelete As String) As Boolean
-        Dim ReturnValue As Boolean = True
         Dim WhichTable As Char = ""
 
-        Dim SelectSQL As String = ""
-        Dim MainDB As New clsDB.clsDatabase
-
-        If IsIMXCardExist(CardNoForDelete, WhichTable) = True Then
-            ' IsIMXCardExist stores "" into a Char, which arrives as ChrW(0). With a True result
-            ' this means the card is in neither IMX_Cards nor IMX_BlockCards, and nothing is
-            ' written.
-            If WhichTable = ChrW(0) Then
-                Return False
-            Else
-                If MoveDeletedCardToHistory(CardNoForDelete, WhichTable) = False Then
-                    ReturnValue = False
-                End If
-            End If
-        Else
-            ReturnValue = False
+        If IsIMXCardExist(CardNoForDelete, WhichTable) = False Then
+            Return False
         End If
 
-        Return ReturnValue
+        ' IsIMXCardExist stores "" into a Char, which arrives as ChrW(0). With a True result
+        ' this means the card is in neither IMX_Cards nor IMX_BlockCards, and nothing is
+        ' written.
+        If WhichTable = ChrW(0) Then
+            Return False
+        End If
+
+        Return MoveDeletedCardToHistory(CardNoForDelete, WhichTable)
     End Function
 
     ''' <summary>
@@ -498,33 +490,6 @@ Partial Public Class fIMXcessModule
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
             mLog.WriteErrLog(0, "fIMXcessModule - MoveDeletedCardToHistory : " & ex.Message)
-            ReturnValue = False
-
-        Finally
-            MainDB.Close()
-        End Try
-
-        Return ReturnValue
-    End Function
-
-    Private Function InsertDeletedCardToHistory(ByVal WhichCard As String) As Boolean
-        Dim MainDB As New clsDB.clsDatabase
-        Dim ReturnValue As Boolean = True
-        Dim ArrLst As New ArrayList
-
-        Dim InsertSql As String = "INSERT INTO IMX_CardsHistory VALUES ('', '', 'CX', '" & SqlEscape(WhichCard) & _
-                                    "', '', '', '', '', '', '', '', '', '','', '', 'Card deleted from the system')"
-
-        MainDB.DBServer = DBPath
-
-        Try
-            If Not MainDB.ExecuteSQLCommand(InsertSql) Then
-                mLog.WriteErrLog(0, "fIMXcessModule - InsertDeletedCardToHistory : Failed to insert into IMX_CardsHistory <" & InsertSql & ">")
-                ReturnValue = False
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
-            mLog.WriteErrLog(0, ex.Message)
             ReturnValue = False
 
         Finally
