@@ -380,7 +380,7 @@ Partial Public Class frmBlock
     ''' Re-reads SendBit for block display. Here "0" checks the box, the opposite of the Blocked
     ''' mapping in RefreshGrid.
     ''' </summary>
-    Private Sub RefreshGrid3(ByVal CardNo As String)
+    Private Sub RefreshGrid3()
         Dim DB As New clsDB.clsDatabase
         DB.DBServer = DBPath
         Dim sSQL As String = Nothing

@@ -187,7 +187,7 @@ Partial Public Class frmBlock
             End If
             ' This runs even when no reader row matched, but it is skipped after a query failure
             ' or an exception.
-            RefreshGrid3(CardNo)
+            RefreshGrid3()
 
         Catch ex As Exception
             ' Errors here, including a short row or a missing grid row, are only logged, with no
