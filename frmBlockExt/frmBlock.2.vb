@@ -391,6 +391,9 @@ Partial Public Class frmBlock
                 ' The query uses the row's own card number.
                 sSQL = "SELECT SendBit FROM Cards WHERE CardNO = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
 
+                ' ExecuteSQLQuery appends to the list, so it is emptied before each query and
+                ' only this row's results are applied.
+                alItems.Clear()
                 If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
                     LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
                     Exit Sub
@@ -413,6 +416,7 @@ Partial Public Class frmBlock
                 ' The car park query runs only for rows that show car park access rights.
                 If dgvBlock.Rows(d).Cells("Car Park Access Rights").Value <> "-" Then
                     sSQL = "SELECT SendBit FROM CP_Card WHERE CardNo = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
+                    alItems.Clear()
                     If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
                         LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
                         Exit Sub
