@@ -21,7 +21,8 @@ Partial Public Class frmBlock
         Dim Line() As String
         ' The date is read once per call in yyyyMMdd form. Expiry checks compare strings, so they
         ' follow date order only when the stored value uses the same fixed-width layout.
-        Dim LocalSystemDateTime As String = DateTime.Now.ToString("yyyyMMdd")
+        Dim LocalNow As DateTime = DateTime.Now
+        Dim LocalSystemDateTime As String = LocalNow.ToString("yyyyMMdd")
         Dim UnitNo As String
 
         DBConn = New clsDB.clsDatabase
@@ -113,17 +114,15 @@ Partial Public Class frmBlock
 
                     ' check for CP time zone
                     Dim sAcctag As String
-                    Dim sStartDate As String
                     Dim sSumDate As String
 
                     UnitNo = "00"
                     ' Characters 3 to 8 of the car park expiry, taken the same way as the door
                     ' expiry.
                     sAcctag = Mid(Line(2), 3, 6)
-                    sStartDate = LocalSystemDateTime
                     ' sSumDate is the calendar day before today in yyMMdd form: 250315 gives
                     ' 250314 and 250301 gives 250228.
-                    sSumDate = DateTime.ParseExact(sStartDate, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture).AddDays(-1).ToString("yyMMdd")
+                    sSumDate = LocalNow.AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
                     '   check the expiry date
@@ -357,7 +356,8 @@ Partial Public Class frmBlock
         Dim strSQL As String = Nothing
         Dim sCardLoad As String = Nothing
         Dim Line() As String
-        Dim LocalSystemDateTime As String = DateTime.Now.ToString("yyyyMMdd")
+        Dim LocalNow As DateTime = DateTime.Now
+        Dim LocalSystemDateTime As String = LocalNow.ToString("yyyyMMdd")
         Dim UnitNo As String
 
         DBConn = New clsDB.clsDatabase
@@ -438,13 +438,11 @@ Partial Public Class frmBlock
 
                     ' check for CP time zone
                     Dim sAcctag As String
-                    Dim sStartDate As String
                     Dim sSumDate As String
 
                     UnitNo = "00"
                     sAcctag = Mid(Line(2), 3, 6)
-                    sStartDate = LocalSystemDateTime
-                    sSumDate = DateTime.ParseExact(sStartDate, "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture).AddDays(-1).ToString("yyMMdd")
+                    sSumDate = LocalNow.AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
                     '   check the expiry date
