@@ -1,6 +1,5 @@
 Public Class frmProcessIncompleteRecords
     Dim fCP As fCPark
-    Dim ProcessFailed As Boolean
     ''' <summary>
     ''' This is a Gregorian calendar from a fixed culture, so DateTime values built with it ignore
     ''' the user's calendar setting.
@@ -164,7 +163,11 @@ Public Class frmProcessIncompleteRecords
     End Sub
 #End Region
 
-    Private Sub ProcessIncompleteRecords(ByVal SDate As String, ByVal EDate As String)
+    ''' <summary>
+    ''' True when the old results were removed and the transactions were read and processed;
+    ''' False when either step failed or threw.
+    ''' </summary>
+    Private Function ProcessIncompleteRecords(ByVal SDate As String, ByVal EDate As String) As Boolean
         ' Dates are yyyyMMdd strings, so comparing them as text orders them correctly. DISTINCT
         ' drops identical repeated events so one event is not stored twice.
         Dim SQLquery As String = "SELECT DISTINCT TransDate, TransUser, TransData, TransTime, TransCode, TransTSecond FROM TransRecord WHERE " & _
@@ -177,9 +180,9 @@ Public Class frmProcessIncompleteRecords
         Dim I As Integer
         Dim LastStaff As String = "!@#$%^&*()_+"
         Dim LastCardNo As String = "!@#$%^&*()_+"
+        Dim Completed As Boolean = False
 
         Try
-            ProcessFailed = True
             ' Stored results for the range are removed before reprocessing, so a rerun replaces
             ' them rather than duplicating them. If the delete fails, nothing is processed.
             If DeleteOldRecords(SDate, EDate) Then
@@ -315,14 +318,15 @@ Public Class frmProcessIncompleteRecords
                             System.Threading.Thread.Sleep(1)
                         Next I
                     End If
-                    ProcessFailed = False
+                    Completed = True
                 End If
             End If
             TData.Clear()
         Catch ex As Exception
             fCP.LOG.WriteErrLog(cLogs.LogLevel.Err, "frmProcessIncompleteRecords - ProcessIncompleteRecords : " & ex.Message)
         End Try
-    End Sub
+        Return Completed
+    End Function
 
     Private Sub StartProcessing()
         Try
@@ -354,11 +358,10 @@ Public Class frmProcessIncompleteRecords
                 txtBarMsg2.Text = "Preparing to process..."
                 Application.DoEvents()
                 pgbProcess.Value = 0
-                ProcessIncompleteRecords(SDate, EDate)
-                If ProcessFailed Then
-                    MsgBox("Process incomplete transactions did not complete. Please check the error log.", MsgBoxStyle.Exclamation, "")
-                Else
+                If ProcessIncompleteRecords(SDate, EDate) Then
                     MsgBox("Process incomplete transactions completed successfully!", MsgBoxStyle.Information, "")
+                Else
+                    MsgBox("Process incomplete transactions did not complete. Please check the error log.", MsgBoxStyle.Exclamation, "")
                 End If
                 SetPADControl("D")
             ElseIf rdoPurgeRecords.Checked Then
