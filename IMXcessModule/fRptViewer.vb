@@ -47,6 +47,16 @@ Public Class fRptViewer
     End Sub
 
     ''' <summary>
+    ''' Shows msg, then closes the viewer with DialogResult Abort so the caller can tell the report
+    ''' did not load.
+    ''' </summary>
+    Private Sub AbortReport(ByVal msg As String)
+        MsgBox(msg, MsgBoxStyle.Exclamation, "")
+        Me.DialogResult = Windows.Forms.DialogResult.Abort
+        Me.Close()
+    End Sub
+
+    ''' <summary>
     ''' Issued card report. Column 0 is a date, 1 a time, 2 a card type code and 4 a staff number.
     ''' Every other column is trimmed.
     ''' </summary>
@@ -59,9 +69,7 @@ Public Class fRptViewer
             ' On failure the dialog result is set to Abort so the caller can tell the report did
             ' not load.
             If Not cDB.ExecuteSQLTable(ReportQuery, dsIMX.IMX_Cards.DataSet) Then
-                MsgBox("Failed to retrieve card information from database for the report", MsgBoxStyle.Exclamation, "")
-                Me.DialogResult = Windows.Forms.DialogResult.Abort
-                Me.Close()
+                AbortReport("Failed to retrieve card information from database for the report")
                 Exit Sub
             End If
 
@@ -108,9 +116,7 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_CardIssued : " & ex.Message)
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
-            Me.DialogResult = Windows.Forms.DialogResult.Abort
-            Me.Close()
+            AbortReport(ex.Message)
         End Try
     End Sub
 
@@ -125,9 +131,7 @@ Public Class fRptViewer
 
         Try
             If Not cDB.ExecuteSQLTable(ReportQuery, dsIMX.IMX_BlockCards.DataSet) Then
-                MsgBox("Failed to retrieve blocked card information from database for the report", MsgBoxStyle.Exclamation, "")
-                Me.DialogResult = Windows.Forms.DialogResult.Abort
-                Me.Close()
+                AbortReport("Failed to retrieve blocked card information from database for the report")
                 Exit Sub
             End If
 
@@ -170,9 +174,7 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_CardBlocked : " & ex.Message)
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
-            Me.DialogResult = Windows.Forms.DialogResult.Abort
-            Me.Close()
+            AbortReport(ex.Message)
         End Try
     End Sub
 
@@ -187,9 +189,7 @@ Public Class fRptViewer
 
         Try
             If Not cDB.ExecuteSQLTable(ReportQuery, dsIMX.IMX_CardsHistory.DataSet) Then
-                MsgBox("Failed to retrieve card history information from database for the report", MsgBoxStyle.Exclamation, "")
-                Me.DialogResult = Windows.Forms.DialogResult.Abort
-                Me.Close()
+                AbortReport("Failed to retrieve card history information from database for the report")
                 Exit Sub
             End If
 
@@ -235,9 +235,7 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_CardHistory : " & ex.Message)
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
-            Me.DialogResult = Windows.Forms.DialogResult.Abort
-            Me.Close()
+            AbortReport(ex.Message)
         End Try
     End Sub
 
@@ -251,9 +249,7 @@ Public Class fRptViewer
 
         Try
             If Not cDB.ExecuteSQLTable(ReportQuery, dsIMX.Registered_Cards.DataSet) Then
-                MsgBox("Failed to retrieve registered user card information from database for the report", MsgBoxStyle.Exclamation, "")
-                Me.DialogResult = Windows.Forms.DialogResult.Abort
-                Me.Close()
+                AbortReport("Failed to retrieve registered user card information from database for the report")
                 Exit Sub
             End If
 
@@ -286,9 +282,7 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_RegisteredUserCards : " & ex.Message)
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
-            Me.DialogResult = Windows.Forms.DialogResult.Abort
-            Me.Close()
+            AbortReport(ex.Message)
         End Try
     End Sub
 
@@ -303,9 +297,7 @@ Public Class fRptViewer
 
         Try
             If Not cDB.ExecuteSQLTable(ReportQuery, dsIMX.Registered_MgmtCards.DataSet) Then
-                MsgBox("Failed to retrieve registered management card information from database for the report", MsgBoxStyle.Exclamation, "")
-                Me.DialogResult = Windows.Forms.DialogResult.Abort
-                Me.Close()
+                AbortReport("Failed to retrieve registered management card information from database for the report")
                 Exit Sub
             End If
 
@@ -338,9 +330,7 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_RegisteredMgmtCards : " & ex.Message)
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
-            Me.DialogResult = Windows.Forms.DialogResult.Abort
-            Me.Close()
+            AbortReport(ex.Message)
         End Try
     End Sub
 
@@ -355,9 +345,7 @@ Public Class fRptViewer
 
         Try
             If Not cDB.ExecuteSQLTable(ReportQuery, dsIMX.IMX_FlrSelection.DataSet) Then
-                MsgBox("Failed to retrieve card floor selection information from database for the report", MsgBoxStyle.Exclamation, "")
-                Me.DialogResult = Windows.Forms.DialogResult.Abort
-                Me.Close()
+                AbortReport("Failed to retrieve card floor selection information from database for the report")
                 Exit Sub
             End If
 
@@ -398,9 +386,7 @@ Public Class fRptViewer
             Me.Show()
         Catch ex As Exception
             mLog.WriteErrLog(0, "fRptViewer - Report_FloorSelection : " & ex.Message)
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "")
-            Me.DialogResult = Windows.Forms.DialogResult.Abort
-            Me.Close()
+            AbortReport(ex.Message)
         End Try
     End Sub
 
