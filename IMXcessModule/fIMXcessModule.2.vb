@@ -44,17 +44,13 @@ Partial Public Class fIMXcessModule
                 IMXCustCode = "999999"
                 Exit Sub
             End If
-
-            'Retrieve the customer code
-            mIMXConfig.RetrieveCustomerCode(Application.StartupPath, IMXCustCode)
-            ' The customer code is kept encrypted in the config file and is only held decrypted in
-            ' IMXCustCode.
-            IMXCustCode = mEncrypt.DecryptString(IMXCustCode)
-        Else
-            'Retrieve the customer code
-            mIMXConfig.RetrieveCustomerCode(Application.StartupPath, IMXCustCode)
-            IMXCustCode = mEncrypt.DecryptString(IMXCustCode)
         End If
+
+        'Retrieve the customer code
+        mIMXConfig.RetrieveCustomerCode(Application.StartupPath, IMXCustCode)
+        ' The customer code is kept encrypted in the config file and is only held decrypted in
+        ' IMXCustCode.
+        IMXCustCode = mEncrypt.DecryptString(IMXCustCode)
     End Sub
 
     Private Sub btnSettings_Set_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettings_Set.Click
