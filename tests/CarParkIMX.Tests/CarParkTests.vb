@@ -310,31 +310,40 @@ Public Class CarParkTests
         End Try
     End Sub
 
-    ' Bay groups: a new group with one car-park unit is stored as CP_Bay_Group (group, unit number).
-    <Fact>
-    Public Sub BayGroupStoresUnits()
-        Cleanup()
-        AddReader("Q02CP2", "22", "03")
-        ' the board with its group button shows only with the bay counter enabled
+    ' Opens the bay group dialog from the info tab, answering message boxes with Yes, and runs act
+    ' in it. The board with its group button shows only with the bay counter enabled, so the
+    ' counter is switched on for the dialog and restored afterwards.
+    Private Shared Sub OnBayGroupDialog(ByVal act As Action(Of CarPark.frmPBGrpInfo))
         Dim enabled = Rows("SELECT EnableCPBayCounter FROM SystemInformation")(0)(0)
         Exec("UPDATE SystemInformation SET EnableCPBayCounter = '1'")
         Try
             Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(New List(Of String), "0")
                 InfoTab(frm)
-                Using OnDialog(Of CarPark.frmPBGrpInfo)(
-                    Sub(d)
-                        CType(Member(d, "tsbtnNew"), ToolStripItem).PerformClick()
-                        Ctl(Of TextBox)(d, "txtGrpTag").Text = "Q02GRP"
-                        Pick(Ctl(Of ComboBox)(d, "cboDevice"), "Q02CP2")
-                        Ctl(Of Button)(d, "btnAddDev").PerformClick()
-                        CType(Member(d, "tsbtnSave"), ToolStripItem).PerformClick()
-                    End Sub)
+                Using OnDialog(act)
                     Ctl(Of Button)(frm, "btnCPInfo_CfgPB").PerformClick()
                 End Using
             End Using
-            Assert.Equal({"Q02GRP,22"}, Rows("SELECT DevGrpTag, DevUnitNo FROM CP_Bay_Group WHERE DevGrpTag LIKE 'Q02%'").Select(Function(r) String.Join(",", r)).ToArray())
         Finally
             Exec("UPDATE SystemInformation SET EnableCPBayCounter = '" & enabled & "'")
+        End Try
+    End Sub
+
+    ' Bay groups: a new group with one car-park unit is stored as CP_Bay_Group (group, unit number).
+    <Fact>
+    Public Sub BayGroupStoresUnits()
+        Cleanup()
+        AddReader("Q02CP2", "22", "03")
+        Try
+            OnBayGroupDialog(
+                Sub(d)
+                    CType(Member(d, "tsbtnNew"), ToolStripItem).PerformClick()
+                    Ctl(Of TextBox)(d, "txtGrpTag").Text = "Q02GRP"
+                    Pick(Ctl(Of ComboBox)(d, "cboDevice"), "Q02CP2")
+                    Ctl(Of Button)(d, "btnAddDev").PerformClick()
+                    CType(Member(d, "tsbtnSave"), ToolStripItem).PerformClick()
+                End Sub)
+            Assert.Equal({"Q02GRP,22"}, Rows("SELECT DevGrpTag, DevUnitNo FROM CP_Bay_Group WHERE DevGrpTag LIKE 'Q02%'").Select(Function(r) String.Join(",", r)).ToArray())
+        Finally
             Cleanup()
         End Try
     End Sub
@@ -347,23 +356,15 @@ Public Class CarParkTests
         Dim hadDefault = Rows("SELECT DevGrpTag FROM CP_Bay_Group WHERE DevGrpTag = 'Default'").Count > 0
         If Not hadDefault Then Exec("INSERT INTO CP_Bay_Group (DevGrpTag, DevUnitNo) VALUES ('Default', '22')")
         Exec("INSERT INTO CP_Bay_Group (DevGrpTag, DevUnitNo) VALUES ('Q02GRP', '22')")
-        Dim enabled = Rows("SELECT EnableCPBayCounter FROM SystemInformation")(0)(0)
-        Exec("UPDATE SystemInformation SET EnableCPBayCounter = '1'")
         Try
-            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(New List(Of String), "0")
-                InfoTab(frm)
-                Using OnDialog(Of CarPark.frmPBGrpInfo)(
-                    Sub(d)
-                        Dim tv = Ctl(Of TreeView)(d, "tvPBGrpTag")
-                        tv.SelectedNode = tv.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text.Trim = "Q02GRP")
-                        CType(Member(d, "tsbtnDelete"), ToolStripItem).PerformClick()
-                    End Sub)
-                    Ctl(Of Button)(frm, "btnCPInfo_CfgPB").PerformClick()
-                End Using
-            End Using
+            OnBayGroupDialog(
+                Sub(d)
+                    Dim tv = Ctl(Of TreeView)(d, "tvPBGrpTag")
+                    tv.SelectedNode = tv.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text.Trim = "Q02GRP")
+                    CType(Member(d, "tsbtnDelete"), ToolStripItem).PerformClick()
+                End Sub)
             Assert.Empty(Rows("SELECT DevGrpTag FROM CP_Bay_Group WHERE DevGrpTag = 'Q02GRP'"))
         Finally
-            Exec("UPDATE SystemInformation SET EnableCPBayCounter = '" & enabled & "'")
             If Not hadDefault Then Exec("DELETE FROM CP_Bay_Group WHERE DevGrpTag = 'Default'")
             Cleanup()
         End Try
