@@ -256,39 +256,19 @@ Public Class frmTransColor
 
                 AuditTrail(AuditMsg)
 
-                sqlCmd = "UPDATE TransColor set transcolor = '" & ComboAlert.Text & "' where transType = 'Alert'"
-                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
-                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
-                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
-                    Exit Sub
-                End If
-                ' MyArray is filled in the same order as the updates, and the callback reads the
-                ' colours by that position.
-                MyArray.Add(ComboAlert.Text)
-
-                sqlCmd = "UPDATE TransColor set transcolor = '" & ComboDevice.Text & "' where transType = 'Device'"
-                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
-                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
-                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
-                    Exit Sub
-                End If
-                MyArray.Add(ComboDevice.Text)
-
-                sqlCmd = "UPDATE TransColor set transcolor = '" & ComboSystem.Text & "' where transType = 'System'"
-                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
-                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
-                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
-                    Exit Sub
-                End If
-                MyArray.Add(ComboSystem.Text)
-
-                sqlCmd = "UPDATE TransColor set transcolor = '" & ComboCard.Text & "' where transType = 'Card'"
-                If Not SQL.ExecuteSQLCommand(sqlCmd) Then
-                    MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
-                    LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
-                    Exit Sub
-                End If
-                MyArray.Add(ComboCard.Text)
+                ' The colours are saved in the order Alert, Device, System, Card. MyArray is filled in
+                ' the same order as the updates, and the callback reads the colours by that position.
+                Dim transTypes() As String = {"Alert", "Device", "System", "Card"}
+                Dim combos() As ComboBox = {ComboAlert, ComboDevice, ComboSystem, ComboCard}
+                For i As Integer = 0 To transTypes.Length - 1
+                    sqlCmd = "UPDATE TransColor set transcolor = '" & combos(i).Text & "' where transType = '" & transTypes(i) & "'"
+                    If Not SQL.ExecuteSQLCommand(sqlCmd) Then
+                        MsgBox("Unable to update to the database.", MsgBoxStyle.Exclamation, MsgTtl)
+                        LOG.WriteErrLog(LogType.AppErr, "frmTransColor - UpdateTransColor : " & "Failed to update info to TransColor table <" & sqlCmd & ">")
+                        Exit Sub
+                    End If
+                    MyArray.Add(combos(i).Text)
+                Next
 
                 ' Exactly one of these two blocks runs, storing '1' or '0'. A failure exits before
                 ' TransColor.Invoke, so the calling screen keeps its old colours.
