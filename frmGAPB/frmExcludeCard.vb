@@ -39,9 +39,8 @@ Public Class frmExcludeCard
     End Sub
 
     Private Sub tsbtnExCard_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnExCard_Edit.Click
-        'Set control for edit mode
-        PopulateExCardDGV()
-        btn_Refresh.Visible = False
+        ' Reload the grid as the Refresh button does, then set control for edit mode
+        btn_Refresh_Click(sender, e)
         SetCtrl_ExCard("E")
     End Sub
 
