@@ -338,8 +338,6 @@ Public Class frmTimerInfo
         'Only allow numeric or control keys to be entered in the textbox
         If IsNumeric(e.KeyChar) Then
             e.Handled = False
-        ElseIf e.KeyChar = "." Then
-            e.Handled = True
         ElseIf Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
         End If
