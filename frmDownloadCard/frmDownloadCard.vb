@@ -553,7 +553,8 @@ Public Class frmDownloadCard
                                 ' into yyMMdd for the lift command.
                                 Dim expiryDate As String = Mid(data(4), 3, 6)
                                 ' GetLiftzoneNo returns "00" when the card's lift group has no
-                                ' zone for this lift, and then nothing is queued for this reader.
+                                ' zone for this lift, and "" when its lookup fails or throws. In
+                                ' either case nothing is queued for this reader.
                                 If Not liftgrp = "00" AndAlso Not liftgrp = "" Then
                                     If data(4) >= currentDate Then
                                         ' A lift card past its expiry keeps its date but has its
