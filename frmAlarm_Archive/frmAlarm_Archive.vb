@@ -478,22 +478,25 @@ Public Class frmAlarm_Archive
                 AuditTrail("Purge " & iDeleteCount & " archived alarm transaction from database", "Purged archived alarm transaction")
                 MsgBox(iDeleteCount & " archive alarm info was deleted. ", MsgBoxStyle.Information, FrmTitle)
 
-                If dgvInfo_AlmArch.RowCount <= 0 Then
-                    SetControl(fModeUnlock)
-                Else
-                    SetControl(fModeDefault)
-                End If
+                SetControlByRowCount()
 
             Catch ex As Exception
                 LOG.WriteErrLog(0, "frmAlarm_Archive - DelArchive : " & ex.Message)
             End Try
         Else
             bCancelArchive = False
-            If dgvInfo_AlmArch.RowCount <= 0 Then
-                SetControl(fModeUnlock)
-            Else
-                SetControl(fModeDefault)
-            End If
+            SetControlByRowCount()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Leaves lock mode: Unlock when the grid is empty, otherwise Default.
+    ''' </summary>
+    Private Sub SetControlByRowCount()
+        If dgvInfo_AlmArch.RowCount <= 0 Then
+            SetControl(fModeUnlock)
+        Else
+            SetControl(fModeDefault)
         End If
     End Sub
 
