@@ -149,8 +149,9 @@ Public Class frmTZSelectTimer
 
     'Purpose   :  Select button click event
     Private Sub dgvTmrSel_Timers_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvTmrSel_Timers.MouseClick
-        ' Acts only when the current cell is in column 0, the tag button column. Clicks that land
-        ' on the interval columns are ignored.
+        ' Acts only on a click that lands on a cell while the current cell is in column 0, the tag
+        ' button column. Clicks outside any cell (headers, empty area) and clicks on the interval
+        ' columns are ignored.
         If dgvTmrSel_Timers.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         If dgvTmrSel_Timers.CurrentCell Is Nothing OrElse dgvTmrSel_Timers.CurrentCell.ColumnIndex > 0 Then Exit Sub
 
