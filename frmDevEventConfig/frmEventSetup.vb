@@ -898,7 +898,6 @@ Public Class frmEventSetup
                 btnSecurity.BackColor = Color.FromKnownColor(KnownColor.Control)
             End If
         End If
-        DB.Close()
 
     End Sub
 
