@@ -128,7 +128,7 @@ Public Class JobsTests
         SeedCard("S17F", "C17F", "20991231", "AC17")
         Exec("DELETE FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17'")
         Exec("INSERT INTO AntiPassback_ExcludeCard (AntiPassbackTag, CardNo) VALUES ('G17', 'C17E'), ('G17', 'C17F')")
-        Dim f As New frmGAPB.frmExcludeCard With {.DBPath = Server, .GrpTag = "G17", .User = "t17", .CtrlType = " WHERE (ControllerType < 'A%') ", .CStaff = "Staff"}
+        Dim f As New frmGAPB.frmExcludeCard With {.DBPath = Server, .GrpTag = "G17", .User = "t17", .CStaff = "Staff"}
         f.Show() : Pump()
         Ctl(Of RadioButton)(f, "rbtnSrchCardNo_Cards").Checked = True
         Ctl(Of TextBox)(f, "txtSrch_Cards").Text = "C17E"
