@@ -148,7 +148,6 @@ Public Class frmLogin
                 MsgBox("Unable to retrieve login info from database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmMain - userLoginTimer_Tick() : Failed to retrieve info from table SystemUserLogin < " & SQLQuery & ">")
             End If
-            .Close()
         End With
     End Sub
 
@@ -167,7 +166,6 @@ Public Class frmLogin
                 MsgBox("Unable to retrieve login info from database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmMain - userLoginTimer_Tick() : Failed to retrieve info from table SystemUserLogin < " & SQLQuery & ">")
             End If
-            .Close()
         End With
     End Sub
 

@@ -104,12 +104,10 @@ Partial Public Class frmMain
         If (SQL.ExecuteSQLQuery(Line, Result) = False) Then
             MsgBox("Unable to retrieve login info from database", MsgBoxStyle.Exclamation, FrmTitle)
             LOG.WriteErrLog(0, "frmMain - userLoginTimer_Tick() : Failed to retrieve info from table SystemUserLogin < " & Line & ">")
-            SQL.Close()
             ' A failed read shows a box and skips the check on every tick until the query
             ' succeeds.
             Exit Sub
         End If
-        SQL.Close()
 
         If (Result.Count > 0) Then
             For I = 0 To Result.Count - 1
@@ -138,7 +136,6 @@ Partial Public Class frmMain
         SQL1.DBServer = SQL.DBServer
         If (SQL1.ExecuteSQLQuery(Line, Result) = False) Then
             LOG.WriteErrLog(0, "frmMain - IsUnregisteredCardExists() : Failed to retrieve information from table Cards_Unregistered <" & Line & ">")
-            SQL1.Close()
             Return False
         End If
 
@@ -146,7 +143,6 @@ Partial Public Class frmMain
             Found = True
         End If
 
-        SQL1.Close()
         Return Found
     End Function
 
@@ -261,8 +257,6 @@ Partial Public Class frmMain
             End If
         Catch Ex As Exception
             LOG.WriteErrLog(0, "frmMain - CheckCardIsBlocked : " & Ex.Message)
-        Finally
-            SQL1.Close()
         End Try
         Return False
     End Function
@@ -293,8 +287,6 @@ Partial Public Class frmMain
         Catch Ex As Exception
             LOG.WriteErrLog(0, "frmMain - CheckDBVersion : " & Ex.Message)
             Return False
-        Finally
-            SQL1.Close()
         End Try
 
         Return True

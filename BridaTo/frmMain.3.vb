@@ -390,7 +390,6 @@ Partial Public Class frmMain
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmMain - GetPINStaffNo : " & ex.Message)
         Finally
-            rDB.Close()
         End Try
 
         Return mStaffNo
@@ -426,7 +425,6 @@ Partial Public Class frmMain
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmMain - GetPINStaffName : " & ex.Message)
         Finally
-            rDB.Close()
         End Try
 
         Return mStaffName
@@ -462,7 +460,6 @@ Partial Public Class frmMain
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmMain - GetPINStaffDept : " & ex.Message)
         Finally
-            rDB.Close()
         End Try
 
         Return mDept

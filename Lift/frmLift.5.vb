@@ -153,8 +153,6 @@ Partial Public Class frmLift
             Next
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLogging.LogID.CustErr, "frmLift - SendIndividualFloorRelease : " & ex.Message)
-        Finally
-            db.Close()
         End Try
     End Sub
 
