@@ -107,11 +107,9 @@ Partial Public Class frmLift
 
         Try
             ' Edit replaces the tag's settings: every row for the tag is deleted, then all rows
-            ' are inserted again. ClearLiftAccessibility returns no result, so the tag is looked
-            ' up again and the save stops if its rows could not be removed.
+            ' are inserted again. The save stops if the old rows could not be removed.
             If WhichFMode = "E" Then
-                ClearLiftAccessibility(txtLiftAcc_Tag.Text)
-                If IsLiftAccTagUsed(txtLiftAcc_Tag.Text) Then Exit Sub
+                If Not ClearLiftAccessibility(txtLiftAcc_Tag.Text) Then Exit Sub
             End If
             ' Each listed lift gets one row whose set number is that lift's "NoFloorZone" entry.
             ' If that entry is missing, an empty set number is inserted.
@@ -178,7 +176,10 @@ Partial Public Class frmLift
         End Try
     End Sub
 
-    Private Sub ClearLiftAccessibility(ByVal WhichLiftAccessibility As String)
+    ''' <summary>
+    ''' Returns False when the delete fails or throws.
+    ''' </summary>
+    Private Function ClearLiftAccessibility(ByVal WhichLiftAccessibility As String) As Boolean
         Dim sSQL As String
         Dim oDB As clsDatabase
 
@@ -192,13 +193,16 @@ Partial Public Class frmLift
             If Not oDB.ExecuteSQLCommand(sSQL) Then
                 MsgBox("Unable to remove all the previous lift accessibility <" & WhichLiftAccessibility & "> from the database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmFlrZone_SelectFlr - SaveLiftAccessibility : Failed to delete info from LiftAccessibility table <" & sSQL & ">")
+                Return False
             End If
+            Return True
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmLift - ClearLiftAccessibility : " & ex.Message)
+            Return False
         Finally
             oDB.Close()
         End Try
-    End Sub
+    End Function
 
     Private Function RetrieveLiftZoneSetNo(ByVal WhichLift As String, ByVal WhichLiftZone As String) As String
         Dim RetrieveDetail() As String
