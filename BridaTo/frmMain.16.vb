@@ -294,8 +294,6 @@ Partial Public Class frmMain
 
     Private Sub PerformDBUpdate()
         Dim p As New Process
-        Dim Output As String = ""
-        Dim ErrOutput As String = ""
 
         Try
             With p.StartInfo
@@ -308,12 +306,10 @@ Partial Public Class frmMain
             End With
 
             p.Start()
-            ' Both outputs are read to the end before WaitForExit, so the caller waits until setup
-            ' exits.
-            Dim ReadErr As Func(Of String) = AddressOf p.StandardError.ReadToEnd
-            Dim ErrRead As IAsyncResult = ReadErr.BeginInvoke(Nothing, Nothing)
-            Output = p.StandardOutput.ReadToEnd()
-            ErrOutput = ReadErr.EndInvoke(ErrRead)
+            ' Both outputs are drained and discarded (stderr in the background), so setup never
+            ' blocks on a full pipe, and the caller waits until setup exits.
+            p.BeginErrorReadLine()
+            p.StandardOutput.ReadToEnd()
             p.WaitForExit()
         Catch Ex As Exception
             LOG.WriteErrLog(0, "frmMain - PerformDBUpdate : " & Ex.Message)
