@@ -271,28 +271,16 @@ Partial Public Class frmMain
                     CardType.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(3))))
 
                     ' The LEFT OUTER JOIN on CP_Card leaves the Car columns DBNull for cards
-                    ' without a CP_Card row; CStr would throw on DBNull, so they are replaced with
-                    ' "" in the dataset first.
-                    If ds.Tables(0).Rows(i).Item(4) Is DBNull.Value Then
-                        ds.Tables(0).Rows(i).Item(4) = ""
-                    End If
-                    If ds.Tables(0).Rows(i).Item(5) Is DBNull.Value Then
-                        ds.Tables(0).Rows(i).Item(5) = ""
-                    End If
-                    If ds.Tables(0).Rows(i).Item(6) Is DBNull.Value Then
-                        ds.Tables(0).Rows(i).Item(6) = ""
-                    End If
+                    ' without a CP_Card row, and PhotoTag, DeptDesc and LiftAccTag may be DBNull
+                    ' too; CStr would throw on DBNull, so they are replaced with "" in the dataset
+                    ' first and the lists stay index-aligned.
+                    For c As Integer = 4 To 9
+                        If ds.Tables(0).Rows(i).Item(c) Is DBNull.Value Then ds.Tables(0).Rows(i).Item(c) = ""
+                    Next
 
                     Car1.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(4))))
                     Car2.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(5))))
                     Car3.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(6))))
-
-                    ' DBNull values in these columns are replaced with "" in the dataset first, so
-                    ' the lists stay index-aligned.
-                    For c As Integer = 7 To 9
-                        If ds.Tables(0).Rows(i).Item(c) Is DBNull.Value Then ds.Tables(0).Rows(i).Item(c) = ""
-                    Next
-
                     PhotoTag.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(7))))
                     DeptDesc.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(8))))
                     FlrAcc.Add(Trim(CStr(ds.Tables(0).Rows(i).Item(9))))
