@@ -430,6 +430,21 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Removes every control from the floor plan box, repeating the pass until none is left, and
+    ''' disposes each one except the form's own position marker, which ShowHere reuses. DoEvents
+    ''' lets queued window messages run between removals.
+    ''' </summary>
+    Private Sub ClearMapControls()
+        While picboxMain.Controls.Count > 0
+            For Each ctr As Control In picboxMain.Controls
+                picboxMain.Controls.Remove(ctr)
+                If ctr IsNot picboxMain_Here Then ctr.Dispose()
+                Application.DoEvents()
+            Next
+        End While
+    End Sub
+
     Private Sub LoadDeviceIcon()
         Dim SqlStmt As String = "SELECT * FROM FloorDeviceMap"
         Dim colQueryResult As New ArrayList()
@@ -457,16 +472,7 @@ Partial Public Class frmMain
                     Exit Sub
                 End If
 
-                ' Same repeated pass as in SetFlrPlanControl. DoEvents lets queued window messages
-                ' run between removals.
-                While picboxMain.Controls.Count > 0
-                    For Each ctr As Control In picboxMain.Controls
-                        picboxMain.Controls.Remove(ctr)
-                        ' Disposed, except the form's own position marker, which ShowHere reuses.
-                        If ctr IsNot picboxMain_Here Then ctr.Dispose()
-                        Application.DoEvents()
-                    Next
-                End While
+                ClearMapControls()
 
                 If colQueryResult.Count > 0 Then
                     For i As Integer = 0 To colQueryResult.Count - 1

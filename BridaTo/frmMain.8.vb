@@ -432,15 +432,7 @@ Partial Public Class frmMain
                 btnMain_Map_NewDoor.Enabled = False
                 CurrentFlrPlan = tvMain_Map.Nodes(0).Text.Trim
                 RetrieveFloorPlanMap(CurrentFlrPlan)
-                ' Removal is repeated until the floor plan box has no child controls left.
-                Do While picboxMain.Controls.Count > 0
-                    For Each ctr In picboxMain.Controls
-                        picboxMain.Controls.Remove(ctr)
-                        ' Disposed, except the form's own position marker, which ShowHere reuses.
-                        If ctr IsNot picboxMain_Here Then CType(ctr, Control).Dispose()
-                        Application.DoEvents()
-                    Next
-                Loop
+                ClearMapControls()
 
                 DisplayFloor()
                 RetrieveFloorMapInfo(CurrentFlrPlan)
