@@ -46,6 +46,14 @@ Friend Module MainKit
     Friend Function Call0(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return o.GetType().GetMethods(Flags).First(Function(m) m.Name = name AndAlso m.GetParameters().Length = args.Length).Invoke(o, args)
     End Function
+
+    ''' <summary>Runs the message loop until the condition holds or the seconds are over.</summary>
+    Friend Sub Pump(ByVal Until As Func(Of Boolean), ByVal Seconds As Integer)
+        Dim T = Now.AddSeconds(Seconds)
+        Do Until Until() OrElse Now > T
+            Application.DoEvents()
+        Loop
+    End Sub
 End Module
 
 ''' <summary>Login (044 frmLogin): password check, the one-session lock and the administrator's forced login.</summary>

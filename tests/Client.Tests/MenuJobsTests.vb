@@ -85,10 +85,7 @@ Public Class MenuJobsTests
         Try
             Using peer = ConnectToListener(main, listener)
                 Dim sock = Ctl(Of AxMSWinsockLib.AxWinsock)(main, "wsckClient")
-                Dim t0 = Now
-                Do Until sock.CtlState = MSWinsockLib.StateConstants.sckConnected OrElse (Now - t0).TotalSeconds > 5
-                    Application.DoEvents()
-                Loop
+                Pump(Function() sock.CtlState = MSWinsockLib.StateConstants.sckConnected, 5)
                 Call0(main, "tsmiMain_LiftSendDT_Click", Nothing, EventArgs.Empty)
                 peer.ReceiveTimeout = 5000
                 Dim got As New Text.StringBuilder, b(0) As Byte

@@ -96,10 +96,7 @@ Public Class MonitorTests
                 ' The server's "XCCKEY1234" + CR, cut by TCP after "XCCKEY12": each piece arrives on its own.
                 For Each piece In {"XCCKEY12", "34" & vbCr}
                     peer.GetStream().Write(Text.Encoding.ASCII.GetBytes(piece), 0, piece.Length)
-                    Dim t0 = Now
-                    Do Until (Now - t0).TotalSeconds > 1
-                        Application.DoEvents()
-                    Loop
+                    Pump(Function() False, 1)
                 Next
                 Assert.Equal({"XCCKEY1234"}, CType(GetField(main, "MsgFromServer"), Queue).Cast(Of String)())
             End Using

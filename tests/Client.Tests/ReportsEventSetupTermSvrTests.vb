@@ -226,14 +226,6 @@ Public Class ReportsEventSetupTermSvrTests
         main.UpdateTransactionList(CStr(CType(GetField(main, "MsgFromServer"), Queue).Dequeue()))
     End Sub
 
-    ''' <summary>Runs the message loop until the condition holds or the seconds are over.</summary>
-    Private Shared Sub Pump(ByVal Until As Func(Of Boolean), ByVal Seconds As Integer)
-        Dim T = Now.AddSeconds(Seconds)
-        Do Until Until() OrElse Now > T
-            Application.DoEvents()
-        Loop
-    End Sub
-
     <Fact>
     Public Sub TerminalServerAddedInItsDialogIsOfferedToANewReader()
         Dim main = NewMain()
