@@ -6,6 +6,13 @@ Public Class LiftTests
     Private Const MF As String = " WHERE (ControllerType < 'A%') "
     Private Const L As String = " (ControllerType = '04' OR ControllerType = '07' OR ControllerType = '0A') "
 
+    ''' <summary>Floor zones with all floors Monday to Friday and none on Saturday, Sunday and holidays.</summary>
+    Private Shared Sub AddFlrZone(ByVal ParamArray tags() As String)
+        For Each tag In tags
+            Exec("INSERT INTO FlrZone VALUES ('" & tag & "', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'NoFloors', 'NoFloors', 'NoFloors')")
+        Next
+    End Sub
+
     ' Floor release: floors 1 and 3 released on the lift reader (unit 7) save FloorRelease and hand
     ' "3,007SUI" + 64 floor flags to SendCmd, the client's QueueCommand.
     <Fact>
@@ -120,7 +127,7 @@ Public Class LiftTests
     Public Sub FloorZoneEditOpensCurrentRowsZone()
         Exec("DELETE FROM FlrZone WHERE FlrZoneTag LIKE 'Q43%'")
         Try
-            Exec("INSERT INTO FlrZone VALUES ('Q43Z1', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'NoFloors', 'NoFloors', 'NoFloors')")
+            AddFlrZone("Q43Z1")
             Dim opened As String = Nothing
             Using mb As New MsgBoxAnswerer(), dlg As New OnDialog(Of Lift.frmFloorZone_Info)(Sub(d) opened = d.FlrZoneTag),
                   frm As New Lift.frmFloorZone With {.DBPath = Server, .Lift = Rights, .User = "admin"}
@@ -147,9 +154,7 @@ Public Class LiftTests
         clean()
         Try
             AddReader("Q43L2", "8", "04")
-            For Each z In {"Q43Z1", "Q43Z2"}
-                Exec("INSERT INTO FlrZone VALUES ('" & z & "', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'NoFloors', 'NoFloors', 'NoFloors')")
-            Next
+            AddFlrZone("Q43Z1", "Q43Z2")
             Using mb As New MsgBoxAnswerer(DialogResult.Yes), sel As New Lift.frmLiftzoneSelect With {.DBPath = Server, .CurrentLiftTag = "Q43L2"}
                 sel.Show()
                 Dim clb = Ctl(Of CheckedListBox)(sel, "clbLiftzoneSelect")
@@ -214,9 +219,7 @@ Public Class LiftTests
         Dim clean = Sub() Exec("DELETE FROM FlrZone WHERE FlrZoneTag IN ('FZ_VisitorLV01', 'FZ_VisitorLV02', 'Q43Z1')")
         clean()
         Try
-            For Each z In {"FZ_VisitorLV01", "FZ_VisitorLV02", "Q43Z1"}
-                Exec("INSERT INTO FlrZone VALUES ('" & z & "', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'AllFloors', 'NoFloors', 'NoFloors', 'NoFloors')")
-            Next
+            AddFlrZone("FZ_VisitorLV01", "FZ_VisitorLV02", "Q43Z1")
             Using mb As New MsgBoxAnswerer(), sel As New Lift.frmLiftzoneSelect With {.DBPath = Server, .CurrentLiftTag = "Q43L2"}
                 sel.Liftzone.AddRange({"FZ_VisitorLV02", "Q43Z1"})
                 sel.Show()
