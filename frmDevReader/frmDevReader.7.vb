@@ -430,8 +430,6 @@ Partial Public Class frmDevReader
       End If
     Catch Exp As Exception
       LOG.WriteErrLog(0, "frmDevReader - InsertFlrAcc : " & Exp.Message)
-    Finally
-      FlrAcc_DB.Close()
     End Try
   End Sub
 
@@ -540,8 +538,6 @@ Partial Public Class frmDevReader
     Catch Exp As Exception
       LOG.WriteErrLog(0, "frmDevReader - DeleteCurrentAcc : " & Exp.Message)
       Return False
-    Finally
-      Reader_DB.Close()
     End Try
 
     Return True

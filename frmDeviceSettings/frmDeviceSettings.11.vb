@@ -420,8 +420,6 @@ Partial Public Class frmDeviceSettings
             Call AuditTrail("Send PIN Codes to doors", "PIN Code", "Upload PIN Code")
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDeviceSettings - PINSendPINCode : " & ex.Message)
-        Finally
-            DB.Close()
         End Try
     End Sub
 
@@ -482,8 +480,6 @@ Partial Public Class frmDeviceSettings
             Call AuditTrail("PIN codes removed from doors", "PIN Codes", "Remove PIN Codes")
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDeviceSettings - PINRemovePINCode : " & ex.Message)
-        Finally
-            DB.Close()
         End Try
     End Sub
 
@@ -546,7 +542,6 @@ Partial Public Class frmDeviceSettings
                 ret = RetrieveControllerTag(Param(0).Trim())
             End If
         End If
-        DB.Close()
 
         Return ret
     End Function

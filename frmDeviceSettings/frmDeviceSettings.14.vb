@@ -301,8 +301,6 @@ Partial Public Class frmDeviceSettings
         Catch ex As Exception
             WriteErrLog(ErrType.Err_, "fHoliday - IsHolDateUsed : " & ex.Message)
             Return True
-        Finally
-            db.Close()
         End Try
     End Function
     Private Function IsHolTagUsed(ByVal HolTag As String) As Boolean

@@ -77,8 +77,6 @@ Partial Public Class frmDeviceSettings
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ERROR_MSG, "frmDeviceSettings - SendPushButton : " + ex.Message)
-        Finally
-            db.Close()
         End Try
     End Sub
 

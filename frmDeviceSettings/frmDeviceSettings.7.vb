@@ -421,14 +421,12 @@ Partial Public Class frmDeviceSettings
         If Not oDB.ExecuteSQLQuery(sCmd, arrHolidaylist) Then
             MsgBox("Unable to retrieve holiday information from database", MsgBoxStyle.Exclamation, "MAIS Client")
             LOG.WriteErrLog(0, "frmDevSettings - HolidayExists : Failed to retrieve info from holiday table <" & sCmd & ">")
-            oDB.Close()
             Exit Function
         End If
 
         If arrHolidaylist.Count > 0 Then
             HolidayExists = True
         End If
-        oDB.Close()
     End Function
 
     ''' <summary>

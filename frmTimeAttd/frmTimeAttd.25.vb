@@ -401,12 +401,10 @@ Partial Public Class frmTimeAttd
 
         If Not (DBFn.ExecuteSQLQuery(SQLStr, dtarray)) Then
             MsgBox("Unable to get Remarks count", MsgBoxStyle.Exclamation)
-            DBFn.Close()
         Else
             ' No more inserts once the query returns more than 50 entries, so the list tops out at
             ' 51.
             If dtarray.Count > 50 Then
-                DBFn.Close()
                 Exit Sub
             End If
             ' Blank remarks are never stored. There is no check for an identical existing remark,
@@ -426,8 +424,6 @@ Partial Public Class frmTimeAttd
                 Finally
                     DBFn.Close()
                 End Try
-            Else
-                DBFn.Close()
             End If
         End If
     End Sub

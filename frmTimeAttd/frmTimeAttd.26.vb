@@ -329,8 +329,6 @@ Partial Public Class frmTimeAttd
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmTimeAttd-populateReaderTA : " & ex.Message)
-        Finally
-            dbRead.Close()
         End Try
 
     End Sub
@@ -369,8 +367,6 @@ Partial Public Class frmTimeAttd
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmTimeAttd - populateSelectedReaderTA : " & ex.Message)
-        Finally
-            dbRead.Close()
         End Try
 
     End Sub
@@ -412,8 +408,6 @@ Partial Public Class frmTimeAttd
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmTimeAttd - saveTimeAttd_Device : " & ex.Message)
             MsgBox("Unable to save TimeAttd_Device table.", MsgBoxStyle.Critical)
-        Finally
-            commandTranDB.Close()
         End Try
 
     End Sub
