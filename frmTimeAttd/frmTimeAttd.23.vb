@@ -165,17 +165,13 @@ Partial Public Class frmTimeAttd
                     ' The overtime window crosses midnight here. Convert.ToDateTime on a bare time
                     ' string puts every value on the same day, so a plain DateDiff cannot span
                     ' midnight.
-                    If TransWorkOut >= WorkOT1 Or TransWorkOut <= WorkOT2 Then
-                        If TransWorkOut >= WorkOT1 Then
-                            WorkOT = DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkOT1), Convert.ToDateTime(TransWorkOut)) / 60
-                        ElseIf TransWorkOut <= WorkOT2 Then
-                            ' Counts minutes up to 23:59, plus one to reach midnight, plus minutes
-                            ' after midnight. For a window starting at 22:00 and a clock-out of
-                            ' 01:30 that is 119 + 1 + 90 = 210 minutes, or 3.50 hours.
-                            WorkOT = Format((DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkOT1), Convert.ToDateTime("23:59")) + 1 + DateDiff(DateInterval.Minute, Convert.ToDateTime("0:00"), Convert.ToDateTime(TransWorkOut))) / 60, "0.00")
-                        Else
-                            WorkOT = Format((DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkOT1), Convert.ToDateTime("23:59")) + 1 + DateDiff(DateInterval.Minute, Convert.ToDateTime("0:00"), Convert.ToDateTime(WorkOT2))) / 60, "0.00")
-                        End If
+                    If TransWorkOut >= WorkOT1 Then
+                        WorkOT = DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkOT1), Convert.ToDateTime(TransWorkOut)) / 60
+                    ElseIf TransWorkOut <= WorkOT2 Then
+                        ' Counts minutes up to 23:59, plus one to reach midnight, plus minutes
+                        ' after midnight. For a window starting at 22:00 and a clock-out of
+                        ' 01:30 that is 119 + 1 + 90 = 210 minutes, or 3.50 hours.
+                        WorkOT = Format((DateDiff(DateInterval.Minute, Convert.ToDateTime(WorkOT1), Convert.ToDateTime("23:59")) + 1 + DateDiff(DateInterval.Minute, Convert.ToDateTime("0:00"), Convert.ToDateTime(TransWorkOut))) / 60, "0.00")
                     Else
                         WorkOT = 0
                     End If
