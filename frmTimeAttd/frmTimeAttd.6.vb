@@ -13,9 +13,10 @@ Partial Public Class frmTimeAttd
     ''' </summary>
     Private Sub MonTimeConditionChecking(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTA_WS_Mon_OTEnd.Leave, txtTA_WS_Mon_OTStart.Leave, txtTA_WS_Mon_WorkOut.Leave, txtTA_WS_Mon_LunchIn.Leave, txtTA_WS_Mon_LunchOut.Leave, txtTA_WS_Mon_WorkIn.Leave
         Try
-            ' "0000" means the time is not set. An unset box is never checked, and each comparison
-            ' below skips any other box that holds "0000".
-            If sender.Text <> "0000" Then
+            ' "0000" means the time is not set. An unset box is never checked, except an OT box,
+            ' which also clears its partner through the "0000" branches in the OT cases below. Each
+            ' comparison below skips any other box that holds "0000".
+            If sender.Text <> "0000" Or sender.Name = txtTA_WS_Mon_OTStart.Name Or sender.Name = txtTA_WS_Mon_OTEnd.Name Then
                 Dim NonEmpty As Boolean = MonToSun_Value_Checking(sender)
                 If NonEmpty = True Then
                     Select Case sender.Name
@@ -141,12 +142,6 @@ Partial Public Class frmTimeAttd
                             CheckScheduleChanges(sender, 1, 6)
                     End Select
                 End If
-            ElseIf sender.Name = txtTA_WS_Mon_OTStart.Name Then
-                txtTA_WS_Mon_OTEnd.Text = "0000"
-                CheckScheduleChanges(sender, 1, 5)
-            ElseIf sender.Name = txtTA_WS_Mon_OTEnd.Name Then
-                txtTA_WS_Mon_OTStart.Text = "0000"
-                CheckScheduleChanges(sender, 1, 6)
             End If
         Catch ex As Exception
             ' Any failure in this handler, including a failed CInt, is only logged under the form

@@ -27,9 +27,9 @@ Partial Public Class frmTimeAttd
         Try
 
             ' "0000" means the time is not set. A box left at "0000" is never checked, except that
-            ' an OT box left at "0000" also clears its partner, and a
-            ' neighbour at "0000" is skipped in every comparison below.
-            If sender.Text <> "0000" Then
+            ' an OT box left at "0000" also clears its partner through the "0000" branches in the
+            ' OT cases below, and a neighbour at "0000" is skipped in every comparison below.
+            If sender.Text <> "0000" Or sender.Name = txtTA_WS_Wed_OTStart.Name Or sender.Name = txtTA_WS_Wed_OTEnd.Name Then
 
                 ' Only continues when this returns True.
                 chk = MonToSun_Value_Checking(sender)       'CALLS THE VALUE CHECKING
@@ -225,16 +225,6 @@ Partial Public Class frmTimeAttd
                     End Select
 
                 End If
-
-            ElseIf sender.Name = txtTA_WS_Wed_OTStart.Name Then
-
-                txtTA_WS_Wed_OTEnd.Text = "0000"    'OT END INPUT
-                CheckScheduleChanges(sender, 3, 5)  'SCHEDULE CHANGES COMPARISON FUNCTION
-
-            ElseIf sender.Name = txtTA_WS_Wed_OTEnd.Name Then
-
-                txtTA_WS_Wed_OTStart.Text = "0000"
-                CheckScheduleChanges(sender, 3, 6)  'SCHEDULE CHANGES COMPARISON FUNCTION
 
             End If
 

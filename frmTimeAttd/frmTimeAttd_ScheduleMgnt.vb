@@ -9,9 +9,9 @@ Partial Public Class frmTimeAttd
     Private Sub ThuTimeConditionChecking(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTA_WS_Thu_WorkIn.Leave, txtTA_WS_Thu_LunchIn.Leave, txtTA_WS_Thu_LunchOut.Leave, txtTA_WS_Thu_WorkOut.Leave, txtTA_WS_Thu_OTStart.Leave, txtTA_WS_Thu_OTEnd.Leave
         Try
             ' "0000" marks an unset time. Leaving a field that holds it does nothing, except an OT
-            ' field, which also clears its partner, and in the checks below any field holding "0000"
-            ' is skipped.
-            If Not sender.Text = "0000" Then
+            ' field, which also clears its partner through the "0000" branches in the OT cases
+            ' below, and in the checks below any field holding "0000" is skipped.
+            If Not sender.Text = "0000" Or sender.Name = txtTA_WS_Thu_OTStart.Name Or sender.Name = txtTA_WS_Thu_OTEnd.Name Then
                 ' The order checks run only when MonToSun_Value_Checking returns True.
                 If MonToSun_Value_Checking(sender) = True Then
                     ' One handler serves all six fields, so the sender's Name picks which checks
@@ -113,12 +113,6 @@ Partial Public Class frmTimeAttd
                             CheckScheduleChanges(sender, 4, 6)
                     End Select
                 End If
-            ElseIf sender Is txtTA_WS_Thu_OTStart Then
-                txtTA_WS_Thu_OTEnd.Text = "0000"
-                CheckScheduleChanges(sender, 4, 5)
-            ElseIf sender Is txtTA_WS_Thu_OTEnd Then
-                txtTA_WS_Thu_OTStart.Text = "0000"
-                CheckScheduleChanges(sender, 4, 6)
             End If
         Catch ex As Exception
             ' Any failure in the checks, including CInt on non-numeric text, ends here and is only
