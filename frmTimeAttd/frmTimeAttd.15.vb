@@ -223,6 +223,7 @@ Partial Public Class frmTimeAttd
         Dim TempMonth As Object
         Dim TempYear As Object
         Dim MDay As String
+        Dim FailedMsg, AuditMsg, AuditAction As String
 
         Try
             StartDate = ""
@@ -242,23 +243,12 @@ Partial Public Class frmTimeAttd
 
                 ' The text is read as dd?MM?yyyy by position and rearranged to yyyyMMdd.
                 StartDate = Mid(txtTA_PAD_Date.Text, 7, 4) & Mid(txtTA_PAD_Date.Text, 4, 2) & Mid(txtTA_PAD_Date.Text, 1, 2)
+                EndDate = StartDate
                 ' One day plus the extra per-staff step makes 2 steps, and the two passes make 4.
                 pgbTA_PAD.Maximum = (StaffList.Count) * 4
-                ' CalculateWorkingHours clears the range's earlier records, so it runs before the
-                ' second pass.
-                If Not CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, StartDate) Then
-                    Throw New ApplicationException("Processing of daily attendance data did not complete")
-                End If
-
-                '//-- Added on 2011/12/29
-                '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
-                '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
-                If Not CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, StartDate) Then
-                    Throw New ApplicationException("Processing of daily attendance data did not complete")
-                End If
-
-                '//-- Added on 2013/01/03
-                AuditTrail("Process daily attendance data for <" & StartDate & ">", "Time Attendance", "Process Daily Data")
+                FailedMsg = "Processing of daily attendance data did not complete"
+                AuditMsg = "Process daily attendance data for <" & StartDate & ">"
+                AuditAction = "Process Daily Data"
 
             ElseIf rdoTA_PAD_Monthly.Checked = True Then
 
@@ -273,21 +263,9 @@ Partial Public Class frmTimeAttd
                 ' One step is counted per day plus one per staff, for each of the two passes. For
                 ' example, 10 staff in a 30-day month gives 10 * 31 * 2 = 620.
                 pgbTA_PAD.Maximum = (StaffList.Count) * (DateTime.DaysInMonth(CInt(TempYear), CInt(TempMonth)) + 1) * 2
-
-                '//=> For check in, half-day OT
-                If Not CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate) Then
-                    Throw New ApplicationException("Processing of monthly attendance data did not complete")
-                End If
-                '//-- End of modification on 2014/06/04
-                '//-- Added on 2011/12/29
-                '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
-                '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
-                If Not CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate) Then
-                    Throw New ApplicationException("Processing of monthly attendance data did not complete")
-                End If
-
-                '//-- Added on 2013/01/03
-                AuditTrail("Process monthly attendance data for <" & TempMonth & ">", "Time Attendance", "Process Monthly Data")
+                FailedMsg = "Processing of monthly attendance data did not complete"
+                AuditMsg = "Process monthly attendance data for <" & TempMonth & ">"
+                AuditAction = "Process Monthly Data"
             Else
 
                 MDay = DateDiff(DateInterval.Day, dtpTA_PAD_SDate.Value, dtpTA_PAD_EDate.Value)
@@ -297,22 +275,27 @@ Partial Public Class frmTimeAttd
                 ' per staff, for each of the two passes. A range from the 1st to the 10th gives
                 ' MDay = 9 and 11 steps per staff per pass.
                 pgbTA_PAD.Maximum = (StaffList.Count) * (MDay + 2) * 2
-
-                '//--- CheckInOut Only for AdjustTimeAttendance and Half-day OT Only
-                If Not CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate) Then
-                    Throw New ApplicationException("Processing of attendance data did not complete")
-                End If
-
-                '//-- Added on 2011/12/29
-                '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
-                '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
-                If Not CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate) Then
-                    Throw New ApplicationException("Processing of attendance data did not complete")
-                End If
-
-                '//-- Added on 2013/01/03
-                AuditTrail("Process attendance data from <" & StartDate & "> to <" & EndDate & ">", "Time Attendance", "Process Range Data")
+                FailedMsg = "Processing of attendance data did not complete"
+                AuditMsg = "Process attendance data from <" & StartDate & "> to <" & EndDate & ">"
+                AuditAction = "Process Range Data"
             End If
+
+            '//--- CheckInOut Only for AdjustTimeAttendance and Half-day OT Only
+            ' CalculateWorkingHours clears the range's earlier records, so it runs before the
+            ' second pass.
+            If Not CalculateWorkingHours(StaffList, WorkSchdSet, StartDate, EndDate) Then
+                Throw New ApplicationException(FailedMsg)
+            End If
+
+            '//-- Added on 2011/12/29
+            '//-- Objective: If no WorkIn and WorkOut, check Time Attendant Type Schedule. 
+            '//--             Get Reader time, compare and determine the type of WorkIn and WorkOut
+            If Not CalculateWorkingHours2(StaffList, WorkSchdSet, StartDate, EndDate) Then
+                Throw New ApplicationException(FailedMsg)
+            End If
+
+            '//-- Added on 2013/01/03
+            AuditTrail(AuditMsg, "Time Attendance", AuditAction)
 
             txtTA_PAD_BarMsg.Text = "Time attendance records process completed successfully!"
 
