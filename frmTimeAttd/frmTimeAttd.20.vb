@@ -376,11 +376,11 @@ Partial Public Class frmTimeAttd
             rptForm.TimeSheetReport(sSQL)
 
             rptForm.ShowDialog(Me)
-            rptForm.Dispose()
 
         Catch ex As Exception
-            If rptForm IsNot Nothing Then rptForm.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - TimeSheetReport : " & ex.Message)
+        Finally
+            If rptForm IsNot Nothing Then rptForm.Dispose()
         End Try
     End Sub
 
@@ -433,11 +433,11 @@ Partial Public Class frmTimeAttd
             rptForm.DailyReport(sSQL)
 
             rptForm.ShowDialog(Me)
-            rptForm.Dispose()
 
         Catch ex As Exception
-            If rptForm IsNot Nothing Then rptForm.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - DailyReport : " & ex.Message)
+        Finally
+            If rptForm IsNot Nothing Then rptForm.Dispose()
         End Try
     End Sub
 #End Region

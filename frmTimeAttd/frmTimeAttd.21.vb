@@ -100,18 +100,16 @@ Partial Public Class frmTimeAttd
             Report.CDepartment = CDepartment
             Report.CStaff = CStaff
 
-            Try
-                Report.MonthlyReport(SQLQuery, SelDays)
-                Report.ShowDialog(Me)
-            Finally
-                ' A form shown with ShowDialog is not disposed when it closes, so it is released here
-                ' once the modal viewer returns or loading fails.
-                Report.Dispose()
-            End Try
+            Report.MonthlyReport(SQLQuery, SelDays)
+            Report.ShowDialog(Me)
 
         Catch ex As Exception
             ' Errors are only logged here; nothing is shown to the user.
             LOG.WriteErrLog(0, "frmTimeAttd - MonthlyReport : " & ex.Message)
+        Finally
+            ' A form shown with ShowDialog is not disposed when it closes, so it is released here
+            ' once the modal viewer returns or loading fails.
+            If Report IsNot Nothing Then Report.Dispose()
         End Try
 
     End Sub
@@ -190,11 +188,11 @@ Partial Public Class frmTimeAttd
 
             Report.MonthlySumReport(SQLQuery, SelMonth, SelYear)
             Report.ShowDialog(Me)
-            Report.Dispose()
 
         Catch ex As Exception
-            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - MonthlySummReport : " & ex.Message)
+        Finally
+            If Report IsNot Nothing Then Report.Dispose()
         End Try
 
     End Sub
@@ -338,11 +336,11 @@ Partial Public Class frmTimeAttd
 
             Report.NewDailyAttdSummReport(SQLQuery)
             Report.ShowDialog(Me)
-            Report.Dispose()
 
         Catch ex As Exception
-            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - DailyReport : " & ex.Message)
+        Finally
+            If Report IsNot Nothing Then Report.Dispose()
         End Try
     End Sub
 
@@ -433,11 +431,11 @@ Partial Public Class frmTimeAttd
 
             Report.NewDailyAttdReport(SQLQuery)
             Report.ShowDialog(Me)
-            Report.Dispose()
 
         Catch ex As Exception
-            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - NewDailyWorkAttdReport : " & ex.Message)
+        Finally
+            If Report IsNot Nothing Then Report.Dispose()
         End Try
     End Sub
 
@@ -524,11 +522,11 @@ Partial Public Class frmTimeAttd
 
             Report.NewMonthlyAttdReport(SQLQuery, SelDays)
             Report.ShowDialog(Me)
-            Report.Dispose()
 
         Catch ex As Exception
-            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - NewMonthlyReport : " & ex.Message)
+        Finally
+            If Report IsNot Nothing Then Report.Dispose()
         End Try
 
     End Sub
@@ -619,11 +617,11 @@ Partial Public Class frmTimeAttd
             ' 31 for January.
             Report.CustReportWorkInWorkOut(SQLQuery, SelDays)
             Report.ShowDialog(Me)
-            Report.Dispose()
 
         Catch ex As Exception
-            If Report IsNot Nothing Then Report.Dispose()
             LOG.WriteErrLog(0, "frmTimeAttd - CustReportWorkInWorkOut : " & ex.Message)
+        Finally
+            If Report IsNot Nothing Then Report.Dispose()
         End Try
 
     End Sub
