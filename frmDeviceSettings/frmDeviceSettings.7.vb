@@ -223,7 +223,8 @@ Partial Public Class frmDeviceSettings
         If chkDevSet_Dev_CardPIN.Checked Then SendCardPIN()
         If chkDevSet_Dev_LAP.Checked Then SendAPBEnable()
         If chkDevSet_Dev_Event.Checked Then SendEvent()
-        ' Door timer sends both the timer and the door timezone.
+        ' Door timer sends both the timer and the door timezone; the door timezone box alone sends
+        ' only the door timezone.
         If chkDevSet_Dev_DoorTmr.Checked Then SendDoorTimer()
         If chkDevSet_Dev_DoorTmr.Checked Or chkDevSet_Dev_DoorTZ.Checked Then SendDoorTimezone()
         If chkDevSet_Dev_DoorOT.Checked Then SendDoorOpenTime()

@@ -273,18 +273,10 @@ Partial Public Class frmTimeAttd
                 ' six months on.
                 If DateDiff(range, Convert.ToDateTime(Date.Now.Month & "/1/" & Date.Now.Year, dateTimeFormates), Convert.ToDateTime(dtpTimeAttdEditor.Value.ToString("MM/d/yyyy"), dateTimeFormates)) > 6 Then
 
-                    Dim DteDate As Date = Date.Now
-                    Dim DteDate2 As Date
-                    Dim DteDate3 As Date
-
-                    DteDate2 = DteDate.Date
-
-                    DteDate3 = DteDate2.AddMonths(6)
-
                     ' Setting Value raises ValueChanged again and re-enters this handler. On that
                     ' pass the gap is exactly 6 months, not more than 6, so it does not reset
                     ' again.
-                    dtpTimeAttdEditor.Value = DteDate3
+                    dtpTimeAttdEditor.Value = Date.Today.AddMonths(6)
 
                 End If
 
