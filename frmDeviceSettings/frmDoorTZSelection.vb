@@ -12,8 +12,6 @@ Public Class frmDoorTZSelection
     Dim DoorTmrList(,) As String
     Dim DoorTZList(,) As String
     Dim TotalTZ As Integer
-    Dim TmrLoadFailed As Boolean
-    Dim TmrSaveFailed As Boolean
     ''' <summary>
     ''' DoorTag and DoorTZ must be filled by the caller before Load. DoorTZ lists the zones ticked
     ''' at start.
@@ -129,9 +127,10 @@ Public Class frmDoorTZSelection
 
     ''' <summary>
     ''' Adds the eight day and holiday timer tags of one zone to TmrList, skipping empty tags and
-    ''' ones already present. Only the first returned row is read.
+    ''' ones already present. Only the first returned row is read. Returns False when the zone's
+    ''' timers could not be read.
     ''' </summary>
-    Private Sub GetDoorTimer(ByVal TZTag As String)
+    Private Function GetDoorTimer(ByVal TZTag As String) As Boolean
         Dim cmd As String = "SELECT MonTmr, TueTmr, WedTmr, ThuTmr, FriTmr, SatTmr, SunTmr, HolTmr FROM Timezone " & _
                             "WHERE TZTag = '" & SqlText(TZTag) & "'"
         Dim arrTmrList As New ArrayList
@@ -142,8 +141,7 @@ Public Class frmDoorTZSelection
                 MsgBox("Unable to load timers", MsgBoxStyle.OkOnly, FrmTitle)
                 fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_SELECT, "frmDoorTZSelection - GetDoorTimer : " & _
                                         "Failed to retrieve info from Timezone table <" & cmd & ">")
-                TmrLoadFailed = True
-                Return
+                Return False
             End If
 
             If arrTmrList.Count > 0 Then
@@ -155,13 +153,14 @@ Public Class frmDoorTZSelection
                     Application.DoEvents()
                 Next
             End If
+            Return True
         Catch ex As Exception
             fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_SELECT, "frmDoorTZSelection - GetDoorTimer : " & ex.Message)
-            TmrLoadFailed = True
+            Return False
         Finally
             DbTmp.Close()
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Empties slots 03 to LimitTmrSetNo whose timer is no longer needed. Slots of timers still in
@@ -178,17 +177,18 @@ Public Class frmDoorTZSelection
     ''' <summary>
     ''' This uses the same slot rule as SaveDoorTZ, over slots 03 to LimitTmrSetNo. For example, if
     ''' slot 03 holds T1, slot 04 is empty, slot 05 holds T2 and TmrList is T2, T3, then T2 stays in
-    ''' 05 and T3 gets 04.
+    ''' 05 and T3 gets 04. Returns False when the old timers could not be cleared or a new one
+    ''' could not be saved.
     ''' </summary>
-    Private Sub SaveDoorTimer()
+    Private Function SaveDoorTimer() As Boolean
         Dim SetNo As Integer = LimitTmrSetNo
-        TmrSaveFailed = False
 
         Dim DbTmp As New clsDatabase
         DbTmp.DBServer = fParent.DBPath
 
         Try
-            If ClearDoorTimer() = True Then
+            Dim Cleared As Boolean = ClearDoorTimer()
+            If Cleared Then
                 CheckTmrChanges()
 
                 For a As Integer = 0 To TmrList.Count - 1
@@ -217,8 +217,7 @@ Public Class frmDoorTZSelection
                             MsgBox("Unable to save door timer", MsgBoxStyle.OkOnly, FrmTitle)
                             fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_INSERT, "frmDoorTZSelection - SaveDoorTimer : " & _
                                                     "Failed to insert info to ReaderTimer table <" & cmd & ">")
-                            TmrSaveFailed = True
-                            Exit Sub
+                            Return False
                         End If
 
                         ' Recording the slot keeps a later timer in this loop from taking the same
@@ -227,19 +226,18 @@ Public Class frmDoorTZSelection
                         SetNo = LimitTmrSetNo
                     End If
                 Next
-            Else
-                TmrSaveFailed = True
             End If
 
             TmrList.Clear()
+            Return Cleared
 
         Catch ex As Exception
             fParent.LOG.WriteErrLog(ErrorCode.ERROR_DBASE_FAILED_INSERT, "frmDoorTZSelection - SaveDoorTimer : " & ex.Message)
-            TmrSaveFailed = True
+            Return False
         Finally
             DbTmp.Close()
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Empties slots 03 to 30 whose zone is no longer ticked, so the save can reuse them.
@@ -315,8 +313,7 @@ Public Class frmDoorTZSelection
                 ' TmrList still holds what CheckDoorTimer gathered from every ticked item. The
                 ' GetDoorTimer calls above add nothing twice, because tags already present are
                 ' skipped. SaveDoorTimer clears the list when it finishes.
-                SaveDoorTimer()
-                If TmrSaveFailed Then Return False
+                If Not SaveDoorTimer() Then Return False
                 Application.DoEvents()
 
                 AuditTrail("Save Timezone for door <" & DoorTag & ">", "Timezone", "Modified Timezone")
@@ -645,11 +642,12 @@ Public Class frmDoorTZSelection
     Private Function CheckDoorTimer() As Boolean
         Try
             TmrList.Clear()
-            TmrLoadFailed = False
+            ' Every ticked zone is read even after one fails, and the save is then blocked.
+            Dim Loaded As Boolean = True
             For Each x As Integer In clbDoorTZSel_TZ.CheckedIndices
-                GetDoorTimer(clbDoorTZSel_TZ.Items(x).ToString)
+                If Not GetDoorTimer(clbDoorTZSel_TZ.Items(x).ToString) Then Loaded = False
             Next
-            If TmrLoadFailed Then Return False
+            If Not Loaded Then Return False
 
             CheckTmrChanges()
 
