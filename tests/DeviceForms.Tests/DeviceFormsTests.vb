@@ -63,16 +63,22 @@ Public Class DeviceFormsTests
         Return f
     End Function
 
+    ' 029 opened as "New" or "Edit", placed at (x, 50) on the Main floor plan.
+    Private Shared Function NewDevReader(sent As List(Of String), formType As String, x As Integer, ParamArray modules As String()) As frmDevReader.frmDevReader
+        Dim f As New frmDevReader.frmDevReader
+        f.ReaderTypeForm = formType : f.DBPath = Server : f.User = "q16user" : f.FlrPlanTag = "Main"
+        f.QueuePrioLow = "1" : f.QueuePrioMed = "3" : f.QueuePrioHigh = "5" : f.MaxReader = 99
+        f.QueryCtrlType_L = L : f.arrModule = New ArrayList(modules) : f.CurrentLoc = New Drawing.Point(x, 50)
+        f.SendCmd = Sub(s As String) sent.Add(s)
+        Return f
+    End Function
+
     <Fact>
     Public Sub NewLanTcpReaderIsSavedWithItsAddressAndTheServerToldToReload()
         Cleanup()
         Try
             Dim sent As New List(Of String)
-            Dim f As New frmDevReader.frmDevReader
-            f.ReaderTypeForm = "New" : f.DBPath = Server : f.User = "q16user" : f.FlrPlanTag = "Main"
-            f.QueuePrioLow = "1" : f.QueuePrioMed = "3" : f.QueuePrioHigh = "5" : f.MaxReader = 99
-            f.QueryCtrlType_L = L : f.arrModule = New ArrayList From {"Door"} : f.CurrentLoc = New Drawing.Point(40, 50)
-            f.SendCmd = Sub(s As String) sent.Add(s)
+            Dim f = NewDevReader(sent, "New", 40, "Door")
             Using mb As New MsgBoxAnswerer()
                 f.Show() : Application.DoEvents()
                 Ctl(Of TextBox)(f, "txtDevRdr_RdrTag").Text = "Q16R"
@@ -154,11 +160,7 @@ Public Class DeviceFormsTests
         Try
             Exec("INSERT INTO TerminalServer VALUES ('LAN/TCP 63', '127.0.0.16', '')")
             Dim sent As New List(Of String)
-            Dim f As New frmDevReader.frmDevReader
-            f.ReaderTypeForm = "New" : f.DBPath = Server : f.User = "q16user" : f.FlrPlanTag = "Main"
-            f.QueuePrioLow = "1" : f.QueuePrioMed = "3" : f.QueuePrioHigh = "5" : f.MaxReader = 99
-            f.QueryCtrlType_L = L : f.arrModule = New ArrayList From {"Door"} : f.CurrentLoc = New Drawing.Point(60, 50)
-            f.SendCmd = Sub(s As String) sent.Add(s)
+            Dim f = NewDevReader(sent, "New", 60, "Door")
             Using mb As New MsgBoxAnswerer()
                 f.Show() : Application.DoEvents()
                 Ctl(Of TextBox)(f, "txtDevRdr_RdrTag").Text = "Q16S"
@@ -189,12 +191,9 @@ Public Class DeviceFormsTests
             Exec("UPDATE Reader SET CommType = '1', TermSvrTag = '' WHERE ReaderTag = 'Q16D'",
                  "INSERT INTO LiftFlrZone VALUES ('Q16L', '01', 'AllFloorZone')", "INSERT INTO LiftFlrZone VALUES ('Q16L', '02', 'NoFloorZone')",
                  "INSERT INTO LiftFlrSelection VALUES ('Q16L', 'AllFloors', '01')", "INSERT INTO LiftFlrSelection VALUES ('Q16L', 'NoFloors', '02')")
-            Dim f As New frmDevReader.frmDevReader
-            f.ReaderTypeForm = "Edit" : f.ReaderTag = "Q16D" : f.DBPath = Server : f.User = "q16user" : f.FlrPlanTag = "Main"
-            f.QueuePrioLow = "1" : f.QueuePrioMed = "3" : f.QueuePrioHigh = "5" : f.MaxReader = 99
-            f.QueryCtrlType_L = L : f.arrModule = New ArrayList From {"Door", "Lift"} : f.CurrentLoc = New Drawing.Point(40, 50)
             Dim sent As New List(Of String)
-            f.SendCmd = Sub(s As String) sent.Add(s)
+            Dim f = NewDevReader(sent, "Edit", 40, "Door", "Lift")
+            f.ReaderTag = "Q16D"
             Using mb As New MsgBoxAnswerer()
                 f.Show() : Application.DoEvents()
                 Ctl(Of ComboBox)(f, "cboDevRdr_CtrlType").SelectedItem = "Lift"
@@ -222,21 +221,29 @@ Public Class DeviceFormsTests
         clb.SetItemChecked(clb.Items.IndexOf(item), True)
     End Sub
 
+    ' The Device Settings tab with the door Q16D and the given parameter boxes ticked, sent; the
+    ' commands that reached SendCmd.
+    Private Shared Function SendFromDevicesTab(ParamArray boxes As String()) As List(Of String)
+        Dim sent As New List(Of String)
+        Dim f = NewDevSettings(sent, 1)
+        Using mb As New MsgBoxAnswerer()
+            f.Show() : Application.DoEvents()
+            Tick(f, "clbDevSet_Dev_Rdr", "Q16D")
+            For Each box In boxes
+                Ctl(Of CheckBox)(f, box).Checked = True
+            Next
+            Ctl(Of Button)(f, "btnDevSet_Dev_Send").PerformClick()
+            Application.DoEvents()
+            f.Dispose()
+        End Using
+        Return sent
+    End Function
+
     <Fact>
     Public Sub BatchDeviceSettingsSendTheTickedParametersToTheTickedReader()
         MakeDoor()
         Try
-            Dim sent As New List(Of String)
-            Dim f = NewDevSettings(sent, 1)
-            Using mb As New MsgBoxAnswerer()
-                f.Show() : Application.DoEvents()
-                Tick(f, "clbDevSet_Dev_Rdr", "Q16D")
-                Ctl(Of CheckBox)(f, "chkDevSet_Dev_Date").Checked = True
-                Ctl(Of CheckBox)(f, "chkDevSet_Dev_Custcode").Checked = True
-                Ctl(Of Button)(f, "btnDevSet_Dev_Send").PerformClick()
-                Application.DoEvents()
-                f.Dispose()
-            End Using
+            Dim sent = SendFromDevicesTab("chkDevSet_Dev_Date", "chkDevSet_Dev_Custcode")
             Assert.Contains(sent, Function(s) s Like "3,062TDT#############")
             Assert.Contains(sent, Function(s) s.StartsWith("3,062SCC1"))
             Assert.All(sent, Sub(s) Assert.StartsWith("3,062", s))

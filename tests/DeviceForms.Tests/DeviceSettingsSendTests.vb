@@ -58,16 +58,7 @@ Partial Public Class DeviceFormsTests
         MakeDoor()
         Exec("INSERT INTO ReaderTimer VALUES ('01', 'Q16D', 'FreeAccTimer')", "INSERT INTO ReaderTimer VALUES ('02', 'Q16D', 'NoAccTimer')")
         Try
-            Dim sent As New List(Of String)
-            Dim f = NewDevSettings(sent, 1)
-            Using mb As New MsgBoxAnswerer()
-                f.Show() : Application.DoEvents()
-                Tick(f, "clbDevSet_Dev_Rdr", "Q16D")
-                Ctl(Of CheckBox)(f, "chkDevSet_Dev_DoorTZ").Checked = True
-                Ctl(Of Button)(f, "btnDevSet_Dev_Send").PerformClick()
-                Application.DoEvents()
-                f.Dispose()
-            End Using
+            Dim sent = SendFromDevicesTab("chkDevSet_Dev_DoorTZ")
             Assert.Contains("3,062TTN010101010101010101", sent)
             Assert.Contains("3,062TTN020202020202020202", sent)
         Finally
