@@ -46,14 +46,9 @@ Partial Public Class TimeAttdTests
     Public Sub ShortScheduleSetKeepsLaterSetsDays()
         Try
             Cleanup()
-            AddReader("Q37R1", "37", "01")
+            OneStaffOnSet9()
             Exec("DELETE FROM TimeAttd_WorkSchd WHERE WorkSchd_Set = '1' AND WorkSchd_Day = 'Holiday'",
-                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 0, WorkSchd_WorkIN = '0830', WorkSchd_LunchOUT = '1230', WorkSchd_LunchIN = '1330', WorkSchd_WorkOUT = '1800', WorkSchd_OTStart = '0000', WorkSchd_OTEnd = '0000' WHERE WorkSchd_Set = '9'",
-                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 1 WHERE WorkSchd_Set = '9' AND WorkSchd_Day = 'Tuesday'",
-                 "UPDATE TimeAttd_Schedule SET Type = 'FIX' WHERE WorkSchd_Set = '9'",
-                 "INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('Q37A', 'Q37 Alpha', '', '', '9')",
-                 "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, TmpCardNo) VALUES ('9937A', 'Q37A', '0000', '20240101', '20301231', '', 'STAFF', '')",
-                 "INSERT INTO TimeAttd_Device VALUES ('Q37R1')")
+                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 1 WHERE WorkSchd_Set = '9' AND WorkSchd_Day = 'Tuesday'")
             Swipe("Q37A", "20240304", "0830", "01") : Swipe("Q37A", "20240304", "1800", "02")
             ProcessMarch4To(4)
             Assert.Equal({"20240304,0830,1800,8.5,0,0,Valid"}, Daily("Q37A"))

@@ -30,14 +30,9 @@ Public Class TimeAttdTests
     <Fact>
     Public Sub ProcessRangeComputesDailyAndMonthly()
         Try
-            AddReader("Q37R1", "37", "01")
             Exec("DELETE FROM Personnel WHERE StaffNo LIKE 'Q37%'", "DELETE FROM Cards WHERE CardNo LIKE '9937%'",
-                 "DELETE FROM TransRecord WHERE TransUser LIKE 'Q37%'", "DELETE FROM TimeAttd_Device WHERE DeviceTag = 'Q37R1'",
-                 "UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 0, WorkSchd_WorkIN = '0830', WorkSchd_LunchOUT = '1230', WorkSchd_LunchIN = '1330', WorkSchd_WorkOUT = '1800', WorkSchd_OTStart = '0000', WorkSchd_OTEnd = '0000' WHERE WorkSchd_Set = '9'",
-                 "UPDATE TimeAttd_Schedule SET Type = 'FIX' WHERE WorkSchd_Set = '9'",
-                 "INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('Q37A', 'Q37 Alpha', '', '', '9')",
-                 "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, TmpCardNo) VALUES ('9937A', 'Q37A', '0000', '20240101', '20301231', '', 'STAFF', '')",
-                 "INSERT INTO TimeAttd_Device VALUES ('Q37R1')")
+                 "DELETE FROM TransRecord WHERE TransUser LIKE 'Q37%'", "DELETE FROM TimeAttd_Device WHERE DeviceTag = 'Q37R1'")
+            OneStaffOnSet9()
             Swipe("Q37A", "20240304", "0825", "01") : Swipe("Q37A", "20240304", "1800", "02")
             Swipe("Q37A", "20240305", "0845", "01") : Swipe("Q37A", "20240305", "1730", "02")
             ProcessMarch4To(6)
@@ -54,6 +49,18 @@ Public Class TimeAttdTests
                  "DELETE FROM New_TimeAttd_DailyWork WHERE StaffNo LIKE 'Q37%'")
         End Try
     End Sub
+
+    ' Staff Q37A (card 9937A) on fixed set 9, 0830-1230 and 1330-1800 with no OT window, and the
+    ' attendance reader Q37R1.
+    Private Shared Sub OneStaffOnSet9()
+        AddReader("Q37R1", "37", "01")
+        Exec("UPDATE TimeAttd_WorkSchd SET WorkSchd_Type = 0, WorkSchd_WorkIN = '0830', WorkSchd_LunchOUT = '1230', WorkSchd_LunchIN = '1330', WorkSchd_WorkOUT = '1800', WorkSchd_OTStart = '0000', WorkSchd_OTEnd = '0000' WHERE WorkSchd_Set = '9'",
+             "UPDATE TimeAttd_Schedule SET Type = 'FIX' WHERE WorkSchd_Set = '9'",
+             "INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES ('Q37A', 'Q37 Alpha', '', '', '9')",
+             "INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, CardType, TmpCardNo) VALUES ('9937A', 'Q37A', '0000', '20240101', '20301231', '', 'STAFF', '')",
+             "INSERT INTO TimeAttd_Device VALUES ('Q37R1')")
+    End Sub
+
     ' Two staff over Monday 4 and Tuesday 5 March 2024: Q37B on fixed set 9 (0830-1230,
     ' 1330-1800, OT window 1830-2030), Q37C on flexible set 7 (8 h from 0900, 15 min late grace,
     ' 60 min break, OT from 30 min after the day's end for at most 120 min). Processed through
