@@ -340,8 +340,6 @@ Public Class frmDelCards
                     ' refreshed.
                     If Not DB.ExecuteSQLCommand(sql) Then
                         MsgBox("Unable to delete cards from database", MsgBoxStyle.Critical, FrmTitle)
-                        Panel2.Visible = False
-                        dgvRmvCards_Info.Enabled = True
                         Exit Sub
                     End If
 
@@ -367,12 +365,7 @@ Public Class frmDelCards
 
                 Next
 
-                ' An Exclamation box has only an OK button, so this branch always runs once the
-                ' user closes it.
-                If MsgBox("Delete successful", MsgBoxStyle.Exclamation, "") = MsgBoxResult.Ok Then
-                    Panel2.Visible = False
-                    dgvRmvCards_Info.Enabled = True
-                End If
+                MsgBox("Delete successful", MsgBoxStyle.Exclamation, "")
 
                 ' Me.Owner is cast to frmCards, so the form has to be shown with such an owner.
                 ' Otherwise the refresh throws and the exception is only logged.
@@ -385,11 +378,12 @@ Public Class frmDelCards
 
             LOG.WriteErrLog(0, "frmCards - DeleteCardInformation : " & ex.Message)
             MsgBox("Unable to complete card deletion: " & ex.Message, MsgBoxStyle.Critical, FrmTitle)
-            Panel2.Visible = False
-            dgvRmvCards_Info.Enabled = True
 
         Finally
 
+            ' However the batch ends, the progress panel is hidden and the grid given back.
+            Panel2.Visible = False
+            dgvRmvCards_Info.Enabled = True
             DB.Close()
 
         End Try
@@ -1744,8 +1738,8 @@ Public Class frmDelCards
                     Panel2.BringToFront()
                     Panel2.Visible = True
                     dgvActualCards_Info.ClearSelection()
-                    ' The lower grid is disabled while the batch runs and re-enabled by
-                    ' DeleteInformation after its closing message.
+                    ' The lower grid is disabled while the batch runs; DeleteInformation's Finally
+                    ' re-enables it and hides Panel2, however the batch ends.
                     dgvRmvCards_Info.Enabled = False
                     DeleteInformation()
                     BtnDelCards.Enabled = True
