@@ -118,7 +118,6 @@ Partial Public Class frmReportViewer
             LOG.WriteErrLog(clsDB.enuErrType.Generalization, "frmReportViewer - PersonnelReport : " & myerror.Message)
         Finally
             DBCon.Close()
-            frmSort.Dispose()
         End Try
     End Sub
 
