@@ -26,8 +26,6 @@ Public Class frmRptActSort
     Dim TransRcd_Std As String
     Dim TransRcd_Plus As String
 
-    Dim DeptTagList As ArrayList
-
     Public Sub New()
 
         SQL = New clsDB.clsDatabase
@@ -636,14 +634,10 @@ Public Class frmRptActSort
             End If
 
             If RecordSet.Count > 0 Then
-                ' DeptTagList is only created when rows come back.
-                DeptTagList = New ArrayList
-
                 For i = 0 To RecordSet.Count - 1
                     Dim ReturnArray() As String
                     ReturnArray = Split(RecordSet.Item(i), "|")
 
-                    DeptTagList.Add(ReturnArray(0))
                     arrDepartment.Add(ReturnArray(1))
                 Next
 

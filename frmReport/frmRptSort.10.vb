@@ -13,9 +13,8 @@ Partial Public Class frmRptSort
 
 #Region "AdvanceProxyByCard Sort Query"
     ''' <summary>
-    ''' Fills both department combos with descriptions. It stores each tag in aDept at the same
-    ''' index as its description. aDept must already exist
-    ''' before this runs.
+    ''' Fills both department combos with descriptions, ordered by DeptDesc. CreateAPBTrans
+    ''' filters on the descriptions shown, so no tags are kept.
     ''' </summary>
     Private Sub PopulateAPBDept()
         Dim db As New clsDB.clsDatabase
@@ -31,9 +30,6 @@ Partial Public Class frmRptSort
             oList = New System.Collections.ArrayList
             cbbAPB_sDept.Items.Clear()
             cbbAPB_eDept.Items.Clear()
-            ' aDept is cleared together with the combos so that its indexes stay aligned with the
-            ' items.
-            aDept.Clear()
             If Not db.ExecuteSQLQuery(sSQLCmd, oList) Then
                 MsgBox("Unable to retrieve department data from the database", MsgBoxStyle.Exclamation, "MAIS - Report Sort")
                 LOG.WriteErrLog(0, "frmRptSort - PopulateAPBDept : Failed to retrieve info from Department table <" & sSQLCmd & ">")
@@ -46,7 +42,6 @@ Partial Public Class frmRptSort
                     ' 1 is the description, so the SELECT column order matters.
                     aData = Split(oList.Item(i), "|")
                     aDeptTag(i) = Trim(aData(1))
-                    aDept.Add(aData(0))
                 Next
                 cbbAPB_sDept.Items.AddRange(aDeptTag)
                 cbbAPB_eDept.Items.AddRange(aDeptTag)
@@ -66,7 +61,8 @@ Partial Public Class frmRptSort
     End Sub
 
     ''' <summary>
-    ''' Same pattern as PopulateAPBDept. aPost holds the PostTag for each position combo index.
+    ''' Fills the position combos as PopulateAPBDept fills the department ones, and also keeps
+    ''' aPost holding the PostTag for each combo index, since CreateAPBTrans filters on tags.
     ''' </summary>
     Private Sub PopulateAPBPost()
         Dim db As New clsDB.clsDatabase
