@@ -641,8 +641,6 @@ Partial Public Class frmRptSort
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ActLog.EventType.gErr, "frmRptSort - GetStaffNo : " & ex.Message)
-        Finally
-            SQL.Close()
         End Try
 
     End Sub

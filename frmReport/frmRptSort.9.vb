@@ -52,8 +52,6 @@ Partial Public Class frmRptSort
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLevel.Value, "frmRptSort - PopulateDevInfo : " & ex.Message)
-        Finally
-            objDB.Close()
         End Try
 
 
@@ -195,8 +193,6 @@ Partial Public Class frmRptSort
             End If
         Catch ex As Exception
             LOG.WriteErrLog(ErrorLevel.Value, "frmRptSort - PopulateCtrlType : " & ex.Message)
-        Finally
-            objDB.Close()
         End Try
     End Sub
 
