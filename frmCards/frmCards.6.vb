@@ -305,12 +305,13 @@ Partial Public Class frmCards
             End If
 
             Dim sChkSQL As String
+            Dim PhotoTag As String = "Photo_" & Trim(txtPersonnel_StfNo.Text)
 
-            sChkSQL = "SELECT PhotoTag FROM Photo WHERE PhotoTag = 'Photo_" & SqlText(Trim(txtPersonnel_StfNo.Text)) & "'"
+            sChkSQL = "SELECT PhotoTag FROM Photo WHERE PhotoTag = '" & SqlText(PhotoTag) & "'"
             Dim sarrTemp As New ArrayList
             UpdateDB.ExecuteSQLQuery(sChkSQL, sarrTemp)
             If sarrTemp.Count > 0 Then
-                sSQL = "DELETE FROM Photo WHERE PhotoTag = '" & "Photo_" & SqlText(Trim(txtPersonnel_StfNo.Text)) & "'"
+                sSQL = "DELETE FROM Photo WHERE PhotoTag = '" & SqlText(PhotoTag) & "'"
                 UpdateDB.ExecuteSQLCommand(sSQL)
             End If
 
@@ -327,7 +328,7 @@ Partial Public Class frmCards
             picArray = memStream.GetBuffer()
             memStream.Close()
 
-            If UpdateDB.SavePhotoToDB(sSQL, "Photo_" & Trim(txtPersonnel_StfNo.Text), picArray) = False Then
+            If UpdateDB.SavePhotoToDB(sSQL, PhotoTag, picArray) = False Then
                 MsgBox("Unable to save personnel photo into database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(0, "frmCards - SavePersonnelPhoto : Failed to insert info to Photo table <" & sSQL & ">")
             End If
