@@ -349,7 +349,6 @@ Partial Public Class frmCards
     ''' </summary>
     Private Function CheckDoorAccess() As Boolean
         Dim dbCon As New clsDatabase
-        Dim ReturnValue As Boolean = False
         Dim str As String = "SELECT * FROM Accessibility"
         Dim rs As New ArrayList
 
@@ -359,21 +358,14 @@ Partial Public Class frmCards
                 LOG.WriteErrLog(ErrLevel.Errs, "Cards - CheckDoorAccess: Unable to query door accessibility")
                 MsgBox("Unable to query Door Accessibility from database", MsgBoxStyle.Exclamation, "MAIS - Cards")
 
-                ReturnValue = False
-                Return ReturnValue
+                Return False
             End If
 
-            If rs.Count <= 0 Then
-                ReturnValue = False
-            Else
-                ReturnValue = True
-            End If
-
-            Return ReturnValue
+            Return rs.Count > 0
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrLevel.Errs, "frmCards - CheckDoorAccess : " & ex.Message)
-            Return ReturnValue
+            Return False
         Finally
             dbCon.Close()
         End Try
