@@ -73,8 +73,9 @@ Partial Public Class frmReportViewer
                                     StaffRaw = Trim(.Rows(r).Item(i))
                                     ' IndexOf returns the first match, so with duplicate staff
                                     ' numbers the first name loaded wins.
-                                    If Array.IndexOf(StaffNo, Trim(.Rows(r).Item(i))) >= 0 Then
-                                        .Rows(r).Item(i) = Name(Array.IndexOf(StaffNo, Trim(.Rows(r).Item(i))))
+                                    Dim StaffIndex As Integer = Array.IndexOf(StaffNo, StaffRaw)
+                                    If StaffIndex >= 0 Then
+                                        .Rows(r).Item(i) = Name(StaffIndex)
                                     Else
                                         .Rows(r).Item(i) = ""
                                     End If
