@@ -49,9 +49,7 @@ Public Class CardsJobsTests
     Private Shared Sub MakeSite()
         Cleanup()
         CardsTests.MakeDoor()
-        Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
-             "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
-             "VALUES ('T14E', '142', '02', '0', '05', '00', '0', '00', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '3', 'LAN/TCP 14', '0', '00', '00')")
+        CardsTests.AddReader("T14E", "142", "02")
         Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('T14ACC2', 'T14E', '03')")
         Exec("INSERT INTO ReaderTimezone (ReaderTag, SetNo, TZTag) VALUES ('T14E', '03', 'T14TZ')")
         Exec("INSERT INTO Department (DeptTag, DeptDesc) VALUES ('T14DA', 'T14 Dept A')")
@@ -549,9 +547,7 @@ Public Class CardsJobsTests
     Public Sub Upload030_LiftCardOnItsExpiryDayKeepsItsSet()
         MakeSite()
         Try
-            Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
-                 "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
-                 "VALUES ('T14L', '143', '04', '0', '05', '00', '0', '00', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '3', 'LAN/TCP 14', '0', '00', '00')")
+            CardsTests.AddReader("T14L", "143", "04")
             Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('T14ACC', 'T14L', '03')")
             Exec("INSERT INTO ReaderTimezone (ReaderTag, SetNo, TZTag) VALUES ('T14L', '03', 'T14TZ')")
             Exec("INSERT INTO LiftAccessibility (LiftAccTag, LiftTag, LiftZoneSetNo, Description) VALUES ('T14LA', 'T14L', '5', '')")

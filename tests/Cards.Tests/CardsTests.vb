@@ -28,12 +28,18 @@ Public Class CardsTests
         Return DirectCast(f.Controls.Find(name, True)(0), T)
     End Function
 
+    ' A reader row with the given tag, unit number and controller type; every other column
+    ' holds the same fixed value for each reader.
+    Friend Shared Sub AddReader(tag As String, unit As String, ctrlType As String)
+        Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
+             "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
+             "VALUES ('" & tag & "', '" & unit & "', '" & ctrlType & "', '0', '05', '00', '0', '00', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '3', 'LAN/TCP 14', '0', '00', '00')")
+    End Sub
+
     ' One door reader (unit 141) in access group T14ACC, set 03.
     Friend Shared Sub MakeDoor()
         Cleanup()
-        Exec("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, " &
-             "CardDatabase, CardPIN, DoorSensor, EventType, EventDuration, KeypadType, FloorPlan, DoorOpenTime, CommType, TermSvrTag, SecurityStatus, EnPBTZ, UnPBTZ) " &
-             "VALUES ('T14D', '141', '02', '0', '05', '00', '0', '00', '0', '0', '1', '0', '0', '0', '00', '0', 'Main', '10', '3', 'LAN/TCP 14', '0', '00', '00')")
+        AddReader("T14D", "141", "02")
         Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('T14ACC', 'T14D', '03')")
         Exec("INSERT INTO ReaderTimezone (ReaderTag, SetNo, TZTag) VALUES ('T14D', '03', 'T14TZ')")
     End Sub
