@@ -333,8 +333,6 @@ Public Class frmTimerInfo
     Private Sub txtTmrDetail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTmrDetail_Int1St.KeyPress, txtTmrDetail_Int1Ed.KeyPress, _
                     txtTmrDetail_Int2St.KeyPress, txtTmrDetail_Int2Ed.KeyPress
 
-        Dim bAllowed As Char = e.KeyChar
-
         'Only allow numeric or control keys to be entered in the textbox
         If IsNumeric(e.KeyChar) Then
             e.Handled = False
@@ -344,8 +342,6 @@ Public Class frmTimerInfo
     End Sub
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTmrDetail_Tag.KeyPress
-
-        Dim bAllowed As Char = e.KeyChar
 
         'Do not allow illegal characters
         If e.KeyChar = "|" Or e.KeyChar = "'" Or e.KeyChar = "*" Then
