@@ -85,7 +85,7 @@ Public Class frmTimerInfo
             ' error message.
             If Not mSql.ExecuteSQLQuery(sSql, ArLst) Then
                 MsgBox("Unable to retrieve timer information from database", MsgBoxStyle.Exclamation, FrmTitle)
-                mLog.WriteErrLog(0, "frmTimerInfo - CheckTimerTag : Failed to retrieve info from Timer table <" & sSql & ">")
+                mLog.WriteErrLog(ErrorLog, "frmTimerInfo - CheckTimerTag : Failed to retrieve info from Timer table <" & sSql & ">")
                 Return False
             End If
 
@@ -94,7 +94,7 @@ Public Class frmTimerInfo
             Return bReturn
 
         Catch ex As Exception
-            mLog.WriteErrLog(0, "frmTimerInfo - CheckTimerTag : " & ex.Message)
+            mLog.WriteErrLog(ErrorLog, "frmTimerInfo - CheckTimerTag : " & ex.Message)
         Finally
             ' Closed in Finally so the connection is released on success, failure or exception. On
             ' an exception the function returns False.
@@ -120,11 +120,11 @@ Public Class frmTimerInfo
             'Insert statement
             If Not sql.ExecuteSQLCommand(sSQL) Then
                 MsgBox("Unable to insert data into Audit Trail", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & sSQL & ">")
+                LOG.WriteErrLog(ErrorLog, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & sSQL & ">")
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmMain - AuditTrail : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "frmMain - AuditTrail : " & ex.Message)
         Finally
             sql.Close()
         End Try
@@ -156,11 +156,11 @@ Public Class frmTimerInfo
             If Not mSql.ExecuteSQLCommand(sSql) Then
                 If WhichMode = 0 Then
                     MsgBox("Unable to add new timer to the database", MsgBoxStyle.Exclamation, FrmTitle)
-                    mLog.WriteErrLog(0, "frmTimerInfo - CheckTimerTag : Failed to insert info to Timer table <" & sSql & ">")
+                    mLog.WriteErrLog(ErrorLog, "frmTimerInfo - CheckTimerTag : Failed to insert info to Timer table <" & sSql & ">")
                     Return False
                 End If
                 MsgBox("Unable to update timer to the database", MsgBoxStyle.Exclamation, FrmTitle)
-                mLog.WriteErrLog(0, "frmTimerInfo - CheckTimerTag : Failed to update info to Timer table <" & sSql & ">")
+                mLog.WriteErrLog(ErrorLog, "frmTimerInfo - CheckTimerTag : Failed to update info to Timer table <" & sSql & ">")
                 Return False
             Else
                 If WhichMode = 0 Then
@@ -178,7 +178,7 @@ Public Class frmTimerInfo
             Return True
 
         Catch ex As Exception
-            mLog.WriteErrLog(0, "frmTimerInfo - SaveTimerInfo : " & ex.Message)
+            mLog.WriteErrLog(ErrorLog, "frmTimerInfo - SaveTimerInfo : " & ex.Message)
         Finally
             mSql.Close()
         End Try
