@@ -665,13 +665,10 @@ Public Class frmTimer
     End Sub
 
     Private Sub tsbtnTmr_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnTmr_Cancel.Click
-        Dim Form_Result As MsgBoxResult
-
         ' The user is only asked when something was typed since New or Edit began; answering Yes
         ' discards it.
         If Changes = True Then
-            Form_Result = MsgBox("Changes has made, do you want continue?", MsgBoxStyle.YesNo)
-            If Form_Result = MsgBoxResult.No Then Exit Sub
+            If MsgBox("Changes has made, do you want continue?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         End If
 
         ' Reloading restores the stored values in the detail fields, replacing unsaved input.
