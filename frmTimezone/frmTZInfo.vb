@@ -682,8 +682,6 @@ Public Class frmTZInfo
     End Sub
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTZInfo_Tag.KeyPress
-        Dim c As Char = e.KeyChar
-
         ' "|" would break the field splitting when the tag is read back, and "'" is the SQL
         ' literal delimiter. Only typed characters pass through this handler.
         If e.KeyChar = "|" Or e.KeyChar = "'" Or e.KeyChar = "*" Then
@@ -818,7 +816,6 @@ Public Class frmTZInfo
                 ' This sets LimitTmrSetNo, which sizes the array in GetPreviousDoorTmr and bounds
                 ' every slot loop.
                 LimitSetNo(DoorTagList(index))
-                Dim LimitTmpNo As Integer = LimitTmrSetNo
                 GetAllDoorTimer(DoorTagList(index))
 
                 GetPreviousDoorTmr(DoorTagList(index))
