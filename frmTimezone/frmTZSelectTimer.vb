@@ -45,7 +45,7 @@ Public Class frmTZSelectTimer
         Try
             If db.ExecuteSQLTable(StrSQL, ds) = False Then
                 MsgBox("Unable to retrieve timer information from database", MsgBoxStyle.Exclamation, FrmTitle)
-                LOG.WriteErrLog(0, "frmTZSelectTimer - PopulateData : Failed to retrieve info from Timer table <" & StrSQL & ">")
+                LOG.WriteErrLog(errLev.vError, "frmTZSelectTimer - PopulateData : Failed to retrieve info from Timer table <" & StrSQL & ">")
                 Exit Sub
             End If
 
@@ -75,7 +75,7 @@ Public Class frmTZSelectTimer
             End If
         Catch ex As Exception
             ' Errors here are only logged, so the user sees an empty grid with no message.
-            LOG.WriteErrLog(0, "frmTZSelectTimer - PopulateData : " & ex.Message)
+            LOG.WriteErrLog(errLev.vError, "frmTZSelectTimer - PopulateData : " & ex.Message)
         Finally
             ' Runs on every path, including the early exits and after a caught error.
             db.Close()
@@ -226,7 +226,7 @@ Public Class frmTZSelectTimer
             Call ChangeFormView_PerDay(CurrentSelectedDay)
             Me.Text = MyTitle
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmTZSelectTimer - tsbtnTmrSel_Next_Click : " & ex.Message)
+            LOG.WriteErrLog(errLev.vError, "frmTZSelectTimer - tsbtnTmrSel_Next_Click : " & ex.Message)
         End Try
     End Sub
 
@@ -261,7 +261,7 @@ Public Class frmTZSelectTimer
             Call ChangeFormView_PerDay(CurrentSelectedDay)
             Me.Text = MyTitle
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmTZSelectTimer - tsbtnTmrSel_Prev_Click : " & ex.Message)
+            LOG.WriteErrLog(errLev.vError, "frmTZSelectTimer - tsbtnTmrSel_Prev_Click : " & ex.Message)
         End Try
     End Sub
 
@@ -296,7 +296,7 @@ Public Class frmTZSelectTimer
             If CurrentSelectedDay <> 8 Then tsbtnTmrSel_Next.PerformClick()
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmTZSelectTimer - LoadSelection : " & ex.Message)
+            LOG.WriteErrLog(errLev.vError, "frmTZSelectTimer - LoadSelection : " & ex.Message)
         End Try
     End Sub
 
@@ -332,7 +332,7 @@ Public Class frmTZSelectTimer
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmTZSelectTimer - tsbtnTmrSel_OK_Click : " & ex.Message)
+            LOG.WriteErrLog(errLev.vError, "frmTZSelectTimer - tsbtnTmrSel_OK_Click : " & ex.Message)
         End Try
     End Sub
 
