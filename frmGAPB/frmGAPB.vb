@@ -640,8 +640,6 @@ Public Class frmGAPB
     '*********** Block the field separator in the group name
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGAPB_Name.KeyPress
 
-        Dim KeyAscii As Char = e.KeyChar
-
         ' Query results are split on "|", so a name containing it would be cut short when the tree
         ' is loaded.
         If CStr(e.KeyChar) = "|" Then
