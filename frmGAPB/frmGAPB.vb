@@ -716,8 +716,7 @@ Public Class frmGAPB
             If (tvGAPB.SelectedNode.Equals(tvGAPB.Nodes(0))) Then
                 MsgBox("Group title cannot be deleted", MsgBoxStyle.OkOnly, FrmTitle)
             Else
-                Dim res As MsgBoxResult = MsgBox("Are you sure you want to delete, continue?", MsgBoxStyle.YesNo, FrmTitle)
-                If res = MsgBoxResult.Yes Then
+                If MsgBox("Are you sure you want to delete, continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.Yes Then
                     ' Both deletes use the selected node's text, so they must run before
                     ' LoadTV_GAPB moves the selection.
                     DeleteGAPB()
