@@ -207,7 +207,7 @@ Public Class frmExcludeCard
             ' A failed query leaves DTb empty, so the pickers below are cleared and left empty.
             If Not DB.ExecuteSQLQuery(strSQL, DTb) Then
                 MsgBox("Unable to retrieve card info from the database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmExcludeCard - PopulateCardNo_Card : Failed to retrieve info from Cards table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - PopulateCardNo_Card : Failed to retrieve info from Cards table <" & strSQL & ">")
             End If
             cbbExCard_SCardNo.Items.Clear()
             cbbExCard_SCardNo.AutoCompleteCustomSource.Clear()
@@ -228,7 +228,7 @@ Public Class frmExcludeCard
                 cbbExCard_ECardNo.SelectedIndex = 0
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmExCludeCard - PopulateCardNo_Card : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmExCludeCard - PopulateCardNo_Card : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -246,7 +246,7 @@ Public Class frmExcludeCard
             strSQL = "SELECT CP_Card.CardNo FROM CP_Card WHERE CP_Card.CardNo NOT IN (SELECT CardNo FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = '" & SqlText(GrpTag) & "')"
             If Not DB.ExecuteSQLQuery(strSQL, DTb) Then
                 MsgBox("Unable to retrieve card info from the database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmExcludeCard - PopulateCardNo_CP : Failed to retrieve info from Cards table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - PopulateCardNo_CP : Failed to retrieve info from Cards table <" & strSQL & ">")
             End If
             cbbExCard_SCardNo.Items.Clear()
             cbbExCard_SCardNo.AutoCompleteCustomSource.Clear()
@@ -264,7 +264,7 @@ Public Class frmExcludeCard
                 cbbExCard_ECardNo.SelectedIndex = 0
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmExCludeCard - PopulateCardNo_CP : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmExCludeCard - PopulateCardNo_CP : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -410,7 +410,7 @@ Public Class frmExcludeCard
             strSQL = "SELECT AntiPassback_ExcludeCard.CardNo AS [Card No], Personnel.StaffNo AS [" & CStaff & "No] , Personnel.Name AS [Name] FROM AntiPassback_ExcludeCard INNER JOIN Cards ON AntiPassback_ExcludeCard.CardNo = Cards.CardNo INNER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo WHERE AntiPassback_ExcludeCard.AntiPassbackTag = '" & SqlText(Trim(GrpTag)) & "'" & Condition & " ORDER BY AntiPassback_ExcludeCard.CardNo "
             If Not DB.ExecuteSQLQuery(strSQL, DTb) Then
                 MsgBox("Unable to retrieve excluded card info from the database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmExcludeCard - PopulateExCardDGV : Failed to retrieve info from AntiPassback_ExcludeCard table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - PopulateExCardDGV : Failed to retrieve info from AntiPassback_ExcludeCard table <" & strSQL & ">")
             End If
             ' The grid is cleared even when the query fails, so a failure shows an empty list.
             dgvExCard_Info.Rows.Clear()
@@ -438,7 +438,7 @@ Public Class frmExcludeCard
                 AutoComplete = False
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmExcludeCard - PopulateExCardDGV : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - PopulateExCardDGV : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -497,7 +497,7 @@ Public Class frmExcludeCard
             End If
         Catch ex As Exception
             Dim Log As New clsLogs.clsLogs
-            Log.WriteErrLog(0, "frmExcludeCard - RemSelectedDGV : " & ex.Message)
+            Log.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - RemSelectedDGV : " & ex.Message)
         End Try
 
     End Sub
@@ -534,7 +534,7 @@ Public Class frmExcludeCard
             strSQL = "SELECT Cards.CardNo AS [Card No], Personnel.StaffNo AS [" & CStaff & " No], Personnel.Name AS [Name] FROM Cards INNER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo " & CtrlSource & "WHERE (Cards.CardType <> 'TMP') " & DataSource & "ORDER BY Cards.CardNo "
             If Not DB.ExecuteSQLQuery(strSQL, DTb) Then
                 MsgBox("Unable to retrieve excluded card info from the database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmExcludeCard - PopulateExCardDGV : Failed to retrieve info from AntiPassback_ExcludeCard table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - PopulateExCardDGV : Failed to retrieve info from AntiPassback_ExcludeCard table <" & strSQL & ">")
             End If
 
             If DTb.Count > 0 Then
@@ -569,7 +569,7 @@ Public Class frmExcludeCard
                 End If
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmExcludeCard - AddRangeCard : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - AddRangeCard : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -591,10 +591,10 @@ Public Class frmExcludeCard
             strSQL = "IF (SELECT COUNT(*) FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = '" & SqlText(Trim(GroupTag)) & "' AND CardNo = '" & SqlText(Trim(strCardNo)) & "') = 0 BEGIN INSERT INTO AntiPassback_ExcludeCard VALUES ('" & SqlText(Trim(GroupTag)) & "', '" & SqlText(Trim(strCardNo)) & "') END"
             If Not DB.ExecuteSQLCommand(strSQL) Then
                 MsgBox("Unable to save excluded card info to database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmExcludeCard - SaveExCard : Failed to save info to AntiPassback_ExcludeCard table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - SaveExCard : Failed to save info to AntiPassback_ExcludeCard table <" & strSQL & ">")
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmExcludeCard - SaveExCard : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - SaveExCard : " & ex.Message)
         End Try
     End Sub
 
@@ -631,10 +631,10 @@ Public Class frmExcludeCard
             strSQL = "DELETE FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = '" & SqlText(GroupTag) & "'"
             If Not DB.ExecuteSQLCommand(strSQL) Then
                 MsgBox("Unable to delete excluded card info to database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmExcludeCard - DeleteExCard : Failed to delete info from AntiPassback_ExcludeCard table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - DeleteExCard : Failed to delete info from AntiPassback_ExcludeCard table <" & strSQL & ">")
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmExcludeCard - DeleteExCard : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - DeleteExCard : " & ex.Message)
         End Try
     End Sub
 #End Region
@@ -649,10 +649,10 @@ Public Class frmExcludeCard
         Try
             If Not Db.ExecuteSQLCommand(strSQL) Then
                 MsgBox("Unable to insert data into Audit Trail", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & strSQL & ">")
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmMain - AuditTrail : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmMain - AuditTrail : " & ex.Message)
         Finally
             Db.Close()
         End Try
@@ -694,7 +694,7 @@ Public Class frmExcludeCard
         Try
             If Not DB.ExecuteSQLQuery(StrSQL, DTb) Then
                 MsgBox("Unable to retrieve controller type from the database.", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmExcludeCard - RetrieveCtrlType : Failed to retrieve controller type from reader table <" & StrSQL & ">")
+                LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - RetrieveCtrlType : Failed to retrieve controller type from reader table <" & StrSQL & ">")
             End If
             If DTb.Count > 0 Then
                 DR = Split(DTb(0), "|")
@@ -708,7 +708,7 @@ Public Class frmExcludeCard
                 End If
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmExcludeCard - RetrieveCtrlType : " & ex.Message)
+            LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - RetrieveCtrlType : " & ex.Message)
         Finally
             DB.Close()
         End Try
