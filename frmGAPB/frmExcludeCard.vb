@@ -20,7 +20,7 @@ Public Class frmExcludeCard
     Private aStaffNo() As String
     Private aName() As String
     Private AutoComplete As Boolean
-    Private ExCardGrpCol As Integer
+    Private ExCardGrpRow As Integer
     Private CurMode As String
     Private LOG As New clsLogs.clsLogs
 
@@ -140,9 +140,9 @@ Public Class frmExcludeCard
 
     Private Sub dgvExCard_Info_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExCard_Info.CellClick
         If dgvExCard_Info.RowCount > 0 Then
-            ' ExCardGrpCol keeps the clicked row index so RemSelectedDGV can reselect a nearby
+            ' ExCardGrpRow keeps the clicked row index so RemSelectedDGV can reselect a nearby
             ' row.
-            ExCardGrpCol = dgvExCard_Info.CurrentCell.RowIndex
+            ExCardGrpRow = dgvExCard_Info.CurrentCell.RowIndex
 
             btnExCard_Rem.Enabled = True
         Else
@@ -484,11 +484,11 @@ Public Class frmExcludeCard
                     dgvExCard_Info.Rows.Remove(dgvExCard_Info.CurrentRow)
                     ' Clamps the remembered row after a removal. With 5 rows, removing row 4
                     ' leaves 4 rows, and the index becomes 3.
-                    If ExCardGrpCol >= dgvExCard_Info.RowCount Then
-                        ExCardGrpCol = dgvExCard_Info.RowCount - 1
+                    If ExCardGrpRow >= dgvExCard_Info.RowCount Then
+                        ExCardGrpRow = dgvExCard_Info.RowCount - 1
                     End If
                     If dgvExCard_Info.RowCount > 0 Then
-                        dgvExCard_Info.CurrentCell = dgvExCard_Info(0, ExCardGrpCol)
+                        dgvExCard_Info.CurrentCell = dgvExCard_Info(0, ExCardGrpRow)
                         cbbExCard_SCardNo.Text = tCmbValue
                         cbbExCard_ECardNo.Text = tCmbValue
                     End If
