@@ -298,8 +298,7 @@ Public Class frmManual
 
                     AuditTrail("Card <" & cardNum & "> removed from controller", "Process Expired Card", "Remove Card")
                 Else
-                    Dim tMessage As String = "This card number : " & cardNum & "dont have door access"
-                    MsgBox(tMessage, MsgBoxStyle.Information)
+                    MsgBox("This card number : " & cardNum & "dont have door access", MsgBoxStyle.Information)
                 End If
             End If
         Catch ex As Exception
