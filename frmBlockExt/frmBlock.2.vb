@@ -105,7 +105,7 @@ Partial Public Class frmBlock
 
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "Block & Extend - Load User : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - Load User : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -248,7 +248,7 @@ Partial Public Class frmBlock
                 Next
             End With
         Catch ex As Exception
-            LOG.WriteErrLog(0, "Block & Extend - Load User : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - Load User : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -345,7 +345,7 @@ Partial Public Class frmBlock
                 Next
             End With
         Catch ex As Exception
-            LOG.WriteErrLog(0, "Block & Extend - Load User : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - Load User : " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -395,7 +395,7 @@ Partial Public Class frmBlock
                 ' only this row's results are applied.
                 alItems.Clear()
                 If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
-                    LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
+                    LOG.WriteErrLog(ErrorLog, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
                     Exit Sub
                 End If
 
@@ -418,7 +418,7 @@ Partial Public Class frmBlock
                     sSQL = "SELECT SendBit FROM CP_Card WHERE CardNo = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
                     alItems.Clear()
                     If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
-                        LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
+                        LOG.WriteErrLog(ErrorLog, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
                         Exit Sub
                     End If
                     Dim sCurrentItem2 As String()
@@ -436,7 +436,7 @@ Partial Public Class frmBlock
 
             Next
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmBlock : Refresh grid " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "frmBlock : Refresh grid " & ex.Message)
         Finally
             DB.Close()
         End Try
@@ -460,7 +460,7 @@ Partial Public Class frmBlock
                 ' table are not applied again.
                 alItems.Clear()
                 If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
-                    LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
+                    LOG.WriteErrLog(ErrorLog, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
                     ' Exit Sub leaves the remaining rows unrefreshed, but Finally still closes the
                     ' connection.
                     Exit Sub
@@ -489,7 +489,7 @@ Partial Public Class frmBlock
                     sSQL = "SELECT Blocked FROM CP_Card WHERE CardNo = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
                     alItems.Clear()
                     If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
-                        LOG.WriteErrLog(0, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
+                        LOG.WriteErrLog(ErrorLog, "frmBlockExt - RefreshGrid : Failed to find info <" & sSQL & ">")
                         Exit Sub
                     End If
                     Dim sCurrentItem2 As String()
@@ -507,7 +507,7 @@ Partial Public Class frmBlock
 
             Next
         Catch ex As Exception
-            LOG.WriteErrLog(0, "frmBlock : Refresh grid " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "frmBlock : Refresh grid " & ex.Message)
         Finally
             DB.Close()
         End Try

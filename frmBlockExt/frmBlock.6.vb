@@ -33,7 +33,7 @@ Partial Public Class frmBlock
       strStaffNo = Trim(strContent(0))
       strSQL = "SELECT CardNo, AccTag, Blocked FROM Cards WHERE StaffNo = '" & strStaffNo.Replace("'", "''") & "'"
       If DB.ExecuteSQLQuery(strSQL, AL) = False Then
-        LOG.WriteErrLog(0, "frmBlock - UploadCards : Failed to retrieve info from Cards Table <" & strSQL & ">")
+        LOG.WriteErrLog(ErrorLog, "frmBlock - UploadCards : Failed to retrieve info from Cards Table <" & strSQL & ">")
         Exit Sub
       End If
       If AL.Count > 0 Then
@@ -52,7 +52,7 @@ Partial Public Class frmBlock
         Next x
       End If
     Catch ex As Exception
-      LOG.WriteErrLog(0, "frmDownloadCard - UploadCards : " & ex.Message)
+      LOG.WriteErrLog(ErrorLog, "frmDownloadCard - UploadCards : " & ex.Message)
     End Try
   End Sub
 
@@ -69,7 +69,7 @@ Partial Public Class frmBlock
       Dim AL As New ArrayList
       If DB.ExecuteSQLQuery(strSQL, AL) = False Then
         MsgBox("Unable to retrieve SkipAPB data from the database.", MsgBoxStyle.Critical, frmTitle)
-        LOG.WriteErrLog(0, "frmDownload_CPCard - SendAPB : " & "Failed to retrieve info from CP_Card table <" & strSQL & ">")
+        LOG.WriteErrLog(ErrorLog, "frmDownload_CPCard - SendAPB : " & "Failed to retrieve info from CP_Card table <" & strSQL & ">")
         Exit Sub
       End If
 
@@ -101,7 +101,7 @@ Partial Public Class frmBlock
         SendCmd(cmdstr)
       End If
     Catch ex As Exception
-      LOG.WriteErrLog(0, "frmDownload_CP_Card - SendAPB : " & ex.Message)
+      LOG.WriteErrLog(ErrorLog, "frmDownload_CP_Card - SendAPB : " & ex.Message)
     Finally
       DB.Close()
     End Try
@@ -119,7 +119,7 @@ Partial Public Class frmBlock
     Try
       If DB.ExecuteSQLQuery(strSQL, AL) = False Then
         MsgBox("Unable to retrieve Cards data from the database.", MsgBoxStyle.Critical, frmTitle)
-        LOG.WriteErrLog(0, "frmBlock - RetrieveCardsCount : " & "Failed to retrieve info from Cards table <" & strSQL & ">")
+        LOG.WriteErrLog(ErrorLog, "frmBlock - RetrieveCardsCount : " & "Failed to retrieve info from Cards table <" & strSQL & ">")
         Return RetVal
       End If
 
@@ -129,7 +129,7 @@ Partial Public Class frmBlock
         RetVal = CInt(Trim(strTmp(0)))
       End If
     Catch ex As Exception
-      LOG.WriteErrLog(0, "frmBlock - RetrieveCardsCount : " & ex.Message)
+      LOG.WriteErrLog(ErrorLog, "frmBlock - RetrieveCardsCount : " & ex.Message)
     Finally
       DB.Close()
     End Try
@@ -181,11 +181,11 @@ Partial Public Class frmBlock
         End If
       Else
         MsgBox("Unable to retrieve Staff data from the database.", MsgBoxStyle.Critical, frmTitle)
-        LOG.WriteErrLog(0, "frmBlock - CheckStaff : " & "Failed to retrieve info from Personnel table <" & strSQL & ">")
+        LOG.WriteErrLog(ErrorLog, "frmBlock - CheckStaff : " & "Failed to retrieve info from Personnel table <" & strSQL & ">")
         Return False
       End If
     Catch ex As Exception
-      LOG.WriteErrLog(0, "frmBlock - CheckStaff : " & ex.Message)
+      LOG.WriteErrLog(ErrorLog, "frmBlock - CheckStaff : " & ex.Message)
       Return False
     Finally
       DB.Close()

@@ -191,7 +191,7 @@ Partial Public Class frmBlock
         Catch ex As Exception
             ' Errors here, including a short row or a missing grid row, are only logged, with no
             ' message box.
-            LOG.WriteErrLog(0, "Block & Extend - Send Card to controller : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - Send Card to controller : " & ex.Message)
         Finally
             'clean up connection if it was not closed in routine
             DBConn.Close()
@@ -224,7 +224,7 @@ Partial Public Class frmBlock
                 If DBConn.ExecuteSQLQuery(strSQL, arrl) = False Then
                     MsgBox("Unable to retrieve card information from database, send cards aborted!", _
                             MsgBoxStyle.Exclamation, frmTitle)
-                    LOG.WriteErrLog(0, "frmBlockExt - SelectCard : Failed to retrieve info from Cards table <" & strSQL & ">")
+                    LOG.WriteErrLog(ErrorLog, "frmBlockExt - SelectCard : Failed to retrieve info from Cards table <" & strSQL & ">")
                     Exit Sub
                 End If
 
@@ -251,7 +251,7 @@ Partial Public Class frmBlock
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "Block & Extend - Send Card : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - Send Card : " & ex.Message)
         Finally
             DBConn.Close()
         End Try
@@ -279,7 +279,7 @@ Partial Public Class frmBlock
             If DBConn.ExecuteSQLQuery(strSQL, arrl) = False Then
                 MsgBox("Unable to retrieve card information from database, send cards aborted!", _
                         MsgBoxStyle.Exclamation, frmTitle)
-                LOG.WriteErrLog(0, "frmBlockExt - SelectCard : Failed to retrieve info from Cards table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLog, "frmBlockExt - SelectCard : Failed to retrieve info from Cards table <" & strSQL & ">")
                 Exit Sub
             End If
 
@@ -292,7 +292,7 @@ Partial Public Class frmBlock
                 Next
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "Block & Extend - block : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - block : " & ex.Message)
         Finally
             DBConn.Close()
         End Try
@@ -318,7 +318,7 @@ Partial Public Class frmBlock
             If DBConn.ExecuteSQLQuery(strSQL, arrl) = False Then
                 MsgBox("Unable to retrieve card information from database, send cards aborted!", _
                         MsgBoxStyle.Exclamation, frmTitle)
-                LOG.WriteErrLog(0, "frmBlockExt - SelectCard : Failed to retrieve info from Cards table <" & strSQL & ">")
+                LOG.WriteErrLog(ErrorLog, "frmBlockExt - SelectCard : Failed to retrieve info from Cards table <" & strSQL & ">")
                 Exit Sub
             End If
 
@@ -337,7 +337,7 @@ Partial Public Class frmBlock
             End If
 
         Catch ex As Exception
-            LOG.WriteErrLog(0, "Block & Extend - block : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - block : " & ex.Message)
         Finally
             DBConn.Close()
         End Try
@@ -513,7 +513,7 @@ Partial Public Class frmBlock
                 End If
             End If
         Catch ex As Exception
-            LOG.WriteErrLog(0, "Block & Extend - Send Coontroller : " & ex.Message)
+            LOG.WriteErrLog(ErrorLog, "Block & Extend - Send Coontroller : " & ex.Message)
         Finally
             DBConn.Close()
         End Try
