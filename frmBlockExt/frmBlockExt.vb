@@ -93,7 +93,7 @@ Partial Public Class frmBlock
                         ' the radio buttons and tick boxes decide it.
                         If tabBlockExt.SelectedIndex = 0 Then
                             If Line(1) >= LocalSystemDateTime Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sAcctag & Line(9).ToString & lift
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & Line(9) & lift
                             End If
                         ElseIf rbnBlk_Ind.Checked Then
                             ' The highlighted row's tick boxes decide what is sent: column 1 for
@@ -102,11 +102,11 @@ Partial Public Class frmBlock
                             ' Nothing. HighlightedIndex must name an existing row, or Rows()
                             ' throws and the Catch logs it.
                             If dgvBlock.Rows(HighlightedIndex).Cells(1).Value = True Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString & "00"
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9) & "00"
                             End If
                         ElseIf rbnUnblk_Ind.Checked Then
                             If dgvBlock.Rows(HighlightedIndex).Cells(1).Value = False Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString & lift
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9) & lift
                             End If
                         End If
                     End If
@@ -130,16 +130,16 @@ Partial Public Class frmBlock
                         If tabBlockExt.SelectedIndex = 0 Then
                             If Line(2) >= LocalSystemDateTime Then
                                 'sendcp
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sAcctag & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
                             End If
 
                         ElseIf rbnBlk_Ind.Checked Then
                             If dgvBlock.Rows(HighlightedIndex).Cells(2).Value = True Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sSumDate & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sSumDate & UnitNo
                             End If
                         ElseIf rbnUnblk_Ind.Checked Then
                             If dgvBlock.Rows(HighlightedIndex).Cells(2).Value = False Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sAcctag & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
                             End If
                         End If
                     End If
@@ -151,17 +151,17 @@ Partial Public Class frmBlock
                     If tabBlockExt.SelectedIndex = 0 Then
                         ' Only a card whose expiry is before today's date gets SetNo 00 here.
                         If Line(1) < LocalSystemDateTime Then
-                            sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & "00"
+                            sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & "00"
                         Else
-                            sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString
+                            sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9)
                         End If
                     ElseIf rbnBlk_Ind.Checked Then
                         If dgvBlock.Rows(HighlightedIndex).Cells(0).Value = True Then
-                            sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & "00"
+                            sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & "00"
                         End If
                     ElseIf rbnUnblk_Ind.Checked Then
                         If dgvBlock.Rows(HighlightedIndex).Cells(0).Value = False Then
-                            sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString
+                            sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9)
                         End If
                     End If
 
@@ -413,9 +413,9 @@ Partial Public Class frmBlock
                     If Not lift = "00" Then
                         If tabBlockExt.SelectedIndex = 0 Then
                             If Line(1) >= LocalSystemDateTime Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString & lift
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9) & lift
                             Else
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString & "00"
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9) & "00"
                             End If
                         Else
                             If rbnBlk_Ind.Checked Then
@@ -423,13 +423,13 @@ Partial Public Class frmBlock
                                 ' branch. "0" allows a block to be sent and "1" an unblock. Any
                                 ' other value sends nothing.
                                 If bit = "0" Then
-                                    sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString & "00"
+                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9) & "00"
                                 End If
                             End If
 
                             If rbnUnblk_Ind.Checked Then
                                 If bit = "1" Then
-                                    sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString & lift
+                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9) & lift
                                 End If
                             End If
                         End If
@@ -450,21 +450,21 @@ Partial Public Class frmBlock
                         If tabBlockExt.SelectedIndex = 0 Then
                             If Line(2) >= LocalSystemDateTime Then
                                 'sendcp
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sAcctag & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
                             Else
                                 'sendcp year before
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sSumDate & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sSumDate & UnitNo
                             End If
                         Else
                             If rbnBlk_Ind.Checked Then
                                 If bit2 = "0" Then
-                                    sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sSumDate & UnitNo
+                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sSumDate & UnitNo
                                 End If
                             End If
 
                             If rbnUnblk_Ind.Checked Then
                                 If bit2 = "1" Then
-                                    sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & sAcctag & UnitNo
+                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
                                 End If
                             End If
                         End If
@@ -478,21 +478,21 @@ Partial Public Class frmBlock
                         ' Here a card whose expiry equals today's date keeps its SetNo. Only dates
                         ' strictly before today send 00.
                         If Line(1) >= LocalSystemDateTime Then
-                            sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString
+                            sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9)
                         Else
-                            sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & "00"
+                            sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & "00"
                         End If
 
                     Else
                         If rbnBlk_Ind.Checked Then
                             If bit = "0" Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & "00"
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & "00"
                             End If
                         End If
 
                         If rbnUnblk_Ind.Checked Then
                             If bit = "1" Then
-                                sCardLoad = QueuePrioMed & "," & Line(7).ToString & "CCA" & sCardFormat & Line(8) & Line(9).ToString
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & Line(8) & Line(9)
                             End If
                         End If
 
