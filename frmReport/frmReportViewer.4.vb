@@ -299,19 +299,19 @@ Partial Public Class frmReportViewer
                                 Dim sDayname As String = Trim(.Rows(RecordCount).Item(Ctr))
                                 ' Day numbers 1 to 7 map to Monday to Sunday. Any other value is
                                 ' left as it is.
-                                If sDayname = CStr(1) Then
+                                If sDayname = "1" Then
                                     .Rows(RecordCount).Item(Ctr) = "Monday"
-                                ElseIf sDayname = CStr(2) Then
+                                ElseIf sDayname = "2" Then
                                     .Rows(RecordCount).Item(Ctr) = "Tuesday"
-                                ElseIf sDayname = CStr(3) Then
+                                ElseIf sDayname = "3" Then
                                     .Rows(RecordCount).Item(Ctr) = "Wednesday"
-                                ElseIf sDayname = CStr(4) Then
+                                ElseIf sDayname = "4" Then
                                     .Rows(RecordCount).Item(Ctr) = "Thursday"
-                                ElseIf sDayname = CStr(5) Then
+                                ElseIf sDayname = "5" Then
                                     .Rows(RecordCount).Item(Ctr) = "Friday"
-                                ElseIf sDayname = CStr(6) Then
+                                ElseIf sDayname = "6" Then
                                     .Rows(RecordCount).Item(Ctr) = "Saturday"
-                                ElseIf sDayname = CStr(7) Then
+                                ElseIf sDayname = "7" Then
                                     .Rows(RecordCount).Item(Ctr) = "Sunday"
                                 End If
                             ElseIf Ctr = 5 Or Ctr = 6 Or Ctr = 7 Then
