@@ -90,5 +90,5 @@ Partial Public Class frmRptSort
     ''' The list holds Object items like the other lists, so reads need a cast. It is Nothing until
     ''' created.
     ''' </summary>
-    Private CardType As ArrayList                       '(Su-14604-ATS-2012-1-643)
+    Private CardType As ArrayList
 End Class
