@@ -165,7 +165,7 @@ Partial Public Class frmBlock
         LConn.DBServer = DBPath
         Try
             'Get selected info 
-            StaffInfo = Split(cboBlock_StaffNo.Text.ToString.Trim, "|")
+            StaffInfo = Split(cboBlock_StaffNo.Text.Trim, "|")
             StaffNo = Trim(StaffInfo(0))
 
             'Get the cards with the staff no 

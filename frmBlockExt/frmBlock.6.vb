@@ -26,9 +26,9 @@ Partial Public Class frmBlock
       ' the first "|" is the staff number.
       Dim StaffIdx As Integer = tabBlockExt.SelectedIndex
       If StaffIdx = 1 Then
-        strContent = Split(cboBlock_StaffNo.Text.ToString.Trim, "|")
+        strContent = Split(cboBlock_StaffNo.Text.Trim, "|")
       Else
-        strContent = Split(cboExtend_StaffNo.Text.ToString.Trim, "|")
+        strContent = Split(cboExtend_StaffNo.Text.Trim, "|")
       End If
       strStaffNo = Trim(strContent(0))
       strSQL = "SELECT CardNo, AccTag, Blocked FROM Cards WHERE StaffNo = '" & strStaffNo.Replace("'", "''") & "'"
