@@ -87,8 +87,7 @@ Partial Public Class frmBlock
             dtpEDate_ExtDate.Value = DateTime.Today
             ' RowIndex records which row the date panel was opened for.
             RowIndex = dgvExtend.CurrentCell.RowIndex
-            Dim selectedCardNo As String = dgvExtend.Rows(RowIndex).Cells(0).Value.ToString.Trim
-            txtExtend_CardNo.Text = selectedCardNo
+            txtExtend_CardNo.Text = dgvExtend.Rows(RowIndex).Cells(0).Value.ToString.Trim
             Dim CardCP As String = dgvExtend.Rows(RowIndex).Cells(6).Value.ToString.Trim
             ' A card whose column 6 reads "No" gets no car park checkbox, so only door and lift
             ' can be chosen.
@@ -305,8 +304,7 @@ Partial Public Class frmBlock
             Exit Sub
         End If
         ' Tab 0 is the extend tab; any other index is treated as the block tab.
-        Dim tabIndex As Integer = tabBlockExt.SelectedIndex
-        If tabIndex = 0 Then 'The Extend Expiry Date
+        If tabBlockExt.SelectedIndex = 0 Then 'The Extend Expiry Date
             If SaveExtendInfo() = True Then
                 ' The success message covers only the database save and appears before the cards
                 ' are pushed.

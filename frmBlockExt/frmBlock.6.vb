@@ -24,8 +24,7 @@ Partial Public Class frmBlock
       Dim strTemp() As String
       ' Tab index 1 reads the block combo and any other tab reads the extend combo. Text before
       ' the first "|" is the staff number.
-      Dim StaffIdx As Integer = tabBlockExt.SelectedIndex
-      If StaffIdx = 1 Then
+      If tabBlockExt.SelectedIndex = 1 Then
         strContent = Split(cboBlock_StaffNo.Text.Trim, "|")
       Else
         strContent = Split(cboExtend_StaffNo.Text.Trim, "|")
@@ -88,9 +87,8 @@ Partial Public Class frmBlock
         End If
         Dim SkipAPB() As String
         SkipAPB = Split(AL(0), "|")
-        Dim blnAPB As String = SkipAPB(0)
         ' False means set APB on, True mean SET APB off
-        If CDbl(blnAPB) = 1 Then
+        If CDbl(SkipAPB(0)) = 1 Then
           ' The command is priority, comma, unit, "CAE", card and suffix, e.g. with QueuePrioMed
           ' 3, unit "007" and card "001234" it is "3,007CAE00123403". Only the first CP_Card row
           ' is read.
