@@ -228,8 +228,7 @@ Partial Public Class frmReportViewer
                                     .Rows(ctr).Item(ctr1) = DecimalHoursToHoursMinutes(.Rows(ctr).Item(ctr1).ToString, ".")
                                 End If
                             Else
-                                Dim sVarHolder As String = Trim(.Rows(ctr).Item(ctr1).ToString)
-                                .Rows(ctr).Item(ctr1) = sVarHolder
+                                .Rows(ctr).Item(ctr1) = Trim(.Rows(ctr).Item(ctr1).ToString)
                             End If
                         Next
                         Application.DoEvents()

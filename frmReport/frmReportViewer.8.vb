@@ -58,11 +58,9 @@ Partial Public Class frmReportViewer
                             ElseIf intCntCol = 2 Or intCntCol = 10 Then
                                 tblPersonnel.Rows(intCntRow)(intCntCol) = GetFormattedDate(Trim(tblPersonnel.Rows(intCntRow)(intCntCol)))
                             ElseIf intCntCol = 8 Then
-                                Dim strDeptDesc As String = GetDeptDesc(Trim(tblPersonnel.Rows(intCntRow)(intCntCol)))
-                                tblPersonnel.Rows(intCntRow)(intCntCol) = Trim(strDeptDesc)
+                                tblPersonnel.Rows(intCntRow)(intCntCol) = Trim(GetDeptDesc(Trim(tblPersonnel.Rows(intCntRow)(intCntCol))))
                             ElseIf intCntCol = 9 Then
-                                Dim strPostDesc As String = GetPostDesc(Trim(tblPersonnel.Rows(intCntRow)(intCntCol)))
-                                tblPersonnel.Rows(intCntRow)(intCntCol) = Trim(strPostDesc)
+                                tblPersonnel.Rows(intCntRow)(intCntCol) = Trim(GetPostDesc(Trim(tblPersonnel.Rows(intCntRow)(intCntCol))))
                             ElseIf intCntCol = 12 Then
                                 tblPersonnel.Rows(intCntRow)(intCntCol) = GetScheduleName(Trim(tblPersonnel.Rows(intCntRow)(intCntCol)))
                             Else
