@@ -216,7 +216,6 @@ Partial Public Class frmReportViewer
                                 .Rows(ctr).Item(ctr1) = SetTimeDelimiter(.Rows(ctr).Item(ctr1).ToString.Trim)
                             ElseIf ctr1 = 7 Or ctr1 = 8 Or ctr1 = 9 Then
                                 .Rows(ctr).Item(ctr1) = Trim(.Rows(ctr).Item(ctr1).ToString)
-                                Dim sVarHolder = Trim(.Rows(ctr).Item(ctr1).ToString)
                                 If CDbl(.Rows(ctr).Item(ctr1).ToString) <> 0 Then
                                     ' Decimal hours become hours.minutes. The fraction is rounded
                                     ' to two places and then multiplied by 60. For example, 7.5
