@@ -619,7 +619,7 @@ Partial Public Class frmRptSort
 
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRpt_AreaIn.CheckedChanged
+    Private Sub chkRpt_AreaIn_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRpt_AreaIn.CheckedChanged
 
         cbbRpt_AreaInS.Enabled = chkRpt_AreaIn.Checked
         cbbRpt_AreaInE.Enabled = chkRpt_AreaIn.Checked
