@@ -359,7 +359,7 @@ Partial Public Class frmBlock
     ''' Returns the screen to its starting state: both option groups, the extend grid, the step
     ''' prompt and the apply button are hidden or disabled, and the staff number is cleared.
     ''' </summary>
-    Private Sub btn_Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtend_Reset.Click
+    Private Sub btnExtend_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtend_Reset.Click
         dummyCheckBox.Visible = False
         dummyCheckBox2.visible = False
         Label1.Visible = False

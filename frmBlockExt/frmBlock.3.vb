@@ -297,7 +297,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub btnBlock_Apply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
+    Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         ' One staff selection on either tab is enough to continue, whichever tab is active.
         If Trim(cboExtend_StaffNo.Text) = "" And Trim(cboBlock_StaffNo.Text) = "" Then
             MsgBox("Please select a Staff!", MsgBoxStyle.Exclamation, "")

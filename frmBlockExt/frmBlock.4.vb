@@ -277,11 +277,11 @@ Partial Public Class frmBlock
     End Function
 #End Region
 
-    Private Sub rbnChk_All_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnBlk_All.CheckedChanged
+    Private Sub rbnBlk_All_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnBlk_All.CheckedChanged
         SetCheckBoxStatus(True)
     End Sub
 
-    Private Sub rbnUnchk_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnUnblk_All.CheckedChanged
+    Private Sub rbnUnblk_All_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbnUnblk_All.CheckedChanged
         SetCheckBoxStatus(False)
     End Sub
 
@@ -400,7 +400,7 @@ Partial Public Class frmBlock
     End Sub
 
 #Region "Extend Status"
-    Private Sub btnExtend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtend_All.Click
+    Private Sub btnExtend_All_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExtend_All.Click
         Try
             If rbtnPeriod_ExtDate.Checked Or rbtnDate_ExtDate.Checked Then
                 If rbtnPeriod_ExtDate.Checked Then

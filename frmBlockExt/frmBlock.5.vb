@@ -31,7 +31,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub newDatebtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExtend_Save.Click
+    Private Sub btnExtend_Save_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExtend_Save.Click
         Dim NewDate As String
         ' In a custom format, "/" stands for the culture's date separator, so 5 March 2025 gives
         ' "05/03/2025" only where that separator is "/".
@@ -53,7 +53,7 @@ Partial Public Class frmBlock
         MsgBox("Please remember to save changes by clicking on Apply Changes button.", MsgBoxStyle.Information, frmTitle)
     End Sub
 
-    Private Sub drAcss_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExtend_DoorLift.CheckedChanged
+    Private Sub chkExtend_DoorLift_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExtend_DoorLift.CheckedChanged
         ' The date picker stays enabled while either box is ticked and is disabled only when both
         ' are clear.
         If chkExtend_DoorLift.Checked = True Or chkExtend_CP.Checked = True Then
@@ -66,7 +66,7 @@ Partial Public Class frmBlock
         End If
     End Sub
 
-    Private Sub cpAcss_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExtend_CP.CheckedChanged
+    Private Sub chkExtend_CP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExtend_CP.CheckedChanged
         If chkExtend_DoorLift.Checked = True Or chkExtend_CP.Checked = True Then
             dtpExtend_Date.Enabled = True
         End If
