@@ -667,7 +667,7 @@ Public Class frmRptActSort
     ''' <summary>
     ''' runs when the end staff changes and pulls the start down to it.
     ''' </summary>
-    Private Sub CbbStfName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboEndStaff.SelectedIndexChanged
+    Private Sub CboEndStaff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboEndStaff.SelectedIndexChanged
         If CboStartStaff.SelectedIndex > CboEndStaff.SelectedIndex Then
 
             CboStartStaff.SelectedIndex = CboEndStaff.SelectedIndex
@@ -677,7 +677,7 @@ Public Class frmRptActSort
     ''' <summary>
     ''' runs when the start staff changes and pushes the end up to it.
     ''' </summary>
-    Private Sub CbbStfNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboStartStaff.SelectedIndexChanged
+    Private Sub CboStartStaff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboStartStaff.SelectedIndexChanged
 
         If CboStartStaff.SelectedIndex > CboEndStaff.SelectedIndex Then
 
