@@ -336,20 +336,20 @@ Partial Public Class frmReportViewer
     Private Sub DoorTimerReport()
         Dim DBCon As clsDB.clsDatabase
         Dim ReportDataSource1 As New Microsoft.Reporting.WinForms.ReportDataSource
-        Dim PWSetting As frmRptSort
-        PWSetting = New frmRptSort
+        Dim frmSort As frmRptSort
+        frmSort = New frmRptSort
         DBCon = New clsDB.clsDatabase
 
         DBCon.DBServer = DBPath
-        PWSetting.arrModule = arrModule
-        PWSetting.DBPath = DBPath
-        PWSetting.SortWhichReport = Enum_case.DoorTimers
+        frmSort.arrModule = arrModule
+        frmSort.DBPath = DBPath
+        frmSort.SortWhichReport = Enum_case.DoorTimers
 
-        PWSetting.ShowDialog(Me)
-        PWSetting.Dispose()
+        frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
-            If PWSetting.DialogResult = Windows.Forms.DialogResult.OK Then
+            If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' With an empty RptQuery no report is built, and the form is neither shown nor
                 ' closed.
                 If RptQuery <> "" Then
@@ -408,27 +408,27 @@ Partial Public Class frmReportViewer
     Private Sub DoorTimezoneReport()
         Dim DBCon As clsDB.clsDatabase
         Dim ReportDataSource1 As New Microsoft.Reporting.WinForms.ReportDataSource
-        Dim PWSetting As frmRptSort
-        PWSetting = New frmRptSort
+        Dim frmSort As frmRptSort
+        frmSort = New frmRptSort
         DBCon = New clsDB.clsDatabase
 
         DBCon.DBServer = DBPath
-        PWSetting.DBPath = DBPath
+        frmSort.DBPath = DBPath
         ' The visitor flag and the query control strings are handed to the dialog before it opens,
         ' because the dialog uses them to set its options.
-        PWSetting.IsVisitorRpt = IsVisitorRpt
-        PWSetting.SortWhichReport = Enum_case.DoorTimezone
-        PWSetting.QueryCtrlType_L = QueryCtrlType_L
-        PWSetting.QueryCtrlType_MF = QueryCtrlType_MF
-        PWSetting.QueryCtrlType_MFR = QueryCtrlType_MFR
-        PWSetting.QueryCtrlType_CP = QueryCtrlType_CP
-        PWSetting.arrModule = arrModule
+        frmSort.IsVisitorRpt = IsVisitorRpt
+        frmSort.SortWhichReport = Enum_case.DoorTimezone
+        frmSort.QueryCtrlType_L = QueryCtrlType_L
+        frmSort.QueryCtrlType_MF = QueryCtrlType_MF
+        frmSort.QueryCtrlType_MFR = QueryCtrlType_MFR
+        frmSort.QueryCtrlType_CP = QueryCtrlType_CP
+        frmSort.arrModule = arrModule
 
-        PWSetting.ShowDialog(Me)
-        PWSetting.Dispose()
+        frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
-            If PWSetting.DialogResult = Windows.Forms.DialogResult.OK Then
+            If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then
                 If RptQuery <> "" Then
                     'run query to obtain data from database
                     If Not DBCon.ExecuteSQLTable(RptQuery, VelraVikDataSet.ReaderTimezone.DataSet) Then
@@ -492,23 +492,23 @@ Partial Public Class frmReportViewer
     Private Sub DoorAccessibilityReport()
         Dim DBCon As clsDB.clsDatabase
         Dim ReportDataSource1 As New Microsoft.Reporting.WinForms.ReportDataSource
-        Dim PWSetting As frmRptSort
-        PWSetting = New frmRptSort
+        Dim frmSort As frmRptSort
+        frmSort = New frmRptSort
         DBCon = New clsDB.clsDatabase
 
         DBCon.DBServer = DBPath
-        PWSetting.QueryCtrlType_MFR = QueryCtrlType_MFR
-        PWSetting.QueryCtrlType_L = QueryCtrlType_L
-        PWSetting.arrModule = arrModule
-        PWSetting.DBPath = DBPath
-        PWSetting.IsVisitorRpt = IsVisitorRpt
-        PWSetting.SortWhichReport = Enum_case.DoorAcc
+        frmSort.QueryCtrlType_MFR = QueryCtrlType_MFR
+        frmSort.QueryCtrlType_L = QueryCtrlType_L
+        frmSort.arrModule = arrModule
+        frmSort.DBPath = DBPath
+        frmSort.IsVisitorRpt = IsVisitorRpt
+        frmSort.SortWhichReport = Enum_case.DoorAcc
 
-        PWSetting.ShowDialog(Me)
-        PWSetting.Dispose()
+        frmSort.ShowDialog(Me)
+        frmSort.Dispose()
 
         Try
-            If PWSetting.DialogResult = Windows.Forms.DialogResult.OK Then
+            If frmSort.DialogResult = Windows.Forms.DialogResult.OK Then
                 If RptQuery <> "" Then
 
                     'run query to obtain data from database
