@@ -42,10 +42,10 @@ Partial Public Class frmBlock
                 ' Column 3 holds the door/lift date and column 7 the car-park date, and RowIndex
                 ' must point at an existing row. Only the grid changes here; nothing reaches the
                 ' database until Apply.
-                dgvExtend.Rows(RowIndex).Cells(3).Value = NewDate.ToString.Trim
+                dgvExtend.Rows(RowIndex).Cells(3).Value = NewDate.Trim
             End If
             If chkExtend_CP.Checked = True Then
-                dgvExtend.Rows(RowIndex).Cells(7).Value = NewDate.ToString.Trim
+                dgvExtend.Rows(RowIndex).Cells(7).Value = NewDate.Trim
             End If
         End If
         pnlExtend_DateInfo.Visible = False
