@@ -358,9 +358,9 @@ Public Class frmGAPB
     End Sub
 
     Private Sub SaveGAPB()
-        Dim TC1_Door As New ArrayList
-        Dim Type1 As New ArrayList
-        Dim Type2 As New ArrayList
+        Dim DoorUnitNo As New ArrayList
+        Dim InType As New ArrayList
+        Dim OutType As New ArrayList
         Dim QueryString As String = ""
 
         Try
@@ -369,18 +369,18 @@ Public Class frmGAPB
                 ' This is what LoadGAPBGroup relies on.
                 If dgvGAPB_Dev.Rows(i).Cells(0).Value <> "" Then
 
-                    TC1_Door.Add(GetUnitNo(CStr(dgvGAPB_Dev.Rows(i).Cells(0).Value)))
+                    DoorUnitNo.Add(GetUnitNo(CStr(dgvGAPB_Dev.Rows(i).Cells(0).Value)))
                     If dgvGAPB_Dev.Rows(i).Cells(1).Value = "IN" Then
                         ' "01" marks IN and "02" marks OUT.
-                        Type1.Add("01")
+                        InType.Add("01")
                     Else
-                        Type1.Add("02")
+                        InType.Add("02")
                     End If
 
                     If dgvGAPB_Dev.Rows(i).Cells(2).Value = "IN" Then
-                        Type2.Add("01")
+                        OutType.Add("01")
                     Else
-                        Type2.Add("02")
+                        OutType.Add("02")
                     End If
 
                 End If
@@ -389,10 +389,10 @@ Public Class frmGAPB
             ' Pads all three lists to MaxDev + 1 entries. With 3 devices the loop runs 3 to 7 and
             ' adds 5 blanks, giving 8. With more than 8 rows the loop does not run and only
             ' indexes 0 to 7 are written.
-            For i As Integer = TC1_Door.Count To MaxDev
-                TC1_Door.Add("")
-                Type1.Add("")
-                Type2.Add("")
+            For i As Integer = DoorUnitNo.Count To MaxDev
+                DoorUnitNo.Add("")
+                InType.Add("")
+                OutType.Add("")
             Next
 
             If CStr(CurrentMode) = "N" Then
@@ -400,22 +400,22 @@ Public Class frmGAPB
                 ' InType01 to 08, OutType01 to 08. This differs from the interleaved order
                 ' LoadGAPBGroup selects.
                 QueryString = "INSERT INTO AntiPassback VALUES ('" & SqlStr(txtGAPB_Name.Text) & "', '" & _
-                TC1_Door(0) & "', '" & TC1_Door(1) & "', '" & TC1_Door(2) & "', '" & TC1_Door(3) & "', '" & _
-                TC1_Door(4) & "', '" & TC1_Door(5) & "', '" & TC1_Door(6) & "', '" & TC1_Door(7) & "', '" & _
-                Type1(0) & "', '" & Type1(1) & "', '" & Type1(2) & "', '" & Type1(3) & "', '" & Type1(4) & "', '" & Type1(5) & "', '" & Type1(6) & "', '" & Type1(7) & "', '" & _
-                Type2(0) & "', '" & Type2(1) & "', '" & Type2(2) & "', '" & Type2(3) & "', '" & Type2(4) & "', '" & Type2(5) & "', '" & Type2(6) & "', '" & Type2(7) & "')"
+                DoorUnitNo(0) & "', '" & DoorUnitNo(1) & "', '" & DoorUnitNo(2) & "', '" & DoorUnitNo(3) & "', '" & _
+                DoorUnitNo(4) & "', '" & DoorUnitNo(5) & "', '" & DoorUnitNo(6) & "', '" & DoorUnitNo(7) & "', '" & _
+                InType(0) & "', '" & InType(1) & "', '" & InType(2) & "', '" & InType(3) & "', '" & InType(4) & "', '" & InType(5) & "', '" & InType(6) & "', '" & InType(7) & "', '" & _
+                OutType(0) & "', '" & OutType(1) & "', '" & OutType(2) & "', '" & OutType(3) & "', '" & OutType(4) & "', '" & OutType(5) & "', '" & OutType(6) & "', '" & OutType(7) & "')"
             ElseIf CStr(CurrentMode) = "E" Then
                 ' The group name is the row key, which is why name editing is disabled in "E"
                 ' mode.
-                QueryString = "UPDATE AntiPassback SET Door01 = '" & TC1_Door(0) & "', Door02 = '" & TC1_Door(1) & _
-                "', Door03 = '" & TC1_Door(2) & "', Door04 = '" & TC1_Door(3) & "', Door05 = '" & TC1_Door(4) & _
-                "', Door06 = '" & TC1_Door(5) & "', Door07 = '" & TC1_Door(6) & "', Door08 = '" & TC1_Door(7) & _
-                "', InType01 = '" & Type1(0) & "', InType02 = '" & Type1(1) & "', InType03 = '" & Type1(2) & _
-                "', InType04 = '" & Type1(3) & "', InType05 = '" & Type1(4) & "', InType06 = '" & Type1(5) & _
-                "', InType07 = '" & Type1(6) & "', InType08 = '" & Type1(7) & "', OutType01 = '" & Type2(0) & _
-                "', OutType02 = '" & Type2(1) & "', OutType03 = '" & Type2(2) & "', OutType04 = '" & Type2(3) & _
-                "', OutType05 = '" & Type2(4) & "', OutType06 = '" & Type2(5) & "', OutType07 = '" & Type2(6) & _
-                "', OutType08 = '" & Type2(7) & "' WHERE AntiPassbackTag = '" & SqlStr(txtGAPB_Name.Text) & "'"
+                QueryString = "UPDATE AntiPassback SET Door01 = '" & DoorUnitNo(0) & "', Door02 = '" & DoorUnitNo(1) & _
+                "', Door03 = '" & DoorUnitNo(2) & "', Door04 = '" & DoorUnitNo(3) & "', Door05 = '" & DoorUnitNo(4) & _
+                "', Door06 = '" & DoorUnitNo(5) & "', Door07 = '" & DoorUnitNo(6) & "', Door08 = '" & DoorUnitNo(7) & _
+                "', InType01 = '" & InType(0) & "', InType02 = '" & InType(1) & "', InType03 = '" & InType(2) & _
+                "', InType04 = '" & InType(3) & "', InType05 = '" & InType(4) & "', InType06 = '" & InType(5) & _
+                "', InType07 = '" & InType(6) & "', InType08 = '" & InType(7) & "', OutType01 = '" & OutType(0) & _
+                "', OutType02 = '" & OutType(1) & "', OutType03 = '" & OutType(2) & "', OutType04 = '" & OutType(3) & _
+                "', OutType05 = '" & OutType(4) & "', OutType06 = '" & OutType(5) & "', OutType07 = '" & OutType(6) & _
+                "', OutType08 = '" & OutType(7) & "' WHERE AntiPassbackTag = '" & SqlStr(txtGAPB_Name.Text) & "'"
             End If
 
 
