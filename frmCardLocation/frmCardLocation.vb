@@ -60,8 +60,7 @@ Public Class frmCardLocation
         Else
             If Data.Count > 0 Then
                 ' When more than one device matches, the last row returned is the one used.
-                Dim lastIndex As Integer = Data.Count - 1
-                Dim TempArr() As String = Split(Data(lastIndex), "|")
+                Dim TempArr() As String = Split(Data(Data.Count - 1), "|")
                 DevTag = TempArr(0)
             End If
         End If
@@ -105,7 +104,7 @@ Public Class frmCardLocation
     Private Sub LoadCardLocation()
         Try
             Dim Data As ArrayList
-            Dim Results, TempArr() As String
+            Dim TempArr() As String
             Dim sSQLStmt As String
 
             ' The inner joins mean that a card without a matching Cards or Personnel row returns
@@ -125,8 +124,7 @@ Public Class frmCardLocation
 
             If Data.Count > 0 Then
                 ' Only the first row is shown.
-                Results = Data(0)
-                TempArr = Split(Results, "|")
+                TempArr = Split(Data(0), "|")
                 txtCardLocTrace_CardNo.Text = TempArr(0)
                 txtCardLocTrace_StaffNo.Text = TempArr(1)
                 txtCardLocTrace_StaffName.Text = TempArr(2)
