@@ -40,8 +40,8 @@ Public Class frmAlarmArchive
                     ' SDate is stored as yyyyMMdd and rebuilt here as dd/MM/yyyy to match the
                     ' day-first en-AU parse, e.g. "20071105" becomes "05/11/2007". fa comes from
                     ' the last row, so it is the latest date.
-                    fa = Mid(s(0).ToString, 7, 2) & "/" & Mid(s(0).ToString, 5, 2) & "/" & Mid(s(0).ToString, 1, 4)
-                    sa = Mid(f(0).ToString, 7, 2) & "/" & Mid(f(0).ToString, 5, 2) & "/" & Mid(f(0).ToString, 1, 4)
+                    fa = Mid(s(0), 7, 2) & "/" & Mid(s(0), 5, 2) & "/" & Mid(s(0), 1, 4)
+                    sa = Mid(f(0), 7, 2) & "/" & Mid(f(0), 5, 2) & "/" & Mid(f(0), 1, 4)
                     Dim sd, fd As Date
                     Dim mc As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-AU").DateTimeFormat
                     sd = Date.Parse(sa, mc)
