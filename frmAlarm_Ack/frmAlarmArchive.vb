@@ -292,10 +292,9 @@ Public Class frmAlarmArchive
     End Sub
 
     Private Sub AuditTrail(ByVal Desc As String, ByVal Action As String)
-        Dim myComputerName As String = My.Computer.Name
         ' Values are inserted by position, so they must follow the AuditTrail column order. Quotes
         ' are doubled in every free-text value.
-        Dim SQLstr As String = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & Replace(SysUser, "'", "''") & "', '" & Replace(Desc, "'", "''") & "','" & Replace(myComputerName, "'", "''") & "','frmAlarmArchive','" & Replace(Action, "'", "''") & "')"
+        Dim SQLstr As String = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & Replace(SysUser, "'", "''") & "', '" & Replace(Desc, "'", "''") & "','" & Replace(My.Computer.Name, "'", "''") & "','frmAlarmArchive','" & Replace(Action, "'", "''") & "')"
         Dim myDB As New clsDB.clsDatabase
         myDB.DBServer = DBPath
         Try
