@@ -1030,7 +1030,6 @@ Public Class frmAlarm_Archive
     End Sub
     Private Sub AuditTrail(ByVal Description As String, ByVal Action As String)
         Dim sSQL As String
-        Dim WorkStationId As String = My.Computer.Name
         ' This is a positional seven-value insert: local date yyyyMMdd, time HHmmss, user,
         ' description, machine name, fixed source "frmTermSvr", and action. A failure shows a
         ' message but does not stop the caller.
@@ -1038,7 +1037,7 @@ Public Class frmAlarm_Archive
                                                     Date.Now.ToString("HHmmss") & "', '" & _
                                                     EscapeSql(SysUsr) & "', '" & _
                                                     EscapeSql(Description) & "','" & _
-                                                    EscapeSql(WorkStationId) & "','" & _
+                                                    EscapeSql(My.Computer.Name) & "','" & _
                                                       "frmTermSvr" & "','" & _
                                                       EscapeSql(Action) & "')"
 
