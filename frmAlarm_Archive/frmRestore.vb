@@ -23,7 +23,7 @@ Public Class frmRestore
 
         Dim SDate, EDate As DateTime
         Dim EDTemp As String
-        Dim Temp, Temp2 As String()
+        Dim FirstRow, LastRow As String()
         Dim SDTemp As String
 
         Try
@@ -36,12 +36,12 @@ Public Class frmRestore
             If Result.Count > 0 Then
                 ' Each result row is columns joined by "|". Column 0 is SDate as yyyyMMdd. Because
                 ' of ORDER BY, the first row is the earliest date and the last row the latest.
-                Temp = Split(Result(0), "|")
-                Temp2 = Split(Result(Result.Count - 1), "|")
+                FirstRow = Split(Result(0), "|")
+                LastRow = Split(Result(Result.Count - 1), "|")
                 ' Reorders yyyyMMdd into dd/MM/yyyy for the en-AU parse, e.g. "20071105" becomes
                 ' "05/11/2007", which is 5 Nov 2007.
-                SDTemp = Mid(Temp(0), 7, 2) & "/" & Mid(Temp(0), 5, 2) & "/" & Mid(Temp(0), 1, 4)
-                EDTemp = Mid(Temp2(0), 7, 2) & "/" & Mid(Temp2(0), 5, 2) & "/" & Mid(Temp2(0), 1, 4)
+                SDTemp = Mid(FirstRow(0), 7, 2) & "/" & Mid(FirstRow(0), 5, 2) & "/" & Mid(FirstRow(0), 1, 4)
+                EDTemp = Mid(LastRow(0), 7, 2) & "/" & Mid(LastRow(0), 5, 2) & "/" & Mid(LastRow(0), 1, 4)
 
                 SDate = DateTime.Parse(SDTemp, CultureInfo.CreateSpecificCulture("en-AU").DateTimeFormat)
                 EDate = DateTime.Parse(EDTemp, CultureInfo.CreateSpecificCulture("en-AU").DateTimeFormat)
