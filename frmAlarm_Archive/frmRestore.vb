@@ -304,7 +304,7 @@ Public Class frmRestore
 
     Private Sub dtpTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpSTime.ValueChanged, dtpETime.ValueChanged
 
-        Dim strHHmm As IFormatProvider = New CultureInfo("en-US", False).DateTimeFormat
+        Dim UsDateFormat As IFormatProvider = New CultureInfo("en-US", False).DateTimeFormat
         Dim tPick As DateTimePicker = sender
 
         Try
@@ -316,13 +316,13 @@ Public Class frmRestore
                 Else
                     ' Convert.ToDateTime on "H:m" under en-US gives today's date at that time.
                     ' Only HH:mm is shown and used.
-                    dtpETime.Value = Convert.ToDateTime(dtpSTime.Value.Hour & ":" & dtpETime.Value.Minute, strHHmm)
+                    dtpETime.Value = Convert.ToDateTime(dtpSTime.Value.Hour & ":" & dtpETime.Value.Minute, UsDateFormat)
                 End If
             ElseIf tPick.Name = dtpETime.Name And dtpETime.Value.Hour <= dtpSTime.Value.Hour Then
                 If dtpETime.Value.Minute < dtpSTime.Value.Minute Then
                     dtpSTime.Value = tPick.Value
                 Else
-                    dtpSTime.Value = Convert.ToDateTime(dtpETime.Value.Hour & ":" & dtpSTime.Value.Minute, strHHmm)
+                    dtpSTime.Value = Convert.ToDateTime(dtpETime.Value.Hour & ":" & dtpSTime.Value.Minute, UsDateFormat)
                 End If
             End If
         Catch ex As Exception
