@@ -43,9 +43,9 @@ Public Class frmAlarmArchive
                     fa = Mid(s(0), 7, 2) & "/" & Mid(s(0), 5, 2) & "/" & Mid(s(0), 1, 4)
                     sa = Mid(f(0), 7, 2) & "/" & Mid(f(0), 5, 2) & "/" & Mid(f(0), 1, 4)
                     Dim sd, fd As Date
-                    Dim mc As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-AU").DateTimeFormat
-                    sd = Date.Parse(sa, mc)
-                    fd = Date.Parse(fa, mc)
+                    Dim AuDateFormat As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-AU").DateTimeFormat
+                    sd = Date.Parse(sa, AuDateFormat)
+                    fd = Date.Parse(fa, AuDateFormat)
                     ' The range is set before Value, because a Value outside MinDate..MaxDate
                     ' throws.
                     dtpSDate.MinDate = sd
