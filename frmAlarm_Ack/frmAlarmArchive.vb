@@ -226,7 +226,7 @@ Public Class frmAlarmArchive
     End Sub
 
     Private Sub dtpTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSTime.ValueChanged, dtpETime.ValueChanged
-        Dim sysformat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
+        Dim UsDateFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
         Try
             Select Case (sender.Name)
                 Case dtpSTime.Name
@@ -238,7 +238,7 @@ Public Class frmAlarmArchive
                         Else
                             ' Only Hour and Minute are read back, so the date that the parsed
                             ' value carries does not matter.
-                            dtpETime.Value = Convert.ToDateTime(dtpSTime.Value.Hour & ":" & dtpETime.Value.Minute, sysformat)
+                            dtpETime.Value = Convert.ToDateTime(dtpSTime.Value.Hour & ":" & dtpETime.Value.Minute, UsDateFormat)
                         End If
                     End If
                 Case dtpETime.Name
@@ -246,7 +246,7 @@ Public Class frmAlarmArchive
                         If (dtpSTime.Value.Minute > dtpETime.Value.Minute) Then
                             dtpSTime.Value = dtpETime.Value
                         Else
-                            dtpSTime.Value = Convert.ToDateTime(dtpETime.Value.Hour & ":" & dtpSTime.Value.Minute, sysformat)
+                            dtpSTime.Value = Convert.ToDateTime(dtpETime.Value.Hour & ":" & dtpSTime.Value.Minute, UsDateFormat)
                         End If
                     End If
             End Select
