@@ -239,13 +239,11 @@ Public Class frmTransColor
     Private Sub UpdateTransColor()
         Dim sqlCmd As String
         Dim MyArray As New ArrayList
-        Dim result As MsgBoxResult
         Dim AuditMsg As String
         Dim ex As Exception
 
         Try
-            result = MsgBox("Are you sure you want to update the colors?", MsgBoxStyle.YesNo, MsgTtl)
-            If result = vbYes Then
+            If MsgBox("Are you sure you want to update the colors?", MsgBoxStyle.YesNo, MsgTtl) = vbYes Then
 
                 AuditMsg = ""
                 If IsSetToDefault Then
