@@ -245,7 +245,6 @@ Public Class frmTransColor
         Try
             If MsgBox("Are you sure you want to update the colors?", MsgBoxStyle.YesNo, MsgTtl) = vbYes Then
 
-                AuditMsg = ""
                 If IsSetToDefault Then
                     AuditMsg = "Transaction color is set to default"
                 Else
