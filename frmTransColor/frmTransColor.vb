@@ -404,7 +404,6 @@ Public Class frmTransColor
     ''' again and re-runs this handler, which also resets the swatch.
     ''' </summary>
     Private Sub ComboAlert_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboAlert.SelectedIndexChanged
-        Dim color As New Color
         Dim ex As Exception
 
         Try
@@ -433,7 +432,6 @@ Public Class frmTransColor
     End Sub
 
     Private Sub ComboDevice_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboDevice.SelectedIndexChanged
-        Dim color As New Color
         Dim ex As Exception
 
         Try
@@ -452,7 +450,6 @@ Public Class frmTransColor
     End Sub
 
     Private Sub ComboSystem_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboSystem.SelectedIndexChanged
-        Dim color As New Color
         Dim ex As Exception
 
         Try
@@ -472,7 +469,6 @@ Public Class frmTransColor
     End Sub
 
     Private Sub ComboCard_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboCard.SelectedIndexChanged
-        Dim color As New Color
         Dim ex As Exception
 
         Try
