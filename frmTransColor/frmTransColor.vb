@@ -518,18 +518,18 @@ Public Class frmTransColor
     Private Sub AuditTrail(ByVal Action As String)
         Dim sqlcmd As String
         Dim TodayDate, TodayTime As String
-        Dim ServerName As String
+        Dim WorkStation As String
         Dim ex As Exception
         SQL.DBServer = DBPath
         Try
 
-            ServerName = My.Computer.Name
+            WorkStation = My.Computer.Name
             TodayDate = Date.Now.ToString("yyyyMMdd")
             TodayTime = Date.Now.ToString("HHmm")
 
             ' Single quotes in crtUser are doubled so the name cannot end the SQL string early.
             sqlcmd = "INSERT INTO AuditTrail VALUES ('" & TodayDate & "', '" & TodayTime & "', '" & Replace(crtUser, "'", "''") & "', " & _
-                     "'User updated the transaction color settings', '" & ServerName & "', " & _
+                     "'User updated the transaction color settings', '" & WorkStation & "', " & _
                      "'frmTransColor', '" & Action & "')"
             ' A failed insert only warns and logs. UpdateTransColor still goes on to save the
             ' colours.
