@@ -130,13 +130,13 @@ Public Class frmCardType
     End Sub
 
     Private Sub tsbtnCardType_Report_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCardType_Report.Click
-        Dim x As New frmReport.frmReportViewer
+        Dim frmRpt As New frmReport.frmReportViewer
 
         ' The report reads the same database as this form, taken from DBPath on load.
-        x.DBPath = SQL.DBServer
-        x.WhichReport = frmReport.eReports.CardCategory
-        x.ShowDialog(Me)
-        x.Dispose()
+        frmRpt.DBPath = SQL.DBServer
+        frmRpt.WhichReport = frmReport.eReports.CardCategory
+        frmRpt.ShowDialog(Me)
+        frmRpt.Dispose()
     End Sub
 
 #End Region
