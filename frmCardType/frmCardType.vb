@@ -273,8 +273,6 @@ Public Class frmCardType
         Dim drawFont As Font
 
         Try
-            combo_Color = New Color
-
             combo_Color = Color.FromName(CStr(cboCardType_TransColor.Items.Item(e.Index)))
 
             e.DrawBackground()
