@@ -550,7 +550,6 @@ Public Class frmCardType
     End Sub
 
     Private Sub txtBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCardType_Desc.KeyPress, txtCardType_Tag.KeyPress
-        Dim KeyAscii As Char = e.KeyChar
         ' "|" splits the fields of every row read back (see the Split calls), so typing it is
         ' blocked; "'" and "*" are blocked in both boxes as well.
         If e.KeyChar = "|" Or e.KeyChar = "'" Or e.KeyChar = "*" Then e.Handled = True
