@@ -25,8 +25,7 @@ Public Class frmExtDate
 
 
     Private Sub ShowExpiryDate()
-        Dim CultureInfo As New System.Globalization.CultureInfo("en-US", False)
-        Dim dt As System.Globalization.DateTimeFormatInfo = CultureInfo.DateTimeFormat
+        Dim dt As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
         Dim MyDate As String = CStr(dgvInfo_ExtDate.CurrentRow.Cells(3).Value)
         MyDate = Mid(MyDate, 4, 3) & Mid(MyDate, 1, 3) & Mid(MyDate, 7, 4)
         dtpEDate_ExtDate.Value = Convert.ToDateTime(MyDate, dt)
@@ -204,8 +203,7 @@ Public Class frmExtDate
             Dim NewDate As String
             Dim staffNo As String
             Dim ExtDateStr As String
-            Dim JCultureInfo As New System.Globalization.CultureInfo("en-US", False)
-            Dim dt As System.Globalization.DateTimeFormatInfo = JCultureInfo.DateTimeFormat
+            Dim dt As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
             Dim Temp As String
             Dim Remark As String
             Dim i, OldExtDate As Integer
@@ -272,8 +270,7 @@ Public Class frmExtDate
             Dim staffNo As String
             Dim ExtDateStr As String
             Dim CardType As String = Nothing
-            Dim JCultureInfo As New System.Globalization.CultureInfo("en-US", False)
-            Dim dt As System.Globalization.DateTimeFormatInfo = JCultureInfo.DateTimeFormat
+            Dim dt As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
             Dim i As Integer
 
             Remark = txtExtDate_Remark.Text.Trim
@@ -319,8 +316,7 @@ Public Class frmExtDate
     Private Sub CountExpiryDate(ByVal CardNo As String)
         Try
             Dim OldExpiryDate As Integer
-            Dim JCultureInfo As New System.Globalization.CultureInfo("en-US", False)
-            Dim dt As System.Globalization.DateTimeFormatInfo = JCultureInfo.DateTimeFormat
+            Dim dt As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
             Dim temp As String
 
             OldExpiryDate = CInt(dtpEDate_ExtDate.Value.ToString("yyyyMMdd"))
