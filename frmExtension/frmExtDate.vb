@@ -383,10 +383,9 @@ Public Class frmExtDate
     End Sub
 
     Private Sub AuditTrail(ByVal Data As String, ByVal Form As String, ByVal Action As String)
-        Dim hostname As String = My.Computer.Name
         ' The INSERT has no column list, so the values must follow the AuditTrail column order.
         ' Date and time are taken by two separate Now calls.
-        Dim mySQL As String = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & Replace(hostname, "'", "''") & "','" & Replace(Form, "'", "''") & "','" & Replace(Action, "'", "''") & "')"
+        Dim mySQL As String = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & Replace(My.Computer.Name, "'", "''") & "','" & Replace(Form, "'", "''") & "','" & Replace(Action, "'", "''") & "')"
 
         Dim mydb As New clsDB.clsDatabase
         mydb.DBServer = DBPath
