@@ -204,14 +204,14 @@ Public Class frmExtDate
             Dim staffNo As String
             Dim ExtDateStr As String
             Dim dt As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
-            Dim Temp As String
+            Dim ChosenDate As String
             Dim Remark As String
             Dim i, OldExtDate As Integer
 
             ' The loop overwrites the picker for rows that hit the ten-year cap, so the chosen
             ' date is kept here and restored for each row at the Else branch. The value goes to a
             ' string and back in the current culture.
-            Temp = CStr(dtpEDate_ExtDate.Value)
+            ChosenDate = CStr(dtpEDate_ExtDate.Value)
             Remark = txtExtDate_Remark.Text.Trim
             ' Each selected row is saved on its own. A failed update shows a message and the loop
             ' goes on, but an exception skips every row after it.
@@ -237,7 +237,7 @@ Public Class frmExtDate
 
                     dtpEDate_ExtDate.Value = Convert.ToDateTime(ExtDateStr, dt)
                 Else
-                    dtpEDate_ExtDate.Value = Temp.Trim
+                    dtpEDate_ExtDate.Value = ChosenDate.Trim
                 End If
 
                 ' SaveExpiryDate reads the picker, so the picker must already hold this row's
