@@ -535,8 +535,7 @@ Public Class frmTempCard
     Private Sub TempCardDetach()
         SQL.DBServer = DBPath
         Try
-            Dim result As MsgBoxResult = MsgBox("Are you sure you want to continue?", MsgBoxStyle.YesNo)
-            If result = MsgBoxResult.No Then
+            If MsgBox("Are you sure you want to continue?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 Exit Sub
             End If
 
