@@ -338,11 +338,9 @@ Public Class frmTempCard
             Dim CmdStr As String = "SELECT UnitNo FROM Reader " & QueryCtrlType_MF
 
             Dim InfoFromDB As New ArrayList
-            Dim cardBin As String
             Dim Info() As String
             Dim i As Int32
             Dim addr As String
-            Dim cardLeng As Int64
             Dim DbCardNo As String = CardNo
 
             If SQL.ExecuteSQLQuery(CmdStr, InfoFromDB) = False Then
@@ -354,9 +352,7 @@ Public Class frmTempCard
                 ' DbCardNo keeps the original for the SendBit update. A non-numeric number throws
                 ' here, before any command is sent, and the Catch logs it.
                 If CardDigit = "1" Then
-                    cardLeng = Convert.ToInt64(CardNo)
-                    cardBin = cardLeng.ToString("X")
-                    CardNo = cardBin
+                    CardNo = Convert.ToInt64(CardNo).ToString("X")
                     If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
                 End If
 
@@ -404,8 +400,6 @@ Public Class frmTempCard
                                     "AND Cards.CardNo = '" & Replace(txtTempCard_UsrCard.Text, "'", "''") & "'"
 
             Dim InfoFromDB As New ArrayList
-            Dim cardBin As String
-            Dim cardLeng As Int64
             Dim Info() As String
             Dim i As Integer
             Dim addr As String
@@ -416,9 +410,7 @@ Public Class frmTempCard
                 LOG.WriteErrLog(ErrorLog.ActivityLog, "frmTempCard - UploadCard : Failed to retrieve info from ReaderTimezone table <" & CmdStr & ">")
             Else
                 If CardDigit = "1" Then
-                    cardLeng = Convert.ToInt64(CardNo)
-                    cardBin = cardLeng.ToString("X")
-                    CardNo = cardBin
+                    CardNo = Convert.ToInt64(CardNo).ToString("X")
                     If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
                 End If
                 If InfoFromDB.Count > 0 Then
