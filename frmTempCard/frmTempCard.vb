@@ -340,7 +340,6 @@ Public Class frmTempCard
             Dim InfoFromDB As New ArrayList
             Dim Info() As String
             Dim i As Int32
-            Dim addr As String
             Dim DbCardNo As String = CardNo
 
             If SQL.ExecuteSQLQuery(CmdStr, InfoFromDB) = False Then
@@ -366,8 +365,7 @@ Public Class frmTempCard
 
                         ' With unit 7 and hex card 0000FF this gives QueuePrioMed followed by
                         ' ",007CCD0000FF".
-                        addr = QueuePrioMed & "," & Info(0) & "CCD" & CardNo
-                        SendCmd(addr)
+                        SendCmd(QueuePrioMed & "," & Info(0) & "CCD" & CardNo)
                     Next
                 End If
 
@@ -402,7 +400,6 @@ Public Class frmTempCard
             Dim InfoFromDB As New ArrayList
             Dim Info() As String
             Dim i As Integer
-            Dim addr As String
             Dim DbCardNo As String = CardNo
 
             If SQL.ExecuteSQLQuery(CmdStr, InfoFromDB) = False Then
@@ -425,8 +422,7 @@ Public Class frmTempCard
                         ' then the card, PIN and set number with no separators. With unit 7 and
                         ' card 0000FF the text after the comma starts 007CCA0000FF, followed by
                         ' the PIN and set number.
-                        addr = QueuePrioMed & "," & Info(0) & "CCA" & CardNo & Info(1) & Info(2)
-                        SendCmd(addr)
+                        SendCmd(QueuePrioMed & "," & Info(0) & "CCA" & CardNo & Info(1) & Info(2))
                     Next
                 End If
 
