@@ -618,7 +618,6 @@ Public Class frmAlarm_Archive
 
     Private Function ExportData(ByVal DataList As ArrayList) As Boolean
         Dim FPath As String = ""
-        Dim msg As String = ""
         Dim ProgPercent As Integer
 
         Try
@@ -644,8 +643,7 @@ Public Class frmAlarm_Archive
                 For i As Integer = 0 To DataList.Count - 1
                     ' Rows arrive "|"-delimited and are written as they are, so that the import,
                     ' which splits on "|", reads them back.
-                    msg = DataList(i).ToString
-                    sWriter.WriteLine(msg)
+                    sWriter.WriteLine(DataList(i).ToString)
 
                     ExpCurrentRecord = i + 1
                     pgbAlarm.Value = ExpCurrentRecord
