@@ -559,7 +559,7 @@ Public Class frmAlarm_Archive
     End Function
 
     Private Function ExportToLocation() As Boolean
-        Dim dlgResult As New DialogResult
+        Dim dlgResult As DialogResult
         Try
             ' Overrides the designer's csv settings, so exports always use the .mcsv extension.
             sfdExpAlarm.DefaultExt = "mcsv"
