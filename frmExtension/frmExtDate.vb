@@ -543,9 +543,9 @@ Public Class frmExtDate
     Private Sub dtpEDate_ExtDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpEDate_ExtDate.ValueChanged
         ' The picker never keeps a date before today, and a past value becomes tomorrow. Setting
         ' it here fires this handler again, but tomorrow passes the check.
-        Dim d1 As Date = Now.Date
-        If d1 > dtpEDate_ExtDate.Value Then
-            dtpEDate_ExtDate.Value = d1.AddDays(1)    'Add 1 day
+        Dim TodayDate As Date = Now.Date
+        If TodayDate > dtpEDate_ExtDate.Value Then
+            dtpEDate_ExtDate.Value = TodayDate.AddDays(1)    'Add 1 day
         End If
     End Sub
 End Class
