@@ -34,14 +34,14 @@ Public Class frmAlarmArchive
                 ' An empty table leaves the pickers at their designer defaults and unbounded.
                 If dt.Count > 0 Then
                     ' Each row arrives as one string with its fields separated by "|".
-                    Dim f() As String = Split(dt.Item(0), "|")
-                    Dim s() As String = Split(dt.Item(dt.Count - 1), "|")
+                    Dim FirstRow() As String = Split(dt.Item(0), "|")
+                    Dim LastRow() As String = Split(dt.Item(dt.Count - 1), "|")
 
                     ' SDate is stored as yyyyMMdd and rebuilt here as dd/MM/yyyy to match the
                     ' day-first en-AU parse, e.g. "20071105" becomes "05/11/2007". fa comes from
                     ' the last row, so it is the latest date.
-                    fa = Mid(s(0), 7, 2) & "/" & Mid(s(0), 5, 2) & "/" & Mid(s(0), 1, 4)
-                    sa = Mid(f(0), 7, 2) & "/" & Mid(f(0), 5, 2) & "/" & Mid(f(0), 1, 4)
+                    fa = Mid(LastRow(0), 7, 2) & "/" & Mid(LastRow(0), 5, 2) & "/" & Mid(LastRow(0), 1, 4)
+                    sa = Mid(FirstRow(0), 7, 2) & "/" & Mid(FirstRow(0), 5, 2) & "/" & Mid(FirstRow(0), 1, 4)
                     Dim sd, fd As Date
                     Dim AuDateFormat As DateTimeFormatInfo = CultureInfo.CreateSpecificCulture("en-AU").DateTimeFormat
                     sd = Date.Parse(sa, AuDateFormat)
