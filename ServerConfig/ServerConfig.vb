@@ -701,7 +701,7 @@ Public Class ServerConfig
             ser.Serialize(fs, newItem)
         Catch ex As Exception
             RetVal = False
-            ConfigWritter.WriteLog(2, "<Server Config Class - Create Config File> Error : " & ex.Message)
+            ConfigWritter.WriteLog(LOG_ERROR, "<Server Config Class - Create Config File> Error : " & ex.Message)
             ' The error is rethrown after logging, so callers see the exception.
             Throw ex
         Finally
@@ -809,7 +809,7 @@ Public Class ServerConfig
             ser.Serialize(fs, newItem)
         Catch ex As Exception
             RetVal = False
-            ConfigWritter.WriteLog(2, "<Server Config Class - Restore Default Config> Error : " & ex.Message)
+            ConfigWritter.WriteLog(LOG_ERROR, "<Server Config Class - Restore Default Config> Error : " & ex.Message)
             Throw ex
         Finally
             If fs IsNot Nothing Then fs.Close()
@@ -846,7 +846,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Save Initial> Error : Unable to save initial startup value")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Save Initial> Error : Unable to save initial startup value")
             Err.Close()
         End If
         Return RetVal
@@ -877,7 +877,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Save Database Path> Error : Unable to save database path location")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Save Database Path> Error : Unable to save database path location")
             Err.Close()
         End If
         Return RetVal
@@ -952,7 +952,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Save Bus Settings> Error : Unable to save bus settings")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Save Bus Settings> Error : Unable to save bus settings")
             Err.Close()
         End If
         Return RetVal
@@ -970,7 +970,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Load Initial Startup Value> Error : Unable to load initial startup value")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Load Initial Startup Value> Error : Unable to load initial startup value")
             Err.Close()
         End If
         Return RetVal
@@ -988,7 +988,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Load Save Debug Log Value> Error : Unable to load Save Debug Log value")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Load Save Debug Log Value> Error : Unable to load Save Debug Log value")
             Err.Close()
         End If
         Return RetVal
@@ -1006,7 +1006,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Load Database Path> Error : Unable to load database path")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Load Database Path> Error : Unable to load database path")
             Err.Close()
         End If
         Return RetVal
@@ -1066,7 +1066,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Load Bus Configuration> Error : Unable to load bus configuration value")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Load Bus Configuration> Error : Unable to load bus configuration value")
             Err.Close()
         End If
         Return RetVal
@@ -1101,7 +1101,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Save Export Attd Transaction> Error : Unable to save export attendance transaction config")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Save Export Attd Transaction> Error : Unable to save export attendance transaction config")
             Err.Close()
         End If
         Return RetVal
@@ -1145,7 +1145,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Save Card Command> Error : Unable to save card command config")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Save Card Command> Error : Unable to save card command config")
             Err.Close()
         End If
         Return RetVal
@@ -1163,7 +1163,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Load Card Command> Error : Unable to load Card Command Values")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Load Card Command> Error : Unable to load Card Command Values")
             Err.Close()
         End If
         Return RetVal
@@ -1180,7 +1180,7 @@ Public Class ServerConfig
         Else
             RetVal = False
             Dim Err As New cLogWritter
-            Err.WriteLog(2, "<Server Config Class - Load Enable Send By String> Error : Unable to load database path")
+            Err.WriteLog(LOG_ERROR, "<Server Config Class - Load Enable Send By String> Error : Unable to load database path")
             Err.Close()
         End If
         Return RetVal
@@ -1204,7 +1204,7 @@ Public Class ServerConfig
             ConfigParam = CType(ser.Deserialize(fs), ServerConfig.SvrParam)
         Catch ex As Exception
             RetVal = False
-            ConfigWritter.WriteLog(2, "<Server Config Class - Load Config Settings> Error : " & ex.Message)
+            ConfigWritter.WriteLog(LOG_ERROR, "<Server Config Class - Load Config Settings> Error : " & ex.Message)
             ' Any open or parse failure is logged and then rethrown, so the caller gets the
             ' exception rather than a False result.
             Throw ex
