@@ -327,16 +327,14 @@ Public Class DAC100Lib
     'For 38 Enable Push Button TZ
     Public Function EnablePushButtonTZ(ByVal EnablePushBtnTZ As String) As String
         Dim Data As String = EnablePushBtnTZ
-        ' This builder and the next use a local, so the field keeps the previous command.
-        Dim Protocol As String = "1NP" & Data & GenCheckSum(Data) & CR
-        Return Protocol
+        ' This builder and the next do not store their command, so the field keeps the previous one.
+        Return "1NP" & Data & GenCheckSum(Data) & CR
     End Function
 
     'For 39 Set Push Button Enable TZ
     Public Function SetPushButtonTZ(ByVal WhichSet As String, ByVal StartTime As String, ByVal EndTime As String) As String
         Dim Data As String = WhichSet & StartTime & EndTime
-        Dim Protocol As String = "1ZP" & Data & GenCheckSum(Data) & CR
-        Return Protocol
+        Return "1ZP" & Data & GenCheckSum(Data) & CR
     End Function
 
     'For Generate MAIS Protocol from DAC100

@@ -306,10 +306,8 @@ Public Class LAC500Lib
 
     Public Function GetCardCount() As String 'Wait 1 second (1,000 milliseconds) for reply for this command 1TC
 
-        Dim Temp As String
-        ' Built in a local variable, so ProtocolStr keeps whatever the previous call left there.
-        Temp = "1TC" & CR
-        GetCardCount = Temp  '1000 real milliseconds to execute (tested using oscilloscope) 
+        ' Not stored in ProtocolStr, which keeps whatever the previous call left there.
+        GetCardCount = "1TC" & CR  '1000 real milliseconds to execute (tested using oscilloscope) 
     End Function
 
     Public Function SecurityEnable(ByVal Enable As String) As String 'X (1 = ON, 0 = OFF) (example: 1 means to Turn On the Security Panel Zone).  Note that you MUST activate Security Panel to protect system from Zone 1 Alarm, Zone 2 Alarm, Interlock Alarm.
