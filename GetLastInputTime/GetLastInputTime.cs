@@ -33,8 +33,7 @@ public class GetLastInputTime
             // set every time.
             lastInputInf.cbSize = Marshal.SizeOf((object)lastInputInf);
             lastInputInf.dwTime = 0;
-            bool success = GetLastInputInfo(ref lastInputInf);
-            if (success)
+            if (GetLastInputInfo(ref lastInputInf))
             {
                 // Both values are millisecond tick counts. If the subtraction overflows, it
                 // throws, and the catch below reports zero.

@@ -134,10 +134,9 @@ namespace clsDB
 			try
 			{
 				//   Open Sql connection
-				bool bcon = OpenSQLConn();
 				// When the connection fails this still returns true because the error was only
 				// logged by OpenSQLConn, and no rows are copied.
-				if (bcon)
+				if (OpenSQLConn())
 				{
 					// The connection is closed once the copy ends.
 					try

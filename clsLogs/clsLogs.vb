@@ -66,24 +66,12 @@ Public Class clsLogs
     Private Const fileFolder As String = "Logs"
 
     Private Function GetDateFormatTitle() As String
-        ' declare and initialize variables and constants
-        Dim clsDateTime As DateTime = DateTime.Now
-        Dim TitleDate As String
-
-        TitleDate = clsDateTime.ToString("yyyyMMdd")
-
-        Return (TitleDate)
+        Return DateTime.Now.ToString("yyyyMMdd")
 
     End Function
 
     Private Function GetDateFormatMessage() As String
-        ' declare and initialize variables and constants
-        Dim clsDateTime As DateTime = DateTime.Now
-        Dim msgDate As String
-
-        msgDate = clsDateTime.ToString("dd-MM-yyyy HH:mm:ss")
-
-        Return (msgDate)
+        Return DateTime.Now.ToString("dd-MM-yyyy HH:mm:ss")
 
     End Function
 
