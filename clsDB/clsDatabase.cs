@@ -163,8 +163,7 @@ namespace clsDB
 
 		public bool ConvertDataSetToDataTable(string Query, ref System.Data.DataTable dt)
 		{
-			bool retval = default;
-			return retval;
+			return false;
 		}
 
 		//	Function For Executing SQL Query
@@ -177,9 +176,6 @@ namespace clsDB
 			bool bcon = default;
 			string strLine = "";
 			int i = 0;
-			bcon = true;
-			cmd = null;
-			dr = null;
 			bcon = OpenSQLConn();
 			if (bcon)
 			{
