@@ -366,10 +366,9 @@ Public Class CPA300Lib
                 TmpSendType = "03"
         End Select
 
-        ' TmpSendType is a String, and a String ignores the "00" numeric format, so it is passed
-        ' through unchanged. If UpdateType is not one of the four enum members, TmpSendType stays
-        ' "" and Param is CardNo alone, with the checksum taken over that.
-        Param = CardNo & String.Format("{0:00}", TmpSendType)
+        ' If UpdateType is not one of the four enum members, TmpSendType stays "" and Param is
+        ' CardNo alone, with the checksum taken over that.
+        Param = CardNo & TmpSendType
         CheckSum = GenCheckSum(Param)
 
         Cmd = "1AU" & Param & CheckSum & CR

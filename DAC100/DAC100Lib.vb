@@ -172,9 +172,8 @@ Public Class DAC100Lib
                 APBType = "03"
         End Select
 
-        ' A format specifier has no effect on a String argument, so APBType passes through
-        ' unchanged; the two-digit width comes only from the literals above.
-        Dim Data As String = CardNo & String.Format("{0:00}", APBType)
+        ' The two-digit width comes only from the literals above.
+        Dim Data As String = CardNo & APBType
 
         ProtocolStr = "1AU" & Data & GenCheckSum(Data) & CR
         Return ProtocolStr
