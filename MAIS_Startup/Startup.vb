@@ -660,7 +660,7 @@ Partial Public Class Startup
         Dim NextDate As DateTime
         Dim BackupTime As String
         Dim LastBackup As String
-        Dim strSweepDate As String
+        Dim strNewLastBackup As String
         Dim myLastBackupDate As DateTime
 
         Try
@@ -696,12 +696,12 @@ Partial Public Class Startup
                     ' The last-backup date is saved as the first of the current month, not the day
                     ' the backup ran. With a Month interval of 3, the next backup is due on the
                     ' 1st three months later, whatever day this one ran.
-                    strSweepDate = DateTime.Now.ToString("yyyyMM01")
+                    strNewLastBackup = DateTime.Now.ToString("yyyyMM01")
 
                     ' The whole config is rewritten. Values come from the file just loaded, except
                     ' frequency, backup path and startup flag, which are taken from the form
                     ' controls as they stand.
-                    If Not StartUpCfg.SaveConfigParams(Application.StartupPath, myStartUp.LORVARENSolutionEnableBackup, BackupTime, myStartUp.LORVARENSolutionBackupInterval, cboFreq_Backup.Text, strSweepDate, _
+                    If Not StartUpCfg.SaveConfigParams(Application.StartupPath, myStartUp.LORVARENSolutionEnableBackup, BackupTime, myStartUp.LORVARENSolutionBackupInterval, cboFreq_Backup.Text, strNewLastBackup, _
                                                        txtBackupPath.Text.Trim, myStartUp.LORVARENSolutionEnablePurge, myStartUp.LORVARENSolutionPurgeTime, _
                                                        myStartUp.LORVARENSolutionPurgeInterval, myStartUp.LORVARENSolutionLastPurge, chkStartup.Checked, myStartUp.LORVARENSolutionEnableAutoCheckServer, _
                                                        myStartUp.LORVARENSolutionAutoCheckServerInterval, myStartUp.LORVARENSolutionEnableAutoRestart, myStartUp.LORVARENSolutionAutoRestartDay, myStartUp.LORVARENSolutionAutoRestartTime) Then
@@ -1070,7 +1070,7 @@ Partial Public Class Startup
         Dim NextPurgeDate As DateTime
         Dim PurgeTime As String
         Dim LastPurge As String
-        Dim strSweepDate As String
+        Dim strNewLastPurge As String
         Try
             '// Load the configuration parameter for current purge expired date and freq
             myStartUp = StartUpCfg.LoadConfigParam(Application.StartupPath)
@@ -1090,12 +1090,12 @@ Partial Public Class Startup
                     PurgeTrans(NextPurgeDate)
                     ' The last-purge date is saved as the 1st of the current month, the same as
                     ' with backups.
-                    strSweepDate = DateTime.Now.ToString("yyyyMM01")
+                    strNewLastPurge = DateTime.Now.ToString("yyyyMM01")
                     ' As with backups, frequency, backup path and startup flag come from the form
                     ' controls, and the rest from the file just loaded.
                     If Not StartUpCfg.SaveConfigParams(Application.StartupPath, myStartUp.LORVARENSolutionEnableBackup, myStartUp.LORVARENSolutionBackupTime, myStartUp.LORVARENSolutionBackupInterval, cboFreq_Backup.Text, _
                                                        myStartUp.LORVARENSolutionLastBackup, txtBackupPath.Text.Trim, myStartUp.LORVARENSolutionEnablePurge, myStartUp.LORVARENSolutionPurgeTime, _
-                                                       myStartUp.LORVARENSolutionPurgeInterval, strSweepDate, chkStartup.Checked, myStartUp.LORVARENSolutionEnableAutoCheckServer, _
+                                                       myStartUp.LORVARENSolutionPurgeInterval, strNewLastPurge, chkStartup.Checked, myStartUp.LORVARENSolutionEnableAutoCheckServer, _
                                                        myStartUp.LORVARENSolutionAutoCheckServerInterval, myStartUp.LORVARENSolutionEnableAutoRestart, myStartUp.LORVARENSolutionAutoRestartDay, myStartUp.LORVARENSolutionAutoRestartTime) Then
                         '// If the Last Purge data is not saved to config file
                         StartUpCfg.WriteSummaryLog(MsgLog, "Startup - CheckPurgeDateTime(): Unable to save the settings.")
