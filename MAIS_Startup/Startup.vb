@@ -1238,9 +1238,7 @@ Partial Public Class Startup
     '//      OUTPUT:
     '// ------------------------------------------------------
     Private Function AutoRestartPCSchedule() As String
-        Dim strDay As String = "Monday|0300"
-        strDay = cboDay_Restart.SelectedItem.ToString.Trim & "|" & dtpTime_Restart.Value.ToString("HHmm")
-        Return strDay
+        Return cboDay_Restart.SelectedItem.ToString.Trim & "|" & dtpTime_Restart.Value.ToString("HHmm")
     End Function
     '// ------------------------------------------------------
     '// DESCRIPTION: Check the restart computer time cannot between 12AM and 03AM
