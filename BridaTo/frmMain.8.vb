@@ -160,11 +160,11 @@ Partial Public Class frmMain
         Dim i As Integer
         Dim db As clsDB.clsDatabase
         Dim sSQL As String = Nothing
-        Dim strUnitNo As String
-        Dim tmpCmd1 As String
+        Dim strEnableCmd As String
+        Dim EnableCode As String
 
-        strUnitNo = Nothing
-        tmpCmd1 = Nothing
+        strEnableCmd = Nothing
+        EnableCode = Nothing
         i = 0
         db = New clsDB.clsDatabase
         db.DBServer = SQL.DBServer
@@ -183,9 +183,9 @@ Partial Public Class frmMain
                     If strDisableUnit.Length < 3 Then
                         strDisableUnit = strDisableUnit.PadLeft(3, "0"c)
                     End If
-                    strUnitNo = "XCCRXS" & strDisableUnit & "00"
+                    strEnableCmd = "XCCRXS" & strDisableUnit & "00"
                 End If
-                tmpCmd1 = "00"
+                EnableCode = "00"
                 AuditTrail("Device <" & CurrentDevTag & "> disabled", "Main Form", "Disable Device")
             Else
                 If ReaderTag.IndexOf(CurrentDevTag) >= 0 Then
@@ -200,8 +200,8 @@ Partial Public Class frmMain
                     If strEnableUnit.Length < 3 Then
                         strEnableUnit = strEnableUnit.PadLeft(3, "0"c)
                     End If
-                    strUnitNo = "XCCRXS" & strEnableUnit & "01"
-                    tmpCmd1 = "01"
+                    strEnableCmd = "XCCRXS" & strEnableUnit & "01"
+                    EnableCode = "01"
                     AuditTrail("Device <" & CurrentDevTag & "> enabled", "Main Form", "Enable Device")
                 End If
             End If
@@ -214,7 +214,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            QueueCommand(strUnitNo)
+            QueueCommand(strEnableCmd)
 
             LoadDevStat()
 
@@ -222,7 +222,7 @@ Partial Public Class frmMain
                 If TypeOf ctr Is PictureBox Then
                     If CType(ctr, PictureBox).Tag = CurrentDevTag Then
                         ' Image 3 marks a disabled device and image 0 an enabled one.
-                        Select Case tmpCmd1
+                        Select Case EnableCode
                             Case "00"
                                 CType(ctr, PictureBox).Image = imglstMain_Door.Images(3)
                             Case "01"
