@@ -399,11 +399,11 @@ Partial Public Class frmMain
                 StaffCardNo = String.Format("{0:0000000000}", CInt(StaffCardNo))
             End If
 
-            ' For TMP cards the number comes from TempStaffNo through StaffNo2 instead of the
+            ' For TMP cards the number comes from TempStaffNo through TempCardStaffNo instead of the
             ' CardNo list.
             If CdType = "TMP" Then
                 TempStaffNo(StaffCardNo)
-                strStaffNo = StaffNo2
+                strStaffNo = TempCardStaffNo
             Else
                 If CardNo.IndexOf(StaffCardNo) >= 0 Then
                     strStaffNo = StaffNo(CardNo.IndexOf(StaffCardNo))

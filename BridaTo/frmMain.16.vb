@@ -32,7 +32,7 @@ Partial Public Class frmMain
             If (Result1.Count > 0) Then
                 ' Rows come back as pipe-separated columns, so column 0 is Personnel.Name.
                 Data = Split(Result1(0), "|")
-                StaffName2 = Data(0)
+                TempCardStaffName = Data(0)
             End If
         Catch Ex As Exception
         Finally
@@ -41,7 +41,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Same lookup as TempStaffName, but sets StaffNo2. With no matching row StaffNo2 keeps its
+    ''' Same lookup as TempStaffName, but sets TempCardStaffNo. With no matching row TempCardStaffNo keeps its
     ''' earlier value.
     ''' </summary>
     Private Sub TempStaffNo(ByVal StaffCardNo As String)
@@ -58,7 +58,7 @@ Partial Public Class frmMain
             End If
             If (Result1.Count > 0) Then
                 Data = Split(Result1(0), "|")
-                StaffNo2 = Data(0)
+                TempCardStaffNo = Data(0)
             End If
         Catch Ex As Exception
         Finally

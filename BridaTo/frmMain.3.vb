@@ -336,8 +336,8 @@ Partial Public Class frmMain
             If CardDigit = "1" Then StaffCardNo = String.Format("{0:0000000000}", CLng(StaffCardNo))
             If CdType = "TMP" Then
                 Call TempStaffName(StaffCardNo)
-                ' TempStaffName returns nothing directly. It leaves its result in StaffName2.
-                mStaffName = StaffName2
+                ' TempStaffName returns nothing directly. It leaves its result in TempCardStaffName.
+                mStaffName = TempCardStaffName
             Else
                 If CardNo.IndexOf(StaffCardNo) >= 0 Then
                     ' The position found in CardNo indexes StaffName, so the two must stay in

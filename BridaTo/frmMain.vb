@@ -186,8 +186,8 @@ Partial Public Class frmMain
     Dim StopDelete As Boolean
     Dim CardDigit As String
     Dim CdType As String
-    Dim StaffName2 As String
-    Dim StaffNo2 As String
+    Dim TempCardStaffName As String
+    Dim TempCardStaffNo As String
 
     Dim fAlmTrigg As frmAlarm_Triggered.frmAlarm_Triggered
     Dim fUnregCards As frmUnregCards
