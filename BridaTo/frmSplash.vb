@@ -1,6 +1,6 @@
 Public Class frmSplash
 
-    Private Sub frmRKeyStatus_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSplash_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         PicLicense.BackgroundImage = My.Resources.License
     End Sub
 
