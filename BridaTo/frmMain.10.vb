@@ -65,7 +65,7 @@ Partial Public Class frmMain
             ' Every length test below counts this appended carriage return, so each expected
             ' length is one more than the received message. For example, an ATP event of 29
             ' characters is tested as 30.
-            Transaction = Transaction & Chr(13)
+            Transaction = Transaction & vbCr
 
             Select Case strTransactionCode
 

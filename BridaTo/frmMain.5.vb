@@ -587,21 +587,21 @@ Partial Public Class frmMain
                 ' Recommended size is 1024 x 768
                 If imgSize.Width < 600 Then
                     If imgSize.Height < 450 Then
-                        If MsgBox("The size of the selected image is smaller than the recommended size(1024*768). " & Chr(13) & Chr(10) & "The floor plan will be streched and might get distorted. Are you sure you want to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
+                        If MsgBox("The size of the selected image is smaller than the recommended size(1024*768). " & vbCrLf & "The floor plan will be streched and might get distorted. Are you sure you want to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
                             Exit Sub
                         End If
                     ElseIf imgSize.Height > 768 Then
-                        If MsgBox("The width is shorter and the height is longer than the recommended size(1024*768). " & Chr(13) & Chr(10) & "The floor plan will be streched and might get distorted. Are you sure you want to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
+                        If MsgBox("The width is shorter and the height is longer than the recommended size(1024*768). " & vbCrLf & "The floor plan will be streched and might get distorted. Are you sure you want to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
                             Exit Sub
                         End If
                     End If
                 ElseIf imgSize.Width > 1024 Then
                     If imgSize.Height > 768 Then
-                        If MsgBox("The size of the selected image is larger than the recommended size(1024*768). " & Chr(13) & Chr(10) & "The floor plan will be strecthed to fit the map area. Do you wish to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
+                        If MsgBox("The size of the selected image is larger than the recommended size(1024*768). " & vbCrLf & "The floor plan will be strecthed to fit the map area. Do you wish to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
                             Exit Sub
                         End If
                     ElseIf imgSize.Height < 768 Then
-                        If MsgBox("The width of the selected image is wider than the recommended size(1024*768). " & Chr(13) & Chr(10) & "The floor plan will be strecthed to fit the map area. Do you wish to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
+                        If MsgBox("The width of the selected image is wider than the recommended size(1024*768). " & vbCrLf & "The floor plan will be strecthed to fit the map area. Do you wish to continue?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
                             Exit Sub
                         End If
                     End If
