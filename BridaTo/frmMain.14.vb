@@ -356,9 +356,9 @@ Partial Public Class frmMain
         fFireDec.DBPath = SQL.DBServer
         ' Commands issued from the evacuation dialog go through this form's QueueCommand.
         fFireDec.SendCmd = New frmDevEventConfig.frmFireEvac.SendCmdDelegate(AddressOf QueueCommand)
-        fFireDec.PrioLow = CStr(1)
-        fFireDec.PrioMed = CStr(3)
-        fFireDec.PrioHgh = CStr(5)
+        fFireDec.PrioLow = CStr(QueuePrio.LowPrio)
+        fFireDec.PrioMed = CStr(QueuePrio.MedPrio)
+        fFireDec.PrioHgh = CStr(QueuePrio.HghPrio)
         fFireDec.QueryCtrlType_MFR = CtrlType_MFR
         fFireDec.QueryCtrlType_CP = CtrlType_CP
         fFireDec.QueryCtrlType_L = CtrlType_L
@@ -375,9 +375,9 @@ Partial Public Class frmMain
     Private Sub ButtonEventSetup()
         fEventSetup.DBPath = SQL.DBServer
         fEventSetup.SendCmd = New frmDevEventConfig.frmEventSetup.SendCmdDelegate(AddressOf QueueCommand)
-        fEventSetup.PrioLow = CStr(1)
-        fEventSetup.PrioMed = CStr(3)
-        fEventSetup.PrioHgh = CStr(5)
+        fEventSetup.PrioLow = CStr(QueuePrio.LowPrio)
+        fEventSetup.PrioMed = CStr(QueuePrio.MedPrio)
+        fEventSetup.PrioHgh = CStr(QueuePrio.HghPrio)
         fEventSetup.QueryCtrlType_MFR = CtrlType_MFR
         fEventSetup.QueryCtrlType_CP = CtrlType_CP
         fEventSetup.QueryCtrlType_L = CtrlType_L

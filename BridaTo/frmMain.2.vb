@@ -220,9 +220,9 @@ Partial Public Class frmMain
             .DBPath = SQL.DBServer
             .User = User
             ' Priorities 1, 3 and 5 must match those used for the car park dialog.
-            .QueuePrioLow = 1
-            .QueuePrioMed = 3
-            .QueuePrioHigh = 5
+            .QueuePrioLow = QueuePrio.LowPrio
+            .QueuePrioMed = QueuePrio.MedPrio
+            .QueuePrioHigh = QueuePrio.HghPrio
             .QueryCtrlType_CP = CtrlType_CP
             .QueryCtrlType_MF = CtrlType_MF
             .arrModule = arrModule
@@ -281,7 +281,7 @@ Partial Public Class frmMain
             .QueryCtrlType_MFR = CtrlType_MFR
             .QueryCtrlType_MF = CtrlType_MF
             ' Only the medium priority is passed, so this dialog queues its commands at 3.
-            .QueuePrioMed = 3
+            .QueuePrioMed = QueuePrio.MedPrio
             .SendCmd = AddressOf QueueCommand
             .CPersonnel = CPersonnel
             .CStaff = CStaff
@@ -328,7 +328,7 @@ Partial Public Class frmMain
             .CardDigit = CardDigit
             .QueryCtrlType_MFR = CtrlType_MFR
             .QueryCtrlType_MF = CtrlType_MF
-            .QueuePrioMed = 3
+            .QueuePrioMed = QueuePrio.MedPrio
             .SendCmd = AddressOf QueueCommand
             .ShowDialog(Me)
             .Dispose()
@@ -694,9 +694,9 @@ Partial Public Class frmMain
 
         ' The priorities 1, 3 and 5 match those passed to the download card dialog. Keep them
         ' equal wherever they are set.
-        fCPark.QueuePrioLow = 1
-        fCPark.QueuePrioMed = 3
-        fCPark.QueuePrioHigh = 5
+        fCPark.QueuePrioLow = QueuePrio.LowPrio
+        fCPark.QueuePrioMed = QueuePrio.MedPrio
+        fCPark.QueuePrioHigh = QueuePrio.HghPrio
 
         fCPark.User = User
         fCPark.QueryCtrlType_CP = CtrlType_CP

@@ -129,9 +129,9 @@ Partial Public Class frmMain
                 ' Set by the right-click on the background in DevIconMouseDown, so the new reader
                 ' appears where the user clicked.
                 frmCreateReader.CurrentLoc = cursorLocation
-                frmCreateReader.QueuePrioLow = CStr(1)
-                frmCreateReader.QueuePrioMed = CStr(3)
-                frmCreateReader.QueuePrioHigh = CStr(5)
+                frmCreateReader.QueuePrioLow = CStr(QueuePrio.LowPrio)
+                frmCreateReader.QueuePrioMed = CStr(QueuePrio.MedPrio)
+                frmCreateReader.QueuePrioHigh = CStr(QueuePrio.HghPrio)
                 frmCreateReader.FlrPlanTag = CurrentFlrPlan.Trim
                 ' The dialog sends controller commands through this form's queue instead of its
                 ' own.
