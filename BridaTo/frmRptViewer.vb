@@ -164,48 +164,48 @@ Public Class frmRptViewer
             Select Case SelRptName
 
                 Case "System User Report"
-                    NumOfBar = 12
+                    NumOfBar = frmReport.eReports.SystemUser
 
                 Case "System Group Settings Report"
-                    NumOfBar = 13
+                    NumOfBar = frmReport.eReports.SystemGroup
 
                 Case "Card Report"
-                    NumOfBar = 8
+                    NumOfBar = frmReport.eReports.Card
 
                 ' These Cases compare against the runtime captions, so a caption equal to a fixed
                 ' report name goes to whichever Case comes first.
                 Case CPersonnel & " Report"
-                    NumOfBar = 7
+                    NumOfBar = frmReport.eReports.Personnel
 
                 Case CPosition & " Report"
-                    NumOfBar = 5
+                    NumOfBar = frmReport.eReports.Position
 
                 Case CDepartment & " Report"
-                    NumOfBar = 6
+                    NumOfBar = frmReport.eReports.Department
 
                 Case "Card Category Report"
-                    NumOfBar = 9
+                    NumOfBar = frmReport.eReports.CardCategory
 
                 Case "Temporary Card Report"
-                    NumOfBar = 10
+                    NumOfBar = frmReport.eReports.TempCard
 
                 Case "Card Location Report"
-                    NumOfBar = 11
+                    NumOfBar = frmReport.eReports.CardLocation
 
                 Case "Door Accessibility Report"
-                    NumOfBar = 4
+                    NumOfBar = frmReport.eReports.DoorAccessibility
 
                 Case "Door Timezone Report"
-                    NumOfBar = 3
+                    NumOfBar = frmReport.eReports.DoorTimezone
 
                 Case "Holiday Report"
-                    NumOfBar = 2
+                    NumOfBar = frmReport.eReports.Holiday
 
                 Case "Timer Report"
-                    NumOfBar = 14
+                    NumOfBar = frmReport.eReports.Timer
 
                 Case "Timezone Report"
-                    NumOfBar = 18
+                    NumOfBar = frmReport.eReports.Timezone
 
                 Case "Time Attendance Report"
                     NumOfBar = 0
@@ -222,34 +222,34 @@ Public Class frmRptViewer
                     frmAttd.ShowDialog(Me)
                     frmAttd.Dispose()
                 Case "Audit Trail Report"
-                    NumOfBar = 16
+                    NumOfBar = frmReport.eReports.Audit
 
                 Case "Activity Report"
-                    NumOfBar = 17
+                    NumOfBar = frmReport.eReports.Activity
 
                 Case "Area Report"
-                    NumOfBar = 15
+                    NumOfBar = frmReport.eReports.Area
 
                 Case "Alarm Acknowledge List Report"
-                    NumOfBar = 23
+                    NumOfBar = frmReport.eReports.AlarmAck
 
                 Case "Reader Report"
-                    NumOfBar = 24
+                    NumOfBar = frmReport.eReports.Reader
 
                 Case "Terminal Server Info Report"
-                    NumOfBar = 25
+                    NumOfBar = frmReport.eReports.ReaderTermSvr
 
                 Case "Access Device Report"
-                    NumOfBar = 28
+                    NumOfBar = frmReport.eReports.Device
 
                 Case "Unregistered Card List Report"
-                    NumOfBar = 29
+                    NumOfBar = frmReport.eReports.UnRegCardlist
 
                 Case "APB Status Report"
-                    NumOfBar = 30
+                    NumOfBar = frmReport.eReports.APBTrans
 
                 Case "Monitor Security Status Report"
-                    NumOfBar = 31
+                    NumOfBar = frmReport.eReports.SecurityStatus
 
                 ' Unrecognised names leave NumOfBar at 0, so nothing opens.
                 Case Else
