@@ -145,7 +145,7 @@ Public Class frmRptViewer
     Private Sub SelectRpt(ByVal SelRptName As String)
         Try
             Dim frmRpt As New frmReport.frmReportViewer
-            Dim NumOfBar As Integer = 0
+            Dim ReportNo As Integer = 0
             Dim frmAttd As frmTimeAttd.frmTimeAttd
 
             frmRpt.CPersonnel = Me.CPersonnel
@@ -164,51 +164,51 @@ Public Class frmRptViewer
             Select Case SelRptName
 
                 Case "System User Report"
-                    NumOfBar = frmReport.eReports.SystemUser
+                    ReportNo = frmReport.eReports.SystemUser
 
                 Case "System Group Settings Report"
-                    NumOfBar = frmReport.eReports.SystemGroup
+                    ReportNo = frmReport.eReports.SystemGroup
 
                 Case "Card Report"
-                    NumOfBar = frmReport.eReports.Card
+                    ReportNo = frmReport.eReports.Card
 
                 ' These Cases compare against the runtime captions, so a caption equal to a fixed
                 ' report name goes to whichever Case comes first.
                 Case CPersonnel & " Report"
-                    NumOfBar = frmReport.eReports.Personnel
+                    ReportNo = frmReport.eReports.Personnel
 
                 Case CPosition & " Report"
-                    NumOfBar = frmReport.eReports.Position
+                    ReportNo = frmReport.eReports.Position
 
                 Case CDepartment & " Report"
-                    NumOfBar = frmReport.eReports.Department
+                    ReportNo = frmReport.eReports.Department
 
                 Case "Card Category Report"
-                    NumOfBar = frmReport.eReports.CardCategory
+                    ReportNo = frmReport.eReports.CardCategory
 
                 Case "Temporary Card Report"
-                    NumOfBar = frmReport.eReports.TempCard
+                    ReportNo = frmReport.eReports.TempCard
 
                 Case "Card Location Report"
-                    NumOfBar = frmReport.eReports.CardLocation
+                    ReportNo = frmReport.eReports.CardLocation
 
                 Case "Door Accessibility Report"
-                    NumOfBar = frmReport.eReports.DoorAccessibility
+                    ReportNo = frmReport.eReports.DoorAccessibility
 
                 Case "Door Timezone Report"
-                    NumOfBar = frmReport.eReports.DoorTimezone
+                    ReportNo = frmReport.eReports.DoorTimezone
 
                 Case "Holiday Report"
-                    NumOfBar = frmReport.eReports.Holiday
+                    ReportNo = frmReport.eReports.Holiday
 
                 Case "Timer Report"
-                    NumOfBar = frmReport.eReports.Timer
+                    ReportNo = frmReport.eReports.Timer
 
                 Case "Timezone Report"
-                    NumOfBar = frmReport.eReports.Timezone
+                    ReportNo = frmReport.eReports.Timezone
 
                 Case "Time Attendance Report"
-                    NumOfBar = 0
+                    ReportNo = 0
                     frmAttd = New frmTimeAttd.frmTimeAttd
                     frmAttd.DBPath = Me.DBPath
                     frmAttd.Attd = Me.Attd
@@ -222,36 +222,36 @@ Public Class frmRptViewer
                     frmAttd.ShowDialog(Me)
                     frmAttd.Dispose()
                 Case "Audit Trail Report"
-                    NumOfBar = frmReport.eReports.Audit
+                    ReportNo = frmReport.eReports.Audit
 
                 Case "Activity Report"
-                    NumOfBar = frmReport.eReports.Activity
+                    ReportNo = frmReport.eReports.Activity
 
                 Case "Area Report"
-                    NumOfBar = frmReport.eReports.Area
+                    ReportNo = frmReport.eReports.Area
 
                 Case "Alarm Acknowledge List Report"
-                    NumOfBar = frmReport.eReports.AlarmAck
+                    ReportNo = frmReport.eReports.AlarmAck
 
                 Case "Reader Report"
-                    NumOfBar = frmReport.eReports.Reader
+                    ReportNo = frmReport.eReports.Reader
 
                 Case "Terminal Server Info Report"
-                    NumOfBar = frmReport.eReports.ReaderTermSvr
+                    ReportNo = frmReport.eReports.ReaderTermSvr
 
                 Case "Access Device Report"
-                    NumOfBar = frmReport.eReports.Device
+                    ReportNo = frmReport.eReports.Device
 
                 Case "Unregistered Card List Report"
-                    NumOfBar = frmReport.eReports.UnRegCardlist
+                    ReportNo = frmReport.eReports.UnRegCardlist
 
                 Case "APB Status Report"
-                    NumOfBar = frmReport.eReports.APBTrans
+                    ReportNo = frmReport.eReports.APBTrans
 
                 Case "Monitor Security Status Report"
-                    NumOfBar = frmReport.eReports.SecurityStatus
+                    ReportNo = frmReport.eReports.SecurityStatus
 
-                ' Unrecognised names leave NumOfBar at 0, so nothing opens.
+                ' Unrecognised names leave ReportNo at 0, so nothing opens.
                 Case Else
 
 
@@ -262,8 +262,8 @@ Public Class frmRptViewer
 
             ' Zero means nothing more to open. That covers Time Attendance, which has already
             ' shown its own dialog, and any unmatched name.
-            If NumOfBar <> 0 Then
-                frmRpt.WhichReport = NumOfBar
+            If ReportNo <> 0 Then
+                frmRpt.WhichReport = ReportNo
                 frmRpt.ShowDialog(Me)
             End If
             ' Disposed here, as frmMain disposes this list (see ButtonReport).
