@@ -1405,12 +1405,10 @@ Partial Public Class frmMain
                     ' and splits it on "|". The first two fields go to car park handling.
                     car = Transaction.Substring(6)
 
-                    Dim str As String = car
-
                     Charact = {"|"c}
 
                     ' Split string based on pipe
-                    Dim words As String() = str.Split(Charact)
+                    Dim words As String() = car.Split(Charact)
 
                     ' With fewer than two fields, reading the second one throws, and the Catch
                     ' logs it. No car park update then happens.
