@@ -447,7 +447,7 @@ Partial Public Class frmMain
 
         Dim Count As Integer
         Dim SQLQuery As String
-        Dim Sum As New ArrayList
+        Dim GroupFunctions As New ArrayList
         ' Single quotes in the user name are doubled so that a name such as O'Neil still forms one
         ' SQL string literal.
         SQLQuery = "SELECT SystemGroup.GroupFunction FROM SystemGroup INNER JOIN SystemUser ON SystemGroup.SysGroupTag = SystemUser.SysGroupTag WHERE SystemUser.Username = '" & Replace(User, "'", "''") & "' ORDER BY SystemGroup.GroupFunction"
@@ -458,7 +458,7 @@ Partial Public Class frmMain
         Try
             Dim temp() As String
             Dim sec As String
-            If Not db.ExecuteSQLQuery(SQLQuery, Sum) Then
+            If Not db.ExecuteSQLQuery(SQLQuery, GroupFunctions) Then
                 MsgBox("Unable to load system group functions.")
                 LOG.WriteErrLog(0, "frmMain - LoadSysGrp : Failed to retrieve info from SystemGroup table <" & SQLQuery & ">")
                 Close()
@@ -479,9 +479,9 @@ Partial Public Class frmMain
             Me.Lift.Clear()
             GAPB.Clear()
             Visitor.Clear()
-            If Sum.Count > 0 Then
-                For Count = 0 To Sum.Count - 1
-                    temp = Split(CStr(Sum(Count)), "|")
+            If GroupFunctions.Count > 0 Then
+                For Count = 0 To GroupFunctions.Count - 1
+                    temp = Split(CStr(GroupFunctions(Count)), "|")
                     ' Codes are uppercased before they are stored, because the IndexOf checks
                     ' later match whole strings with case. Mid returns the whole string when it is
                     ' shorter than three characters. A prefix that matches no branch is dropped.
