@@ -91,14 +91,12 @@ Partial Public Class frmMain
         Dim Line As String
         Dim Data() As String
         Dim CompNameLocal As String
-        Dim Tempstr, TempStr2 As String
+        Dim Tempstr As String
         Dim Result As New ArrayList
 
         SQL.DBServer = Me.SQL.DBServer
         CompNameLocal = My.Computer.Name
         Tempstr = User
-        TempStr2 = ""
-        Dim TempStr3 As String = ""
 
         Line = "SELECT * FROM SystemUserLogin"
         If (SQL.ExecuteSQLQuery(Line, Result) = False) Then
