@@ -89,8 +89,6 @@ Public Class frmSysUser
     Private Sub TsSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsSave.Click
         Dim i As Integer
         Dim sName As String
-        Dim mbResult As MsgBoxResult
-        Dim mbResult2 As MsgBoxResult
         Try
             For i = 0 To dgvSysUsr.RowCount - 1
                 If fCurrentMode = fModeNew Then
@@ -141,12 +139,10 @@ Public Class frmSysUser
             End If
 
             If fCurrentMode = fModeNew Then
-                mbResult = MsgBox("Are you sure you want to add this user?", MsgBoxStyle.YesNo)
-                If mbResult = MsgBoxResult.No Then Exit Sub
+                If MsgBox("Are you sure you want to add this user?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             End If
             If fCurrentMode = fModeEdit Then
-                mbResult2 = MsgBox("Are you sure you want to edit this user?", MsgBoxStyle.YesNo)
-                If mbResult2 = MsgBoxResult.No Then Exit Sub
+                If MsgBox("Are you sure you want to edit this user?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             End If
 
             SaveSysUser()
@@ -433,7 +429,6 @@ Public Class frmSysUser
     End Sub
 
     Private Sub DeleteSysUser(ByVal UserName As String)
-        Dim mb As MsgBoxResult
         Dim Query As String
         Try
             If dgvSysUsr.CurrentRow.Cells(0).Value = "admin" Then
@@ -441,8 +436,7 @@ Public Class frmSysUser
                 Exit Sub
             End If
             If Not (dgvSysUsr.CurrentRow.Cells(0).Value = "admin") Then
-                mb = MsgBox("Are you sure you want to delete this user?", MsgBoxStyle.YesNo)
-                If mb = MsgBoxResult.No Then Exit Sub
+                If MsgBox("Are you sure you want to delete this user?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
                 Query = "DELETE FROM SystemUser WHERE UserName = '" & SqlText(UserName) & "'"
                 If Not SQL.ExecuteSQLCommand(Query) Then
                     MsgBox("Unable to delete record", MsgBoxStyle.Exclamation, FrmTitle)
