@@ -402,7 +402,6 @@ Public Class frmSysUser
     Private Sub PopulateSysGrpCombobox()
         Dim Query As String
         Dim SysUsrArr As ArrayList
-        Dim Temp As String
         Dim i As Integer
         Dim SysGrp() As String
         Try
@@ -413,8 +412,7 @@ Public Class frmSysUser
                 If SysUsrArr.Count > 0 Then
                     For i = 0 To SysUsrArr.Count - 1
                         SysGrp = Split(SysUsrArr.Item(i), "|")
-                        Temp = Trim(SysGrp(0))
-                        cboSysUsr_SysGrp.Items.Add(Temp)
+                        cboSysUsr_SysGrp.Items.Add(Trim(SysGrp(0)))
                     Next
                 End If
                 cboSysUsr_SysGrp.SelectedIndex = 0
