@@ -726,8 +726,6 @@ Public Class frmSysUser
                                                                                                        txtSysUsr_ConPwd.KeyPress, _
                                                                                                        txtSysUsr_UsrName.KeyPress
         'Restricting user from entering following characters
-        Dim DataInput As Char
-        DataInput = e.KeyChar
         If e.KeyChar = "|" Or e.KeyChar = "'" Or e.KeyChar = "*" Then
             e.Handled = True
         End If
