@@ -631,7 +631,7 @@ Public Class frmSysUser
 
 #End Region
 
-    Private Sub txtCards_CardNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSysUsr_UsrName.TextChanged, txtSysUsr_Pwd.TextChanged, txtSysUsr_Name.TextChanged, txtSysUsr_ConPwd.TextChanged, cboSysUsr_SysGrp.TextChanged
+    Private Sub txtSysUsr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSysUsr_UsrName.TextChanged, txtSysUsr_Pwd.TextChanged, txtSysUsr_Name.TextChanged, txtSysUsr_ConPwd.TextChanged, cboSysUsr_SysGrp.TextChanged
 
     End Sub
 
