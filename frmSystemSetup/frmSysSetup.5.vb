@@ -41,17 +41,17 @@ Partial Public Class frmSysSetup
     Private Sub CodeN_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Code02.Leave, Code03.Leave, Code04.Leave, _
                                                                                         Code05.Leave, Code06.Leave, Code07.Leave, Code08.Leave
         Dim Codes() As TextBox = {Code01, Code02, Code03, Code04, Code05, Code06, Code07, Code08}
-        Dim Me_ As TextBox = CType(sender, TextBox)
-        Dim Idx As Integer = Array.IndexOf(Codes, Me_)
+        Dim CodeBox As TextBox = CType(sender, TextBox)
+        Dim Idx As Integer = Array.IndexOf(Codes, CodeBox)
 
-        Me_.Text = String.Format("{0:000}", CInt(Val(Me_.Text)))
-        If Me_.Text = "000" Then Exit Sub
+        CodeBox.Text = String.Format("{0:000}", CInt(Val(CodeBox.Text)))
+        If CodeBox.Text = "000" Then Exit Sub
 
         For i As Integer = 0 To Codes.Length - 1
-            If i <> Idx AndAlso Me_.Text = Codes(i).Text AndAlso Codes(i).Text <> "000" Then
+            If i <> Idx AndAlso CodeBox.Text = Codes(i).Text AndAlso Codes(i).Text <> "000" Then
                 MsgBox("Customer code set " & (Idx + 1) & " and set " & (i + 1) & " cannot be the same. Please change before continue.", MsgBoxStyle.Exclamation, "")
-                Me_.Focus()
-                Me_.SelectAll()
+                CodeBox.Focus()
+                CodeBox.SelectAll()
                 Exit For
             End If
         Next
