@@ -190,7 +190,7 @@ Partial Public Class frmSysSetup
         SetCompanyControl("D"c)
     End Sub
 
-    Private Sub btnUserSettings_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit_CompConfig.Click
+    Private Sub btnEdit_CompConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit_CompConfig.Click
         SetCompanyControl("E"c)
     End Sub
 
