@@ -570,7 +570,7 @@ Partial Public Class frmSysSetup
     ''' This handles Click, not CheckedChanged. Setting Checked from CheckMyKadSetup therefore never
     ''' shows the test prompt; only a user click does.
     ''' </summary>
-    Private Sub rbtnSysConfig_ON_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnSysConfig_Off.Click, rbtnSysConfig_ON.Click
+    Private Sub rbtnSysConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnSysConfig_Off.Click, rbtnSysConfig_ON.Click
         If rbtnSysConfig_ON.Checked Then
             MsgBox("Please test to get MyKad info function before update the current setting.", MsgBoxStyle.Information, FrmTitle)
             btnSysConfig_Test.Enabled = True
