@@ -542,8 +542,6 @@ Partial Public Class frmSysSetup
     End Sub
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCompName.KeyPress
-        Dim key As Char
-        key = e.KeyChar
         ' Query rows in this form come back as '|'-joined strings and are split on '|', so a '|'
         ' in stored text would shift the fields.
         If e.KeyChar = "|" Then
@@ -552,8 +550,6 @@ Partial Public Class frmSysSetup
     End Sub
 
     Private Sub txtBoxNumeric_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtServerLoc.KeyPress, txtConnRetryDelay.KeyPress, txtMaxConnRetry.KeyPress, txtAutoLogoutTime.KeyPress
-        Dim key As Char
-        key = e.KeyChar
         ' Digits are always accepted, and '.' is accepted only in the server location box. Control
         ' keys such as backspace pass through because Handled is left False.
         If IsNumeric(e.KeyChar) Then
