@@ -447,7 +447,6 @@ Partial Public Class frmSysSetup
                 ' Every row is applied to the same controls, so with several rows the last one
                 ' wins.
                 For i = 0 To myRet.Count - 1
-                    Dim output As String
                     CaArr = Split(myRet.Item(i), "|", -1, CompareMethod.Binary)
                     ' CaArr(0) is text compared with 0, so any numeric value other than zero
                     ' counts as enabled, and non-numeric text throws.
@@ -468,8 +467,7 @@ Partial Public Class frmSysSetup
                     ' CaArr(2) is read as yyyyMMdd and shown day/month/year by position. For
                     ' example, "12345678" becomes "78/56/1234". A shorter string yields shorter or
                     ' empty parts without error.
-                    output = Mid(CaArr(2), 7, 2) + "/" + Mid(CaArr(2), 5, 2) + "/" + Mid(CaArr(2), 1, 4)
-                    txtUpdate_LastUpdate.Text = output
+                    txtUpdate_LastUpdate.Text = Mid(CaArr(2), 7, 2) + "/" + Mid(CaArr(2), 5, 2) + "/" + Mid(CaArr(2), 1, 4)
                 Next
             Else
                 CheckUpdate_DateTime.Checked = False
