@@ -403,7 +403,7 @@ Partial Public Class frmSysSetup
 #End Region
 
     Private Sub txtUpdate_Duration_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If (e.KeyChar >= Chr(48) And e.KeyChar <= Chr(57)) Or e.KeyChar = Chr(8) Then
+        If (e.KeyChar >= "0"c And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back Then
             e.Handled = False
         Else
             e.Handled = True
