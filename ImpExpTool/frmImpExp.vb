@@ -1265,7 +1265,7 @@ Public Class frmImpExp
         Return TranType
     End Function
 
-    Private Sub DisplayModule(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExpTrans.Click
+    Private Sub btnExpTrans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExpTrans.Click
 
         Try
 

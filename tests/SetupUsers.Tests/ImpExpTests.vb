@@ -164,7 +164,7 @@ Public Class ImpExpTests
             Kit.Ctl(Of DateTimePicker)(f, "dtpStDate").Value = New Date(1999, 1, 1)
             Kit.Ctl(Of DateTimePicker)(f, "dtpEnDate").Value = New Date(1999, 1, 5)
             Using fd As New Kit.FileDialogAnswerer(csv), mb As New MsgBoxAnswerer()
-                Kit.Invoke(f, "DisplayModule", Nothing, EventArgs.Empty)
+                Kit.Invoke(f, "btnExpTrans_Click", Nothing, EventArgs.Empty)
                 Assert.Contains("Export transaction to file successful!", mb.Texts)
             End Using
             Assert.Equal({"19990102,0800,01,T41Dev,01,004161,3,,", "19990103,0900,01,T41Dev,07,,1,,"},
