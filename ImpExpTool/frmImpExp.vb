@@ -1095,19 +1095,19 @@ Public Class frmImpExp
     End Function
 
     Private Function ExportData(ByVal DataList As ArrayList) As Boolean
-        Dim LogFile As String = ""
+        Dim FileName As String = ""
 
         If DeleteExistingFile Then
             My.Computer.FileSystem.DeleteFile(ExpFileName)
         End If
 
         If ExpFileName = "" Then
-            LogFile = Application.ExecutablePath & "\ExpCardData_" & Date.Now.ToString("yyyyMMdd") & ".csv"
+            FileName = Application.ExecutablePath & "\ExpCardData_" & Date.Now.ToString("yyyyMMdd") & ".csv"
         Else
-            LogFile = ExpFileName
+            FileName = ExpFileName
         End If
 
-        Dim SW As New StreamWriter(LogFile, True)
+        Dim SW As New StreamWriter(FileName, True)
         Dim i As Integer
         Dim RecordText As String
 
