@@ -1315,12 +1315,9 @@ Public Class frmImpExp
         Dim SQL As String = Nothing
 
         Try
-            Dim SELECTpart As String
             Dim Count As Integer
 
-            SELECTpart = "SELECT TransDate, TransTime, DevType, DevTag, TransCode, TransData, TransPrio, TransUser FROM TransRecord WHERE (TransDate BETWEEN '" & dtpStDate.Value.ToString("yyyyMMdd") & "' AND '" & dtpEnDate.Value.ToString("yyyyMMdd") & "')"
-
-            SQL = SELECTpart
+            SQL = "SELECT TransDate, TransTime, DevType, DevTag, TransCode, TransData, TransPrio, TransUser FROM TransRecord WHERE (TransDate BETWEEN '" & dtpStDate.Value.ToString("yyyyMMdd") & "' AND '" & dtpEnDate.Value.ToString("yyyyMMdd") & "')"
 
             If lstTransType.Items.Count > 0 Then
                 SQL += " AND ("
