@@ -1358,8 +1358,6 @@ Public Class frmImpExp
 
         Try
 
-            Dim Result As Boolean = False
-
             Dim fResult As DialogResult
 
             sfdExpTrans.FileName = ""
@@ -1382,8 +1380,7 @@ Public Class frmImpExp
                 Return False
             End If
 
-            Result = True
-            Return Result
+            Return True
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrLev.L0_Major, "frmImpExp - GetFileTransactionLocation : " & ex.Message)
