@@ -159,7 +159,7 @@ Public Class frmDataFormat
 
             Dim SQL As String
             Dim Data As ArrayList
-            Dim strArr_CardType() As String
+            Dim strArr_Dept() As String
             Dim strVal() As String
             ' There is no DISTINCT here, unlike the card type and door tag queries, so repeated
             ' tags would appear more than once.
@@ -173,14 +173,14 @@ Public Class frmDataFormat
                 Exit Sub
             Else
                 If Data.Count > 0 Then
-                    ReDim strArr_CardType(Data.Count - 1)
+                    ReDim strArr_Dept(Data.Count - 1)
                     For nCount As Integer = 0 To Data.Count - 1
                         strVal = Split(Data.Item(nCount), "|")
-                        strArr_CardType(nCount) = Trim(strVal(0))
+                        strArr_Dept(nCount) = Trim(strVal(0))
 
                     Next
 
-                    cbbImp_Dept.Items.AddRange(strArr_CardType)
+                    cbbImp_Dept.Items.AddRange(strArr_Dept)
                     cbbImp_Dept.SelectedIndex = 0
                 End If
             End If
@@ -198,7 +198,7 @@ Public Class frmDataFormat
 
             Dim SQL As String
             Dim Data As ArrayList
-            Dim strArr_CardType() As String
+            Dim strArr_Post() As String
             Dim strVal() As String
             SQL = "SELECT PostTag FROM Position ORDER BY PostTag"
             Data = New ArrayList
@@ -210,14 +210,14 @@ Public Class frmDataFormat
                 Exit Sub
             Else
                 If Data.Count > 0 Then
-                    ReDim strArr_CardType(Data.Count - 1)
+                    ReDim strArr_Post(Data.Count - 1)
                     For nCount As Integer = 0 To Data.Count - 1
                         strVal = Split(Data.Item(nCount), "|")
-                        strArr_CardType(nCount) = Trim(strVal(0))
+                        strArr_Post(nCount) = Trim(strVal(0))
 
                     Next
 
-                    cbbImp_Post.Items.AddRange(strArr_CardType)
+                    cbbImp_Post.Items.AddRange(strArr_Post)
                     cbbImp_Post.SelectedIndex = 0
                 End If
             End If
@@ -235,7 +235,7 @@ Public Class frmDataFormat
 
             Dim SQL As String
             Dim Data As ArrayList
-            Dim strArr_CardType() As String
+            Dim strArr_DoorAccTag() As String
             Dim strVal() As String
             SQL = "SELECT DISTINCT AccTag FROM Accessibility ORDER BY AccTag"
             Data = New ArrayList
@@ -247,14 +247,14 @@ Public Class frmDataFormat
                 Exit Sub
             Else
                 If Data.Count > 0 Then
-                    ReDim strArr_CardType(Data.Count - 1)
+                    ReDim strArr_DoorAccTag(Data.Count - 1)
                     For nCount As Integer = 0 To Data.Count - 1
                         strVal = Split(Data.Item(nCount), "|")
-                        strArr_CardType(nCount) = Trim(strVal(0))
+                        strArr_DoorAccTag(nCount) = Trim(strVal(0))
 
                     Next
 
-                    cbbImp_DoorAccTag.Items.AddRange(strArr_CardType)
+                    cbbImp_DoorAccTag.Items.AddRange(strArr_DoorAccTag)
                     cbbImp_DoorAccTag.SelectedIndex = 0
                 End If
             End If
@@ -272,7 +272,7 @@ Public Class frmDataFormat
 
             Dim SQL As String
             Dim Data As ArrayList
-            Dim strArr_CardType() As String
+            Dim strArr_LiftAccTag() As String
             Dim strVal() As String
             SQL = "SELECT LiftAccTag FROM LiftAccessibility ORDER BY LiftAccTag"
             Data = New ArrayList
@@ -284,14 +284,14 @@ Public Class frmDataFormat
                 Exit Sub
             Else
                 If Data.Count > 0 Then
-                    ReDim strArr_CardType(Data.Count - 1)
+                    ReDim strArr_LiftAccTag(Data.Count - 1)
                     For nCount As Integer = 0 To Data.Count - 1
                         strVal = Split(Data.Item(nCount), "|")
-                        strArr_CardType(nCount) = Trim(strVal(0))
+                        strArr_LiftAccTag(nCount) = Trim(strVal(0))
 
                     Next
 
-                    cbbImp_LiftAccTag.Items.AddRange(strArr_CardType)
+                    cbbImp_LiftAccTag.Items.AddRange(strArr_LiftAccTag)
                     cbbImp_LiftAccTag.SelectedIndex = 0
                 End If
             End If
