@@ -18,7 +18,6 @@ Public Class frmDataFormat
     Private Sub txtImp_CardNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtImp_CardNo.KeyPress
         Try
             Dim objTextbox As TextBox = CType(sender, TextBox)
-            Dim strVal As Char = e.KeyChar
 
             ' Only typed keys pass through here: keys IsNumeric accepts and control keys such as
             ' Backspace. MaxLength limits the box to 10 characters.
