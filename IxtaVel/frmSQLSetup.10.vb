@@ -194,7 +194,7 @@ Partial Public Class frmSQLSetup
             ' The Catch counts one error and logs it. When it is reached mid-routine, the columns
             ' after the failing statement are not attempted until the routine is run again.
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCP_CardTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCP_CardTable() : " & ex.Message)
             Return False
 
         End Try
@@ -314,7 +314,7 @@ Partial Public Class frmSQLSetup
         Catch ex As Exception
 
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCP_SummaryTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCP_SummaryTable() : " & ex.Message)
             Return False
 
         End Try
@@ -400,7 +400,7 @@ Partial Public Class frmSQLSetup
         Catch ex As Exception
 
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFlrSelectionTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFlrSelectionTable() : " & ex.Message)
             Return False
 
         End Try
@@ -566,7 +566,7 @@ Partial Public Class frmSQLSetup
         Catch ex As Exception
 
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFlrZoneTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFlrZoneTable() : " & ex.Message)
             Return False
 
         End Try
@@ -648,7 +648,7 @@ Partial Public Class frmSQLSetup
         Catch ex As Exception
 
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateLiftFlrSelectionTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateLiftFlrSelectionTable() : " & ex.Message)
             Return False
 
         End Try
@@ -731,7 +731,7 @@ Partial Public Class frmSQLSetup
         Catch ex As Exception
 
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateLiftFlrZoneTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateLiftFlrZoneTable() : " & ex.Message)
             Return False
 
         End Try

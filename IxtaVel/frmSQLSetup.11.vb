@@ -71,7 +71,7 @@ Partial Public Class frmSQLSetup
             ' The exception is counted once. Column steps that failed earlier in this method stay
             ' counted as well.
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateLiftAccessibilityTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateLiftAccessibilityTable() : " & Ex.Message)
             Return False
         End Try
     End Function
@@ -120,7 +120,7 @@ Partial Public Class frmSQLSetup
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTerminalServerTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTerminalServerTable() : " & Ex.Message)
             Return False
         End Try
         Return True
@@ -248,7 +248,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch Ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAlarmArchiveTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAlarmArchiveTable() : " & Ex.Message)
             Return False
         End Try
     End Function
@@ -298,7 +298,7 @@ Partial Public Class frmSQLSetup
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateUpdateDateTimeTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateUpdateDateTimeTable() : " & Ex.Message)
             Return False
         End Try
     End Function
@@ -334,7 +334,7 @@ Partial Public Class frmSQLSetup
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateDeviceEventConfiguration() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateDeviceEventConfiguration() : " & Ex.Message)
             Return False
         End Try
     End Function
@@ -371,7 +371,7 @@ Partial Public Class frmSQLSetup
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCP_Bay_Group() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCP_Bay_Group() : " & Ex.Message)
             Return False
         End Try
     End Function
@@ -478,7 +478,7 @@ Partial Public Class frmSQLSetup
 
         Catch Ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateVisitor_Records() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateVisitor_Records() : " & Ex.Message)
             Return False
         End Try
     End Function

@@ -81,7 +81,7 @@ Partial Public Class frmSQLSetup
         Catch ex As Exception
             ErrCount = ErrCount + 1
             ' One exception counts as one error, however many steps were still to run.
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateVisitor_Registered() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateVisitor_Registered() : " & ex.Message)
             Return False
         End Try
 
@@ -116,7 +116,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - Visitor_DoorAccessibility() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - Visitor_DoorAccessibility() : " & ex.Message)
             Return False
         End Try
 
@@ -152,7 +152,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateVisitor_LiftAccessibility() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateVisitor_LiftAccessibility() : " & ex.Message)
             Return False
         End Try
 
@@ -205,7 +205,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateVisitor_LiftAccessibility() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateVisitor_LiftAccessibility() : " & ex.Message)
             Return False
         End Try
 
@@ -289,7 +289,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateDeviceEventConfiguration() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateDeviceEventConfiguration() : " & ex.Message)
             Return False
         End Try
 
@@ -387,7 +387,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAPBTransaction() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAPBTransaction() : " & ex.Message)
             Return False
         End Try
 
@@ -483,7 +483,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateIMX_Cards() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateIMX_Cards() : " & ex.Message)
             Return False
         End Try
 

@@ -153,7 +153,7 @@ Partial Public Class frmSQLSetup
             ' unadded until the next run, and the message is written to the error log as well as
             ' counted in ErrCount.
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateIMX_BlockCards() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateIMX_BlockCards() : " & ex.Message)
             Return False
         Finally
         End Try
@@ -378,7 +378,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateIMX_CardsHistory() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateIMX_CardsHistory() : " & ex.Message)
             Return False
         Finally
         End Try
@@ -430,7 +430,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateIMX_FlrSelection() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateIMX_FlrSelection() : " & ex.Message)
             Return False
         Finally
         End Try
@@ -482,7 +482,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateIMX_CardSerial() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateIMX_CardSerial() : " & ex.Message)
             Return False
         Finally
         End Try
@@ -537,7 +537,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAntiPassback_ExcludeCard() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAntiPassback_ExcludeCard() : " & ex.Message)
             Return False
         Finally
         End Try

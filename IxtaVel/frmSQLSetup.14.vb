@@ -153,7 +153,7 @@ Partial Public Class frmSQLSetup
             ' Exceptions are only logged, not shown in a message box. They end the method, so
             ' columns after the failing one are not added until the next run. LOG must be assigned
             ' before this runs, because the Catch calls it directly.
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateNewTimeAttdDailyTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateNewTimeAttdDailyTable() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -247,7 +247,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateNewTimeAttdDailyWorkTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateNewTimeAttdDailyWorkTable() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -287,7 +287,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFireEvacGroup() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFireEvacGroup() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -327,7 +327,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFireEvacGroupConfig_Input() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFireEvacGroupConfig_Input() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -366,7 +366,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFireEvacGroupConfig_Output() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFireEvacGroupConfig_Output() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -395,7 +395,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCards_Unregistered() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCards_Unregistered() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -443,7 +443,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertCardType() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertCardType() : " & ex.Message)
             ' Return Nothing in a Boolean function yields False, so an exception gives the same
             ' result as any other failure. Seed rows after the one that threw are not attempted.
             Return Nothing
@@ -486,7 +486,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertTransactionColor() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertTransactionColor() : " & ex.Message)
             Return Nothing
         End Try
         Return True
@@ -519,7 +519,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertTimer() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertTimer() : " & ex.Message)
             Return Nothing
         End Try
         Return True

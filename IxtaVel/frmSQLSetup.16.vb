@@ -36,7 +36,7 @@ Partial Public Class frmSQLSetup
             ErrCount += 1
             ' Every helper logs at level 2 with the form and method name prefixed to the exception
             ' message.
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertSystemUser() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertSystemUser() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -62,7 +62,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertSystemInformation() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertSystemInformation() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -86,7 +86,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertCarparkInformation() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertCarparkInformation() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -108,7 +108,7 @@ Partial Public Class frmSQLSetup
             MySqlCommand.Dispose()
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertPINCode() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertPINCode() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -156,7 +156,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertTimeAttdRemarks() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertTimeAttdRemarks() : " & ex.Message)
         End Try
         Return True
     End Function
@@ -183,7 +183,7 @@ Partial Public Class frmSQLSetup
 
             Catch ex As Exception
                 ErrCount += 1
-                LOG.WriteErrLog(2, "frmSQLSetup - InsertTimeAttdSchedule() : " & ex.Message)
+                LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertTimeAttdSchedule() : " & ex.Message)
             End Try
         Next
         Return True
@@ -206,7 +206,7 @@ Partial Public Class frmSQLSetup
 
             Catch ex As Exception
                 ErrCount += 1
-                LOG.WriteErrLog(2, "frmSQLSetup - InsertTimeAttdFlexWorkSchd() : " & ex.Message)
+                LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertTimeAttdFlexWorkSchd() : " & ex.Message)
             End Try
         Next
         Return True
@@ -239,7 +239,7 @@ Partial Public Class frmSQLSetup
             SqlCmd.ExecuteNonQuery()
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertMapIntoDB() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertMapIntoDB() : " & ex.Message)
             Return False
         Finally
             ' Disposing in Finally covers the failure path too. The other helpers dispose only
@@ -263,7 +263,7 @@ Partial Public Class frmSQLSetup
             SqlCmd.Dispose()
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertUpdateDateTimeValues() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertUpdateDateTimeValues() : " & ex.Message)
         End Try
         Return True
     End Function
@@ -285,7 +285,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertVisitorTimezone() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertVisitorTimezone() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -311,7 +311,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - InsertDB_Version() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - InsertDB_Version() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -375,7 +375,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateView_Accessibility() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateView_Accessibility() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -435,7 +435,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateView_LiftAccessibility() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateView_LiftAccessibility() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -472,7 +472,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - GrantViewAccess() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - GrantViewAccess() : " & ex.Message)
             Return False
         End Try
         Return True
@@ -583,7 +583,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFloorReleaseTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFloorReleaseTable() : " & ex.Message)
             Return False
         End Try
     End Function

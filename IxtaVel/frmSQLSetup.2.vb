@@ -188,7 +188,7 @@ Partial Public Class frmSQLSetup
             ' Any exception, including one from a single column step, skips all steps after it,
             ' adds one error and logs at level 2.
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAlarmAcknowledgeListTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAlarmAcknowledgeListTable() : " & Ex.Message)
             Return False
 
         End Try
@@ -246,7 +246,7 @@ Partial Public Class frmSQLSetup
         Catch Ex As Exception
 
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAlarmInstructionTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAlarmInstructionTable() : " & Ex.Message)
             Return False
 
         End Try
@@ -388,7 +388,7 @@ Partial Public Class frmSQLSetup
         Catch Ex As Exception
 
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAlarmTriggeredListTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAlarmTriggeredListTable() : " & Ex.Message)
             Return False
 
         End Try
@@ -491,7 +491,7 @@ Partial Public Class frmSQLSetup
         Catch Ex As Exception
 
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAntiPassbackTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAntiPassbackTable() : " & Ex.Message)
             Return False
 
         End Try
@@ -565,7 +565,7 @@ Partial Public Class frmSQLSetup
         Catch Ex As Exception
 
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAreaTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAreaTable() : " & Ex.Message)
             Return False
 
         End Try
@@ -724,7 +724,7 @@ Partial Public Class frmSQLSetup
         Catch Ex As Exception
 
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAuditTrailTable() : " & Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAuditTrailTable() : " & Ex.Message)
             Return False
 
         End Try

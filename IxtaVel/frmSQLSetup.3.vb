@@ -131,7 +131,7 @@ Partial Public Class frmSQLSetup
             ' added in this run. A later run starts again from the first missing column, since
             ' each step checks before it changes anything.
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCardLocationTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCardLocationTable() : " & ex.Message)
             Return False
         End Try
 
@@ -405,7 +405,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCardsTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCardsTable() : " & ex.Message)
             Return False
         End Try
 
@@ -482,7 +482,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCardTypeTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCardTypeTable() : " & ex.Message)
             Return False
         End Try
 
@@ -542,7 +542,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateDepartmentTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateDepartmentTable() : " & ex.Message)
             Return False
         End Try
 
@@ -670,7 +670,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFloorDeviceMapTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFloorDeviceMapTable() : " & ex.Message)
             Return False
         End Try
 
@@ -748,7 +748,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateFloorPlanTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateFloorPlanTable() : " & ex.Message)
             Return False
         End Try
 
@@ -835,7 +835,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateHolidayTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateHolidayTable() : " & ex.Message)
             Return False
         End Try
 

@@ -198,7 +198,7 @@ Partial Public Class frmSQLSetup
             ' One exception adds one to ErrCount, however many steps are left unrun, and the
             ' remaining steps of this method are skipped.
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimeAttd_DailyTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimeAttd_DailyTable() : " & ex.Message)
             Return False
         End Try
 
@@ -229,7 +229,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimeAttd_DeviceTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimeAttd_DeviceTable() : " & ex.Message)
             Return False
         End Try
 
@@ -384,7 +384,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimeAttd_MonthTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimeAttd_MonthTable() : " & ex.Message)
             Return False
         End Try
 

@@ -184,7 +184,7 @@ Partial Public Class frmSQLSetup
             ' The commands carry no transaction, so statements that already ran stay applied and a
             ' rerun starts from whatever now exists.
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimeAttd_WorkSchdTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimeAttd_WorkSchdTable() : " & ex.Message)
             Return False
         End Try
 
@@ -226,7 +226,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimeAttd_RemarksTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimeAttd_RemarksTable() : " & ex.Message)
             Return False
         End Try
 
@@ -321,7 +321,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimeAttd_ScheduleTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimeAttd_ScheduleTable() : " & ex.Message)
             Return False
         End Try
 
@@ -487,7 +487,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimeAttd_FlexWorkSchdTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimeAttd_FlexWorkSchdTable() : " & ex.Message)
             Return False
         End Try
 
@@ -655,7 +655,7 @@ Partial Public Class frmSQLSetup
 
         Catch ex As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimerTable() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimerTable() : " & ex.Message)
             Return False
         End Try
 

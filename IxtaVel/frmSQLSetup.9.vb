@@ -165,7 +165,7 @@ Partial Public Class frmSQLSetup
             ' own with no transaction around them. Running the setup again adds only what is still
             ' missing, since every step checks first.
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTimezoneTable() : " + Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTimezoneTable() : " + Ex.Message)
             Return False
         End Try
     End Function
@@ -225,7 +225,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch Ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTransColorTable() : " + Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTransColorTable() : " + Ex.Message)
             Return False
         End Try
     End Function
@@ -371,7 +371,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch Ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateTransRecordTable() : " + Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateTransRecordTable() : " + Ex.Message)
             Return False
         End Try
     End Function
@@ -431,7 +431,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch Ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateUserDefinedFieldsTable() : " + Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateUserDefinedFieldsTable() : " + Ex.Message)
             Return False
         End Try
     End Function
@@ -492,7 +492,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch Ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateUserDefinedTitleTable() : " + Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateUserDefinedTitleTable() : " + Ex.Message)
             Return False
         End Try
     End Function
@@ -572,7 +572,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch Ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateUserDeviceTable() : " + Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateUserDeviceTable() : " + Ex.Message)
             Return False
         End Try
     End Function
@@ -662,7 +662,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch Ex As Exception
             ErrCount += 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateCP_InfoTable() : " + Ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateCP_InfoTable() : " + Ex.Message)
             Return False
         End Try
     End Function

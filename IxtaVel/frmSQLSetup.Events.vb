@@ -51,7 +51,7 @@ Partial Public Class frmSQLSetup
                 cbo_SvrName.Items.Add(SvrName)
             Next
         Catch ex As Exception
-            LOG.WriteErrLog(2, "frmSQLSetup - GetSQLSvrList() : " & ex.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - GetSQLSvrList() : " & ex.Message)
         End Try
     End Sub
 

@@ -648,7 +648,7 @@ Partial Public Class frmSQLSetup
         Catch e As Exception
             ErrCount = ErrCount + 1
             ' The table name is written into the log entry so the failing step can be identified.
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateAccessibilityTable() : " & e.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateAccessibilityTable() : " & e.Message)
             Return False
         End Try
 
@@ -713,7 +713,7 @@ Partial Public Class frmSQLSetup
             Return True
         Catch e As Exception
             ErrCount = ErrCount + 1
-            LOG.WriteErrLog(2, "frmSQLSetup - CreateActionTable() : " & e.Message)
+            LOG.WriteErrLog(ErrCode.DATABASE, "frmSQLSetup - CreateActionTable() : " & e.Message)
             Return False
         End Try
 
