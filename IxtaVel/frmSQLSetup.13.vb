@@ -11,7 +11,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateIMX_BlockCards(ByVal SqlConn As SqlConnection) As Boolean
 
-        Dim temp As String = ""
+        Dim ExistsCheck As String = ""
         Dim QRY As String = ""
         Dim blnFail As Boolean
 
@@ -21,12 +21,12 @@ Partial Public Class frmSQLSetup
             ' ******************************************************************************
             ' * IMX_BLOCKCARDS TABLE
             ' ******************************************************************************
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_BlockCards') "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_BlockCards') "
             ' CREATE TABLE needs at least one column, so the table starts with a single column and
             ' the rest are added one by one below. Each step checks information_schema first, so a
             ' rerun only adds what is missing. The test matches table_name alone, so a table or
             ' view of this name in any schema counts as present.
-            QRY = temp + "BEGIN CREATE TABLE IMX_BlockCards " + _
+            QRY = ExistsCheck + "BEGIN CREATE TABLE IMX_BlockCards " + _
                 "(Blocked_Date nvarchar(8) NOT NULL) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -45,11 +45,11 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
             ' Adding a NOT NULL column with no default only works while the table holds no rows.
             ' On a populated table SQL Server raises an error, which jumps to the Catch and skips
             ' every column after this one.
-            QRY = temp + "'Blocked_Time') BEGIN ALTER TABLE IMX_BlockCards " + _
+            QRY = ExistsCheck + "'Blocked_Time') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD Blocked_Time nvarchar(6) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -62,8 +62,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
-            QRY = temp + "'Issued_Date') BEGIN ALTER TABLE IMX_BlockCards " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            QRY = ExistsCheck + "'Issued_Date') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD Issued_Date nvarchar(8) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -74,8 +74,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
-            QRY = temp + "'Issued_Time') BEGIN ALTER TABLE IMX_BlockCards " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            QRY = ExistsCheck + "'Issued_Time') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD Issued_Time nvarchar(6) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -86,8 +86,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
-            QRY = temp + "'Card_Type') BEGIN ALTER TABLE IMX_BlockCards " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            QRY = ExistsCheck + "'Card_Type') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD Card_Type nvarchar(2) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -98,8 +98,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
-            QRY = temp + "'CardNo') BEGIN ALTER TABLE IMX_BlockCards " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            QRY = ExistsCheck + "'CardNo') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD CardNo nvarchar(12) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -110,10 +110,10 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
             ' Staff_ID is nullable, so unlike its NOT NULL neighbours it can be added after rows
             ' exist.
-            QRY = temp + "'Staff_ID') BEGIN ALTER TABLE IMX_BlockCards " + _
+            QRY = ExistsCheck + "'Staff_ID') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD Staff_ID nvarchar(20) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -124,8 +124,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
-            QRY = temp + "'Issued_By') BEGIN ALTER TABLE IMX_BlockCards " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            QRY = ExistsCheck + "'Issued_By') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD Issued_By nvarchar(25) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -136,8 +136,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
-            QRY = temp + "'Blocked_By') BEGIN ALTER TABLE IMX_BlockCards " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_BlockCards' AND column_name = "
+            QRY = ExistsCheck + "'Blocked_By') BEGIN ALTER TABLE IMX_BlockCards " + _
                 "ADD Blocked_By nvarchar(25) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -168,7 +168,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateIMX_CardsHistory(ByVal SqlConn As SqlConnection) As Boolean
 
-        Dim temp As String = ""
+        Dim ExistsCheck As String = ""
         Dim QRY As String = ""
         Dim blnFail As Boolean
 
@@ -178,9 +178,9 @@ Partial Public Class frmSQLSetup
             ' ******************************************************************************
             ' * IMX_CARDSHISTORY TABLE
             ' ******************************************************************************
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_CardsHistory') "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_CardsHistory') "
             ' The history table starts with Issued_Date, one of the columns every row must have.
-            QRY = temp + "BEGIN CREATE TABLE IMX_CardsHistory " + _
+            QRY = ExistsCheck + "BEGIN CREATE TABLE IMX_CardsHistory " + _
                 "(Issued_Date nvarchar(8) NOT NULL) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -192,10 +192,10 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
             ' Issued_Time is NOT NULL with no default, so on a table that already has rows this
             ' ALTER throws and none of the later history columns are added.
-            QRY = temp + "'Issued_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            QRY = ExistsCheck + "'Issued_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Issued_Time nvarchar(6) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -206,8 +206,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Card_Type') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Card_Type') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Card_Type nvarchar(2) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -218,8 +218,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'CardNo') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'CardNo') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD CardNo nvarchar(12) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -230,8 +230,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Staff_ID') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Staff_ID') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Staff_ID nvarchar(20) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -242,8 +242,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Issued_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Issued_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Issued_By nvarchar(25) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -254,10 +254,10 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
             ' From here on every column is nullable, so these steps succeed whether or not the
             ' table holds rows.
-            QRY = temp + "'Recycled_Date') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            QRY = ExistsCheck + "'Recycled_Date') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Recycled_Date nvarchar(8) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -268,8 +268,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Recycled_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Recycled_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Recycled_Time nvarchar(6) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -280,8 +280,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Recycled_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Recycled_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Recycled_By nvarchar(25) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -292,8 +292,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Blocked_Date') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Blocked_Date') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Blocked_Date nvarchar(8) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -304,8 +304,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Blocked_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Blocked_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Blocked_Time nvarchar(6) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -316,8 +316,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Blocked_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Blocked_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Blocked_By nvarchar(25) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -328,8 +328,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Unblocked_Date') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Unblocked_Date') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Unblocked_Date nvarchar(8) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -340,8 +340,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Unblocked_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Unblocked_Time') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Unblocked_Time nvarchar(6) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -352,8 +352,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Unblocked_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Unblocked_By') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Unblocked_By nvarchar(25) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -364,8 +364,8 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
-            QRY = temp + "'Remarks') BEGIN ALTER TABLE IMX_CardsHistory " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardsHistory' AND column_name = "
+            QRY = ExistsCheck + "'Remarks') BEGIN ALTER TABLE IMX_CardsHistory " + _
                 "ADD Remarks nvarchar(255) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -391,7 +391,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateIMX_FlrSelection(ByVal SqlConn As SqlConnection) As Boolean
 
-        Dim temp As String = ""
+        Dim ExistsCheck As String = ""
         Dim QRY As String = ""
         Dim blnFail As Boolean
 
@@ -401,8 +401,8 @@ Partial Public Class frmSQLSetup
             ' ******************************************************************************
             ' * IMX_FLRSELECTION TABLE
             ' ******************************************************************************
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_FlrSelection') "
-            QRY = temp + "BEGIN CREATE TABLE IMX_FlrSelection " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_FlrSelection') "
+            QRY = ExistsCheck + "BEGIN CREATE TABLE IMX_FlrSelection " + _
                 "(CardNo nvarchar(12) NOT NULL) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -414,10 +414,10 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_FlrSelection' AND column_name = "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_FlrSelection' AND column_name = "
             ' FlrSelTag is NOT NULL with no default, so this ALTER succeeds only while the table
             ' is empty.
-            QRY = temp + "'FlrSelTag') BEGIN ALTER TABLE IMX_FlrSelection " + _
+            QRY = ExistsCheck + "'FlrSelTag') BEGIN ALTER TABLE IMX_FlrSelection " + _
                 "ADD FlrSelTag nvarchar(25) NOT NULL END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -443,7 +443,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateIMX_CardSerial(ByVal SqlConn As SqlConnection) As Boolean
 
-        Dim temp As String = ""
+        Dim ExistsCheck As String = ""
         Dim QRY As String = ""
         Dim blnFail As Boolean
 
@@ -453,8 +453,8 @@ Partial Public Class frmSQLSetup
             ' ******************************************************************************
             ' * IMX_CARDSERIAL TABLE
             ' ******************************************************************************
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_CardSerial') "
-            QRY = temp + "BEGIN CREATE TABLE IMX_CardSerial " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'IMX_CardSerial') "
+            QRY = ExistsCheck + "BEGIN CREATE TABLE IMX_CardSerial " + _
                 "(CardNo nvarchar(12) NOT NULL) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -466,10 +466,10 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardSerial' AND column_name = "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='IMX_CardSerial' AND column_name = "
             ' CardSerialNo is nullable, so it can be added to a table that already holds card
             ' numbers. It is 16 characters wide, four more than CardNo.
-            QRY = temp + "'CardSerialNo') BEGIN ALTER TABLE IMX_CardSerial " + _
+            QRY = ExistsCheck + "'CardSerialNo') BEGIN ALTER TABLE IMX_CardSerial " + _
                 "ADD CardSerialNo nvarchar(16) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -498,7 +498,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateAntiPassback_ExcludeCard(ByVal SqlConn As SqlConnection) As Boolean
 
-        Dim temp As String = ""
+        Dim ExistsCheck As String = ""
         Dim QRY As String = ""
         Dim blnFail As Boolean
 
@@ -508,8 +508,8 @@ Partial Public Class frmSQLSetup
             ' *************************************************
             ' * ANTIPASSBACK_EXCLUDECARD TABLE
             ' *************************************************
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'AntiPassback_ExcludeCard') "
-            QRY = temp + "BEGIN CREATE TABLE AntiPassback_ExcludeCard " + _
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name = 'AntiPassback_ExcludeCard') "
+            QRY = ExistsCheck + "BEGIN CREATE TABLE AntiPassback_ExcludeCard " + _
                 "(AntiPassbackTag nvarchar(25) NOT NULL) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
@@ -521,10 +521,10 @@ Partial Public Class frmSQLSetup
             End If
             SqlComm.Dispose()
 
-            temp = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='AntiPassback_ExcludeCard' AND column_name = "
+            ExistsCheck = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='AntiPassback_ExcludeCard' AND column_name = "
             ' CardNo here is nvarchar(16), wider than the nvarchar(12) CardNo in the IMX tables,
             ' so not every value stored here fits those columns.
-            QRY = temp + "'CardNo') BEGIN ALTER TABLE AntiPassback_ExcludeCard " + _
+            QRY = ExistsCheck + "'CardNo') BEGIN ALTER TABLE AntiPassback_ExcludeCard " + _
                 "ADD CardNo nvarchar(16) END"
 
             SqlComm = New SqlCommand(QRY, SqlConn)
