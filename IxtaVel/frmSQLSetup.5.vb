@@ -11,7 +11,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateReactionTable(ByVal SqlConn As SqlConnection) As Boolean
         Dim Qry As String = ""
-        Dim rc As String = ""
+        Dim SqlText As String = ""
         Dim SqlCmd As New SqlClient.SqlCommand
 
         Try
@@ -19,8 +19,8 @@ Partial Public Class frmSQLSetup
             ' information_schema.columns, whatever its schema, so CREATE TABLE is skipped whenever
             ' such a table already exists.
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reaction') "
-            rc = Qry & "BEGIN CREATE TABLE Reaction (ReactionTag nvarchar(25) NOT NULL PRIMARY KEY) END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "BEGIN CREATE TABLE Reaction (ReactionTag nvarchar(25) NOT NULL PRIMARY KEY) END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
             ' Not works bit by bit on the Integer that ExecuteNonQuery returns, so only a result
             ' of -1 skips the message. A SQL error is not reported here: it throws a SqlException,
             ' which goes to the Catch.
@@ -39,8 +39,8 @@ Partial Public Class frmSQLSetup
                 ' This NOT NULL column has no DEFAULT, so SQL Server adds it only while Reaction
                 ' has no rows. On a table with rows the ALTER throws, the Catch runs, and none of
                 ' the columns after it are added.
-                rc = Qry & "'DevType" & i & "') BEGIN ALTER TABLE Reaction ADD DevType" & i & " nvarchar(2) NOT NULL END"
-                SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+                SqlText = Qry & "'DevType" & i & "') BEGIN ALTER TABLE Reaction ADD DevType" & i & " nvarchar(2) NOT NULL END"
+                SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
                 If Not (SqlCmd.ExecuteNonQuery()) Then
                     MsgBox("Failed to alter Reaction table add Device Type " & i & " column", , "SQL Setup")
@@ -58,8 +58,8 @@ Partial Public Class frmSQLSetup
                     Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reaction' AND column_name = "
                     ' 2 letters times 16 numbers gives 32 columns, for example DevPointA1 or
                     ' DevPointB16.
-                    rc = Qry & "'DevPoint" & point & i & "') BEGIN ALTER TABLE Reaction ADD DevPoint" & point & i & " nvarchar(25) NOT NULL END"
-                    SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+                    SqlText = Qry & "'DevPoint" & point & i & "') BEGIN ALTER TABLE Reaction ADD DevPoint" & point & i & " nvarchar(25) NOT NULL END"
+                    SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
                     If Not (SqlCmd.ExecuteNonQuery()) Then
                         ' Failures are counted and the loop goes on, so one bad column does not
@@ -73,8 +73,8 @@ Partial Public Class frmSQLSetup
 
             'create Timezone Tag column
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reaction' AND column_name = "
-            rc = Qry & "'TimezoneTag') BEGIN ALTER TABLE Reaction ADD TimezoneTag nvarchar(25) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'TimezoneTag') BEGIN ALTER TABLE Reaction ADD TimezoneTag nvarchar(25) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reaction table addTimezone Tag column", , "SQL Setup")
@@ -84,8 +84,8 @@ Partial Public Class frmSQLSetup
             'create default columns OperationTag1 - OperationTag2
             For i As Integer = 1 To 2
                 Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reaction' AND column_name = "
-                rc = Qry & "'OperationTag" & i & "') BEGIN ALTER TABLE Reaction ADD OperationTag" & i & " nvarchar(25) NOT NULL END"
-                SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+                SqlText = Qry & "'OperationTag" & i & "') BEGIN ALTER TABLE Reaction ADD OperationTag" & i & " nvarchar(25) NOT NULL END"
+                SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
                 If Not (SqlCmd.ExecuteNonQuery()) Then
                     MsgBox("Failed to alter Reaction table add Operation Tag" & i & " column", , "SQL Setup")
@@ -115,7 +115,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateReaderTable(ByVal SqlConn As SqlConnection) As Boolean
         Dim Qry As String = ""
-        Dim rc As String = ""
+        Dim SqlText As String = ""
         Dim SqlCmd As New SqlClient.SqlCommand
 
         Try
@@ -123,8 +123,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader') "
             ' ReaderTag is the primary key, so each reader tag can appear only once and can never
             ' be NULL.
-            rc = Qry & "BEGIN CREATE TABLE Reader (ReaderTag nvarchar(25) NOT NULL PRIMARY KEY) END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "BEGIN CREATE TABLE Reader (ReaderTag nvarchar(25) NOT NULL PRIMARY KEY) END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to create Reader table", , "SQL Setup")
@@ -138,8 +138,8 @@ Partial Public Class frmSQLSetup
             ' Like the other NOT NULL columns with no DEFAULT, this one can be added only while
             ' Reader is empty. Otherwise the ALTER throws, and the Catch skips every column after
             ' it.
-            rc = Qry & "'UnitNo') BEGIN ALTER TABLE Reader ADD UnitNo nvarchar(4) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'UnitNo') BEGIN ALTER TABLE Reader ADD UnitNo nvarchar(4) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Unit No. column", , "SQL Setup")
@@ -149,8 +149,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Controller Type" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'ControllerType') BEGIN ALTER TABLE Reader ADD ControllerType nvarchar(2) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'ControllerType') BEGIN ALTER TABLE Reader ADD ControllerType nvarchar(2) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Controller Type column", , "SQL Setup")
@@ -162,8 +162,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
             ' Description, AreaIn and AreaOut allow NULL, so they can be added even when Reader
             ' already has rows.
-            rc = Qry & "'Description') BEGIN ALTER TABLE Reader ADD Description nvarchar(255) END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'Description') BEGIN ALTER TABLE Reader ADD Description nvarchar(255) END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Controller Type column", , "SQL Setup")
@@ -173,8 +173,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Area In" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'AreaIn') BEGIN ALTER TABLE Reader ADD AreaIn nvarchar(25) END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'AreaIn') BEGIN ALTER TABLE Reader ADD AreaIn nvarchar(25) END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Area In column", , "SQL Setup")
@@ -184,8 +184,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Area Out" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'AreaOut') BEGIN ALTER TABLE Reader ADD AreaOut nvarchar(25) END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'AreaOut') BEGIN ALTER TABLE Reader ADD AreaOut nvarchar(25) END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Area Out column", , "SQL Setup")
@@ -195,8 +195,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "PIN Offset" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'PINOffset') BEGIN ALTER TABLE Reader ADD PINOffset nvarchar(2) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'PINOffset') BEGIN ALTER TABLE Reader ADD PINOffset nvarchar(2) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add PIN Offset column", , "SQL Setup")
@@ -206,8 +206,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Lock Release Time" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'LockReleaseTime') BEGIN ALTER TABLE Reader ADD LockReleaseTime nvarchar(2) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'LockReleaseTime') BEGIN ALTER TABLE Reader ADD LockReleaseTime nvarchar(2) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Lock Release Time column", , "SQL Setup")
@@ -218,8 +218,8 @@ Partial Public Class frmSQLSetup
             'ATZ LR STARTS
             ' Create "ATZ Lock Release" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'ATZ_LockRelease') BEGIN ALTER TABLE Reader ADD ATZ_LockRelease nvarchar(25) NOT NULL DEFAULT '' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'ATZ_LockRelease') BEGIN ALTER TABLE Reader ADD ATZ_LockRelease nvarchar(25) NOT NULL DEFAULT '' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Lock Release Time column", , "SQL Setup")
@@ -230,8 +230,8 @@ Partial Public Class frmSQLSetup
             ' Create "Enable ATZ Lock Release" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
             ' Existing rows get '0', the value the reader forms store for a disabled lock release.
-            rc = Qry & "'Enable_ATZLR') BEGIN ALTER TABLE Reader ADD Enable_ATZLR nvarchar(1) NOT NULL DEFAULT '0' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'Enable_ATZLR') BEGIN ALTER TABLE Reader ADD Enable_ATZLR nvarchar(1) NOT NULL DEFAULT '0' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Lock Release Time column", , "SQL Setup")
@@ -243,8 +243,8 @@ Partial Public Class frmSQLSetup
             'ATZ PIN STARTS
             ' Create "ATZ PIN" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'ATZ_PIN') BEGIN ALTER TABLE Reader ADD ATZ_PIN nvarchar(25) NOT NULL DEFAULT '' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'ATZ_PIN') BEGIN ALTER TABLE Reader ADD ATZ_PIN nvarchar(25) NOT NULL DEFAULT '' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add ATZ PIN column", , "SQL Setup")
@@ -256,8 +256,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Anti Passback" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'AntiPassback') BEGIN ALTER TABLE Reader ADD AntiPassback nvarchar(1) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'AntiPassback') BEGIN ALTER TABLE Reader ADD AntiPassback nvarchar(1) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Anti Passback column", , "SQL Setup")
@@ -267,8 +267,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Inhibit Access" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'InhibitAccess') BEGIN ALTER TABLE Reader ADD InhibitAccess nvarchar(1) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'InhibitAccess') BEGIN ALTER TABLE Reader ADD InhibitAccess nvarchar(1) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Inhibit Access column", , "SQL Setup")
@@ -278,8 +278,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Card Database" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'CardDatabase') BEGIN ALTER TABLE Reader ADD CardDatabase nvarchar(1) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'CardDatabase') BEGIN ALTER TABLE Reader ADD CardDatabase nvarchar(1) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Card Database column", , "SQL Setup")
@@ -289,8 +289,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Card PIN" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'CardPIN') BEGIN ALTER TABLE Reader ADD CardPIN nvarchar(1) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'CardPIN') BEGIN ALTER TABLE Reader ADD CardPIN nvarchar(1) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Card PIN column", , "SQL Setup")
@@ -300,8 +300,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Door Sensor" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'DoorSensor') BEGIN ALTER TABLE Reader ADD DoorSensor nvarchar(1) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'DoorSensor') BEGIN ALTER TABLE Reader ADD DoorSensor nvarchar(1) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Door Sensor column", , "SQL Setup")
@@ -313,8 +313,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
             ' Because of the DEFAULT, SQL Server fills existing rows with '00', so this NOT NULL
             ' column can be added to a table that already has rows.
-            rc = Qry & "'EventType') BEGIN ALTER TABLE Reader ADD EventType nvarchar(2) NOT NULL DEFAULT '00' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'EventType') BEGIN ALTER TABLE Reader ADD EventType nvarchar(2) NOT NULL DEFAULT '00' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Event Type column", , "SQL Setup")
@@ -324,8 +324,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Event Duration" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'EventDuration') BEGIN ALTER TABLE Reader ADD EventDuration nvarchar(2) NOT NULL DEFAULT '00' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'EventDuration') BEGIN ALTER TABLE Reader ADD EventDuration nvarchar(2) NOT NULL DEFAULT '00' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Event Duration column", , "SQL Setup")
@@ -335,8 +335,8 @@ Partial Public Class frmSQLSetup
 
             'Add keypad type in reader
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'KeypadType') BEGIN ALTER TABLE Reader ADD KeypadType nvarchar(2) NOT NULL DEFAULT '00' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'KeypadType') BEGIN ALTER TABLE Reader ADD KeypadType nvarchar(2) NOT NULL DEFAULT '00' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Keypad Type column", , "SQL Setup")
@@ -346,8 +346,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Floor Plan" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'FloorPlan') BEGIN ALTER TABLE Reader ADD FloorPlan nvarchar(25) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'FloorPlan') BEGIN ALTER TABLE Reader ADD FloorPlan nvarchar(25) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Floor Plan column", , "SQL Setup")
@@ -359,8 +359,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
             ' Existing rows get the text '5'. The column is nvarchar(2), so any value is at most
             ' two characters.
-            rc = Qry & "'DoorOpenTime') BEGIN ALTER TABLE Reader ADD DoorOpenTime nvarchar(2) NOT NULL DEFAULT '5' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'DoorOpenTime') BEGIN ALTER TABLE Reader ADD DoorOpenTime nvarchar(2) NOT NULL DEFAULT '5' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Door Open Time column", , "SQL Setup")
@@ -370,8 +370,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Communication Type" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'CommType') BEGIN ALTER TABLE Reader ADD CommType nvarchar(2) NOT NULL DEFAULT '1' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'CommType') BEGIN ALTER TABLE Reader ADD CommType nvarchar(2) NOT NULL DEFAULT '1' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Communication Type column", , "SQL Setup")
@@ -383,8 +383,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
             ' Existing rows get an empty string, which lets the NOT NULL column be added to a
             ' table that has rows.
-            rc = Qry & "'TermSvrTag') BEGIN ALTER TABLE Reader ADD TermSvrTag nvarchar(25) NOT NULL DEFAULT '' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'TermSvrTag') BEGIN ALTER TABLE Reader ADD TermSvrTag nvarchar(25) NOT NULL DEFAULT '' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Terminal Sever Tag column", , "SQL Setup")
@@ -395,8 +395,8 @@ Partial Public Class frmSQLSetup
             ' Create "Security Status" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
             ' Existing rows start at '0'.
-            rc = Qry & "'SecurityStatus') BEGIN ALTER TABLE Reader ADD SecurityStatus nvarchar(1) NOT NULL DEFAULT '0' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'SecurityStatus') BEGIN ALTER TABLE Reader ADD SecurityStatus nvarchar(1) NOT NULL DEFAULT '0' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Security Status column", , "SQL Setup")
@@ -406,8 +406,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Enable Push Button Timezone" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'EnPBTZ') BEGIN ALTER TABLE Reader ADD EnPBTZ nvarchar(2) NOT NULL DEFAULT '00' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'EnPBTZ') BEGIN ALTER TABLE Reader ADD EnPBTZ nvarchar(2) NOT NULL DEFAULT '00' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Enable Push Button Timezone column", , "SQL Setup")
@@ -417,8 +417,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Unlock Push Button Timezone" column in Reader table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='Reader' AND column_name = "
-            rc = Qry & "'UnPBTZ') BEGIN ALTER TABLE Reader ADD UnPBTZ nvarchar(25) NOT NULL DEFAULT '' END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'UnPBTZ') BEGIN ALTER TABLE Reader ADD UnPBTZ nvarchar(25) NOT NULL DEFAULT '' END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader table add Unlock Push Button Timezone column", , "SQL Setup")
@@ -444,7 +444,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateReaderTimerTable(ByVal SqlConn As SqlConnection) As Boolean
         Dim Qry As String = ""
-        Dim rc As String = ""
+        Dim SqlText As String = ""
         Dim SqlCmd As New SqlClient.SqlCommand
 
         Try
@@ -452,8 +452,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='ReaderTimer') "
             ' No primary key is declared, so ReaderTimer accepts duplicate rows, including
             ' identical ones.
-            rc = Qry & "BEGIN CREATE TABLE ReaderTimer (RdrTmrSetNo nvarchar(2) NOT NULL) END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "BEGIN CREATE TABLE ReaderTimer (RdrTmrSetNo nvarchar(2) NOT NULL) END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to create Reader Timer table", , "SQL Setup")
@@ -466,8 +466,8 @@ Partial Public Class frmSQLSetup
             ' Create "Reader Tag" column in Reader Timer table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='ReaderTimer' AND column_name = "
             ' NOT NULL with no DEFAULT, so this ALTER works only while ReaderTimer has no rows.
-            rc = Qry & "'ReaderTag') BEGIN ALTER TABLE ReaderTimer ADD ReaderTag nvarchar(25) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'ReaderTag') BEGIN ALTER TABLE ReaderTimer ADD ReaderTag nvarchar(25) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader Timer table add Reader Tag column", , "SQL Setup")
@@ -477,8 +477,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Timer Tag" column in Reader Timer table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='ReaderTimer' AND column_name = "
-            rc = Qry & "'TimerTag') BEGIN ALTER TABLE ReaderTimer ADD TimerTag nvarchar(25) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'TimerTag') BEGIN ALTER TABLE ReaderTimer ADD TimerTag nvarchar(25) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader Timer table add Timer Tag column", , "SQL Setup")
@@ -503,7 +503,7 @@ Partial Public Class frmSQLSetup
     ''' </summary>
     Private Function CreateReaderTimezoneTable(ByVal SqlConn As SqlConnection) As Boolean
         Dim Qry As String = ""
-        Dim rc As String = ""
+        Dim SqlText As String = ""
         Dim SqlCmd As New SqlClient.SqlCommand
 
         Try
@@ -511,8 +511,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='ReaderTimezone') "
             ' No primary key is declared here either, so one ReaderTag may appear in many rows and
             ' duplicates are not rejected.
-            rc = Qry & "BEGIN CREATE TABLE ReaderTimezone (ReaderTag nvarchar(25) NOT NULL) END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "BEGIN CREATE TABLE ReaderTimezone (ReaderTag nvarchar(25) NOT NULL) END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to create Reader Timezone table", , "SQL Setup")
@@ -526,8 +526,8 @@ Partial Public Class frmSQLSetup
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='ReaderTimezone' AND column_name = "
             ' NOT NULL with no DEFAULT, so this ALTER works only while ReaderTimezone has no rows.
             ' Otherwise it throws and the Catch skips TZTag.
-            rc = Qry & "'SetNo') BEGIN ALTER TABLE ReaderTimezone ADD SetNo nvarchar(2) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'SetNo') BEGIN ALTER TABLE ReaderTimezone ADD SetNo nvarchar(2) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader Timezone table add Set No. column", , "SQL Setup")
@@ -537,8 +537,8 @@ Partial Public Class frmSQLSetup
 
             ' Create "Timezone Tag" column in Reader Timezone table if it does not exist
             Qry = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='ReaderTimezone' AND column_name = "
-            rc = Qry & "'TZTag') BEGIN ALTER TABLE ReaderTimezone ADD TZTag nvarchar(25) NOT NULL END"
-            SqlCmd = New SqlClient.SqlCommand(rc, SqlConn)
+            SqlText = Qry & "'TZTag') BEGIN ALTER TABLE ReaderTimezone ADD TZTag nvarchar(25) NOT NULL END"
+            SqlCmd = New SqlClient.SqlCommand(SqlText, SqlConn)
 
             If Not (SqlCmd.ExecuteNonQuery()) Then
                 MsgBox("Failed to alter Reader Timezone table add Timezone Tag column", , "SQL Setup")
