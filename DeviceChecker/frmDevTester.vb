@@ -395,7 +395,7 @@ Public Class frmDevTester
 
     Private Sub ProcessReply(ByVal DevRepliedData As String)
 
-        Dim DataMsg As String
+        Dim RepCheckSum As String
         Dim CheckSum As String
         Dim DevData As String
         Dim DevMsg As String
@@ -410,7 +410,7 @@ Public Class frmDevTester
         Integer.TryParse(Mid(DevRepliedData, 2, 2), UnitNo)
         RepCmd = Mid(DevRepliedData, 4, 3)
         DevData = Mid(DevRepliedData, 7, 20)
-        DataMsg = Mid(DevRepliedData, 27, 2)
+        RepCheckSum = Mid(DevRepliedData, 27, 2)
         CheckSum = GenerateCheckSum(DevData)
         ' Shows data chars 1-9, 10-15 and 16-19, separated by two spaces. Data char 20 is not
         ' shown.
@@ -420,7 +420,7 @@ Public Class frmDevTester
         If RepCmd <> CMD Then
             'failed, the reply should contain all the info
             DisplayDeviceInformation(UnitNo, DevStat_Failed, DevMsg)
-        ElseIf DataMsg <> CheckSum Then
+        ElseIf RepCheckSum <> CheckSum Then
             DevMsg = "Checksum Error..."
             DisplayDeviceInformation(UnitNo, DevStat_Error, DevMsg)
         Else
