@@ -42,11 +42,11 @@ Partial Public Class frmSQLSetup
             Application.DoEvents()
             Dim table As DataTable = DataSource.GetDataSources()
 
-            For Each i As DataRow In table.Rows
-                SvrName = i.Item("ServerName")
+            For Each row As DataRow In table.Rows
+                SvrName = row.Item("ServerName")
 
-                If i("InstanceName") IsNot DBNull.Value AndAlso i("InstanceName") <> "" Then
-                    SvrName = SvrName + "\" + i.Item("InstanceName")
+                If row("InstanceName") IsNot DBNull.Value AndAlso row("InstanceName") <> "" Then
+                    SvrName = SvrName + "\" + row.Item("InstanceName")
                 End If
                 cbo_SvrName.Items.Add(SvrName)
             Next
