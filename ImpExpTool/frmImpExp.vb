@@ -530,24 +530,24 @@ Public Class frmImpExp
         End Try
     End Sub
 
-    Private Function ImportDeptToDB(ByVal DescTag As String) As Boolean
+    Private Function ImportDeptToDB(ByVal DeptTag As String) As Boolean
 
         Dim SQL As New clsDB.clsDatabase
         Dim Flag As Boolean
         SQL.DBServer = DBPath
 
         Try
-            Dim sDescTag As String = ""
+            Dim sDeptTag As String = ""
             Dim sSql As String = ""
 
-            If DescTag.Trim.Length > 25 Then sDescTag = Mid(DescTag.Trim, 1, 25) Else sDescTag = DescTag.Trim
+            If DeptTag.Trim.Length > 25 Then sDeptTag = Mid(DeptTag.Trim, 1, 25) Else sDeptTag = DeptTag.Trim
 
-            sDescTag = Replace(sDescTag, "'", "''")
+            sDeptTag = Replace(sDeptTag, "'", "''")
 
-            sSql = "IF (SELECT COUNT(*) FROM Department WHERE DeptTag = '" & sDescTag & "')=0 " & _
+            sSql = "IF (SELECT COUNT(*) FROM Department WHERE DeptTag = '" & sDeptTag & "')=0 " & _
                     "BEGIN INSERT INTO Department VALUES ('" & _
-                    sDescTag & "', '" & _
-                    sDescTag & "') END"
+                    sDeptTag & "', '" & _
+                    sDeptTag & "') END"
 
             If Not SQL.ExecuteSQLCommand(sSql) Then
                 Flag = False
