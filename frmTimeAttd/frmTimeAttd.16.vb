@@ -251,14 +251,14 @@ Partial Public Class frmTimeAttd
             'Copy datatable into database...
             If Not DBMSSQL.ExecuteSQLBulkCopy(DBTable_DailyWork, "New_TimeAttd_DailyWork") Then
                 LOG.WriteErrLog(0, "frmTimeAttd - CalculateWorkingHours : Unable to save daily work attendance records")
-                MsgBox("Unable to save daily work attendance records", 48, "MAIS Client")
+                MsgBox("Unable to save daily work attendance records", MsgBoxStyle.Exclamation, "MAIS Client")
                 CalculateWorkingHours2 = False
                 Exit Function
             End If
 
             If Not DBMSSQL.ExecuteSQLBulkCopy(DBTable_Daily, "New_TimeAttd_Daily") Then
                 LOG.WriteErrLog(0, "frmTimeAttd - CalculateWorkingHours : Unable to save daily attendance records")
-                MsgBox("Unable to save daily attendance records", 48, "MAIS Client")
+                MsgBox("Unable to save daily attendance records", MsgBoxStyle.Exclamation, "MAIS Client")
                 CalculateWorkingHours2 = False
                 Exit Function
             End If
