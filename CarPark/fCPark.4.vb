@@ -428,8 +428,6 @@ Partial Public Class fCPark
     ''' Same digit-only filter as nudMonth_CP_KeyPress.
     ''' </summary>
     Private Sub txtCPInfo_BaysTotal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudCPInfo_TotalPBay.KeyPress, nudCPInfo_ResPBay.KeyPress
-        Dim KeyAscii As Char
-        KeyAscii = e.KeyChar
         If IsNumeric(e.KeyChar) Then
             e.Handled = False
             Exit Sub

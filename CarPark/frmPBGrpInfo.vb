@@ -777,9 +777,6 @@ Public Class frmPBGrpInfo
     End Sub
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGrpTag.KeyPress
-        Dim KeyAscii As Char
-
-        KeyAscii = e.KeyChar
         ' Blocks only typed keys. KeyPress is not raised for pasted text.
         If e.KeyChar = "|" Or e.KeyChar = "'" Then
             e.Handled = True
