@@ -401,8 +401,6 @@ Partial Public Class frmLift
         txtLiftAcc_Desc.KeyPress, _
         txtLiftAcc_Tag.KeyPress
 
-        Dim KeyPressed As Char = e.KeyChar
-
         ' Query results come back as "|"-joined fields and are split on "|", so these characters
         ' are blocked from being typed. Blocking "'" also keeps the quote out of the SQL text.
         If e.KeyChar = "|" Or e.KeyChar = "'" Or e.KeyChar = "*" Then
