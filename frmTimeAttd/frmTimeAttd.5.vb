@@ -295,8 +295,6 @@ Partial Public Class frmTimeAttd
                                                                                                                             txtTA_WS_Sun_OTStart.KeyPress, _
                                                                                                                             txtTA_WS_Sun_WorkOut.KeyPress
 
-        Dim blockChars As Char = e.KeyChar
-
         'Allow only numbers or control keys
         If IsNumeric(e.KeyChar) Then
             e.Handled = False
