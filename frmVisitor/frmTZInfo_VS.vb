@@ -837,8 +837,6 @@ Public Class frmTZInfo_VS
     End Sub
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTZInfo_Tag.KeyPress
-        Dim Key As Char = e.KeyChar
-
         ' To restrict users from entering the following characters
         If CType(e.KeyChar, String) = "|" Or CType(e.KeyChar, String) = "'" Or CType(e.KeyChar, String) = "*" Then
             e.Handled = True
