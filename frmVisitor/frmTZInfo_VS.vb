@@ -838,7 +838,7 @@ Public Class frmTZInfo_VS
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTZInfo_Tag.KeyPress
         ' To restrict users from entering the following characters
-        If CType(e.KeyChar, String) = "|" Or CType(e.KeyChar, String) = "'" Or CType(e.KeyChar, String) = "*" Then
+        If e.KeyChar = "|" Or e.KeyChar = "'" Or e.KeyChar = "*" Then
             e.Handled = True
         End If
     End Sub
