@@ -426,60 +426,36 @@ Module mIMXcess
 
     'Card Facility Function
     Public Function Issue_AuthorizationCard(ByVal Existing_CustomerCode As String, ByVal New_CustomerCode As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_Authorization(Existing_CustomerCode, New_CustomerCode, "000000", 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_Authorization(Existing_CustomerCode, New_CustomerCode, "000000", 14, 0)
     End Function
 
     Public Function Issue_ProgrammingCard(ByVal CustomerCode As String, ByVal CurrentDate As String, ByVal CurrentTime As String, ByVal LockReleaseTime As String, ByVal Timer As String, ByVal Timezone As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_Programming(CustomerCode, CurrentDate, CurrentTime, LockReleaseTime, Timer, Timezone, 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_Programming(CustomerCode, CurrentDate, CurrentTime, LockReleaseTime, Timer, Timezone, 14, 0)
     End Function
 
     Public Function Issue_SecurityCard(ByVal CustomerCode As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_Security(CustomerCode, 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_Security(CustomerCode, 14, 0)
     End Function
 
     Public Function Issue_BlockCard(ByVal CustomerCode As String, ByVal CardNoToBlock As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_Block(CustomerCode, CardNoToBlock, 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_Block(CustomerCode, CardNoToBlock, 14, 0)
     End Function
 
     Public Function Issue_UnblockCard(ByVal CustomerCode As String, ByVal CardNoToUnblock As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_Unblock(CustomerCode, CardNoToUnblock, 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_Unblock(CustomerCode, CardNoToUnblock, 14, 0)
     End Function
 
     Public Function Issue_UnblockAllCard(ByVal CustomerCode As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_UnblockAll(CustomerCode, 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_UnblockAll(CustomerCode, 14, 0)
     End Function
 
     Public Function Issue_UserCard(ByVal CustomerCode As String, ByVal Card_ExpiryDate As String, ByVal Card_ExpiryTime As String, _
                                    ByVal PIN As String, ByVal FloorSelection As String, ByVal DoorAccessibility As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_User(CustomerCode, Card_ExpiryDate, Card_ExpiryTime, PIN, FloorSelection, DoorAccessibility, 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_User(CustomerCode, Card_ExpiryDate, Card_ExpiryTime, PIN, FloorSelection, DoorAccessibility, 14, 0)
     End Function
 
     Public Function Issue_APB(ByVal AntiPassback As LORVARENHotelAccV2.APBType) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ProgramCard_APB(AntiPassback, 14, 0)
-        Return Rtn
+        Return mIAcc.ProgramCard_APB(AntiPassback, 14, 0)
     End Function
 
     ''' <summary>
@@ -487,38 +463,23 @@ Module mIMXcess
     ''' ErrorVal.
     ''' </summary>
     Public Function RetrieveCardInformation(ByRef CardType As LORVARENHotelAccV2.CardType, ByRef CardInformation As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.RetrieveCardInfo(CardType, CardInformation, 14, 0)
-        Return Rtn
+        Return mIAcc.RetrieveCardInfo(CardType, CardInformation, 14, 0)
     End Function
 
     Public Function ClearCardInformation() As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.ClearCardInformation(14, 0)
-        Return Rtn
+        Return mIAcc.ClearCardInformation(14, 0)
     End Function
 
     Public Function RetrieveCardNumber(ByRef CardNumber As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.RetrieveCardNo(CardNumber, 0)
-        Return Rtn
+        Return mIAcc.RetrieveCardNo(CardNumber, 0)
     End Function
 
     Public Function IsCardInEncoder(ByRef CardNumber As String) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.CheckCardInEncoder(CardNumber, 0)
-        Return Rtn
+        Return mIAcc.CheckCardInEncoder(CardNumber, 0)
     End Function
 
     Public Function SoundBuzzer(ByVal NumberOfBuzzer As Integer) As Integer
-        Dim Rtn As Integer
-
-        Rtn = mIAcc.SoundBuzzer(NumberOfBuzzer, 0)
-        Return Rtn
+        Return mIAcc.SoundBuzzer(NumberOfBuzzer, 0)
     End Function
 
     Public Function IsCardEmpty(ByRef Empty As Boolean) As Integer
