@@ -295,13 +295,9 @@ Module mIMXcess
 
     'System Audit Trial
     Public Function RetrieveDateWithFormat(ByVal DateToFormat As String) As String
-        Dim sRetVal As String
-
         ' The month text is converted to Integer for GetMonthName. "00" gives an empty month, and
         ' values above 12 throw.
-        sRetVal = Mid$(DateToFormat, 7, 2) + "-" + GetMonthName(Mid$(DateToFormat, 5, 2)) + "-" + Mid$(DateToFormat, 1, 4)
-
-        Return sRetVal
+        Return Mid$(DateToFormat, 7, 2) + "-" + GetMonthName(Mid$(DateToFormat, 5, 2)) + "-" + Mid$(DateToFormat, 1, 4)
     End Function
 
 
@@ -309,20 +305,14 @@ Module mIMXcess
     ''' Turns "yyyyMMdd" into "dd-MM-yy". The century is dropped, so this form cannot be restored.
     ''' </summary>
     Public Function RetrieveDateWithShortFormat(ByVal DateToFormat As String) As String
-        Dim sRetVal As String
-
-        sRetVal = Mid$(DateToFormat, 7, 2) & "-" & Mid$(DateToFormat, 5, 2) & "-" & Mid$(DateToFormat, 3, 2)
-
-        Return sRetVal
+        Return Mid$(DateToFormat, 7, 2) & "-" & Mid$(DateToFormat, 5, 2) & "-" & Mid$(DateToFormat, 3, 2)
     End Function
 
     ''' <summary>
     ''' Turns "HHmm" into "HH:mm".
     ''' </summary>
     Public Function RetrieveTimeWithFormat(ByVal TimeToFormat As String) As String
-        Dim sRetVal As String
-        sRetVal = Mid$(TimeToFormat, 1, 2) & ":" & Mid$(TimeToFormat, 3, 2)
-        Return sRetVal
+        Return Mid$(TimeToFormat, 1, 2) & ":" & Mid$(TimeToFormat, 3, 2)
     End Function
 
     ''' <summary>
@@ -379,22 +369,14 @@ Module mIMXcess
     ''' Turns "HH:mm" back into "HHmm". The character at position 3 is skipped whatever it is.
     ''' </summary>
     Public Function RestoreTimeFormat(ByVal TimeToRestore As String) As String
-        Dim sRetVal As String
-
-        sRetVal = Mid$(TimeToRestore, 1, 2) + Mid$(TimeToRestore, 4, 2)
-
-        Return sRetVal
+        Return Mid$(TimeToRestore, 1, 2) + Mid$(TimeToRestore, 4, 2)
     End Function
 
     Public Function GetMonthName(ByVal MthValue As Integer) As String
-        Dim sRetVal As String
-
         ' Index 0 is empty so that month numbers 1 to 12 index directly.
         Dim sMth() As String = {"", "Jan", "Feb", "Mar", "Apr", "May", "Jun", "Jul", "Aug", "Sep", "Oct", "Nov", "Dec"}
 
-        sRetVal = sMth(MthValue)
-
-        Return sRetVal
+        Return sMth(MthValue)
     End Function
 
     'Card read indication
