@@ -50,8 +50,8 @@ Partial Public Class frmTimeAttd
         Dim MinOTDurationStart As Integer
 
         '(c) Public Holiday data variable
-        Dim Holiday1 As New ArrayList
-        Dim Holiday2 As New ArrayList
+        Dim Holiday As New ArrayList
+        Dim HolTitle As New ArrayList
 
         '(d) Parameter(s) for Time Attendance Calculation
         Dim Normal_Work_Hours_Hours As Decimal
@@ -123,7 +123,7 @@ Partial Public Class frmTimeAttd
             End If
 
             'Check the current holiday configurations...
-            Call GetHoliday(Holiday1, Holiday2)
+            Call GetHoliday(Holiday, HolTitle)
 
 
             'Compute daily working for each staff 1 by 1
@@ -191,7 +191,7 @@ Partial Public Class frmTimeAttd
                             Call CalcNormalWorkSchd2(TransStartDate, _
                                                     WorklHour_Start, WorkMin_End, WorkMin_Start, WorklHour_End, _
                                                     WorkRestHour_Start, WorkRestHour_End, WorkSchdType, _
-                                                    StaffTransWork, j, Holiday1, Holiday2, _
+                                                    StaffTransWork, j, Holiday, HolTitle, _
                                                     Normal_Work_Hours_Hours, Normal_Work_Hours_Min, OT_Work_Hours, Remark, TimeAttdSummary, WorklHour)
 
                         ElseIf Schd(WorkSchdSet(i)).Type = "FLEX" Then
@@ -223,7 +223,7 @@ Partial Public Class frmTimeAttd
                                                       FlexWorkHour, FlexWorkMin, WorklHour_Start, _
                                                       GraceTime_Before, GraceTime_After, BreakDuration, _
                                                       MaxOTDuration, MinOTDurationStart, WorkSchdType, _
-                                                      StaffTransWork, j, Holiday1, Holiday2, _
+                                                      StaffTransWork, j, Holiday, HolTitle, _
                                                       Normal_Work_Hours_Hours, Normal_Work_Hours_Min, _
                                                       OT_Work_Hours, Remark, TimeAttdSummary)
                         End If
