@@ -416,8 +416,6 @@ Public Class frmLiftzoneSelect
 
     Private Sub clbLiftzoneSelect_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles clbLiftzoneSelect.ItemCheck
 
-        Dim checkedcount As Integer
-        Dim totalcount As Integer
         Dim i As Integer
 
         Try
@@ -448,8 +446,6 @@ Public Class frmLiftzoneSelect
                 If (e.NewValue = CheckState.Unchecked And e.Index <> 0) Then
                     sender.SetItemChecked(0, False)
                 ElseIf (e.NewValue = CheckState.Checked And e.Index <> 0) Then
-                    checkedcount = sender.checkeditems.count
-                    totalcount = sender.items.count
                     ' ItemCheck fires before the new state is applied, so CheckedItems does not
                     ' yet include the item being checked; Items.Count - 2 discounts that item and
                     ' the "All" row. With "All" plus 4 zones, checking the fourth zone sees 3
