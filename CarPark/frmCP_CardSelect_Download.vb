@@ -14,9 +14,6 @@ Partial Public Class frmCP_CardSelect_Download
     Private Sub btnCPCards_Done_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCPCards_Done.Click
         Try
             Dim ctr As Integer
-            Dim TempElements As ArrayList
-
-            TempElements = New ArrayList()
 
             ' The "All" entry is skipped. IndexOf keeps cards already in the download list from
             ' being added twice.
