@@ -489,7 +489,7 @@ Partial Public Class fCPark
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCanc_CarPark.Click
         btn_Refresh.Visible = False
-        SetCardsControls("D"c)
+        SetCardsControls(fModeDef)
         txtSearch.Text = ""
     End Sub
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _

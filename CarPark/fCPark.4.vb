@@ -55,9 +55,9 @@ Partial Public Class fCPark
 
             PnlExt_CP.Visible = False
             ' The extension is saved in edit mode, and the screen then goes back to display mode.
-            fCurrentMode = "E"
+            fCurrentMode = fModeEdit
             SaveCPData()
-            SetCardsControls("D")
+            SetCardsControls(fModeDef)
             PnlExt_CP.Visible = False
             nudMonth_CP.Value = 0
             MsgBox("Remember to send the extended expiry card to controller.", MsgBoxStyle.Information, FrmTitle)
@@ -131,14 +131,14 @@ Partial Public Class fCPark
             MsgBox("Demo version only can create 10 cards.", MsgBoxStyle.Critical, FrmTitle)
             Exit Sub
         End If
-        SetCardsControls("N")
+        SetCardsControls(fModeNew)
     End Sub
     Private Sub tsmiCP_EditCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_EditCard.Click
         If dgvCP_Info.SelectedRows.Count <= 0 Then
             MsgBox("There are no card(s) selected.", MsgBoxStyle.Critical, FrmTitle)
             Exit Sub
         End If
-        SetCardsControls("E")
+        SetCardsControls(fModeEdit)
     End Sub
     Private Sub tsmiCP_DelCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiCP_DelCard.Click
         If dgvCP_Info.SelectedRows.Count <= 0 Then
@@ -208,7 +208,7 @@ Partial Public Class fCPark
             End If
         End If
         ClearInfo()
-        SetCardsControls("D")
+        SetCardsControls(fModeDef)
     End Sub
 
     Private Sub DelCardFromController(ByVal sCmd As String)
@@ -270,7 +270,7 @@ Partial Public Class fCPark
 #End Region
 
     Private Sub dgvCP_Info_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCP_Info.CellDoubleClick
-        SetCardsControls("E")
+        SetCardsControls(fModeEdit)
     End Sub
 
     Private Sub cboCPRpt_ActSelect_STag_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCPRpt_ActSelect_STag.SelectedIndexChanged, cboCPRpt_ActSelect_ETag.SelectedIndexChanged
