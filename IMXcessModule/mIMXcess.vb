@@ -613,7 +613,6 @@ Module mIMXcess
     ''' throws to the caller.
     ''' </summary>
     Public Function ConvertWiegand26To20Bit(ByVal Wiegand26Cardno As String) As String
-        Dim Rtn As String = ""
         Dim Array() As String
         Dim SiteCode As String
         Dim CardCode As String
@@ -646,9 +645,7 @@ Module mIMXcess
             Code20bit = String.Format("{0:000000}", CInt(Code20bit))
         End If
 
-        Rtn = Code20bit
-
-        Return Rtn
+        Return Code20bit
     End Function
 
     ''' <summary>
