@@ -246,7 +246,7 @@ Public Class frmDelCPCard_Sort
         & "INNER JOIN Cards ON CP_Card.CardNo = Cards.CardNo " _
         & "INNER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo "
         ' Holds " AND " or "" for the clause being added. It is reset inside each ticked block.
-        Dim Shorten As String = Nothing
+        Dim JoinText As String = Nothing
         Dim Start_Date_E As String
         Dim Start_Date_S As String
         Dim Expiry_Date_E As String
@@ -272,11 +272,11 @@ Public Class frmDelCPCard_Sort
                         ' A clause gets a leading AND only when a box earlier in this fixed order
                         ' is ticked: card no, staff no, name, start date, expiry date, department.
                         ' Adding or reordering a filter means updating every later condition.
-                        Shorten = " AND "
+                        JoinText = " AND "
                     Else
-                        Shorten = ""
+                        JoinText = ""
                     End If
-                    QueryString = QueryString & Shorten & " (Cards.StaffNo >= '" & Replace(Trim(CbbCP_StfnoCardS.SelectedItem), "'", "''") & "' AND " _
+                    QueryString = QueryString & JoinText & " (Cards.StaffNo >= '" & Replace(Trim(CbbCP_StfnoCardS.SelectedItem), "'", "''") & "' AND " _
                                    & "Cards.StaffNo <= '" & Replace(Trim(CbbCP_StfnoCardE.SelectedItem), "'", "''") & "') "
                 End If
 
@@ -285,11 +285,11 @@ Public Class frmDelCPCard_Sort
                     'Function:To choose the range of Staff name in query string by combining CbbCP_StfNameCardS.SelectItem and CbbCP_StfNameCardE.Selectitem 
                     '----------------------------------------
                     If ChkCP_CardNo.Checked = True Or ChkCP_StfNoCard.Checked = True Then
-                        Shorten = " AND "
+                        JoinText = " AND "
                     Else
-                        Shorten = ""
+                        JoinText = ""
                     End If
-                    QueryString = QueryString & Shorten & " (Personnel.Name >= '" & Replace(Trim(CbbCP_StfNameCardS.SelectedItem), "'", "''") & "' AND " _
+                    QueryString = QueryString & JoinText & " (Personnel.Name >= '" & Replace(Trim(CbbCP_StfNameCardS.SelectedItem), "'", "''") & "' AND " _
                                    & "Personnel.Name <= '" & Replace(Trim(CbbCP_StfNameCardE.SelectedItem), "'", "''") & "') "
                 End If
 
@@ -298,15 +298,15 @@ Public Class frmDelCPCard_Sort
                     'Function: To choose the Range of card Start Date  by combining dtpCP_StartDateS,Value and dtcP_StartDateE.Value in query string
                     '----------------------------------------
                     If ChkCP_CardNo.Checked = True Or ChkCP_StfNoCard.Checked = True Or ChkCP_StfNameCard.Checked = True Then
-                        Shorten = " AND "
+                        JoinText = " AND "
                     Else
-                        Shorten = ""
+                        JoinText = ""
                     End If
                     ' yyyyMMdd drops the time of day, so both ends cover whole days. For example,
                     ' 27 Nov 2008 15:30 becomes '20081127'.
                     Start_Date_S = dtpCP_StartDateS.Value.ToString("yyyyMMdd")
                     Start_Date_E = dtpCP_StartDateE.Value.ToString("yyyyMMdd")
-                    QueryString = QueryString & Shorten & " (CP_Card.StartDate >= '" & Start_Date_S.Trim & "' AND " _
+                    QueryString = QueryString & JoinText & " (CP_Card.StartDate >= '" & Start_Date_S.Trim & "' AND " _
                                     & "CP_Card.StartDate <= '" & Start_Date_E.Trim & "') "
 
                 End If
@@ -316,13 +316,13 @@ Public Class frmDelCPCard_Sort
                     'Function;To choose the Range of expiry date by combining DtpCP_ExpDateS.value and DtpCP_ExpDateE.value
                     '--------------------------------------
                     If ChkCP_CardNo.Checked = True Or ChkCP_StfNoCard.Checked = True Or ChkCP_StfNameCard.Checked = True Or chkCP_StartDate.Checked = True Then
-                        Shorten = " AND "
+                        JoinText = " AND "
                     Else
-                        Shorten = ""
+                        JoinText = ""
                     End If
                     Expiry_Date_S = DtpCP_ExpDateS.Value.ToString("yyyyMMdd")
                     Expiry_Date_E = DtpCP_ExpDateE.Value.ToString("yyyyMMdd")
-                    QueryString = QueryString & Shorten & " (CP_Card.ExpiryDate >= '" & Expiry_Date_S.Trim & "' AND " _
+                    QueryString = QueryString & JoinText & " (CP_Card.ExpiryDate >= '" & Expiry_Date_S.Trim & "' AND " _
                                     & "CP_Card.ExpiryDate <= '" & Expiry_Date_E.Trim & "') "
                 End If
 
@@ -331,15 +331,15 @@ Public Class frmDelCPCard_Sort
                     'Function;To choose the range of Department name by combining cbbCP_DeptS.SelectedIndex and cBbCP_DeptE.SelectedIndex 
                     '----------------------------------
                     If ChkCP_CardNo.Checked = True Or ChkCP_StfNoCard.Checked = True Or ChkCP_StfNameCard.Checked = True Or chkCP_StartDate.Checked = True Or ChkCP_ExpiryDate.Checked Then
-                        Shorten = " AND "
+                        JoinText = " AND "
                     Else
-                        Shorten = ""
+                        JoinText = ""
                     End If
                     ' The combos show DeptDesc, but the query needs DeptTag. DeptTagList is filled
                     ' in the same order as the combo items, so a SelectedIndex maps straight to
                     ' its tag. With no departments loaded, SelectedIndex is -1. Item(-1) then
                     ' throws, and the query is dropped by the Catch.
-                    QueryString = QueryString & Shorten & " (Personnel.DeptTag >= '" & Replace(CStr(DeptTagList.Item(cbbCP_DeptS.SelectedIndex)), "'", "''") & "' AND " _
+                    QueryString = QueryString & JoinText & " (Personnel.DeptTag >= '" & Replace(CStr(DeptTagList.Item(cbbCP_DeptS.SelectedIndex)), "'", "''") & "' AND " _
                                                    & "Personnel.DeptTag <= '" & Replace(CStr(DeptTagList.Item(cbbCP_DeptE.SelectedIndex)), "'", "''") & "') "
                 End If
 
