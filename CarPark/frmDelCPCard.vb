@@ -346,11 +346,11 @@ Public Class frmDelCPCard
         Dim CardNo As String = Nothing
         Dim CPCard() As String
         Dim QueryString As String = Nothing
-        Dim CPermit As New ArrayList
+        Dim ReaderRows As New ArrayList
         Dim CMD_Str As String = Nothing
         Dim DBClass As New clsDB.clsDatabase
         Dim Cnt As Integer = 0
-        Dim ArrCPName() As String = Nothing
+        Dim ReaderFields() As String = Nothing
         Dim UnitNo As String = Nothing
         Dim I As Integer
         Dim J As Integer
@@ -368,7 +368,7 @@ Public Class frmDelCPCard
                     QueryString = "SELECT UnitNo FROM Reader " & QueryCtrlType_MF & " AND  " & QueryCtrlType_CP
                     ' If the reader list cannot be loaded, this exits before any card is sent or
                     ' deleted.
-                    If Not DBClass.ExecuteSQLQuery(QueryString, CPermit) Then
+                    If Not DBClass.ExecuteSQLQuery(QueryString, ReaderRows) Then
                         MsgBox("Unable load unit number from database", MsgBoxStyle.Exclamation, FrmTitle)
                         LOG.WriteErrLog(ErrorLevelType.ModErr, "frmDelCPCard - DeleteInfomation : Failed to retrieve info from Reader table <" & QueryString & ">")
                         Exit Sub
@@ -379,20 +379,20 @@ Public Class frmDelCPCard
                         Cnt += 1
                         ' With no matching readers no commands are sent, but the cards are still
                         ' deleted from CP_Card.
-                        If CPermit.Count > 0 Then
-                            For J = 0 To CPermit.Count - 1
+                        If ReaderRows.Count > 0 Then
+                            For J = 0 To ReaderRows.Count - 1
                                 ' The first field of each "|"-separated reader row is the unit
                                 ' number.
-                                ArrCPName = Split(CPermit.Item(J), "|")
+                                ReaderFields = Split(ReaderRows.Item(J), "|")
                                 'If no staff name for the staff (Management level), no need to delete the cp card.
                                 If Not (.dgvRmvCP_Info.Item(2, I).Value = "NULL") Then
                                     ' Unit numbers are padded to three digits, so "7" becomes
                                     ' "007"; values of three or more characters are used as they
                                     ' are.
-                                    If ArrCPName(0).Length < 3 Then
-                                        UnitNo = (ArrCPName(0).PadLeft(3, "0"c))
+                                    If ReaderFields(0).Length < 3 Then
+                                        UnitNo = (ReaderFields(0).PadLeft(3, "0"c))
                                     Else
-                                        UnitNo = ArrCPName(0)
+                                        UnitNo = ReaderFields(0)
                                     End If
                                     ' Example: QueuePrioMed 2, unit "007" and card "12345" give
                                     ' "2,007CCD12345" (in hex, "2,007CCD003039", when CardDigit is "1", as the upload sends it).
