@@ -46,8 +46,7 @@ Partial Public Class fCPark
                 ' becomes 0004D2, zero-padded to six characters. Input that is not numeric throws and is
                 ' logged by the Catch.
                 If CardDigit = "1" Then
-                    Dim lngdatatemp = Convert.ToInt64(CardNo)
-                    FormatStr = lngdatatemp.ToString("X")
+                    FormatStr = Convert.ToInt64(CardNo).ToString("X")
                     CardNo = FormatStr.PadLeft(6, "0")
                 End If
 
@@ -155,8 +154,7 @@ Partial Public Class fCPark
 
                                     ' Hex, zero-padded to six characters, so 1234 becomes 0004D2.
                                     If CardDigit = "1" Then
-                                        Dim lngdatatemp = Convert.ToInt64(strCardNo)
-                                        CardNo = lngdatatemp.ToString("X")
+                                        CardNo = Convert.ToInt64(strCardNo).ToString("X")
                                         CardNo = CardNo.PadLeft(6, "0")
                                     End If
 
