@@ -103,7 +103,6 @@ Partial Public Class fCPark
 
         dbConn.DBServer = DBPath
         Try
-            Dim strSnCmd As String
             Dim strQuery As String = "SELECT AccTag FROM Cards WHERE CardNo = '" & Replace(strCardNo, "'", "''") & "'"
 
             'Retrieve AccTag from CardNo
@@ -168,8 +167,7 @@ Partial Public Class fCPark
                                     ' commands. SendAPB is given the original strCardNo because it
                                     ' does its own hex conversion.
                                     If arrTempData(3) = "FreeAccTZ" Then
-                                        strSnCmd = 3 & "," & Trim(arrTempData(0)) & "CCA" & CardNo & ExpDate & SetNo
-                                        Call SndCmd(strSnCmd)
+                                        Call SndCmd(3 & "," & Trim(arrTempData(0)) & "CCA" & CardNo & ExpDate & SetNo)
 
                                         'Send APB
                                         SendAPB(Trim(arrTempData(0)), strCardNo, Trim(strAccData(0)))
@@ -204,7 +202,6 @@ Partial Public Class fCPark
 
         dbConn.DBServer = DBPath
         Try
-            Dim lngcardno As Int64
             Dim strCmd As String
             Dim strQuery As String
             Dim arrCardData As ArrayList
@@ -227,8 +224,7 @@ Partial Public Class fCPark
 
             If arrCardData.Count > 0 Then
                 If CardDigit = "1" Then
-                    lngcardno = Convert.ToInt64(CardNo)
-                    FormatStr = lngcardno.ToString("X")
+                    FormatStr = Convert.ToInt64(CardNo).ToString("X")
 
                     If FormatStr.Length < 6 Then
                         FormatStr = FormatStr.PadLeft(6, "0")

@@ -140,7 +140,6 @@ Public Class frmSlctCardData
         scnDB.DBServer = DBPath
         Dim sSQL As String
         Dim ExpiryDate As String
-        Dim Now As Date
         Dim DateIssued As String
 
         With scnDB
@@ -160,9 +159,7 @@ Public Class frmSlctCardData
                     End If
                 End If
 
-                ' The local Now hides VB's Now function, hence the full System.DateTime.Now.
-                Now = System.DateTime.Now
-                DateIssued = Now.ToString("yyyyMMdd")
+                DateIssued = System.DateTime.Now.ToString("yyyyMMdd")
 
                 ' Adding 100000 to the eight-digit yyyyMMdd number raises the year part by ten and
                 ' leaves month and day as they are. The sum fits in Integer and is stored as text.
