@@ -10,7 +10,6 @@ Partial Public Class fIMXcessModule
     Private Sub btnView_ClearInfo_Click(sender As Object, e As EventArgs) Handles btnView_ClearInfo.Click
         Dim CurrReadCardNo As String = ""
         Dim DisplayCardNo As String
-        Dim CurrHexCardNo As String
         Dim ReadCardCount As Integer = 0
 
         ' Read card in IMXcess Card Encoder
@@ -23,8 +22,7 @@ Partial Public Class fIMXcessModule
             ' Padding does not change the value CLng reads: "12345" and "00012345" both give Hex
             ' "3039". An empty read becomes "00000000", which is 0 and Hex "0".
             CurrReadCardNo = CurrReadCardNo.PadLeft(8, "0"c)
-            CurrHexCardNo = Hex(CLng(CurrReadCardNo))
-            CurrReadCardNo = ConvertMifareToWiegand26(CurrHexCardNo)
+            CurrReadCardNo = ConvertMifareToWiegand26(Hex(CLng(CurrReadCardNo)))
             DisplayCardNo = ConvertWiegand26To20Bit(CurrReadCardNo)
             ' The empty flags tested below describe whatever card the view last showed. If that is
             ' a different number, the view is read again for this card before the flags are used.

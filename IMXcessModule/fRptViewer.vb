@@ -397,7 +397,6 @@ Public Class fRptViewer
     Private Function RetrieveStaffName(ByVal StaffID As String) As String
         Dim Name, sSQL As String
         Dim ResultList As ArrayList
-        Dim selInfo As String()
         Name = ""
 
         ' Single quotes are doubled so a staff number keeps to one SQL string literal, for example
@@ -414,8 +413,7 @@ Public Class fRptViewer
             If ResultList.Count > 0 Then
                 ' Each result row comes back as one string with fields separated by "|", and the
                 ' first field is Name.
-                selInfo = ResultList.Item(0).ToString.Split("|"c)
-                Name = selInfo(0).Trim
+                Name = ResultList.Item(0).ToString.Split("|"c)(0).Trim
             End If
 
         Catch ex As Exception
