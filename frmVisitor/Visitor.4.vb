@@ -125,9 +125,7 @@ Partial Public Class Visitor
         End If
 
         Dim msgboxRtn As Integer
-        Dim MsgStyle As MsgBoxStyle
-        MsgStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question
-        msgboxRtn = MsgBox("Are you sure want to delete selected visitor lift accessibility <" & txtFlrAccTag_VS.Text & ">?", MsgStyle, FrmTitle)
+        msgboxRtn = MsgBox("Are you sure want to delete selected visitor lift accessibility <" & txtFlrAccTag_VS.Text & ">?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, FrmTitle)
 
         If msgboxRtn = MsgBoxResult.No Then
             SetAccControl("D")

@@ -64,15 +64,13 @@ Partial Public Class Visitor
     Private Function GetSelectedTrans() As ArrayList
         Dim TransList As New ArrayList
         Dim i As Integer
-        Dim TransCode As String
 
         Try
             With clbRptActSort_Trans
                 For i = 0 To .CheckedItems.Count - 1
                     ' The code is the item's 1-based position in the list. The fourth item gives
                     ' "04". Items with the same text all map to the first one's position.
-                    TransCode = String.Format("{0:00}", .Items.IndexOf(.CheckedItems(i).ToString) + 1)
-                    TransList.Add(TransCode)
+                    TransList.Add(String.Format("{0:00}", .Items.IndexOf(.CheckedItems(i).ToString) + 1))
                 Next
             End With
         Catch ex As Exception

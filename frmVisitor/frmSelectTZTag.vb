@@ -64,10 +64,8 @@ Public Class frmSelectTZTag
         ' The form must be shown with its Owner set to a Visitor form, since the chosen tag is
         ' written into that form's txtTZTag_VS.
         Dim MainFrm As Visitor = Me.Owner
-        Dim strTZTag As String
         If Me.dgvSel_TZInfo.CurrentRow Is Nothing Then Exit Sub
-        strTZTag = Trim(Me.dgvSel_TZInfo.CurrentRow.Cells(0).Value)
-        MainFrm.txtTZTag_VS.Text = strTZTag
+        MainFrm.txtTZTag_VS.Text = Trim(Me.dgvSel_TZInfo.CurrentRow.Cells(0).Value)
         Me.DialogResult = Windows.Forms.DialogResult.Abort
         Me.Close()
     End Sub
