@@ -17,8 +17,7 @@ Partial Public Class frmTimeAttd
             ' which also clears its partner through the "0000" branches in the OT cases below. Each
             ' comparison below skips any other box that holds "0000".
             If sender.Text <> "0000" Or sender.Name = txtTA_WS_Mon_OTStart.Name Or sender.Name = txtTA_WS_Mon_OTEnd.Name Then
-                Dim NonEmpty As Boolean = MonToSun_Value_Checking(sender)
-                If NonEmpty = True Then
+                If MonToSun_Value_Checking(sender) = True Then
                     Select Case sender.Name
                         Case txtTA_WS_Mon_WorkIn.Name
                             ' Times are compared as HHMM numbers, e.g. "0830" becomes 830 and

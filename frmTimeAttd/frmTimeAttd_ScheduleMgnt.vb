@@ -16,8 +16,7 @@ Partial Public Class frmTimeAttd
                 If MonToSun_Value_Checking(sender) = True Then
                     ' One handler serves all six fields, so the sender's Name picks which checks
                     ' apply.
-                    Dim txtName As Object = sender.Name
-                    Select Case txtName
+                    Select Case sender.Name
                         ' The order kept is work in, lunch out, lunch in, work out, OT start, OT
                         ' end, and equal times pass. Times compare as integers, so "0830" becomes
                         ' 830 and comes before "1200" at 1200.
