@@ -89,7 +89,7 @@ Partial Public Class frmDeviceSettings
                                 Dim arrStr() As String = Split(arrSelInfo(0), "|")
                                 ' "{0:00}" pads to at least two digits: 3 becomes "03", while 123
                                 ' stays "123".
-                                sCmd = sCmd & String.Format("{0:00}", CInt(arrStr(0).ToString.Trim))
+                                sCmd = sCmd & String.Format("{0:00}", CInt(arrStr(0).Trim))
                             End If
                         Next
                         If sCmd IsNot Nothing Then SendCmd(sCmd)

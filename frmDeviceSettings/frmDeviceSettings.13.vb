@@ -505,7 +505,7 @@ Partial Public Class frmDeviceSettings
         If tvDevSet_Hol.SelectedNode.Equals(tvDevSet_Hol.Nodes(0)) = True Then
             MsgBox("Group title cannot be deleted.")
         Else
-            If MsgBox("Delete this holiday <" & txtDevSet_Hol_Tag.Text.ToString & ">?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
+            If MsgBox("Delete this holiday <" & txtDevSet_Hol_Tag.Text & ">?", MsgBoxStyle.YesNo, FrmTitle) = MsgBoxResult.No Then
                 Exit Sub
             Else
                 DeleteHoliday()

@@ -120,7 +120,7 @@ Partial Public Class frmDeviceSettings
                             Seg = Split(TimerCol(0), "|")
                             ' The timer set number is written as two digits, so 3 becomes "03". A
                             ' value that is not numeric throws and ends the whole send.
-                            Data = Data & String.Format("{0:00}", CInt(Seg(0).ToString.Trim))
+                            Data = Data & String.Format("{0:00}", CInt(Seg(0).Trim))
                         End If
                         Application.DoEvents()
                     Next

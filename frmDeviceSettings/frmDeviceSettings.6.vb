@@ -369,7 +369,7 @@ Partial Public Class frmDeviceSettings
                         End If
                         If FlrData.Count > 0 Then
                             Dim TZItem2() As String = Split(FlrData(0), "|")
-                            strCmd = strCmd & String.Format("{0:00}", CInt(TZItem2(0).ToString.Trim))
+                            strCmd = strCmd & String.Format("{0:00}", CInt(TZItem2(0).Trim))
                         End If
                     Next
                     SendCmd(strCmd)

@@ -433,7 +433,7 @@ Partial Public Class frmDeviceSettings
                                         ' row is logged and not sent.
                                         If arrTimerset.Count > 0 Then
                                             arrData2 = Split(CStr(arrTimerset(0)), "|")
-                                            AddCmd = AddCmd & String.Format("{0:00}", CInt(arrData2(0).ToString.Trim))
+                                            AddCmd = AddCmd & String.Format("{0:00}", CInt(arrData2(0).Trim))
                                         Else
                                             LOG.WriteErrLog(0, "frmDeviceSettings - SendDoorTimezone : No ReaderTimer row found <" & sSQLCmd & ">")
                                             AddCmd = ""
