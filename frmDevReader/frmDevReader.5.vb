@@ -127,7 +127,7 @@ Partial Public Class frmDevReader
                             ' whose timer has no set number on this reader adds nothing to the
                             ' command. A non-numeric value throws in CInt, which is logged, and
                             ' the remaining sets are not sent.
-                            StrCmd = StrCmd & String.Format("{0:00}", CInt(strRdrSplit(0).ToString.Trim))
+                            StrCmd = StrCmd & String.Format("{0:00}", CInt(strRdrSplit(0).Trim))
                         End If
                     Next
                     SendCmd(StrCmd)

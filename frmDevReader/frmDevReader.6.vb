@@ -67,7 +67,7 @@ Partial Public Class frmDevReader
                             ' "05". A day with no matching selection row adds nothing, which makes
                             ' the command shorter. For example, unit 7, set 2 and selections 1 to
                             ' 8 give "<prio>,007LFZ20102030405060708".
-                            strSend &= String.Format("{0:00}", CInt(SelfieldData(0).ToString.Trim))
+                            strSend &= String.Format("{0:00}", CInt(SelfieldData(0).Trim))
                         End If
 
                     Next j
