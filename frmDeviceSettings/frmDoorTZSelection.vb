@@ -195,7 +195,7 @@ Public Class frmDoorTZSelection
                     If Not (TmrList(a) = "FreeAccTimer" Or TmrList(a) = "NoAccTimer") Then
                         For b As Integer = 3 To LimitTmrSetNo
                             If DoorTmrList(b, 0) = TmrList(a) Then
-                                SetNo = CInt(String.Format("{0:00}", b))
+                                SetNo = b
                                 Exit For
                             ElseIf DoorTmrList(b, 0) = vbNullString Then
                                 If SetNo > b Then
@@ -282,7 +282,7 @@ Public Class frmDoorTZSelection
                     If clbDoorTZSel_TZ.Items(x).ToString <> "FreeAccTZ" And clbDoorTZSel_TZ.Items(x).ToString <> "NoAccTZ" And clbDoorTZSel_TZ.Items(x).ToString <> "All" Then
                         For b As Integer = 3 To 30
                             If DoorTZList(b, 0) = clbDoorTZSel_TZ.Items(x).ToString Then
-                                SetNo = CInt(String.Format("{0:00}", b))
+                                SetNo = b
                                 Exit For
                             ElseIf DoorTZList(b, 0) = vbNullString Then
                                 'Need to check if SetNo+1 greater than current index
