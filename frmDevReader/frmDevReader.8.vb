@@ -265,7 +265,7 @@ Partial Public Class frmDevReader
                 txtIPAddr3rd.Focus()
                 txtIPAddr3rd.SelectAll()
                 e.Handled = True
-            ElseIf e.KeyChar = Chr(8) And txtIPAddr2nd.SelectionStart = 0 And txtIPAddr2nd.SelectionLength = 0 Then
+            ElseIf e.KeyChar = ControlChars.Back And txtIPAddr2nd.SelectionStart = 0 And txtIPAddr2nd.SelectionLength = 0 Then
                 txtIPAddr1st.Focus()
                 e.Handled = True
             ElseIf txtIPAddr2nd.Text.Length >= 2 And e.KeyChar >= "0"c And e.KeyChar <= "9"c And txtIPAddr2nd.SelectionLength = 0 Then
@@ -288,7 +288,7 @@ Partial Public Class frmDevReader
                 txtIPAddr4th.Focus()
                 txtIPAddr4th.SelectAll()
                 e.Handled = True
-            ElseIf e.KeyChar = Chr(8) And txtIPAddr3rd.SelectionStart = 0 And txtIPAddr3rd.SelectionLength = 0 Then
+            ElseIf e.KeyChar = ControlChars.Back And txtIPAddr3rd.SelectionStart = 0 And txtIPAddr3rd.SelectionLength = 0 Then
                 txtIPAddr2nd.Focus()
                 e.Handled = True
             ElseIf txtIPAddr3rd.Text.Length >= 2 And e.KeyChar >= "0"c And e.KeyChar <= "9"c And txtIPAddr3rd.SelectionLength = 0 Then
@@ -308,9 +308,9 @@ Partial Public Class frmDevReader
     Private Sub txtIPAddr4th_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIPAddr4th.KeyPress
         Try
             ' This is the last box, so Enter, space and dot are swallowed instead of moving focus.
-            If e.KeyChar = Chr(13) Or e.KeyChar = Chr(32) Or e.KeyChar = "." Then
+            If e.KeyChar = ControlChars.Cr Or e.KeyChar = Chr(32) Or e.KeyChar = "." Then
                 e.Handled = True
-            ElseIf e.KeyChar = Chr(8) And txtIPAddr4th.SelectionStart = 0 And txtIPAddr4th.SelectionLength = 0 Then
+            ElseIf e.KeyChar = ControlChars.Back And txtIPAddr4th.SelectionStart = 0 And txtIPAddr4th.SelectionLength = 0 Then
                 txtIPAddr3rd.Focus()
                 e.Handled = True
             ElseIf IsNumeric(e.KeyChar) Then
