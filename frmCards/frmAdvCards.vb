@@ -188,7 +188,7 @@ Public Class frmAdvCards
     Private Sub KeyPressChecking(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTo_CardNo.KeyPress, txtFrm_CardNo.KeyPress, txtSingle_CardNo.KeyPress, txtBatch_ToCard.KeyPress, txtBatch_FrmCard.KeyPress
         ' Admits only '0' to '9', backspace (8) and Enter (13). Every other key is swallowed
         ' before it reaches the box.
-        If Not ((e.KeyChar >= Chr(48) And e.KeyChar <= Chr(57)) Or e.KeyChar = Chr(8) Or e.KeyChar = Chr(13)) Then
+        If Not ((e.KeyChar >= Chr(48) And e.KeyChar <= Chr(57)) Or e.KeyChar = ControlChars.Back Or e.KeyChar = ControlChars.Cr) Then
             e.Handled = True
         End If
     End Sub
