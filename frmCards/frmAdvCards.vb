@@ -1171,8 +1171,6 @@ Public Class frmAdvCards
     ''' </summary>
     Private Sub txtBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFrm_CardNo.KeyPress, txtTo_CardNo.KeyPress, txtSingle_CardNo.KeyPress, txtBatch_FrmCard.KeyPress, txtBatch_ToCard.KeyPress
 
-        Dim KeyKeys As [Char] = e.KeyChar
-
         ' A digit passes. Any other printable key is swallowed, while control keys such as
         ' backspace keep their default handling.
         If IsNumeric(e.KeyChar) = True Then

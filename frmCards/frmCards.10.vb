@@ -383,7 +383,6 @@ Partial Public Class frmCards
         Dim intSkipAPB As String = 0
         Dim IMXcess As String = Nothing
         Dim CardType As String = Nothing
-        Dim CardCallSign As String = Nothing
 
         DB.DBServer = DBPath
 

@@ -289,8 +289,6 @@ Partial Public Class frmCards
 
     Private Sub txtCards_CardNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCards_CardNo.KeyPress
         Try
-            Dim c As System.Windows.Forms.TextBox = CType(sender, System.Windows.Forms.TextBox)
-            Dim TCheck As Char = e.KeyChar
             If IsNumeric(e.KeyChar) Then
                 e.Handled = False
             Else
@@ -549,8 +547,6 @@ Partial Public Class frmCards
     End Sub
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPersonnel_StfAdd.KeyPress, txtPersonnel_StfEmail.KeyPress, txtDept_DeptDesc.KeyPress, txtDept_DeptID.KeyPress, txtPost_PostID.KeyPress, txtPost_PostDesc.KeyPress, txtPersonnel_StfICNo.KeyPress, txtPersonnel_StfNo.KeyPress, txtPersonnel_StfName.KeyPress
-        Dim getChar As Char = e.KeyChar
-
         ' "|" is the field separator that query rows are split on, so a pipe inside a stored value
         ' would shift every later field. A single quote would also end a SQL literal.
         If e.KeyChar = "|" Or e.KeyChar = "'" Or e.KeyChar = "*" Then
@@ -598,7 +594,6 @@ Partial Public Class frmCards
 
     Private Sub btnOK_Cards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK_Cards.Click
         Try
-            Dim ddtinfo As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
             Dim sValidN As String = dgvCards_CardInfo.CurrentRow.Cells(4).Value
             sValidN = Mid(sValidN, 4, 3) & Mid(sValidN, 1, 3) & Mid(sValidN, 7, 4)
 

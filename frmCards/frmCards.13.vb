@@ -376,7 +376,6 @@ Partial Public Class frmCards
 
     Private Function GetCardSerialNo() As String
         Dim iRet As Integer = 0
-        Dim Counter As Integer = 0
         Dim CardNumber As String = ""
         Dim WiegandCardNo, CardNo, CardRECNo As String
         GetCardSerialNo = Nothing

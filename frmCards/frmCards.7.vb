@@ -393,7 +393,6 @@ Partial Public Class frmCards
             'Make sure user always assign card to a staff except for temporary card  - 20140610
             If Not Trim(cboCards_CardType.Text) = "Temporary Card" Then
                 If txtCards_StfNo.Text = "" Then
-                    Dim frmSelCardInfoinfo As New frmSelect_CardInfo
                     MsgBox("Please assign a staff for the card")
                     btnCards_StfNoSel.PerformClick()
                     If txtCards_StfNo.Text = "" Then
@@ -402,7 +401,6 @@ Partial Public Class frmCards
                 End If
                 'Make sure operator must SELECT value from accessibility
                 If Trim(txtCards_DoorAcc.Text) = "" Then
-                    Dim frmSelCardInfoacc As New frmSelect_CardInfo
                     MsgBox("Please assign a door accessibility for this user", MsgBoxStyle.Exclamation, FrmTitle)
                     btnCards_AccSel.PerformClick()
                     If Trim(txtCards_DoorAcc.Text) = "" Then

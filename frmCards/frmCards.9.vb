@@ -167,7 +167,6 @@ Partial Public Class frmCards
     ''' </summary>
     Private Sub LoadCardsInfo(ByVal CardNo As String)
         Dim SkipAPB As String = Nothing
-        Dim strDate As String = Nothing
         Dim DTpickerFormat As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
         Dim DB As New clsDB.clsDatabase
 

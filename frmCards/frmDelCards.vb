@@ -83,7 +83,6 @@ Public Class frmDelCards
         Dim tmpDgvCardNo As String
         Dim tmpDgvStaffNo As String
         Dim tmpDgvName As String
-        Dim tmpCardNo As String = Nothing
 
         ' The LEFT JOIN with "IS NULL" leaves out every card that has a row in IMX_CardSerial, and
         ' DISTINCT drops duplicates the joins can produce. The aliases use CStaff, so it must be
@@ -705,7 +704,6 @@ Public Class frmDelCards
 
         Try
 
-            Dim staffNo As String = Nothing
             Dim j As Integer = 0
             Dim i As Integer
             Dim LastRow As Integer = dgvRmvPersonnel_Info.RowCount - 1
@@ -1180,7 +1178,6 @@ Public Class frmDelCards
         Dim sqlDeptTag As String = "SELECT DeptTag FROM Personnel WHERE DeptTag = '" & SqlText(DeptTag) & "'"
         Dim QueryData As New ArrayList
         Dim Cnt As Integer = 0
-        Dim TotalCnt As Integer = dgvRmvDept_Info.RowCount - 1
         Dim DB As New clsDatabase
         Dim sql As String
         DB.DBServer = DBPath
