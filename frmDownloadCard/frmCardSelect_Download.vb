@@ -5,7 +5,6 @@ Public Class frmCardSelect_Download
     Private Sub btnCardSelect_Done_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCardSelect_Done.Click
         Try
             ' gets all checked index
-            Dim arr As New ArrayList
             Dim a As Integer
             For Each a In clbCardSelect.CheckedIndices
                 If clbCardSelect.Items(a).ToString = "All" Then
