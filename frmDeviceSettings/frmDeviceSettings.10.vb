@@ -485,7 +485,6 @@ Partial Public Class frmDeviceSettings
         Dim tmpStr2 As String = "SELECT PIN_SetNo FROM PIN_Codes WHERE PINCode = '" & Replace(PINCode, "'", "''") & "'"
         Dim Temp() As String
         Dim arrTables As New ArrayList
-        Dim getPINSetNo As String = ""
         Dim dbPINCode As New clsDB.clsDatabase
         dbPINCode.DBServer = DBPath
         Dim s As String

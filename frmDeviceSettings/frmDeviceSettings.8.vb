@@ -502,7 +502,6 @@ Partial Public Class frmDeviceSettings
     ''' and the loop continues.
     ''' </summary>
     Private Sub SendSecurity()
-        Dim DevArr As New ArrayList
         Dim CheckAll As Integer = 0
         Dim strSQL As String
         Dim strCommand As String
