@@ -825,9 +825,6 @@ Public Class frmEventSetup
 
 #Region "Event Part"
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGrpTag.KeyPress
-        Dim KeyAscii As Char
-
-        KeyAscii = e.KeyChar
         ' Rows come back from the database as "|"-joined strings, and a "|" in a group tag would
         ' split into extra fields when read back. Apostrophes are blocked as well.
         If e.KeyChar = "|" Or e.KeyChar = "'" Then
