@@ -89,8 +89,6 @@ Partial Public Class frmDevReader
 
   Private Sub txtBoxNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
   Handles txtDevRdr_EventDuration.KeyPress, txtDevRdr_DOT.KeyPress, txtDevRdr_LRTime.KeyPress
-    Dim KeyIn As Char = e.KeyChar
-
     ' Only single digit characters are accepted. Control keys such as Backspace keep the default
     ' Handled = False and still work.
     If ((IsNumeric(e.KeyChar) And Val(e.KeyChar) <= 99 And Val(e.KeyChar) >= 0) = True) Then
@@ -103,8 +101,6 @@ Partial Public Class frmDevReader
 
   Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
   Handles txtDevRdr_RdrTag.KeyPress
-    Dim KeyIn As Char = e.KeyChar
-
     ' Reader tags may contain only letters, digits and underscore. Control keys remain usable for
     ' editing.
     If ((e.KeyChar = "_") Or Char.IsLetterOrDigit(e.KeyChar) = True Or Char.IsControl(e.KeyChar) = True) Then
