@@ -224,7 +224,7 @@ Partial Public Class frmDeviceSettings
         Dim frmRptVer As New frmReport.frmReportViewer
 
         frmRptVer.DBPath = DBPath
-        frmRptVer.WhichReport = 4
+        frmRptVer.WhichReport = frmReport.eReports.DoorAccessibility
         frmRptVer.arrModule = arrModule
         frmRptVer.QueryCtrlType_MF = QueryCtrlType_MF
         frmRptVer.QueryCtrlType_MFR = QueryCtrlType_MFR

@@ -86,7 +86,7 @@ Partial Public Class frmDeviceSettings
         Report.QueryCtrlType_MFR = QueryCtrlType_MFR
         Report.QueryCtrlType_CP = QueryCtrlType_CP
         Report.arrModule = arrModule
-        Report.WhichReport = 3
+        Report.WhichReport = frmReport.eReports.DoorTimezone
         ' The dialog is modal and owned by this form, so it blocks input here until it is closed.
         Report.ShowDialog(Me)
         Report.Dispose()
