@@ -78,7 +78,7 @@ Partial Public Class frmCards
         Dim fr As New frmReport.frmReportViewer
 
         fr.DBPath = DBPath
-        fr.WhichReport = 7
+        fr.WhichReport = frmReport.eReports.Personnel
         fr.CPersonnel = CPersonnel
         fr.CPosition = CPosition
         fr.CStaff = CStaff
