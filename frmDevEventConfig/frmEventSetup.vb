@@ -841,7 +841,7 @@ Public Class frmEventSetup
         Dim frm As New frmReport.frmReportViewer
         frm.DBPath = DBPath
 
-        frm.WhichReport = 27
+        frm.WhichReport = frmReport.eReports.FireEvacDevGrp
         frm.ShowDialog(Me)
         frm.Dispose()
 
