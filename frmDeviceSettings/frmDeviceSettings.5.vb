@@ -159,8 +159,7 @@ Partial Public Class frmDeviceSettings
                 Dim ctrlType() As String = Split(DataCol(0), "|")
                 ' ControllerType is stored as hexadecimal text, so "1A" becomes 26. Text that is
                 ' not hexadecimal throws, and the exception handler logs it.
-                Dim strNewVal As String = Convert.ToInt32(ctrlType(0), 16)
-                Return CInt(strNewVal)
+                Return Convert.ToInt32(ctrlType(0), 16)
             End If
 
         Catch ex As Exception
