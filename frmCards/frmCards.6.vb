@@ -26,11 +26,9 @@ Partial Public Class frmCards
             Else
                 If sStoredPList.Count > 0 Then
                     Dim sInfoArr() As String = Split(sStoredPList.Item(0), "|")
-                    Dim Cultures As System.Globalization.CultureInfo
                     Dim DTFormat As System.Globalization.DateTimeFormatInfo
                     Dim sDate As String
-                    Cultures = New System.Globalization.CultureInfo("en-US", False)
-                    DTFormat = Cultures.DateTimeFormat
+                    DTFormat = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
                     sDate = Mid(sInfoArr(0), 5, 2) & "/" & Mid(sInfoArr(0), 7, 2) & "/" & Mid(sInfoArr(0), 1, 4)
                     dtpPersonnel_DOB.Value = Convert.ToDateTime(sDate, DTFormat)
                     txtPersonnel_StfICNo.Text = sInfoArr(1)
