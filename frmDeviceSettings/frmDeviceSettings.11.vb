@@ -537,8 +537,7 @@ Partial Public Class frmDeviceSettings
         DB.DBServer = DBPath
         If DB.ExecuteSQLQuery(SQL, MyArrLst) Then
             If MyArrLst.Count > 0 Then
-                Dim str As String = MyArrLst(0).ToString()
-                Param = str.Split(New Char() {"|"c})
+                Param = MyArrLst(0).ToString().Split(New Char() {"|"c})
                 ret = RetrieveControllerTag(Param(0).Trim())
             End If
         End If
