@@ -63,13 +63,7 @@ Partial Public Class frmCards
                     ' throws, which is logged, and nothing is sent. Values over six hex digits are
                     ' not cut.
                     If CardDigit = "1" Then
-                        Dim Temp As Int64
-                        Dim StrTemp As String
-
-                        Temp = Convert.ToInt64(CardNo)
-                        StrTemp = Temp.ToString("X")
-
-                        CardNo = StrTemp
+                        CardNo = Convert.ToInt64(CardNo).ToString("X")
 
                         If CardNo.Length < 6 Then
                             CardNo = CardNo.PadLeft(6, "0")

@@ -44,16 +44,11 @@ Partial Public Class frmCards
 
             ' With no readers no commands are sent, but the database delete still goes ahead.
             If itemList.Count > 0 Then
-                Dim CardNos As String
-                Dim CardNoVal As Long
-
                 ' When CardDigit is "1" the controllers take the card number as hex padded to 6
                 ' digits, e.g. 255 becomes "FF", then "0000FF". A hex form longer than 6 digits is
                 ' left as is. A non-numeric card number throws here.
                 If CardDigit = "1" Then
-                    CardNoVal = Convert.ToInt64(CardNo)
-                    CardNos = CardNoVal.ToString("X")
-                    CardNo = CardNos.PadLeft(6, "0")
+                    CardNo = Convert.ToInt64(CardNo).ToString("X").PadLeft(6, "0")
                 End If
 
                 For i As Integer = 0 To itemList.Count - 1
@@ -445,10 +440,8 @@ Partial Public Class frmCards
         DB.DBServer = DBPath
 
         Try
-            Dim CardNoVal As Long
             If CardDigit = "1" Then
-                CardNoVal = Convert.ToInt64(CardNo)
-                strCardNo = CardNoVal.ToString("X")
+                strCardNo = Convert.ToInt64(CardNo).ToString("X")
                 CardNo = strCardNo
                 If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
             End If
