@@ -487,7 +487,6 @@ Partial Public Class frmDeviceSettings
         Dim arrTables As New ArrayList
         Dim dbPINCode As New clsDB.clsDatabase
         dbPINCode.DBServer = DBPath
-        Dim s As String
         Try
             '' Get PIN set no -> if = 1, is Duress alarm
             If dbPINCode.ExecuteSQLQuery(tmpStr2, arrTables) = False Then
@@ -511,8 +510,7 @@ Partial Public Class frmDeviceSettings
             ' following the ORDER BY.
             If arrTables.Count > 0 Then
                 Temp = Split(arrTables.Item(0), "|")
-                s = Temp(0)
-                Return s
+                Return Temp(0)
             Else
                 Return "Unknown"
             End If
