@@ -70,8 +70,7 @@ Partial Public Class frmCards
                         ' to six digits, e.g. 255 becomes "FF" and then "0000FF". Any other
                         ' CardDigit sends the decimal text as typed.
                         If CardDigit = "1" Then
-                            Dim CardNo As Long = Convert.ToInt64(sStr)
-                            sCardNo = CardNo.ToString("X")
+                            sCardNo = Convert.ToInt64(sStr).ToString("X")
                             If sCardNo.Length < 6 Then sCardNo = sCardNo.PadLeft(6, "0")
                         End If
 
