@@ -477,7 +477,6 @@ Public Class frmDownloadCard
         Dim SQLQuery As String = Nothing
         Dim strResult As New ArrayList
         Dim Command As String = Nothing
-        Dim hexCardNo As Int64
 
         ' Expiry dates are compared with this yyyyMMdd text as strings. That ordering is right
         ' only while Cards.Expiry_Date holds the same eight-digit yyyyMMdd form.
@@ -510,14 +509,13 @@ Public Class frmDownloadCard
                 If Not clbDLCard_Rdr.Items(idx).ToString = "All" Then
 
                     If CardDigit = "1" Then
-                        hexCardNo = Convert.ToInt64(CardNo)
                         ' When CardDigit is "1" the decimal card number is sent as upper-case hex,
                         ' left-padded to at least six digits. For example "4660" gives 1234 and
                         ' then "001234". Longer values keep every digit, so "16777216" gives
                         ' "1000000". A non-numeric card number makes Convert.ToInt64 throw; the
                         ' outer Catch then logs it, no later reader gets a command and SendBit is
                         ' left unchanged.
-                        Key = hexCardNo.ToString("X")
+                        Key = Convert.ToInt64(CardNo).ToString("X")
                         If Key.Length < 6 Then
                             Key = Key.PadLeft(6, "0"c)
                         End If
