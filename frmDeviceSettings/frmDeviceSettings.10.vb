@@ -482,14 +482,14 @@ Partial Public Class frmDeviceSettings
     Private Function LoadPINCodePersonnel(ByVal PINCode As String) As String
         Dim tmpStr As String = "SELECT Personnel.Name FROM PIN_Codes INNER JOIN Personnel ON " _
                                & "PIN_Codes.StaffNo = Personnel.StaffNo WHERE PIN_Codes.PINCode = '" & Replace(PINCode, "'", "''") & "' ORDER BY PIN_Codes.PIN_SetNo"
-        Dim tmpStr2 As String = "SELECT PIN_SetNo FROM PIN_Codes WHERE PINCode = '" & Replace(PINCode, "'", "''") & "'"
+        Dim StrSQLSetNo As String = "SELECT PIN_SetNo FROM PIN_Codes WHERE PINCode = '" & Replace(PINCode, "'", "''") & "'"
         Dim Temp() As String
         Dim arrTables As New ArrayList
         Dim dbPINCode As New clsDB.clsDatabase
         dbPINCode.DBServer = DBPath
         Try
             '' Get PIN set no -> if = 1, is Duress alarm
-            If dbPINCode.ExecuteSQLQuery(tmpStr2, arrTables) = False Then
+            If dbPINCode.ExecuteSQLQuery(StrSQLSetNo, arrTables) = False Then
                 MsgBox("Unable to retrieve PIN information from database!", MsgBoxStyle.Exclamation, "MAIS Client")
                 Return ("Unknown")
             End If
