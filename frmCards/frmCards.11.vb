@@ -171,19 +171,19 @@ Partial Public Class frmCards
         Dim s2 As String
         Dim F_PhotoTagStr As String = "SELECT PhotoTag FROM Personnel WHERE StaffNo = '" & StaffNo.Trim.Replace("'", "''") & "'"
         Dim f_PhotoTag As String = ""
-        Dim f_Ary1 As New ArrayList
+        Dim f_PhotoTagAry As New ArrayList
         Dim f_Db As New clsDB.clsDatabase
         f_Db.DBServer = DBPath
 
         Try
-            ' A failed photo lookup leaves f_Ary1 empty. The block below is then skipped and none
-            ' of the staff fields change.
-            If f_Db.ExecuteSQLQuery(F_PhotoTagStr, f_Ary1) = False Then
+            ' A failed photo lookup leaves f_PhotoTagAry empty. The block below is then skipped and
+            ' none of the staff fields change.
+            If f_Db.ExecuteSQLQuery(F_PhotoTagStr, f_PhotoTagAry) = False Then
                 MsgBox("Unable to load photo information.", MsgBoxStyle.OkOnly, FrmTitle)
             End If
 
-            If f_Ary1.Count > 0 Then
-                Dim photoTag() As String = Split(f_Ary1(0), "|")
+            If f_PhotoTagAry.Count > 0 Then
+                Dim photoTag() As String = Split(f_PhotoTagAry(0), "|")
 
                 ' The Photo join is added only when the tag has the form "Photo_" plus the staff
                 ' number. Staff with any other tag are still found, because the inner join to
@@ -239,16 +239,16 @@ Partial Public Class frmCards
     End Sub
 
     Private Sub ResetAPB(ByVal CardNo As String)
-        Dim f_Str1 As String = "SELECT UnitNo FROM Reader"
+        Dim f_Str As String = "SELECT UnitNo FROM Reader"
         Dim f_Ary As New ArrayList
         Dim sStr As String
         Dim f_Db As New clsDB.clsDatabase
         f_Db.DBServer = DBPath
 
         Try
-            If f_Db.ExecuteSQLQuery(f_Str1, f_Ary) = False Then
+            If f_Db.ExecuteSQLQuery(f_Str, f_Ary) = False Then
                 MsgBox("Unable to load unit no.", MsgBoxStyle.OkOnly)
-                LOG.WriteErrLog(0, "frmCards - ResetAPB : Failed to retrieve info from Reader table <" & f_Str1 & ">")
+                LOG.WriteErrLog(0, "frmCards - ResetAPB : Failed to retrieve info from Reader table <" & f_Str & ">")
                 Exit Sub
             End If
 
@@ -262,12 +262,12 @@ Partial Public Class frmCards
 
             If f_Ary.Count > 0 Then
                 For i As Integer = 0 To f_Ary.Count - 1
-                    Dim f_Ary1() As String = Split(f_Ary(i), "|")
+                    Dim f_UnitInfo() As String = Split(f_Ary(i), "|")
                     Dim unit As String
-                    If f_Ary1(0).Length < 3 Then
-                        unit = f_Ary1(0).PadLeft(3, "0")
+                    If f_UnitInfo(0).Length < 3 Then
+                        unit = f_UnitInfo(0).PadLeft(3, "0")
                     Else
-                        unit = f_Ary1(0)
+                        unit = f_UnitInfo(0)
                     End If
 
                     ' Every reader unit in the table gets the reset, with no controller-type
