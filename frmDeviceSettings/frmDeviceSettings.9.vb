@@ -25,18 +25,18 @@ Partial Public Class frmDeviceSettings
             Dim AddCmd As String
             Dim UnitNoC As String
             Dim arrData() As String
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             ' When every entry in the list is ticked, the loop starts at index 1, so the first
             ' checked entry gets no command. The other send methods repeat this rule.
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
                 Try
 
-                    If CheckReaderModule(Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString) = True Then
+                    If CheckReaderModule(Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString) = True Then
 
-                        UnitNo = GetReaderUnitNo(Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString)
+                        UnitNo = GetReaderUnitNo(Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString)
                         ' Doubling single quotes keeps a unit number that contains a quote inside
                         ' the SQL string literal.
                         sSQLCmd = "SELECT CardDatabase FROM Reader " & Me.QueryCtrlType_MF & " AND  UnitNo = '" & Replace(UnitNo, "'", "''") & "'"
@@ -78,7 +78,7 @@ Partial Public Class frmDeviceSettings
                 Catch ex As Exception
                     LOG.WriteErrLog(0, "frmDevSettings - SendDisableCardDB : " & ex.Message)
                 End Try
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDevSettings - SendDisableCardDB : " & ex.Message)
@@ -106,13 +106,13 @@ Partial Public Class frmDeviceSettings
             Dim AddCmd As String
             Dim UnitNoC As String
             Dim arrData() As String
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
                 Try
-                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString
+                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString
                     If CheckCmdCorrect("SendCardPIN", RdrKey) = True Then
                         UnitNo = GetReaderUnitNo(RdrKey)
                         sSQLCmd = "SELECT CardPIN FROM Reader " & Me.QueryCtrlType_MF & " AND   UnitNo = '" & Replace(UnitNo, "'", "''") & "'"
@@ -136,7 +136,7 @@ Partial Public Class frmDeviceSettings
                 Catch ex As Exception
                     LOG.WriteErrLog(0, "frmDevSettings - SendCardPIN : " & ex.Message)
                 End Try
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDevSettings - SendCardPIN : " & ex.Message)
@@ -163,14 +163,14 @@ Partial Public Class frmDeviceSettings
             Dim AddCmd As String
             Dim UnitNoC As String
             Dim arrData() As String
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
                 Try
 
-                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString
+                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString
 
                     If CheckCmdCorrect("SendAPBEnable", RdrKey) = True Then
 
@@ -206,7 +206,7 @@ Partial Public Class frmDeviceSettings
                 Catch ex As Exception
                     LOG.WriteErrLog(0, "frmDevSettings - SendAPBEnable : " & ex.Message)
                 End Try
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDevSettings - SendAPBEnable : " & ex.Message)
@@ -234,13 +234,13 @@ Partial Public Class frmDeviceSettings
             Dim UnitNo2 As String
             Dim AddCmd As String
             Dim arrData() As String
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
                 Try
-                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString
+                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString
 
                     If CheckCmdCorrect("SendEvent", RdrKey) = True Then
 
@@ -271,7 +271,7 @@ Partial Public Class frmDeviceSettings
                 Catch ex As Exception
                     LOG.WriteErrLog(0, "frmDevSettings - SendEvent : " & ex.Message)
                 End Try
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDevSettings - SendEvent : " & ex.Message)
@@ -300,12 +300,12 @@ Partial Public Class frmDeviceSettings
             Dim UnitNo As String
             Dim UnitNo2 As String
             Dim arrData() As String
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
-                RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+                RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString
 
                 If CheckCmdCorrect("SendDoorTimer", RdrKey) = True Then
                     ' This query is keyed by the list text (ReaderTag) and not by
@@ -344,7 +344,7 @@ Partial Public Class frmDeviceSettings
                 ' This lets the form handle pending messages between readers while commands are
                 ' queued.
                 Application.DoEvents()
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDeviceSettings - SendTimer : " & ex.Message)
@@ -375,15 +375,15 @@ Partial Public Class frmDeviceSettings
             Dim UnitNo As String
             Dim UnitNo2 As String
 
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             Dim arrData2() As String
             Dim arrTimerset As ArrayList
 
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
-                RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+                RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString
 
                 If CheckCmdCorrect("SendDoorTimezone", RdrKey) = True Then
                     sSQLCmd = "SELECT ReaderTimezone.SetNo, Timezone.MonTmr, Timezone.TueTmr, Timezone.WedTmr, Timezone.ThuTmr, Timezone.FriTmr, Timezone.SatTmr, Timezone.SunTmr, Timezone.HolTmr FROM ReaderTimezone INNER JOIN Timezone ON ReaderTimezone.TZTag = Timezone.TZTag WHERE ReaderTimezone.ReaderTag = '" & Replace(RdrKey, "'", "''") & "'"
@@ -450,7 +450,7 @@ Partial Public Class frmDeviceSettings
                     End If
 
                 End If
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDeviceSettings - SendTimezone : " & ex.Message)
@@ -479,13 +479,13 @@ Partial Public Class frmDeviceSettings
             Dim UnitNoC As String
             Dim UnitNo As String
             Dim arrData() As String
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
                 Try
-                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString
+                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString
 
                     If CheckCmdCorrect("SendDoorOpenTime", RdrKey) = True Then
 
@@ -517,7 +517,7 @@ Partial Public Class frmDeviceSettings
                 End Try
                 Application.DoEvents()
 nextrec:
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDevSettings - SendDoorOpenTime : " & ex.Message)
@@ -542,13 +542,13 @@ nextrec:
             Dim AddCmd As String
             Dim UnitNo As String
             Dim UnitNoC As String
-            Dim UnitNo3 As Integer
+            Dim RdrIndex As Integer
 
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
 
-            For UnitNo3 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
                 Try
-                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo3).ToString
+                    RdrKey = Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString
                     If CheckCmdCorrect("SendResetCardsAPB", RdrKey) = True Then
                         UnitNo = GetReaderUnitNo(RdrKey)
                         UnitNoC = UnitNo
@@ -561,7 +561,7 @@ nextrec:
                     LOG.WriteErrLog(0, "frmDevSettings - SendResetCardsAPB : " & ex.Message)
                 End Try
                 Application.DoEvents()
-            Next UnitNo3
+            Next RdrIndex
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmDevSettings - SendResetCardsAPB : " & ex.Message)
