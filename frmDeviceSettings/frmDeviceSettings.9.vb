@@ -585,17 +585,17 @@ nextrec:
         Dim UnitNoC As String
         Dim UnitNo As String
         Dim arrData() As String
-        Dim UnitNo2 As Integer
+        Dim RdrIndex As Integer
         Dim Lift1Flr As String
         Dim Lift2Flr As String
         Dim DB As New clsDB.clsDatabase
         DB.DBServer = Me.DBPath
         Try
             If Me.clbDevSet_Dev_Rdr.CheckedItems.Count = Me.clbDevSet_Dev_Rdr.Items.Count Then result = 1
-            For UnitNo2 = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
+            For RdrIndex = result To (Me.clbDevSet_Dev_Rdr.CheckedItems.Count - 1)
 
                 ' The list text is used as LiftTag. No CheckCmdCorrect filter is applied here.
-                sSQLCmd = "SELECT LiftFlrSelection.LiftSelSetNo, FlrSelection.Flr01, FlrSelection.Flr02 FROM LiftFlrSelection INNER JOIN FlrSelection ON LiftFlrSelection.FlrSelTag = FlrSelection.FlrSelTag WHERE LiftTag = '" & Replace(Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo2).ToString, "'", "''") & "'"
+                sSQLCmd = "SELECT LiftFlrSelection.LiftSelSetNo, FlrSelection.Flr01, FlrSelection.Flr02 FROM LiftFlrSelection INNER JOIN FlrSelection ON LiftFlrSelection.FlrSelTag = FlrSelection.FlrSelTag WHERE LiftTag = '" & Replace(Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString, "'", "''") & "'"
 
                 arrCtrlLiftFloorSelection.Clear()
                 If DB.ExecuteSQLQuery(sSQLCmd, arrCtrlLiftFloorSelection) = False Then
@@ -620,7 +620,7 @@ nextrec:
                                 Lift1Flr = Mid(arrData(2), 1, 2).Trim + "000000000000000000000000000000"
                                 Lift2Flr = "00000000000000000000000000000000"
                             End If
-                            UnitNo = GetReaderUnitNo(Me.clbDevSet_Dev_Rdr.CheckedItems(UnitNo2).ToString)
+                            UnitNo = GetReaderUnitNo(Me.clbDevSet_Dev_Rdr.CheckedItems(RdrIndex).ToString)
                             UnitNoC = UnitNo
                             If UnitNo.Length < 3 Then UnitNoC = UnitNo.PadLeft(3, "0")
                             AddCmd = Me.QueuePrioMed & "," & UnitNoC & "LFS" & arrData(0) & Lift1Flr & Lift2Flr
@@ -630,7 +630,7 @@ nextrec:
                         Next
                     End If
                 End If
-            Next UnitNo2
+            Next RdrIndex
         Catch ex As Exception
             ' This is the only try block in the method, so an exception on one row stops every
             ' remaining row and lift.
