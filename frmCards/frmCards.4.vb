@@ -49,11 +49,11 @@ Partial Public Class frmCards
             ' The duplicate check runs only for new entries. In edit mode the tag box is disabled,
             ' so the tag cannot change there.
             If fCurrentDepartmentMode = "N" Then
-                For Values As Integer = 0 To dgvDept_Info.RowCount - 1 Step 1
-                    sTmp = CStr(dgvDept_Info.Rows(Values).Cells(0).Value)
+                For RowCnt As Integer = 0 To dgvDept_Info.RowCount - 1 Step 1
+                    sTmp = CStr(dgvDept_Info.Rows(RowCnt).Cells(0).Value)
                     ' VB's Or evaluates both sides. The match ignores case, so "hr" counts as a
                     ' duplicate of "HR". Only rows currently shown in the grid are checked.
-                    If txtDept_DeptID.Text = dgvDept_Info.Rows(Values).Cells(0).Value Or txtDept_DeptID.Text.ToUpper = sTmp.ToUpper Then
+                    If txtDept_DeptID.Text = dgvDept_Info.Rows(RowCnt).Cells(0).Value Or txtDept_DeptID.Text.ToUpper = sTmp.ToUpper Then
                         bFound = True : Exit For
                     End If
                 Next
@@ -273,12 +273,12 @@ Partial Public Class frmCards
             End If
             With dset.Tables(0)
                 If .Rows.Count > 0 Then
-                    For Val1 As Integer = 0 To .Rows.Count - 1
-                        For Val2 As Integer = 0 To .Columns.Count - 1
+                    For RowCnt As Integer = 0 To .Rows.Count - 1
+                        For ColCnt As Integer = 0 To .Columns.Count - 1
                             ' Cell values are trimmed before binding. The grid, the loaded text
                             ' boxes and the duplicate check in Save therefore all see the values
                             ' without surrounding spaces.
-                            .Rows(Val1).Item(Val2) = Trim(.Rows(Val1).Item(Val2))
+                            .Rows(RowCnt).Item(ColCnt) = Trim(.Rows(RowCnt).Item(ColCnt))
                         Next
                     Next
 
@@ -333,13 +333,13 @@ Partial Public Class frmCards
             End If
 
             If fCurrentPositionMode = "N" Then
-                For Values As Integer = 0 To dgvPost.RowCount - 1 Step 1
-                    sTmp = CStr(dgvPost.Rows(Values).Cells(0).Value)
+                For RowCnt As Integer = 0 To dgvPost.RowCount - 1 Step 1
+                    sTmp = CStr(dgvPost.Rows(RowCnt).Cells(0).Value)
                     sTmp = sTmp.ToUpper
 
                     ' As in the department save, both comparisons are evaluated. Either an exact
                     ' or a case-insensitive match blocks the new tag.
-                    If txtPost_PostID.Text = dgvPost.Rows(Values).Cells(0).Value Or Tmp = sTmp Then
+                    If txtPost_PostID.Text = dgvPost.Rows(RowCnt).Cells(0).Value Or Tmp = sTmp Then
                         bFound = True : Exit For
                     End If
                 Next
@@ -445,9 +445,9 @@ Partial Public Class frmCards
             End If
             With dset.Tables(0)
                 If .Rows.Count > 0 Then
-                    For Val1 As Integer = 0 To .Rows.Count - 1
-                        For Val2 As Integer = 0 To .Columns.Count - 1
-                            .Rows(Val1).Item(Val2) = Trim(.Rows(Val1).Item(Val2))
+                    For RowCnt As Integer = 0 To .Rows.Count - 1
+                        For ColCnt As Integer = 0 To .Columns.Count - 1
+                            .Rows(RowCnt).Item(ColCnt) = Trim(.Rows(RowCnt).Item(ColCnt))
                         Next
                     Next
                     tsbtnDelPost.Enabled = True
