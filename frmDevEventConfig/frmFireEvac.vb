@@ -1141,10 +1141,8 @@ Public Class frmFireEvac
     Private Sub btnDevSelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDevSelAll.Click
         'Select all devices from listbox to insert into target listbox
         Dim i As Integer
-        ' On an empty list t is -1, and the loop does not run.
-        Dim t As Integer = lstFireEvac_AvailDev.Items.Count - 1
-
-        For i = 0 To t
+        ' On an empty list the upper bound is -1, and the loop does not run.
+        For i = 0 To lstFireEvac_AvailDev.Items.Count - 1
             Me.lstFireEvac_AvailDev.SetSelected(i, True)
         Next i
     End Sub
@@ -1152,9 +1150,8 @@ Public Class frmFireEvac
     Private Sub btnDevDeselAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDevDeselAll.Click
         'Clear all device selection from listbox
         Dim i As Integer
-        Dim t As Integer = lstFireEvac_AvailDev.Items.Count - 1
 
-        For i = 0 To t
+        For i = 0 To lstFireEvac_AvailDev.Items.Count - 1
             Me.lstFireEvac_AvailDev.SetSelected(i, False)
         Next i
     End Sub
