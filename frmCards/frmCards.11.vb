@@ -402,9 +402,9 @@ Partial Public Class frmCards
             Delete_Cards.QueryCtrlType_MF = QueryCtrlType_MF
             ' These priorities are fixed here rather than copied from this form's queue fields,
             ' and 3 matches the priority ResetAPB always uses.
-            Delete_Cards.QueuePrioHigh = 5
-            Delete_Cards.QueuePrioMed = 3
-            Delete_Cards.QueuePrioLow = 1
+            Delete_Cards.QueuePrioHigh = QueuePrio.HghPrio
+            Delete_Cards.QueuePrioMed = QueuePrio.MedPrio
+            Delete_Cards.QueuePrioLow = QueuePrio.LowPrio
             ' The dialog sends its commands through this form's SendCmd, so it needs no connection
             ' of its own.
             Delete_Cards.SendCmd = New frmDelCards.SendCmdDelegate(AddressOf DelCardFromController)

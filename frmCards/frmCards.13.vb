@@ -608,9 +608,9 @@ Partial Public Class frmCards
             frmDLCard.User = User
             frmDLCard.CardDigit = CardDigit
             ' These fixed priorities are passed instead of this form's QueuePrio fields.
-            frmDLCard.QueuePrioHigh = 5
-            frmDLCard.QueuePrioMed = 3
-            frmDLCard.QueuePrioLow = 1
+            frmDLCard.QueuePrioHigh = QueuePrio.HghPrio
+            frmDLCard.QueuePrioMed = QueuePrio.MedPrio
+            frmDLCard.QueuePrioLow = QueuePrio.LowPrio
             frmDLCard.QueryCtrlType_CP = QueryCtrlType_CP
             frmDLCard.QueryCtrlType_MF = QueryCtrlType_MF
             frmDLCard.SendCmd = New frmDownloadCard.frmDownloadCard.SendCmdDelegate(AddressOf Upload_Rmove_Card)
