@@ -274,7 +274,7 @@ Partial Public Class frmCards
                     ' filter. The priority is always 3, whatever the queue fields hold. Example
                     ' for unit 7 and card "0000FF": "3,007CAE0000FF00" followed by
                     ' GenerateUserCmdData().
-                    sStr = 3 & "," & unit & "CAE" & CardNo & "00" & GenerateUserCmdData()
+                    sStr = QueuePrio.MedPrio & "," & unit & "CAE" & CardNo & "00" & GenerateUserCmdData()
                     SendCmd(sStr)
                 Next
             End If
