@@ -22,7 +22,7 @@ Partial Public Class frmDeviceSettings
 
 #Region "PIN Code Setting"
     Private Sub SendLiftFloorZone()
-        Dim ReaderPort As String = ""
+        Dim sSQL As String = ""
         Dim arrLFZ As New ArrayList
         Dim arrFZInfo(7) As String
         Dim arrSelInfo As ArrayList
@@ -36,13 +36,13 @@ Partial Public Class frmDeviceSettings
             ' is a real reader.
             If clbDevSet_Dev_Rdr.CheckedItems.Count = clbDevSet_Dev_Rdr.Items.Count Then n = 1
             For R = n To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
-                ReaderPort = "SELECT LiftFlrZone.LiftZoneSetNo, FlrZone.MonFlrZone, FlrZone.TueFlrZone, FlrZone.WedFlrZone, " _
-                             & "FlrZone.ThuFlrZone, FlrZone.FriFlrZone, FlrZone.SatFlrZone, FlrZone.SunFlrZone, FlrZone.HolFlrZone FROM LiftFlrZone INNER JOIN " _
-                             & "FlrZone ON LiftFlrZone.FlrZoneTag = FlrZone.FlrZoneTag WHERE LiftTag =  '" & Replace(clbDevSet_Dev_Rdr.CheckedItems(R).ToString, "'", "''") & "'"
+                sSQL = "SELECT LiftFlrZone.LiftZoneSetNo, FlrZone.MonFlrZone, FlrZone.TueFlrZone, FlrZone.WedFlrZone, " _
+                       & "FlrZone.ThuFlrZone, FlrZone.FriFlrZone, FlrZone.SatFlrZone, FlrZone.SunFlrZone, FlrZone.HolFlrZone FROM LiftFlrZone INNER JOIN " _
+                       & "FlrZone ON LiftFlrZone.FlrZoneTag = FlrZone.FlrZoneTag WHERE LiftTag =  '" & Replace(clbDevSet_Dev_Rdr.CheckedItems(R).ToString, "'", "''") & "'"
                 arrLFZ.Clear()
-                If dbFZ.ExecuteSQLQuery(ReaderPort, arrLFZ) = False Then
+                If dbFZ.ExecuteSQLQuery(sSQL, arrLFZ) = False Then
                     MsgBox("Unable to retrieve lift floor zone from database.", vbOKOnly, "MAIS Client")
-                    LOG.WriteErrLog(0, "frmDeviceSettings - SendLiftFloorZone : Failed to retrieve info from LiftFlrZone table <" & ReaderPort & ">")
+                    LOG.WriteErrLog(0, "frmDeviceSettings - SendLiftFloorZone : Failed to retrieve info from LiftFlrZone table <" & sSQL & ">")
                 ElseIf arrLFZ.Count > 0 Then
                     ' n is reused here as the row index. The outer loop fixed its start value when
                     ' it began, so this does not change which readers are visited.
@@ -75,11 +75,11 @@ Partial Public Class frmDeviceSettings
                         ' it move left in the string.
                         sCmd = sCmd & LFZ_Setno
                         For tmpCount = 0 To 7
-                            ReaderPort = "SELECT LiftSelSetNo FROM LiftFlrSelection WHERE FlrSelTag = '" & Replace(arrFZInfo(tmpCount), "'", "''") & "' AND LiftTag = '" & Replace(clbDevSet_Dev_Rdr.CheckedItems(R).ToString, "'", "''") & "'"
+                            sSQL = "SELECT LiftSelSetNo FROM LiftFlrSelection WHERE FlrSelTag = '" & Replace(arrFZInfo(tmpCount), "'", "''") & "' AND LiftTag = '" & Replace(clbDevSet_Dev_Rdr.CheckedItems(R).ToString, "'", "''") & "'"
                             arrSelInfo = New ArrayList
-                            If dbFZ.ExecuteSQLQuery(ReaderPort, arrSelInfo) = False Then
+                            If dbFZ.ExecuteSQLQuery(sSQL, arrSelInfo) = False Then
                                 MsgBox("Unable to retrieve lift floor selection set from database.", vbOKOnly, "MAIS Client")
-                                LOG.WriteErrLog(0, "frmDeviceSettings - SendLiftFloorZone : Failed to retrieve info from LiftFlrSelection table <" & ReaderPort & ">")
+                                LOG.WriteErrLog(0, "frmDeviceSettings - SendLiftFloorZone : Failed to retrieve info from LiftFlrSelection table <" & sSQL & ">")
                                 ' This leaves only the day loop. The command built so far is
                                 ' discarded and not sent below.
                                 sCmd = Nothing
