@@ -733,7 +733,7 @@ Partial Module MSvr2
 
     Public Sub ProcessGlobalAPB(ByVal CardNo As String, ByVal DevUnitNo As String, ByVal TransCode As String, ByVal DevModel As String)
         Const ModuleID As String = "<MSvr2 : ProcessGlobalAPB>"
-        Dim lEnterDevice, lExitDevice As Integer
+        Dim GroupIndex, DoorSlot As Integer
 
         Try        'Quit if there is no APBlist previously loaded
             If GlobalAPBList Is Nothing Then Exit Sub
@@ -741,31 +741,31 @@ Partial Module MSvr2
             ' GlobalAPBList.Length / 8 is floating division. With n groups Length is 8n, so the
             ' bound is n - 1. After an empty load the array is 1 x 1, giving 1/8 - 1 = -0.875,
             ' which rounds to -1, so the loop does not run.
-            For lEnterDevice = 0 To (GlobalAPBList.Length / 8 - 1)
+            For GroupIndex = 0 To (GlobalAPBList.Length / 8 - 1)
 
-                For lExitDevice = 0 To 7
+                For DoorSlot = 0 To 7
                     ' The first index is the group row and the second the door slot 0..7. Door and
                     ' transaction codes are compared as exact strings, so DevUnitNo must be in the
                     ' same form as the stored Door column. A door listed in several groups or
                     ' slots is processed once for each.
-                    If GlobalAPBList(lEnterDevice, lExitDevice).Door = DevUnitNo Then
-                        If CardSkipAPB(CardNo, lEnterDevice, DevModel) = False Then
+                    If GlobalAPBList(GroupIndex, DoorSlot).Door = DevUnitNo Then
+                        If CardSkipAPB(CardNo, GroupIndex, DevModel) = False Then
                             ' Matching both InType and OutType passes the raw code: "01", or "02"
                             ' for any other code. Matching only InType passes "IN", only OutType
                             ' passes "OUT", and matching neither does nothing.
-                            If GlobalAPBList(lEnterDevice, lExitDevice).InType = TransCode Then
-                                If GlobalAPBList(lEnterDevice, lExitDevice).OutType = TransCode Then
+                            If GlobalAPBList(GroupIndex, DoorSlot).InType = TransCode Then
+                                If GlobalAPBList(GroupIndex, DoorSlot).OutType = TransCode Then
                                     If TransCode = "01" Then
-                                        UpdateDeviceGlobalAPB_New(CardNo, lEnterDevice, lExitDevice, "01", DevModel)
+                                        UpdateDeviceGlobalAPB_New(CardNo, GroupIndex, DoorSlot, "01", DevModel)
                                     Else
-                                        UpdateDeviceGlobalAPB_New(CardNo, lEnterDevice, lExitDevice, "02", DevModel)
+                                        UpdateDeviceGlobalAPB_New(CardNo, GroupIndex, DoorSlot, "02", DevModel)
                                     End If
                                 Else
-                                    UpdateDeviceGlobalAPB_New(CardNo, lEnterDevice, lExitDevice, "IN", DevModel)
+                                    UpdateDeviceGlobalAPB_New(CardNo, GroupIndex, DoorSlot, "IN", DevModel)
                                 End If
                             Else
-                                If GlobalAPBList(lEnterDevice, lExitDevice).OutType = TransCode Then
-                                    UpdateDeviceGlobalAPB_New(CardNo, lEnterDevice, lExitDevice, "OUT", DevModel)
+                                If GlobalAPBList(GroupIndex, DoorSlot).OutType = TransCode Then
+                                    UpdateDeviceGlobalAPB_New(CardNo, GroupIndex, DoorSlot, "OUT", DevModel)
                                 End If
                             End If
                         End If
