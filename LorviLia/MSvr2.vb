@@ -135,8 +135,8 @@ Partial Module MSvr2
         Dim Door As String
         Dim TermSvr As String
         Dim StrDevModel As String
-        Dim lngModule As Integer
-        Dim lngLen As Integer
+        Dim BusID As Integer
+        Dim PhysicalUnitNo As Integer
 
 
         Try
@@ -195,11 +195,11 @@ Partial Module MSvr2
                     Select Case StrDevModel
 
                         Case "04", "07", "0A"
-                            lngModule = 0
-                            lngLen = 0
+                            BusID = 0
+                            PhysicalUnitNo = 0
 
-                            RetrievePhysicalUnitAndBus(ConvertUnitNoDecToHex(DeviceController(Door).DoorUnitNo), lngModule, lngLen)
-                            LACDeviceVersion(lngModule, lngLen) = "SDI"
+                            RetrievePhysicalUnitAndBus(ConvertUnitNoDecToHex(DeviceController(Door).DoorUnitNo), BusID, PhysicalUnitNo)
+                            LACDeviceVersion(BusID, PhysicalUnitNo) = "SDI"
 
                     End Select
 
