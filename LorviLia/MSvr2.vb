@@ -420,17 +420,17 @@ Partial Module MSvr2
 
     Private Sub SetDeviceInUsed(ByVal WhichUnitNo As Integer, ByVal InUsed As Boolean)
         Const ModuleID As String = "<MSvr2 : SetDeviceInUsed>"
-        Dim PhyDevNo As Integer = 0
-        Dim PBusNo As Integer = 0
+        Dim BusID As Integer = 0
+        Dim PhysicalUnitNo As Integer = 0
         Try
 
-            ConvertLogicalToPhysicalUnitNo(WhichUnitNo, PhyDevNo, PBusNo)
+            ConvertLogicalToPhysicalUnitNo(WhichUnitNo, BusID, PhysicalUnitNo)
             ' A zero from the conversion means the unit could not be mapped; the flag is then left
             ' untouched rather than written at index 0.
-            If PhyDevNo = 0 Or PBusNo = 0 Then Exit Try
+            If BusID = 0 Or PhysicalUnitNo = 0 Then Exit Try
 
-            ' Indexed physical unit first, bus second, the same as in UpdateReaderStatus.
-            DeviceInUse(PhyDevNo, PBusNo) = InUsed
+            ' Indexed bus first, physical unit second, the same as in UpdateReaderStatus.
+            DeviceInUse(BusID, PhysicalUnitNo) = InUsed
         Catch ex As Exception
             MLog.WriteLog(2, ModuleID & " Error : " + ex.Message)
         End Try
@@ -453,8 +453,8 @@ Partial Module MSvr2
         Const ModuleID As String = "<MSvr2 : UpdateReaderStatus>"
         Dim ConnectState As Boolean = False
 
-        Dim PhyDevNo As Integer = 0
-        Dim PBusNo As Integer = 0
+        Dim BusID As Integer = 0
+        Dim PhysicalUnitNo As Integer = 0
 
         Try
             ' Only "01" marks the reader connected; "00" and any other status mark it
@@ -465,9 +465,9 @@ Partial Module MSvr2
                 ConnectState = True
             End If
 
-            RetrievePhysicalUnitAndBus(ConvertUnitNoDecToHex(WhichUnit), PhyDevNo, PBusNo)
+            RetrievePhysicalUnitAndBus(ConvertUnitNoDecToHex(WhichUnit), BusID, PhysicalUnitNo)
             DeviceController(CInt(WhichUnit)).DoorActive = ConnectState
-            DeviceInUse(PhyDevNo, PBusNo) = ConnectState
+            DeviceInUse(BusID, PhysicalUnitNo) = ConnectState
 
 
         Catch ex As Exception
