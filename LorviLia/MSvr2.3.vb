@@ -400,8 +400,7 @@ Partial Module MSvr2
         Dim ret As String
         Try
             ' The result is at least two digits: 5 gives "05", and 123 stays "123".
-            Dim newValue As String = String.Format("{0:00}", UnitNo)
-            ret = newValue
+            ret = String.Format("{0:00}", UnitNo)
         Catch ex As Exception
             MLog.WriteLog(2, "<MProcesses : FormatUnitNo>Error : " & ex.Message & ">")
             ret = ""

@@ -383,15 +383,12 @@ Partial Module MSvr2
     ''' There is no Try, so bad input raises to the caller.
     ''' </summary>
     Public Function ConvertBinaryToHex(ByVal Value As String) As String
-        Dim strVal As String
         Dim intVal As Integer
         'convert binary string to int
         intVal = Convert.ToInt32(Value, 2)
 
         'convert int to hex. string
-        strVal = System.Convert.ToString(intVal, 16)
-
-        Return strVal
+        Return System.Convert.ToString(intVal, 16)
     End Function
 
 End Module
