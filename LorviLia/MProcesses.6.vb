@@ -151,7 +151,7 @@ Partial Module MProcesses
                         ' Default user for CAE when the control centre sends no name. Keep the
                         ' leading spaces, since this value stands in for a user field that
                         ' otherwise arrives as the raw tail of Data.
-                        SendCmdUser = "                   ITGSYS"
+                        SendCmdUser = SystemUser
                     End If
 
                 Case "CAP"  'Card APB Reset
@@ -385,7 +385,7 @@ Partial Module MProcesses
                     SendCmdUser = Mid(Data, 9)
                     CmdData = Data2
                     If SendCmdUser = "" Then
-                        SendCmdUser = "                   ITGSYS"
+                        SendCmdUser = SystemUser
                     End If
                 Case "CAP"  'Card APB Reset
                     FunctCmd = DoorCmd.ResetAllCardAPB()
