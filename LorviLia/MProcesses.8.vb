@@ -41,7 +41,7 @@ Partial Module MProcesses
             Dim RcvPart As String = ""
             Dim pos As Integer = 0
 
-            RcvPart = RcvParts(1).ToString.Trim
+            RcvPart = RcvParts(1).Trim
             ' Searching from position 2 skips a leading "$", so a "$" found here has characters in
             ' front of it. Mid keeps everything from that "$" and drops the last two characters.
             ' For example, length 12 with "$" at 3 gives Mid(…, 3, 8), which is characters 3 to

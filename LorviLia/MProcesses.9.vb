@@ -538,7 +538,7 @@ Partial Module MProcesses
                     If DBQuery(SQL, TransRec) Then
                         If TransRec.Count > 0 Then
                             StaffRec = Split(TransRec.Item(0).ToString, "|")
-                            TransStaffNo = StaffRec(0).ToString.Trim()
+                            TransStaffNo = StaffRec(0).Trim()
                         End If
                     Else
                         MLog.WriteLog(2, "<MProcesses : UpdateTransactionDatabase> Error: Unable to retrieve StaffNo from database for card no (" & TransCardNo & ")")

@@ -203,10 +203,10 @@ Partial Module MSvr2
         Else
             If Output.Count > 0 Then
                 QueryResult = Split(Output(0).ToString(), "|")
-                PIN = QueryResult(0).ToString()
-                Accessibility = QueryResult(1).ToString()
-                LiftAccessibility = QueryResult(2).ToString()
-                StartDate = QueryResult(3).ToString()
+                PIN = QueryResult(0)
+                Accessibility = QueryResult(1)
+                LiftAccessibility = QueryResult(2)
+                StartDate = QueryResult(3)
             End If
         End If
     End Sub
@@ -232,7 +232,7 @@ Partial Module MSvr2
             End If
             For i = 0 To Output.Count - 1
                 QueryResult = Output(i).ToString.Split("|"c)
-                UnitNo = ConvertUnitNoDecToHex(QueryResult(1).ToString()).PadLeft(2, "0"c)
+                UnitNo = ConvertUnitNoDecToHex(QueryResult(1)).PadLeft(2, "0"c)
                 Command = "1," & UnitNo & "CCD" & CardNo
                 Try
                     ' CommandQ is a shared public Queue. Every enqueue in this module takes the

@@ -181,14 +181,14 @@ Partial Module MSvr2
                     ' CommType, 4 TermSvrTag.
                     acData = Split(resData(iLoop), "|", , CompareMethod.Binary)
 
-                    Door = acData(0).ToString.Trim
+                    Door = acData(0).Trim
                     ' UnitNo is used directly as the array index, so it must be numeric and within
                     ' 0..MMaxDevice. Otherwise the exception ends the whole loop and later rows
                     ' are not loaded.
                     DeviceController(Door).DoorUnitNo = Door
-                    DeviceController(Door).DoorTag = acData(1).ToString.Trim
-                    DeviceController(Door).DoorModel = acData(2).ToString.Trim
-                    DeviceController(Door).DoorCommType = CInt(acData(3).ToString.Trim)
+                    DeviceController(Door).DoorTag = acData(1).Trim
+                    DeviceController(Door).DoorModel = acData(2).Trim
+                    DeviceController(Door).DoorCommType = CInt(acData(3).Trim)
 
                     StrDevModel = DeviceController(Door).DoorModel
                     'Get physical unit number and bus number when refresh device status, otherwise sending db command failed
@@ -203,7 +203,7 @@ Partial Module MSvr2
 
                     End Select
 
-                    TermSvr = acData(4).ToString.Trim
+                    TermSvr = acData(4).Trim
                     DeviceController(Door).TermSvrTag = TermSvr
 
                     If TermSvr <> "" And Not TerminalSvrList.Contains(TermSvr) Then
@@ -328,9 +328,9 @@ Partial Module MSvr2
                     ' server already has a slot, are skipped and do not advance DevIdx.
                     If FoundTSTag AndAlso Not Array.Exists(DeviceTerminalSvr, Function(t) t.TermSvrTag = acData(0).Trim) Then
                         With DeviceTerminalSvr(DevIdx)
-                            .TermSvrTag = acData(0).ToString.Trim
-                            .IP = acData(1).ToString.Trim
-                            .UnitNo = acData(2).ToString.Trim
+                            .TermSvrTag = acData(0).Trim
+                            .IP = acData(1).Trim
+                            .UnitNo = acData(2).Trim
                         End With
 
                         DevIdx = DevIdx + 1
@@ -513,8 +513,8 @@ Partial Module MSvr2
                 ' Row i is stored at CardRecords(i) starting from 0, so the array must already
                 ' hold at least resData.Count elements.
                 With CardRecords(iLoop)
-                    .CardNo = acData(0).ToString.Trim
-                    .StaffNo = acData(1).ToString.Trim
+                    .CardNo = acData(0).Trim
+                    .StaffNo = acData(1).Trim
                     .StaffName = StaffName
                 End With
 

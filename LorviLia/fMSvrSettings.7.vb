@@ -602,10 +602,10 @@ Partial Public Class fMSvrSettings
             ' Fields arrive joined by "|" in SELECT order: PIN, AccTag, LiftAccTag, Start_Date.
             ' Unlike the reader queries, they are not trimmed.
             aryResults = Split(GotResult.Item(0).ToString, "|")
-            PIN = aryResults(0).ToString
-            Accessibility = aryResults(1).ToString
-            LiftAccessibility = aryResults(2).ToString
-            StartDate = aryResults(3).ToString
+            PIN = aryResults(0)
+            Accessibility = aryResults(1)
+            LiftAccessibility = aryResults(2)
+            StartDate = aryResults(3)
         End If
     End Sub
 

@@ -43,28 +43,28 @@ Partial Module MProcesses
                     ' each following line, which the Trim calls strip from the inserted fields.
                     Line = Split(strmReader.ReadToEnd, vbCr)
                     For I = 0 To Line.Length - 1
-                        LineContent = Split(Line(I).ToString, ",")
+                        LineContent = Split(Line(I), ",")
                         ' Only rows with exactly nine fields are inserted. The empty piece after
                         ' the final line break and malformed rows are skipped without a log entry.
                         If LineContent.Length = 9 Then
                             ' An "Unknown" staff field is replaced by the first field of the first
                             ' Cards row whose CardNo or TmpCardNo matches. With no match it stays
                             ' "Unknown".
-                            If LineContent(7).ToString = "Unknown" Then
+                            If LineContent(7) = "Unknown" Then
 
-                                strQuery = "SELECT StaffNo FROM Cards WHERE CardNo = '" & SqlText(LineContent(5).ToString) & "' OR TmpCardNo = '" & SqlText(LineContent(5).ToString) & "'"
+                                strQuery = "SELECT StaffNo FROM Cards WHERE CardNo = '" & SqlText(LineContent(5)) & "' OR TmpCardNo = '" & SqlText(LineContent(5)) & "'"
                                 ArrayList = New ArrayList
                                 If DBQuery(strQuery, ArrayList) = False Then
                                     MLog.WriteLog(2, "<MProcesses: ProcessTransactionFromFile> Error: Unable to retrieve StaffNo from the database")
                                 Else
                                     If ArrayList.Count > 0 Then
                                         Pair = Split(ArrayList.Item(0), "|")
-                                        LineContent(7) = Pair(0).ToString.Trim
+                                        LineContent(7) = Pair(0).Trim
                                     End If
                                 End If
                             End If
 
-                            strSql = "INSERT INTO TransRecord VALUES ('" & SqlText(LineContent(0).ToString.Trim) & "', '" & SqlText(LineContent(1).ToString.Trim) & "', '" & SqlText(LineContent(2).ToString.Trim) & "', '" & SqlText(LineContent(3).ToString.Trim) & "', '" & SqlText(LineContent(4).ToString.Trim) & "', '" & SqlText(LineContent(5).ToString.Trim) & "', '" & SqlText(LineContent(6).ToString.Trim) & "', '" & SqlText(LineContent(7).ToString.Trim) & "', '" & SqlText(LineContent(8).ToString.Trim) & "')"
+                            strSql = "INSERT INTO TransRecord VALUES ('" & SqlText(LineContent(0).Trim) & "', '" & SqlText(LineContent(1).Trim) & "', '" & SqlText(LineContent(2).Trim) & "', '" & SqlText(LineContent(3).Trim) & "', '" & SqlText(LineContent(4).Trim) & "', '" & SqlText(LineContent(5).Trim) & "', '" & SqlText(LineContent(6).Trim) & "', '" & SqlText(LineContent(7).Trim) & "', '" & SqlText(LineContent(8).Trim) & "')"
                             If DBCommand(strSql) = False Then
                                 MLog.WriteLog(2, "<MProcesses: ProcessTransactionFromFile> Error: Unable to insert record into database --> " & strSql)
                             End If
