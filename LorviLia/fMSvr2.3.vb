@@ -60,7 +60,7 @@ Partial Public Class fMSvr2
             Next
             ' The device command queues use indexes 1 to 128 for terminal servers and 1 to 3 for
             ' buses.
-            For TSvrCnt As Integer = 1 To 128
+            For TSvrCnt As Integer = 1 To MMaxDevice
                 For BusNo As Integer = 1 To 3
                     QDeviceCmd(TSvrCnt, BusNo) = New Queue()
                 Next

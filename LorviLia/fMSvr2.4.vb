@@ -63,7 +63,7 @@ Partial Public Class fMSvr2
                         ElseIf .UnitNo <= 112 Then
                             AddHandler mTCP(Index).DataReceived, AddressOf TCPBus7_DataReceived
                             BusActivated(7) = True
-                        ElseIf .UnitNo <= 128 Then
+                        ElseIf .UnitNo <= MMaxDevice Then
                             AddHandler mTCP(Index).DataReceived, AddressOf TCPBus8_DataReceived
                             BusActivated(8) = True
                         End If

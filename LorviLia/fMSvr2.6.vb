@@ -223,7 +223,7 @@ Partial Public Class fMSvr2
                             ' Mode 4 covers controllers 1 to 128 that are active and have an empty
                             ' TermSvrTag. This loop has no inner Try, so one exception ends it and
                             ' the rest are not queued.
-                            For i As Integer = 1 To 128
+                            For i As Integer = 1 To MMaxDevice
                                 If MSvr2.DeviceController(i).DoorActive And MSvr2.DeviceController(i).TermSvrTag = "" Then
                                     Dim L_sCmd As String = "1,3," & MSvr2.ConvertUnitNoDecToHex(CStr(i)).PadLeft(2, "0") & "SDI"
                                     QueueClientCommand(L_sCmd)

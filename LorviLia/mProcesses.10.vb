@@ -316,7 +316,7 @@ Partial Module MProcesses
             ' When the connection test fails, nothing is recorded and nothing is logged.
             If DBConnectionTest() Then
                 'Find the door tag in the MAIS 2 device list
-                For Count = 1 To 128
+                For Count = 1 To MMaxDevice
                     If DeviceController(Count).DoorUnitNo = DevUnitNo Then
                         DevTag = DeviceController(Count).DoorTag
                         Exit For
@@ -382,7 +382,7 @@ Partial Module MProcesses
 
             If DBConnectionTest() Then
                 'Find the door tag in the MAIS 2 device list
-                For Count = 1 To 128
+                For Count = 1 To MMaxDevice
                     If DeviceController(Count).DoorUnitNo = TransactionDeviceUNo Then
                         DevTag = DeviceController(Count).DoorTag
                         Exit For
@@ -427,7 +427,7 @@ Partial Module MProcesses
         SkipAPBData = ""
 
         Try
-            For Count = 1 To 128
+            For Count = 1 To MMaxDevice
                 If DeviceController(Count).DoorUnitNo = UnitNo Then
                     DevTag = DeviceController(Count).DoorTag
                     Exit For
