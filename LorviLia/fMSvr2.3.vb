@@ -58,11 +58,11 @@ Partial Public Class fMSvr2
                 ResetPollFlag(BusCount)
                 BusUnitNo(BusCount) = New ArrayList()
             Next
-            ' The device command queues use indexes 1 to 128 for terminal servers and 1 to 3 for
-            ' buses.
-            For TSvrCnt As Integer = 1 To MMaxDevice
-                For BusNo As Integer = 1 To 3
-                    QDeviceCmd(TSvrCnt, BusNo) = New Queue()
+            ' The device command queues use indexes 1 to 128 for units and 1 to 3 for the
+            ' priority slots.
+            For UnitNo As Integer = 1 To MMaxDevice
+                For PrioSlot As Integer = 1 To 3
+                    QDeviceCmd(UnitNo, PrioSlot) = New Queue()
                 Next
             Next
 
