@@ -338,7 +338,7 @@ Partial Module MSvr2
         Dim j As Integer
         Dim LACNo As String
 
-        For x = 1 To 8
+        For x = 1 To MMaxBus
             If BusActivated(x) Then
                 For j = 1 To 16
                     If LACDeviceVersion(x, j) = "SDI" Then

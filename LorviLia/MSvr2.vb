@@ -275,7 +275,7 @@ Partial Module MSvr2
 
             ' Buses without units are switched off; buses with units keep their current state and
             ' are not switched on here.
-            For iLoop = 1 To 8
+            For iLoop = 1 To MMaxBus
                 If BusUnitNo(iLoop).Count = 0 Then BusActivated(iLoop) = False
             Next
 
@@ -439,7 +439,7 @@ Partial Module MSvr2
     Public Sub ResetDeviceInUsed()
 
         'Reset active status
-        For StartBusIdx As Integer = 1 To 8
+        For StartBusIdx As Integer = 1 To MMaxBus
             For StartUnitNoIdx As Integer = 1 To 16
                 DeviceInUse(StartBusIdx, StartUnitNoIdx) = False
             Next

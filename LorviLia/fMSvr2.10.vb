@@ -27,7 +27,7 @@ Partial Public Class fMSvr2
 
 		' Each bus is wrapped in its own Try, so an error on one bus still lets the other buses be
 		' checked on this tick.
-		For i = 1 To 8
+		For i = 1 To MMaxBus
 			Try
 				If BusActivated(i) = True Then
 					BusPollCounter(i) = BusPollCounter(i) + 1 	'Add 1 to the polling cycle counter for the bus

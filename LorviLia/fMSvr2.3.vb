@@ -30,7 +30,7 @@ Partial Public Class fMSvr2
         Try
             TotalQCommand = 0
             TotalTermSvr = 0
-            For BusCount As Integer = 1 To 8
+            For BusCount As Integer = 1 To MMaxBus
                 BusActivated(BusCount) = False
                 CommandBufLowQ(BusCount) = New Queue()
                 CommandBufMedQ(BusCount) = New Queue()
@@ -279,7 +279,7 @@ Partial Public Class fMSvr2
                 sPortBus8.Close()
             End If
 
-            For BusCnt As Integer = 1 To 8
+            For BusCnt As Integer = 1 To MMaxBus
                 ChangeBusStat(BusCnt, False)
                 sPortOpen(BusCnt) = False
             Next

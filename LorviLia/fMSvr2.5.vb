@@ -171,7 +171,7 @@ Partial Public Class fMSvr2
             ' First ping fires at once, then every 20000 ms.
             tmrPingTermServ.Change(0, PingTmrInterval)
             ' Only buses marked in BusActivated get polling and command threads.
-            For intCount = 1 To 8 Step 1
+            For intCount = 1 To MMaxBus Step 1
                 If BusActivated(intCount) = True Then
                     StartBusThread(intCount)
                 End If
@@ -265,7 +265,7 @@ Partial Public Class fMSvr2
     Private Sub StartServer()
         Select Case ServerState
             Case "Pause"
-                For intCount = 1 To 8
+                For intCount = 1 To MMaxBus
                     ' Clears the per-bus send and reply flags, so no bus waits on a reply from
                     ' before the pause.
                     ResetPollFlag(intCount)
@@ -370,7 +370,7 @@ Partial Public Class fMSvr2
                 Dim CommandsCount As Integer = 0
                 Dim sCount As Integer = 0
 
-                For intCount As Integer = 1 To 8
+                For intCount As Integer = 1 To MMaxBus
                     For intCount1 As Integer = 0 To DeviceCommandQBuffer(intCount).Count - 1
                         Try
                             If DeviceCommandQBuffer(intCount).Count > 0 Then
@@ -387,7 +387,7 @@ Partial Public Class fMSvr2
                     Next
                 Next
 
-                For intCount = 1 To 8
+                For intCount = 1 To MMaxBus
                     If BusActivated(intCount) Then
                         For intCount1 As Integer = 0 To BusUnitNo(intCount).Count - 1
                             ' Controller key is unit + 16 * (bus - 1). For example, bus 3 unit 5

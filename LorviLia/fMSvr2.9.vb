@@ -702,7 +702,7 @@ Partial Public Class fMSvr2
 
     Private Sub tmrSendCmdTOCounter_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrSendCmdTOCounter.Tick
         Dim TimedOutUnit As String
-        For mBusNo As Integer = 1 To 8
+        For mBusNo As Integer = 1 To MMaxBus
             ' The Try sits inside the loop, so an error on one bus does not stop the timeout check
             ' for the rest.
             Try

@@ -359,7 +359,7 @@ Partial Public Class fMSvrSettings
     Private Sub SetBusControls()
         Try
             Dim ctr As Integer
-            For ctr = 1 To 8
+            For ctr = 1 To MMaxBus
                 Call SetPortValues(ctr)
             Next
         Catch ex As Exception
