@@ -367,8 +367,8 @@ Partial Public Class fMSvr2
             ' CtlState 2 is the Winsock listening state, so a socket that is already listening is
             ' left alone. Any state other than 0 (closed) has to be closed before Listen will
             ' accept it.
-            If wskListener1.CtlState <> 2 Then
-                If wskListener1.CtlState <> 0 Then
+            If wskListener1.CtlState <> MSWinsockLib.StateConstants.sckListening Then
+                If wskListener1.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                     'If receive state <> 0 which is closed state then perform state reset
                     wskListener1.Close()
                     ' Lets the Winsock control process the close before the port is reused.
@@ -396,7 +396,7 @@ Partial Public Class fMSvr2
         StopSckListener = True
 
         Try
-            If wskListener1.CtlState = 2 Then
+            If wskListener1.CtlState = MSWinsockLib.StateConstants.sckListening Then
                 wskListener1.Close()
                 System.Windows.Forms.Application.DoEvents()
             End If
@@ -425,16 +425,16 @@ Partial Public Class fMSvr2
                 Exit Function
             End If
 
-            If wskClient1.CtlState <> 0 Then
+            If wskClient1.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                 wskClient1.Close()
             End If
-            If wskClient2.CtlState <> 0 Then
+            If wskClient2.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                 wskClient2.Close()
             End If
-            If wskClient3.CtlState <> 0 Then
+            If wskClient3.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                 wskClient3.Close()
             End If
-            If wskClient4.CtlState <> 0 Then
+            If wskClient4.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                 wskClient4.Close()
             End If
 
@@ -463,7 +463,7 @@ Partial Public Class fMSvr2
         StartSckListener2 = True
 
         Try
-            If wskListener2.CtlState <> 0 Then
+            If wskListener2.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                 wskListener2.Close()
                 System.Windows.Forms.Application.DoEvents()
             End If
@@ -488,7 +488,7 @@ Partial Public Class fMSvr2
         StartSckListener3 = True
 
         Try
-            If wskListener3.CtlState <> 0 Then
+            If wskListener3.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                 wskListener3.Close()
                 System.Windows.Forms.Application.DoEvents()
             End If
@@ -513,7 +513,7 @@ Partial Public Class fMSvr2
         StopSckListener3 = True
 
         Try
-            If wskListener3.CtlState = 2 Then
+            If wskListener3.CtlState = MSWinsockLib.StateConstants.sckListening Then
                 wskListener3.Close()
                 System.Windows.Forms.Application.DoEvents()
             End If
@@ -534,7 +534,7 @@ Partial Public Class fMSvr2
         StopSckListener2 = True
 
         Try
-            If wskListener2.CtlState = 2 Then
+            If wskListener2.CtlState = MSWinsockLib.StateConstants.sckListening Then
                 wskListener2.Close()
                 System.Windows.Forms.Application.DoEvents()
                 ' The aux port indicator turns black only when a listening socket was actually
@@ -558,7 +558,7 @@ Partial Public Class fMSvr2
         StopSckClient2 = True
 
         Try
-            If wskClientA.CtlState <> 0 Then
+            If wskClientA.CtlState <> MSWinsockLib.StateConstants.sckClosed Then
                 wskClientA.Close()
             End If
 
