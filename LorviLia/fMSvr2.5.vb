@@ -621,8 +621,8 @@ Partial Public Class fMSvr2
     ''' </summary>
     Private Sub SortClientCommand()
         Dim Data As String
-        Dim Tmp_Unit As Integer
         Dim Tmp_Bus As Integer
+        Dim Tmp_Unit As Integer
         Dim TmpStr() As String
         Dim TypeofCmd As Integer
         Dim TmpCmd As String
@@ -643,20 +643,20 @@ Partial Public Class fMSvr2
                     TypeofCmd = TmpStr(0)
                     TmpCmd = TmpStr(1)
 
-                    Tmp_Unit = 0
                     Tmp_Bus = 0
-                    RetrievePhysicalUnitAndBus(Mid(TmpCmd, 1, 2), Tmp_Unit, Tmp_Bus)
-                    ' Tmp_Unit must be 1 to 8 and its bus activated, and Tmp_Bus must be above 0.
+                    Tmp_Unit = 0
+                    RetrievePhysicalUnitAndBus(Mid(TmpCmd, 1, 2), Tmp_Bus, Tmp_Unit)
+                    ' Tmp_Bus must be 1 to 8 and activated, and Tmp_Unit must be above 0.
                     ' Otherwise the command is dropped silently.
-                    If Tmp_Unit > 0 And Tmp_Unit <= 8 Then
-                        If BusActivated(Tmp_Unit) Then
+                    If Tmp_Bus > 0 And Tmp_Bus <= 8 Then
+                        If BusActivated(Tmp_Bus) Then
                             ' Only command types 1, 3 and 5 are forwarded; any other type is
                             ' discarded.
-                            If Tmp_Bus > 0 And (TypeofCmd = 1 Or TypeofCmd = 3 Or TypeofCmd = 5) Then
+                            If Tmp_Unit > 0 And (TypeofCmd = 1 Or TypeofCmd = 3 Or TypeofCmd = 5) Then
                                 BusMutex.WaitOne()
                                 TotalQCommand = TotalQCommand + 1
                                 BusMutex.ReleaseMutex()
-                                QueueToBusBufferPriority(Tmp_Unit, TypeofCmd, TmpCmd)
+                                QueueToBusBufferPriority(Tmp_Bus, TypeofCmd, TmpCmd)
                             End If
                         End If
                     End If
