@@ -16,17 +16,17 @@ Partial Module MProcesses
     Private MaxSendCmd As Integer = 5
 
     ''' <summary>
-    ''' Arrays declared (8) hold indices 0 to 8 and are indexed by bus number 1 to 8. Arrays
-    ''' declared (8, 16) are indexed by bus and unit, with unit 0 to 16.
+    ''' Arrays declared (MMaxBus) hold indices 0 to 8 and are indexed by bus number 1 to 8. Arrays
+    ''' declared (MMaxBus, 16) are indexed by bus and unit, with unit 0 to 16.
     ''' </summary>
-    Public PollSendCmd(8) As Boolean
-    Public MovePntCmd(8, 16) As Boolean
-    Public DevColdStart(8, 16) As Boolean
-    Public DevCurrentCardNo(8, 16) As String
-    Public SendingCommand(8) As Boolean
-    Public ReplyFromDevice(8) As Boolean
-    Private Corrupted(8) As Integer
-    Private CurrMPUnitNo(8) As String
+    Public PollSendCmd(MMaxBus) As Boolean
+    Public MovePntCmd(MMaxBus, 16) As Boolean
+    Public DevColdStart(MMaxBus, 16) As Boolean
+    Public DevCurrentCardNo(MMaxBus, 16) As String
+    Public SendingCommand(MMaxBus) As Boolean
+    Public ReplyFromDevice(MMaxBus) As Boolean
+    Private Corrupted(MMaxBus) As Integer
+    Private CurrMPUnitNo(MMaxBus) As String
 
     Public bPerformRestoreTransFromFile As Boolean
 

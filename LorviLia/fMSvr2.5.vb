@@ -648,7 +648,7 @@ Partial Public Class fMSvr2
                     RetrievePhysicalUnitAndBus(Mid(TmpCmd, 1, 2), Tmp_Bus, Tmp_Unit)
                     ' Tmp_Bus must be 1 to 8 and activated, and Tmp_Unit must be above 0.
                     ' Otherwise the command is dropped silently.
-                    If Tmp_Bus > 0 And Tmp_Bus <= 8 Then
+                    If Tmp_Bus > 0 And Tmp_Bus <= MMaxBus Then
                         If BusActivated(Tmp_Bus) Then
                             ' Only command types 1, 3 and 5 are forwarded; any other type is
                             ' discarded.
