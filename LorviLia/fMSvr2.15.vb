@@ -136,7 +136,7 @@ Partial Public Class fMSvr2
     ''' client 5 (its slot). No reply of its own is known: an empty one sends nothing.
     ''' </summary>
     Private Function ProcessVMSData(ByVal Data As String) As String
-        For Each Piece As String In Data.Split(ChrW(13))
+        For Each Piece As String In Data.Split(ControlChars.Cr)
             If Piece.Trim <> "" Then QueueClientCommand("5," & Piece.Trim)
         Next
         Return ""
@@ -182,7 +182,7 @@ Partial Public Class fMSvr2
         Try
             wskListener3.GetData(b)
             s = System.Text.Encoding.Default.GetString(b)
-            For Each Line As String In Split(s, ChrW(13))
+            For Each Line As String In Split(s, ControlChars.Cr)
                 If Line = "" Then Continue For
                 Dim Arr() As String = Line.Split("|"c)
                 If Arr(0) = "CD" And Arr.Length >= 2 Then

@@ -164,7 +164,7 @@ Partial Public Class fMSvr2
                 ' Commands are CR-separated. "A" & CR & "B" & CR splits into "A", "B", "" and
                 ' queues "1,A" and "1,B". Text after the last CR is kept in mClientRcvBuf and
                 ' joined to the next read.
-                Dim sparr() As String = Split(s, ChrW(13))
+                Dim sparr() As String = Split(s, ControlChars.Cr)
                 mClientRcvBuf(1) = sparr(sparr.Length - 1)
                 sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
@@ -209,7 +209,7 @@ Partial Public Class fMSvr2
             If e.bytesTotal > 0 Then
                 wskClient2.GetData(b)
                 s = mClientRcvBuf(2) & System.Text.Encoding.Default.GetString(b)
-                Dim sparr() As String = Split(s, ChrW(13))
+                Dim sparr() As String = Split(s, ControlChars.Cr)
                 mClientRcvBuf(2) = sparr(sparr.Length - 1)
                 sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
@@ -253,7 +253,7 @@ Partial Public Class fMSvr2
             If e.bytesTotal > 0 Then
                 wskClient3.GetData(b)
                 s = mClientRcvBuf(3) & System.Text.Encoding.Default.GetString(b)
-                Dim sparr() As String = Split(s, ChrW(13))
+                Dim sparr() As String = Split(s, ControlChars.Cr)
                 mClientRcvBuf(3) = sparr(sparr.Length - 1)
                 sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
@@ -298,7 +298,7 @@ Partial Public Class fMSvr2
             If e.bytesTotal > 0 Then
                 wskClient4.GetData(b)
                 s = mClientRcvBuf(4) & System.Text.Encoding.Default.GetString(b)
-                Dim sparr() As String = Split(s, ChrW(13))
+                Dim sparr() As String = Split(s, ControlChars.Cr)
                 mClientRcvBuf(4) = sparr(sparr.Length - 1)
                 sparr(sparr.Length - 1) = ""
                 For Each cmd As String In sparr
@@ -475,7 +475,7 @@ Partial Public Class fMSvr2
         Try
             ' Every outgoing message ends with a CR, matching the CR split used on receive. An
             ' empty Message throws here and the Catch logs it, so nothing is sent.
-            If Message(Message.Length - 1) <> ChrW(13) Then Message &= ChrW(13)
+            If Message(Message.Length - 1) <> ControlChars.Cr Then Message &= ControlChars.Cr
             Select Case WhichClient
                 Case 0
                     If wskClient1.CtlState = MSWinsockLib.StateConstants.sckConnected Then wskClient1.SendData(Message)

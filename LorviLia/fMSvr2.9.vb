@@ -69,7 +69,7 @@ Partial Public Class fMSvr2
                 ' "$01ABC", which is queued as "7,$01ABC" and shown as unit "01".
                 ' A start marker begins a new frame.
                 If mSerialPortBuf.Chars(Y) = "$"c Then mTmp = ""
-                If (mSerialPortBuf.Chars(Y) = Chr(13)) And (mTmp.Length > 2) Then
+                If (mSerialPortBuf.Chars(Y) = ControlChars.Cr) And (mTmp.Length > 2) Then
                     mFDataReply(7) = True
                     ' NNN - XX - Unit Reply
                     QueueReceivedData("7" + "," + mTmp)
@@ -168,7 +168,7 @@ Partial Public Class fMSvr2
                 ' A CR ends a frame only when more than 2 characters are pending. Shorter
                 ' fragments keep it. A start marker begins a new frame.
                 If mSerialPortBuf.Chars(Y) = "$"c Then mTmp = ""
-                If (mSerialPortBuf.Chars(Y) = Chr(13)) And (mTmp.Length > 2) Then
+                If (mSerialPortBuf.Chars(Y) = ControlChars.Cr) And (mTmp.Length > 2) Then
                     mFDataReply(8) = True
                     ' NNN - XX - Unit Reply
                     QueueReceivedData("8" + "," + mTmp)
