@@ -18,7 +18,7 @@ Partial Module MProcesses
         Dim Facility As String, Expiry As String, StrDay1 As String, StrEnable As String, StrLift As String
         Dim FmtCardNo As String, FmtFacility As String, FmtExpiry As String, FmtOption As String
         Dim TimeZoneUse As String, StrFloorZone As String, TimeZoneNo As String
-        Dim TimeZoneDay As String, Floor As String, OldCardNo As String, NewCardNo As String
+        Dim TimeZoneDay As String, Floor As String, NewNumTran As String, NewBegTran As String
         Dim StrUnlock As String, StrFloor As String
         Dim MGetLAC500Cmd As New LAC500Lib
 
@@ -104,9 +104,9 @@ Partial Module MProcesses
                 Case "APD"
                     ReturnData = MGetLAC500Cmd.DownloadPointer()
                 Case "APE"
-                    OldCardNo = Mid(Data, 1, 4)
-                    NewCardNo = Mid(Data, 5, 4)
-                    ReturnData = MGetLAC500Cmd.EditPointer(OldCardNo, NewCardNo)
+                    NewNumTran = Mid(Data, 1, 4)
+                    NewBegTran = Mid(Data, 5, 4)
+                    ReturnData = MGetLAC500Cmd.EditPointer(NewNumTran, NewBegTran)
                 Case "ATA"
                     ReturnData = MGetLAC500Cmd.DownloadAllTransacton()
                 Case "ATX"
