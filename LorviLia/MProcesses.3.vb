@@ -13,7 +13,7 @@ Partial Module MProcesses
         Dim Blocked As Boolean
         Dim DeviceCmd As String
         Dim DeviceNo As Integer
-        Dim DevCardNo As Integer
+        Dim UnitNo As Integer
         SendCmdCount = 0
         CmdToDB = ""
         ErrFree = True
@@ -245,20 +245,20 @@ Partial Module MProcesses
                                     ' "|". The checks run in order, so a command that matches SCS
                                     ' is never also handled as a card command.
                                     If InStr(CmdToDB, "SCS") > 0 Then
-                                        DevCardNo = Mid(DeviceCmd, 2, 2)
+                                        UnitNo = Mid(DeviceCmd, 2, 2)
                                         ' Marks the unit as cold started, which stops the
                                         ' move-pointer branch from moving tLoc off it. It also
                                         ' clears PrevDoorStatus on the DeviceController at unit
                                         ' number plus 64.
-                                        DevColdStart(5, DevCardNo) = True
+                                        DevColdStart(5, UnitNo) = True
                                         'new cold start, set reset previous door status so new door accecpt will insert
                                         'gate transaction
-                                        DeviceController(DevCardNo + 64).PrevDoorStatus = ""
+                                        DeviceController(UnitNo + 64).PrevDoorStatus = ""
                                     ElseIf InStr(CmdToDB, "CCA") > 0 Or InStr(CmdToDB, "CCD") > 0 Or InStr(CmdToDB, "CAE") > 0 Then
-                                        DevCardNo = Mid(DeviceCmd, 2, 2)
+                                        UnitNo = Mid(DeviceCmd, 2, 2)
                                         ' Keeps the six characters from position 7 of the device
                                         ' command as the unit's current card number.
-                                        DevCurrentCardNo(5, DevCardNo) = Mid(DeviceCmd, 7, 6)
+                                        DevCurrentCardNo(5, UnitNo) = Mid(DeviceCmd, 7, 6)
                                     ElseIf InStr(CmdToDB, "ATX") > 0 Then
                                         MLog.WriteLog(2, "<MProcesses : ProcessCommand5> : Clear Transaction Command was sent to unit " & Mid(DeviceCmd, 2, 2))
                                     End If
@@ -318,7 +318,7 @@ Partial Module MProcesses
         Dim Blocked As Boolean
         Dim DeviceCmd As String
         Dim DeviceNo As Integer
-        Dim DevCardNo As Integer
+        Dim UnitNo As Integer
         SendCmdCount = 0
         CmdToDB = ""
         ErrFree = True
@@ -503,14 +503,14 @@ Partial Module MProcesses
                                     DeviceCmd &= "|" & Data(1)
                                     CurrentSendingDevice(6) = CInt(Mid(DeviceCmd, 2, 2))
                                     If InStr(CmdToDB, "SCS") > 0 Then
-                                        DevCardNo = Mid(DeviceCmd, 2, 2)
-                                        DevColdStart(6, DevCardNo) = True
+                                        UnitNo = Mid(DeviceCmd, 2, 2)
+                                        DevColdStart(6, UnitNo) = True
                                         'new cold start, set reset previous door status so new door accecpt will insert
                                         'gate transaction
-                                        DeviceController(DevCardNo + 80).PrevDoorStatus = ""
+                                        DeviceController(UnitNo + 80).PrevDoorStatus = ""
                                     ElseIf InStr(CmdToDB, "CCA") > 0 Or InStr(CmdToDB, "CCD") > 0 Or InStr(CmdToDB, "CAE") > 0 Then
-                                        DevCardNo = Mid(DeviceCmd, 2, 2)
-                                        DevCurrentCardNo(6, DevCardNo) = Mid(DeviceCmd, 7, 6)
+                                        UnitNo = Mid(DeviceCmd, 2, 2)
+                                        DevCurrentCardNo(6, UnitNo) = Mid(DeviceCmd, 7, 6)
                                     ElseIf InStr(CmdToDB, "ATX") > 0 Then
                                         MLog.WriteLog(2, "<MProcesses : ProcessCommand6> : Clear Transaction Command was sent to unit " & Mid(DeviceCmd, 2, 2))
                                     End If
