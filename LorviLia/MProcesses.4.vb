@@ -15,7 +15,7 @@ Partial Module MProcesses
         Dim UnitNoStr As String
         Dim PollingSent As Boolean
         Dim I As Integer
-        Dim TmpCardNo As Integer
+        Dim CmdUnitNo As Integer
 
         SendCmdCount = 0
         SendCmdStr = ""
@@ -235,12 +235,12 @@ Partial Module MProcesses
                                     ' "SCS" marks the unit as cold-started and blanks its previous
                                     ' door status. The cold-start flag holds polling on this unit.
                                     If InStr(SendCmdStr, "SCS") > 0 Then
-                                        TmpCardNo = CInt(Mid(UnitNoStr, 2, 2))
-                                        DevColdStart(7, TmpCardNo) = True
-                                        DeviceController(TmpCardNo + 96).PrevDoorStatus = ""
+                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
+                                        DevColdStart(7, CmdUnitNo) = True
+                                        DeviceController(CmdUnitNo + 96).PrevDoorStatus = ""
                                     ElseIf InStr(SendCmdStr, "CCA") > 0 Or InStr(SendCmdStr, "CCD") > 0 Or InStr(SendCmdStr, "CAE") > 0 Then
-                                        TmpCardNo = CInt(Mid(UnitNoStr, 2, 2))
-                                        DevCurrentCardNo(7, TmpCardNo) = Mid(UnitNoStr, 7, 6)
+                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
+                                        DevCurrentCardNo(7, CmdUnitNo) = Mid(UnitNoStr, 7, 6)
                                     ElseIf InStr(SendCmdStr, "ATX") > 0 Then
                                         MLog.WriteLog(2, "<MProcesses : ProcessCommand7> : Clear Transaction Command was sent to unit " & Mid(UnitNoStr, 2, 2))
                                     End If
@@ -302,7 +302,7 @@ Partial Module MProcesses
         Dim UnitNoStr As String
         Dim PollingSent As Boolean
         Dim I As Integer
-        Dim TmpCardNo As Integer
+        Dim CmdUnitNo As Integer
 
         SendCmdCount = 0
         SendCmdStr = ""
@@ -475,12 +475,12 @@ Partial Module MProcesses
                                     UnitNoStr = UnitNoStr & "|" & TmpReplyMsg(1)
                                     CurrentSendingDevice(8) = CInt(Mid(UnitNoStr, 2, 2))
                                     If InStr(SendCmdStr, "SCS") > 0 Then
-                                        TmpCardNo = CInt(Mid(UnitNoStr, 2, 2))
-                                        DevColdStart(8, TmpCardNo) = True
-                                        DeviceController(TmpCardNo + 112).PrevDoorStatus = ""
+                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
+                                        DevColdStart(8, CmdUnitNo) = True
+                                        DeviceController(CmdUnitNo + 112).PrevDoorStatus = ""
                                     ElseIf InStr(SendCmdStr, "CCA") > 0 Or InStr(SendCmdStr, "CCD") > 0 Or InStr(SendCmdStr, "CAE") > 0 Then
-                                        TmpCardNo = CInt(Mid(UnitNoStr, 2, 2))
-                                        DevCurrentCardNo(8, TmpCardNo) = Mid(UnitNoStr, 7, 6)
+                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
+                                        DevCurrentCardNo(8, CmdUnitNo) = Mid(UnitNoStr, 7, 6)
                                     ElseIf InStr(SendCmdStr, "ATX") > 0 Then
                                         MLog.WriteLog(2, "<MProcesses : ProcessCommand8> : Clear Transaction Command was sent to unit " & Mid(UnitNoStr, 2, 2))
                                     End If
