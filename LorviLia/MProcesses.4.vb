@@ -12,7 +12,7 @@ Partial Module MProcesses
         Dim SendCmdCount As Integer
         Dim GetNewPacket As Boolean
         Dim SendingPolling As Boolean
-        Dim UnitNoStr As String
+        Dim DevStr As String
         Dim PollingSent As Boolean
         Dim I As Integer
         Dim CmdUnitNo As Integer
@@ -21,7 +21,7 @@ Partial Module MProcesses
         SendCmdStr = ""
         GetNewPacket = True
         SendingPolling = False
-        UnitNoStr = ""
+        DevStr = ""
         PollingSent = False
         I = 0
 
@@ -159,13 +159,13 @@ Partial Module MProcesses
                                 ' Bus 7 addresses are the unit number plus 96. For example, unit 5
                                 ' becomes 101, which is converted, padded to two characters and
                                 ' followed by "ATP".
-                                UnitNoStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(BusUnitNo(7).Item(I) + 96).PadLeft(2, "0"c) & PollTransactCmd)
-                                If UnitNoStr <> "" Then
-                                    currentsendingdevice(7) = CInt(Mid(UnitNoStr, 2, 2))
+                                DevStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(BusUnitNo(7).Item(I) + 96).PadLeft(2, "0"c) & PollTransactCmd)
+                                If DevStr <> "" Then
+                                    currentsendingdevice(7) = CInt(Mid(DevStr, 2, 2))
                                     SendingCommand(7) = True
                                     ReplyFromDevice(7) = False
                                     PollingSent = True
-                                    If Not InsertIntoBusBuffer(7, UnitNoStr) Then
+                                    If Not InsertIntoBusBuffer(7, DevStr) Then
                                         SendingCommand(7) = False
                                         ReplyFromDevice(7) = False
                                         PollingSent = False
@@ -194,11 +194,11 @@ Partial Module MProcesses
                         ' GetDeviceCommand returns "" or the insert fails, the move is tried again
                         ' after the next reply from this unit.
                         If MovePntCmd(7, UnitNo) = True Then
-                            UnitNoStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(UnitNo + 96).PadLeft(2, "0"c) & MovePointerCmd)
-                            If UnitNoStr <> "" Then
+                            DevStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(UnitNo + 96).PadLeft(2, "0"c) & MovePointerCmd)
+                            If DevStr <> "" Then
                                 PollingSent = True
                                 MovePntCmd(7, UnitNo) = False
-                                If Not InsertIntoBusBuffer(7, UnitNoStr) Then
+                                If Not InsertIntoBusBuffer(7, DevStr) Then
                                     MovePntCmd(7, UnitNo) = True
                                 End If
                             End If
@@ -220,29 +220,29 @@ Partial Module MProcesses
                 Else
                     If SendCmdStr <> "" Then
                         TmpReplyMsg = Split(SendCmdStr, "|")
-                        UnitNoStr = GetDeviceCommand(7, TmpReplyMsg(0))
-                        If UnitNoStr <> "" Then
+                        DevStr = GetDeviceCommand(7, TmpReplyMsg(0))
+                        If DevStr <> "" Then
                             ' A frame whose characters 2 to 6 read "001GA" is sent even if the
                             ' unit is not in use. Other commands for units not in use are dropped
                             ' here and are not requeued.
-                            If CheckDeviceInUsed(7, CInt(Mid(UnitNoStr, 2, 2))) Or Mid(UnitNoStr, 2, 5) = "001GA" Then
-                                If UnitNoStr <> "" Then
+                            If CheckDeviceInUsed(7, CInt(Mid(DevStr, 2, 2))) Or Mid(DevStr, 2, 5) = "001GA" Then
+                                If DevStr <> "" Then
                                     ' A queued entry must hold a "|". Without it, TmpReplyMsg(1)
                                     ' throws, the Catch below runs, and the dequeued command is
                                     ' lost.
-                                    UnitNoStr = UnitNoStr & "|" & TmpReplyMsg(1)
-                                    CurrentSendingDevice(7) = CInt(Mid(UnitNoStr, 2, 2))
+                                    DevStr = DevStr & "|" & TmpReplyMsg(1)
+                                    CurrentSendingDevice(7) = CInt(Mid(DevStr, 2, 2))
                                     ' "SCS" marks the unit as cold-started and blanks its previous
                                     ' door status. The cold-start flag holds polling on this unit.
                                     If InStr(SendCmdStr, "SCS") > 0 Then
-                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
+                                        CmdUnitNo = CInt(Mid(DevStr, 2, 2))
                                         DevColdStart(7, CmdUnitNo) = True
                                         DeviceController(CmdUnitNo + 96).PrevDoorStatus = ""
                                     ElseIf InStr(SendCmdStr, "CCA") > 0 Or InStr(SendCmdStr, "CCD") > 0 Or InStr(SendCmdStr, "CAE") > 0 Then
-                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
-                                        DevCurrentCardNo(7, CmdUnitNo) = Mid(UnitNoStr, 7, 6)
+                                        CmdUnitNo = CInt(Mid(DevStr, 2, 2))
+                                        DevCurrentCardNo(7, CmdUnitNo) = Mid(DevStr, 7, 6)
                                     ElseIf InStr(SendCmdStr, "ATX") > 0 Then
-                                        MLog.WriteLog(2, "<MProcesses : ProcessCommand7> : Clear Transaction Command was sent to unit " & Mid(UnitNoStr, 2, 2))
+                                        MLog.WriteLog(2, "<MProcesses : ProcessCommand7> : Clear Transaction Command was sent to unit " & Mid(DevStr, 2, 2))
                                     End If
                                     ' Every command except one containing "CAG" turns on the reply
                                     ' wait, so polling pauses until the unit answers. A "CAG"
@@ -255,7 +255,7 @@ Partial Module MProcesses
                                         PollingSent = True
                                         GetNewPacket = True
                                     End If
-                                    If Not InsertIntoBusBuffer(7, UnitNoStr) And InStr(SendCmdStr, "CAG") <= 0 Then
+                                    If Not InsertIntoBusBuffer(7, DevStr) And InStr(SendCmdStr, "CAG") <= 0 Then
                                         SendingCommand(7) = False
                                         ReplyFromDevice(7) = False
                                         PollingSent = False
@@ -278,7 +278,7 @@ Partial Module MProcesses
             Catch ex As Exception
                 ' Any error resets the handshake and restarts polling from the first unit in
                 ' BusUnitNo(7). A command already dequeued in this pass is not put back.
-                MLog.WriteLog(2, "<MProcesses : ProcessCommand7> Error : " & ex.Message & " Command : " & UnitNoStr & "|" & SendCmdStr)
+                MLog.WriteLog(2, "<MProcesses : ProcessCommand7> Error : " & ex.Message & " Command : " & DevStr & "|" & SendCmdStr)
                 SendingCommand(7) = False
                 ReplyFromDevice(7) = False
                 PollingSent = False
@@ -299,7 +299,7 @@ Partial Module MProcesses
         Dim SendCmdCount As Integer
         Dim GetNewPacket As Boolean
         Dim SendingPolling As Boolean
-        Dim UnitNoStr As String
+        Dim DevStr As String
         Dim PollingSent As Boolean
         Dim I As Integer
         Dim CmdUnitNo As Integer
@@ -308,7 +308,7 @@ Partial Module MProcesses
         SendCmdStr = ""
         GetNewPacket = True
         SendingPolling = False
-        UnitNoStr = ""
+        DevStr = ""
         PollingSent = False
         I = 0
 
@@ -414,13 +414,13 @@ Partial Module MProcesses
                             If CheckDeviceInUsed(8, CInt(BusUnitNo(8).Item(I))) Then
                                 ' Bus 8 addresses are the unit number plus 112. For example, unit
                                 ' 5 becomes 117 before conversion.
-                                UnitNoStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(BusUnitNo(8).Item(I) + 112).PadLeft(2, "0"c) & PollTransactCmd)
-                                If UnitNoStr <> "" Then
-                                    currentsendingdevice(8) = CInt(Mid(UnitNoStr, 2, 2))
+                                DevStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(BusUnitNo(8).Item(I) + 112).PadLeft(2, "0"c) & PollTransactCmd)
+                                If DevStr <> "" Then
+                                    currentsendingdevice(8) = CInt(Mid(DevStr, 2, 2))
                                     SendingCommand(8) = True
                                     ReplyFromDevice(8) = False
                                     PollingSent = True
-                                    If Not InsertIntoBusBuffer(8, UnitNoStr) Then
+                                    If Not InsertIntoBusBuffer(8, DevStr) Then
                                         SendingCommand(8) = False
                                         ReplyFromDevice(8) = False
                                         PollingSent = False
@@ -445,11 +445,11 @@ Partial Module MProcesses
                     ElseIf SendingCommand(8) = True And ReplyFromDevice(8) = True Then
                         UnitNo = CInt(CurrMPUnitNo(8))
                         If MovePntCmd(8, UnitNo) = True Then
-                            UnitNoStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(UnitNo + 112).PadLeft(2, "0"c) & MovePointerCmd)
-                            If UnitNoStr <> "" Then
+                            DevStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(UnitNo + 112).PadLeft(2, "0"c) & MovePointerCmd)
+                            If DevStr <> "" Then
                                 PollingSent = True
                                 MovePntCmd(8, UnitNo) = False
-                                If Not InsertIntoBusBuffer(8, UnitNoStr) Then
+                                If Not InsertIntoBusBuffer(8, DevStr) Then
                                     MovePntCmd(8, UnitNo) = True
                                 End If
                             End If
@@ -468,21 +468,21 @@ Partial Module MProcesses
                 Else
                     If SendCmdStr <> "" Then
                         TmpReplyMsg = Split(SendCmdStr, "|")
-                        UnitNoStr = GetDeviceCommand(8, TmpReplyMsg(0))
-                        If UnitNoStr <> "" Then
-                            If CheckDeviceInUsed(8, CInt(Mid(UnitNoStr, 2, 2))) Or Mid(UnitNoStr, 2, 5) = "001GA" Then
-                                If UnitNoStr <> "" Then
-                                    UnitNoStr = UnitNoStr & "|" & TmpReplyMsg(1)
-                                    CurrentSendingDevice(8) = CInt(Mid(UnitNoStr, 2, 2))
+                        DevStr = GetDeviceCommand(8, TmpReplyMsg(0))
+                        If DevStr <> "" Then
+                            If CheckDeviceInUsed(8, CInt(Mid(DevStr, 2, 2))) Or Mid(DevStr, 2, 5) = "001GA" Then
+                                If DevStr <> "" Then
+                                    DevStr = DevStr & "|" & TmpReplyMsg(1)
+                                    CurrentSendingDevice(8) = CInt(Mid(DevStr, 2, 2))
                                     If InStr(SendCmdStr, "SCS") > 0 Then
-                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
+                                        CmdUnitNo = CInt(Mid(DevStr, 2, 2))
                                         DevColdStart(8, CmdUnitNo) = True
                                         DeviceController(CmdUnitNo + 112).PrevDoorStatus = ""
                                     ElseIf InStr(SendCmdStr, "CCA") > 0 Or InStr(SendCmdStr, "CCD") > 0 Or InStr(SendCmdStr, "CAE") > 0 Then
-                                        CmdUnitNo = CInt(Mid(UnitNoStr, 2, 2))
-                                        DevCurrentCardNo(8, CmdUnitNo) = Mid(UnitNoStr, 7, 6)
+                                        CmdUnitNo = CInt(Mid(DevStr, 2, 2))
+                                        DevCurrentCardNo(8, CmdUnitNo) = Mid(DevStr, 7, 6)
                                     ElseIf InStr(SendCmdStr, "ATX") > 0 Then
-                                        MLog.WriteLog(2, "<MProcesses : ProcessCommand8> : Clear Transaction Command was sent to unit " & Mid(UnitNoStr, 2, 2))
+                                        MLog.WriteLog(2, "<MProcesses : ProcessCommand8> : Clear Transaction Command was sent to unit " & Mid(DevStr, 2, 2))
                                     End If
                                     If InStr(SendCmdStr, "CAG") <= 0 Then
                                         SendingCommand(8) = True
@@ -490,7 +490,7 @@ Partial Module MProcesses
                                         PollingSent = True
                                         GetNewPacket = True
                                     End If
-                                    If Not InsertIntoBusBuffer(8, UnitNoStr) And InStr(SendCmdStr, "CAG") <= 0 Then
+                                    If Not InsertIntoBusBuffer(8, DevStr) And InStr(SendCmdStr, "CAG") <= 0 Then
                                         SendingCommand(8) = False
                                         ReplyFromDevice(8) = False
                                         PollingSent = False
@@ -507,7 +507,7 @@ Partial Module MProcesses
 
                 System.Threading.Thread.Sleep(40)
             Catch ex As Exception
-                MLog.WriteLog(2, "<MProcesses : ProcessCommand8> Error : " & ex.Message & " Command : " & UnitNoStr & "|" & SendCmdStr)
+                MLog.WriteLog(2, "<MProcesses : ProcessCommand8> Error : " & ex.Message & " Command : " & DevStr & "|" & SendCmdStr)
                 SendingCommand(8) = False
                 ReplyFromDevice(8) = False
                 PollingSent = False
