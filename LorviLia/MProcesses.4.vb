@@ -8,7 +8,7 @@ Partial Module MProcesses
     Sub ProcessCommand7()
         Dim SendCmdStr As String
         Dim UnitNo As Integer
-        Dim TmpReplyMsg() As String
+        Dim CmdInBuffer() As String
         Dim SendCmdCount As Integer
         Dim GetNewPacket As Boolean
         Dim SendingPolling As Boolean
@@ -219,18 +219,18 @@ Partial Module MProcesses
                     End If
                 Else
                     If SendCmdStr <> "" Then
-                        TmpReplyMsg = Split(SendCmdStr, "|")
-                        DevStr = GetDeviceCommand(7, TmpReplyMsg(0))
+                        CmdInBuffer = Split(SendCmdStr, "|")
+                        DevStr = GetDeviceCommand(7, CmdInBuffer(0))
                         If DevStr <> "" Then
                             ' A frame whose characters 2 to 6 read "001GA" is sent even if the
                             ' unit is not in use. Other commands for units not in use are dropped
                             ' here and are not requeued.
                             If CheckDeviceInUsed(7, CInt(Mid(DevStr, 2, 2))) Or Mid(DevStr, 2, 5) = "001GA" Then
                                 If DevStr <> "" Then
-                                    ' A queued entry must hold a "|". Without it, TmpReplyMsg(1)
+                                    ' A queued entry must hold a "|". Without it, CmdInBuffer(1)
                                     ' throws, the Catch below runs, and the dequeued command is
                                     ' lost.
-                                    DevStr = DevStr & "|" & TmpReplyMsg(1)
+                                    DevStr = DevStr & "|" & CmdInBuffer(1)
                                     CurrentSendingDevice(7) = CInt(Mid(DevStr, 2, 2))
                                     ' "SCS" marks the unit as cold-started and blanks its previous
                                     ' door status. The cold-start flag holds polling on this unit.
@@ -295,7 +295,7 @@ Partial Module MProcesses
     Sub ProcessCommand8()
         Dim SendCmdStr As String
         Dim UnitNo As Integer
-        Dim TmpReplyMsg() As String
+        Dim CmdInBuffer() As String
         Dim SendCmdCount As Integer
         Dim GetNewPacket As Boolean
         Dim SendingPolling As Boolean
@@ -467,12 +467,12 @@ Partial Module MProcesses
                     End If
                 Else
                     If SendCmdStr <> "" Then
-                        TmpReplyMsg = Split(SendCmdStr, "|")
-                        DevStr = GetDeviceCommand(8, TmpReplyMsg(0))
+                        CmdInBuffer = Split(SendCmdStr, "|")
+                        DevStr = GetDeviceCommand(8, CmdInBuffer(0))
                         If DevStr <> "" Then
                             If CheckDeviceInUsed(8, CInt(Mid(DevStr, 2, 2))) Or Mid(DevStr, 2, 5) = "001GA" Then
                                 If DevStr <> "" Then
-                                    DevStr = DevStr & "|" & TmpReplyMsg(1)
+                                    DevStr = DevStr & "|" & CmdInBuffer(1)
                                     CurrentSendingDevice(8) = CInt(Mid(DevStr, 2, 2))
                                     If InStr(SendCmdStr, "SCS") > 0 Then
                                         CmdUnitNo = CInt(Mid(DevStr, 2, 2))
