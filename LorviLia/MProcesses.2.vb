@@ -115,7 +115,7 @@ Partial Module MProcesses
                                 ' Bus 3 unit numbers get 32 added before ConvertUnitNoDecToHex and
                                 ' are padded to two characters, so unit 5 becomes 37 before
                                 ' conversion.
-                                SendCmd = GetDeviceCommand(3, ConvertUnitNoDecToHex(BusUnitNo(3).Item(CurrBusUnit) + 32).PadLeft(2, "0"c) & PollTransactCmd)
+                                SendCmd = GetDeviceCommand(3, ConvertUnitNoDecToHex(BusUnitNo(3).Item(CurrBusUnit) + BUS3_UNITNO).PadLeft(2, "0"c) & PollTransactCmd)
                                 If SendCmd <> "" Then
                                     CurrentSendingDevice(3) = CInt(Mid(SendCmd, 2, 2))
                                     SendingCommand(3) = True
@@ -153,7 +153,7 @@ Partial Module MProcesses
                         ' text, not from CurrBusUnit.
                         DeviceNo = CInt(CurrMPUnitNo(3))
                         If MovePntCmd(3, DeviceNo) Then
-                            SendCmd = GetDeviceCommand(3, ConvertUnitNoDecToHex(DeviceNo + 32).PadLeft(2, "0"c) & MovePointerCmd)
+                            SendCmd = GetDeviceCommand(3, ConvertUnitNoDecToHex(DeviceNo + BUS3_UNITNO).PadLeft(2, "0"c) & MovePointerCmd)
                             If SendCmd <> "" Then
                                 PollCmd = True
                                 ' Clearing the flag sends the pointer move once. SendingCommand is
@@ -196,7 +196,7 @@ Partial Module MProcesses
                                         ' This holds polling on the unit after each reply; see the
                                         ' cold start check in the reply branch.
                                         DevColdStart(3, DeviceNo) = True
-                                        DeviceController(DeviceNo + 32).PrevDoorStatus = ""
+                                        DeviceController(DeviceNo + BUS3_UNITNO).PrevDoorStatus = ""
                                     ElseIf InStr(Cmd, "CCA") > 0 Or InStr(Cmd, "CCD") > 0 Or InStr(Cmd, "CAE") > 0 Then
                                         DeviceNo = CInt(Mid(SendCmd, 2, 2))
                                         ' Characters 7 to 12 of the sent command are kept as the
@@ -348,7 +348,7 @@ Partial Module MProcesses
                             If CheckDeviceInUsed(4, BusUnitNo(4).Item(CurrBusUnit)) Then
                                 ' Bus 4 unit numbers get 48 added, so unit 5 becomes 53 before
                                 ' conversion.
-                                SendCmd = GetDeviceCommand(4, ConvertUnitNoDecToHex(BusUnitNo(4).Item(CurrBusUnit) + 48).PadLeft(2, "0"c) & PollTransactCmd)
+                                SendCmd = GetDeviceCommand(4, ConvertUnitNoDecToHex(BusUnitNo(4).Item(CurrBusUnit) + BUS4_UNITNO).PadLeft(2, "0"c) & PollTransactCmd)
                                 If SendCmd <> "" Then
                                     CurrentSendingDevice(4) = CInt(Mid(SendCmd, 2, 2))
                                     SendingCommand(4) = True
@@ -381,7 +381,7 @@ Partial Module MProcesses
                     ElseIf SendingCommand(4) And ReplyFromDevice(4) Then
                         DeviceNo = CInt(CurrMPUnitNo(4))
                         If MovePntCmd(4, DeviceNo) Then
-                            SendCmd = GetDeviceCommand(4, ConvertUnitNoDecToHex(DeviceNo + 48).PadLeft(2, "0"c) & MovePointerCmd)
+                            SendCmd = GetDeviceCommand(4, ConvertUnitNoDecToHex(DeviceNo + BUS4_UNITNO).PadLeft(2, "0"c) & MovePointerCmd)
                             If SendCmd <> "" Then
                                 PollCmd = True
                                 MovePntCmd(4, DeviceNo) = False
@@ -417,7 +417,7 @@ Partial Module MProcesses
                                         DeviceNo = CInt(Mid(SendCmd, 2, 2))
                                         DevColdStart(4, DeviceNo) = True
                                         ' On bus 4 the controller index is DeviceNo + 48.
-                                        DeviceController(DeviceNo + 48).PrevDoorStatus = ""
+                                        DeviceController(DeviceNo + BUS4_UNITNO).PrevDoorStatus = ""
                                     ElseIf InStr(Cmd, "CCA") > 0 Or InStr(Cmd, "CCD") > 0 Or InStr(Cmd, "CAE") > 0 Then
                                         DeviceNo = CInt(Mid(SendCmd, 2, 2))
                                         DevCurrentCardNo(4, DeviceNo) = Mid(SendCmd, 7, 6)

@@ -153,7 +153,7 @@ Partial Module MProcesses
                                 ' gives 65. Bus 6 uses 80, so the same unit number yields
                                 ' different addresses on the two buses. DeviceController is
                                 ' indexed with the same offset.
-                                DeviceCmd = GetDeviceCommand(5, ConvertUnitNoDecToHex(BusUnitNo(5)(tLoc) + 64).PadLeft(2, "0") & PollTransactCmd)
+                                DeviceCmd = GetDeviceCommand(5, ConvertUnitNoDecToHex(BusUnitNo(5)(tLoc) + BUS5_UNITNO).PadLeft(2, "0") & PollTransactCmd)
                                 If DeviceCmd <> "" Then
                                     CurrentSendingDevice(5) = Mid(DeviceCmd, 2, 2)
                                     SendingCommand(5) = True
@@ -193,7 +193,7 @@ Partial Module MProcesses
                             ' both True. CurrMPUnitNo holds text that becomes the unit number on
                             ' assignment. The address uses the same +64 offset as the poll, so
                             ' unit 2 becomes 66 before ConvertUnitNoDecToHex.
-                            DeviceCmd = GetDeviceCommand(5, ConvertUnitNoDecToHex(DeviceNo + 64).PadLeft(2, "0") & MovePointerCmd)
+                            DeviceCmd = GetDeviceCommand(5, ConvertUnitNoDecToHex(DeviceNo + BUS5_UNITNO).PadLeft(2, "0") & MovePointerCmd)
                             If DeviceCmd <> "" Then
                                 'command found
                                 Blocked = True
@@ -253,7 +253,7 @@ Partial Module MProcesses
                                         DevColdStart(5, UnitNo) = True
                                         'new cold start, set reset previous door status so new door accecpt will insert
                                         'gate transaction
-                                        DeviceController(UnitNo + 64).PrevDoorStatus = ""
+                                        DeviceController(UnitNo + BUS5_UNITNO).PrevDoorStatus = ""
                                     ElseIf InStr(CmdToDB, "CCA") > 0 Or InStr(CmdToDB, "CCD") > 0 Or InStr(CmdToDB, "CAE") > 0 Then
                                         UnitNo = Mid(DeviceCmd, 2, 2)
                                         ' Keeps the six characters from position 7 of the device
@@ -434,7 +434,7 @@ Partial Module MProcesses
                                 ' A bus 6 address is the unit number plus 80, so unit 3 gives 83
                                 ' before ConvertUnitNoDecToHex. This offset must match the
                                 ' DeviceController index used after SCS.
-                                DeviceCmd = GetDeviceCommand(6, ConvertUnitNoDecToHex(BusUnitNo(6)(tLoc) + 80).PadLeft(2, "0") & PollTransactCmd)
+                                DeviceCmd = GetDeviceCommand(6, ConvertUnitNoDecToHex(BusUnitNo(6)(tLoc) + BUS6_UNITNO).PadLeft(2, "0") & PollTransactCmd)
                                 If DeviceCmd <> "" Then
                                     CurrentSendingDevice(6) = Mid(DeviceCmd, 2, 2)
                                     SendingCommand(6) = True
@@ -468,7 +468,7 @@ Partial Module MProcesses
                         'need to check if space previous cmd is move pointer
                         If MovePntCmd(6, DeviceNo) Then
                             ' Uses the same +80 offset as the poll.
-                            DeviceCmd = GetDeviceCommand(6, ConvertUnitNoDecToHex(DeviceNo + 80).PadLeft(2, "0") & MovePointerCmd)
+                            DeviceCmd = GetDeviceCommand(6, ConvertUnitNoDecToHex(DeviceNo + BUS6_UNITNO).PadLeft(2, "0") & MovePointerCmd)
                             If DeviceCmd <> "" Then
                                 'command found
                                 Blocked = True
@@ -507,7 +507,7 @@ Partial Module MProcesses
                                         DevColdStart(6, UnitNo) = True
                                         'new cold start, set reset previous door status so new door accecpt will insert
                                         'gate transaction
-                                        DeviceController(UnitNo + 80).PrevDoorStatus = ""
+                                        DeviceController(UnitNo + BUS6_UNITNO).PrevDoorStatus = ""
                                     ElseIf InStr(CmdToDB, "CCA") > 0 Or InStr(CmdToDB, "CCD") > 0 Or InStr(CmdToDB, "CAE") > 0 Then
                                         UnitNo = Mid(DeviceCmd, 2, 2)
                                         DevCurrentCardNo(6, UnitNo) = Mid(DeviceCmd, 7, 6)

@@ -159,7 +159,7 @@ Partial Module MProcesses
                                 ' Bus 7 addresses are the unit number plus 96. For example, unit 5
                                 ' becomes 101, which is converted, padded to two characters and
                                 ' followed by "ATP".
-                                DevStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(BusUnitNo(7).Item(I) + 96).PadLeft(2, "0"c) & PollTransactCmd)
+                                DevStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(BusUnitNo(7).Item(I) + BUS7_UNITNO).PadLeft(2, "0"c) & PollTransactCmd)
                                 If DevStr <> "" Then
                                     currentsendingdevice(7) = CInt(Mid(DevStr, 2, 2))
                                     SendingCommand(7) = True
@@ -194,7 +194,7 @@ Partial Module MProcesses
                         ' GetDeviceCommand returns "" or the insert fails, the move is tried again
                         ' after the next reply from this unit.
                         If MovePntCmd(7, UnitNo) = True Then
-                            DevStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(UnitNo + 96).PadLeft(2, "0"c) & MovePointerCmd)
+                            DevStr = GetDeviceCommand(7, ConvertUnitNoDecToHex(UnitNo + BUS7_UNITNO).PadLeft(2, "0"c) & MovePointerCmd)
                             If DevStr <> "" Then
                                 PollingSent = True
                                 MovePntCmd(7, UnitNo) = False
@@ -237,7 +237,7 @@ Partial Module MProcesses
                                     If InStr(SendCmdStr, "SCS") > 0 Then
                                         CmdUnitNo = CInt(Mid(DevStr, 2, 2))
                                         DevColdStart(7, CmdUnitNo) = True
-                                        DeviceController(CmdUnitNo + 96).PrevDoorStatus = ""
+                                        DeviceController(CmdUnitNo + BUS7_UNITNO).PrevDoorStatus = ""
                                     ElseIf InStr(SendCmdStr, "CCA") > 0 Or InStr(SendCmdStr, "CCD") > 0 Or InStr(SendCmdStr, "CAE") > 0 Then
                                         CmdUnitNo = CInt(Mid(DevStr, 2, 2))
                                         DevCurrentCardNo(7, CmdUnitNo) = Mid(DevStr, 7, 6)
@@ -414,7 +414,7 @@ Partial Module MProcesses
                             If CheckDeviceInUsed(8, CInt(BusUnitNo(8).Item(I))) Then
                                 ' Bus 8 addresses are the unit number plus 112. For example, unit
                                 ' 5 becomes 117 before conversion.
-                                DevStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(BusUnitNo(8).Item(I) + 112).PadLeft(2, "0"c) & PollTransactCmd)
+                                DevStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(BusUnitNo(8).Item(I) + BUS8_UNITNO).PadLeft(2, "0"c) & PollTransactCmd)
                                 If DevStr <> "" Then
                                     currentsendingdevice(8) = CInt(Mid(DevStr, 2, 2))
                                     SendingCommand(8) = True
@@ -445,7 +445,7 @@ Partial Module MProcesses
                     ElseIf SendingCommand(8) = True And ReplyFromDevice(8) = True Then
                         UnitNo = CInt(CurrMPUnitNo(8))
                         If MovePntCmd(8, UnitNo) = True Then
-                            DevStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(UnitNo + 112).PadLeft(2, "0"c) & MovePointerCmd)
+                            DevStr = GetDeviceCommand(8, ConvertUnitNoDecToHex(UnitNo + BUS8_UNITNO).PadLeft(2, "0"c) & MovePointerCmd)
                             If DevStr <> "" Then
                                 PollingSent = True
                                 MovePntCmd(8, UnitNo) = False
@@ -477,7 +477,7 @@ Partial Module MProcesses
                                     If InStr(SendCmdStr, "SCS") > 0 Then
                                         CmdUnitNo = CInt(Mid(DevStr, 2, 2))
                                         DevColdStart(8, CmdUnitNo) = True
-                                        DeviceController(CmdUnitNo + 112).PrevDoorStatus = ""
+                                        DeviceController(CmdUnitNo + BUS8_UNITNO).PrevDoorStatus = ""
                                     ElseIf InStr(SendCmdStr, "CCA") > 0 Or InStr(SendCmdStr, "CCD") > 0 Or InStr(SendCmdStr, "CAE") > 0 Then
                                         CmdUnitNo = CInt(Mid(DevStr, 2, 2))
                                         DevCurrentCardNo(8, CmdUnitNo) = Mid(DevStr, 7, 6)

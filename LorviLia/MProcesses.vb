@@ -426,7 +426,7 @@ Partial Module MProcesses
                             If CheckDeviceInUsed(2, BusUnitNo(2).Item(CurrBusUnit)) Then
                                 ' Bus 2 addresses are unit number + 16. For example, list entry 5
                                 ' is sent as address 21 in hex, padded to two characters.
-                                DevStr = GetDeviceCommand(2, ConvertUnitNoDecToHex(BusUnitNo(2).Item(CurrBusUnit) + 16).PadLeft(2, "0") & PollTransactCmd)
+                                DevStr = GetDeviceCommand(2, ConvertUnitNoDecToHex(BusUnitNo(2).Item(CurrBusUnit) + BUS2_UNITNO).PadLeft(2, "0") & PollTransactCmd)
                                 If DevStr <> "" Then
                                     CurrentSendingDevice(2) = Mid(DevStr, 2, 2)
                                     SendingCommand(2) = True
@@ -458,7 +458,7 @@ Partial Module MProcesses
                         MPUnitNo = CurrMPUnitNo(2)
                         If MovePntCmd(2, MPUnitNo) Then
                             ' The same +16 offset is applied to the move-pointer address.
-                            DevStr = GetDeviceCommand(2, ConvertUnitNoDecToHex(MPUnitNo + 16).PadLeft(2, "0") & MovePointerCmd)
+                            DevStr = GetDeviceCommand(2, ConvertUnitNoDecToHex(MPUnitNo + BUS2_UNITNO).PadLeft(2, "0") & MovePointerCmd)
                             If DevStr <> "" Then
                                 PollSendCmd = True
                                 MovePntCmd(2, MPUnitNo) = False
@@ -497,7 +497,7 @@ Partial Module MProcesses
                                         ' DeviceController is indexed by UnitNo + 16 for this bus,
                                         ' while DevColdStart is indexed by UnitNo without the
                                         ' offset.
-                                        DeviceController(UnitNo + 16).PrevDoorStatus = ""
+                                        DeviceController(UnitNo + BUS2_UNITNO).PrevDoorStatus = ""
                                     ElseIf InStr(CmdBuff, "CCA") > 0 Or InStr(CmdBuff, "CCD") > 0 Or InStr(CmdBuff, "CAE") > 0 Then
                                         Dim UnitNo As Integer
                                         UnitNo = Mid(DevStr, 2, 2)
