@@ -125,7 +125,7 @@ Partial Public Class fMSvr2
         ' partial packet held before a port error is therefore continued by the next data
         ' received.
         Dim errmsg As String = "<fMSvr2 : sPortBus1_ErrorReceived> Error : "
-        Dim docsummary As String = ""
+        Dim ErrTrap As String = ""
 
         Try
 
@@ -133,19 +133,19 @@ Partial Public Class fMSvr2
             ' with some text.
             Select Case e.EventType
                 Case SerialError.Frame              ' Serial Port protocol prevented data from arriving at the hardware port.
-                    docsummary = errmsg & "Framing Error Detected"
+                    ErrTrap = errmsg & "Framing Error Detected"
                 Case SerialError.Overrun            ' A character was lost by the hardware receive port from serial driver
-                    docsummary = errmsg & "Buffer Overrun Detected"
+                    ErrTrap = errmsg & "Buffer Overrun Detected"
                 Case SerialError.RXOver             ' Buffer Overflow error detected
-                    docsummary = errmsg & "Input Buffer Overflow Detected"
+                    ErrTrap = errmsg & "Input Buffer Overflow Detected"
                 Case SerialError.RXParity           ' Parity Error error detected 
-                    docsummary = errmsg & "Parity Error Detected"
+                    ErrTrap = errmsg & "Parity Error Detected"
                 Case SerialError.TXFull             ' Buffer full error detected
-                    docsummary = errmsg & "Output Buffer Full Detected"
+                    ErrTrap = errmsg & "Output Buffer Full Detected"
                 Case Else
-                    docsummary = errmsg & "Unknown Error"
+                    ErrTrap = errmsg & "Unknown Error"
             End Select
-            MLog.WriteLog(2, docsummary)
+            MLog.WriteLog(2, ErrTrap)
             ' The status line names only the bus; the error type goes only to the log.
             DisplayMsgStatus(1, "Port Error...")
         Catch ex As Exception
@@ -235,25 +235,25 @@ Partial Public Class fMSvr2
         ' This is the same mapping as bus 1; only the bus number in the log prefix and status
         ' differs.
         Dim errmsg As String = "<fMSvr2 : sPortBus2_ErrorReceived> Error : "
-        Dim docsummary As String = ""
+        Dim ErrTrap As String = ""
 
         Try
 
             Select Case e.EventType
                 Case SerialError.Frame              ' Serial Port protocol prevented data from arriving at the hardware port.
-                    docsummary = errmsg & "Framing Error Detected"
+                    ErrTrap = errmsg & "Framing Error Detected"
                 Case SerialError.Overrun            ' A character was lost by the hardware receive port from serial driver
-                    docsummary = errmsg & "Buffer Overrun Detected"
+                    ErrTrap = errmsg & "Buffer Overrun Detected"
                 Case SerialError.RXOver             ' Buffer Overflow error detected
-                    docsummary = errmsg & "Input Buffer Overflow Detected"
+                    ErrTrap = errmsg & "Input Buffer Overflow Detected"
                 Case SerialError.RXParity           ' Parity Error error detected 
-                    docsummary = errmsg & "Parity Error Detected"
+                    ErrTrap = errmsg & "Parity Error Detected"
                 Case SerialError.TXFull             ' Buffer full error detected
-                    docsummary = errmsg & "Output Buffer Full Detected"
+                    ErrTrap = errmsg & "Output Buffer Full Detected"
                 Case Else
-                    docsummary = errmsg & "Unknown Error"
+                    ErrTrap = errmsg & "Unknown Error"
             End Select
-            MLog.WriteLog(2, docsummary)
+            MLog.WriteLog(2, ErrTrap)
             DisplayMsgStatus(2, "Port Error...")
         Catch ex As Exception
             MLog.WriteLog(2, errmsg & ex.Message)
@@ -342,25 +342,25 @@ Partial Public Class fMSvr2
         ' This is the same mapping as bus 1; only the bus number in the log prefix and status
         ' differs.
         Dim errmsg As String = "<fMSvr2 : sPortBus3_ErrorReceived> Error : "
-        Dim docsummary As String = ""
+        Dim ErrTrap As String = ""
 
         Try
 
             Select Case e.EventType
                 Case SerialError.Frame              ' Serial Port protocol prevented data from arriving at the hardware port.
-                    docsummary = errmsg & "Framing Error Detected"
+                    ErrTrap = errmsg & "Framing Error Detected"
                 Case SerialError.Overrun            ' A character was lost by the hardware receive port from serial driver
-                    docsummary = errmsg & "Buffer Overrun Detected"
+                    ErrTrap = errmsg & "Buffer Overrun Detected"
                 Case SerialError.RXOver             ' Buffer Overflow error detected
-                    docsummary = errmsg & "Input Buffer Overflow Detected"
+                    ErrTrap = errmsg & "Input Buffer Overflow Detected"
                 Case SerialError.RXParity           ' Parity Error error detected 
-                    docsummary = errmsg & "Parity Error Detected"
+                    ErrTrap = errmsg & "Parity Error Detected"
                 Case SerialError.TXFull             ' Buffer full error detected
-                    docsummary = errmsg & "Output Buffer Full Detected"
+                    ErrTrap = errmsg & "Output Buffer Full Detected"
                 Case Else
-                    docsummary = errmsg & "Unknown Error"
+                    ErrTrap = errmsg & "Unknown Error"
             End Select
-            MLog.WriteLog(2, docsummary)
+            MLog.WriteLog(2, ErrTrap)
             DisplayMsgStatus(3, "Port Error...")
         Catch ex As Exception
             MLog.WriteLog(2, errmsg & ex.Message)
@@ -449,25 +449,25 @@ Partial Public Class fMSvr2
         ' This is the same mapping as bus 1; only the bus number in the log prefix and status
         ' differs.
         Dim errmsg As String = "<fMSvr2 : sPortBus4_ErrorReceived> Error : "
-        Dim docsummary As String = ""
+        Dim ErrTrap As String = ""
 
         Try
 
             Select Case e.EventType
                 Case SerialError.Frame              ' Serial Port protocol prevented data from arriving at the hardware port.
-                    docsummary = errmsg & "Framing Error Detected"
+                    ErrTrap = errmsg & "Framing Error Detected"
                 Case SerialError.Overrun            ' A character was lost by the hardware receive port from serial driver
-                    docsummary = errmsg & "Buffer Overrun Detected"
+                    ErrTrap = errmsg & "Buffer Overrun Detected"
                 Case SerialError.RXOver             ' Buffer Overflow error detected
-                    docsummary = errmsg & "Input Buffer Overflow Detected"
+                    ErrTrap = errmsg & "Input Buffer Overflow Detected"
                 Case SerialError.RXParity           ' Parity Error error detected 
-                    docsummary = errmsg & "Parity Error Detected"
+                    ErrTrap = errmsg & "Parity Error Detected"
                 Case SerialError.TXFull             ' Buffer full error detected
-                    docsummary = errmsg & "Output Buffer Full Detected"
+                    ErrTrap = errmsg & "Output Buffer Full Detected"
                 Case Else
-                    docsummary = errmsg & "Unknown Error"
+                    ErrTrap = errmsg & "Unknown Error"
             End Select
-            MLog.WriteLog(2, docsummary)
+            MLog.WriteLog(2, ErrTrap)
             DisplayMsgStatus(4, "Port Error...")
         Catch ex As Exception
             MLog.WriteLog(2, errmsg & ex.Message)
@@ -556,25 +556,25 @@ Partial Public Class fMSvr2
         ' This is the same mapping as bus 1; only the bus number in the log prefix and status
         ' differs.
         Dim errmsg As String = "<fMSvr2 : sPortBus5_ErrorReceived> Error : "
-        Dim docsummary As String = ""
+        Dim ErrTrap As String = ""
 
         Try
 
             Select Case e.EventType
                 Case SerialError.Frame              ' Serial Port protocol prevented data from arriving at the hardware port.
-                    docsummary = errmsg & "Framing Error Detected"
+                    ErrTrap = errmsg & "Framing Error Detected"
                 Case SerialError.Overrun            ' A character was lost by the hardware receive port from serial driver
-                    docsummary = errmsg & "Buffer Overrun Detected"
+                    ErrTrap = errmsg & "Buffer Overrun Detected"
                 Case SerialError.RXOver             ' Buffer Overflow error detected
-                    docsummary = errmsg & "Input Buffer Overflow Detected"
+                    ErrTrap = errmsg & "Input Buffer Overflow Detected"
                 Case SerialError.RXParity           ' Parity Error error detected 
-                    docsummary = errmsg & "Parity Error Detected"
+                    ErrTrap = errmsg & "Parity Error Detected"
                 Case SerialError.TXFull             ' Buffer full error detected
-                    docsummary = errmsg & "Output Buffer Full Detected"
+                    ErrTrap = errmsg & "Output Buffer Full Detected"
                 Case Else
-                    docsummary = errmsg & "Unknown Error"
+                    ErrTrap = errmsg & "Unknown Error"
             End Select
-            MLog.WriteLog(2, docsummary)
+            MLog.WriteLog(2, ErrTrap)
             DisplayMsgStatus(5, "Port Error...")
         Catch ex As Exception
             MLog.WriteLog(2, errmsg & ex.Message)
@@ -663,25 +663,25 @@ Partial Public Class fMSvr2
         ' This is the same mapping as bus 1; only the bus number in the log prefix and status
         ' differs.
         Dim errmsg As String = "<fMSvr2 : sPortBus6_ErrorReceived> Error : "
-        Dim docsummary As String = ""
+        Dim ErrTrap As String = ""
 
         Try
 
             Select Case e.EventType
                 Case SerialError.Frame              ' Serial Port protocol prevented data from arriving at the hardware port.
-                    docsummary = errmsg & "Framing Error Detected"
+                    ErrTrap = errmsg & "Framing Error Detected"
                 Case SerialError.Overrun            ' A character was lost by the hardware receive port from serial driver
-                    docsummary = errmsg & "Buffer Overrun Detected"
+                    ErrTrap = errmsg & "Buffer Overrun Detected"
                 Case SerialError.RXOver             ' Buffer Overflow error detected
-                    docsummary = errmsg & "Input Buffer Overflow Detected"
+                    ErrTrap = errmsg & "Input Buffer Overflow Detected"
                 Case SerialError.RXParity           ' Parity Error error detected 
-                    docsummary = errmsg & "Parity Error Detected"
+                    ErrTrap = errmsg & "Parity Error Detected"
                 Case SerialError.TXFull             ' Buffer full error detected
-                    docsummary = errmsg & "Output Buffer Full Detected"
+                    ErrTrap = errmsg & "Output Buffer Full Detected"
                 Case Else
-                    docsummary = errmsg & "Unknown Error"
+                    ErrTrap = errmsg & "Unknown Error"
             End Select
-            MLog.WriteLog(2, docsummary)
+            MLog.WriteLog(2, ErrTrap)
             DisplayMsgStatus(6, "Port Error...")
         Catch ex As Exception
             MLog.WriteLog(2, errmsg & ex.Message)
