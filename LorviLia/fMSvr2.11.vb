@@ -69,9 +69,9 @@ Partial Public Class fMSvr2
                                     ' priority 2 at level 1. Any other priority is reported and
                                     ' removed without a requeue.
                                     If dPriority = 1 Then
-                                        QueueToBusBufferPriority(6, 3, cmd2insert)
+                                        QueueToBusBufferPriority(6, PriorityLevelDir.Medium, cmd2insert)
                                     ElseIf dPriority = 2 Then
-                                        QueueToBusBufferPriority(6, 1, cmd2insert)
+                                        QueueToBusBufferPriority(6, PriorityLevelDir.High, cmd2insert)
                                     End If
                                 End SyncLock
                             End If
@@ -168,9 +168,9 @@ Partial Public Class fMSvr2
                                 Dim cmd2insert As String = ConvertToSoftProtocal(cmdParts(0), 7) 'Convert To SoftProtocal
                                 SyncLock QDeviceCmd(dadd, dPriority)
                                     If dPriority = 1 Then
-                                        QueueToBusBufferPriority(7, 3, cmd2insert)
+                                        QueueToBusBufferPriority(7, PriorityLevelDir.Medium, cmd2insert)
                                     ElseIf dPriority = 2 Then
-                                        QueueToBusBufferPriority(7, 1, cmd2insert)
+                                        QueueToBusBufferPriority(7, PriorityLevelDir.High, cmd2insert)
                                     End If
                                 End SyncLock
                             End If
@@ -253,9 +253,9 @@ Partial Public Class fMSvr2
                                 Dim cmd2insert As String = ConvertToSoftProtocal(cmdParts(0), 8) 'Convert To SoftProtocal
                                 SyncLock QDeviceCmd(dadd, dPriority)
                                     If dPriority = 1 Then
-                                        QueueToBusBufferPriority(8, 3, cmd2insert)
+                                        QueueToBusBufferPriority(8, PriorityLevelDir.Medium, cmd2insert)
                                     ElseIf dPriority = 2 Then
-                                        QueueToBusBufferPriority(8, 1, cmd2insert)
+                                        QueueToBusBufferPriority(8, PriorityLevelDir.High, cmd2insert)
                                     End If
                                 End SyncLock
                             End If
