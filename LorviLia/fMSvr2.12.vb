@@ -112,9 +112,9 @@ Partial Public Class fMSvr2
                 Else
                     ' Type 1 goes over the serial link, and 2 or 3 over TCP. Any other value sends
                     ' nothing while the function still returns True.
-                    If DeviceController(DeviceNo).DoorCommType = 1 Then
+                    If DeviceController(DeviceNo).DoorCommType = enuComType.RS232 Then
                         SendDeviceCommandCOM(1, DeviceCommand)
-                    ElseIf DeviceController(DeviceNo).DoorCommType = 2 Or DeviceController(DeviceNo).DoorCommType = 3 Then
+                    ElseIf DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_CLIENT Or DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_SERVER Then
                         SendDeviceCommandTCP(DeviceNo, DeviceCommand, 1)
                     End If
                 End If
@@ -247,9 +247,9 @@ Partial Public Class fMSvr2
                     End If
                 Else
                     ' Type 1 is serial, 2 or 3 is TCP, and any other value sends nothing.
-                    If DeviceController(DeviceNo).DoorCommType = 1 Then
+                    If DeviceController(DeviceNo).DoorCommType = enuComType.RS232 Then
                         SendDeviceCommandCOM(2, DeviceCommand)
-                    ElseIf DeviceController(DeviceNo).DoorCommType = 2 Or DeviceController(DeviceNo).DoorCommType = 3 Then
+                    ElseIf DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_CLIENT Or DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_SERVER Then
                         SendDeviceCommandTCP(DeviceNo, DeviceCommand, 2)
                     End If
                 End If
@@ -375,9 +375,9 @@ Partial Public Class fMSvr2
                     End If
                 Else
                     ' Type 1 is serial, 2 or 3 is TCP, and any other value sends nothing.
-                    If DeviceController(DeviceNo).DoorCommType = 1 Then
+                    If DeviceController(DeviceNo).DoorCommType = enuComType.RS232 Then
                         SendDeviceCommandCOM(3, DeviceCommand)
-                    ElseIf DeviceController(DeviceNo).DoorCommType = 2 Or DeviceController(DeviceNo).DoorCommType = 3 Then
+                    ElseIf DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_CLIENT Or DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_SERVER Then
                         SendDeviceCommandTCP(DeviceNo, DeviceCommand, 3)
                     End If
                 End If
@@ -504,9 +504,9 @@ Partial Public Class fMSvr2
                     End If
                 Else
                     ' Type 1 is serial, 2 or 3 is TCP, and any other value sends nothing.
-                    If DeviceController(DeviceNo).DoorCommType = 1 Then
+                    If DeviceController(DeviceNo).DoorCommType = enuComType.RS232 Then
                         SendDeviceCommandCOM(4, DeviceCommand)
-                    ElseIf DeviceController(DeviceNo).DoorCommType = 2 Or DeviceController(DeviceNo).DoorCommType = 3 Then
+                    ElseIf DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_CLIENT Or DeviceController(DeviceNo).DoorCommType = enuComType.TCPIP_SERVER Then
                         SendDeviceCommandTCP(DeviceNo, DeviceCommand, 4)
                     End If
                 End If

@@ -99,10 +99,10 @@ Partial Public Class fMSvr2
                     Else
                         ' Comm type 1 is serial and 2 or 3 is TCP. Any other value sends nothing
                         ' and raises no error.
-                        If DeviceController(AssignedDoorNo).DoorCommType = 1 Then
+                        If DeviceController(AssignedDoorNo).DoorCommType = enuComType.RS232 Then
                             SendDeviceCommandCOM(5, cmd)
-                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = 2 Or _
-                               DeviceController(AssignedDoorNo).DoorCommType = 3 Then
+                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_CLIENT Or _
+                               DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_SERVER Then
 
                             SendDeviceCommandTCP(AssignedDoorNo, cmd, 5)
                         End If
@@ -225,10 +225,10 @@ Partial Public Class fMSvr2
                         If arrStr.Length = 2 Then InsertToGA2ndBuffer(cmd & "|" & arrStr(1), 6)
 
                     Else
-                        If DeviceController(AssignedDoorNo).DoorCommType = 1 Then
+                        If DeviceController(AssignedDoorNo).DoorCommType = enuComType.RS232 Then
                             SendDeviceCommandCOM(6, cmd)
-                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = 2 Or _
-                               DeviceController(AssignedDoorNo).DoorCommType = 3 Then
+                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_CLIENT Or _
+                               DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_SERVER Then
 
                             SendDeviceCommandTCP(AssignedDoorNo, cmd, 6)
                         End If
@@ -350,10 +350,10 @@ Partial Public Class fMSvr2
                         If arrStr.Length = 2 Then InsertToGA2ndBuffer(cmd & "|" & arrStr(1), 7)
                     Else
 
-                        If DeviceController(AssignedDoorNo).DoorCommType = 1 Then
+                        If DeviceController(AssignedDoorNo).DoorCommType = enuComType.RS232 Then
                             SendDeviceCommandCOM(7, cmd)
-                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = 2 Or _
-                               DeviceController(AssignedDoorNo).DoorCommType = 3 Then
+                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_CLIENT Or _
+                               DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_SERVER Then
 
                             SendDeviceCommandTCP(AssignedDoorNo, cmd, 7)
                         End If
@@ -473,10 +473,10 @@ Partial Public Class fMSvr2
 
                         If arrStr.Length = 2 Then InsertToGA2ndBuffer(cmd & "|" & arrStr(1), 8)
                     Else
-                        If DeviceController(AssignedDoorNo).DoorCommType = 1 Then
+                        If DeviceController(AssignedDoorNo).DoorCommType = enuComType.RS232 Then
                             SendDeviceCommandCOM(8, cmd)
-                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = 2 Or _
-                               DeviceController(AssignedDoorNo).DoorCommType = 3 Then
+                        ElseIf DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_CLIENT Or _
+                               DeviceController(AssignedDoorNo).DoorCommType = enuComType.TCPIP_SERVER Then
 
                             SendDeviceCommandTCP(AssignedDoorNo, cmd, 8)
                         End If
