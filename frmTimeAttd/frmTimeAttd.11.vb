@@ -147,8 +147,7 @@ Partial Public Class frmTimeAttd
                         ' Column 5 is OTStart.
                         Call CheckScheduleChanges(sender, 7, 5)
                     Case txtTA_WS_Sun_OTEnd.Name
-                        Dim OTEndTimeFlag = txtTA_WS_Sun_OTEnd.Text <> "0000"
-                        If OTEndTimeFlag Then
+                        If txtTA_WS_Sun_OTEnd.Text <> "0000" Then
                             ' OTEnd must be no earlier than any set time, including OTStart.
                             TimeCheckingFlag = (txtTA_WS_Sun_WorkIn.Text <> "0000" And _
                                                 CInt(txtTA_WS_Sun_OTEnd.Text) < CInt(txtTA_WS_Sun_WorkIn.Text)) _
