@@ -172,9 +172,8 @@ Partial Public Class frmTimeAttd
                                 "Failed to retrieve info from SystemUser table <" & qString & ">")
             Else
                 If dList.Count > 0 Then
-                    Dim s As String = CStr(dList.Item(0))
                     ' Rows come back as "|"-separated fields, and the first field is SysGroupTag.
-                    Dim strArray() As String = Split(s, "|")
+                    Dim strArray() As String = Split(CStr(dList.Item(0)), "|")
 
                     Return strArray(0)
                 End If
