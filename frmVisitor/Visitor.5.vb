@@ -467,8 +467,7 @@ Partial Public Class Visitor
 
         ' A fixed en-US culture keeps parsing of "00:00" and "23:59" independent of the machine's
         ' regional settings.
-        Dim TimeCulture As Globalization.CultureInfo = New Globalization.CultureInfo("en-US", False)
-        Dim TimeFormats As Globalization.DateTimeFormatInfo = TimeCulture.DateTimeFormat
+        Dim TimeFormats As Globalization.DateTimeFormatInfo = New Globalization.CultureInfo("en-US", False).DateTimeFormat
 
         ' The default time window covers the whole day, from 00:00 to 23:59.
         dtpRptActSort_STime.Value = Convert.ToDateTime("00:00", TimeFormats)
