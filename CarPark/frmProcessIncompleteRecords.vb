@@ -270,8 +270,7 @@ Public Class frmProcessIncompleteRecords
                                             Dim Data() As String = Record.Split("|")
                                             Dim RTime As String = Data(3)
                                             Dim TranCode As String = Data(4)
-                                            Dim Secnd As String = Data(5)
-                                            RTime = RTime & Secnd
+                                            RTime = RTime & Data(5)
                                             If TranCode = "02" Then
                                                 SaveProcessedRecords(Transdate, StaffNo, CardNo, VInTime, "01" & RTime, 0)
                                             Else
@@ -293,8 +292,7 @@ Public Class frmProcessIncompleteRecords
                                             Dim Data() As String = Record.Split("|")
                                             Dim RTime As String = Data(3)
                                             Dim TranCode As String = Data(4)
-                                            Dim Secnd As String = Data(5)
-                                            RTime = RTime & Secnd
+                                            RTime = RTime & Data(5)
                                             If TranCode = "01" Then
                                                 SaveProcessedRecords(Transdate, StaffNo, CardNo, "01" & RTime, VOutTime, 0)
                                             Else
