@@ -94,7 +94,7 @@ Partial Public Class frmLift
         Dim ErrCnt As Integer
         Dim sSQL As String
         Dim oDB As clsDatabase
-        Dim WhichLiftZoneTag As String = txtLiftAcc_Tag.Text
+        Dim WhichLiftAcc As String = txtLiftAcc_Tag.Text
         Dim WhichLift As String = ""
         Dim WhichLiftZone As String = ""
         Dim WhichSetNo As String = ""
@@ -118,7 +118,7 @@ Partial Public Class frmLift
                 WhichLiftZone = "NoFloorZone"
                 WhichSetNo = RetrieveLiftZoneSetNo(WhichLift, WhichLiftZone)
 
-                sSQL = "INSERT INTO LiftAccessibility VALUES ('" & Replace(WhichLiftZoneTag, "'", "''") & "', '" & Replace(WhichLift, "'", "''") & "', '" & Replace(WhichSetNo, "'", "''") & "', '" & Replace(txtLiftAcc_Desc.Text, "'", "''") & "')"
+                sSQL = "INSERT INTO LiftAccessibility VALUES ('" & Replace(WhichLiftAcc, "'", "''") & "', '" & Replace(WhichLift, "'", "''") & "', '" & Replace(WhichSetNo, "'", "''") & "', '" & Replace(txtLiftAcc_Desc.Text, "'", "''") & "')"
 
                 If Not oDB.ExecuteSQLCommand(sSQL) Then
                     ErrCnt = ErrCnt + 1
@@ -148,7 +148,7 @@ Partial Public Class frmLift
                     WhichSetNo = RetrieveLiftZoneSetNo(WhichLift, WhichLiftZone)
                 End If
 
-                sSQL = "INSERT INTO LiftAccessibility VALUES ('" & Replace(WhichLiftZoneTag, "'", "''") & "', '" & Replace(WhichLift, "'", "''") & "', '" & Replace(WhichSetNo, "'", "''") & "', '" & Replace(txtLiftAcc_Desc.Text, "'", "''") & "')"
+                sSQL = "INSERT INTO LiftAccessibility VALUES ('" & Replace(WhichLiftAcc, "'", "''") & "', '" & Replace(WhichLift, "'", "''") & "', '" & Replace(WhichSetNo, "'", "''") & "', '" & Replace(txtLiftAcc_Desc.Text, "'", "''") & "')"
 
                 If Not oDB.ExecuteSQLCommand(sSQL) Then
                     ErrCnt = ErrCnt + 1
@@ -157,9 +157,9 @@ Partial Public Class frmLift
 
             ' The audit entry is written whether or not any insert failed.
             If WhichFMode = "E" Then
-                AuditTrail("Edit Lift Accessibility <" & WhichLiftZoneTag & ">", "LiftAccessibility", "Edit Lift Accessibility")
+                AuditTrail("Edit Lift Accessibility <" & WhichLiftAcc & ">", "LiftAccessibility", "Edit Lift Accessibility")
             Else
-                AuditTrail("Save Lift Accessibilty <" & WhichLiftZoneTag & ">", "Lift Accessibility", "Save Lift Accessibility")
+                AuditTrail("Save Lift Accessibilty <" & WhichLiftAcc & ">", "Lift Accessibility", "Save Lift Accessibility")
             End If
 
             ' Failed inserts are counted but do not stop the loop. Only the last statement built
