@@ -56,14 +56,14 @@ Partial Public Class frmLift
         Me.SetControl("D"c)
     End Sub
 
-    Private Function IsLiftAccTagUsed(ByVal LiftTag As String) As Boolean
+    Private Function IsLiftAccTagUsed(ByVal LiftAccTag As String) As Boolean
         Dim sSQL As String
         Dim oDB As clsDatabase
         Dim sAns As New ArrayList
 
         sSQL = "SELECT LiftAccTag " & _
                "FROM LiftAccessibility " & _
-               "WHERE LiftAccTag = '" & Replace(LiftTag, "'", "''") & "'"
+               "WHERE LiftAccTag = '" & Replace(LiftAccTag, "'", "''") & "'"
 
         oDB = New clsDatabase
         oDB.DBServer = DBPath
