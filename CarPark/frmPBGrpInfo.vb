@@ -464,7 +464,7 @@ Public Class frmPBGrpInfo
         Dim clsdb As New clsDB.clsDatabase
         Dim SQLStr As String
         Dim RowCounter As Integer
-        Dim UnitNo As String
+        Dim ReaderTag As String
 
         SQLStr = "DELETE FROM CP_Bay_Group WHERE DevGrpTag = '" & Replace(txtGrpTag.Text.Trim, "'", "''") & "'"
         clsdb.DBServer = DBPath
@@ -476,8 +476,8 @@ Public Class frmPBGrpInfo
             Call clsdb.Close()
 
             For RowCounter = 0 To dgvPBInfo.RowCount - 1
-                UnitNo = dgvPBInfo.Rows.Item(RowCounter).Cells(0).Value
-                Call SavePBInfo(txtGrpTag.Text.Trim, UnitNo)
+                ReaderTag = dgvPBInfo.Rows.Item(RowCounter).Cells(0).Value
+                Call SavePBInfo(txtGrpTag.Text.Trim, ReaderTag)
                 Application.DoEvents()
             Next RowCounter
 
@@ -646,17 +646,17 @@ Public Class frmPBGrpInfo
     End Sub
 
     Private Sub RemSelectedPBInfo()
-        Dim UnitNo As String
+        Dim ReaderTag As String
 
         Try
             If dgvPBInfo.RowCount <> 0 Then
-                UnitNo = Trim(dgvPBInfo.CurrentRow.Cells(0).Value)
+                ReaderTag = Trim(dgvPBInfo.CurrentRow.Cells(0).Value)
                 'Only able to transfer the unit no backto the combobox if is not empty
                 'Add the unitno energy back into combobox device item
-                If UnitNo <> "" Then
+                If ReaderTag <> "" Then
                     ' The removed tag goes back into the drop-down list so it can be picked again
                     ' before saving.
-                    cboDevice.Items.Add(UnitNo)
+                    cboDevice.Items.Add(ReaderTag)
                     'Remove the unit no from datagridview
                     'The unit no is exiting from the datagridview
                     dgvPBInfo.Rows.Remove(dgvPBInfo.CurrentRow)
@@ -686,7 +686,7 @@ Public Class frmPBGrpInfo
     ''' </summary>
     Private Sub ChgSelectedPBInfo()
         Dim i As Integer
-        Dim UnitNo As String
+        Dim ReaderTag As String
 
         Try
             'Checking the current selected unit no has be added to the table before.
@@ -701,11 +701,11 @@ Public Class frmPBGrpInfo
 
             'If the datagridview has row.
             If dgvPBInfo.RowCount <> 0 Then
-                UnitNo = Trim(dgvPBInfo.CurrentRow.Cells(0).Value)
+                ReaderTag = Trim(dgvPBInfo.CurrentRow.Cells(0).Value)
                 'Only able to transfer the unit no backto the combobox if is not empty.
                 If cboDevice.Text.Trim <> "" Then
                     'Add the unitno energy back into combobox device item.
-                    cboDevice.Items.Add(UnitNo)
+                    cboDevice.Items.Add(ReaderTag)
                     'Replace the unit no from datagridview.
                     'The unit no is exiting from the datagridview.
                     dgvPBInfo.CurrentRow.Cells(0).Value = cboDevice.Text.Trim
