@@ -422,7 +422,6 @@ Public Class frmDownload_CPCard
     Private Sub UpdateCardSendBit(ByVal CardNo As String, ByVal Value As String)
         Dim db As New clsDatabase
         Dim str As String
-        Dim CardNoHex As String
         Dim strSend As String = Nothing
 
 
@@ -431,8 +430,7 @@ Public Class frmDownload_CPCard
 
         Try
             If CardDigit = "1" Then
-                CardNoHex = CardNo
-                str = Convert.ToInt32(CardNoHex, 16)
+                str = Convert.ToInt32(CardNo, 16)
                 CardNo = String.Format("{0:0000000000}", +CInt(str))
             End If
             strSend = "UPDATE CP_Card SET SendBit = '" & Replace(Value, "'", "''") & "' WHERE CardNo = '" & Replace(CardNo, "'", "''") & "'"
