@@ -733,7 +733,7 @@ Public Class frmDownload_CPCard
         Dim aDay As String
         Dim AccessMode As String
         Dim db As New clsDatabase
-        Dim UnitNoLen As String
+        Dim UnitNo As String
 
 
         db.DBServer = DBPath
@@ -783,9 +783,9 @@ Public Class frmDownload_CPCard
                         If rec.Count > 0 Then
                             row = Split(CStr(rec.Item(0)), "|")
                             If row(0).Length < 3 Then
-                                UnitNoLen = row(0).PadLeft(3, "0")
+                                UnitNo = row(0).PadLeft(3, "0")
                             Else
-                                UnitNoLen = row(0)
+                                UnitNo = row(0)
                             End If
                             AccessMode = "00"
                             ' The controller gets the day before the expiry date (yyyyMMdd) as
@@ -798,13 +798,13 @@ Public Class frmDownload_CPCard
                             If row(3) = "FreeAccTZ" Then
                                 ' With QueuePrioMed 2, unit "007", card "00ABCD" and aDay 345677
                                 ' this gives "2,007CCA00ABCD34567700".
-                                strSend = QueuePrioMed & "," & UnitNoLen & "CCA" & CardNoHex & aDay & AccessMode
+                                strSend = QueuePrioMed & "," & UnitNo & "CCA" & CardNoHex & aDay & AccessMode
 
                                 SendCmd.Invoke(strSend)
 
                                 ' SendAPB receives the decimal card number, not CardNoHex, and
                                 ' converts it itself.
-                                SendAPB(UnitNoLen.Trim, CardNo, clbDL_CPCard_Readers.Items(i).ToString)
+                                SendAPB(UnitNo.Trim, CardNo, clbDL_CPCard_Readers.Items(i).ToString)
 
 
                             End If
