@@ -451,13 +451,11 @@ Public Class frmDelCPCard
         Dim QueryString As String
 
         Dim ComputerName As String = My.Computer.Name
-        Dim TimeNow As DateTime
-        Dim Datenow As DateTime
 
 
         ' Has no column list, so the value order must match the AuditTrail column order: 8-digit
         ' date, 6-digit time, user, data, computer, form name, action.
-        QueryString = "INSERT INTO AuditTrail VALUES ('" & Datenow.Now.ToString("yyyyMMdd") & "', '" & TimeNow.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & ComputerName & "','frmDelCPCard','" & Replace(Action, "'", "''") & "')"
+        QueryString = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & ComputerName & "','frmDelCPCard','" & Replace(Action, "'", "''") & "')"
 
         DBClass = New clsDB.clsDatabase
         DBClass.DBServer = DBPath
