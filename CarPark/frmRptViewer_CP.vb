@@ -421,11 +421,9 @@ Public Class frmRptViewer_CP
                             If iField = 0 Then
                                 .Rows.Item(i).Item(iField) = GetFormatDate(Trim(.Rows.Item(i).Item(iField)))
                             ElseIf iField = 2 Then
-                                Dim sName As String = ""
                                 ' Column 2 holds a staff number and is replaced by the name, or by
                                 ' "" when not found.
-                                sName = GetName(Trim(.Rows.Item(i).Item(iField)))
-                                .Rows.Item(i).Item(iField) = Trim(sName)
+                                .Rows.Item(i).Item(iField) = Trim(GetName(Trim(.Rows.Item(i).Item(iField))))
                             ElseIf iField = 4 Or iField = 5 Then
                                 Dim strETime As String = ""
                                 ' Columns 4 and 5 are 8-character values. With prefix "00" or
@@ -441,9 +439,7 @@ Public Class frmRptViewer_CP
                                     .Rows.Item(i).Item(iField) = "-"
                                 End If
                             ElseIf iField = 6 Then
-                                Dim sStatusCmpl As String = ""
-                                sStatusCmpl = GetStatusConvert(Trim(.Rows.Item(i).Item(iField)))
-                                .Rows.Item(i).Item(iField) = Trim(sStatusCmpl)
+                                .Rows.Item(i).Item(iField) = Trim(GetStatusConvert(Trim(.Rows.Item(i).Item(iField))))
                             Else
                                 .Rows.Item(i).Item(iField) = Trim(.Rows.Item(i).Item(iField))
                             End If
