@@ -243,22 +243,22 @@ Partial Public Class fCPark
     ''' exception is only logged.
     ''' </summary>
     Friend Sub AuditTrail(ByVal Data As String, ByVal Form As String, ByVal Action As String)
-        Dim ADate As String
+        Dim sSQL As String
         Dim SQL As clsDB.clsDatabase
 
         Dim ComputerName As String = My.Computer.Name
         ' Quotes in user, data, form and action are doubled so they stay inside the SQL literals.
         ' The columns are positional: date as yyyyMMdd, time as HHmmss, user, data, computer name,
         ' form, action. The AuditTrail column order must match.
-        ADate = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & ComputerName & "','" & Replace(Form, "'", "''") & "','" & Replace(Action, "'", "''") & "')"
+        sSQL = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & ComputerName & "','" & Replace(Form, "'", "''") & "','" & Replace(Action, "'", "''") & "')"
         ' A separate connection object is pointed at the form's server, so Me.SQL must be set. The
         ' Finally closes it on every path.
         SQL = New clsDB.clsDatabase
         SQL.DBServer = Me.SQL.DBServer
         Try
-            If Not SQL.ExecuteSQLCommand(ADate) Then
+            If Not SQL.ExecuteSQLCommand(sSQL) Then
                 MsgBox("Unable to insert data into Audit Trail", MsgBoxStyle.Critical, FrmTitle)
-                LOG.WriteErrLog(0, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & ADate & ">")
+                LOG.WriteErrLog(0, "frmMain - AuditTrail : Failed to insert info to AuditTrail table <" & sSQL & ">")
                 Exit Sub
             End If
         Catch ex As Exception
