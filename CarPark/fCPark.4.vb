@@ -154,9 +154,9 @@ Partial Public Class fCPark
         xfrmDwnCPCard.CardDigit = CardDigit
         ' Fixed priorities of 5, 3 and 1 are passed here and in batch delete, not this form's
         ' QueuePrio fields.
-        xfrmDwnCPCard.QueuePrioHigh = 5
-        xfrmDwnCPCard.QueuePrioMed = 3
-        xfrmDwnCPCard.QueuePrioLow = 1
+        xfrmDwnCPCard.QueuePrioHigh = QueuePrio.HghPrio
+        xfrmDwnCPCard.QueuePrioMed = QueuePrio.MedPrio
+        xfrmDwnCPCard.QueuePrioLow = QueuePrio.LowPrio
         xfrmDwnCPCard.User = User
         xfrmDwnCPCard.QueryCtrlType_CP = QueryCtrlType_CP
         xfrmDwnCPCard.QueryDevType_CP = QueryDevType_CP
@@ -224,10 +224,10 @@ Partial Public Class fCPark
         xDeleteCPCard.CPersonnel = CPersonnel
         xDeleteCPCard.CStaff = CStaff
         xDeleteCPCard.CDepartment = CDepartment
-        xDeleteCPCard.QueuePrioHigh = 5
-        xDeleteCPCard.QueuePrioMed = 3
+        xDeleteCPCard.QueuePrioHigh = QueuePrio.HghPrio
+        xDeleteCPCard.QueuePrioMed = QueuePrio.MedPrio
         xDeleteCPCard.CardDigit = CardDigit
-        xDeleteCPCard.QueuePrioLow = 1
+        xDeleteCPCard.QueuePrioLow = QueuePrio.LowPrio
         xDeleteCPCard.User = User
         xDeleteCPCard.QueryCtrlType_CP = QueryCtrlType_CP
         xDeleteCPCard.QueryCtrlType_MF = QueryCtrlType_MF
