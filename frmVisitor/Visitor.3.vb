@@ -350,8 +350,8 @@ Partial Public Class Visitor
 
 #End Region
 
-    Private Function IsLiftAccTagUsed(ByVal LiftTag As String) As Boolean
-        Dim sqlCmd As String = "SELECT LiftAccTag FROM Visitor_LiftAccessibility WHERE LiftAccTag = '" & SqlText(LiftTag) & "'"
+    Private Function IsLiftAccTagUsed(ByVal LiftAccTag As String) As Boolean
+        Dim sqlCmd As String = "SELECT LiftAccTag FROM Visitor_LiftAccessibility WHERE LiftAccTag = '" & SqlText(LiftAccTag) & "'"
         Dim Data As New ArrayList
         Dim DB As New clsDatabase
         DB.DBServer = DBPath
@@ -371,7 +371,7 @@ Partial Public Class Visitor
                 Return True
             End If
 
-            sqlCmd = "SELECT LiftAccTag FROM LiftAccessibility WHERE LiftAccTag = '" & SqlText(LiftTag) & "'"
+            sqlCmd = "SELECT LiftAccTag FROM LiftAccessibility WHERE LiftAccTag = '" & SqlText(LiftAccTag) & "'"
             ' Data is reused here. It is empty because the first query returned no rows.
             ExeQuery = DB.ExecuteSQLQuery(sqlCmd, Data)
 
@@ -458,7 +458,7 @@ Partial Public Class Visitor
 
     Private Sub SaveVSLiftAccessibility()
         Dim Idx As Integer = 0
-        Dim LiftTag As String = txtFlrAccTag_VS.Text.Trim()
+        Dim LiftAccTag As String = txtFlrAccTag_VS.Text.Trim()
         Dim DoorReader As String = ""
         Dim FlrZone As String = ""
         Dim LZSetNo As String = ""
@@ -471,7 +471,7 @@ Partial Public Class Visitor
             ' the whole grid is inserted again, so rows removed from the grid are also dropped
             ' from the database.
             If CMode = "E" Then
-                ClearLiftAccessibility(LiftTag)
+                ClearLiftAccessibility(LiftAccTag)
             End If
 
             For Idx = 0 To dgvFlrAcc_VS.RowCount - 1
@@ -480,7 +480,7 @@ Partial Public Class Visitor
                 LZSetNo = RetrieveLiftZoneSetNo(DoorReader, FlrZone)
                 ' VALUES is positional: tag, lift, zone set number, description. LZSetNo is ""
                 ' when the lookup failed and is still inserted.
-                Dim sqlCmd As String = "INSERT INTO LiftAccessibility VALUES ('" & SqlText(LiftTag) & "', '" & SqlText(DoorReader) & "', '" & SqlText(LZSetNo) & "', '" & SqlText(txtFlrAccDesc_VS.Text.Trim()) & "')"
+                Dim sqlCmd As String = "INSERT INTO LiftAccessibility VALUES ('" & SqlText(LiftAccTag) & "', '" & SqlText(DoorReader) & "', '" & SqlText(LZSetNo) & "', '" & SqlText(txtFlrAccDesc_VS.Text.Trim()) & "')"
                 If DB.ExecuteSQLCommand(sqlCmd) = False Then
                     ErrorCount += 1
                 End If
@@ -488,7 +488,7 @@ Partial Public Class Visitor
                 ' Visitor_LiftAccessibility row per tag.
                 sqlCmd = "IF (SELECT COUNT(*) FROM Visitor_LiftAccessibility WHERE LiftAccTag = '" & SqlText(txtFlrAccTag_VS.Text.Trim()) & "') = 0 " & _
                          "BEGIN " & _
-                            "INSERT INTO Visitor_LiftAccessibility VALUES ('" & SqlText(LiftTag) & "') " & _
+                            "INSERT INTO Visitor_LiftAccessibility VALUES ('" & SqlText(LiftAccTag) & "') " & _
                          "END"
                 If DB.ExecuteSQLCommand(sqlCmd) = False Then
                     ErrorCount += 1
