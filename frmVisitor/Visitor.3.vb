@@ -15,14 +15,14 @@ Partial Public Class Visitor
         Dim strData() As String
         Dim DB As New clsDatabase
         DB.DBServer = DBPath
-        Dim StartCol As Integer = 0
+        Dim iFlrNo As Integer = 0
 
-        ' Without the Visitor module StartCol begins at 1. With it, StartCol begins one past
+        ' Without the Visitor module iFlrNo begins at 1. With it, iFlrNo begins one past
         ' BuildingFloor. {0:00} pads to two digits, so 4 becomes "04".
         If arrModule.IndexOf("Visitor") >= 0 Then
-            StartCol = ITGSParam.BuildingFloor
+            iFlrNo = ITGSParam.BuildingFloor
         End If
-        StartCol = StartCol + 1
+        iFlrNo = iFlrNo + 1
 
         Try
             Dim x As Integer
@@ -40,8 +40,8 @@ Partial Public Class Visitor
                     ' Hidden level tags are matched in sequence. With BuildingFloor 3 the first
                     ' hidden tag is "FlrAcc_Level04", and only after that is seen is
                     ' "FlrAcc_Level05" looked for. This relies on the ORDER BY above.
-                    If strData(0).IndexOf("FlrAcc_Level" & String.Format("{0:00}", StartCol)) >= 0 Then
-                        StartCol = StartCol + 1
+                    If strData(0).IndexOf("FlrAcc_Level" & String.Format("{0:00}", iFlrNo)) >= 0 Then
+                        iFlrNo = iFlrNo + 1
                     Else
                         tvFlrAcc_VS.Nodes(0).Nodes.Add(strData(0))
                     End If
@@ -260,12 +260,12 @@ Partial Public Class Visitor
         Dim strData() As String
         Dim DB As New clsDatabase
         DB.DBServer = DBPath
-        Dim StartCol As Integer = 0
+        Dim iFlrNo As Integer = 0
 
         If arrModule.IndexOf("Visitor") >= 0 Then
-            StartCol = ITGSParam.BuildingFloor
+            iFlrNo = ITGSParam.BuildingFloor
         End If
-        StartCol = StartCol + 1
+        iFlrNo = iFlrNo + 1
 
         Try
             Dim x As Integer
@@ -285,8 +285,8 @@ Partial Public Class Visitor
                 strData = Split(arrData(x), "|")
                 ' This uses the same sequential skipping as PopulateLiftAcc, with "FZ_VisitorLV"
                 ' tags taken in the order the rows come back.
-                If strData(0).IndexOf("FZ_VisitorLV" & String.Format("{0:00}", StartCol)) >= 0 Then
-                    StartCol = StartCol + 1
+                If strData(0).IndexOf("FZ_VisitorLV" & String.Format("{0:00}", iFlrNo)) >= 0 Then
+                    iFlrNo = iFlrNo + 1
                 Else
                     lstboxFZ_VS.Items.Add(strData(0))
                 End If
