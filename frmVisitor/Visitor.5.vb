@@ -376,19 +376,19 @@ Partial Public Class Visitor
         End Try
     End Sub
 
-    Private Sub InsertToDoorTZDGV(ByVal ReaderTag As String, ByVal msg As String)
+    Private Sub InsertToDoorTZDGV(ByVal ReaderTag As String, ByVal DoorTZs As String)
         ' Column 0 holds the reader tag and column 1 the joined timezones; the detail and edit
         ' handlers read them by these indexes.
-        dgvLiftTZ_VS.Rows.Add(ReaderTag, msg)
+        dgvLiftTZ_VS.Rows.Add(ReaderTag, DoorTZs)
     End Sub
 
     Private Sub ViewLiftTZDetails()
         Try
             If dgvLiftTZ_VS.RowCount > 0 Then
                 Dim details As frmLiftTZDetails = New frmLiftTZDetails
-                Dim msg() As String = Split(dgvLiftTZ_VS.CurrentRow().Cells(1).Value, ", ", -1, vbBinaryCompare)
-                For i As Integer = 0 To msg.Length - 1
-                    details.DoorTZ.Add(msg(i))
+                Dim DoorTZs() As String = Split(dgvLiftTZ_VS.CurrentRow().Cells(1).Value, ", ", -1, vbBinaryCompare)
+                For i As Integer = 0 To DoorTZs.Length - 1
+                    details.DoorTZ.Add(DoorTZs(i))
                 Next
                 details.DoorTag = dgvLiftTZ_VS.CurrentRow().Cells(0).Value
                 details.ShowDialog(Me)
