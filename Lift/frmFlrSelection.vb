@@ -490,8 +490,8 @@ Public Class frmFlrSelection
                 If InStr(FlrCols(i), "-") > 0 Then
                     'This is a range values
                     FlrSects = Split(FlrCols(i), "-")
-                    FlrFr = CInt(FlrSects(0).ToString)
-                    FlrTo = CInt(FlrSects(1).ToString)
+                    FlrFr = CInt(FlrSects(0))
+                    FlrTo = CInt(FlrSects(1))
                     If FlrFr < 1 Or FlrFr > 2 Or FlrTo < 1 Or FlrTo > 2 Then
                         MsgBox("Each numbers must in between 1 - 2 in demo version", MsgBoxStyle.OkOnly, FrmTitle)
                         Return ""
@@ -545,8 +545,8 @@ Public Class frmFlrSelection
                     'This is a range values
                     FlrSects = Split(FlrCols(i), "-")
                     ' CInt and CDbl accept the blank after each comma that GetFloorsValue writes.
-                    FlrFr = CInt(FlrSects(0).ToString)
-                    FlrTo = CInt(FlrSects(1).ToString)
+                    FlrFr = CInt(FlrSects(0))
+                    FlrTo = CInt(FlrSects(1))
                     If FlrFr < 1 Or FlrFr > 64 Or FlrTo < 1 Or FlrTo > 64 Then
                         MsgBox("Each numbers must in between 1 - 64", MsgBoxStyle.OkOnly, FrmTitle)
                         Return ""
@@ -596,8 +596,8 @@ Public Class frmFlrSelection
                 If InStr(FlrValues(i), "-") > 0 Then
                     'This is a range values
                     FrToFlr = Split(FlrValues(i), "-")
-                    FrFlr = CInt(FrToFlr(0).ToString)
-                    ToFlr = CInt(FrToFlr(1).ToString)
+                    FrFlr = CInt(FrToFlr(0))
+                    ToFlr = CInt(FrToFlr(1))
                     If FrFlr < 1 Or FrFlr > 64 Or ToFlr < 1 Or ToFlr > 64 Then
                         Str = False
                         Exit For
