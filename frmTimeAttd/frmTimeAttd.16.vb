@@ -339,7 +339,7 @@ Partial Public Class frmTimeAttd
                         ' because both sides are zero-padded.
                         If Mid(TempArr(0), 7, 2) = String.Format("{0:00}", j) Then
                             If Not TempArr(1) Is System.Convert.DBNull Then
-                                TransWork(j).InOutTime.Add(FormatTimeStr(TempArr(1).ToString) & "|" & TempArr(2).ToString)
+                                TransWork(j).InOutTime.Add(FormatTimeStr(TempArr(1)) & "|" & TempArr(2))
                             End If
                         ElseIf Mid(TempArr(0), 7, 2) > String.Format("{0:00}", j) Then
                             Exit For
