@@ -585,7 +585,7 @@ Public Class frmFlrSelection
     ''' including an empty box, gives False. SetFloorsValue repeats the checks at save time.
     ''' </summary>
     Private Function CheckValidFloorValues(ByVal FloorSelection As String) As Boolean
-        Dim Str As Boolean = True
+        Dim IsValid As Boolean = True
         Dim FlrValues() As String
         Dim FrFlr As Integer
         Dim ToFlr As Integer
@@ -599,20 +599,20 @@ Public Class frmFlrSelection
                     FrFlr = CInt(FrToFlr(0))
                     ToFlr = CInt(FrToFlr(1))
                     If FrFlr < 1 Or FrFlr > 64 Or ToFlr < 1 Or ToFlr > 64 Then
-                        Str = False
+                        IsValid = False
                         Exit For
                     End If
                 Else
                     If CDbl(FlrValues(i)) < 1 Or CDbl(FlrValues(i)) > 64 Then
-                        Str = False
+                        IsValid = False
                         Exit For
                     End If
                 End If
             Next
         Catch ex As Exception
-            Str = False
+            IsValid = False
         End Try
-        Return Str
+        Return IsValid
     End Function
 
     Private Function CheckTagName(ByVal TagName As String) As Boolean
