@@ -344,23 +344,23 @@ Public Class frmFloorZone_Info
     ''' <summary>
     ''' Adds a tag only once; the match is exact and case-sensitive.
     ''' </summary>
-    Private Sub AddDoorTimerProtection(ByVal DoorTimerTag As String)
+    Private Sub AddFlrSelectionProtection(ByVal FlrSelTag As String)
         'Adds the FlrSel of floor zone into the list of protection
 
-        If FlrSelectionList.IndexOf(DoorTimerTag) < 0 Then FlrSelectionList.Add(DoorTimerTag)
+        If FlrSelectionList.IndexOf(FlrSelTag) < 0 Then FlrSelectionList.Add(FlrSelTag)
     End Sub
 
     Private Sub GetCurrentLiftFlrSelection()
         'Get the list of floor selection used in this floor zone
 
-        AddDoorTimerProtection(txtFloorZone_MonFlrSelTag.Text.Trim)
-        AddDoorTimerProtection(txtFloorZone_TueFlrSelTag.Text.Trim)
-        AddDoorTimerProtection(txtFloorZone_WedFlrSelTag.Text.Trim)
-        AddDoorTimerProtection(txtFloorZone_ThuFlrSelTag.Text.Trim)
-        AddDoorTimerProtection(txtFloorZone_FriFlrSelTag.Text.Trim)
-        AddDoorTimerProtection(txtFloorZone_SatFlrSelTag.Text.Trim)
-        AddDoorTimerProtection(txtFloorZone_SunFlrSelTag.Text.Trim)
-        AddDoorTimerProtection(txtFloorZone_HolFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_MonFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_TueFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_WedFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_ThuFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_FriFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_SatFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_SunFlrSelTag.Text.Trim)
+        AddFlrSelectionProtection(txtFloorZone_HolFlrSelTag.Text.Trim)
     End Sub
 
     ''' <summary>
@@ -768,7 +768,7 @@ Public Class frmFloorZone_Info
                 ' All eight day tags of the zone join the list, each only once.
                 RecInfo = (RecordSet(0).ToString.Split("|"))
                 For i = 0 To RecInfo.Length - 1
-                    AddDoorTimerProtection(RecInfo(i))
+                    AddFlrSelectionProtection(RecInfo(i))
                 Next i
             End If
 
