@@ -91,7 +91,7 @@ Partial Public Class frmTimeAttd
                                 If TempStr(1) Is DBNull.Value Then
                                     TransWork(k, 0) = ""
                                 Else
-                                    TransWork(k, 0) = FormatTimeStr(TempStr(1))   ' 2007-09-11 (tca1070907)
+                                    TransWork(k, 0) = FormatTimeStr(TempStr(1))
                                 End If
                                 startFlag = False
                             Else
@@ -100,7 +100,7 @@ Partial Public Class frmTimeAttd
                                         WorkOutCheck = ""
                                     End If
                                 Else
-                                    WorkOutCheck = FormatTimeStr(TempStr(1))   ' 2007-09-11 (tca1070907)
+                                    WorkOutCheck = FormatTimeStr(TempStr(1))
                                 End If
                             End If
                             ' When the next record belongs to another day, day k is closed. With a
