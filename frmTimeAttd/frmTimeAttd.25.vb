@@ -9,15 +9,15 @@ Partial Public Class frmTimeAttd
         Dim SDate As String = dtpTimeAttdEditor.Value.ToString("yyyyMMdd")
 
         Try
-            Dim MonWorkIn As String = ""
-            Dim MonWorkOut As String = ""
-            Dim TueWorkIn As String = ""
-            Dim TueWorkOut As String = ""
-            Dim WedWorkIn As String = ""
-            Dim WedWorkOut As String = ""
-            Dim ThuWorkIn As String = ""
-            Dim WorkHours As Integer = 0
-            Dim WorkNorMins As Integer = 0
+            Dim WorkIn As String = ""
+            Dim WorkOut As String = ""
+            Dim LunchIn As String = ""
+            Dim LunchOut As String = ""
+            Dim OTStart As String = ""
+            Dim OTEnd As String = ""
+            Dim WorkType As String = ""
+            Dim GPWorkLunchIn As Integer = 0
+            Dim GPOTValid As Integer = 0
             Dim WorkSchdTypeStr As String = ""
             Dim WorkDate As New DateTime(Mid(SDate, 1, 4), Mid(SDate, 5, 2), Mid(SDate, 7, 2), MyCalendar)
 
@@ -26,18 +26,18 @@ Partial Public Class frmTimeAttd
 
             GetStaffWorkSchd(cboTA_AttdEditor_StaffNo.Text.Trim, WorkSchdType, WorkSchdTypeStr)
 
-            RetrieveWorkSchedule(nWeekDay, MonWorkIn, MonWorkOut, TueWorkIn,
-                                 TueWorkOut, WedWorkIn, WedWorkOut, ThuWorkIn,
-                                 WorkSchdType, WorkHours, WorkNorMins)
+            RetrieveWorkSchedule(nWeekDay, WorkIn, WorkOut, LunchIn,
+                                 LunchOut, OTStart, OTEnd, WorkType,
+                                 WorkSchdType, GPWorkLunchIn, GPOTValid)
 
-            MonWorkIn = FormatTimeStr(MonWorkIn)
-            MonWorkOut = FormatTimeStr(MonWorkOut)
+            WorkIn = FormatTimeStr(WorkIn)
+            WorkOut = FormatTimeStr(WorkOut)
 
-            TueWorkIn = FormatTimeStr(TueWorkIn)
-            TueWorkOut = FormatTimeStr(TueWorkOut)
+            LunchIn = FormatTimeStr(LunchIn)
+            LunchOut = FormatTimeStr(LunchOut)
 
-            WedWorkIn = FormatTimeStr(WedWorkIn)
-            WedWorkOut = FormatTimeStr(WedWorkOut)
+            OTStart = FormatTimeStr(OTStart)
+            OTEnd = FormatTimeStr(OTEnd)
 
             ' Me. is required because the local Integer shadows the String field. The number is
             ' stored as its text, for example 2 becomes "2".
@@ -134,13 +134,13 @@ Partial Public Class frmTimeAttd
             ' matched to CalcNormalWorkSchd2's own parameter list.
             CalcNormalWorkSchd2(
             SDate,
-            MonWorkIn,
-            TueWorkOut,
-            TueWorkIn,
-            MonWorkOut,
-            WedWorkIn,
-            WedWorkOut,
-            ThuWorkIn,
+            WorkIn,
+            LunchOut,
+            LunchIn,
+            WorkOut,
+            OTStart,
+            OTEnd,
+            WorkType,
             StaffWork,
             StaffWorkDay,
             HoliDate,
@@ -150,9 +150,9 @@ Partial Public Class frmTimeAttd
             nHoliDay,
             prevYrMonth,
             CurTimeAttd,
-            WorkHours)
+            GPWorkLunchIn)
 
-            SaveProcessedDataIntoDataTable(cboTA_AttdEditor_StaffNo.Text.Trim, SDate, nWorkHours, nWorkMins, nHoliDay, CurTimeAttd, prevYrMonth, TimeAttd, TimeAttdWork, WorkNorMins)
+            SaveProcessedDataIntoDataTable(cboTA_AttdEditor_StaffNo.Text.Trim, SDate, nWorkHours, nWorkMins, nHoliDay, CurTimeAttd, prevYrMonth, TimeAttd, TimeAttdWork, GPOTValid)
 
             ' database bulk copy for New_TimeAttd_DailyWork data
             If Not (DBFn.ExecuteSQLBulkCopy(TimeAttd, "New_TimeAttd_DailyWork")) Then
