@@ -44,8 +44,8 @@ Partial Public Class frmTimeAttd
             Me.WorkSchdType = WorkSchdType
 
             Dim nWorkHours As Integer = 0
-            Dim nWorkMins As Integer = 0
-            Dim nHoliDay As Integer = 0
+            Dim nWorkOT As Integer = 0
+            Dim nWorkShort As Integer = 0
 
 
             Dim HoliDate As New ArrayList
@@ -58,7 +58,7 @@ Partial Public Class frmTimeAttd
 
             ' Only this one day's slot is filled, because the grid shows a single date.
             Dim StaffWorkDay As Integer = Microsoft.VisualBasic.Mid(SDate, 7, 2)
-            Dim prevYrMonth As String = ""
+            Dim Remark As String = ""
             Dim CurTimeAttd As New ArrayList
 
             Dim TimeAttd As New DataTable
@@ -129,7 +129,7 @@ Partial Public Class frmTimeAttd
             End If
 
             ' Runs only after the three deletes above, so the rebuilt day is not removed again. It
-            ' fills nWorkHours, nWorkMins, nHoliDay, prevYrMonth and CurTimeAttd for the save
+            ' fills nWorkHours, nWorkOT, nWorkShort, Remark and CurTimeAttd for the save
             ' below. The argument order differs from the RetrieveWorkSchedule call, so keep it
             ' matched to CalcNormalWorkSchd2's own parameter list.
             CalcNormalWorkSchd2(
@@ -146,13 +146,13 @@ Partial Public Class frmTimeAttd
             HoliDate,
             HoliDescp,
             nWorkHours,
-            nWorkMins,
-            nHoliDay,
-            prevYrMonth,
+            nWorkOT,
+            nWorkShort,
+            Remark,
             CurTimeAttd,
             GPWorkLunchIn)
 
-            SaveProcessedDataIntoDataTable(cboTA_AttdEditor_StaffNo.Text.Trim, SDate, nWorkHours, nWorkMins, nHoliDay, CurTimeAttd, prevYrMonth, TimeAttd, TimeAttdWork, GPOTValid)
+            SaveProcessedDataIntoDataTable(cboTA_AttdEditor_StaffNo.Text.Trim, SDate, nWorkHours, nWorkOT, nWorkShort, CurTimeAttd, Remark, TimeAttd, TimeAttdWork, GPOTValid)
 
             ' database bulk copy for New_TimeAttd_DailyWork data
             If Not (DBFn.ExecuteSQLBulkCopy(TimeAttd, "New_TimeAttd_DailyWork")) Then
