@@ -12,11 +12,11 @@ Partial Public Class frmTimeAttd
 
         Dim ValWorkIn As String = Nothing
         Dim ValWorkOut As String = Nothing
-        Dim ValLunchStart As String = Nothing
-        Dim ValLunchEnd As String = Nothing
-        Dim ValBreakStart As String = Nothing
-        Dim ValBreakEnd As String = Nothing
-        Dim ValBreakHours As String = Nothing
+        Dim ValLunchIn As String = Nothing
+        Dim ValLunchOut As String = Nothing
+        Dim ValOTStart As String = Nothing
+        Dim ValOTEnd As String = Nothing
+        Dim ValWorkType As String = Nothing
 
         Dim TransWorkIn1 As String = ""
         Dim TransWorkOut1 As String = ""
@@ -25,8 +25,8 @@ Partial Public Class frmTimeAttd
         Dim TransWorkHours1 As Integer = 0
         Dim TransWorkHours2 As Integer = 0
 
-        Dim ModifiedTransWorkIn As Integer = 0
-        Dim ModifiedTransWorkOut As Integer = 0
+        Dim GPWorkLunchIn As Integer = 0
+        Dim GPOTValid As Integer = 0
 
         Try
             ' sDate must be in yyyyMMdd form. If it is too short or not numeric, the Catch runs
@@ -40,14 +40,14 @@ Partial Public Class frmTimeAttd
             WorkHours = 0
             WorkOT = 0
 
-            Call RetrieveWorkSchedule(WorkDay, ValWorkIn, ValWorkOut, ValLunchStart, ValLunchEnd, ValBreakStart, ValBreakEnd, ValBreakHours, WorkSchd, ModifiedTransWorkIn, ModifiedTransWorkOut)
+            Call RetrieveWorkSchedule(WorkDay, ValWorkIn, ValWorkOut, ValLunchIn, ValLunchOut, ValOTStart, ValOTEnd, ValWorkType, WorkSchd, GPWorkLunchIn, GPOTValid)
 
             ValWorkIn = FormatTimeStr(ValWorkIn)
             ValWorkOut = FormatTimeStr(ValWorkOut)
-            ValLunchStart = FormatTimeStr(ValLunchStart)
-            ValLunchEnd = FormatTimeStr(ValLunchEnd)
-            ValBreakStart = FormatTimeStr(ValBreakStart)
-            ValBreakEnd = FormatTimeStr(ValBreakEnd)
+            ValLunchIn = FormatTimeStr(ValLunchIn)
+            ValLunchOut = FormatTimeStr(ValLunchOut)
+            ValOTStart = FormatTimeStr(ValOTStart)
+            ValOTEnd = FormatTimeStr(ValOTEnd)
             TransWorkIn = FormatTimeStr(TransWorkIn)
             TransWorkOut = FormatTimeStr(TransWorkOut)
 
@@ -56,20 +56,20 @@ Partial Public Class frmTimeAttd
             TransWorkIn2 = TransWorkIn
 
             ' DateDiff(Minute, a, b) gives b - a, so a negative result means the clock-in is
-            ' earlier than ValLunchEnd.
-            If DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchEnd), Convert.ToDateTime(TransWorkIn1)) < 0 Then 'transwork in < end lunch
+            ' earlier than ValLunchOut.
+            If DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchOut), Convert.ToDateTime(TransWorkIn1)) < 0 Then 'transwork in < lunch out
             Else
-                If DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchStart), Convert.ToDateTime(TransWorkIn1)) <= 0 Then 'start
-                    TransWorkIn2 = ValLunchStart
+                If DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchIn), Convert.ToDateTime(TransWorkIn1)) <= 0 Then 'start
+                    TransWorkIn2 = ValLunchIn
                 ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(ValWorkOut), Convert.ToDateTime(TransWorkIn1)) >= 0 Then
-                    If ValBreakStart <> ValBreakEnd Then
+                    If ValOTStart <> ValOTEnd Then
                         ' These are string comparisons, not time comparisons. They order times
                         ' correctly only when both sides are in the same zero-padded form that
                         ' FormatTimeStr returns.
-                        If TransWorkIn1 > ValBreakEnd Then
+                        If TransWorkIn1 > ValOTEnd Then
                             TransWorkIn2 = ""
-                        ElseIf TransWorkIn1 <= ValBreakStart Then
-                            TransWorkIn2 = ValBreakStart
+                        ElseIf TransWorkIn1 <= ValOTStart Then
+                            TransWorkIn2 = ValOTStart
                         End If
                     Else
                         TransWorkIn2 = ""
@@ -81,64 +81,64 @@ Partial Public Class frmTimeAttd
             TransWorkOut1 = TransWorkOut
             TransWorkOut2 = TransWorkOut
 
-            If DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchEnd), Convert.ToDateTime(TransWorkOut1)) <= 0 Then
+            If DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchOut), Convert.ToDateTime(TransWorkOut1)) <= 0 Then
                 TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2))
 
-            ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchStart), Convert.ToDateTime(TransWorkOut1)) <= 0 Then
-                TransWorkOut2 = ValLunchEnd
+            ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchIn), Convert.ToDateTime(TransWorkOut1)) <= 0 Then
+                TransWorkOut2 = ValLunchOut
 
-                If TransWorkIn2 < ValLunchEnd Then
+                If TransWorkIn2 < ValLunchOut Then
                     TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2))
-                ElseIf TransWorkIn2 = ValLunchStart Then
+                ElseIf TransWorkIn2 = ValLunchIn Then
                 End If
             ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(ValWorkOut), Convert.ToDateTime(TransWorkOut1)) < 0 Then
-                If TransWorkIn2 < ValLunchEnd Then
-                    ' Lunch is deducted as the span from ValLunchEnd to ValLunchStart. For
-                    ' example, in at 08:00, out at 17:00, ValLunchEnd 12:00 and ValLunchStart
+                If TransWorkIn2 < ValLunchOut Then
+                    ' Lunch is deducted as the span from ValLunchOut to ValLunchIn. For
+                    ' example, in at 08:00, out at 17:00, ValLunchOut 12:00 and ValLunchIn
                     ' 13:00 give 540 - 60 = 480 minutes.
-                    TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2)) - (DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchEnd), Convert.ToDateTime(ValLunchStart)))
-                ElseIf TransWorkIn2 >= ValLunchStart Then
+                    TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2)) - (DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchOut), Convert.ToDateTime(ValLunchIn)))
+                ElseIf TransWorkIn2 >= ValLunchIn Then
                     TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2))
                 End If
             ElseIf DateDiff(DateInterval.Minute, Convert.ToDateTime(ValWorkOut), Convert.ToDateTime(TransWorkOut1)) >= 0 Then
-                If TransWorkIn2 < ValLunchEnd Then
-                    TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(ValWorkOut)) - (DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchEnd), Convert.ToDateTime(ValLunchStart)))
-                ElseIf (TransWorkIn2 >= ValLunchStart) And (TransWorkIn2 <= ValWorkOut) Then
+                If TransWorkIn2 < ValLunchOut Then
+                    TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(ValWorkOut)) - (DateDiff(DateInterval.Minute, Convert.ToDateTime(ValLunchOut), Convert.ToDateTime(ValLunchIn)))
+                ElseIf (TransWorkIn2 >= ValLunchIn) And (TransWorkIn2 <= ValWorkOut) Then
                     TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(ValWorkOut))
                 End If
 
                 ' Overtime is counted only when a break window is set, meaning neither end is
                 ' "00:00" and the two ends differ.
-                If (ValBreakStart <> "00:00") And (ValBreakEnd <> "00:00") And (ValBreakStart <> ValBreakEnd) Then
+                If (ValOTStart <> "00:00") And (ValOTEnd <> "00:00") And (ValOTStart <> ValOTEnd) Then
                     ' When the start is before the end, the window falls within one day. The Else
                     ' branch handles a window that runs past midnight.
-                    If Convert.ToDateTime(ValBreakStart) < Convert.ToDateTime(ValBreakEnd) Then
-                        If TransWorkOut1 > ValBreakStart Then
-                            If TransWorkOut1 > ValBreakEnd Then
-                                TransWorkOut2 = ValBreakEnd
+                    If Convert.ToDateTime(ValOTStart) < Convert.ToDateTime(ValOTEnd) Then
+                        If TransWorkOut1 > ValOTStart Then
+                            If TransWorkOut1 > ValOTEnd Then
+                                TransWorkOut2 = ValOTEnd
                             End If
 
-                            If TransWorkIn1 < ValBreakStart Then
-                                TransWorkIn2 = ValBreakStart
+                            If TransWorkIn1 < ValOTStart Then
+                                TransWorkIn2 = ValOTStart
                             End If
 
                             TransWorkHours2 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2))
                         End If
                     Else
-                        If (TransWorkOut1 > ValBreakStart) Or (TransWorkOut1 < TransWorkIn1) Then
-                            If TransWorkIn1 < ValBreakStart Then
-                                TransWorkIn2 = ValBreakStart
+                        If (TransWorkOut1 > ValOTStart) Or (TransWorkOut1 < TransWorkIn1) Then
+                            If TransWorkIn1 < ValOTStart Then
+                                TransWorkIn2 = ValOTStart
                             End If
 
-                            If TransWorkOut1 > ValBreakStart Then
+                            If TransWorkOut1 > ValOTStart Then
                                 TransWorkHours2 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(TransWorkOut2))
-                            ElseIf TransWorkOut1 <= ValBreakEnd Then
+                            ElseIf TransWorkOut1 <= ValOTEnd Then
                                 ' This adds the minutes up to 23:59, plus 1 for the step to 0:00,
                                 ' plus the minutes after midnight. For example, in at 22:00 and
                                 ' out at 02:00 give 119 + 1 + 120 = 240.
                                 TransWorkHours2 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime("23:59")) + 1 + DateDiff(DateInterval.Minute, Convert.ToDateTime("0:00"), Convert.ToDateTime(TransWorkOut2))
                             Else
-                                TransWorkHours2 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime("23:59")) + 1 + DateDiff(DateInterval.Minute, Convert.ToDateTime("0:00"), Convert.ToDateTime(ValBreakEnd))
+                                TransWorkHours2 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime("23:59")) + 1 + DateDiff(DateInterval.Minute, Convert.ToDateTime("0:00"), Convert.ToDateTime(ValOTEnd))
                             End If
                         End If
                     End If
