@@ -107,7 +107,7 @@ Partial Public Class frmTimeAttd
                     TransWorkHours1 = DateDiff(DateInterval.Minute, Convert.ToDateTime(TransWorkIn2), Convert.ToDateTime(ValWorkOut))
                 End If
 
-                ' Overtime is counted only when a break window is set, meaning neither end is
+                ' Overtime is counted only when an OT window is set, meaning neither end is
                 ' "00:00" and the two ends differ.
                 If (ValOTStart <> "00:00") And (ValOTEnd <> "00:00") And (ValOTStart <> ValOTEnd) Then
                     ' When the start is before the end, the window falls within one day. The Else
