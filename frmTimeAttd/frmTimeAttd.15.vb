@@ -16,7 +16,7 @@ Partial Public Class frmTimeAttd
         Dim FlexWorkBreakGraceBeforeStart As Integer
         Dim FlexWorkBreakGraceAfterStart As Integer
         Dim FlexWorkBreakDuration As Integer
-        Dim WorkingDayListing, HolidayDayListing As ArrayList
+        Dim Holiday, HolTitle As ArrayList
         Dim UnprocessRecord As ArrayList
         Dim InTime, OutTime, StartBreakTime, EndBreakTime, WDayStartTime, WDayEndTime As String
         Dim TransData As DataSet
@@ -56,8 +56,8 @@ Partial Public Class frmTimeAttd
         AllWorkInOut = Nothing
 
         UnprocessRecord = New ArrayList()
-        WorkingDayListing = New ArrayList()
-        HolidayDayListing = New ArrayList()
+        Holiday = New ArrayList()
+        HolTitle = New ArrayList()
 
         Remark = Nothing
 
@@ -111,7 +111,7 @@ Partial Public Class frmTimeAttd
             '//-- End of modificaton 20120410
 
 
-            GetHoliday(WorkingDayListing, HolidayDayListing)
+            GetHoliday(Holiday, HolTitle)
 
 
             For TCounter = 0 To StaffList.Count - 1
@@ -159,7 +159,7 @@ Partial Public Class frmTimeAttd
                             StartBreakTime = FormatTimeStr(StartBreakTime)
                             EndBreakTime = FormatTimeStr(EndBreakTime)
 
-                            CalcNormalWorkSchd(TransStartDate, WDayStartTime, InTime, OutTime, WDayEndTime, StartBreakTime, EndBreakTime, AllWorkInOut, WorkIn_WorkOut, StartCount, WorkingDayListing, HolidayDayListing, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark, WorkSchdSet(TCounter))
+                            CalcNormalWorkSchd(TransStartDate, WDayStartTime, InTime, OutTime, WDayEndTime, StartBreakTime, EndBreakTime, AllWorkInOut, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark, WorkSchdSet(TCounter))
                         ElseIf Schd(CInt(WorkSchdSet(TCounter))).Type = "FLEX" Then
 
                             '//-- Worktime in hours and hours of break before start work
@@ -183,7 +183,7 @@ Partial Public Class frmTimeAttd
                                     AllWorkInOut = "Holiday"
                             End Select
 
-                            CalcFlexibleWorkSchd(TransStartDate, FlexWHH, FlexWHM, WDayStartTime, FlexWorkBreakGraceBeforeStart, FlexWorkBreakGraceAfterStart, FlexWorkBreakDuration, FlexWorkMaxOTHours, FlexWorkMaxOTMinute, AllWorkInOut, WorkIn_WorkOut, StartCount, WorkingDayListing, HolidayDayListing, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
+                            CalcFlexibleWorkSchd(TransStartDate, FlexWHH, FlexWHM, WDayStartTime, FlexWorkBreakGraceBeforeStart, FlexWorkBreakGraceAfterStart, FlexWorkBreakDuration, FlexWorkMaxOTHours, FlexWorkMaxOTMinute, AllWorkInOut, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
 
                         End If
 
