@@ -18,14 +18,14 @@ Partial Public Class frmTimeAttd
         Dim FlexWorkBreakDuration As Integer
         Dim Holiday, HolTitle As ArrayList
         Dim UnprocessRecord As ArrayList
-        Dim InTime, OutTime, StartBreakTime, EndBreakTime, WDayStartTime, WDayEndTime As String
+        Dim LunchOutTime, LunchInTime, OTStartTime, OTEndTime, WDayStartTime, WDayEndTime As String
         Dim TransData As DataSet
         Dim WorkIn_WorkOut As String(,)
         Dim WkInTime As String = ""
         Dim WoutTime As String = ""
         Dim TotalTReg As Decimal
         Dim T_TOT, T_TROT As Decimal
-        Dim AllWorkInOut As String
+        Dim WorkType As String
 
         Dim Remark As String
 
@@ -46,14 +46,14 @@ Partial Public Class frmTimeAttd
         WDayEndTime = Nothing
 
         '//-- Added on 2013/02/04
-        StartBreakTime = Nothing
-        EndBreakTime = Nothing
+        OTStartTime = Nothing
+        OTEndTime = Nothing
 
         '//-- Added on 2013/01/22
-        InTime = Nothing
-        OutTime = Nothing
+        LunchOutTime = Nothing
+        LunchInTime = Nothing
 
-        AllWorkInOut = Nothing
+        WorkType = Nothing
 
         UnprocessRecord = New ArrayList()
         Holiday = New ArrayList()
@@ -146,20 +146,20 @@ Partial Public Class frmTimeAttd
 
                         If Schd(CInt(WorkSchdSet(TCounter))).Type = "FIX" Then
 
-                            RetrieveWorkSchedule(MyWeekDay, WDayStartTime, WDayEndTime, OutTime, InTime, StartBreakTime, EndBreakTime, AllWorkInOut, WorkSchdSet(TCounter), 0, 0)
+                            RetrieveWorkSchedule(MyWeekDay, WDayStartTime, WDayEndTime, LunchInTime, LunchOutTime, OTStartTime, OTEndTime, WorkType, WorkSchdSet(TCounter), 0, 0)
 
 
                             '//-- Adde on 2014/05/11
                             WDayStartTime = FormatTimeStr(WDayStartTime)
                             WDayEndTime = FormatTimeStr(WDayEndTime)
 
-                            InTime = FormatTimeStr(InTime)
-                            OutTime = FormatTimeStr(OutTime)
+                            LunchOutTime = FormatTimeStr(LunchOutTime)
+                            LunchInTime = FormatTimeStr(LunchInTime)
 
-                            StartBreakTime = FormatTimeStr(StartBreakTime)
-                            EndBreakTime = FormatTimeStr(EndBreakTime)
+                            OTStartTime = FormatTimeStr(OTStartTime)
+                            OTEndTime = FormatTimeStr(OTEndTime)
 
-                            CalcNormalWorkSchd(TransStartDate, WDayStartTime, InTime, OutTime, WDayEndTime, StartBreakTime, EndBreakTime, AllWorkInOut, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark, WorkSchdSet(TCounter))
+                            CalcNormalWorkSchd(TransStartDate, WDayStartTime, LunchOutTime, LunchInTime, WDayEndTime, OTStartTime, OTEndTime, WorkType, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark, WorkSchdSet(TCounter))
                         ElseIf Schd(CInt(WorkSchdSet(TCounter))).Type = "FLEX" Then
 
                             '//-- Worktime in hours and hours of break before start work
@@ -176,14 +176,14 @@ Partial Public Class frmTimeAttd
                             ' receives.
                             Select Case WorkSchd(CInt(WorkSchdSet(TCounter)), MyWeekDay - 1).WorkSchd_Type
                                 Case 0
-                                    AllWorkInOut = "Work Day"
+                                    WorkType = "Work Day"
                                 Case 1
-                                    AllWorkInOut = "Off Day"
+                                    WorkType = "Off Day"
                                 Case 2
-                                    AllWorkInOut = "Holiday"
+                                    WorkType = "Holiday"
                             End Select
 
-                            CalcFlexibleWorkSchd(TransStartDate, FlexWHH, FlexWHM, WDayStartTime, FlexWorkBreakGraceBeforeStart, FlexWorkBreakGraceAfterStart, FlexWorkBreakDuration, FlexWorkMaxOTHours, FlexWorkMaxOTMinute, AllWorkInOut, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
+                            CalcFlexibleWorkSchd(TransStartDate, FlexWHH, FlexWHM, WDayStartTime, FlexWorkBreakGraceBeforeStart, FlexWorkBreakGraceAfterStart, FlexWorkBreakDuration, FlexWorkMaxOTHours, FlexWorkMaxOTMinute, WorkType, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
 
                         End If
 
