@@ -12,9 +12,9 @@ Partial Public Class frmTimeAttd
         Dim AttdRecord As String
         Dim DB As clsDB.clsDatabase
         Dim clause As String
-        Dim FlexWorkMaxOTHours, FlexWorkMaxOTMinute As Integer
-        Dim FlexWorkBreakGraceBeforeStart As Integer
-        Dim FlexWorkBreakGraceAfterStart As Integer
+        Dim FlexWorkMaxOTDuration, FlexWorkMinOTDurationStart As Integer
+        Dim FlexWorkGraceBeforeStart As Integer
+        Dim FlexWorkGraceAfterStart As Integer
         Dim FlexWorkBreakDuration As Integer
         Dim Holiday, HolTitle As ArrayList
         Dim UnprocessRecord As ArrayList
@@ -62,10 +62,10 @@ Partial Public Class frmTimeAttd
         Remark = Nothing
 
         FlexWorkBreakDuration = 0
-        FlexWorkBreakGraceBeforeStart = 0
-        FlexWorkBreakGraceAfterStart = 0
-        FlexWorkMaxOTMinute = 0
-        FlexWorkMaxOTHours = 0
+        FlexWorkGraceBeforeStart = 0
+        FlexWorkGraceAfterStart = 0
+        FlexWorkMinOTDurationStart = 0
+        FlexWorkMaxOTDuration = 0
 
         '//-- Added on 2012/02/17
         clause = Nothing
@@ -166,11 +166,11 @@ Partial Public Class frmTimeAttd
                             FlexWHH = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).TotalWorkHours_Hours
                             FlexWHM = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).TotalWorkHours_Min
                             WDayStartTime = FormatTimeStr(FlexWorkSchd(CInt(WorkSchdSet(TCounter))).StartWorkTime)
-                            FlexWorkBreakGraceBeforeStart = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).GraceBeforeStart
-                            FlexWorkBreakGraceAfterStart = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).GraceAfterStart
+                            FlexWorkGraceBeforeStart = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).GraceBeforeStart
+                            FlexWorkGraceAfterStart = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).GraceAfterStart
                             FlexWorkBreakDuration = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).BreakDuration
-                            FlexWorkMaxOTHours = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).MaxOTDuration
-                            FlexWorkMaxOTMinute = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).MinOTDurationStart
+                            FlexWorkMaxOTDuration = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).MaxOTDuration
+                            FlexWorkMinOTDurationStart = FlexWorkSchd(CInt(WorkSchdSet(TCounter))).MinOTDurationStart
 
                             ' WorkSchd_Type 0, 1 and 2 map to the labels the flexible calculation
                             ' receives.
@@ -183,7 +183,7 @@ Partial Public Class frmTimeAttd
                                     WorkType = "Holiday"
                             End Select
 
-                            CalcFlexibleWorkSchd(TransStartDate, FlexWHH, FlexWHM, WDayStartTime, FlexWorkBreakGraceBeforeStart, FlexWorkBreakGraceAfterStart, FlexWorkBreakDuration, FlexWorkMaxOTHours, FlexWorkMaxOTMinute, WorkType, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
+                            CalcFlexibleWorkSchd(TransStartDate, FlexWHH, FlexWHM, WDayStartTime, FlexWorkGraceBeforeStart, FlexWorkGraceAfterStart, FlexWorkBreakDuration, FlexWorkMaxOTDuration, FlexWorkMinOTDurationStart, WorkType, WorkIn_WorkOut, StartCount, Holiday, HolTitle, WkInTime, WoutTime, TotalTReg, T_TOT, T_TROT, Remark)
 
                         End If
 
