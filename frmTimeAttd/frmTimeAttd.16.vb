@@ -26,16 +26,16 @@ Partial Public Class frmTimeAttd
         '(a) Variable used for selected Work Schedule
         Dim WorkSchdId As String
         Dim WorklHour_Start As String
-        Dim WorkMin_Start As String
+        Dim LunchIn As String
         Dim WorklHour_End As String
-        Dim WorkMin_End As String
-        Dim WorkRestHour_Start As String
+        Dim LunchOut As String
+        Dim OTStart As String
         Dim WorkRestMin_Start As String
-        Dim WorkRestHour_End As String
+        Dim OTEnd As String
         Dim WorkRestMin_End As String
         Dim WorkSchdType As String
-        Dim WorklHour As Integer
-        Dim WorkMin As Integer
+        Dim GPWorkLunchIn As Integer
+        Dim GPOTValid As Integer
 
         '(b) Variable used for selected Flex. Work Schedule
         Dim FlexWorkHour As Integer
@@ -174,25 +174,25 @@ Partial Public Class frmTimeAttd
                         '(e) Workday data set 1 support only
                         If Schd(WorkSchdSet(i)).Type = "FIX" Then
                             'Retrieve basic work schedule work min...for this particular day
-                            Call RetrieveWorkSchedule(DayOfWeekNo, WorklHour_Start, WorklHour_End, WorkMin_Start, WorkMin_End, _
-                                                      WorkRestHour_Start, WorkRestHour_End, WorkSchdType, WorkSchdSet(i), WorklHour, WorkMin)
+                            Call RetrieveWorkSchedule(DayOfWeekNo, WorklHour_Start, WorklHour_End, LunchIn, LunchOut, _
+                                                      OTStart, OTEnd, WorkSchdType, WorkSchdSet(i), GPWorkLunchIn, GPOTValid)
 
                             WorklHour_Start = FormatTimeStr(WorklHour_Start)
                             WorklHour_End = FormatTimeStr(WorklHour_End)
-                            WorkMin_Start = FormatTimeStr(WorkMin_Start)
-                            WorkMin_End = FormatTimeStr(WorkMin_End)
-                            WorkRestHour_Start = FormatTimeStr(WorkRestHour_Start)
-                            WorkRestHour_End = FormatTimeStr(WorkRestHour_End)
+                            LunchIn = FormatTimeStr(LunchIn)
+                            LunchOut = FormatTimeStr(LunchOut)
+                            OTStart = FormatTimeStr(OTStart)
+                            OTEnd = FormatTimeStr(OTEnd)
 
                             ' Me is needed because the local WorkSchdType hides this form field.
                             Me.WorkSchdType = WorkSchdSet(i)
 
                             'Proceed to calculate work schedule...
                             Call CalcNormalWorkSchd2(TransStartDate, _
-                                                    WorklHour_Start, WorkMin_End, WorkMin_Start, WorklHour_End, _
-                                                    WorkRestHour_Start, WorkRestHour_End, WorkSchdType, _
+                                                    WorklHour_Start, LunchOut, LunchIn, WorklHour_End, _
+                                                    OTStart, OTEnd, WorkSchdType, _
                                                     StaffTransWork, j, Holiday, HolTitle, _
-                                                    Normal_Work_Hours_Hours, Normal_Work_Hours_Min, OT_Work_Hours, Remark, TimeAttdSummary, WorklHour)
+                                                    Normal_Work_Hours_Hours, Normal_Work_Hours_Min, OT_Work_Hours, Remark, TimeAttdSummary, GPWorkLunchIn)
 
                         ElseIf Schd(WorkSchdSet(i)).Type = "FLEX" Then
                             'Retrieve basic work schedule work min...
@@ -232,7 +232,7 @@ Partial Public Class frmTimeAttd
                         Call SaveProcessedDataIntoDataTable(StaffList(i), Mid(TransStartDate, 1, 4) & Mid(TransStartDate, 5, 2) & String.Format("{0:00}", j), _
                                                            Normal_Work_Hours_Hours, Normal_Work_Hours_Min, OT_Work_Hours, _
                                                            TimeAttdSummary, Remark, DBTable_DailyWork, _
-                                                           DBTable_Daily, WorkMin)
+                                                           DBTable_Daily, GPOTValid)
                         ' Lets the progress text and bar repaint during the long loop.
                         System.Windows.Forms.Application.DoEvents()
 
