@@ -55,8 +55,8 @@ Partial Public Class frmTimeAttd
 
         '(d) Parameter(s) for Time Attendance Calculation
         Dim Normal_Work_Hours_Hours As Decimal
-        Dim Normal_Work_Hours_Min As Decimal
-        Dim OT_Work_Hours As Decimal
+        Dim WorkOT As Decimal
+        Dim WorkShort As Decimal
         Dim Remark As String
         Dim Lateness As Decimal
         Dim EarlyDepart As Decimal
@@ -192,7 +192,7 @@ Partial Public Class frmTimeAttd
                                                     WorklHour_Start, LunchOut, LunchIn, WorklHour_End, _
                                                     OTStart, OTEnd, WorkSchdType, _
                                                     StaffTransWork, j, Holiday, HolTitle, _
-                                                    Normal_Work_Hours_Hours, Normal_Work_Hours_Min, OT_Work_Hours, Remark, TimeAttdSummary, GPWorkLunchIn)
+                                                    Normal_Work_Hours_Hours, WorkOT, WorkShort, Remark, TimeAttdSummary, GPWorkLunchIn)
 
                         ElseIf Schd(WorkSchdSet(i)).Type = "FLEX" Then
                             'Retrieve basic work schedule work min...
@@ -224,13 +224,13 @@ Partial Public Class frmTimeAttd
                                                       GraceTime_Before, GraceTime_After, BreakDuration, _
                                                       MaxOTDuration, MinOTDurationStart, WorkSchdType, _
                                                       StaffTransWork, j, Holiday, HolTitle, _
-                                                      Normal_Work_Hours_Hours, Normal_Work_Hours_Min, _
-                                                      OT_Work_Hours, Remark, TimeAttdSummary)
+                                                      Normal_Work_Hours_Hours, WorkOT, _
+                                                      WorkShort, Remark, TimeAttdSummary)
                         End If
 
                         'Save processed data into datatable
                         Call SaveProcessedDataIntoDataTable(StaffList(i), Mid(TransStartDate, 1, 4) & Mid(TransStartDate, 5, 2) & String.Format("{0:00}", j), _
-                                                           Normal_Work_Hours_Hours, Normal_Work_Hours_Min, OT_Work_Hours, _
+                                                           Normal_Work_Hours_Hours, WorkOT, WorkShort, _
                                                            TimeAttdSummary, Remark, DBTable_DailyWork, _
                                                            DBTable_Daily, GPOTValid)
                         ' Lets the progress text and bar repaint during the long loop.
