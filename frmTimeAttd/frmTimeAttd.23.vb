@@ -21,9 +21,9 @@ Partial Public Class frmTimeAttd
             ' With Monday as the first day, Weekday returns 1 for Monday through 7 for Sunday.
             ' This is the numbering that RetrieveWorkSchedule and the Select below receive.
             Dim Weekday As Integer = Microsoft.VisualBasic.Weekday(tDate, FirstDayOfWeek.Monday)
-            Dim WorkTimeIn1, WorkTimeIn2, WorkTimeOut1, WorkTimeOut2, WorkOT1, WorkOT2, WorkTimeIn3 As String
-            WorkTimeIn1 = vbNullString : WorkTimeIn2 = vbNullString : WorkTimeIn3 = vbNullString : WorkTimeOut1 = vbNullString : WorkTimeOut2 = vbNullString : WorkOT1 = vbNullString : WorkOT2 = vbNullString
-            RetrieveWorkSchedule(Weekday, WorkTimeIn1, WorkTimeOut1, WorkTimeIn2, WorkTimeOut2, WorkOT1, WorkOT2, WorkTimeIn3, WorkSchd, 0, 0)
+            Dim WorkTimeIn1, WorkTimeIn2, WorkTimeOut1, WorkTimeOut2, WorkOT1, WorkOT2, WorkType As String
+            WorkTimeIn1 = vbNullString : WorkTimeIn2 = vbNullString : WorkType = vbNullString : WorkTimeOut1 = vbNullString : WorkTimeOut2 = vbNullString : WorkOT1 = vbNullString : WorkOT2 = vbNullString
+            RetrieveWorkSchedule(Weekday, WorkTimeIn1, WorkTimeOut1, WorkTimeIn2, WorkTimeOut2, WorkOT1, WorkOT2, WorkType, WorkSchd, 0, 0)
             ' Every time is normalised before the "00:00" and "23:59" text checks below. Those
             ' checks depend on the shape of FormatTimeStr's output.
             WorkTimeIn1 = FormatTimeStr(WorkTimeIn1) : WorkTimeOut1 = FormatTimeStr(WorkTimeOut1) : WorkTimeIn2 = FormatTimeStr(WorkTimeIn2) : WorkTimeOut2 = FormatTimeStr(WorkTimeOut2) : WorkOT1 = FormatTimeStr(WorkOT1) : WorkOT2 = FormatTimeStr(WorkOT2)
