@@ -11,7 +11,7 @@ Partial Public Class frmTimeAttd
     ''' </summary>
     Private Sub CalcNormalWorkSchd(ByVal TransStartDate As String, ByVal SchdWorkIn As String, ByVal SchdLunchOut As String, ByVal SchdlunchIn As String, ByVal SchdWorkOut As String, ByVal SchdOTStart As String, ByVal SchdOTEnd As String, _
                                ByVal SchdWorkType As String, ByVal TransWork(,) As String, ByVal iDay As Integer, ByVal Holiday As ArrayList, ByVal HolTitle As ArrayList, ByRef TransWorkIn As String, ByRef TransWorkOut As String, ByRef WorkHours As Decimal, _
-                               ByRef WorkOT As Decimal, ByRef WorkShort As Decimal, ByRef AttendanceRemarks As String, ByVal WorkSchdType As String)
+                               ByRef WorkOT As Decimal, ByRef WorkShort As Decimal, ByRef AttendanceRemarks As String, ByVal WorkSchdSet As String)
         Dim blnValidTransTime As Boolean
         Dim AccessDB As clsDB.clsDatabase
         Dim sSql As String
