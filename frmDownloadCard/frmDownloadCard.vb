@@ -546,20 +546,20 @@ Public Class frmDownloadCard
                             ' Every other type gets the card command followed by an anti-passback
                             ' command.
                             If data(3) = "04" Or data(3) = "07" Or data(3) = "0A" Then
-                                Dim liftgrp As String = GetLiftzoneNo(CardNo, clbDLCard_Rdr.Items(idx).ToString)
+                                Dim LiftzoneNo As String = GetLiftzoneNo(CardNo, clbDLCard_Rdr.Items(idx).ToString)
                                 ' Mid from position 3 for six characters turns a yyyyMMdd value
                                 ' into yyMMdd for the lift command.
                                 Dim expiryDate As String = Mid(data(4), 3, 6)
                                 ' GetLiftzoneNo returns "00" when the card's lift group has no
                                 ' zone for this lift, and "" when its lookup fails or throws. In
                                 ' either case nothing is queued for this reader.
-                                If Not liftgrp = "00" AndAlso Not liftgrp = "" Then
+                                If Not LiftzoneNo = "00" AndAlso Not LiftzoneNo = "" Then
                                     If data(4) >= currentDate Then
                                         ' A lift card past its expiry keeps its date but has its
                                         ' SetNo replaced with "99".
-                                        Command = QueuePrioMed & "," & data(0) & "CCA" & Key & expiryDate & data(2) & liftgrp
+                                        Command = QueuePrioMed & "," & data(0) & "CCA" & Key & expiryDate & data(2) & LiftzoneNo
                                     Else
-                                        Command = QueuePrioMed & "," & data(0) & "CCA" & Key & expiryDate & "99" & liftgrp
+                                        Command = QueuePrioMed & "," & data(0) & "CCA" & Key & expiryDate & "99" & LiftzoneNo
                                     End If
                                     SendCmd.Invoke(Command)
                                 End If
