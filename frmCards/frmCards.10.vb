@@ -14,8 +14,8 @@ Partial Public Class frmCards
         Dim Split() As String
         Dim sCmd As String              'Command to send to controller
         Dim AccMatrix As String
-        Dim AccTZTag As String
-        Dim PhyAddr As String
+        Dim CardExpDate As String
+        Dim ExpiryDate As String
         Dim CardAPB As String
         Dim CardPIN As String
 
@@ -56,8 +56,8 @@ Partial Public Class frmCards
                     CardPIN = Split(0)
                     AccMatrix = Split(1)
                     CardAPB = Split(2)
-                    AccTZTag = Split(3)
-                    PhyAddr = Mid(AccTZTag, 3, 6)
+                    CardExpDate = Split(3)
+                    ExpiryDate = Mid(CardExpDate, 3, 6)
                     ' With CardDigit "1" the decimal card number is sent as hex padded to six
                     ' digits, e.g. 4660 gives "1234" and then "001234". A non-numeric card number
                     ' throws, which is logged, and nothing is sent. Values over six hex digits are
@@ -73,7 +73,7 @@ Partial Public Class frmCards
                     ' Only the "FreeAccTZ" timezone sends anything. For any other timezone, no
                     ' command is sent and SendBit is left as it is.
                     If Split(4) = "FreeAccTZ" Then
-                        sCmd = sCmd & CardNo & PhyAddr & "00"
+                        sCmd = sCmd & CardNo & ExpiryDate & "00"
                         SendCmd.Invoke(sCmd)
 
                         ' The string column is compared with the number 1, so "1" selects flag
