@@ -174,8 +174,8 @@ Partial Public Class frmCards
         ' Each array has MaxReader + 1 rows, since VB bounds are inclusive; a tag linked to more
         ' readers raises an out-of-range error, which is caught and logged, and nothing further is
         ' sent.
-        Dim CurrentArr(MaxReader, 1) As String
         Dim PrevArr(MaxReader, 1) As String
+        Dim CurrentArr(MaxReader, 1) As String
         Dim PrevCount As Integer = 0                 'Record the count of previous checked
         Dim CurrentCount As Integer = 0
         Dim i, m As Integer
@@ -205,8 +205,8 @@ Partial Public Class frmCards
                     ' 3). With no rows it stays 0, so the loops below skip every old reader.
                     For PrevCount = 0 To ds.Count - 1
                         Split = Strings.Split(ds(PrevCount), "|")
-                        CurrentArr(PrevCount, 0) = Split(0)
-                        CurrentArr(PrevCount, 1) = Split(1)
+                        PrevArr(PrevCount, 0) = Split(0)
+                        PrevArr(PrevCount, 1) = Split(1)
                     Next
                 End If
 
@@ -227,8 +227,8 @@ Partial Public Class frmCards
                 If ds.Count > 0 Then
                     For CurrentCount = 0 To ds.Count - 1
                         Split = Strings.Split(ds(CurrentCount), "|")
-                        PrevArr(CurrentCount, 0) = Split(0)
-                        PrevArr(CurrentCount, 1) = Split(1)      'For debug if need the value of SN of same RU.
+                        CurrentArr(CurrentCount, 0) = Split(0)
+                        CurrentArr(CurrentCount, 1) = Split(1)      'For debug if need the value of SN of same RU.
                     Next
                 End If
             End If
@@ -240,25 +240,25 @@ Partial Public Class frmCards
                 ' After Exit For, m still holds the index of the match; with no match it ends at
                 ' CurrentCount and Same stays False.
                 For m = 0 To CurrentCount - 1                                'Use the i before the m Loop to check whether whole array has been checked.
-                    If (CurrentArr(i, 0) = PrevArr(m, 0)) Then
+                    If (PrevArr(i, 0) = CurrentArr(m, 0)) Then
                         Same = True                                         'This is to check whether duplicate exists, if not exists then the reader to be delete is (Arr(i,1))
                         Exit For                                            'Only Exit the m loop, if exists then turn the bit from 0 to 1 so that in next loop it wont loop and wont get deleted
                     End If
                 Next
-                DeleteCardToController(CardNo, CurrentArr(i, 0))
+                DeleteCardToController(CardNo, PrevArr(i, 0))
                 If Same = True Then                                         'Just set back to false so that next iteration will not affected
                     System.Windows.Forms.Application.DoEvents()
-                    SendCardToController(CardNo, PrevArr(m, 0), PrevArr(m, 1), CurrCardAcc)     'only send card for the reader haven't been setup to the reader yet
-                    PrevArr(m, 0) = Nothing
+                    SendCardToController(CardNo, CurrentArr(m, 0), CurrentArr(m, 1), CurrCardAcc)     'only send card for the reader haven't been setup to the reader yet
+                    CurrentArr(m, 0) = Nothing
                     Same = False
                 End If
             Next
 
             ' Only new readers whose slot was not blanked by a match above are left here.
             For x = 0 To CurrentCount - 1                                    'For the remaining reader to be send
-                If PrevArr(x, 0) <> Nothing Then
+                If CurrentArr(x, 0) <> Nothing Then
                     System.Windows.Forms.Application.DoEvents()
-                    SendCardToController(CardNo, PrevArr(x, 0), PrevArr(x, 1), CurrCardAcc)
+                    SendCardToController(CardNo, CurrentArr(x, 0), CurrentArr(x, 1), CurrCardAcc)
                 End If
             Next
 
@@ -275,11 +275,11 @@ Partial Public Class frmCards
         Dim DBQuery As String
         Dim ds As New ArrayList
         Dim Split() As String = Nothing
-        ' CurrentArr holds readers of the tag saved before the edit (PrevCardAcc), and PrevArr
+        ' PrevArr holds readers of the tag saved before the edit (PrevCardAcc), and CurrentArr
         ' holds readers of the tag now in the text box. Each has MaxReader + 1 rows; more readers
         ' raise an error that is caught and logged.
-        Dim CurrentArr(MaxReader, 1) As String
         Dim PrevArr(MaxReader, 1) As String
+        Dim CurrentArr(MaxReader, 1) As String
         Dim PrevCount As Integer = 0                                    'Record the count of previous checked
         Dim CurrentCount As Integer = 0
         Dim i, m As Integer
@@ -309,8 +309,8 @@ Partial Public Class frmCards
                     ' nothing is deleted.
                     For PrevCount = 0 To ds.Count - 1
                         Split = Strings.Split(ds(PrevCount), "|")
-                        CurrentArr(PrevCount, 0) = Split(0)
-                        CurrentArr(PrevCount, 1) = Split(1)
+                        PrevArr(PrevCount, 0) = Split(0)
+                        PrevArr(PrevCount, 1) = Split(1)
                     Next
                 End If
 
@@ -330,8 +330,8 @@ Partial Public Class frmCards
                 If ds.Count > 0 Then
                     For CurrentCount = 0 To ds.Count - 1
                         Split = Strings.Split(ds(CurrentCount), "|")
-                        PrevArr(CurrentCount, 0) = Split(0)
-                        PrevArr(CurrentCount, 1) = Split(1)      'For debug if need the value of SN of same RU.
+                        CurrentArr(CurrentCount, 0) = Split(0)
+                        CurrentArr(CurrentCount, 1) = Split(1)      'For debug if need the value of SN of same RU.
                     Next
                 End If
             End If
@@ -341,26 +341,26 @@ Partial Public Class frmCards
             For i = 0 To PrevCount - 1
                 ' On Exit For, m keeps the matched index, which is used below.
                 For m = 0 To CurrentCount - 1                                'Use the i before the m Loop to check whether whole array has been checked.
-                    If (CurrentArr(i, 0) = PrevArr(m, 0)) Then
+                    If (PrevArr(i, 0) = CurrentArr(m, 0)) Then
                         Same = True                                         'This is to check whether duplicate exists, if not exists then the reader to be delete is (Arr(i,1))
                         Exit For                                            'Only Exit the m loop, if exists then turn the bit from 0 to 1 so that in next loop it wont loop and wont get deleted
                     End If
                 Next
-                DeleteCardToController(CardNo, CurrentArr(i, 0))
+                DeleteCardToController(CardNo, PrevArr(i, 0))
                 If Same = True Then                                         'Just set back to false so that next iteration will not affected
                     ' DoEvents lets the form process pending messages between controller commands.
                     System.Windows.Forms.Application.DoEvents()
-                    SendCardToController(CardNo, PrevArr(m, 0), PrevArr(m, 1), CurrCardAcc)     'only send card for the reader haven't been setup to the reader yet
-                    PrevArr(m, 0) = Nothing
+                    SendCardToController(CardNo, CurrentArr(m, 0), CurrentArr(m, 1), CurrCardAcc)     'only send card for the reader haven't been setup to the reader yet
+                    CurrentArr(m, 0) = Nothing
                     Same = False
                 End If
             Next
 
             ' Sends to readers that exist only under the new tag.
             For x = 0 To CurrentCount - 1                                    'For the remaining reader to be send
-                If PrevArr(x, 0) <> Nothing Then
+                If CurrentArr(x, 0) <> Nothing Then
                     System.Windows.Forms.Application.DoEvents()
-                    SendCardToController(CardNo, PrevArr(x, 0), PrevArr(x, 1), CurrCardAcc)
+                    SendCardToController(CardNo, CurrentArr(x, 0), CurrentArr(x, 1), CurrCardAcc)
                 End If
             Next
 
