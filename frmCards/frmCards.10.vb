@@ -179,7 +179,6 @@ Partial Public Class frmCards
         Dim PrevCount As Integer = 0                 'Record the count of previous checked
         Dim CurrentCount As Integer = 0
         Dim i, m As Integer
-        Dim nIndex() As Integer = {0}
         Dim x As Integer
         Dim Same As Boolean = False
         Dim DB As New clsDB.clsDatabase
@@ -283,7 +282,6 @@ Partial Public Class frmCards
         Dim PrevCount As Integer = 0                                    'Record the count of previous checked
         Dim CurrentCount As Integer = 0
         Dim i, m As Integer
-        Dim nIndex() As Integer = {0}
         Dim x As Integer
         Dim Same As Boolean = False
         Dim DB As New clsDB.clsDatabase
