@@ -432,7 +432,7 @@ Partial Public Class frmCards
 #End Region
 #Region " Delete Card To Controller "
     Public Sub DeleteCardToController(ByVal CardNo As String, ByVal ReaderUnitNo As String)
-        Dim strCardNo, strCmd As String, strResult As String
+        Dim strCmd As String, strResult As String
         Dim DB As New clsDB.clsDatabase
         ' The statement is built before CardNo is rewritten to hex below, so the update matches
         ' the number as stored in Cards, not the hex form sent to the controller.
@@ -441,8 +441,7 @@ Partial Public Class frmCards
 
         Try
             If CardDigit = "1" Then
-                strCardNo = Convert.ToInt64(CardNo).ToString("X")
-                CardNo = strCardNo
+                CardNo = Convert.ToInt64(CardNo).ToString("X")
                 If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
             End If
 
