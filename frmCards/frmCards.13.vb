@@ -351,12 +351,12 @@ Partial Public Class frmCards
 
     Private Sub AuditTrail(ByVal Data As String, ByVal Form As String, ByVal Action As String)
         Dim sSQL As String
-        Dim CPU As String = My.Computer.Name
+        Dim ComputerName As String = My.Computer.Name
         Dim db As clsDB.clsDatabase
 
         ' There is no column list, so the order must match the AuditTrail columns. Date and time
         ' come from two separate Now reads.
-        sSQL = "INSERT INTO AuditTrail VALUES ('" & DateTime.Now.ToString("yyyyMMdd") & "', '" & DateTime.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & CPU & "','" & Form & "','" & Action & "')"
+        sSQL = "INSERT INTO AuditTrail VALUES ('" & DateTime.Now.ToString("yyyyMMdd") & "', '" & DateTime.Now.ToString("HHmmss") & "', '" & Replace(User, "'", "''") & "', '" & Replace(Data, "'", "''") & "','" & ComputerName & "','" & Form & "','" & Action & "')"
         db = New clsDB.clsDatabase
         db.DBServer = DBPath
 
