@@ -167,8 +167,8 @@ Partial Public Class frmCards
 
     Public Sub SelStaffNo(ByVal StaffNo As String, ByVal StaffName As String)
         Dim f_Str As String
-        Dim s1 As String
-        Dim s2 As String
+        Dim PhotoJoin As String
+        Dim PhotoColumn As String
         Dim F_PhotoTagStr As String = "SELECT PhotoTag FROM Personnel WHERE StaffNo = '" & StaffNo.Trim.Replace("'", "''") & "'"
         Dim f_PhotoTag As String = ""
         Dim f_PhotoTagAry As New ArrayList
@@ -190,19 +190,19 @@ Partial Public Class frmCards
                 ' Photo is left out.
                 If photoTag(0) = "Photo_" & StaffNo Then
                     f_PhotoTag = photoTag(0)
-                    s2 = ", Photo.PhotoTag"
-                    s1 = "INNER JOIN Photo ON Personnel.PhotoTag = Photo.PhotoTag"
+                    PhotoColumn = ", Photo.PhotoTag"
+                    PhotoJoin = "INNER JOIN Photo ON Personnel.PhotoTag = Photo.PhotoTag"
                 Else
-                    s2 = ""
-                    s1 = ""
+                    PhotoColumn = ""
+                    PhotoJoin = ""
                 End If
 
                 ' Position and Department are inner joins. Staff without a matching row in either
                 ' return nothing, and the fields on screen keep their old values.
-                f_Str = "SELECT Position.PostDesc, Department.DeptDesc" & s2 & _
+                f_Str = "SELECT Position.PostDesc, Department.DeptDesc" & PhotoColumn & _
                         " FROM Personnel INNER JOIN Position ON Personnel.PostTag = Position.PostTag" & _
                         " INNER JOIN Department ON Personnel.DeptTag = Department.DeptTag " & _
-                              s1 & _
+                              PhotoJoin & _
                         " WHERE Personnel.StaffNo = '" & Replace(StaffNo, "'", "''") & "'"
 
                 Dim f_Ary As New ArrayList
