@@ -33,7 +33,7 @@ Partial Public Class frmCards
             If f_Ary.Count <= 0 Then Exit Sub
 
             If mode = "S" Then
-                Dim fVehicleInfo As ArrayList
+                Dim fUnitList As ArrayList
                 Dim sStr As String
                 Dim iCount As Integer
 
@@ -42,17 +42,17 @@ Partial Public Class frmCards
                 ' wording.
                 f_Str = "SELECT UnitNo FROM Reader " & QueryCtrlType_MF & " AND " & QueryCtrlType_CP
 
-                fVehicleInfo = New ArrayList
+                fUnitList = New ArrayList
 
-                If f_Db.ExecuteSQLQuery(f_Str, fVehicleInfo) = False Then
+                If f_Db.ExecuteSQLQuery(f_Str, fUnitList) = False Then
                     MsgBox("Unable load unit number from database", MsgBoxStyle.Exclamation, FrmTitle)
                     LOG.WriteErrLog(0, "frmCards - DeleteCPCard : Failed to retrieve info from CP_Card table <" & f_Str & ">")
                     Exit Sub
                 End If
-                If fVehicleInfo.Count > 0 Then
-                    For iCount = 0 To fVehicleInfo.Count - 1
+                If fUnitList.Count > 0 Then
+                    For iCount = 0 To fUnitList.Count - 1
 
-                        Dim f_UnitInfo() As String = Split(fVehicleInfo(iCount), "|")
+                        Dim f_UnitInfo() As String = Split(fUnitList(iCount), "|")
                         sStr = Trim(txtCards_CardNo.Text)
                         Dim sCardNo As String = sStr
 
