@@ -255,8 +255,7 @@ Partial Public Class frmCards
             ' Same hex conversion as in DeleteCPCard. A 24-bit number, at most 16777215 (FFFFFF),
             ' always fits in the six-digit pad, e.g. 4660 becomes "1234" and then "001234".
             If CardDigit = "1" Then
-                sStr = Convert.ToInt64(CardNo).ToString("X")
-                CardNo = sStr
+                CardNo = Convert.ToInt64(CardNo).ToString("X")
                 If CardNo.Length < 6 Then CardNo = CardNo.PadLeft(6, "0")
             End If
 
