@@ -279,7 +279,7 @@ Partial Public Class frmCards
         db.DBServer = Me.DBPath
         Dim dr As New ArrayList
         Dim r As Integer
-        Dim CarParkReader() As String
+        Dim CarParkAccTag() As String
 
         sql = " SELECT DISTINCT Accessibility.AccTag From Accessibility" & _
               " Inner Join Reader ON  Accessibility.DoorTag = Reader.ReaderTag " & _
@@ -295,10 +295,10 @@ Partial Public Class frmCards
             Else
                 If dr.Count > 0 Then
                     For r = 0 To dr.Count - 1
-                        CarParkReader = Split(dr.Item(r), "|")
+                        CarParkAccTag = Split(dr.Item(r), "|")
                         ' This is an exact text comparison between the accessibility textbox and
                         ' the first field of each qualifying AccTag row.
-                        If txtCards_DoorAcc.Text = CarParkReader(0) Then
+                        If txtCards_DoorAcc.Text = CarParkAccTag(0) Then
 
                             CPAccess = True
                         End If
