@@ -789,11 +789,11 @@ Public Class frmDelCards
 
                 For j2 As Integer = 0 To QueryData.Count - 1
 
-                    Dim BadgeNo() As String = Split(QueryData.Item(j2), "|")
+                    Dim StfNo() As String = Split(QueryData.Item(j2), "|")
                     ' The query matched on the trimmed number, but this compares the first field
                     ' with the untrimmed PStaffNo. When rows come back and none equals it exactly,
                     ' Cnt stays 0, so nothing is deleted and no message is shown.
-                    If BadgeNo(0) = PStaffNo Then Cnt = Cnt + 1
+                    If StfNo(0) = PStaffNo Then Cnt = Cnt + 1
                 Next
 
                 If Cnt <> 0 Then
