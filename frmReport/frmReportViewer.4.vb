@@ -268,10 +268,10 @@ Partial Public Class frmReportViewer
         Dim oReportTagDS As New ReportDataSource
         ' These hold the running totals for columns 5, 6 and 7 as minute counts kept in strings.
         ' They are reset after each totals row.
-        Dim Ary_TTLMinus(2) As String
-        Ary_TTLMinus(0) = "0"
-        Ary_TTLMinus(1) = "0"
-        Ary_TTLMinus(2) = "0"
+        Dim Ary_TTLMinutes(2) As String
+        Ary_TTLMinutes(0) = "0"
+        Ary_TTLMinutes(1) = "0"
+        Ary_TTLMinutes(2) = "0"
 
         ALDay = New ArrayList()
         ALHoliday = New ArrayList()
@@ -319,11 +319,11 @@ Partial Public Class frmReportViewer
                                 If Ctr = 5 Then
                                     ' The raw minutes are added before the cell is rewritten as
                                     ' H.MM, so this must stay ahead of the formatting.
-                                    Ary_TTLMinus(0) = CInt(Ary_TTLMinus(0)) + CInt(.Rows(RecordCount).Item(Ctr))
+                                    Ary_TTLMinutes(0) = CInt(Ary_TTLMinutes(0)) + CInt(.Rows(RecordCount).Item(Ctr))
                                 ElseIf Ctr = 6 Then
-                                    Ary_TTLMinus(1) = CInt(Ary_TTLMinus(1)) + CInt(.Rows(RecordCount).Item(Ctr))
+                                    Ary_TTLMinutes(1) = CInt(Ary_TTLMinutes(1)) + CInt(.Rows(RecordCount).Item(Ctr))
                                 ElseIf Ctr = 7 Then
-                                    Ary_TTLMinus(2) = CInt(Ary_TTLMinus(2)) + CInt(.Rows(RecordCount).Item(Ctr))
+                                    Ary_TTLMinutes(2) = CInt(Ary_TTLMinutes(2)) + CInt(.Rows(RecordCount).Item(Ctr))
                                 End If
                                 If .Rows(RecordCount).Item(Ctr).ToString <> 0.0 Then
                                     Dim lHours As Integer = CInt(Trim(.Rows(RecordCount).Item(Ctr)))
@@ -373,27 +373,27 @@ Partial Public Class frmReportViewer
                             ' position is a multiple of the days in the month (one row per staff
                             ' per day): for a 30-day month, rows 30, 60 and 90.
                             If Ctr = .Columns.Count - 1 And (RecordCount + 1) Mod DaysInMonth = 0 Then
-                                For PtrTTLMinus = 0 To 2 Step 1
-                                    If CInt(Ary_TTLMinus(PtrTTLMinus)) = 0 Then
+                                For PtrTTLMinutes = 0 To 2 Step 1
+                                    If CInt(Ary_TTLMinutes(PtrTTLMinutes)) = 0 Then
                                         ' Totals use H:MM with a colon, and hours are not wrapped
                                         ' at 24, so 1505 minutes becomes "25:05". A zero total
                                         ' becomes "0:00".
-                                        Ary_TTLMinus(PtrTTLMinus) = "0:00"
+                                        Ary_TTLMinutes(PtrTTLMinutes) = "0:00"
                                     Else
-                                        Dim lHours As Integer = CInt(Ary_TTLMinus(PtrTTLMinus))
+                                        Dim lHours As Integer = CInt(Ary_TTLMinutes(PtrTTLMinutes))
                                         Dim Hours As String = lHours \ 60
                                         Dim Mins As String = lHours Mod 60
                                         If Mins.Length = 1 Then Mins = "0" & Mins
-                                        Ary_TTLMinus(PtrTTLMinus) = Hours & ":" & Mins
+                                        Ary_TTLMinutes(PtrTTLMinutes) = Hours & ":" & Mins
                                     End If
                                 Next
-                                .Rows(RecordCount).Item("TWorkHours") = Ary_TTLMinus(0)
-                                .Rows(RecordCount).Item("TWorkOT") = Ary_TTLMinus(1)
-                                .Rows(RecordCount).Item("TWorkShort") = Ary_TTLMinus(2)
+                                .Rows(RecordCount).Item("TWorkHours") = Ary_TTLMinutes(0)
+                                .Rows(RecordCount).Item("TWorkOT") = Ary_TTLMinutes(1)
+                                .Rows(RecordCount).Item("TWorkShort") = Ary_TTLMinutes(2)
                                 ' The totals are reset so the next group starts from zero.
-                                Ary_TTLMinus(0) = "0"
-                                Ary_TTLMinus(1) = "0"
-                                Ary_TTLMinus(2) = "0"
+                                Ary_TTLMinutes(0) = "0"
+                                Ary_TTLMinutes(1) = "0"
+                                Ary_TTLMinutes(2) = "0"
                             End If
                         Next
                         Application.DoEvents()
