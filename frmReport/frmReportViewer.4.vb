@@ -42,9 +42,9 @@ Partial Public Class frmReportViewer
                                 If .Rows(RecordCount).Item(Ctr).ToString <> 0.0 Then
                                     ' Text that is not a number throws here and ends the whole
                                     ' report through the Catch.
-                                    Dim lHours As Integer = CInt(.Rows(RecordCount).Item(Ctr))
-                                    Dim Hours As String = lHours \ 60
-                                    Dim Mins As String = lHours Mod 60
+                                    Dim lMinutes As Integer = CInt(.Rows(RecordCount).Item(Ctr))
+                                    Dim Hours As String = lMinutes \ 60
+                                    Dim Mins As String = lMinutes Mod 60
                                     ' The minutes are padded so that 65 reads "1.05" and not
                                     ' "1.5".
                                     If Mins.Length = 1 Then Mins = "0" & Mins
@@ -169,9 +169,9 @@ Partial Public Class frmReportViewer
                             ElseIf Ctr = 6 Or Ctr = 7 Then
                                 .Rows(RecordCount).Item(Ctr) = Trim(.Rows(RecordCount).Item(Ctr).ToString())
                                 If .Rows(RecordCount).Item(Ctr).ToString <> 0.0 Then
-                                    Dim lHours As Integer = CInt(.Rows(RecordCount).Item(Ctr))
-                                    Dim Hours As String = lHours \ 60
-                                    Dim Mins As String = lHours Mod 60
+                                    Dim lMinutes As Integer = CInt(.Rows(RecordCount).Item(Ctr))
+                                    Dim Hours As String = lMinutes \ 60
+                                    Dim Mins As String = lMinutes Mod 60
                                     If Mins.Length = 1 Then Mins = "0" & Mins
                                     .Rows(RecordCount).Item(Ctr) = Hours & "." & Mins
                                 End If
@@ -186,9 +186,9 @@ Partial Public Class frmReportViewer
                                         If sSplit(1) = 0 Then
                                             .Rows(RecordCount).Item(Ctr) = 0
                                         Else
-                                            Dim lHours As Integer = CInt(sSplit(1))
-                                            Dim Hours As String = lHours \ 60
-                                            Dim Mins As String = lHours Mod 60
+                                            Dim lMinutes As Integer = CInt(sSplit(1))
+                                            Dim Hours As String = lMinutes \ 60
+                                            Dim Mins As String = lMinutes Mod 60
                                             If Mins.Length = 1 Then Mins = "0" & Mins
                                             .Rows(RecordCount).Item(Ctr) = Hours & "." & Mins
                                         End If
@@ -198,9 +198,9 @@ Partial Public Class frmReportViewer
                                             ' loop leaves the row before reaching it.
                                             .Rows(RecordCount).Item(Ctr + 1) = 0
                                         Else
-                                            Dim lHours As Integer = CInt(sSplit(2))
-                                            Dim Hours As String = lHours \ 60
-                                            Dim Mins As String = lHours Mod 60
+                                            Dim lMinutes As Integer = CInt(sSplit(2))
+                                            Dim Hours As String = lMinutes \ 60
+                                            Dim Mins As String = lMinutes Mod 60
                                             If Mins.Length = 1 Then Mins = "0" & Mins
                                             .Rows(RecordCount).Item(Ctr + 1) = Hours & "." & Mins
                                         End If
@@ -326,9 +326,9 @@ Partial Public Class frmReportViewer
                                     Ary_TTLMinutes(2) = CInt(Ary_TTLMinutes(2)) + CInt(.Rows(RecordCount).Item(Ctr))
                                 End If
                                 If .Rows(RecordCount).Item(Ctr).ToString <> 0.0 Then
-                                    Dim lHours As Integer = CInt(Trim(.Rows(RecordCount).Item(Ctr)))
-                                    Dim Hours As String = lHours \ 60
-                                    Dim Mins As String = lHours Mod 60
+                                    Dim lMinutes As Integer = CInt(Trim(.Rows(RecordCount).Item(Ctr)))
+                                    Dim Hours As String = lMinutes \ 60
+                                    Dim Mins As String = lMinutes Mod 60
                                     If Mins.Length = 1 Then Mins = "0" & Mins
                                     .Rows(RecordCount).Item(Ctr) = Hours & "." & Mins
                                 Else
@@ -380,9 +380,9 @@ Partial Public Class frmReportViewer
                                         ' becomes "0:00".
                                         Ary_TTLMinutes(PtrTTLMinutes) = "0:00"
                                     Else
-                                        Dim lHours As Integer = CInt(Ary_TTLMinutes(PtrTTLMinutes))
-                                        Dim Hours As String = lHours \ 60
-                                        Dim Mins As String = lHours Mod 60
+                                        Dim lMinutes As Integer = CInt(Ary_TTLMinutes(PtrTTLMinutes))
+                                        Dim Hours As String = lMinutes \ 60
+                                        Dim Mins As String = lMinutes Mod 60
                                         If Mins.Length = 1 Then Mins = "0" & Mins
                                         Ary_TTLMinutes(PtrTTLMinutes) = Hours & ":" & Mins
                                     End If
