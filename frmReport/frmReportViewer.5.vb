@@ -161,7 +161,6 @@ Partial Public Class frmReportViewer
 
         Dim DB As New clsDB.clsDatabase
         Dim row1, col1, J As Integer
-        Dim sCell As String
 
         DB.DBServer = DBPath
         Try
@@ -201,13 +200,11 @@ Partial Public Class frmReportViewer
                                 End If
 
                                 If (.Rows(row1)(col1).ToString <> 0 And CheckDecimal(.Rows(row1)(col1).ToString)) Then
-                                    sCell = .Rows(row1)(col1).ToString
-
                                     ' Turns the decimal fraction into minutes after rounding to
                                     ' two places: "7.5" becomes "7.30", and "7.333" becomes "7.20"
                                     ' (0.33 * 60 = 19.8, rounded to 20). Values without a ".",
                                     ' such as "8", are left unchanged.
-                                    .Rows(row1)(col1) = DecimalHoursToHoursMinutes(sCell, ".")
+                                    .Rows(row1)(col1) = DecimalHoursToHoursMinutes(.Rows(row1)(col1).ToString, ".")
 
                                 End If
 
