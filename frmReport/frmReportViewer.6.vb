@@ -14,7 +14,6 @@ Partial Public Class frmReportViewer
         Dim sSQL As String
         Dim sData As ArrayList
         Dim DB As clsDB.clsDatabase
-        Dim RtnValue As Boolean
         Dim User() As String
         Dim sResult As String
 
@@ -30,8 +29,7 @@ Partial Public Class frmReportViewer
         DB.DBServer = DBPath
 
         Try
-            RtnValue = DB.ExecuteSQLQuery(sSQL, sData)
-            If RtnValue Then
+            If DB.ExecuteSQLQuery(sSQL, sData) Then
                 If sData.Count > 0 Then
                     ' Each row comes back as one pipe-delimited string, and Name is the first
                     ' field. Only the first row is used if the staff number matches more than one
