@@ -9,7 +9,7 @@ Partial Public Class frmReportViewer
     ''' Returns the name for a staff number. Returns the staff number itself when no row matches or
     ''' the query fails, but an empty string if an exception is thrown.
     ''' </summary>
-    Private Function GetName(ByVal sName As String) As String
+    Private Function GetName(ByVal sStaffNo As String) As String
 
         Dim sSQL As String
         Dim sData As ArrayList
@@ -19,9 +19,9 @@ Partial Public Class frmReportViewer
 
         ' Single quotes are doubled so a staff number containing an apostrophe stays inside the
         ' SQL string literal, e.g. O'Neil becomes 'O''Neil'.
-        sSQL = "SELECT Name FROM Personnel WHERE StaffNo = '" & Replace(sName, "'", "''") & "'"
+        sSQL = "SELECT Name FROM Personnel WHERE StaffNo = '" & Replace(sStaffNo, "'", "''") & "'"
         ' Default result, kept when the query returns no rows or fails.
-        sResult = sName
+        sResult = sStaffNo
         sData = New ArrayList
         DB = New clsDB.clsDatabase
         ' DBPath must be set before this is called; it is the only server setting given to the
