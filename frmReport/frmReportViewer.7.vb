@@ -382,7 +382,6 @@ Partial Public Class frmReportViewer
         Dim dsource_Cards As New Microsoft.Reporting.WinForms.ReportDataSource
         Dim dsource_CP As New Microsoft.Reporting.WinForms.ReportDataSource
         Dim MyfrmRptSort As New frmRptSort
-        Dim StrName As String
 
 
         db.DBServer = DBPath
@@ -423,12 +422,10 @@ Partial Public Class frmReportViewer
                                     .Rows(intRow).Item(intCol) = GetFormattedDate(Trim(.Rows(intRow).Item(intCol)))
                                 Else
                                     If intCol = 3 Then
-                                        StrName = GetDeptDesc(Trim(.Rows(intRow).Item(intCol)))
-                                        .Rows(intRow).Item(intCol) = Trim(StrName)
+                                        .Rows(intRow).Item(intCol) = Trim(GetDeptDesc(Trim(.Rows(intRow).Item(intCol))))
                                     Else
                                         If intCol = 4 Then
-                                            StrName = GetPostDesc(Trim(.Rows(intRow).Item(intCol)))
-                                            .Rows(intRow).Item(intCol) = Trim(StrName)
+                                            .Rows(intRow).Item(intCol) = Trim(GetPostDesc(Trim(.Rows(intRow).Item(intCol))))
                                         Else
                                             If intCol = 0 Then
                                                 ' "Access" keeps only rows whose key is in arslt_CP
