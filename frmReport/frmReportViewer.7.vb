@@ -169,7 +169,7 @@ Partial Public Class frmReportViewer
     Private Function GetFloorsValue(ByVal FlrSel As String) As String
         Dim Selected_Flr As String = ""
         Dim arrSelected_Flr As New ArrayList
-        Dim IsSelected As Integer = 0
+        Dim FlrIdx As Integer = 0
         Dim strTemp As String = ""
         Dim intTemp As Integer
 
@@ -177,44 +177,44 @@ Partial Public Class frmReportViewer
         If FlrSel = "" Then
             Return Selected_Flr
         End If
-        For IsSelected = 0 To FlrSel.Length - 1
-            If FlrSel(IsSelected) = "1" Then
-                arrSelected_Flr.Add(IsSelected + 1)
+        For FlrIdx = 0 To FlrSel.Length - 1
+            If FlrSel(FlrIdx) = "1" Then
+                arrSelected_Flr.Add(FlrIdx + 1)
             End If
         Next
 
         If arrSelected_Flr.Count = 0 Then
             Selected_Flr = 0
         End If
-        For IsSelected = 0 To arrSelected_Flr.Count - 1
-            If IsSelected = 0 Then
-                Selected_Flr = arrSelected_Flr(IsSelected).ToString
+        For FlrIdx = 0 To arrSelected_Flr.Count - 1
+            If FlrIdx = 0 Then
+                Selected_Flr = arrSelected_Flr(FlrIdx).ToString
             Else
-                If IsSelected = arrSelected_Flr.Count - 1 Then
-                    intTemp = CInt(arrSelected_Flr(IsSelected)) - CInt(arrSelected_Flr(IsSelected - 1))
+                If FlrIdx = arrSelected_Flr.Count - 1 Then
+                    intTemp = CInt(arrSelected_Flr(FlrIdx)) - CInt(arrSelected_Flr(FlrIdx - 1))
                     If strTemp <> "" AndAlso intTemp = 1 Then
-                        Selected_Flr = Selected_Flr & "-" & arrSelected_Flr(IsSelected)
+                        Selected_Flr = Selected_Flr & "-" & arrSelected_Flr(FlrIdx)
                         strTemp = ""
                     Else
                         If strTemp <> "" Then
                             Selected_Flr = Selected_Flr & "-" & strTemp
                             strTemp = ""
                         End If
-                        Selected_Flr = Selected_Flr & ", " & arrSelected_Flr(IsSelected)
+                        Selected_Flr = Selected_Flr & ", " & arrSelected_Flr(FlrIdx)
                     End If
                 Else
-                    intTemp = CInt(arrSelected_Flr(IsSelected)) - CInt(arrSelected_Flr(IsSelected - 1))
+                    intTemp = CInt(arrSelected_Flr(FlrIdx)) - CInt(arrSelected_Flr(FlrIdx - 1))
                     If intTemp = 1 Then
                         ' strTemp holds the end of the open run. It is written after the run's
                         ' start when the run breaks or at the last floor.
-                        strTemp = arrSelected_Flr(IsSelected)
+                        strTemp = arrSelected_Flr(FlrIdx)
                     Else
                         If intTemp > 1 Then
                             If strTemp <> "" Then
                                 Selected_Flr = Selected_Flr & "-" & strTemp
                                 strTemp = ""
                             End If
-                            Selected_Flr = Selected_Flr & ", " & arrSelected_Flr(IsSelected)
+                            Selected_Flr = Selected_Flr & ", " & arrSelected_Flr(FlrIdx)
                         End If
                     End If
                 End If
