@@ -123,14 +123,12 @@ Partial Public Class frmReportViewer
 
                     With VelraVikDataSet.LiftFlrZone.DataSet.Tables("LiftFlrZone")
                         If .Rows.Count > 0 Then
-                            Dim FlrTag As String
                             For row As Integer = 0 To .Rows.Count - 1
                                 For col As Integer = 0 To .Columns.Count - 1
                                     If col = 3 Or col = 4 Or col = 5 Or col = 6 Or col = 7 Or col = 8 Or col = 9 Or col = 10 Then
-                                        FlrTag = Trim(.Rows(row).Item(col))
                                         ' Unlike the floor zone report, these eight columns show
                                         ' only the decoded floors, without the tag.
-                                        .Rows(row).Item(col) = GetFloorsValue(GetFloorSelection(FlrTag))
+                                        .Rows(row).Item(col) = GetFloorsValue(GetFloorSelection(Trim(.Rows(row).Item(col))))
 
                                     Else
                                         .Rows(row).Item(col) = Trim(.Rows(row).Item(col))
@@ -213,8 +211,7 @@ Partial Public Class frmReportViewer
 
                                         If col = 4 Or col = 5 Or col = 6 Or col = 7 Or col = 8 _
                                        Or col = 9 Or col = 10 Or col = 11 Then
-                                            Dim FlrTag As String = Trim(.Rows(row).Item(col))
-                                            .Rows(row).Item(col) = GetFloorsValue(GetFloorSelection(FlrTag))
+                                            .Rows(row).Item(col) = GetFloorsValue(GetFloorSelection(Trim(.Rows(row).Item(col))))
 
                                         Else
                                             .Rows(row).Item(col) = Trim(.Rows(row).Item(col))
