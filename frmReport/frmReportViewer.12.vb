@@ -216,11 +216,11 @@ Partial Public Class frmReportViewer
         Try
             Dim splitDuration() As String = Split(Duration, ".")
             If splitDuration.Length > 1 Then
-                Dim strHours As Integer = CInt(splitDuration(0).Trim)
+                Dim nHours As Integer = CInt(splitDuration(0).Trim)
                 ' A one-digit minute part is padded on the right, so "1.5" gives 60 + 50 = 110 and
                 ' "2.30" gives 150.
-                Dim strMinutes As Integer = CInt(splitDuration(1).Trim.PadRight(2, "0"c))
-                tempDuration = ((strHours * 60) + strMinutes).ToString
+                Dim nMinutes As Integer = CInt(splitDuration(1).Trim.PadRight(2, "0"c))
+                tempDuration = ((nHours * 60) + nMinutes).ToString
             Else
                 ' A value without a dot is taken as whole hours, so "2" gives 120.
                 tempDuration = CStr(CDbl(Duration) * 60)
