@@ -243,13 +243,9 @@ Partial Public Class frmReportViewer
             ' For example, 135 gives "2.15" and 65 gives "1.05"; values of 59 or less go after "0.",
             ' so 45 gives "0.45" and 5 gives "0.05".
             If CInt(Duration) > 59 Then
-                Dim strHours As String
-                Dim strMinutes As String
                 Dim hour As Integer = CInt(Duration) \ 60
                 Dim minutes As Integer = CInt(Duration) Mod 60
-                strHours = CStr(hour)
-                strMinutes = minutes.ToString("00")
-                tempDuration = strHours & "." & strMinutes
+                tempDuration = CStr(hour) & "." & minutes.ToString("00")
             Else
                 tempDuration = "0." & CInt(Duration).ToString("00")
             End If
