@@ -487,7 +487,7 @@ Partial Public Class frmRptSort
     Private Sub CreateReaderQuery()
 
         Dim qString As String
-        Dim getCUT, getCTL As String
+        Dim sCtrlTypeStart, sCtrlTypeEnd As String
 
         Try
             ' The filters are joined with AND straight after QueryCtrlType_MF, so that text must
@@ -522,8 +522,8 @@ Partial Public Class frmRptSort
 
                     ' The range compares the values GetControllerValue returns for the selected
                     ' items, not the text shown in the combos.
-                    getCUT = GetControllerValue(cbbRpt_CtrlTypeS.SelectedItem)
-                    getCTL = GetControllerValue(cbbRpt_CtrlTypeE.SelectedItem)
+                    sCtrlTypeStart = GetControllerValue(cbbRpt_CtrlTypeS.SelectedItem)
+                    sCtrlTypeEnd = GetControllerValue(cbbRpt_CtrlTypeE.SelectedItem)
 
                     If (chkRpt_RdrTag.Checked = True) Or _
                         (chkRpt_UnitNo.Checked = True) Then
@@ -534,8 +534,8 @@ Partial Public Class frmRptSort
                     End If
 
 
-                    qString = qString & " (ControllerType >= '" & getCUT & _
-                                        "' AND ControllerType <= '" & getCTL & "') "
+                    qString = qString & " (ControllerType >= '" & sCtrlTypeStart & _
+                                        "' AND ControllerType <= '" & sCtrlTypeEnd & "') "
 
                 End If
 
