@@ -167,8 +167,8 @@ Partial Public Class frmRptSort
                 For lst As Integer = 0 To mArr.Count - 1
                     ' Each row comes back as one "|" joined string. Only the first field is kept,
                     ' trimmed of padding.
-                    Dim sPos() As String = Split(mArr(lst), "|") 'Split Arraylist value in SQL to spilt items in an array
-                    Value_Items(lst) = Trim(sPos(0)) 'Datatype of array should match that in the database, add to combobox dropdwn
+                    Dim sFields() As String = Split(mArr(lst), "|") 'Split Arraylist value in SQL to spilt items in an array
+                    Value_Items(lst) = Trim(sFields(0)) 'Datatype of array should match that in the database, add to combobox dropdwn
                 Next
 
                 ' The same string array feeds both combos, so Start and End always list the same
@@ -211,8 +211,8 @@ Partial Public Class frmRptSort
                 Dim Value_Items(mArr.Count - 1) As String
 
                 For lst As Integer = 0 To mArr.Count - 1
-                    Dim sPos() As String = Split(mArr(lst), "|")
-                    Value_Items(lst) = Trim(sPos(0))
+                    Dim sFields() As String = Split(mArr(lst), "|")
+                    Value_Items(lst) = Trim(sFields(0))
                 Next
 
                 cboRptSort_CardLocAreaStart.Items.AddRange(Value_Items)
@@ -405,8 +405,8 @@ Partial Public Class frmRptSort
                 Dim Value_Items(mArr.Count - 1) As String
 
                 For lst As Integer = 0 To mArr.Count - 1
-                    Dim sPos() As String = Split(mArr(lst), "|")
-                    Value_Items(lst) = Trim(sPos(0))
+                    Dim sFields() As String = Split(mArr(lst), "|")
+                    Value_Items(lst) = Trim(sFields(0))
                 Next
 
                 cboRptSort_SysUsrUNameStart.Items.AddRange(Value_Items)
@@ -441,8 +441,8 @@ Partial Public Class frmRptSort
                 Dim Value_Items(mArr.Count - 1) As String
 
                 For lst As Integer = 0 To mArr.Count - 1
-                    Dim sPos() As String = Split(mArr(lst), "|")
-                    Value_Items(lst) = Trim(sPos(0))
+                    Dim sFields() As String = Split(mArr(lst), "|")
+                    Value_Items(lst) = Trim(sFields(0))
                 Next
 
                 cboRptSort_SysUsrNameStart.Items.AddRange(Value_Items)
@@ -479,8 +479,8 @@ Partial Public Class frmRptSort
                 Dim Value_Items(mArr.Count - 1) As String
 
                 For lst As Integer = 0 To mArr.Count - 1
-                    Dim sPos() As String = Split(mArr(lst), "|")
-                    Value_Items(lst) = Trim(sPos(0))
+                    Dim sFields() As String = Split(mArr(lst), "|")
+                    Value_Items(lst) = Trim(sFields(0))
                 Next
 
                 cboRptSort_SysUsrGrpStart.Items.AddRange(Value_Items)
