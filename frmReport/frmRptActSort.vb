@@ -269,7 +269,6 @@ Public Class frmRptActSort
         'pick the selected options
         GetSelectedTrans = New ArrayList
         Dim i As Integer
-        Dim EachTransCode As String
 
         Try
             With clbRptActSort_Trans
@@ -278,8 +277,7 @@ Public Class frmRptActSort
                     ' third item sends "03". IndexOf finds the first item with that text, so
                     ' reordering or inserting items in the designer list changes which code each
                     ' item sends.
-                    EachTransCode = String.Format("{0:00}", .Items.IndexOf(.CheckedItems(i).ToString) + 1)
-                    GetSelectedTrans.Add(EachTransCode)
+                    GetSelectedTrans.Add(String.Format("{0:00}", .Items.IndexOf(.CheckedItems(i).ToString) + 1))
                 Next i
             End With
 
