@@ -130,7 +130,6 @@ Public Class frmLogout
     End Sub
 
     Private Sub AuditTrail(ByVal WhichMode As Integer)
-        Dim CurUsage As String = fMain.User
 
         Try
             Select Case WhichMode
