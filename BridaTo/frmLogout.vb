@@ -150,14 +150,14 @@ Public Class frmLogout
 
     Private Sub AuditTrail2(ByVal Data As String, ByVal Form As String, ByVal Action As String)
         Dim CName As String = My.Computer.Name
-        Dim CurUsage As String = fMain.User
+        Dim CurUser As String = fMain.User
 
         Dim SQLStr As String
 
         SQLStr = "INSERT INTO AuditTrail VALUES ('" & _
                  Date.Now.ToString("yyyyMMdd") & "', '" & _
                  Date.Now.ToString("HHmmss") & "', '" & _
-                 Replace(CurUsage, "'", "''") & "', '" & _
+                 Replace(CurUser, "'", "''") & "', '" & _
                  Replace(Data, "'", "''") & "','" & _
                  Replace(CName, "'", "''") & "','" & _
                  Replace(Form, "'", "''") & "','" & _
