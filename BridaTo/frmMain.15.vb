@@ -139,7 +139,7 @@ Partial Public Class frmMain
             strData = Weekday(Now(), FirstDayOfWeek.Monday).ToString & Date.Now().ToString("yyMMddHHmmss")
             ' The command is "3,", then the hex unit number, then "TDT", then the weekday and
             ' timestamp.
-            strCmd = "3" & "," & ReaderUnitNo & "TDT" & strData
+            strCmd = QueuePrio.MedPrio & "," & ReaderUnitNo & "TDT" & strData
 
             Call SendDataToServer(strCmd)
         Catch ex As Exception

@@ -127,13 +127,13 @@ Partial Public Class frmMain
                     If sUnitNo.Length < 3 Then sUnitNo = sUnitNo.PadLeft(3, "0")
                     ' Unit numbers shorter than three digits are zero-padded. Unit "7" with user
                     ' "admin" gives "5,007CPR" followed by 20 spaces and "admin".
-                    st = 5 & "," & sUnitNo & "CPR" & sPadding & User
+                    st = QueuePrio.HghPrio & "," & sUnitNo & "CPR" & sPadding & User
                 End If
             ElseIf mode = 2 Then
                 If ReaderTag.IndexOf(CurrentDevTag) >= 0 Then
                     sUnitNo = UnitNo(ReaderTag.IndexOf(CurrentDevTag))
                     If sUnitNo.Length < 3 Then sUnitNo = sUnitNo.PadLeft(3, "0")
-                    st = 5 & "," & sUnitNo & "CP2" & sPadding & User
+                    st = QueuePrio.HghPrio & "," & sUnitNo & "CP2" & sPadding & User
                 End If
             End If
 
