@@ -91,12 +91,12 @@ Partial Public Class frmMain
         Dim Line As String
         Dim Data() As String
         Dim CompNameLocal As String
-        Dim Tempstr As String
+        Dim CurUser As String
         Dim Result As New ArrayList
 
         SQL.DBServer = Me.SQL.DBServer
         CompNameLocal = My.Computer.Name
-        Tempstr = User
+        CurUser = User
 
         Line = "SELECT * FROM SystemUserLogin"
         If (SQL.ExecuteSQLQuery(Line, Result) = False) Then
@@ -110,7 +110,7 @@ Partial Public Class frmMain
         If (Result.Count > 0) Then
             For I = 0 To Result.Count - 1
                 Data = Split(Result(I), "|")
-                If (Tempstr = Data(0)) Then
+                If (CurUser = Data(0)) Then
                     If (CompNameLocal <> Data(1)) Then
                         ' Runs once for each matching row, so several rows can trigger it more
                         ' than once.
