@@ -17,7 +17,7 @@ Partial Public Class frmMain
         Dim arrResults As ArrayList
         Dim strAPBStatus As String
         Dim strBinaryReader, strUnitNo As String
-        Dim fCardNo, ConvertID As String
+        Dim ConvertID As String
         Dim strReturn() As String
         Dim car, tno As String
 
@@ -112,9 +112,7 @@ Partial Public Class frmMain
                         ' field as received.
                         If CardDigit = "1" And strDesc <> "Valid Pin" Then
 
-                            fCardNo = strCardNo
-
-                            ConvertID = Convert.ToInt32(fCardNo, 16)
+                            ConvertID = Convert.ToInt32(strCardNo, 16)
 
                             strCardNo = ConvertID
 
@@ -233,9 +231,7 @@ Partial Public Class frmMain
                         ' field is always converted when CardDigit is "1".
                         If CardDigit = "1" Then
 
-                            fCardNo = strCardNo
-
-                            ConvertID = Convert.ToInt32(fCardNo, 16)
+                            ConvertID = Convert.ToInt32(strCardNo, 16)
 
                             strCardNo = ConvertID
 
@@ -275,9 +271,7 @@ Partial Public Class frmMain
 
                         If CardDigit = "1" Then
 
-                            fCardNo = strCardNo
-
-                            ConvertID = Convert.ToInt32(fCardNo, 16)
+                            ConvertID = Convert.ToInt32(strCardNo, 16)
 
                             strCardNo = ConvertID
 
@@ -656,9 +650,7 @@ Partial Public Class frmMain
 
                         If CardDigit = "1" Then
 
-                            fCardNo = strCardNo
-
-                            ConvertID = Convert.ToInt32(fCardNo, 16)
+                            ConvertID = Convert.ToInt32(strCardNo, 16)
 
                             strCardNo = ConvertID
 
