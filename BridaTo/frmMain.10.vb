@@ -19,7 +19,7 @@ Partial Public Class frmMain
         Dim strBinaryReader, strUnitNo As String
         Dim ConvertID As String
         Dim strReturn() As String
-        Dim car, tno As String
+        Dim car, CardCount As String
 
         ' The server must be set before any of the reader lookups in the CAU, CDX, CCX, CPE, CUE
         ' and PET cases run a query.
@@ -1429,7 +1429,7 @@ Partial Public Class frmMain
 
                         ' The count is the four characters at 10-13, shown as received with no
                         ' number conversion.
-                        tno = Mid(Transaction, 10, 4)
+                        CardCount = Mid(Transaction, 10, 4)
 
                         If strStatus = "TO" Then
 
@@ -1439,7 +1439,7 @@ Partial Public Class frmMain
 
                             ' The count text is used only for an "OK" status. Other statuses other
                             ' than "TO" are shown unchanged.
-                            strStatus = "Device Card Count : " & tno
+                            strStatus = "Device Card Count : " & CardCount
 
                         End If
 
