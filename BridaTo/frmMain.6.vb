@@ -454,7 +454,7 @@ Partial Public Class frmMain
         Dim objDB As New clsDB.clsDatabase()
         Dim mode As Char = Nothing
         Dim Name As String = Nothing
-        Dim ctrlType As Char = Nothing
+        Dim DevStatus As Char = Nothing
         Dim [cType] As Integer = 0
 
         ' Called from another thread, this queues itself on the UI thread and returns at once,
@@ -492,18 +492,18 @@ Partial Public Class frmMain
 
                                 If [cType] = ControllerTypes.ITG Or [cType] = ControllerTypes.VTG Or [cType] = ControllerTypes.IVTG Then
                                     If arrModule.IndexOf("Demo") >= 0 Then
-                                        ctrlType = "1"
+                                        DevStatus = "1"
                                     ElseIf arrModule.IndexOf("CarPark") >= 0 Then
                                     Else
-                                        ctrlType = "0"
+                                        DevStatus = "0"
                                     End If
 
                                 ElseIf [cType] = ControllerTypes.ITGL Or [cType] = ControllerTypes.VTGL Or [cType] = ControllerTypes.IVTGL Then
                                     If arrModule.IndexOf("Demo") >= 0 Then
-                                        ctrlType = "1"
+                                        DevStatus = "1"
                                     ElseIf arrModule.IndexOf("Lift") >= 0 Then
                                     Else
-                                        ctrlType = "0"
+                                        DevStatus = "0"
                                     End If
                                 End If
 
@@ -513,12 +513,12 @@ Partial Public Class frmMain
                             ' Name & "|0|" shows the icon disabled. LoadDevStat writes that exact
                             ' form for readers above MaxReader.
                             If DevStat.IndexOf(Name & "|0|") >= 0 Then
-                                ctrlType = "0"
+                                DevStatus = "0"
                             Else
-                                ctrlType = "1"
+                                DevStatus = "1"
                             End If
 
-                            DisplayIcon(picboxMain, mode, Name, iPos, ctrlType)
+                            DisplayIcon(picboxMain, mode, Name, iPos, DevStatus)
 
                             ChangeCMS()
                         End If
