@@ -455,7 +455,7 @@ Partial Public Class frmMain
         Dim mode As Char = Nothing
         Dim Name As String = Nothing
         Dim DevStatus As Char = Nothing
-        Dim [cType] As Integer = 0
+        Dim iControllerType As Integer = 0
 
         ' Called from another thread, this queues itself on the UI thread and returns at once,
         ' before any icon is drawn.
@@ -485,12 +485,12 @@ Partial Public Class frmMain
                             Name = arrResult(2)
                             iPos = New Point(CInt(arrResult(3)), CInt(arrResult(4)))
 
-                            [cType] = 0
+                            iControllerType = 0
 
                             If mode = "R" Then
-                                [cType] = GetControllerType(Name)
+                                iControllerType = GetControllerType(Name)
 
-                                If [cType] = ControllerTypes.ITG Or [cType] = ControllerTypes.VTG Or [cType] = ControllerTypes.IVTG Then
+                                If iControllerType = ControllerTypes.ITG Or iControllerType = ControllerTypes.VTG Or iControllerType = ControllerTypes.IVTG Then
                                     If arrModule.IndexOf("Demo") >= 0 Then
                                         DevStatus = "1"
                                     ElseIf arrModule.IndexOf("CarPark") >= 0 Then
@@ -498,7 +498,7 @@ Partial Public Class frmMain
                                         DevStatus = "0"
                                     End If
 
-                                ElseIf [cType] = ControllerTypes.ITGL Or [cType] = ControllerTypes.VTGL Or [cType] = ControllerTypes.IVTGL Then
+                                ElseIf iControllerType = ControllerTypes.ITGL Or iControllerType = ControllerTypes.VTGL Or iControllerType = ControllerTypes.IVTGL Then
                                     If arrModule.IndexOf("Demo") >= 0 Then
                                         DevStatus = "1"
                                     ElseIf arrModule.IndexOf("Lift") >= 0 Then
