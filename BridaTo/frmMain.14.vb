@@ -469,20 +469,20 @@ Partial Public Class frmMain
 #Region "UnitNo"
     Private Function GetUnitNo(ByVal DevTag As String) As String
         Const SQLGetUnitNo As String = "SELECT UnitNo FROM Reader WHERE ReaderTag = '"
-        Dim CtrlNo As String
+        Dim strSQL As String
         Dim arrResultSet As New ArrayList
         Dim db As New clsDB.clsDatabase
         Dim ResultSplit As String()
 
         ' Quotes in the tag are doubled, and it is trimmed before the lookup.
-        CtrlNo = SQLGetUnitNo & Replace(DevTag.Trim, "'", "''") & "'"
+        strSQL = SQLGetUnitNo & Replace(DevTag.Trim, "'", "''") & "'"
         db.DBServer = SQL.DBServer
         GetUnitNo = Nothing
         Try
-            If Not db.ExecuteSQLQuery(CtrlNo, arrResultSet) Then
+            If Not db.ExecuteSQLQuery(strSQL, arrResultSet) Then
                 MsgBox("Unable to retrieve unit number from database.", MsgBoxStyle.Critical, FrmTitle)
                 LOG.WriteErrLog(0, "frmMain - GetUnitNo : " & _
-                            "Failed to retrieve info to Reader table <" & CtrlNo & ">")
+                            "Failed to retrieve info to Reader table <" & strSQL & ">")
                 Exit Function
             End If
 
