@@ -181,10 +181,9 @@ Public Class frmUnregCards
             Return False
         End If
 
-        Dim dtExpireDate As Date = dtpExpireDate.Value
         ' Fixed-width yyyyMMdd strings sort in the same order as the dates, so a string compare
         ' works. Today is accepted; any earlier day is rejected.
-        If Trim(dtExpireDate.ToString("yyyyMMdd")) < Trim(Date.Now.ToString("yyyyMMdd")) Then
+        If Trim(dtpExpireDate.Value.ToString("yyyyMMdd")) < Trim(Date.Now.ToString("yyyyMMdd")) Then
             MsgBox("Please select Expiry Date", MsgBoxStyle.Exclamation)
             Return False
         End If
