@@ -22,7 +22,7 @@ Partial Public Class frmRptSort
         Try
             Dim sSQLCmd As String
             Dim oList As System.Collections.ArrayList
-            Dim aDeptTag As String()
+            Dim aDeptDesc As String()
             Dim aData As String()
             Dim i As Integer
 
@@ -36,15 +36,15 @@ Partial Public Class frmRptSort
                 Exit Sub
             End If
             If oList.Count > 0 Then
-                ReDim aDeptTag(oList.Count - 1)
+                ReDim aDeptDesc(oList.Count - 1)
                 For i = 0 To oList.Count - 1
                     ' Each row is the selected columns joined by "|". Field 0 is the tag and field
                     ' 1 is the description, so the SELECT column order matters.
                     aData = Split(oList.Item(i), "|")
-                    aDeptTag(i) = Trim(aData(1))
+                    aDeptDesc(i) = Trim(aData(1))
                 Next
-                cbbAPB_sDept.Items.AddRange(aDeptTag)
-                cbbAPB_eDept.Items.AddRange(aDeptTag)
+                cbbAPB_sDept.Items.AddRange(aDeptDesc)
+                cbbAPB_eDept.Items.AddRange(aDeptDesc)
 
                 ' The start combo defaults to the first item and the end combo to the last, so the
                 ' default range covers every department. With no rows the combos stay empty and
@@ -70,7 +70,7 @@ Partial Public Class frmRptSort
         Try
             Dim sSQLCmd As String
             Dim oList As System.Collections.ArrayList
-            Dim aPostTag As String()
+            Dim aPostDesc As String()
             Dim aData As String()
             Dim i As Integer
 
@@ -85,14 +85,14 @@ Partial Public Class frmRptSort
                 Exit Sub
             End If
             If oList.Count > 0 Then
-                ReDim aPostTag(oList.Count - 1)
+                ReDim aPostDesc(oList.Count - 1)
                 For i = 0 To oList.Count - 1
                     aData = Split(oList.Item(i), "|")
-                    aPostTag(i) = Trim(aData(1))
+                    aPostDesc(i) = Trim(aData(1))
                     aPost.Add(aData(0))
                 Next
-                cbbAPB_sPost.Items.AddRange(aPostTag)
-                cbbAPB_ePost.Items.AddRange(aPostTag)
+                cbbAPB_sPost.Items.AddRange(aPostDesc)
+                cbbAPB_ePost.Items.AddRange(aPostDesc)
 
                 cbbAPB_sPost.SelectedIndex = 0
                 cbbAPB_ePost.SelectedIndex = cbbAPB_ePost.Items.Count - 1
