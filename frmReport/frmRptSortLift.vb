@@ -51,7 +51,7 @@ Public Class frmRptSortLift
     Private Sub GetLiftFloorZone()
         Dim SQLQuery As String
         Dim ArrList As ArrayList
-        Dim ArrColon() As String
+        Dim ArrLiftTag() As String
         Dim ArrResults() As String
 
         SQL.DBServer = DBPath
@@ -74,16 +74,16 @@ Public Class frmRptSortLift
 
             ' An empty result leaves both lists empty without a message.
             If ArrList.Count > 0 Then
-                ReDim ArrColon(ArrList.Count - 1)
+                ReDim ArrLiftTag(ArrList.Count - 1)
                 For Ctr As Integer = 0 To ArrList.Count - 1
                     ' Each row comes back as one pipe-separated string. Only the first column is
                     ' kept, trimmed.
                     ArrResults = Split(ArrList.Item(Ctr), "|")
-                    ArrColon(Ctr) = Trim(ArrResults(0))
+                    ArrLiftTag(Ctr) = Trim(ArrResults(0))
                 Next
 
-                cboRptSortLift_LiftZone_Start.Items.AddRange(ArrColon)
-                cboRptSortLift_LiftZone_Until.Items.AddRange(ArrColon)
+                cboRptSortLift_LiftZone_Start.Items.AddRange(ArrLiftTag)
+                cboRptSortLift_LiftZone_Until.Items.AddRange(ArrLiftTag)
                 cboRptSortLift_LiftZone_Start.SelectedIndex = 0
                 cboRptSortLift_LiftZone_Until.SelectedIndex = 0
             Else
