@@ -300,8 +300,8 @@ Public Class frmRptActSort
         Dim dtfi As System.Globalization.DateTimeFormatInfo
         Dim curDays As String
         Dim preDays As String
-        Dim curMonth As String
-        Dim preMonth As String
+        Dim curMonthDays As String
+        Dim preMonthDays As String
 
         Try
             ' en-US is fixed so the "M/d/yyyy" and "H:m" strings built below parse month first
@@ -391,9 +391,9 @@ Public Class frmRptActSort
                             If dtpRptActSort_EDate.Value.Day < dtpRptActSort_SDate.Value.Day Then
                                 dtpRptActSort_SDate.Value = dtpRptActSort_EDate.Value
                             Else
-                                curMonth = DateTime.DaysInMonth(dtpRptActSort_EDate.Value.Year, dtpRptActSort_EDate.Value.Month)
-                                If dtpRptActSort_SDate.Value.Day > curMonth Then
-                                    dtpRptActSort_SDate.Value = Convert.ToDateTime(dtpRptActSort_EDate.Value.Month & "/" & curMonth & "/" & dtpRptActSort_EDate.Value.Year, dtfi)
+                                curMonthDays = DateTime.DaysInMonth(dtpRptActSort_EDate.Value.Year, dtpRptActSort_EDate.Value.Month)
+                                If dtpRptActSort_SDate.Value.Day > curMonthDays Then
+                                    dtpRptActSort_SDate.Value = Convert.ToDateTime(dtpRptActSort_EDate.Value.Month & "/" & curMonthDays & "/" & dtpRptActSort_EDate.Value.Year, dtfi)
                                 Else
                                     dtpRptActSort_SDate.Value = Convert.ToDateTime(dtpRptActSort_EDate.Value.Month & "/" & dtpRptActSort_SDate.Value.Day & "/" & dtpRptActSort_EDate.Value.Year, dtfi)
                                 End If
@@ -402,9 +402,9 @@ Public Class frmRptActSort
                             If dtpRptActSort_EDate.Value.Day < dtpRptActSort_SDate.Value.Day Then
                                 dtpRptActSort_SDate.Value = Convert.ToDateTime(dtpRptActSort_SDate.Value.Month & "/" & dtpRptActSort_EDate.Value.Day & "/" & dtpRptActSort_EDate.Value.Year, dtfi)
                             Else
-                                preMonth = DateTime.DaysInMonth(dtpRptActSort_EDate.Value.Year, dtpRptActSort_EDate.Value.Month)
-                                If dtpRptActSort_SDate.Value.Day > preMonth Then
-                                    dtpRptActSort_SDate.Value = Convert.ToDateTime(dtpRptActSort_SDate.Value.Month & "/" & preMonth & "/" & dtpRptActSort_EDate.Value.Year, dtfi)
+                                preMonthDays = DateTime.DaysInMonth(dtpRptActSort_EDate.Value.Year, dtpRptActSort_EDate.Value.Month)
+                                If dtpRptActSort_SDate.Value.Day > preMonthDays Then
+                                    dtpRptActSort_SDate.Value = Convert.ToDateTime(dtpRptActSort_SDate.Value.Month & "/" & preMonthDays & "/" & dtpRptActSort_EDate.Value.Year, dtfi)
                                 Else
                                     dtpRptActSort_SDate.Value = Convert.ToDateTime(dtpRptActSort_SDate.Value.Month & "/" & dtpRptActSort_SDate.Value.Day & "/" & dtpRptActSort_EDate.Value.Year, dtfi)
                                 End If
