@@ -257,11 +257,10 @@ Public Class frmRptAlmAckSort
         'Create Alarm Acknowledge Report Query
         CreateAlarmAcknowledgeReportQuery()
         ' The owner must be a frmReportViewer. Any other owner type makes this cast throw, and
-        ' with no owner at all frmOwner is Nothing and the next line throws.
-        Dim frmOwner As frmReportViewer = CType(Me.Owner, frmReportViewer)
+        ' with no owner at all the cast gives Nothing and setting RptQuery throws.
         ' The query is stored on the owner before DialogResult is set, so it is already in place
         ' when the dialog returns OK.
-        frmOwner.RptQuery = QueryString
+        CType(Me.Owner, frmReportViewer).RptQuery = QueryString
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -204,14 +204,11 @@ Public Class frmRptSortReader
     End Sub
 
     Private Sub btnRptSortRdr_View_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRptSortRdr_View.Click
-        Dim frmRptView As frmReportViewer
-
         RptQueryString()
 
         ' The dialog must be shown with a frmReportViewer as owner. Another owner type makes CType
-        ' throw, and no owner leaves frmRptView as Nothing, so the next line throws.
-        frmRptView = CType(Me.Owner, frmReportViewer)
-        frmRptView.RptQuery = sQuery
+        ' throw, and no owner makes the cast give Nothing, so setting RptQuery throws.
+        CType(Me.Owner, frmReportViewer).RptQuery = sQuery
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
