@@ -1,6 +1,5 @@
 Imports clsDB.clsDatabase
 Imports clsLogs.clsLogs
-Imports System.Globalization
 
 Public Class frmRptAlmAckSort
     Public DBPath As String
@@ -27,13 +26,12 @@ Public Class frmRptAlmAckSort
         PopulateUser()
 
         'Get current date and time
-        Dim FMT As DateTimeFormatInfo = New CultureInfo("en-US", False).DateTimeFormat
         ' Start pickers are set before end pickers, so the ValueChanged handlers leave start <=
         ' end.
-        dtpRptSortAlmAck_DateSt.Value = Convert.ToDateTime(Now(), FMT)
-        dtpRptSortAlmAck_DateEd.Value = Convert.ToDateTime(Now(), FMT)
-        dtpRptSortAlmAck_TimeSt.Value = Convert.ToDateTime(Now(), FMT)
-        dtpRptSortAlmAck_TimeEd.Value = Convert.ToDateTime(Now(), FMT)
+        dtpRptSortAlmAck_DateSt.Value = Now()
+        dtpRptSortAlmAck_DateEd.Value = Now()
+        dtpRptSortAlmAck_TimeSt.Value = Now()
+        dtpRptSortAlmAck_TimeEd.Value = Now()
     End Sub
 
     Private Sub PopulateDevTags()
