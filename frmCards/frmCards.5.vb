@@ -473,7 +473,7 @@ Partial Public Class frmCards
 
         ' A current row is required. This read sits outside the Try, so a failure here reaches the
         ' caller instead of the log.
-        Dim sCurrMsg As String = dgvPersonnel_Info.CurrentRow.Cells(0).Value
+        Dim StaffNo As String = dgvPersonnel_Info.CurrentRow.Cells(0).Value
         Dim db As New clsDB.clsDatabase
         db.DBServer = DBPath
 
@@ -482,14 +482,14 @@ Partial Public Class frmCards
             Dim SQLCmd As String
             SQLCmd = "DELETE " & _
                      "FROM Personnel " & _
-                     "WHERE StaffNo = '" & Replace(sCurrMsg, "'", "''") & "'"
+                     "WHERE StaffNo = '" & Replace(StaffNo, "'", "''") & "'"
 
             If db.ExecuteSQLCommand(SQLCmd) = False Then
                 MsgBox("Unable to delete personnel record from database", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(ActLog, "frmCards - DeletePersonnelInfomation : Failed to delete info from Personnel table <" & SQLCmd & ">")
             Else
                 ' The audit entry is written only when the delete succeeded.
-                AuditTrail(eCardType.PersonnelInf, eTrailMode.Be_Deleted, sCurrMsg)
+                AuditTrail(eCardType.PersonnelInf, eTrailMode.Be_Deleted, StaffNo)
             End If
 
         Catch ex As Exception
