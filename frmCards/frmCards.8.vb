@@ -83,12 +83,9 @@ Partial Public Class frmCards
 
             Select Case mode
                 Case "N"c  'Adding mode
-                    Dim ret As Boolean
                     ' A card cannot be created until at least one Accessibility record exists.
                     ' When none does, the controls stay as they were.
-                    ret = CheckDoorAccess()
-
-                    If ret = False Then
+                    If CheckDoorAccess() = False Then
                         MsgBox("There are no Door Accessibility defined! Please define Door Accessibility before creating card.", MsgBoxStyle.Exclamation, "MAIS - Card")
                         Exit Sub
                     End If
