@@ -524,8 +524,6 @@ Partial Public Class frmCards
 
                             ElseIf (arrModule.IndexOf("Lift") >= 0 Or arrModule.IndexOf("Demo") >= 0 Or arrModule.IndexOf("LiftLimit") >= 0) And iIndex = 7 Or arrModule.IndexOf("Lift") < 0 And arrModule.IndexOf("Demo") < 0 And arrModule.IndexOf("LiftLimit") < 0 And iIndex = 6 Then
 
-                                Dim CardTypeIndexFromList As Integer = CardTypeList.IndexOf(Trim(dtable.Rows(iIndexRow).Item(iIndex)))
-
                                 ' Card type codes are turned into descriptions by position. This
                                 ' works only because PopulateCardType adds each code to
                                 ' CardTypeList and its description to the combo box in the same
