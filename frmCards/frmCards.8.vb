@@ -425,7 +425,6 @@ Partial Public Class frmCards
     ''' </summary>
     Public Sub PopulateCardGrid(ByVal Condition As String)
         Dim iIndex As Integer, iIndexRow As Integer
-        Dim GetCardType As String
         Dim MyStaffTable As String = ""
         Dim ds As New DataSet
         Dim dbCon As New clsDatabase
@@ -530,8 +529,7 @@ Partial Public Class frmCards
                                 ' order. A code missing from CardTypeList gives index -1, so the
                                 ' lookup throws and the Catch below ends the load before the grid
                                 ' is bound.
-                                GetCardType = cboCards_CardType.Items(CardTypeList.IndexOf(Trim(dtable.Rows(iIndexRow).Item(iIndex))))
-                                dtable.Rows(iIndexRow).Item(iIndex) = GetCardType
+                                dtable.Rows(iIndexRow).Item(iIndex) = cboCards_CardType.Items(CardTypeList.IndexOf(Trim(dtable.Rows(iIndexRow).Item(iIndex))))
 
 
                             ElseIf iIndex = dtable.Columns.Count - 2 Then
