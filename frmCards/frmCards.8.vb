@@ -425,7 +425,7 @@ Partial Public Class frmCards
     ''' </summary>
     Public Sub PopulateCardGrid(ByVal Condition As String)
         Dim iIndex As Integer, iIndexRow As Integer
-        Dim MyStaffTable As String = ""
+        Dim sSQL As String = ""
         Dim ds As New DataSet
         Dim dbCon As New clsDatabase
         Dim dtable As DataTable
@@ -442,7 +442,7 @@ Partial Public Class frmCards
             ' Lift, Demo and LiftLimit each add the Lift Access Rights column, which shifts every
             ' later column index by one.
             If arrModule.IndexOf("Lift") >= 0 Or arrModule.IndexOf("Demo") >= 0 Or arrModule.IndexOf("LiftLimit") >= 0 Then      '20130207
-                MyStaffTable = "SELECT Cards.CardNo AS [Card No], " & _
+                sSQL = "SELECT Cards.CardNo AS [Card No], " & _
                                "Cards.StaffNo AS [" & CStaff & " No], " & _
                                "Cards.PIN AS [PIN], " & _
                                "Personnel.Name AS [Name], " & _
@@ -454,7 +454,7 @@ Partial Public Class frmCards
                                "Cards.SendBit " & _
                                "FROM Cards LEFT OUTER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo " & myTableName & Condition & "ORDER BY Cards.CardNo "
             Else
-                MyStaffTable = "SELECT Cards.CardNo as [Card No], " & _
+                sSQL = "SELECT Cards.CardNo as [Card No], " & _
                                "Cards.StaffNo as [" & CStaff & " No], " & _
                                "Cards.PIN as [PIN], " & _
                                "Personnel.Name AS [Name], " & _
@@ -466,7 +466,7 @@ Partial Public Class frmCards
                                "FROM Cards LEFT OUTER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo " & myTableName & Condition & "ORDER BY Cards.CardNo "
             End If
 
-            If dbCon.ExecuteSQLTable(MyStaffTable, ds) Then
+            If dbCon.ExecuteSQLTable(sSQL, ds) Then
                 dtable = ds.Tables(0)
                 If dtable.Rows.Count > 0 Then
                     dtable.Columns.Add("Status")
@@ -605,7 +605,7 @@ Partial Public Class frmCards
 
             Else
                 MsgBox("Unable to load data from database", MsgBoxStyle.Exclamation, FrmTitle)
-                LOG.WriteErrLog(ErrLevel.Errs, "frmCards - PopulateCardGrid : Failed to retrieve info from Cards table <" & MyStaffTable & ">")
+                LOG.WriteErrLog(ErrLevel.Errs, "frmCards - PopulateCardGrid : Failed to retrieve info from Cards table <" & sSQL & ">")
                 Exit Sub
             End If
 
