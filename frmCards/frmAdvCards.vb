@@ -321,17 +321,13 @@ Public Class frmAdvCards
     Private Sub CreateTemporaryCards(ByVal StartCardNo As String, ByVal EndCardNo As String)
         Dim TotalCard As Integer
         Dim CurrentCardNo As String
-        Dim ExeSQL As String
-        Dim CrdStartDT As Date
         Dim i As Integer
 
         Try
-            ExeSQL = ""
             ' Counts both ends of the range. From 000100 to 000104 this gives 104 - 100 + 1 = 5
             ' cards. Equal numbers give one card.
             TotalCard = CInt(CLng(EndCardNo) - CLng(StartCardNo) + 1)
             CurrentCardNo = StartCardNo
-            CrdStartDT = Now
 
             txtCardsPro.Text = "Creating Temporary Card 0 of " & TotalCard
 
@@ -592,15 +588,11 @@ Public Class frmAdvCards
     Private Sub CreateBatchCards(ByVal StartCardNo As String, ByVal EndCardNo As String)
         Dim TotalCard As Integer
         Dim CurrentCardNo As String
-        Dim ExeSQL As String
-        Dim CrdStartDT As Date
         Dim i As Integer
 
         Try
-            ExeSQL = ""
             TotalCard = CInt(CLng(EndCardNo) - CLng(StartCardNo) + 1)
             CurrentCardNo = StartCardNo
-            CrdStartDT = Now
 
             txtAdvBatchCard_PrgTxt.Text = "Creating Card 0 of " & TotalCard
 
