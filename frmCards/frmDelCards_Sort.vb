@@ -375,7 +375,6 @@ Public Class frmDelCards_Sort
     Private Sub ShowInCardDgv_Info()
         Dim FrmOwner As frmCards = Owner
         Dim Condition As String = Nothing
-        Dim _dataset As New DataSet()
 
         GetCardCondition(Condition)
         FrmOwner.PopulateCardGrid(Condition)
@@ -966,7 +965,6 @@ Public Class frmDelCards_Sort
     Private Sub ShowInPostDgv_Info()
         Dim FrmPos As frmCards = Owner
         Dim Condition As String = Nothing
-        Dim _dataset As New DataSet()
 
         If ChkPostTagPost.Checked Then
             ' Indexing PostTagList gives the same tags as CbbPostTagPostS and CbbPostTagPostE
