@@ -127,15 +127,15 @@ Public Class frmRptPersonnel_Sort
         ' ORDER BY keeps both lists ascending, so From and Until read from lowest to highest.
         Const SQL As String = "SELECT StaffNo FROM Personnel ORDER BY StaffNo"
         Dim tmpArr As New ArrayList
-        Dim MyDataset As New clsDB.clsDatabase
+        Dim MyDB As New clsDB.clsDatabase
         Dim MyData() As String
 
-        MyDataset.DBServer = DBPath
+        MyDB.DBServer = DBPath
 
         Try
             ' On failure both lists keep their earlier items, and the Finally block still closes
             ' the connection.
-            If MyDataset.ExecuteSQLQuery(SQL, tmpArr) = False Then
+            If MyDB.ExecuteSQLQuery(SQL, tmpArr) = False Then
                 MsgBox("Unable to load staff no. from database", vbExclamation + vbOKOnly, FrmTitle)
                 LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort - PopulateStaffNo : Failed to retrieve info from Personnel table <" & SQL & ">")
                 Exit Sub
@@ -167,7 +167,7 @@ Public Class frmRptPersonnel_Sort
             LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort -  PopulateStaffNo : " & ex.Message)
         Finally
             ' Runs on the Exit Sub path as well as on exceptions.
-            MyDataset.Close()
+            MyDB.Close()
         End Try
     End Sub
 
@@ -175,12 +175,12 @@ Public Class frmRptPersonnel_Sort
         Const SQL As String = "SELECT Name FROM Personnel ORDER BY Name"
         Dim MyData() As String = Nothing
         Dim tmpArr As New ArrayList
-        Dim MyDataset As New clsDB.clsDatabase
+        Dim MyDB As New clsDB.clsDatabase
 
-        MyDataset.DBServer = DBPath
+        MyDB.DBServer = DBPath
 
         Try
-            If MyDataset.ExecuteSQLQuery(SQL, tmpArr) = False Then
+            If MyDB.ExecuteSQLQuery(SQL, tmpArr) = False Then
                 MsgBox("Unable to load name data from database", vbExclamation + vbOKOnly, FrmTitle)
                 LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort - PopulateName : Failed to retrieve info from Personnel table <" & SQL & ">")
                 Exit Sub
@@ -206,7 +206,7 @@ Public Class frmRptPersonnel_Sort
         Catch ex As Exception
             LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort -  PopulateName : " & ex.Message)
         Finally
-            MyDataset.Close()
+            MyDB.Close()
         End Try
     End Sub
 
@@ -214,12 +214,12 @@ Public Class frmRptPersonnel_Sort
         Const SQL As String = "SELECT ICNo FROM Personnel ORDER BY ICNo"
         Dim MyData() As String = Nothing
         Dim tmpArr As New ArrayList
-        Dim MyDataset As New clsDB.clsDatabase
+        Dim MyDB As New clsDB.clsDatabase
 
-        MyDataset.DBServer = DBPath
+        MyDB.DBServer = DBPath
 
         Try
-            If MyDataset.ExecuteSQLQuery(SQL, tmpArr) = False Then
+            If MyDB.ExecuteSQLQuery(SQL, tmpArr) = False Then
                 MsgBox("Unable to load IC no. data from database", vbExclamation + vbOKOnly, FrmTitle)
                 LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort - PopulateCNo : Failed to retrieve info from Personnel table <" & SQL & ">")
                 Exit Sub
@@ -245,7 +245,7 @@ Public Class frmRptPersonnel_Sort
         Catch ex As Exception
             LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort -  PopulateICNo : " & ex.Message)
         Finally
-            MyDataset.Close()
+            MyDB.Close()
         End Try
     End Sub
 
@@ -255,12 +255,12 @@ Public Class frmRptPersonnel_Sort
         Const SQL As String = "SELECT DeptTag FROM Department ORDER BY DeptTag"
         Dim MyData() As String = Nothing
         Dim tmpArr As New ArrayList
-        Dim MyDataset As New clsDB.clsDatabase
+        Dim MyDB As New clsDB.clsDatabase
 
-        MyDataset.DBServer = DBPath
+        MyDB.DBServer = DBPath
 
         Try
-            If MyDataset.ExecuteSQLQuery(SQL, tmpArr) = False Then
+            If MyDB.ExecuteSQLQuery(SQL, tmpArr) = False Then
                 MsgBox("Unable to load department data from database", vbExclamation + vbOKOnly, FrmTitle)
                 LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort - PopulateDept : Failed to retrieve info from Department table <" & SQL & ">")
                 Exit Sub
@@ -286,7 +286,7 @@ Public Class frmRptPersonnel_Sort
         Catch ex As Exception
             LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort -  PopulateDept : " & ex.Message)
         Finally
-            MyDataset.Close()
+            MyDB.Close()
         End Try
     End Sub
 
@@ -295,12 +295,12 @@ Public Class frmRptPersonnel_Sort
         Const SQL As String = "SELECT PostTag FROM Position ORDER BY PostTag"
         Dim MyData() As String = Nothing
         Dim tmpArr As New ArrayList
-        Dim MyDataset As New clsDB.clsDatabase
+        Dim MyDB As New clsDB.clsDatabase
 
-        MyDataset.DBServer = DBPath
+        MyDB.DBServer = DBPath
 
         Try
-            If MyDataset.ExecuteSQLQuery(SQL, tmpArr) = False Then
+            If MyDB.ExecuteSQLQuery(SQL, tmpArr) = False Then
                 MsgBox("Unable to load position data from database", vbExclamation + vbOKOnly, FrmTitle)
                 LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort - PopulatePost : Failed to retrieve info from Position table <" & SQL & ">")
                 Exit Sub
@@ -326,7 +326,7 @@ Public Class frmRptPersonnel_Sort
         Catch ex As Exception
             LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort -  PopulatePost : " & ex.Message)
         Finally
-            MyDataset.Close()
+            MyDB.Close()
         End Try
     End Sub
 
@@ -334,12 +334,12 @@ Public Class frmRptPersonnel_Sort
         Const SQL As String = "SELECT DateJoined FROM Personnel ORDER BY DateJoined"
         Dim MyData() As String = Nothing
         Dim tmpArr As New ArrayList
-        Dim MyDataset As New clsDB.clsDatabase
+        Dim MyDB As New clsDB.clsDatabase
 
-        MyDataset.DBServer = DBPath
+        MyDB.DBServer = DBPath
 
         Try
-            If MyDataset.ExecuteSQLQuery(SQL, tmpArr) = False Then
+            If MyDB.ExecuteSQLQuery(SQL, tmpArr) = False Then
                 MsgBox("Unable to load date joined data from database", vbExclamation + vbOKOnly, FrmTitle)
                 LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort - PopulateDateJoined : Failed to retrieve info from Personnel table <" & SQL & ">")
                 Exit Sub
@@ -365,7 +365,7 @@ Public Class frmRptPersonnel_Sort
         Catch ex As Exception
             LOG.WriteErrLog(LOG.EventType.CatchError, "frmRptPersonnel_Sort -  PopulateDateJoined : " & ex.Message)
         Finally
-            MyDataset.Close()
+            MyDB.Close()
         End Try
     End Sub
 
