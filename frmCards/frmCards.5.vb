@@ -629,14 +629,14 @@ Partial Public Class frmCards
 
             '_______________________________________DATE JOINED________________________________
 
-            Dim DateFormat1 As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
+            Dim DTFormat As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo("en-US", False).DateTimeFormat
 
             ' The cell text is read as dd/MM/yyyy. Characters 4-5 (month), 1-2 (day) and 7-10
             ' (year) are put back together as MM/dd/yyyy for the en-US parse, so "25/12/..."
             ' becomes "12/25/...". Text in any other layout makes Convert.ToDateTime throw, and
             ' the Catch then skips the photo and the extra details.
             Dim DateJoined As String = Convert.ToDateTime(Mid(dgvPersonnel_Info.CurrentRow.Cells(3).Value, 4, 2) + "/" + Mid(dgvPersonnel_Info.CurrentRow.Cells(3).Value, 1, 2) + "/" _
-                                                          + Mid(dgvPersonnel_Info.CurrentRow.Cells(3).Value, 7, 4), DateFormat1)
+                                                          + Mid(dgvPersonnel_Info.CurrentRow.Cells(3).Value, 7, 4), DTFormat)
 
             If IsDate(DateJoined) Then
                 dtpPersonnel_StfDateJoined.Value = DateJoined
