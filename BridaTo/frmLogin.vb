@@ -246,12 +246,6 @@ Public Class frmLogin
     'Step:
     'Step 1     store local variable                 
     Private Sub AuditTrail(ByVal UsrName As String, ByVal strWorkStation As String, ByVal ForceKick As Boolean)
-        Dim CurDate As String = Date.Now.ToString("yyyyMMdd")      'Get CUR day
-        Dim CurTime As String = Date.Now.ToString("HHmm")      'Get Cur time
-        Dim SQLQuery, WorkStation As String
-
-        WorkStation = Nothing
-
         If Not ForceKick Then
             Call AuditTrail2("Successfully login", "Login", "Login")
         Else
