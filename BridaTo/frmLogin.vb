@@ -134,7 +134,6 @@ Public Class frmLogin
 
     Private Sub changeUserLoginWorkStation()
         Dim SQLQuery As String
-        Dim toReturn As Boolean
         Dim WorkStation As String
         Dim User As String
 
