@@ -86,7 +86,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub GetEnIndivualCardType()
 
-        Dim Count As Integer
         Dim SQLQuery As String
         Dim result As New ArrayList
         Dim temp As String() = Nothing
@@ -121,7 +120,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub CheckCardNumDigit()
 
-        Dim Count As Integer
         Dim SQLQuery As String
         Dim result As New ArrayList
         Dim temp As String() = Nothing
