@@ -19,8 +19,6 @@ Partial Public Class frmMain
                 ' style. ColorList needs at least four items, or a valid entry raises an index
                 ' error that is only logged.
                 If ColorList.Count > 0 Then
-                    Dim strGetCardType As String = Nothing
-
                     'change individual color if valid/invalid
                     Select Case .Rows(0).Cells(7).Value
                         Case "Valid In"
@@ -30,15 +28,13 @@ Partial Public Class frmMain
                             If IndividualColor = False Then
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
-                                strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(GetCardType(sender.Rows(e.RowIndex).Cells(2).Value))))
                             End If
                         Case "Valid Out"
                             If IndividualColor = False Then
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
-                                strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(GetCardType(sender.Rows(e.RowIndex).Cells(2).Value))))
                             End If
                         Case "Invalid In"
                             sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(0))
@@ -48,8 +44,7 @@ Partial Public Class frmMain
                             If IndividualColor = False Then
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
-                                strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(GetCardType(sender.Rows(e.RowIndex).Cells(2).Value))))
                             End If
                         Case "Invalid Pin"
                             sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(0))
@@ -93,8 +88,7 @@ Partial Public Class frmMain
                             If IndividualColor = False Then
                                 sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(3))
                             Else
-                                strGetCardType = GetCardType(sender.Rows(e.RowIndex).Cells(2).Value)
-                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(strGetCardType)))
+                                sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(CardTypeColor.Item(CardTypeColorTag.IndexOf(GetCardType(sender.Rows(e.RowIndex).Cells(2).Value))))
                             End If
                         Case "AC Fail"
                             sender.Rows(0).DefaultCellStyle.BackColor = Color.FromName(ColorList.Item(0))
