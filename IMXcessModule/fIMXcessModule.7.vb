@@ -10,14 +10,14 @@ Partial Public Class fIMXcessModule
     Private Sub btnView_ClearInfo_Click(sender As Object, e As EventArgs) Handles btnView_ClearInfo.Click
         Dim CurrReadCardNo As String = ""
         Dim DisplayCardNo As String
-        Dim ReadCardCount As Integer = 0
+        Dim RetVal As Integer = 0
 
         ' Read card in IMXcess Card Encoder
-        ReadCardCount = IsCardInEncoder(CurrReadCardNo)
+        RetVal = IsCardInEncoder(CurrReadCardNo)
 
-        If ReadCardCount <> 0 Then
-            MsgBox(ErrorVal(ReadCardCount), MsgBoxStyle.Exclamation, "")
-            mLog.WriteErrLog(0, "fIMXcessModule - IssueSecurity : Error <" & ErrorVal(ReadCardCount) & ">")
+        If RetVal <> 0 Then
+            MsgBox(ErrorVal(RetVal), MsgBoxStyle.Exclamation, "")
+            mLog.WriteErrLog(0, "fIMXcessModule - IssueSecurity : Error <" & ErrorVal(RetVal) & ">")
         Else
             ' Padding does not change the value CLng reads: "12345" and "00012345" both give Hex
             ' "3039". An empty read becomes "00000000", which is 0 and Hex "0".
@@ -62,10 +62,10 @@ Partial Public Class fIMXcessModule
                             Exit Sub
                         End If
 
-                        ReadCardCount = ClearCardInformation()
+                        RetVal = ClearCardInformation()
 
-                        If ReadCardCount <> 0 Then
-                            MsgBox(ErrorVal(ReadCardCount), MsgBoxStyle.Exclamation, "")
+                        If RetVal <> 0 Then
+                            MsgBox(ErrorVal(RetVal), MsgBoxStyle.Exclamation, "")
                         Else
                             SoundBuzzer(2)
                             MsgBox("Recycle card successful", MsgBoxStyle.Information, "")
@@ -74,10 +74,10 @@ Partial Public Class fIMXcessModule
                         ' The card is wiped before the database is touched. If the wipe fails, the
                         ' record stays live; if the history move fails afterwards, the card is
                         ' already blank.
-                        ReadCardCount = ClearCardInformation()
+                        RetVal = ClearCardInformation()
 
-                        If ReadCardCount <> 0 Then
-                            MsgBox(ErrorVal(ReadCardCount), MsgBoxStyle.Exclamation, "")
+                        If RetVal <> 0 Then
+                            MsgBox(ErrorVal(RetVal), MsgBoxStyle.Exclamation, "")
                         Else
                             If MoveCardToHistory(DisplayCardNo) = False Then
                                 MsgBox("Failed to update the card history for this card", MsgBoxStyle.Exclamation, "")
