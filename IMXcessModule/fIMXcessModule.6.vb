@@ -708,9 +708,9 @@ Partial Public Class fIMXcessModule
     ''' </summary>
     Private Function GetProgrammingDate(ByVal sDate As String) As String
         Dim ProgDate As String = ""
-        Dim currentYear, YY, MM, DD, TempDate, DayName As String
+        Dim DayOfWeekNo, YY, MM, DD, TempDate, DayName As String
 
-        currentYear = Mid(sDate, 1, 2)
+        DayOfWeekNo = Mid(sDate, 1, 2)
         YY = "20" & Mid(sDate, 3, 2)
         MM = Mid(sDate, 5, 2)
         DD = Mid(sDate, 7, 2)
@@ -719,7 +719,7 @@ Partial Public Class fIMXcessModule
         TempDate = RetrieveDateWithFormat(YY & MM & DD)
         DayName = ""
 
-        Select Case CInt(currentYear)
+        Select Case CInt(DayOfWeekNo)
             Case 1
                 DayName = "Monday"
             Case 2
