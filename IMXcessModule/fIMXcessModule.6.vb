@@ -674,28 +674,28 @@ Partial Public Class fIMXcessModule
     ''' </summary>
     Private Function GetTimezoneValue(ByVal WhichSet As Integer, ByVal TimezoneData As String)
         Dim Timezone As String = ""
-        Dim strReverse As String = ""
+        Dim strTmz As String = ""
         Dim I As Integer
         Dim strTmp As String
 
         For I = 0 To TimezoneData.Length - 1
             If TimezoneData(I) = "F" Then
-                strReverse &= "01"
+                strTmz &= "01"
 
             ElseIf TimezoneData(I) = "0" Then
-                strReverse &= "02"
+                strTmz &= "02"
 
             Else
                 strTmp = TimezoneData(I)
-                strReverse &= String.Format("{0:00}", (CInt(strTmp) + 2))
+                strTmz &= String.Format("{0:00}", (CInt(strTmp) + 2))
 
             End If
         Next
 
-        Timezone = "Timezone Set " & WhichSet.ToString() & " : Mon - " & Mid(strReverse, 1, 2) & _
-                    "  Tue - " & Mid(strReverse, 3, 2) & "  Wed - " & Mid(strReverse, 5, 2) & "  Thu - " & Mid(strReverse, 7, 2) & _
-                    "  Fri - " & Mid(strReverse, 9, 2) & "  Sat - " & Mid(strReverse, 11, 2) & " Sun - " & Mid(strReverse, 13, 2) & _
-                    "  Hol - " & Mid(strReverse, 15, 2) & ";"
+        Timezone = "Timezone Set " & WhichSet.ToString() & " : Mon - " & Mid(strTmz, 1, 2) & _
+                    "  Tue - " & Mid(strTmz, 3, 2) & "  Wed - " & Mid(strTmz, 5, 2) & "  Thu - " & Mid(strTmz, 7, 2) & _
+                    "  Fri - " & Mid(strTmz, 9, 2) & "  Sat - " & Mid(strTmz, 11, 2) & " Sun - " & Mid(strTmz, 13, 2) & _
+                    "  Hol - " & Mid(strTmz, 15, 2) & ";"
 
 
         Return Timezone
