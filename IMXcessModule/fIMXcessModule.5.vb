@@ -616,8 +616,8 @@ Partial Public Class fIMXcessModule
         Dim iResult As Integer = 0
         Dim sCardNo_Floor As String = ""
         Dim sCardNoDoorAccess As String = ""
-        Dim sRecType As String = ""
-        Dim sIC As String = ""
+        Dim sExpDate As String = ""
+        Dim sPIN As String = ""
         Dim sStaffID As String
 
         Dim APBRec As LORVARENHotelAccV2.APBType
@@ -692,10 +692,10 @@ Partial Public Class fIMXcessModule
         If Not RetrieveDoorAccessibility(txtUser_CardNo.Text, sCardNoDoorAccess) Then Return False
 
         ' Get card record type and Immigration card
-        If Not RetrieveCardInfo(txtUser_CardNo.Text, sRecType, sIC, APBRec) Then Return False
+        If Not RetrieveCardInfo(txtUser_CardNo.Text, sExpDate, sPIN, APBRec) Then Return False
 
         ' Issue to card
-        iResult = mIMXcess.Issue_UserCard(IMXCustCode, sRecType, "1159", sIC, sCardNo_Floor, sCardNoDoorAccess)  ' Default system no
+        iResult = mIMXcess.Issue_UserCard(IMXCustCode, sExpDate, "1159", sPIN, sCardNo_Floor, sCardNoDoorAccess)  ' Default system no
 
         ' Returns True only when both the card write and the anti-passback issue return 0, and
         ' only then are the card record saved and the audit entry written. A failed anti-passback
