@@ -38,7 +38,7 @@ Partial Public Class fIMXcessModule
             Dim strVals() As String = fld(0).ToString().Split("|")
             ' Only the first column of the first row is used, and it is reversed. The last
             ' character stored in the database becomes the first character returned.
-            FloorSelection = StrReverse(strVals(0).ToString())
+            FloorSelection = StrReverse(strVals(0))
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "")

@@ -187,8 +187,8 @@ Module mIMXcess
                     sRange = Split(sValues(i), "-")
                     ' Relies on implicit string-to-Integer conversion, so non-numeric text throws
                     ' and is handled by the Catch below.
-                    iFrom = sRange(0).ToString
-                    iTo = sRange(1).ToString
+                    iFrom = sRange(0)
+                    iTo = sRange(1)
 
                     If ((iFrom < 0) Or (iFrom > 32)) Or ((iTo < 0) Or (iTo > 32)) Then
                         mLog.WriteErrLog(0, "modIMXcess - <ConvertValuesToBinary> Error : Index is out of bounds")
