@@ -657,14 +657,11 @@ Partial Public Class fIMXcessModule
     End Function
 
     Private Function GetTimerValue(ByVal WhichSet As Integer, ByVal TimerData As String) As String
-        Dim Timer As String = ""
         Dim strData As String = StrReverse(TimerData)
 
         ' Characters 1-4 are the start interval and 5-8 the end interval, taken from TimerData as
         ' passed.
-        Timer = "Timer Set " & WhichSet.ToString() & " : Start Interval <" & Mid(TimerData, 1, 4) & "> End Interval <" & Mid(TimerData, 5, 4) & ">;"
-
-        Return Timer
+        Return "Timer Set " & WhichSet.ToString() & " : Start Interval <" & Mid(TimerData, 1, 4) & "> End Interval <" & Mid(TimerData, 5, 4) & ">;"
     End Function
 
     ''' <summary>
@@ -673,7 +670,6 @@ Partial Public Class fIMXcessModule
     ''' or empty text when the data has fewer than 8 characters, rather than throwing.
     ''' </summary>
     Private Function GetTimezoneValue(ByVal WhichSet As Integer, ByVal TimezoneData As String)
-        Dim Timezone As String = ""
         Dim strTmz As String = ""
         Dim I As Integer
         Dim strTmp As String
@@ -692,13 +688,10 @@ Partial Public Class fIMXcessModule
             End If
         Next
 
-        Timezone = "Timezone Set " & WhichSet.ToString() & " : Mon - " & Mid(strTmz, 1, 2) & _
+        Return "Timezone Set " & WhichSet.ToString() & " : Mon - " & Mid(strTmz, 1, 2) & _
                     "  Tue - " & Mid(strTmz, 3, 2) & "  Wed - " & Mid(strTmz, 5, 2) & "  Thu - " & Mid(strTmz, 7, 2) & _
                     "  Fri - " & Mid(strTmz, 9, 2) & "  Sat - " & Mid(strTmz, 11, 2) & " Sun - " & Mid(strTmz, 13, 2) & _
                     "  Hol - " & Mid(strTmz, 15, 2) & ";"
-
-
-        Return Timezone
     End Function
 
     ''' <summary>
