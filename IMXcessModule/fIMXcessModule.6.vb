@@ -584,17 +584,10 @@ Partial Public Class fIMXcessModule
                                   ";Programming Timezone : ;" & ProgTimezoneData
 
             Case LORVARENHotelAccV2.CardType.CardType_Blocking
-                Dim BlockCardNo As String
-                BlockCardNo = strInfo(1)
-
-                CardInformation = "Card No. to Block : " & BlockCardNo
+                CardInformation = "Card No. to Block : " & strInfo(1)
 
             Case LORVARENHotelAccV2.CardType.CardType_Unblock
-                Dim UnblockCardNo As String
-                UnblockCardNo = strInfo(1)
-
-
-                CardInformation = "Card No. to Unblock : " & UnblockCardNo
+                CardInformation = "Card No. to Unblock : " & strInfo(1)
 
             Case LORVARENHotelAccV2.CardType.CardType_User
                 Dim ExpDate, ExpTime, FloorSel, OpenTimer As String
@@ -700,7 +693,6 @@ Partial Public Class fIMXcessModule
     ''' 1 to 7 gives an empty day name, and a non-numeric one makes CInt throw.
     ''' </summary>
     Private Function GetProgrammingDate(ByVal sDate As String) As String
-        Dim ProgDate As String = ""
         Dim DayOfWeekNo, YY, MM, DD, TempDate, DayName As String
 
         DayOfWeekNo = Mid(sDate, 1, 2)
@@ -731,9 +723,7 @@ Partial Public Class fIMXcessModule
                 DayName = ""
         End Select
 
-        ProgDate = DayName & ", " & TempDate
-
-        Return ProgDate
+        Return DayName & ", " & TempDate
 
     End Function
 
