@@ -372,7 +372,6 @@ Partial Public Class fIMXcessModule
         Dim db As clsDB.clsDatabase
         Dim sSQL As String
         Dim blnValue As Boolean = True
-        Dim strInfoTemp As String = ""
         Dim strInfo As String = ""
         Dim fldArr As New ArrayList
 
@@ -400,7 +399,7 @@ Partial Public Class fIMXcessModule
             If fldArr.Count > 0 Then
                 Dim strVal() As String = fldArr(0).ToString().Split("|")
 
-                strInfoTemp = "Card Blocked Date : " & RetrieveDateWithFormat(strVal(0).Trim()) & ";" & _
+                strInfo = "Card Blocked Date : " & RetrieveDateWithFormat(strVal(0).Trim()) & ";" & _
                                 "Card Blocked Time : " & RetrieveTimeWithFormat(strVal(1).Trim()) & ";" & _
                                 "Card Issued Date : " & RetrieveDateWithFormat(strVal(2).Trim()) & ";" & _
                                 "Card Issued Time : " & RetrieveTimeWithFormat(strVal(3).Trim()) & ";" & _
@@ -408,8 +407,6 @@ Partial Public Class fIMXcessModule
                                 "Issued To : " & strVal(5).Trim() & ";" & _
                                 "Issued By : " & strVal(6).Trim() & ";" & _
                                 "Blocked By : " & strVal(7).Trim() & ";"
-
-                strInfo = strInfoTemp
             Else
                 CardInfo = "No records found in database"
                 IsError = False
