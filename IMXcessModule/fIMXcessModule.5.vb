@@ -55,8 +55,7 @@ Partial Public Class fIMXcessModule
             ' Only the first row is used. Fields are positional after the split on "|", so their
             ' order must follow the SELECT list, and a "|" inside a stored value would shift every
             ' later field.
-            Dim sParse = arrList.Item(0).ToString
-            Dim arrTemp As String() = sParse.Split("|")
+            Dim arrTemp As String() = arrList.Item(0).ToString.Split("|")
             sIssued_Date = arrTemp(0).Trim
             sIssued_Time = arrTemp(1).Trim
             sCard_Type = arrTemp(2).Trim
@@ -161,8 +160,7 @@ Partial Public Class fIMXcessModule
 
             If ArrList.Count > 0 Then
                 ' There is a record.  Process it
-                Dim sParse As String = ArrList.Item(0).ToString
-                Dim arrTemp As String() = sParse.Split("|")
+                Dim arrTemp As String() = ArrList.Item(0).ToString.Split("|")
                 RetrieveLockReleaseTime = arrTemp(0).Trim
             Else
                 MsgBox("There is not device information found", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "")
@@ -218,8 +216,7 @@ Partial Public Class fIMXcessModule
 
             If ArrList.Count > 0 Then
                 For iRecCnt = 0 To ArrList.Count - 1
-                    Dim sParse = ArrList.Item(iRecCnt).ToString
-                    Dim arrTemp As String() = sParse.Split("|")
+                    Dim arrTemp As String() = ArrList.Item(iRecCnt).ToString.Split("|")
 
                     ' Reader Timer setup number. Reader Timer setup number cannot be less than 2
                     ' This number is equivalent to the 'device' button number
@@ -302,8 +299,7 @@ Partial Public Class fIMXcessModule
 
             If ArrList.Count > 0 Then
                 For iRecCnt = 0 To ArrList.Count - 1
-                    Dim sParse = ArrList.Item(iRecCnt).ToString
-                    Dim arrTemp As String() = sParse.Split("|")
+                    Dim arrTemp As String() = ArrList.Item(iRecCnt).ToString.Split("|")
 
                     iRdrTmzSetNo = CInt(arrTemp(0).Trim)
                     sManageTmzSetup = arrTemp(1).Trim
@@ -386,8 +382,7 @@ Partial Public Class fIMXcessModule
             End If
 
             If ArrList.Count > 0 Then
-                Dim sParse = ArrList.Item(0).ToString
-                Dim arrTemp As String() = sParse.Split("|")
+                Dim arrTemp As String() = ArrList.Item(0).ToString.Split("|")
 
                 ' The timezone table has 8 timers, one for each column
                 '   Timezone.MonTmr  --> column 1
@@ -437,7 +432,6 @@ Partial Public Class fIMXcessModule
         Dim objDB As clsDB.clsDatabase = New clsDB.clsDatabase()
         Dim iSetNo As Integer
         Dim iTimerNo As Integer
-        Dim sParse As String
 
         objDB.DBServer = DBPath
 
@@ -449,8 +443,7 @@ Partial Public Class fIMXcessModule
             End If
 
             If ArrList.Count > 0 Then
-                sParse = ArrList.Item(0).ToString
-                Dim arrTemp As String() = sParse.Split("|")
+                Dim arrTemp As String() = ArrList.Item(0).ToString.Split("|")
                 iSetNo = CInt(arrTemp(0).Trim)
 
                 ' Timer setup number cannot be less than 2
@@ -517,8 +510,7 @@ Partial Public Class fIMXcessModule
                 bCardRegister = False
 
             Else
-                Dim sParse As String = ArrList.Item(0).ToString
-                Dim arrTemp As String() = sParse.Split("|")
+                Dim arrTemp As String() = ArrList.Item(0).ToString.Split("|")
 
                 If arrTemp(0).Trim = "0" Then
                     ' If the IMX_Mgmt flag is not set, it is an iMXcess card
@@ -568,8 +560,7 @@ Partial Public Class fIMXcessModule
             End If
 
             If ArrList.Count > 0 Then
-                Dim sParse As String = ArrList.Item(0).ToString
-                Dim arrTemp As String() = sParse.Split("|")
+                Dim arrTemp As String() = ArrList.Item(0).ToString.Split("|")
                 If arrTemp(0).Trim = "" Then
                     bSuccess = False
                 Else
