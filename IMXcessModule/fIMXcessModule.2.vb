@@ -177,19 +177,19 @@ Partial Public Class fIMXcessModule
     End Sub
 
     Private Sub dgvUser_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvUser.SelectionChanged
-        Dim SelectedRows As Integer
+        Dim SelectedRow As Integer
 
         ' This skips the selection events raised while the grid is being rebound or cleared, and
         ' those Mono raises with no cell selected (on a click, before the new row is selected, and
         ' when the grid is disposed).
         If RefreshCardData OrElse dgvUser.SelectedCells.Count = 0 Then Exit Sub
 
-        SelectedRows = dgvUser.SelectedCells(0).RowIndex
+        SelectedRow = dgvUser.SelectedCells(0).RowIndex
         ' Column 0 is the card number and column 1 the name, following the column order of the
         ' SELECT in PopulateCardUserInformation.
-        SelectedCard = dgvUser(0, SelectedRows).Value.ToString
+        SelectedCard = dgvUser(0, SelectedRow).Value.ToString
         txtUser_CardNo.Text = SelectedCard
-        txtUser_Name.Text = dgvUser(1, SelectedRows).Value.ToString
+        txtUser_Name.Text = dgvUser(1, SelectedRow).Value.ToString
     End Sub
 
     Private Sub btnUser_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUser_Search.Click
