@@ -432,7 +432,7 @@ Partial Public Class fIMXcessModule
         ' Expiry is the clock time nudMgmt_Clock minutes ahead, as HHmm with no date. For example,
         ' 23:50 plus 15 minutes gives "0005". Both values are taken when the method starts, so
         ' time spent at the prompts below is not added.
-        Dim IMXCodeExpiryDate As String = Now.AddMinutes(CDbl(nudMgmt_Clock.Value)).ToString("HHmm")
+        Dim IMXCodeExpiryTime As String = Now.AddMinutes(CDbl(nudMgmt_Clock.Value)).ToString("HHmm")
         Dim TimerRecall As String = ""
         Dim Timezone As String = ""
         Dim MifareSno As String = ""
@@ -538,7 +538,7 @@ Partial Public Class fIMXcessModule
 
             Exit Sub
         End If
-        RetVal1 = Issue_ProgrammingCard(IMXCustCode, IMXDate, IMXCodeExpiryDate, LockReleaseTime, _
+        RetVal1 = Issue_ProgrammingCard(IMXCustCode, IMXDate, IMXCodeExpiryTime, LockReleaseTime, _
                                         TimerRecall, Timezone)
         If RetVal1 <> 0 Then
             MsgBox("Issue Programming card failed <" & ErrorVal(RetVal1) & ">", _
