@@ -682,7 +682,7 @@ Partial Public Class fIMXcessModule
         ' Retrieve user Door access
         If Not RetrieveDoorAccessibility(txtUser_CardNo.Text, sCardNoDoorAccess) Then Return False
 
-        ' Get card record type and Immigration card
+        ' Get the card's expiry date, PIN and anti-passback record
         If Not RetrieveCardInfo(txtUser_CardNo.Text, sExpDate, sPIN, APBRec) Then Return False
 
         ' Issue to card
