@@ -416,11 +416,11 @@ Partial Public Class frmSQLSetup
                 ' Example: with i = 3 the check looks for 'UserDefined3' and, if it is absent,
                 ' adds UserDefined3 nvarchar(50). The loop gives UserDefined1 to UserDefined4, all
                 ' nullable.
-                sqlStr2 = sqlStr1 & "'UserDefined" & CStr(i) & "') BEGIN ALTER TABLE UserDefinedFields ADD UserDefined" & CStr(i) & " nvarchar(50) END"
+                sqlStr2 = sqlStr1 & "'UserDefined" & i & "') BEGIN ALTER TABLE UserDefinedFields ADD UserDefined" & i & " nvarchar(50) END"
                 sqlcmd = New SqlClient.SqlCommand(sqlStr2, SqlConn)
                 If Not sqlcmd.ExecuteNonQuery Then
                     'Notice Errors
-                    MsgBox("Failed to alter User Defined Fields table add User Defined " & CStr(i) & " column", MsgBoxStyle.OkOnly, "SQL Setup")
+                    MsgBox("Failed to alter User Defined Fields table add User Defined " & i & " column", MsgBoxStyle.OkOnly, "SQL Setup")
                     ErrCount += 1
                 End If
                 'dispose
@@ -478,11 +478,11 @@ Partial Public Class frmSQLSetup
                 ' With i = 2 to 4 the table ends up with four title columns, UserDefinedTitle1 to
                 ' UserDefinedTitle4, matching the four UserDefined columns.
                 sqlStr1 = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='UserDefinedTitle' AND column_name = "
-                sqlStr2 = sqlStr1 & "'UserDefinedTitle" & CStr(i) & "') BEGIN ALTER TABLE UserDefinedTitle ADD UserDefinedTitle" & CStr(i) & " nvarchar(50) END"
+                sqlStr2 = sqlStr1 & "'UserDefinedTitle" & i & "') BEGIN ALTER TABLE UserDefinedTitle ADD UserDefinedTitle" & i & " nvarchar(50) END"
                 sqlcmd = New SqlClient.SqlCommand(sqlStr2, SqlConn)
                 If Not sqlcmd.ExecuteNonQuery Then
                     'Notice Errors
-                    MsgBox("Failed to alter User Defined Title table add User Defined Title " & CStr(i) & " column", MsgBoxStyle.OkOnly, "SQL Setup")
+                    MsgBox("Failed to alter User Defined Title table add User Defined Title " & i & " column", MsgBoxStyle.OkOnly, "SQL Setup")
                     ErrCount += 1
                 End If
                 'dispose
