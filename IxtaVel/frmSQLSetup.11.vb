@@ -81,7 +81,7 @@ Partial Public Class frmSQLSetup
         ' column instead of adding a new one when IPAdd is found.
         Dim SqlString As String = ""
         Dim SqlSubString As String = ""
-        Dim AddNewString As String = ""
+        Dim RenameCmdString As String = ""
         Dim CreateTableCmd As SqlCommand = New SqlCommand
         Try
             SqlString = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TerminalServer') "
@@ -97,10 +97,10 @@ Partial Public Class frmSQLSetup
             ' The rename is tried before the add, so an existing IPAdd keeps its data under the
             ' name IPAddr and no second, empty IPAddr column is created. If both IPAdd and IPAddr
             ' exist, sp_rename fails and the Catch ends the method.
-            AddNewString = "IF EXISTS (SELECT * FROM information_schema.columns WHERE table_name ='TerminalServer' AND column_name = 'IPAdd') " & _
+            RenameCmdString = "IF EXISTS (SELECT * FROM information_schema.columns WHERE table_name ='TerminalServer' AND column_name = 'IPAdd') " & _
                            "BEGIN EXEC sp_rename 'TerminalServer.IPAdd', 'IPAddr', 'COLUMN' END "
             SqlString = "ELSE BEGIN IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='TerminalServer' AND column_name = "
-            SqlSubString = AddNewString & SqlString & "'IPAddr') BEGIN ALTER TABLE TerminalServer ADD IPAddr nvarchar(15) " & _
+            SqlSubString = RenameCmdString & SqlString & "'IPAddr') BEGIN ALTER TABLE TerminalServer ADD IPAddr nvarchar(15) " & _
                            "NOT NULL END END"
             CreateTableCmd = New SqlCommand(SqlSubString, SqlConn)
             If Not CreateTableCmd.ExecuteNonQuery Then
@@ -131,17 +131,17 @@ Partial Public Class frmSQLSetup
         ' legacy Date and Time columns are renamed rather than duplicated.
         Dim SqlString As String = ""
         Dim SqlSubString As String = ""
-        Dim AddNewString As String = ""
+        Dim RenameCmdString As String = ""
         Dim CreateTableCmd As SqlCommand = New SqlCommand
         Try
             ' This ELSE part is appended after the CREATE below, so Date is renamed to SDate only
             ' when the table already existed. A freshly created table starts with SDate and has no
             ' Date column.
-            AddNewString = "ELSE BEGIN IF EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='AlarmArchive' AND column_name = 'Date') " & _
+            RenameCmdString = "ELSE BEGIN IF EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='AlarmArchive' AND column_name = 'Date') " & _
                            "BEGIN EXEC sp_rename 'AlarmArchive.Date', 'SDate', 'COLUMN' END END"
             SqlString = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='AlarmArchive') "
             ' The whole IF/ELSE runs as one batch in a single ExecuteNonQuery.
-            SqlSubString = SqlString & "BEGIN CREATE TABLE AlarmArchive (SDate nvarchar(8) NOT NULL) END " & AddNewString
+            SqlSubString = SqlString & "BEGIN CREATE TABLE AlarmArchive (SDate nvarchar(8) NOT NULL) END " & RenameCmdString
             CreateTableCmd = New SqlCommand(SqlSubString, SqlConn)
             If Not CreateTableCmd.ExecuteNonQuery Then
                 MsgBox("Failed to create Alarm Archive table", MsgBoxStyle.OkOnly, "SQL Setup")
@@ -153,10 +153,10 @@ Partial Public Class frmSQLSetup
             ' Same rename-or-add order as IPAdd. An existing Time column becomes STime with its
             ' data kept, and STime is added only when neither name is present. If both Time and
             ' STime exist, sp_rename fails and the Catch ends the method.
-            AddNewString = "IF EXISTS (SELECT * FROM information_schema.columns WHERE table_name ='AlarmArchive' AND column_name = 'Time') " & _
+            RenameCmdString = "IF EXISTS (SELECT * FROM information_schema.columns WHERE table_name ='AlarmArchive' AND column_name = 'Time') " & _
                            "BEGIN EXEC sp_rename 'AlarmArchive.Time', 'STime', 'COLUMN' END "
             SqlString = "ELSE BEGIN IF NOT EXISTS (SELECT * FROM information_schema.columns WHERE table_name ='AlarmArchive' AND column_name = "
-            SqlSubString = AddNewString & SqlString & _
+            SqlSubString = RenameCmdString & SqlString & _
                            "'STime') BEGIN ALTER TABLE AlarmArchive ADD STime nvarchar(6) " & _
                            "NOT NULL END END"
             CreateTableCmd = New SqlCommand(SqlSubString, SqlConn)
