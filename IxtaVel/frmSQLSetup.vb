@@ -25,15 +25,13 @@ Partial Public Class frmSQLSetup
     ''' exception.
     ''' </summary>
     Private Function CreateDatabase() As Boolean
-        Dim strConnDataBaseTrial As String
         Dim CmdString As String = ""
         Dim oSqlCommand As New SqlCommand
         Dim SqlConn As SqlConnection
 
         ' This uses SQL Server authentication with the entered administrator login, starting in
         ' master, because the logins and the database are created from there.
-        strConnDataBaseTrial = "SERVER=" & cbo_SvrName.Text.Trim & ";DATABASE=Master;USER ID=" & txt_Slogin.Text & ";Password=" & txt_Spwd.Text & ";Trusted_Connection=False;MultipleActiveResultSets=True;"
-        SqlConn = New SqlConnection(strConnDataBaseTrial)
+        SqlConn = New SqlConnection("SERVER=" & cbo_SvrName.Text.Trim & ";DATABASE=Master;USER ID=" & txt_Slogin.Text & ";Password=" & txt_Spwd.Text & ";Trusted_Connection=False;MultipleActiveResultSets=True;")
         Dim ResultCmd As String = ""
 
         Try
