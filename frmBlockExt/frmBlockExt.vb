@@ -82,10 +82,10 @@ Partial Public Class frmBlock
                     Dim lift As String
                     lift = GetLiftzoneNo(CardNo, DoorTag.Trim())
 
-                    Dim sAcctag As String
+                    Dim sExpDate As String
 
                     ' Characters 3 to 8 of the door expiry, e.g. 20251231 gives 251231.
-                    sAcctag = Mid(Line(1), 3, 6)
+                    sExpDate = Mid(Line(1), 3, 6)
                     ' When lift is "00", no command is built and sCardLoad stays Nothing, so the
                     ' padding and send steps below are skipped.
                     If Not lift = "00" Then
@@ -93,7 +93,7 @@ Partial Public Class frmBlock
                         ' the radio buttons and tick boxes decide it.
                         If tabBlockExt.SelectedIndex = 0 Then
                             If Line(1) >= LocalSystemDateTime Then
-                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & Line(9) & lift
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sExpDate & Line(9) & lift
                             End If
                         ElseIf rbnBlk_Ind.Checked Then
                             ' The highlighted row's tick boxes decide what is sent: column 1 for
@@ -113,13 +113,13 @@ Partial Public Class frmBlock
                 ElseIf Line(10) = "03" Or Line(10) = "06" Or Line(10) = "09" Then
 
                     ' check for CP time zone
-                    Dim sAcctag As String
+                    Dim sExpDate As String
                     Dim sSumDate As String
 
                     UnitNo = "00"
                     ' Characters 3 to 8 of the car park expiry, taken the same way as the door
                     ' expiry.
-                    sAcctag = Mid(Line(2), 3, 6)
+                    sExpDate = Mid(Line(2), 3, 6)
                     ' sSumDate is the calendar day before today in yyMMdd form: 250315 gives
                     ' 250314 and 250301 gives 250228.
                     sSumDate = LocalNow.AddDays(-1).ToString("yyMMdd")
@@ -130,7 +130,7 @@ Partial Public Class frmBlock
                         If tabBlockExt.SelectedIndex = 0 Then
                             If Line(2) >= LocalSystemDateTime Then
                                 'sendcp
-                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sExpDate & UnitNo
                             End If
 
                         ElseIf rbnBlk_Ind.Checked Then
@@ -139,7 +139,7 @@ Partial Public Class frmBlock
                             End If
                         ElseIf rbnUnblk_Ind.Checked Then
                             If dgvBlock.Rows(HighlightedIndex).Cells(2).Value = False Then
-                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sExpDate & UnitNo
                             End If
                         End If
                     End If
@@ -437,11 +437,11 @@ Partial Public Class frmBlock
                 ElseIf Line(10) = "03" Or Line(10) = "06" Or Line(10) = "09" Then
 
                     ' check for CP time zone
-                    Dim sAcctag As String
+                    Dim sExpDate As String
                     Dim sSumDate As String
 
                     UnitNo = "00"
-                    sAcctag = Mid(Line(2), 3, 6)
+                    sExpDate = Mid(Line(2), 3, 6)
                     sSumDate = LocalNow.AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
@@ -450,7 +450,7 @@ Partial Public Class frmBlock
                         If tabBlockExt.SelectedIndex = 0 Then
                             If Line(2) >= LocalSystemDateTime Then
                                 'sendcp
-                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sExpDate & UnitNo
                             Else
                                 'sendcp year before
                                 sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sSumDate & UnitNo
@@ -464,7 +464,7 @@ Partial Public Class frmBlock
 
                             If rbnUnblk_Ind.Checked Then
                                 If bit2 = "1" Then
-                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sAcctag & UnitNo
+                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sExpDate & UnitNo
                                 End If
                             End If
                         End If
