@@ -114,15 +114,15 @@ Partial Public Class frmBlock
 
                     ' check for CP time zone
                     Dim sExpDate As String
-                    Dim sSumDate As String
+                    Dim sYesterday As String
 
                     UnitNo = "00"
                     ' Characters 3 to 8 of the car park expiry, taken the same way as the door
                     ' expiry.
                     sExpDate = Mid(Line(2), 3, 6)
-                    ' sSumDate is the calendar day before today in yyMMdd form: 250315 gives
+                    ' sYesterday is the calendar day before today in yyMMdd form: 250315 gives
                     ' 250314 and 250301 gives 250228.
-                    sSumDate = LocalNow.AddDays(-1).ToString("yyMMdd")
+                    sYesterday = LocalNow.AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
                     '   check the expiry date
@@ -135,7 +135,7 @@ Partial Public Class frmBlock
 
                         ElseIf rbnBlk_Ind.Checked Then
                             If dgvBlock.Rows(HighlightedIndex).Cells(2).Value = True Then
-                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sSumDate & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sYesterday & UnitNo
                             End If
                         ElseIf rbnUnblk_Ind.Checked Then
                             If dgvBlock.Rows(HighlightedIndex).Cells(2).Value = False Then
@@ -438,11 +438,11 @@ Partial Public Class frmBlock
 
                     ' check for CP time zone
                     Dim sExpDate As String
-                    Dim sSumDate As String
+                    Dim sYesterday As String
 
                     UnitNo = "00"
                     sExpDate = Mid(Line(2), 3, 6)
-                    sSumDate = LocalNow.AddDays(-1).ToString("yyMMdd")
+                    sYesterday = LocalNow.AddDays(-1).ToString("yyMMdd")
 
                     'Time zone "FREEACCTZ"
                     '   check the expiry date
@@ -453,12 +453,12 @@ Partial Public Class frmBlock
                                 sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sExpDate & UnitNo
                             Else
                                 'sendcp year before
-                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sSumDate & UnitNo
+                                sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sYesterday & UnitNo
                             End If
                         Else
                             If rbnBlk_Ind.Checked Then
                                 If bit2 = "0" Then
-                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sSumDate & UnitNo
+                                    sCardLoad = QueuePrioMed & "," & Line(7) & "CCA" & sCardFormat & sYesterday & UnitNo
                                 End If
                             End If
 
