@@ -326,32 +326,32 @@ Partial Public Class frmBlock
 #Region "Block Card"
     Private Function SaveBlockInfo() As Boolean
         Dim objDB As New clsDB.clsDatabase
-        Dim strSql, Sql, Sql_CP As String
+        Dim sCardNo, Sql, Sql_CP As String
 
         objDB.DBServer = DBPath
 
-        strSql = ""
+        sCardNo = ""
         Sql = ""
         Sql_CP = ""
 
         For i As Integer = 0 To dgvBlock.Rows.Count - 1
-            strSql = dgvBlock.Rows(i).Cells("Card No").Value
+            sCardNo = dgvBlock.Rows(i).Cells("Card No").Value
 
             ' Cell 6 is read as the door and lift block flag. An empty (Nothing) cell converts to
             ' False and unblocks the card.
             If CBool(dgvBlock.Rows(i).Cells(6).Value) = True Then
-                Sql = "UPDATE Cards SET Blocked = '1' WHERE CardNo = '" & SqlText(strSql) & "'"
+                Sql = "UPDATE Cards SET Blocked = '1' WHERE CardNo = '" & SqlText(sCardNo) & "'"
             Else
-                Sql = "UPDATE Cards SET Blocked = '0' WHERE CardNo = '" & SqlText(strSql) & "'"
+                Sql = "UPDATE Cards SET Blocked = '0' WHERE CardNo = '" & SqlText(sCardNo) & "'"
             End If
 
             ' The car park update runs only when cell 7 reads "Yes", and it runs before the Cards
             ' update for the same row.
             If Trim(dgvBlock.Rows(i).Cells(7).Value) = "Yes" Then
                 If CBool(dgvBlock.Rows(i).Cells(9).Value) = True Then
-                    Sql_CP = "UPDATE CP_Card SET Blocked = '1' WHERE CardNo = '" & SqlText(strSql) & "'"
+                    Sql_CP = "UPDATE CP_Card SET Blocked = '1' WHERE CardNo = '" & SqlText(sCardNo) & "'"
                 Else
-                    Sql_CP = "Update CP_Card SET Blocked = '0' WHERE CardNo = '" & SqlText(strSql) & "'"
+                    Sql_CP = "Update CP_Card SET Blocked = '0' WHERE CardNo = '" & SqlText(sCardNo) & "'"
                 End If
 
                 If objDB.ExecuteSQLCommand(Sql_CP) = False Then
