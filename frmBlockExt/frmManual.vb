@@ -80,15 +80,15 @@ Public Class frmManual
                 LOG.WriteErrLog(ErrorLogs.ActLOG, "frmManual - populateData() : Failed to retrieve information from Accessibility table < " & strSQL & ">")
                 Exit Sub
             Else
-                Dim tCtrlType As String = ""
+                Dim tAccTagWhere As String = ""
                 If tmpArray.Count > 0 Then
-                    tCtrlType += " WHERE "
+                    tAccTagWhere += " WHERE "
                     Dim iCount As Integer
                     For iCount = 0 To tmpArray.Count - 1
                         Dim arrLine() As String = Split(tmpArray(iCount), "|")
-                        tCtrlType += "AccTag='" & arrLine(0) & "'"
+                        tAccTagWhere += "AccTag='" & arrLine(0) & "'"
                         If iCount < tmpArray.Count - 1 Then
-                            tCtrlType += " AND "
+                            tAccTagWhere += " AND "
                         End If
                     Next
                 End If
