@@ -82,16 +82,16 @@ Partial Public Class frmBlock
                 End If
 
                 If accCommand IsNot Nothing Then
-                Dim temp As String
+                Dim sUnitCode As String
 
                 ' Characters 3-4 hold the unit number only because the queue priority before the
                 ' comma is one digit. Mid returns at most two characters, so the unit number is
                 ' always padded to three: "2,05CCA..." becomes "2,005CCA...".
-                temp = Mid(accCommand, 3, 2) 'UnitNo
-                If temp.Length < 3 Then
-                    temp = temp.PadLeft(3, "0")
+                sUnitCode = Mid(accCommand, 3, 2) 'UnitNo
+                If sUnitCode.Length < 3 Then
+                    sUnitCode = sUnitCode.PadLeft(3, "0")
                 End If
-                accCommand = Mid(accCommand, 1, 2) & temp & Mid(accCommand, 5)
+                accCommand = Mid(accCommand, 1, 2) & sUnitCode & Mid(accCommand, 5)
 
                 SendCmd(accCommand)
                 End If
@@ -184,13 +184,13 @@ Partial Public Class frmBlock
                 End If
 
                 If AccCommand IsNot Nothing Then
-                Dim temp As String
+                Dim sUnitCode As String
 
-                temp = Mid(AccCommand, 3, 2) 'UnitNo
-                If temp.Length < 3 Then
-                    temp = temp.PadLeft(3, "0")
+                sUnitCode = Mid(AccCommand, 3, 2) 'UnitNo
+                If sUnitCode.Length < 3 Then
+                    sUnitCode = sUnitCode.PadLeft(3, "0")
                 End If
-                AccCommand = Mid(AccCommand, 1, 2) & temp & Mid(AccCommand, 5)
+                AccCommand = Mid(AccCommand, 1, 2) & sUnitCode & Mid(AccCommand, 5)
 
                 SendCmd(AccCommand)
                 End If
