@@ -18,7 +18,7 @@ Partial Public Class frmBlock
     ''' </summary>
     Private Sub BlockAllCard(ByVal CardNo As String, ByVal AccTag As String, ByVal DoorTag As String)
         Dim accCommand, CardExpDate As String
-        Dim AccTagArr As System.Collections.ArrayList
+        Dim CardInfoArr As System.Collections.ArrayList
         Dim Db As New clsDB.clsDatabase
         Dim DecimalCard As Long, HexCardNo, QuerySql As String
 
@@ -37,23 +37,23 @@ Partial Public Class frmBlock
                 HexCardNo = CardNo
             End If
 
-            AccTagArr = New System.Collections.ArrayList
+            CardInfoArr = New System.Collections.ArrayList
 
             QuerySql = "SELECT Cards.CardNo AS [Card No], Cards.Expiry_Date AS [Door & Lift Expiry Date], CP_Card.ExpiryDate AS [Car Park Expiry Date], Cards.AccTag AS [Door Access Rights], Cards.LiftAccTag AS [Lift Access Rights], Personnel.StaffNo, CP_Card.SendBit, Reader.UnitNo, Cards.Pin, Accessibility.SetNo, Reader.ControllerType, Reader.ReaderTag, ReaderTimezone.TZTag FROM Cards LEFT OUTER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo LEFT OUTER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo INNER JOIN Accessibility ON Cards.AccTag = Accessibility.AccTag INNER JOIN ReaderTimezone ON Accessibility.DoorTag = ReaderTimezone.ReaderTag INNER JOIN Reader ON Reader.ReaderTag = ReaderTimezone.ReaderTag AND Accessibility.SetNo = ReaderTimezone.SetNo AND Accessibility.DoorTag = '" & Replace(DoorTag, "'", "''") & "' AND Cards.CardNo = '" & Replace(CardNo, "'", "''") & "' AND Accessibility.AccTag = '" & Replace(AccTag, "'", "''") & "' ORDER BY Cards.CardNo"
-            If Not Db.ExecuteSQLQuery(QuerySql, AccTagArr) Then
+            If Not Db.ExecuteSQLQuery(QuerySql, CardInfoArr) Then
                 MsgBox("Unable to retrieve unit no from database.", MsgBoxStyle.OkOnly)
                 LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATA, "frmDownloadCard - RemoveAllCard : Failed to retrieve info from Reader table <" & QuerySql & ">")
                 Exit Sub
             End If
 
-            If AccTagArr.Count > 0 Then
-                Dim ReaderTagArray() As String
+            If CardInfoArr.Count > 0 Then
+                Dim CardInfoArray() As String
                 ' Fields follow the SELECT order: 1 door and lift expiry, 2 car-park expiry, 7
                 ' UnitNo, 8 Pin, 9 SetNo, 10 ControllerType, 12 TZTag. Only the first row is used.
-                ReaderTagArray = Split(AccTagArr(0), "|")
+                CardInfoArray = Split(CardInfoArr(0), "|")
                 ' Drops the century from yyyyMMdd: "20250131" becomes "250131".
-                CardExpDate = Mid(ReaderTagArray(1), 3, 6)
-                If ReaderTagArray(10) = "04" Or ReaderTagArray(10) = "07" Or ReaderTagArray(10) = "0A" Then
+                CardExpDate = Mid(CardInfoArray(1), 3, 6)
+                If CardInfoArray(10) = "04" Or CardInfoArray(10) = "07" Or CardInfoArray(10) = "0A" Then
 
                     Dim LiftzoneNo As String
                     LiftzoneNo = GetLiftzoneNo(CardNo, DoorTag.Trim)
@@ -62,23 +62,23 @@ Partial Public Class frmBlock
                     If Not LiftzoneNo = "00" Then
                         ' Blocking keeps the card's expiry and SetNo but sends "00" as the lift
                         ' zone.
-                        accCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & CardExpDate & ReaderTagArray(9) & "00"
+                        accCommand = QueuePrioMed & "," & CardInfoArray(7) & "CCA" & HexCardNo & CardExpDate & CardInfoArray(9) & "00"
                     End If
 
-                ElseIf ReaderTagArray(10) = "03" Or ReaderTagArray(10) = "06" Or ReaderTagArray(10) = "09" Then
+                ElseIf CardInfoArray(10) = "03" Or CardInfoArray(10) = "06" Or CardInfoArray(10) = "09" Then
                     Dim LiftzoneNo As String = "00"
                     ' The calendar day before today in yyMMdd form: on 1 March 2025 it is
                     ' "250228", a car-park expiry one day before today.
                     Dim CarparkExpDate As String = Date.Now.AddDays(-1).ToString("yyMMdd")
                     ' The car-park command is built only for readers on the FreeAccTZ timezone.
-                    If ReaderTagArray(12) = "FreeAccTZ" Then
-                        accCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & CarparkExpDate & LiftzoneNo
+                    If CardInfoArray(12) = "FreeAccTZ" Then
+                        accCommand = QueuePrioMed & "," & CardInfoArray(7) & "CCA" & HexCardNo & CarparkExpDate & LiftzoneNo
                     End If
 
                 Else
                     ' Blocking a door sends the PIN followed by "00", where unblocking sends the
                     ' SetNo.
-                    accCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & ReaderTagArray(8) & "00"
+                    accCommand = QueuePrioMed & "," & CardInfoArray(7) & "CCA" & HexCardNo & CardInfoArray(8) & "00"
                 End If
 
                 If accCommand IsNot Nothing Then
@@ -116,13 +116,13 @@ Partial Public Class frmBlock
     ''' </summary>
     Private Sub UnblockAll(ByVal CardNo As String, ByVal AccTag As String, ByVal DoorTag As String)
 
-        Dim AccTagArr As System.Collections.ArrayList
+        Dim CardInfoArr As System.Collections.ArrayList
         Dim HexCardNo As String
         Dim Db As New clsDB.clsDatabase
         Dim DecimalCard As Long, CardExpDate, AccCommand, QuerySql As String
 
         Db.DBServer = DBPath
-        AccTagArr = New System.Collections.ArrayList
+        CardInfoArr = New System.Collections.ArrayList
         CardExpDate = Nothing
 
         Dim Today As String = (Date.Today.ToString("yyyyMMdd"))
@@ -139,18 +139,18 @@ Partial Public Class frmBlock
             End If
 
             QuerySql = "SELECT Cards.CardNo AS [Card No], Cards.Expiry_Date AS [Door & Lift Expiry Date], CP_Card.ExpiryDate AS [Car Park Expiry Date], Cards.AccTag AS [Door Access Rights], Cards.LiftAccTag AS [Lift Access Rights], Personnel.StaffNo, CP_Card.SendBit, Reader.UnitNo, Cards.Pin, Accessibility.SetNo, Reader.ControllerType, Reader.ReaderTag, ReaderTimezone.TZTag FROM Cards LEFT OUTER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo LEFT OUTER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo INNER JOIN Accessibility ON Cards.AccTag = Accessibility.AccTag INNER JOIN ReaderTimezone ON Accessibility.DoorTag = ReaderTimezone.ReaderTag INNER JOIN Reader ON Reader.ReaderTag = ReaderTimezone.ReaderTag AND Accessibility.SetNo = ReaderTimezone.SetNo AND Accessibility.DoorTag = '" & Replace(DoorTag, "'", "''") & "' AND Cards.CardNo = '" & Replace(CardNo, "'", "''") & "' AND Accessibility.AccTag = '" & Replace(AccTag, "'", "''") & "' ORDER BY Cards.CardNo"
-            If Not Db.ExecuteSQLQuery(QuerySql, AccTagArr) Then
+            If Not Db.ExecuteSQLQuery(QuerySql, CardInfoArr) Then
                 MsgBox("Unable to retrieve unit no from database.", MsgBoxStyle.OkOnly)
                 LOG.WriteErrLog(clsLogs.clsLogs.ErrCode.DATA, "frmDownloadCard - RemoveAllCard : Failed to retrieve info from Reader table <" & QuerySql & ">")
                 Exit Sub
             End If
 
-            If AccTagArr.Count > 0 Then
-                Dim ReaderTagArray() As String
-                ReaderTagArray = Split(AccTagArr(0), "|")
+            If CardInfoArr.Count > 0 Then
+                Dim CardInfoArray() As String
+                CardInfoArray = Split(CardInfoArr(0), "|")
 
-                CardExpDate = Mid(ReaderTagArray(1), 3, 6)
-                If ReaderTagArray(10) = "04" Or ReaderTagArray(10) = "07" Or ReaderTagArray(10) = "0A" Then
+                CardExpDate = Mid(CardInfoArray(1), 3, 6)
+                If CardInfoArray(10) = "04" Or CardInfoArray(10) = "07" Or CardInfoArray(10) = "0A" Then
 
                     Dim LiftzoneNo As String
 
@@ -159,27 +159,27 @@ Partial Public Class frmBlock
                     If Not LiftzoneNo = "00" Then
                         ' Unblocking restores the real lift zone set number, where blocking sends
                         ' "00" in the same position.
-                        AccCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & CardExpDate & ReaderTagArray(9) & LiftzoneNo
+                        AccCommand = QueuePrioMed & "," & CardInfoArray(7) & "CCA" & HexCardNo & CardExpDate & CardInfoArray(9) & LiftzoneNo
 
                     End If
-                ElseIf ReaderTagArray(10) = "03" Or ReaderTagArray(10) = "06" Or ReaderTagArray(10) = "09" Then
+                ElseIf CardInfoArray(10) = "03" Or CardInfoArray(10) = "06" Or CardInfoArray(10) = "09" Then
                     Dim LiftzoneNo As String = "00"
                     Dim CarparkExpDate As String
 
                     ' Unblocking sends the stored car-park expiry back in yyMMdd form.
-                    CarparkExpDate = Mid(ReaderTagArray(2), 3, 6)
+                    CarparkExpDate = Mid(CardInfoArray(2), 3, 6)
 
                     ExpDate = Mid(ExpDate, 3, 6)
-                    If ReaderTagArray(12) = "FreeAccTZ" Then
-                        AccCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & CarparkExpDate & LiftzoneNo
+                    If CardInfoArray(12) = "FreeAccTZ" Then
+                        AccCommand = QueuePrioMed & "," & CardInfoArray(7) & "CCA" & HexCardNo & CarparkExpDate & LiftzoneNo
                     End If
 
                 Else
-                    CardExpDate = ReaderTagArray(1).Trim
+                    CardExpDate = CardInfoArray(1).Trim
                     ' Both sides are eight-digit yyyyMMdd text, so string comparison orders them
                     ' like dates. An expired door card is not unblocked.
                     If CardExpDate > Today Then
-                        AccCommand = QueuePrioMed & "," & ReaderTagArray(7) & "CCA" & HexCardNo & ReaderTagArray(8) & ReaderTagArray(9)
+                        AccCommand = QueuePrioMed & "," & CardInfoArray(7) & "CCA" & HexCardNo & CardInfoArray(8) & CardInfoArray(9)
                     End If
                 End If
 
