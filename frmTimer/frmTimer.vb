@@ -649,11 +649,11 @@ Public Class frmTimer
         ' WhichMode picks the description text: 0 add, 1 edit, 2 delete. Callers pass the AuditDef
         ' values for these.
         Select Case WhichMode
-            Case 0
+            Case AuditDef.AddTmr
                 SQLstr = SQLstr & "User adds Timer <" & Replace(Data, "'", "''") & ">" & TailStr
-            Case 1
+            Case AuditDef.EditTmr
                 SQLstr = SQLstr & "User edits Timer <" & Replace(Data, "'", "''") & ">" & TailStr
-            Case 2
+            Case AuditDef.DelTmr
                 SQLstr = SQLstr & "User deletes Timer <" & Replace(Data, "'", "''") & ">" & TailStr
         End Select
 
