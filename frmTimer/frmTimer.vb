@@ -558,11 +558,11 @@ Public Class frmTimer
                                                                                              txtTmr_ET1.TextChanged, _
                                                                                              txtTmr_ET2.TextChanged, _
                                                                                              txtTmr_Tag.TextChanged
-        Dim AccTxt As TextBox = DirectCast(sender, TextBox)
+        Dim CurrentTB As TextBox = DirectCast(sender, TextBox)
 
         ' Empty text and the two placeholder strings are not counted as edits; any other text
         ' counts, including text set by code.
-        If Not (AccTxt.Text = "" Or AccTxt.Text = EnterTmrTag Or AccTxt.Text = EnterTmrMsg) Then
+        If Not (CurrentTB.Text = "" Or CurrentTB.Text = EnterTmrTag Or CurrentTB.Text = EnterTmrMsg) Then
             Changes = True
         End If
     End Sub
