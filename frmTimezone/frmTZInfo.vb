@@ -595,10 +595,10 @@ Public Class frmTZInfo
     End Sub
 
     Private Sub AuditTrail(ByVal Data As String, ByVal Form As String, ByVal Action As String)
-        Dim Who As String = My.Computer.Name
+        Dim CompName As String = My.Computer.Name
         ' Date and time are stored as separate strings. For example, 14:05:09 on a given day gives
-        ' "HHmmss" = "140509". Who is the machine name, while User is the logged-in user.
-        Dim strSQL As String = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & SQLSafe(User) & "', '" & SQLSafe(Data) & "','" & SQLSafe(Who) & "','" & SQLSafe(Form) & "','" & SQLSafe(Action) & "')"
+        ' "HHmmss" = "140509". CompName is the machine name, while User is the logged-in user.
+        Dim strSQL As String = "INSERT INTO AuditTrail VALUES ('" & Date.Now.ToString("yyyyMMdd") & "', '" & Date.Now.ToString("HHmmss") & "', '" & SQLSafe(User) & "', '" & SQLSafe(Data) & "','" & SQLSafe(CompName) & "','" & SQLSafe(Form) & "','" & SQLSafe(Action) & "')"
 
         Dim db As New clsDatabase
         db.DBServer = DBPath
