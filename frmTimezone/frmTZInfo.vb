@@ -474,9 +474,9 @@ Public Class frmTZInfo
 
                     ' Field indexes 1 to 8 match the day codes used by RetrieveTimerInfo and
                     ' UpdateSelection: 1 is Monday and 8 is holiday.
-                    For tmp As Integer = 1 To 8
-                        If RetrieveTimerInfo(tmp, Trim(TZField(tmp))) = False Then
-                            MsgBox("Unable to retrieve timer <" & Trim(TZField(tmp)) & "> information from database", MsgBoxStyle.Exclamation, FrmTitle)
+                    For WhichDay As Integer = 1 To 8
+                        If RetrieveTimerInfo(WhichDay, Trim(TZField(WhichDay))) = False Then
+                            MsgBox("Unable to retrieve timer <" & Trim(TZField(WhichDay)) & "> information from database", MsgBoxStyle.Exclamation, FrmTitle)
                         End If
                     Next
                 Else
