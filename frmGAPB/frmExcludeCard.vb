@@ -513,7 +513,7 @@ Public Class frmExcludeCard
         Dim aData() As String
         Dim aCardNo, aName, aStaffNo As String
         Dim tCardNo() As String
-        Dim DataSource As String = Nothing
+        Dim RangeCondition As String = Nothing
         Dim CtrlSource As String = Nothing
 
         Try
@@ -521,7 +521,7 @@ Public Class frmExcludeCard
                 ' CardNo is compared as text, so the range follows string order. From "0100" to
                 ' "0200" includes "0150", but "9" to "10" matches nothing because "9" sorts after
                 ' "10".
-                DataSource = " AND (Cards.CardNo >= '" & SqlText(Trim(SCardNo)) & "' AND Cards.CardNo <= '" & SqlText(Trim(ECardNo)) & "') "
+                RangeCondition = " AND (Cards.CardNo >= '" & SqlText(Trim(SCardNo)) & "' AND Cards.CardNo <= '" & SqlText(Trim(ECardNo)) & "') "
             Else
                 dgvExCard_Info.Rows.Clear()
             End If
@@ -531,7 +531,7 @@ Public Class frmExcludeCard
                 CtrlSource = " INNER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo "
             End If
 
-            strSQL = "SELECT Cards.CardNo AS [Card No], Personnel.StaffNo AS [" & CStaff & " No], Personnel.Name AS [Name] FROM Cards INNER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo " & CtrlSource & "WHERE (Cards.CardType <> 'TMP') " & DataSource & "ORDER BY Cards.CardNo "
+            strSQL = "SELECT Cards.CardNo AS [Card No], Personnel.StaffNo AS [" & CStaff & " No], Personnel.Name AS [Name] FROM Cards INNER JOIN Personnel ON Cards.StaffNo = Personnel.StaffNo " & CtrlSource & "WHERE (Cards.CardType <> 'TMP') " & RangeCondition & "ORDER BY Cards.CardNo "
             If Not DB.ExecuteSQLQuery(strSQL, DTb) Then
                 MsgBox("Unable to retrieve excluded card info from the database.", MsgBoxStyle.Critical, FrmTitle)
                 LOG.WriteErrLog(ErrorLevel.Errors, "frmExcludeCard - PopulateExCardDGV : Failed to retrieve info from AntiPassback_ExcludeCard table <" & strSQL & ">")
