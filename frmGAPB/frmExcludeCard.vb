@@ -512,7 +512,6 @@ Public Class frmExcludeCard
         Dim DR As Integer
         Dim aData() As String
         Dim aCardNo, aName, aStaffNo As String
-        Dim tCardNo() As String
         Dim RangeCondition As String = Nothing
         Dim CtrlSource As String = Nothing
 
@@ -538,8 +537,6 @@ Public Class frmExcludeCard
             End If
 
             If DTb.Count > 0 Then
-                ReDim tCardNo(DTb.Count - 1)
-
                 For DR = 0 To DTb.Count - 1
                     aData = Split(DTb(DR), "|")
                     aCardNo = Trim(aData(0))
