@@ -286,9 +286,9 @@ Public Class frmTZInfo
                             ' timer goes to 04.
                             For SetNo As Integer = 3 To LimitTmrSetNo
                                 If DoorTmrList(SetNo, 0) = TmrList(TimerCount) Then
-                                    ' This evaluates to SetNo itself. Zero padding is applied only
-                                    ' when the INSERT string is built, so 4 is written as "04".
-                                    WhichTmrSetNo = CInt(String.Format("{0:00}", SetNo))
+                                    ' Zero padding is applied only when the INSERT string is
+                                    ' built, so 4 is written as "04".
+                                    WhichTmrSetNo = SetNo
                                     Exit For
                                 ElseIf DoorTmrList(SetNo, 0) = Nothing Then
                                     If WhichTmrSetNo > SetNo Then 'Make sure the next blank door timer after the set no 3 would not replace the unused timer in the same door
