@@ -46,7 +46,7 @@ Partial Public Class frmDevReader
             Dim strDelTSSQL As String = ""
             Dim intCMT As Integer
             Dim strTSTag As String
-            Dim CMT As String
+            Dim strEventType As String
             Dim strLRTZ As String
             Dim strTZPin As String
             Dim EventCode As String
@@ -65,7 +65,7 @@ Partial Public Class frmDevReader
             strLRTZ = ""
             strTZPin = ""
             EventCode = ""
-            CMT = ""
+            strEventType = ""
 
             If (intCMT = 1) Then
                 strTSTag = ""
@@ -86,9 +86,9 @@ Partial Public Class frmDevReader
             End If
 
             If (cboDevRdr_EventType.SelectedIndex = 0) Then
-                CMT = "99"
+                strEventType = "99"
             Else
-                CMT = cboDevRdr_EventType.SelectedIndex.ToString.Trim
+                strEventType = cboDevRdr_EventType.SelectedIndex.ToString.Trim
             End If
 
             Select Case RdrMode
@@ -112,7 +112,7 @@ Partial Public Class frmDevReader
                                 "'" & cboDevRdr_CardDB.SelectedIndex.ToString & "', " & _
                                 "'" & cboDevRdr_Card_PIN.SelectedIndex.ToString & "', " & _
                                 "'" & cboDevRdr_DoorSensor.SelectedIndex.ToString & "', " & _
-                                "'" & CMT & "', " & _
+                                "'" & strEventType & "', " & _
                                 "'" & String.Format("{0:00}", CInt(txtDevRdr_EventDuration.Text.Trim)) & "', " & _
                                 "'" & cboDevRdr_Keypad_Type.SelectedIndex.ToString.Trim & "', " & _
                                 "'" & FlrPlanTag & "', " & _
@@ -213,7 +213,7 @@ Partial Public Class frmDevReader
                                          "CardDatabase = '" & cboDevRdr_CardDB.SelectedIndex.ToString & "', " & _
                                          "CardPIN = '" & cboDevRdr_Card_PIN.SelectedIndex.ToString & "', " & _
                                          "DoorSensor = '" & cboDevRdr_DoorSensor.SelectedIndex.ToString & "', " & _
-                                         "EventType = '" & CMT & "', " & _
+                                         "EventType = '" & strEventType & "', " & _
                                          "EventDuration = '" & String.Format("{0:00}", CInt(txtDevRdr_EventDuration.Text)) & "', " & _
                                          "KeypadType = '" & cboDevRdr_Keypad_Type.SelectedIndex.ToString.Trim & "', " & _
                                          "FloorPlan = '" & FlrPlanTag & "', " & _
@@ -278,7 +278,7 @@ Partial Public Class frmDevReader
                                         "CardDatabase = '" & cboDevRdr_CardDB.SelectedIndex.ToString & "', " & _
                                         "CardPIN = '" & cboDevRdr_Card_PIN.SelectedIndex.ToString & "', " & _
                                         "DoorSensor = '" & cboDevRdr_DoorSensor.SelectedIndex.ToString & "', " & _
-                                        "EventType = '" & CMT & "', " & _
+                                        "EventType = '" & strEventType & "', " & _
                                         "EventDuration = '" & String.Format("{0:00}", CInt(txtDevRdr_EventDuration.Text)) & "', " & _
                                         "KeypadType = '" & cboDevRdr_Keypad_Type.SelectedIndex.ToString.Trim & "', " & _
                                         "FloorPlan = '" & FlrPlanTag & "', " & _
