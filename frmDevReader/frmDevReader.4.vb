@@ -49,7 +49,6 @@ Partial Public Class frmDevReader
             Dim strEventType As String
             Dim strLRTZ As String
             Dim strTZPin As String
-            Dim EventCode As String
 
             intCMT = 0
 
@@ -64,7 +63,6 @@ Partial Public Class frmDevReader
             strTSTag = ""
             strLRTZ = ""
             strTZPin = ""
-            EventCode = ""
             strEventType = ""
 
             If (intCMT = 1) Then
