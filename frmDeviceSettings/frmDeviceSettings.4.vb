@@ -396,16 +396,16 @@ Partial Public Class frmDeviceSettings
     Private Sub SendDateTime(ByVal ReaderUnitNo As String)
         Try
             Dim cmd As String = Nothing
-            Dim CSN As String = Nothing
-            Dim tmpCSN As String = ReaderUnitNo
-            If ReaderUnitNo.Length < 3 Then tmpCSN = ReaderUnitNo.PadLeft(3, "0"c)
+            Dim sDayTime As String = Nothing
+            Dim sUnitNo As String = ReaderUnitNo
+            If ReaderUnitNo.Length < 3 Then sUnitNo = ReaderUnitNo.PadLeft(3, "0"c)
 
             ' One weekday digit, with Monday as 1 and Sunday as 7, is followed by twelve digits of
             ' local time in yyMMddHHmmss, giving 13 characters.
-            CSN = Weekday(Now, FirstDayOfWeek.Monday).ToString & Date.Now.ToString("yyMMddHHmmss")
+            sDayTime = Weekday(Now, FirstDayOfWeek.Monday).ToString & Date.Now.ToString("yyMMddHHmmss")
             ' With a priority of 2 and unit "7", the command is "2,007TDT" followed by those 13
             ' characters.
-            cmd = QueuePrioMed & "," & tmpCSN & "TDT" & CSN
+            cmd = QueuePrioMed & "," & sUnitNo & "TDT" & sDayTime
             ' If SendCmd has not been assigned, the call throws, and the exception is only logged.
             SendCmd(cmd)
         Catch ex As Exception
