@@ -16,7 +16,7 @@ Partial Public Class frmDeviceSettings
         Dim ArrTemp() As String
         Dim UnitNo As String
         Dim HolidayCmd As String = Nothing
-        Dim y As Integer, readerno As Integer, SendReaderNo As String
+        Dim y As Integer, RdrIndex As Integer, SendReaderNo As String
 
         'Load holiday date from database
         objDatabase2.DBServer = DBPath
@@ -37,8 +37,8 @@ Partial Public Class frmDeviceSettings
 
             If ArrLisHoliday.Count > 0 Then
                 'Clear All Dates
-                For readerno = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
-                    UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString)
+                For RdrIndex = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
+                    UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString)
                     SendReaderNo = UnitNo
                     ' Unit numbers shorter than three characters are zero-padded, so "5" becomes
                     ' "005". Longer ones pass unchanged.
@@ -47,8 +47,8 @@ Partial Public Class frmDeviceSettings
                     SendCmd(HolidayCmd)
                 Next
                 For y = 0 To ArrLisHoliday.Count - 1
-                    For readerno = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
-                        Dim ReaderTag As String = clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString
+                    For RdrIndex = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
+                        Dim ReaderTag As String = clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString
 
                         If Not CheckCmdCorrect("SendHoliday", ReaderTag) Then Continue For
 
@@ -89,7 +89,7 @@ Partial Public Class frmDeviceSettings
         Dim ArrTemp() As String
         Dim UnitNo As String
 
-        Dim readerno As Integer
+        Dim RdrIndex As Integer
         Dim CCCommand As String
         Dim SendReaderNo As String
         Dim StrSQLCusCode As String = "SELECT CustCode01, CustCode02, CustCode03, CustCode04, " & _
@@ -113,12 +113,12 @@ Partial Public Class frmDeviceSettings
                 Exit Sub
             End If
             If arrListCC.Count > 0 Then
-                For readerno = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
+                For RdrIndex = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
 
                     For i = 1 To 8
-                        If CheckReaderModule(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString) Then
+                        If CheckReaderModule(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString) Then
                             ArrTemp = Split(arrListCC.Item(0), "|")
-                            UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString)
+                            UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString)
                             SendReaderNo = UnitNo
                             If UnitNo.Length < 3 Then SendReaderNo = UnitNo.PadLeft(3, "0")
                             ' Code number i comes from column CustCode0i. For example, i = 3 sends
@@ -151,7 +151,7 @@ Partial Public Class frmDeviceSettings
         Dim StrSQL As String, ReaderTag As String, SendReaderNo As String, SendCmdLRT As String
         Dim UnitNo As String
 
-        Dim readerno As Integer
+        Dim RdrIndex As Integer
 
         'Load lock release time from database
         DatabaseObj.DBServer = DBPath
@@ -160,17 +160,17 @@ Partial Public Class frmDeviceSettings
                 CheckAll = 1
             End If
 
-            For readerno = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
+            For RdrIndex = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
                 Try
                     ' Quotes in the tag are doubled so the tag stays inside the SQL string
                     ' literal.
-                    StrSQL = "SELECT LockReleaseTime FROM Reader " & QueryCtrlType_MF & " AND ReaderTag = '" & Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString, "'", "''") & "'"
+                    StrSQL = "SELECT LockReleaseTime FROM Reader " & QueryCtrlType_MF & " AND ReaderTag = '" & Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString, "'", "''") & "'"
                     ' The list is cleared for each reader, so after a failed query the count is
                     ' zero and that reader is skipped.
                     arrListLRT.Clear()
                     If Not DatabaseObj.ExecuteSQLQuery(StrSQL, arrListLRT) Then
                         MsgBox("Unable to retrieve lock release time for the reader " & _
-                               clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString, _
+                               clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString, _
                                MsgBoxStyle.Exclamation, "MAIS Client")
 
                         LOG.WriteErrLog(ErrorLogEnum.PROC_EX, "frmDeviceSettings - SendLockReleaseTime : " & _
@@ -182,9 +182,9 @@ Partial Public Class frmDeviceSettings
                         TimeInSeconds = Split(arrListLRT(0), "|")
 
                         SendCmdLRT = ""
-                        ReaderTag = clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString
+                        ReaderTag = clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString
 
-                        UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString)
+                        UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString)
                         SendReaderNo = UnitNo
                         If UnitNo.Length < 3 Then SendReaderNo = UnitNo.PadLeft(3, "0")
 
@@ -230,7 +230,7 @@ Partial Public Class frmDeviceSettings
         Dim UnitNo As String
         Dim ATZLRCmd As String = Nothing
         Dim strSQLRdrTZ As String
-        Dim readerno As Integer, i As Integer, StrSQLTimer As String
+        Dim RdrIndex As Integer, i As Integer, StrSQLTimer As String
         Dim TZName(7) As String
         Dim SendReaderNo As String
         Dim ObjDb As New clsDB.clsDatabase
@@ -242,9 +242,9 @@ Partial Public Class frmDeviceSettings
                 CheckAll = 1
             End If
 
-            For readerno = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
+            For RdrIndex = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
                 Try
-                    If CheckCmdCorrect("SendAutoTZLR", clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString) Then
+                    If CheckCmdCorrect("SendAutoTZLR", clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString) Then
                         strSQLRdrTZ = "SELECT Reader.Enable_ATZLR, Timezone.MonTmr, Timezone.TueTmr, " & _
                                     "Timezone.WedTmr, Timezone.ThuTmr, Timezone.FriTmr, Timezone.SatTmr, " & _
                                     "Timezone.SunTmr, Timezone.HolTmr " & _
@@ -254,7 +254,7 @@ Partial Public Class frmDeviceSettings
                                     "AND ReaderTimezone.TZTag = Reader.ATZ_LockRelease " & _
                                     "INNER JOIN Timezone ON ReaderTimezone.TZTag = Timezone.TZTag " & QueryCtrlType_MFR & _
                                     " AND  Reader.ReaderTag = '" & _
-                                    Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString, "'", "''") & "'"
+                                    Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString, "'", "''") & "'"
 
                         arrListATZLR.Clear()
                         If Not ObjDb.ExecuteSQLQuery(strSQLRdrTZ, arrListATZLR) Then
@@ -271,7 +271,7 @@ Partial Public Class frmDeviceSettings
                             ' Column 0 is Enable_ATZLR and columns 1 to 8 are the timer tags, so
                             ' TZName(i) holds ArrTemp(i + 1).
                             ArrTemp = Split(arrListATZLR(0), "|")
-                            UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString)
+                            UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString)
                             SendReaderNo = UnitNo
                             If UnitNo.Length < 3 Then SendReaderNo = SendReaderNo.PadLeft(3, "0")
                             ATZLRCmd = QueuePrioMed & "," & SendReaderNo & "CUE" & String.Format("{0:00}", CInt(ArrTemp(0)))
@@ -291,7 +291,7 @@ Partial Public Class frmDeviceSettings
                                               "INNER JOIN ReaderTimer ON Timer.TimerTag = " & _
                                               "ReaderTimer.TimerTag WHERE ReaderTimer.TimerTag ='" & _
                                               Replace(TZName(i), "'", "''") & "' AND ReaderTimer.ReaderTag = '" & _
-                                              Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString, "'", "''") & "'"
+                                              Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString, "'", "''") & "'"
                                 arrListATZLR.Clear()
                                 ' The prefix is rebuilt on every pass because the slot data is
                                 ' appended to it. The slot is i + 1 as a single digit, so
@@ -338,7 +338,7 @@ Partial Public Class frmDeviceSettings
         Dim UnitNo As String
         Dim PINTZCmd As String = Nothing
         Dim strSQLRdrTZ As String
-        Dim readerno As Integer, i As Integer, StrSQLTimer As String
+        Dim RdrIndex As Integer, i As Integer, StrSQLTimer As String
         Dim TZName(7) As String
         Dim SendReaderNo As String
         Dim ObjDb As New clsDB.clsDatabase
@@ -350,9 +350,9 @@ Partial Public Class frmDeviceSettings
                 CheckAll = 1
             End If
 
-            For readerno = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
+            For RdrIndex = CheckAll To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
                 Try
-                    If CheckCmdCorrect("SendPINDisableTZ", clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString) Then
+                    If CheckCmdCorrect("SendPINDisableTZ", clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString) Then
                         strSQLRdrTZ = "SELECT Timezone.MonTmr, Timezone.TueTmr, " & _
                                     "Timezone.WedTmr, Timezone.ThuTmr, Timezone.FriTmr, Timezone.SatTmr, " & _
                                     "Timezone.SunTmr, Timezone.HolTmr " & _
@@ -362,7 +362,7 @@ Partial Public Class frmDeviceSettings
                                     "AND ReaderTimezone.TZTag = Reader.ATZ_PIN " & _
                                     "INNER JOIN Timezone ON ReaderTimezone.TZTag = Timezone.TZTag " & QueryCtrlType_MFR & _
                                     " AND Reader.ReaderTag = '" & _
-                                    Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString, "'", "''") & "'"
+                                    Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString, "'", "''") & "'"
 
                         arrListPINTZ.Clear()
                         If Not ObjDb.ExecuteSQLQuery(strSQLRdrTZ, arrListPINTZ) Then
@@ -392,10 +392,10 @@ Partial Public Class frmDeviceSettings
                                               "INNER JOIN ReaderTimer ON Timer.TimerTag = " & _
                                               "ReaderTimer.TimerTag WHERE ReaderTimer.TimerTag ='" & _
                                               Replace(TZName(i), "'", "''") & "' AND ReaderTimer.ReaderTag = '" & _
-                                              Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString, "'", "''") & "'"
+                                              Replace(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString, "'", "''") & "'"
                                 arrListPINTZ.Clear()
 
-                                UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(readerno).ToString)
+                                UnitNo = GetReaderUnitNo(clbDevSet_Dev_Rdr.CheckedItems.Item(RdrIndex).ToString)
                                 SendReaderNo = UnitNo
                                 If UnitNo.Length < 3 Then SendReaderNo = UnitNo.PadLeft(3, "0")
 
