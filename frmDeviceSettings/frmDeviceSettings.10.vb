@@ -112,7 +112,7 @@ Partial Public Class frmDeviceSettings
     End Sub
 
     Private Sub SendPushButton()
-        Dim Sql, CmdStr, ReaderNo, ReaderUnitNo As String
+        Dim Sql, CmdStr, ReaderTag, ReaderUnitNo As String
         Dim n As Integer = 0
         Dim arrTables As New ArrayList
         Dim arrButton As New ArrayList
@@ -128,8 +128,8 @@ Partial Public Class frmDeviceSettings
             If clbDevSet_Dev_Rdr.CheckedItems.Count = clbDevSet_Dev_Rdr.Items.Count Then n = 1
             For r = n To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
                 '' Timezone of the push button
-                ReaderNo = clbDevSet_Dev_Rdr.CheckedItems(r).ToString.Trim
-                Sql = "SELECT EnPBTZ, UnPBTZ FROM Reader WHERE ReaderTag = '" & Replace(ReaderNo, "'", "''") & "'"
+                ReaderTag = clbDevSet_Dev_Rdr.CheckedItems(r).ToString.Trim
+                Sql = "SELECT EnPBTZ, UnPBTZ FROM Reader WHERE ReaderTag = '" & Replace(ReaderTag, "'", "''") & "'"
                 arrRdr.Clear()
                 If dbSendPB.ExecuteSQLQuery(Sql, arrRdr) = False Then
                     MsgBox("Unable to load Push Button Timezone", MsgBoxStyle.Exclamation, "MAIS Client")
@@ -139,13 +139,13 @@ Partial Public Class frmDeviceSettings
                         ' Field 0 is the push-button timezone number, and field 1 is the TZTag
                         ' used to look up its timers.
                         Dim arrRdrTZ() As String = Split(arrRdr.Item(0), "|")
-                        ReaderUnitNo = GetReaderUnitNo(ReaderNo)
+                        ReaderUnitNo = GetReaderUnitNo(ReaderTag)
                         Dim sPrefix = ReaderUnitNo
                         ' timer cmd for push button
                         ButtonTimezone = Trim(arrRdrTZ(0)).PadLeft(2, "0") ' pad it with 0(zero)
                         Sql = "SELECT Timezone.MonTmr, Timezone.TueTmr, Timezone.WedTmr, Timezone.ThuTmr, Timezone.FriTmr, Timezone.SatTmr, Timezone.SunTmr, Timezone.HolTmr" _
                             & " FROM ReaderTimezone INNER JOIN Timezone ON ReaderTimezone.TZTag = Timezone.TZTag" _
-                            & " WHERE ReaderTimezone.TZTag = '" & Replace(Trim(arrRdrTZ(1)), "'", "''") & "' AND ReaderTimezone.ReaderTag = '" & Replace(ReaderNo, "'", "''") & "'"
+                            & " WHERE ReaderTimezone.TZTag = '" & Replace(Trim(arrRdrTZ(1)), "'", "''") & "' AND ReaderTimezone.ReaderTag = '" & Replace(ReaderTag, "'", "''") & "'"
 
                         arrTables.Clear()
                         If dbSendPB.ExecuteSQLQuery(Sql, arrTables) = False Then
@@ -179,7 +179,7 @@ Partial Public Class frmDeviceSettings
                             For DayIndex = 0 To 7
                                 Sql = "SELECT Timer.StartTime01, Timer.EndTime01" _
                                       & " FROM Timer INNER JOIN ReaderTimer ON Timer.TimerTag = ReaderTimer.TimerTag" _
-                                      & " WHERE ReaderTimer.TimerTag ='" & Replace(arrTimer(DayIndex), "'", "''") & "' AND ReaderTimer.ReaderTag = '" & Replace(ReaderNo, "'", "''") & "'"
+                                      & " WHERE ReaderTimer.TimerTag ='" & Replace(arrTimer(DayIndex), "'", "''") & "' AND ReaderTimer.ReaderTag = '" & Replace(ReaderTag, "'", "''") & "'"
                                 arrButton.Clear()
                                 ' Reset for each day, so every PTZ command carries exactly one
                                 ' day.
@@ -213,7 +213,7 @@ Partial Public Class frmDeviceSettings
     Private Sub SendDeviceCardCount()
         Dim n As Integer = 0
         Dim dbCardNo As New clsDB.clsDatabase
-        Dim ReaderNo As String = Nothing
+        Dim ReaderTag As String = Nothing
         Dim CardNoDoor As String = Nothing
         Dim ReaderUnitNo As String = Nothing
         Dim sql As String = Nothing
@@ -223,10 +223,10 @@ Partial Public Class frmDeviceSettings
         Try
             If clbDevSet_Dev_Rdr.CheckedItems.Count = clbDevSet_Dev_Rdr.Items.Count Then n = 1
             For r = n To clbDevSet_Dev_Rdr.CheckedItems.Count - 1
-                ReaderNo = clbDevSet_Dev_Rdr.CheckedItems(r).ToString.Trim
+                ReaderTag = clbDevSet_Dev_Rdr.CheckedItems(r).ToString.Trim
                 ' The unit number comes straight from the Reader table here, not from
                 ' GetReaderUnitNo.
-                sql = "SELECT UnitNo FROM Reader WHERE ReaderTag = '" & Replace(ReaderNo, "'", "''") & "'"
+                sql = "SELECT UnitNo FROM Reader WHERE ReaderTag = '" & Replace(ReaderTag, "'", "''") & "'"
                 arrRdr.Clear()
                 If dbCardNo.ExecuteSQLQuery(sql, arrRdr) = False Then
                     MsgBox("Unable to load device's unit number", MsgBoxStyle.Exclamation, "MAIS Client")
