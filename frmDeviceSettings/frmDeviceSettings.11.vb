@@ -364,7 +364,7 @@ Partial Public Class frmDeviceSettings
     ''' code in the text box to every reader whose controller type is 01, 02, 05 or 08.
     ''' </summary>
     Private Sub PINSendPINCode(ByVal mode As String)
-        Dim Msgr As MsgBoxResult
+        Dim bCmdCorrect As Boolean
         Dim DB As New clsDB.clsDatabase
         DB.DBServer = DBPath
         Try
@@ -373,8 +373,8 @@ Partial Public Class frmDeviceSettings
                     Dim strReader As String = clbDevSet_PIN_Rdr.CheckedItems.Item(a).ToString
                     ' Readers for which CheckCmdCorrect returns false are skipped without a
                     ' message.
-                    Msgr = CheckCmdCorrect("PINSendPINCode", strReader)
-                    If Msgr Then
+                    bCmdCorrect = CheckCmdCorrect("PINSendPINCode", strReader)
+                    If bCmdCorrect Then
                         For b As Integer = 0 To clbPinCode.CheckedItems.Count - 1
                             If Not clbPinCode.CheckedItems.Item(b).ToString = "" Then
                                 Dim strCmd As String
@@ -407,8 +407,8 @@ Partial Public Class frmDeviceSettings
                         Dim UnitNo As String = GetReaderUnitNo(ReaderTag)
                         If UnitNo.Length < 3 Then UnitNo = UnitNo.PadLeft(3, "0")
 
-                        Msgr = CheckCmdCorrect("PINSendPINCode", ReaderTag)
-                        If Msgr Then
+                        bCmdCorrect = CheckCmdCorrect("PINSendPINCode", ReaderTag)
+                        If bCmdCorrect Then
                             ' This branch writes to the set the code is stored under.
                             Dim strCmd As String = QueuePrioMed & "," & UnitNo & "CPA" & GetPinSetNo(txtDevSet_PIN_Code.Text.Trim) & txtDevSet_PIN_Code.Text.Trim
                             SendCmd(strCmd)
@@ -428,7 +428,7 @@ Partial Public Class frmDeviceSettings
     ''' instead of a PIN, and the PIN_Codes rows are left as they are.
     ''' </summary>
     Private Sub PINRemovePINCode(ByVal mode As String)
-        Dim Msgr As MsgBoxResult
+        Dim bCmdCorrect As Boolean
         Dim DB As New clsDB.clsDatabase
         DB.DBServer = DBPath
         Try
@@ -436,8 +436,8 @@ Partial Public Class frmDeviceSettings
             If mode = "S" Then
                 For a As Integer = 0 To clbDevSet_PIN_Rdr.CheckedItems.Count - 1
                     Dim strReader As String = clbDevSet_PIN_Rdr.CheckedItems.Item(a).ToString
-                    Msgr = CheckCmdCorrect("PINRemovePINCode", strReader)
-                    If Msgr Then
+                    bCmdCorrect = CheckCmdCorrect("PINRemovePINCode", strReader)
+                    If bCmdCorrect Then
                         Dim ReaderTag As String = clbDevSet_PIN_Rdr.CheckedItems.Item(a).ToString
                         Dim UnitNo As String = GetReaderUnitNo(ReaderTag)
                         If UnitNo.Length < 3 Then UnitNo = UnitNo.PadLeft(3, "0")
@@ -466,8 +466,8 @@ Partial Public Class frmDeviceSettings
                         Dim ReaderTag As String = Param(0)
                         Dim UnitNo As String = GetReaderUnitNo(ReaderTag)
                         If UnitNo.Length < 3 Then UnitNo = UnitNo.PadLeft(3, "0")
-                        Msgr = CheckCmdCorrect("PINRemovePINCode", ReaderTag)
-                        If Msgr Then
+                        bCmdCorrect = CheckCmdCorrect("PINRemovePINCode", ReaderTag)
+                        If bCmdCorrect Then
                             ' If the code is not in PIN_Codes, GetPinSetNo gives "00" and the
                             ' command targets set 00.
                             Dim strCmd As String = QueuePrioMed & "," & UnitNo & "CPA" & GetPinSetNo(txtDevSet_PIN_Code.Text.Trim) & "0000"
