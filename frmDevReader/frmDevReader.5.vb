@@ -420,7 +420,7 @@ Partial Public Class frmDevReader
 
     Private Sub SendLiftFloorSelection(ByVal ReaderTag As String, ByVal ReaderUnitNo As String)
         Dim StrSQL, ByName, ByNumb As String
-        Dim StrCmd As Object
+        Dim StrCmd As String
         Dim arrList As ArrayList
         Dim ix As Integer
 
@@ -456,7 +456,7 @@ Partial Public Class frmDevReader
                     ' One LFS command is sent per floor selection set: the set number, then the
                     ' by-name field, then the by-number field.
                     StrCmd = QueuePrioMed & "," & ReaderUnitNo & "LFS" & strSplit(0) & ByName & ByNumb
-                    SendCmd(CStr(StrCmd))
+                    SendCmd(StrCmd)
                 Next
 
             End If
