@@ -93,8 +93,6 @@ Partial Public Class frmDeviceSettings
     End Sub
 
     Private Sub txtBoxNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Dim SupportedChar As Char = e.KeyChar
-
         ' Digits are accepted, control keys fall through with Handled unchanged, and every other
         ' key is suppressed.
         If IsNumeric(e.KeyChar) Then
@@ -106,7 +104,6 @@ Partial Public Class frmDeviceSettings
 
     Private Sub txtBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDevSet_PIN_StaffName.KeyPress, txtDevSet_DoorAcc_Tag.KeyPress, txtDevSet_DoorAcc_Desc.KeyPress, txtDevSet_Hol_Tag.KeyPress, txtDevSet_Hol_Desc.KeyPress
 
-        Dim SupportedChar As Char = e.KeyChar
         ' This blocks '|', the apostrophe and '*'. '|' is the field separator that query rows are
         ' split on, and an apostrophe would end an SQL string literal. Control keys such as
         ' Backspace still pass.
