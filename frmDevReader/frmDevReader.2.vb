@@ -27,7 +27,6 @@ Partial Public Class frmDevReader
         Try
 
             Dim TmpTCPIP As String = txtIPAddr1st.Text & "." & txtIPAddr2nd.Text & "." & txtIPAddr3rd.Text & "." & txtIPAddr4th.Text
-            Dim TmpLeft As String
 
             ' LAN/TCP (index 2) accepts only the IPD-1200, IPC-1300 and IPL-1500 models and
             ' requires all four address parts. A terminal server (index 1) takes the serial models
@@ -243,8 +242,7 @@ Partial Public Class frmDevReader
                             Dim PreTSTag As String = aTSValue(aIPValue.IndexOf(PreIPAddr))
                             ' The first seven characters are compared with "LAN/TCP", so only
                             ' entries with that prefix are deleted.
-                            TmpLeft = Mid(PreTSTag, 1, 7)
-                            If TmpLeft = "LAN/TCP" Then
+                            If Mid(PreTSTag, 1, 7) = "LAN/TCP" Then
                                 DeleteLAN_TCP_IP(PreTSTag)
                                 GetTSInfo()
                             End If
