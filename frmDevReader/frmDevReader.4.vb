@@ -179,7 +179,6 @@ Partial Public Class frmDevReader
 
                 Case "E"c
                     Dim strCheckReader As String = ""
-                    Dim strSaved As String = ""
                     Dim ListIp As New ArrayList
 
                     If (intCMT <> 3) Then
@@ -190,9 +189,7 @@ Partial Public Class frmDevReader
                         Else
                             If ListIp.Count > 0 Then
                                 Dim IpArray() As String = Split(ListIp(0), "|")
-                                strSaved = ""
-                                strSaved = "DELETE FROM TerminalServer WHERE TermSvrTag = '" & IpArray(0) & "'"
-                                strDelTSSQL = strSaved
+                                strDelTSSQL = "DELETE FROM TerminalServer WHERE TermSvrTag = '" & IpArray(0) & "'"
                             End If
 
                             strRdrSQL = "UPDATE Reader SET " & _
