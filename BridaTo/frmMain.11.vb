@@ -101,9 +101,7 @@ Partial Public Class frmMain
                 .Cells(0).Value = Trim(TDate)
                 .Cells(1).Value = Trim(TTime)
 
-                Dim TCardNoHash As String
                 Dim Desc As String
-                Dim StaffNo As String
                 Dim cardholder As String
                 Dim UserDept As String
 
@@ -174,7 +172,6 @@ Partial Public Class frmMain
                             If (TTransCode = "Valid In" Or _
                                     TTransCode = "Valid Out") And Trim(GetStaffName(TCardNo)) = "" Then
 
-                                StaffNo = ""
                                 .Cells(3).Value = ""
                                 .Cells(4).Value = "Unregistered Card"
                                 .Cells(5).Value = ""
@@ -185,7 +182,6 @@ Partial Public Class frmMain
                                 If (TTransCode = "Valid In" Or _
                                     TTransCode = "Valid Out") And Trim(GetStaffName(TCardNo)) <> "" Then
 
-                                    TCardNoHash = ""
                                     Desc = ""
                                     cardholder = ""
                                     GetCardInformation(TCardNo, Desc, cardholder)
@@ -200,7 +196,6 @@ Partial Public Class frmMain
                                     TTransCode = "Invalid Out") And _
                                     Trim(GetStaffName(TCardNo)) = "" Then
 
-                                        StaffNo = ""
                                         .Cells(3).Value = ""
                                         .Cells(4).Value = ""
                                         .Cells(5).Value = ""
@@ -213,7 +208,6 @@ Partial Public Class frmMain
                                     Trim(GetStaffName(TCardNo)) <> "" Then
                                             Desc = ""
                                             cardholder = ""
-                                            StaffNo = ""
                                             GetCardInformation(TCardNo, Desc, cardholder)
                                             .Cells(3).Value = Desc
                                             .Cells(4).Value = cardholder
