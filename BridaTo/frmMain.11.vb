@@ -101,9 +101,8 @@ Partial Public Class frmMain
                 .Cells(0).Value = Trim(TDate)
                 .Cells(1).Value = Trim(TTime)
 
-                Dim Desc As String
+                Dim UserStaffNo As String
                 Dim cardholder As String
-                Dim UserDept As String
 
                 If TCardNo <> "" Then
                     If CardDigit = "1" Then
@@ -182,10 +181,10 @@ Partial Public Class frmMain
                                 If (TTransCode = "Valid In" Or _
                                     TTransCode = "Valid Out") And Trim(GetStaffName(TCardNo)) <> "" Then
 
-                                    Desc = ""
+                                    UserStaffNo = ""
                                     cardholder = ""
-                                    GetCardInformation(TCardNo, Desc, cardholder)
-                                    .Cells(3).Value = Desc
+                                    GetCardInformation(TCardNo, UserStaffNo, cardholder)
+                                    .Cells(3).Value = UserStaffNo
                                     .Cells(4).Value = cardholder
                                     .Cells(5).Value = GetDeptDesc(TCardNo)
                                     .Cells(6).Value = GetFloorAcc(TCardNo)
@@ -206,10 +205,10 @@ Partial Public Class frmMain
                                         If (TTransCode = "Invalid In" Or _
                                     TTransCode = "Invalid Out") And _
                                     Trim(GetStaffName(TCardNo)) <> "" Then
-                                            Desc = ""
+                                            UserStaffNo = ""
                                             cardholder = ""
-                                            GetCardInformation(TCardNo, Desc, cardholder)
-                                            .Cells(3).Value = Desc
+                                            GetCardInformation(TCardNo, UserStaffNo, cardholder)
+                                            .Cells(3).Value = UserStaffNo
                                             .Cells(4).Value = cardholder
                                             .Cells(5).Value = GetDeptDesc(TCardNo)
                                             .Cells(6).Value = GetFloorAcc(TCardNo)
@@ -224,10 +223,10 @@ Partial Public Class frmMain
                                             End If
 
                                         Else
-                                            UserDept = ""
+                                            UserStaffNo = ""
                                             cardholder = ""
-                                            GetCardInformation(TCardNo, UserDept, cardholder)
-                                            .Cells(3).Value = UserDept
+                                            GetCardInformation(TCardNo, UserStaffNo, cardholder)
+                                            .Cells(3).Value = UserStaffNo
                                             .Cells(4).Value = cardholder
                                             .Cells(5).Value = GetDeptDesc(TCardNo)
                                             .Cells(6).Value = GetFloorAcc(TCardNo)
