@@ -17,7 +17,6 @@ Partial Public Class frmMain
         Dim arrResults As ArrayList
         Dim strAPBStatus As String
         Dim strBinaryReader, strUnitNo As String
-        Dim ConvertID As String
         Dim strReturn() As String
         Dim car, CardCount As String
 
@@ -59,8 +58,6 @@ Partial Public Class frmMain
             strReturn = Nothing
 
             strAPBStatus = vbNullString
-
-            ConvertID = vbNullString
 
             ' Every length test below counts this appended carriage return, so each expected
             ' length is one more than the received message. For example, an ATP event of 29
@@ -112,9 +109,7 @@ Partial Public Class frmMain
                         ' field as received.
                         If CardDigit = "1" And strDesc <> "Valid Pin" Then
 
-                            ConvertID = Convert.ToInt32(strCardNo, 16)
-
-                            strCardNo = ConvertID
+                            strCardNo = Convert.ToInt32(strCardNo, 16)
 
                         End If
 
@@ -231,9 +226,7 @@ Partial Public Class frmMain
                         ' field is always converted when CardDigit is "1".
                         If CardDigit = "1" Then
 
-                            ConvertID = Convert.ToInt32(strCardNo, 16)
-
-                            strCardNo = ConvertID
+                            strCardNo = Convert.ToInt32(strCardNo, 16)
 
                         End If
 
@@ -271,9 +264,7 @@ Partial Public Class frmMain
 
                         If CardDigit = "1" Then
 
-                            ConvertID = Convert.ToInt32(strCardNo, 16)
-
-                            strCardNo = ConvertID
+                            strCardNo = Convert.ToInt32(strCardNo, 16)
 
                         End If
 
@@ -650,9 +641,7 @@ Partial Public Class frmMain
 
                         If CardDigit = "1" Then
 
-                            ConvertID = Convert.ToInt32(strCardNo, 16)
-
-                            strCardNo = ConvertID
+                            strCardNo = Convert.ToInt32(strCardNo, 16)
 
                         End If
 
