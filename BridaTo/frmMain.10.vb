@@ -15,7 +15,7 @@ Partial Public Class frmMain
         Dim strTransactionCode, strDate, strTime, strDeviceCode, strCardNo, strDesc, strSQL As String
         Dim strStatus, strName As String
         Dim arrResults As ArrayList
-        Dim strAPBStatus As String
+        Dim strSettingStatus As String
         Dim strBinaryReader, strUnitNo As String
         Dim strReturn() As String
         Dim car, CardCount As String
@@ -57,7 +57,7 @@ Partial Public Class frmMain
 
             strReturn = Nothing
 
-            strAPBStatus = vbNullString
+            strSettingStatus = vbNullString
 
             ' Every length test below counts this appended carriage return, so each expected
             ' length is one more than the received message. For example, an ATP event of 29
@@ -604,18 +604,18 @@ Partial Public Class frmMain
                         ' A stored "0" reads as OFF. Any other value, including an empty one,
                         ' reads as ON.
                         If strReturn(0) = "0" Then
-                            strAPBStatus = "Anti Passback OFF "
+                            strSettingStatus = "Anti Passback OFF "
                         Else
-                            strAPBStatus = "Anti Passback ON "
+                            strSettingStatus = "Anti Passback ON "
                         End If
 
                         If strStatus = "TO" Then
 
-                            strStatus = strAPBStatus & "Send Time Out"
+                            strStatus = strSettingStatus & "Send Time Out"
 
                         ElseIf strStatus = "OK" Then
 
-                            strStatus = strAPBStatus & "Send Successful"
+                            strStatus = strSettingStatus & "Send Successful"
 
                         End If
 
@@ -737,21 +737,21 @@ Partial Public Class frmMain
                         ' Here a stored "0" is shown as Enable, and any other value as Disable.
                         If strReturn(0) = "0" Then
 
-                            strAPBStatus = "Enable Door Sensor "
+                            strSettingStatus = "Enable Door Sensor "
 
                         Else
 
-                            strAPBStatus = "Disable Door Sensor "
+                            strSettingStatus = "Disable Door Sensor "
 
                         End If
 
                         If strStatus = "TO" Then
 
-                            strStatus = strAPBStatus & "Time Out"
+                            strStatus = strSettingStatus & "Time Out"
 
                         ElseIf strStatus = "OK" Then
 
-                            strStatus = strAPBStatus & "Successful"
+                            strStatus = strSettingStatus & "Successful"
 
                         End If
 
@@ -837,21 +837,21 @@ Partial Public Class frmMain
 
                         If strReturn(0) = "0" Then
 
-                            strAPBStatus = "Enable Card Database Checking "
+                            strSettingStatus = "Enable Card Database Checking "
 
                         Else
 
-                            strAPBStatus = "Disable Card Database Checking "
+                            strSettingStatus = "Disable Card Database Checking "
 
                         End If
 
                         If strStatus = "TO" Then
 
-                            strStatus = strAPBStatus & "Time Out"
+                            strStatus = strSettingStatus & "Time Out"
 
                         ElseIf strStatus = "OK" Then
 
-                            strStatus = strAPBStatus & "Successful"
+                            strStatus = strSettingStatus & "Successful"
 
                         End If
 
@@ -887,21 +887,21 @@ Partial Public Class frmMain
                         ' the other way from CDX and CCX.
                         If strReturn(0) = "0" Then
 
-                            strAPBStatus = "Disable Card PIN "
+                            strSettingStatus = "Disable Card PIN "
 
                         Else
 
-                            strAPBStatus = "Enable Card PIN "
+                            strSettingStatus = "Enable Card PIN "
 
                         End If
 
                         If strStatus = "TO" Then
 
-                            strStatus = strAPBStatus & "Time Out"
+                            strStatus = strSettingStatus & "Time Out"
 
                         ElseIf strStatus = "OK" Then
 
-                            strStatus = strAPBStatus & "Successful"
+                            strStatus = strSettingStatus & "Successful"
 
                         End If
 
@@ -1062,18 +1062,18 @@ Partial Public Class frmMain
                         ' A stored "0" gives Disable and any other value Enable, as in CPE and
                         ' PET.
                         If strReturn(0) = "0" Then
-                            strAPBStatus = "Disable Unlock Timezone "
+                            strSettingStatus = "Disable Unlock Timezone "
                         Else
-                            strAPBStatus = "Enable Unlock Timezone "
+                            strSettingStatus = "Enable Unlock Timezone "
                         End If
 
                         If strStatus = "TO" Then
 
-                            strStatus = strAPBStatus & "Time Out"
+                            strStatus = strSettingStatus & "Time Out"
 
                         ElseIf strStatus = "OK" Then
 
-                            strStatus = strAPBStatus & "Successful"
+                            strStatus = strSettingStatus & "Successful"
 
                         End If
 
@@ -1311,18 +1311,18 @@ Partial Public Class frmMain
                         ' A stored "0" gives Disable and any other value Enable, the same as for
                         ' Card PIN.
                         If strReturn(0) = "0" Then
-                            strAPBStatus = "Disable Push Button "
+                            strSettingStatus = "Disable Push Button "
                         Else
-                            strAPBStatus = "Enable Push Button "
+                            strSettingStatus = "Enable Push Button "
                         End If
 
                         If strStatus = "TO" Then
 
-                            strStatus = strAPBStatus & "Time Out"
+                            strStatus = strSettingStatus & "Time Out"
 
                         ElseIf strStatus = "OK" Then
 
-                            strStatus = strAPBStatus & "Successful"
+                            strStatus = strSettingStatus & "Successful"
 
                         End If
 
