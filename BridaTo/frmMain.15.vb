@@ -47,13 +47,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub pnlMain_PicBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlMain_PicBox.Resize
-        Dim iLeft As Integer
-        Dim Point As Point
-
-        iLeft = CInt((pnlMain_PicBox.Width - picboxMain.Width) / 2)
-        Point = picboxMain.Location
-        Point.X = iLeft - CInt(2 / 2)
-
         ' The picture box is pinned at the panel origin and stretched to the panel width, so it
         ' always fills the panel horizontally.
         picboxMain.Location = New Point(0, 0)
