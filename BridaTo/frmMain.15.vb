@@ -101,15 +101,9 @@ Partial Public Class frmMain
 
     Private Sub tsmiMain_LiftSendDT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiMain_CPSendDT.Click, tsmiMain_LiftSendDT.Click, tsmiMain_SendDT.Click
 
-        Dim strUnitNo As String
-        Dim index As Integer
-
         ' CurrentDevTag must be present in ReaderTag, because UnitNo is indexed in parallel with
         ' it.
-        index = ReaderTag.IndexOf(CurrentDevTag)
-        strUnitNo = UnitNo(index)
-
-        SendDateTime(strUnitNo)
+        SendDateTime(UnitNo(ReaderTag.IndexOf(CurrentDevTag)))
 
     End Sub
 
