@@ -141,8 +141,6 @@ Partial Public Class frmMain
         Dim arrResultSet As New ArrayList
         Dim db As New clsDB.clsDatabase
         Dim ResultSplit() As String
-        Dim FlrCoX As Integer
-        Dim FlrCoY As Integer
         Dim FlrPosition As Point
 
         db.DBServer = SQL.DBServer
@@ -159,9 +157,7 @@ Partial Public Class frmMain
                 ' Only the first mapping row is used. Its fields are "X|Y" in map pixels, and a
                 ' non-numeric value throws into the catch and nothing is shown.
                 ResultSplit = Split(arrResultSet(0), "|")
-                FlrCoX = CInt(ResultSplit(0))
-                FlrCoY = CInt(ResultSplit(1))
-                FlrPosition = New Point(FlrCoX, FlrCoY)
+                FlrPosition = New Point(CInt(ResultSplit(0)), CInt(ResultSplit(1)))
                 ShowHere(FlrPosition)
             End If
         Catch ex As Exception
