@@ -158,9 +158,6 @@ Public Class frmUnregCards
     ''' car park access are optional.
     ''' </summary>
     Private Function SaveCard()
-        Dim dbCard As New clsDB.clsDatabase
-        dbCard.DBServer = DBPath
-
         If Trim(txtUnreg_CardNo.Text) = "" Then
             MsgBox("Please select Card", MsgBoxStyle.Information)
             Return False
