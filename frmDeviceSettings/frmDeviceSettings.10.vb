@@ -406,18 +406,18 @@ Partial Public Class frmDeviceSettings
             Exit Sub
         End If
         For R = 0 To clbDevSet_PIN_Rdr.CheckedItems.Count - 1
-            Dim ReaderNo As String = clbDevSet_PIN_Rdr.CheckedItems(R).ToString
+            Dim ReaderTag As String = clbDevSet_PIN_Rdr.CheckedItems(R).ToString
             ' CPX clears the door's PIN list. The duress PIN is then written back as slot 01, so a
             ' cleared door still has it.
-            If CheckCmdCorrect("PIN_Clear", ReaderNo) Then
-                Dim ReaderUnitNo As String = GetReaderUnitNo(ReaderNo)
+            If CheckCmdCorrect("PIN_Clear", ReaderTag) Then
+                Dim ReaderUnitNo As String = GetReaderUnitNo(ReaderTag)
                 If ReaderUnitNo.Length < 3 Then
                     ReaderUnitNo = ReaderUnitNo.PadLeft(3, "0")
                 End If
                 SendCmd(QueuePrioMed & "," & ReaderUnitNo & "CPX")
             End If
-            If CheckCmdCorrect("PINSendPINCode", ReaderNo) Then
-                Dim ReaderUnitNo As String = GetReaderUnitNo(ReaderNo)
+            If CheckCmdCorrect("PINSendPINCode", ReaderTag) Then
+                Dim ReaderUnitNo As String = GetReaderUnitNo(ReaderTag)
                 If ReaderUnitNo.Length < 3 Then
                     ReaderUnitNo = ReaderUnitNo.PadLeft(3, "0")
                 End If
