@@ -61,7 +61,7 @@ Partial Public Class fCPark
                         strUnitNo = strTemp(0)
                     End If
 
-                    Call SndCmd(3 & "," & strUnitNo & "CAE" & CardNo & "00" & GenerateUserCmdData())
+                    Call SndCmd(QueuePrio.MedPrio & "," & strUnitNo & "CAE" & CardNo & "00" & GenerateUserCmdData())
                 Next
             End If
         Catch ex As Exception
@@ -167,7 +167,7 @@ Partial Public Class fCPark
                                     ' commands. SendAPB is given the original strCardNo because it
                                     ' does its own hex conversion.
                                     If arrTempData(3) = "FreeAccTZ" Then
-                                        Call SndCmd(3 & "," & Trim(arrTempData(0)) & "CCA" & CardNo & ExpDate & SetNo)
+                                        Call SndCmd(QueuePrio.MedPrio & "," & Trim(arrTempData(0)) & "CCA" & CardNo & ExpDate & SetNo)
 
                                         'Send APB
                                         SendAPB(Trim(arrTempData(0)), strCardNo, Trim(strAccData(0)))
@@ -239,9 +239,9 @@ Partial Public Class fCPark
                 ' SkipAPB is compared as a number. A value that is not numeric throws and is
                 ' logged by the Catch.
                 If SkipAPB = 1 Then
-                    strCmd = 3 & "," & ReaderUnitNo & "CAE" & CardNo & "03"
+                    strCmd = QueuePrio.MedPrio & "," & ReaderUnitNo & "CAE" & CardNo & "03"
                 Else
-                    strCmd = 3 & "," & ReaderUnitNo & "CAE" & CardNo & "00"
+                    strCmd = QueuePrio.MedPrio & "," & ReaderUnitNo & "CAE" & CardNo & "00"
                 End If
                 Call SndCmd(strCmd)
 
