@@ -31,7 +31,7 @@ Partial Public Class frmMain
         Dim FlrPosition As Point
         Dim ResultSplit() As String
         ' Each icon moves 100 px right before it is placed, so the first lands at (150, 50), the
-        ' second at (250, 50) and so on.
+        ' second at (250, 50) and so on. One past x 400 starts a new row 100 px lower at x 150.
         Dim CoX = 50
         Dim CoY = 50
 
@@ -50,9 +50,9 @@ Partial Public Class frmMain
                     ' tag, is used.
                     ResultSplit = Split(arrResultSet(i), "|")
                     CoX = CoX + 100
-                    If CoY > 400 Then
-                        CoX = CoX + 100
-                        CoY = 150
+                    If CoX > 400 Then
+                        CoY = CoY + 100
+                        CoX = 150
                     End If
                     FlrPosition = New Point(CoX, CoY)
                     DisplayFlrIcon(picboxMain, ResultSplit(0), FlrPosition)

@@ -158,6 +158,21 @@ Public Class FloorPlanDoorsTests
         Assert.Equal(BitConverter.ToInt32(stored.ToArray(), 2), CInt(stored.Length))
     End Sub
 
+    <Fact>
+    Public Sub TheRootNodeLaysFourOrMorePlanIconsInRowsThatStayOnTheMap()
+        For Each p In {"Q52P3", "Q52P4"}
+            Using bmp As New Drawing.Bitmap(2, 2), outp As New MemoryStream
+                bmp.Save(outp, Drawing.Imaging.ImageFormat.Bmp)
+                Call0(main, "SaveFloorPlan", p, p, outp.ToArray())
+            End Using
+        Next
+        Tree.SelectedNode = Tree.Nodes(0).Nodes("Q52P1")
+        Tree.SelectedNode = Tree.Nodes(0)
+        Dim icons = Ctl(Of PictureBox)(main, "picboxMain").Controls.OfType(Of PictureBox)().Where(Function(c) c.Name.StartsWith("Flr_")).ToList()
+        Assert.True(icons.Count >= 4, icons.Count.ToString())
+        Assert.All(icons, Sub(c) Assert.InRange(c.Left, 150, 350))
+    End Sub
+
     ''' <summary>The tree's selected plan, CurrentFlrPlan, the image's width and the icons drawn.</summary>
     Private Function OnPlan() As String()
         Dim map = Ctl(Of PictureBox)(main, "picboxMain")
