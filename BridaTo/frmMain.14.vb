@@ -385,14 +385,14 @@ Partial Public Class frmMain
 #Region "Staff Info"
     ''' <summary>
     ''' With CardDigit "1" the card number is zero-padded to 10 digits ("12345" becomes
-    ''' "0000012345") to match the CardNo list. A non-numeric or over-Int32 value throws, is logged,
+    ''' "0000012345") to match the CardNo list. A non-numeric or over-Int64 value throws, is logged,
     ''' and gives "".
     ''' </summary>
     Private Function GetStaffNo(ByVal StaffCardNo As String) As String
         Dim strStaffNo As String = ""
         Try
             If CardDigit = "1" Then
-                StaffCardNo = String.Format("{0:0000000000}", CInt(StaffCardNo))
+                StaffCardNo = String.Format("{0:0000000000}", CLng(StaffCardNo))
             End If
 
             ' For TMP cards the number comes from TempStaffNo through TempCardStaffNo instead of the

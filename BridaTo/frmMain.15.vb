@@ -544,9 +544,9 @@ Partial Public Class frmMain
 
     Private Sub CheckCardType(ByRef sCardNo As String)
         ' sCardNo is passed ByRef, so the caller sees the 10-digit zero-padded form, for example
-        ' "12345" becomes "0000012345". The value must be numeric and within Int32 range.
+        ' "12345" becomes "0000012345". The value must be numeric and within Int64 range.
         If CardDigit = "1" Then
-            sCardNo = String.Format("{0:0000000000}", CInt(sCardNo))
+            sCardNo = String.Format("{0:0000000000}", CLng(sCardNo))
         End If
 
         Dim strSQL As String = "SELECT CardType FROM Cards WHERE CardNo = '" & Replace(sCardNo, "'", "''") & "'"
