@@ -655,6 +655,7 @@ Public Class frmFlrSelection
             If Not DB.ExecuteSQLQuery(SqlStr, DtsFlrSel) Then
                 MsgBox("Unable to check current floor selection status", MsgBoxStyle.OkOnly, FrmTitle)
                 Log.WriteErrLog(cLogs.LogLevels.NORMAL, "frmFlrSelection - IsFlrSelUsed : Failed to retrieve info from FlrZone table <" & SqlStr & ">")
+                Return True
             Else
                 If DtsFlrSel.Count > 0 Then
                     Return True
