@@ -222,12 +222,12 @@ public class LORVARENSecureClientConfig
 
     }
 
-    public bool SaveBuildingFloor(string LORVARENFilePath, bool BuildingFloor)
+    public bool SaveBuildingFloor(string LORVARENFilePath, int BuildingFloor)
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
         //Change Option
-        LORVARENParam.BuildingFloor = BuildingFloor ? -1 : 0;
+        LORVARENParam.BuildingFloor = BuildingFloor;
         //Save Change
         return SaveConfigParams(LORVARENFilePath, LORVARENParam.VelraVikServerIP, LORVARENParam.VelraVikSQLPath
             , LORVARENParam.LORVARENInitialStartup, LORVARENParam.LORVARENIndividualCardColor, LORVARENParam.MaxReconnect, LORVARENParam.ReconnectDelay, LORVARENParam.EnableMyCardReader != 0, LORVARENParam.EnableCarParkIOBoard != 0, LORVARENParam.BuildingFloor);

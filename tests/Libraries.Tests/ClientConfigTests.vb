@@ -19,6 +19,15 @@ Public Class ClientConfigTests
     End Sub
 
     <Fact>
+    Public Sub SavedBuildingFloorLoadsAsTheFloorNumber()
+        Dim dir As String = NewFolder()
+        Dim cfg As New LORVARENSecureClientConfig
+        cfg.CreateConfigFile(dir)
+        Assert.True(cfg.SaveBuildingFloor(dir, 3))
+        Assert.Equal(3, cfg.LoadConfigParam(dir).BuildingFloor)
+    End Sub
+
+    <Fact>
     Public Sub MissingFileLoadsAsNothing()
         Dim cfg As New LORVARENSecureClientConfig
         Assert.Null(cfg.LoadConfigParam(NewFolder()))
