@@ -1151,7 +1151,7 @@ Public Class ServerConfig
         Return RetVal
     End Function
 
-    Public Function LoadCardCommand(ByVal FilePath As String, ByRef EnCardCommand As Boolean, ByVal CardCommandFilePath As String, ByVal CardCommandFileName As String, ByVal CardCommandInterval As Integer) As Boolean
+    Public Function LoadCardCommand(ByVal FilePath As String, ByRef EnCardCommand As Boolean, ByRef CardCommandFilePath As String, ByRef CardCommandFileName As String, ByRef CardCommandInterval As Integer) As Boolean
         Dim RetVal As Boolean = True
         Dim ServerConfigValue As New ServerConfig.SvrParam
 

@@ -17,6 +17,19 @@ Public Class ServerConfigTests
     End Sub
 
     <Fact>
+    Public Sub SavedCardCommandSettingsLoadBackToTheCaller()
+        Dim dir As String = NewFolder()
+        Dim cfg As New ServerConfig
+        cfg.CreateConfigFile(dir)
+        Assert.True(cfg.SaveCardCommand(dir, True, "D:\Cmd", "cards.txt", 7))
+        Dim en As Boolean, cmdPath As String = "", cmdName As String = "", interval As Integer
+        Assert.True(cfg.LoadCardCommand(dir, en, cmdPath, cmdName, interval))
+        Assert.Equal("D:\Cmd\", cmdPath)
+        Assert.Equal("cards.txt", cmdName)
+        Assert.Equal(7, interval)
+    End Sub
+
+    <Fact>
     Public Sub RestoreDefaultKeepsDebugLogAndEndsInitialStartup()
         Dim dir As String = NewFolder()
         Dim cfg As New ServerConfig
