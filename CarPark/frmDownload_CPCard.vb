@@ -618,7 +618,7 @@ Public Class frmDownload_CPCard
                 ToCardNo = cboDL_CPCard_From.Text
             End If
 
-            strSQL = "SELECT CP_Card.CardNo, CP_Card.ExpiryDate, Cards.AccTag FROM Cards INNER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo WHERE CP_Card.CardNo >= '" & Replace(FromCardNo, "'", "''") & "' AND CP_Card.CardNo <= '" & Replace(ToCardNo, "'", "''") & "' AND CP_Card.Blocked <> '1' ORDER BY CardNo"
+            strSQL = "SELECT CP_Card.CardNo, CP_Card.ExpiryDate, Cards.AccTag FROM Cards INNER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo WHERE CAST(CP_Card.CardNo AS bigint) >= '" & Replace(FromCardNo, "'", "''") & "' AND CAST(CP_Card.CardNo AS bigint) <= '" & Replace(ToCardNo, "'", "''") & "' AND CP_Card.Blocked <> '1' ORDER BY CardNo"
 
             If db.ExecuteSQLQuery(strSQL, rec) = False Then
                 MsgBox("Unable to retrieve car park card from database, upload cards aborted!", vbOKOnly + vbExclamation, "")

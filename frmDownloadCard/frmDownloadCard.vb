@@ -756,8 +756,9 @@ Public Class frmDownloadCard
 
             ' No SkipAPB filter is applied here. Options 4 and 5 only narrow which card numbers
             ' the From and To combos offer. Blocked cards are skipped in both upload and remove
-            ' mode.
-            SQLQuery = "SELECT CardNo, AccTag FROM Cards WHERE (CardNo >= '" & SqlText(CardFrom) & "' AND CardNo <= '" & SqlText(CardTo) & "') AND Blocked <> '1'"
+            ' mode. Card numbers are compared as numbers, as in the swap above, so a six-digit
+            ' and a ten-digit card number bound the range they name.
+            SQLQuery = "SELECT CardNo, AccTag FROM Cards WHERE (CAST(CardNo AS bigint) >= '" & SqlText(CardFrom) & "' AND CAST(CardNo AS bigint) <= '" & SqlText(CardTo) & "') AND Blocked <> '1'"
             If SQL.ExecuteSQLQuery(SQLQuery, strResult) = False Then
                 MsgBox("Unable to retrieve card from database, upload cards aborted!", MsgBoxStyle.Exclamation, FrmTitle)
                 LOG.WriteErrLog(ErrorLog.ErrLevel.Err1, "frmDownloadCard - RangeCard : Failed to retrieve info from Cards table <" & SQLQuery & ">")
