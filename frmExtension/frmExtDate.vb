@@ -162,7 +162,7 @@ Public Class frmExtDate
 
     End Sub
 
-    Public Function PopulateStaffNo(ByVal Name As String) As String
+    Public Function PopulateStaffNo(ByVal CardNo As String) As String
         Dim mySQL As String
         Dim mydb As New clsDB.clsDatabase
         Dim myarray As New ArrayList
@@ -172,11 +172,11 @@ Public Class frmExtDate
         mydb.DBServer = DBPath
 
         Try
-            ' This returns the StaffNo of the first row with this exact name. It returns Nothing
-            ' when no row matches or when the query fails.
-            mySQL = "SELECT Personnel.StaffNo FROM Personnel WHERE Personnel.Name = '" & Replace(Name, "'", "''") & "'"
+            ' This returns the StaffNo the card is issued to, which is empty for a card with no
+            ' staff. It returns Nothing when no card matches or when the query fails.
+            mySQL = "SELECT Cards.StaffNo FROM Cards WHERE Cards.CardNo = @CardNo"
 
-            If mydb.ExecuteSQLQuery(mySQL, myarray) = False Then
+            If mydb.ExecuteSQLQuery(mySQL, myarray, New SqlParameter("@CardNo", CardNo)) = False Then
                 MsgBox("Unable to retrieve staff name from personnel table.", MsgBoxStyle.Critical, FrmTitle)
                 Return Nothing
             End If
@@ -244,9 +244,8 @@ Public Class frmExtDate
                 ' final date.
                 SaveExpiryDate(cardNo)
 
-                ' The staff number is looked up by the displayed name, so a blank name searches
-                ' for ''.
-                staffNo = PopulateStaffNo(dgvInfo_ExtDate.SelectedRows.Item(i).Cells(1).Value.ToString.Trim)
+                ' The staff number is the card's own, not looked up by the displayed name.
+                staffNo = PopulateStaffNo(cardNo)
 
                 NewDate = dtpEDate_ExtDate.Value.ToString("yyyyMMdd")
                 If Me.Text = ("Cards Expiry Date") Then
@@ -293,7 +292,7 @@ Public Class frmExtDate
 
                 SaveExpiryDate(cardNo)
 
-                staffNo = PopulateStaffNo(dgvInfo_ExtDate.SelectedRows.Item(i).Cells(1).Value.ToString.Trim)
+                staffNo = PopulateStaffNo(cardNo)
 
                 NewDate = dtpEDate_ExtDate.Value.ToString("yyyyMMdd")
 

@@ -68,4 +68,15 @@ Public Class ExtDateTests
         Assert.Equal(h("9915202")(3), Db.Value("SELECT Expiry_Date FROM Cards WHERE CardNo = '9915202'"))
     End Sub
 
+    ' Q15S3 shares Q15S4's name; the history still names the staff the card is issued to.
+    <Fact>
+    Public Sub HistoryKeepsTheCardsOwnStaffWhenTwoShareAName()
+        Db.AddPerson("Q15S3", "Q15 Ext Soon")
+        Extend(Sub(f)
+                   Ctl(Of RadioButton)(f, "rbtnDate_ExtDate").Checked = True
+                   Ctl(Of DateTimePicker)(f, "dtpEDate_ExtDate").Value = Date.Now.Date.AddYears(2)
+               End Sub)
+        Assert.Equal("Q15S4", History()("9915201")(1))
+    End Sub
+
 End Class
