@@ -394,11 +394,11 @@ Partial Public Class frmCards
                 Return GetCardSerialNo
             End If
 
-            ' CLng reads the encoder string as a decimal number, and Hex gives uppercase hex with
-            ' no padding. For example, 12345678 becomes BC614E. Non-numeric text throws here and
-            ' is caught below.
+            ' CLng reads the encoder string as a decimal number, and Hex gives uppercase hex,
+            ' padded to the serial's eight digits. For example, 12345678 becomes 00BC614E.
+            ' Non-numeric text throws here and is caught below.
             CardNumber = CardNumber.PadLeft(8, "0"c)
-            CardNumber = Hex(CLng(CardNumber))
+            CardNumber = Hex(CLng(CardNumber)).PadLeft(8, "0"c)
 
             ' CardDigit "1" selects the 10-digit form. Any other value, including empty, uses the
             ' Wiegand 26 to 20-bit path.
@@ -529,9 +529,9 @@ Partial Public Class frmCards
     Private Function ConvertMifareToWiegand26(ByVal CardNo As String) As String
         Dim Wiegand26 As String = "" 'Will hold the results
         Try
-            ' The fields are cut by position from the unpadded hex, so their meaning depends on
-            ' its length. For BC614E, Mid(3,2)="61" gives 097 and Mid(5,4)="4E" gives 000078, so
-            ' the result is "097|000078".
+            ' The fields are cut by position from the eight-digit hex. For 00BC614E,
+            ' Mid(3,2)="BC" gives 188 and Mid(5,4)="614E" gives 024910, so the result is
+            ' "188|024910".
             Wiegand26 = String.Format("{0:000}", Long.Parse(Mid(CardNo, 3, 2), NumberStyles.HexNumber)) & _
             "|" & String.Format("{0:000000}", Long.Parse(Mid(CardNo, 5, 4), NumberStyles.HexNumber))
         Catch ex As Exception
@@ -547,7 +547,7 @@ Partial Public Class frmCards
     Private Function ConvertMifareTo10Digit(ByVal CardNo As String) As String
         Dim The10DigitCardNo As String = ""
         Try
-            ' For BC614E, Mid(3,6)="614E" is 24910, formatted as 0000024910.
+            ' For 00BC614E, Mid(3,6)="BC614E" is 12345678, formatted as 0012345678.
             The10DigitCardNo = String.Format("{0:0000000000}", Long.Parse(Mid(CardNo, 3, 6), NumberStyles.HexNumber))
         Catch ex As Exception
             Dim lg As New clsLogs.clsLogs

@@ -71,8 +71,8 @@ Public Class CardsJobsTests
         Exec("DELETE FROM AuditTrail WHERE SystemUser = 'T14User'")
     End Sub
 
-    ' As the client's PrepareLoadCardSet, as admin with the Door module.
-    Friend Shared Function Open(sent As List(Of String), Optional tab As Integer = 0, Optional cardDigit As String = "0") As frmCards.frmCards
+    ' As the client's PrepareLoadCardSet, as admin with the Door module (or the modules given).
+    Friend Shared Function Open(sent As List(Of String), Optional tab As Integer = 0, Optional cardDigit As String = "0", Optional modules As String() = Nothing) As frmCards.frmCards
         Dim f As New frmCards.frmCards
         f.DBPath = Server
         f.SendCmd = Sub(s As String) sent.Add(s)
@@ -88,7 +88,7 @@ Public Class CardsJobsTests
         f.QueryCtrlType_CP = " (ControllerType = '03' OR ControllerType = '06' OR ControllerType = '09') "
         f.QueryCtrlType_MF = " WHERE (ControllerType < 'A%') "
         f.QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "
-        f.arrModule = New ArrayList From {"Door"}
+        f.arrModule = New ArrayList(If(modules, {"Door"}))
         f.Show()
         Application.DoEvents()
         Return f
@@ -480,6 +480,28 @@ Public Class CardsJobsTests
             End Using
             Assert.Null(Cell("SELECT CardNo FROM Cards WHERE CardNo = '0016777216'"))
         Finally
+            Cleanup()
+        End Try
+    End Sub
+
+    ' With the IMXcess module and encoder 1, Get Card No reads the card in the encoder stand-in:
+    ' serial 12345678 is hex 00BC614E, whose low 24 bits give the 10-digit card 0012345678.
+    <Fact>
+    Public Sub GetCardNoFromEncoder_GivesTheSerialsLow24Bits()
+        Dim file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EncoderCard.txt")
+        MakeSite()
+        IO.File.WriteAllText(file, "12345678" & vbLf)
+        Exec("UPDATE SystemInformation SET EncoderType = '1'")
+        Try
+            Using mb As New MsgBoxAnswerer(), f = Open(New List(Of String), 0, "1", {"Door", "IMXcess"})
+                Click(f, "tsbtnCard_Add")
+                Ctl(Of Button)(f, "btnCards_GetCardNo").PerformClick()
+                Assert.Equal("0012345678", Ctl(Of TextBox)(f, "txtCards_CardNo").Text)
+                Assert.Empty(mb.Texts)
+            End Using
+        Finally
+            Exec("UPDATE SystemInformation SET EncoderType = '0'")
+            IO.File.Delete(file)
             Cleanup()
         End Try
     End Sub
