@@ -31,6 +31,7 @@ Public Class frmRptPersonnel_Sort
     Public CStaff As String
     Public CPosition As String
     Public CDepartment As String
+    Public SQLQuery As String                           'report query built by the view report button; valid when the dialog returns OK
     Dim FrmTitle As String = "MAIS 2 Client"
 
     Private Sub chkPersonnelSort_Sort_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkPersonnelSort_Sort.CheckedChanged
@@ -440,6 +441,8 @@ Public Class frmRptPersonnel_Sort
             SQL &= OrderBy
         End If
 
+        SQLQuery = SQL
+        DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
