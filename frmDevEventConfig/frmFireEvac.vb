@@ -1051,6 +1051,10 @@ Public Class frmFireEvac
                             "'" & SqlText(RetrieveDevUno(dgvFireEvacInput.Rows(idx).Cells(0).Value.ToString)) & "')"
                 If DB.ExecuteSQLCommand(CmdStr) = False Then
                     MsgBox("Failed to save input device <" & dgvFireEvacInput.Rows(idx).Cells(0).Value.ToString & "> to the database. Saving of Fire Evacuation Group <" & txtFireEvacGroupTag.Text & "> terminated", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "")
+                    CmdStr_Undo = "DELETE FROM FireEvacGroupConfig_Input WHERE FireEvacGroupTag = '" & SqlText(txtFireEvacGroupTag.Text) & "'"
+                    If DB.ExecuteSQLCommand(CmdStr_Undo) = False Then
+                        LOG.WriteErrLog(0, "frmFireEvac - SaveFireEvacGroup : Failed to remove input device after create failure")
+                    End If
                     RetVal = False
                     ' Exit Try still runs the Finally block, so the connection is closed and
                     ' RetVal False is returned.
@@ -1067,6 +1071,10 @@ Public Class frmFireEvac
                     CmdStr_Undo = "DELETE FROM FireEvacGroupConfig_Input WHERE FireEvacGroupTag = '" & SqlText(txtFireEvacGroupTag.Text) & "'"
                     If DB.ExecuteSQLCommand(CmdStr_Undo) = False Then
                         LOG.WriteErrLog(0, "frmFireEvac - SaveFireEvacGroup : Failed to remove input device after create failure")
+                    End If
+                    CmdStr_Undo = "DELETE FROM FireEvacGroupConfig_Output WHERE FireEvacGroupTag = '" & SqlText(txtFireEvacGroupTag.Text) & "'"
+                    If DB.ExecuteSQLCommand(CmdStr_Undo) = False Then
+                        LOG.WriteErrLog(0, "frmFireEvac - SaveFireEvacGroup : Failed to remove output device after create failure")
                     End If
                     RetVal = False
                     Exit Try
