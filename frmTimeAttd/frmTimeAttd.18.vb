@@ -160,6 +160,7 @@ Partial Public Class frmTimeAttd
                                                 If DateDiff(DateInterval.Minute, Convert.ToDateTime(StartWorkOT), Convert.ToDateTime(OutTime)) > 0 Then
                                                     If DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkOT), Convert.ToDateTime(OutTime)) > 0 Then StampOutSWP = EndWorkOT
                                                     If DateDiff(DateInterval.Minute, Convert.ToDateTime(StartWorkOT), Convert.ToDateTime(InTime)) < 0 Then StampInSWP = StartWorkOT
+                                                    If DateDiff(DateInterval.Minute, Convert.ToDateTime(EndWorkOT), Convert.ToDateTime(InTime)) > 0 Then StampInSWP = EndWorkOT
                                                     ' Overtime is the minutes between the two stamps
                                                     ' after they are clamped to the window.
                                                     CalWorkOTHours = DateDiff(DateInterval.Minute, Convert.ToDateTime(StampInSWP), Convert.ToDateTime(StampOutSWP))

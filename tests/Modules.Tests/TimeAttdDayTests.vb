@@ -40,6 +40,23 @@ Partial Public Class TimeAttdTests
         End Try
     End Sub
 
+    ' Q37C (flexible set 7: day 0900-1800 with the break, OT window to 2000) works Wednesday 6
+    ' March 2024 from 0900 to 1300 and comes back from 2100 to 2130, after the OT window: the late
+    ' pair is a row of its own with no OT, and the day is 240 minutes worked and 240 short.
+    <Fact>
+    Public Sub FlexibleReturnAfterTheOTWindowKeepsTheDay()
+        Try
+            TwoStaffProcessed()
+            Swipe("Q37C", "20240306", "0900", "01") : Swipe("Q37C", "20240306", "1300", "02")
+            Swipe("Q37C", "20240306", "2100", "01") : Swipe("Q37C", "20240306", "2130", "02")
+            ProcessMarch4To(6)
+            Assert.Equal({"0900|1300|0", "2100|2130|0"}, Rows("SELECT WorkIn, WorkOut, WorkOT FROM New_TimeAttd_DailyWork WHERE StaffNo = 'Q37C' AND SDate = '20240306' ORDER BY WorkIn").Select(Function(r) String.Join("|", r)).ToArray())
+            Assert.Equal("240,240", String.Join(",", Rows("SELECT WorkHours, WorkShort FROM New_TimeAttd_Daily WHERE StaffNo = 'Q37C' AND SDate = '20240306'").Single()))
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
     ' A database whose set 1 has no Holiday row (seven rows): Q37A on set 9, whose Tuesday is an
     ' off day, works Monday 4 March 2024 from 0830 to 1800, a Valid Monday of 8.5 hours.
     <Fact>
