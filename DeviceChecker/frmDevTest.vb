@@ -18,6 +18,9 @@ Public Class frmDevTest
     Dim QueueCmd As New Queue
     Dim SndCmd As Boolean = False
     Dim WaitReply As Boolean = False
+    ' A unit that has not answered this many seconds after its command went out is shown failed.
+    Const ReplyTimeout As Integer = 10
+    Dim SentAt As Date
 
     Dim SvrConnected As Boolean
 
@@ -277,15 +280,23 @@ Public Class frmDevTest
     End Sub
 
     Private Sub QueryDeviceInfo()
-        While QueueCmd.Count > 0
+        While QueueCmd.Count > 0 Or SndCmd
             If Not SndCmd Then
-                While Not WaitReply
-                    ' Both flags are set before sending. The failure path in SendToServer clears
-                    ' them again, so after an exception the next queued command can go out.
+                While Not WaitReply And QueueCmd.Count > 0
+                    ' Both flags are set before sending. The failure paths in SendToServer clear
+                    ' them again, so after an exception or an unsent command the next queued
+                    ' command can go out.
                     SndCmd = True
                     WaitReply = True
+                    SentAt = Now
                     SendToServer(QueueCmd.Dequeue)
                 End While
+            ElseIf Now > SentAt.AddSeconds(ReplyTimeout) Then
+                ' No reply came (the server drops a command for a unit it does not poll, or the
+                ' link closed), so the unit is shown failed and the next one goes out.
+                DisplayResultMessage(CurrentUnit, False, "")
+                SndCmd = False
+                WaitReply = False
             End If
             ' The reply comes in through wskConn_DataArrival on this thread, which clears the
             ' flags so that the next queued unit goes out.
@@ -295,13 +306,16 @@ Public Class frmDevTest
 
     Private Sub SendToServer(ByVal Data As String)
         Try
-            ' When the socket is not connected, the command is dequeued but not sent, and no error
-            ' is raised.
+            ' When the socket is not connected, the command is dequeued but not sent, and the flags
+            ' are cleared as on a failed send.
             If wskConn.CtlState = MSWinsockLib.StateConstants.sckConnected Then
                 ' Commands are built as "3," plus a two-digit unit plus "SDI", for example
                 ' "3,07SDI". Characters 3 to 4 are therefore the unit, and CurrentUnit becomes 7.
                 CurrentUnit = Mid(Data, 3, 2)
                 wskConn.SendData(Data & vbCr)
+            Else
+                SndCmd = False
+                WaitReply = False
             End If
         Catch ex As Exception
             Log.WriteErrLog(0, "frmDevTestTool - SendToServer() : " & ex.Message)

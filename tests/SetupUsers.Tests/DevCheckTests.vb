@@ -75,4 +75,39 @@ Public Class DevCheckTests
             sim.Stop()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AUnitLeftUnansweredWhenTheServerClosesIsShownFailed()
+        ' The server side reads the first command and closes the link without answering.
+        Dim l As New TcpListener(IPAddress.Loopback, 18444)
+        l.Start()
+        Dim th As New Threading.Thread(Sub()
+                                           Try
+                                               Using c = l.AcceptTcpClient()
+                                                   Dim b(0) As Byte
+                                                   Do While c.GetStream().Read(b, 0, 1) = 1 AndAlso b(0) <> 13
+                                                   Loop
+                                               End Using
+                                           Catch ex As Exception
+                                           End Try
+                                       End Sub) With {.IsBackground = True}
+        th.Start()
+        Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
+        Try
+            Using mb As New MsgBoxAnswerer()
+                f.Show()
+                Assert.True(WaitFor(Function() Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text = "Connected..."), String.Join("; ", mb.Texts))
+                Kit.Ctl(Of CheckBox)(f, "chkDevUNo01").Checked = True
+                Kit.Ctl(Of CheckBox)(f, "chkDevUNo02").Checked = True
+                Kit.Ctl(Of Button)(f, "btnTest").PerformClick()
+                Assert.Contains("Connection to the server has been disconnected", mb.Texts)
+            End Using
+            ' The boxes are taken from the highest unit down, so unit 2 went out and unit 1 did not.
+            Assert.Equal("Failed...", Box(f, "pnlBus1", "Stat02").Text)
+            Assert.Equal("Ready...", Box(f, "pnlBus1", "Stat01").Text)
+        Finally
+            f.Dispose()
+            l.Stop()
+        End Try
+    End Sub
 End Class
