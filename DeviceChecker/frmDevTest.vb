@@ -268,9 +268,10 @@ Public Class frmDevTest
         Dim SendCmd As String
         Dim DevNo As String
         For count = 0 To AryDevNo.Count - 1
-            ' The zero padding keeps the unit at fixed positions 3 to 4, where SendToServer reads
-            ' it back. A tag of "1" gives "01" and the command "3,01SDI".
-            DevNo = String.Format("{0:00}", CInt(AryDevNo(count)))
+            ' The server takes the logical unit (16 a bus) as two hex digits at fixed positions 3
+            ' to 4, where SendToServer reads it back. A tag of "1" on BUS 1 gives "01" and the
+            ' command "3,01SDI"; a tag of "10" on BUS 2 gives 26, "1A" and "3,1ASDI".
+            DevNo = String.Format("{0:X2}", CInt(AryDevNo(count)) + 16 * cboBus.SelectedIndex)
             SendCmd = Cmd & DevNo & Protocol
             QueueCmd.Enqueue(SendCmd)
         Next
@@ -309,9 +310,9 @@ Public Class frmDevTest
             ' When the socket is not connected, the command is dequeued but not sent, and the flags
             ' are cleared as on a failed send.
             If wskConn.CtlState = MSWinsockLib.StateConstants.sckConnected Then
-                ' Commands are built as "3," plus a two-digit unit plus "SDI", for example
-                ' "3,07SDI". Characters 3 to 4 are therefore the unit, and CurrentUnit becomes 7.
-                CurrentUnit = Mid(Data, 3, 2)
+                ' Commands are built as "3," plus a two-digit hex unit plus "SDI", for example
+                ' "3,1ASDI". Characters 3 to 4 are therefore the unit, and CurrentUnit becomes 10.
+                CurrentUnit = GetDevUnitNo(CInt("&H" & Mid(Data, 3, 2)))
                 wskConn.SendData(Data & vbCr)
             Else
                 SndCmd = False
@@ -406,15 +407,15 @@ Public Class frmDevTest
 
     Private Sub ProcessData(ByVal Data As String)
         ' Only replies of exactly 27 characters count as success. The first two characters are the
-        ' unit number, 3 to 4 the model, 5 to 7 "SDI", and 8 to 27 the 20-character device information. Any
+        ' hex logical unit, 3 to 4 the model, 5 to 7 "SDI", and 8 to 27 the 20-character device information. Any
         ' other length marks the last sent unit (CurrentUnit) as failed. The server's reply carries
         ' "," & the unit's terminal-server address & CR after those 27 characters.
         If InStr(Data, ",") > 0 Then Data = Data.Substring(0, InStr(Data, ",") - 1)
         If Data.Length = 27 Then
             Dim msg As String
-            ' The two-character prefix is converted to Integer. A non-numeric prefix throws, and
-            ' wskConn_DataArrival catches and logs the error.
-            Dim DevNum As Integer = GetDevUnitNo(Mid(Data, 1, 2))
+            ' The two-character prefix is converted from hex to Integer. A prefix that is not hex
+            ' throws, and wskConn_DataArrival catches and logs the error.
+            Dim DevNum As Integer = GetDevUnitNo(CInt("&H" & Mid(Data, 1, 2)))
 
             msg = Mid(Data, 8, 20)
             ' The 20 characters are split into 9, 6 and 4 characters joined by two spaces each,

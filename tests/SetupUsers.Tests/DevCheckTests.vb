@@ -4,8 +4,9 @@ Imports System.Text
 
 ' 022 device checker (frmDevTest, through the Winsock stand-in): two units of the controller stand-in
 ' (127.0.0.122:4001) tested through a small loopback stand-in of the server's client port
-' (127.0.0.1:18444). It passes each "3,NNSDI" on to the unit as "$NN1IF" and answers in the server's
-' SDI reply format (hex unit, model, "SDI", the unit's 20 information characters, ",", address, CR).
+' (127.0.0.1:18444). As the server, it reads NN of each "3,NNSDI" as the hex logical unit (16 a bus),
+' passes it on to that unit of the bus as "$UU1IF" and answers in the server's SDI reply format (hex
+' logical unit, model, "SDI", the unit's 20 information characters, ",", address, CR).
 Public Class DevCheckTests
     Private Const TsAddress As String = "127.0.0.122"
 
@@ -17,15 +18,15 @@ Public Class DevCheckTests
                 Dim b(0) As Byte
                 Do While s.Read(b, 0, 1) = 1
                     If b(0) <> 13 Then line.Append(ChrW(b(0))) : Continue Do
-                    Dim unit = line.ToString().Substring(2, 2)
+                    Dim unit = Convert.ToInt32(line.ToString().Substring(2, 2), 16)
                     line.Clear()
-                    Dim q = Encoding.ASCII.GetBytes("$" & unit & "1IF" & vbCr)
+                    Dim q = Encoding.ASCII.GetBytes("$" & ((unit - 1) Mod 16 + 1).ToString("00") & "1IF" & vbCr)
                     d.Write(q, 0, q.Length)
                     Dim r As New StringBuilder
                     Do While d.Read(b, 0, 1) = 1 AndAlso b(0) <> 13
                         r.Append(ChrW(b(0)))
                     Loop
-                    Dim a = Encoding.ASCII.GetBytes(CInt(unit).ToString("X2") & "01SDI" & r.ToString().Substring(6, 20) & "," & TsAddress & vbCr)
+                    Dim a = Encoding.ASCII.GetBytes(unit.ToString("X2") & "01SDI" & r.ToString().Substring(6, 20) & "," & TsAddress & vbCr)
                     s.Write(a, 0, a.Length)
                 Loop
             End Using
@@ -69,6 +70,34 @@ Public Class DevCheckTests
             Assert.Equal("DAC100200  010124  0001", Box(f, "pnlBus1", "Info01").Text)
             Assert.Equal("DAC100200  010124  0002", Box(f, "pnlBus1", "Info02").Text)
             Assert.Equal("Ready...", Box(f, "pnlBus1", "Stat03").Text)
+        Finally
+            f.Dispose()
+            l.Stop()
+            sim.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AUnitOnTheChosenBusIsAskedAsTheServersHexLogicalUnit()
+        Dim sim As New ControllerSim.Simulator()
+        sim.Add(TsAddress & "=10:01")
+        sim.Start()
+        Dim l As New TcpListener(IPAddress.Loopback, 18444)
+        l.Start()
+        Dim th As New Threading.Thread(Sub() ServerPort(l)) With {.IsBackground = True}
+        th.Start()
+        Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
+        Try
+            Using mb As New MsgBoxAnswerer()
+                f.Show()
+                Assert.True(WaitFor(Function() Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text = "Connected..."), String.Join("; ", mb.Texts))
+            End Using
+            Kit.Ctl(Of ComboBox)(f, "cboBus").SelectedIndex = 1
+            Kit.Ctl(Of CheckBox)(f, "chkDevUNo10").Checked = True
+            Kit.Ctl(Of Button)(f, "btnTest").PerformClick()
+            Assert.True(WaitFor(Function() Box(f, "pnlBus2", "Stat10").Text <> "Ready..."))
+            Assert.Equal("Successful...", Box(f, "pnlBus2", "Stat10").Text)
+            Assert.Equal("DAC100200  010124  0010", Box(f, "pnlBus2", "Info10").Text)
         Finally
             f.Dispose()
             l.Stop()
