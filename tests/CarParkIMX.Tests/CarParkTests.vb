@@ -257,10 +257,15 @@ Public Class CarParkTests
     End Sub
 
     ' Remove a range of cards from the ticked car-park unit: one CCD per card through SndRemCardCmd.
+    ' The range runs from a ten-digit card to a seven-digit one, picked in list order, and takes
+    ' every card whose number lies between them.
     <Fact>
     Public Sub RemoveRangeSendsCcdPerCard()
         AddTwoCards()
         AddReader("Q02CP1", "21", "03")
+        AddCardHolder("0009900203", "Q02S3", "Q02 Holder 3", "")
+        Exec("INSERT INTO CP_Card (CardNo, StartDate, ExpiryDate, Car1, Car2, Car3, ParkingLotNo, SendBit, Description, SkipAPB, Blocked) " &
+             "VALUES ('0009900203', '20000101', '20991231', '', '', '', '', '1', '', '0', '0')")
         Dim sent As New List(Of String)
         Try
             Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(sent, "0")
@@ -268,8 +273,8 @@ Public Class CarParkTests
                     Sub(d)
                         Ctl(Of RadioButton)(d, "rdoDL_CPCard_Remove").Checked = True
                         Ctl(Of ComboBox)(d, "cboDL_CPCard_Options").SelectedIndex = 1
-                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_From"), "9900201")
-                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_To"), "9900202")
+                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_From"), "0009900203")
+                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_To"), "9900201")
                         Dim readers = Ctl(Of CheckedListBox)(d, "clbDL_CPCard_Readers")
                         readers.SetItemChecked(readers.Items.IndexOf("Q02CP1"), True)
                         Ctl(Of Button)(d, "btnDL_CPCard_Send").PerformClick()
@@ -277,8 +282,9 @@ Public Class CarParkTests
                     Click(frm, "tsbtnCP_Upload")
                 End Using
             End Using
-            Assert.Equal({"3,021CCD9900201", "3,021CCD9900202"}, sent.Where(Function(c) c.StartsWith("3,021")).ToArray())
+            Assert.Equal({"3,021CCD0009900203", "3,021CCD9900201", "3,021CCD9900202"}, sent.Where(Function(c) c.StartsWith("3,021")).ToArray())
         Finally
+            Exec("DELETE FROM CP_Card WHERE CardNo = '0009900203'", "DELETE FROM Cards WHERE CardNo = '0009900203'")
             Cleanup()
         End Try
     End Sub

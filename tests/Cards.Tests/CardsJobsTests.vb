@@ -614,16 +614,22 @@ Public Class CardsJobsTests
         Try
             CardsTests.AddCardRow("914017")
             CardsTests.AddCardRow("914018")
+            CardsTests.AddCardRow("0000914019")
             Exec("UPDATE Cards SET SendBit = '1' WHERE CardNo IN ('914017', '914018')")
             Dim sent As New List(Of String)
+            ' The ends, a six-digit card and a ten-digit one, are picked in list order; the card
+            ' between them by number goes too.
             Dim tx = Run030(sent, False, 1, Sub(f)
-                                       Ctl(Of ComboBox)(f, "cboDLCard_CardFrom").Text = "914017"
-                                       Ctl(Of ComboBox)(f, "cboDLCard_CardTo").Text = "914018"
+                                       Dim ends = {"914017", "0000914019"}.Select(Function(c) Ctl(Of ComboBox)(f, "cboDLCard_CardFrom").Items.IndexOf(c))
+                                       Ctl(Of ComboBox)(f, "cboDLCard_CardFrom").SelectedIndex = ends.Min
+                                       Ctl(Of ComboBox)(f, "cboDLCard_CardTo").SelectedIndex = ends.Max
                                    End Sub)
             Assert.True(sent.Contains("3,141CCD914017"), String.Join(" / ", tx))
             Assert.Contains("3,141CCD914018", sent)
+            Assert.Contains("3,141CCD0000914019", sent)
             Assert.Equal("0", Cell("SELECT SendBit FROM Cards WHERE CardNo = '914018'"))
         Finally
+            Exec("DELETE FROM Cards WHERE CardNo = '0000914019'")
             Cleanup()
         End Try
     End Sub

@@ -47,10 +47,11 @@ Public Class DevCheckTests
         Return cond()
     End Function
 
+    ' Unit 10 is asked as the server's hex logical unit 0A, not as 10 (unit 16).
     <Fact>
-    Public Sub TwoUnitsAreTestedAndTheirAnswersShown()
+    Public Sub ThreeUnitsAreTestedAndTheirAnswersShown()
         Dim sim As New ControllerSim.Simulator()
-        sim.Add(TsAddress & "=1:01,2:01")
+        sim.Add(TsAddress & "=1:01,2:01,10:01")
         sim.Start()
         Dim l As New TcpListener(IPAddress.Loopback, 18444)
         l.Start()
@@ -64,37 +65,13 @@ Public Class DevCheckTests
             End Using
             Kit.Ctl(Of CheckBox)(f, "chkDevUNo01").Checked = True
             Kit.Ctl(Of CheckBox)(f, "chkDevUNo02").Checked = True
+            Kit.Ctl(Of CheckBox)(f, "chkDevUNo10").Checked = True
             Kit.Ctl(Of Button)(f, "btnTest").PerformClick()
             Dim shown = Function() String.Join(" ; ", Kit.Ctl(Of Panel)(f, "pnlBus1").Controls.OfType(Of TextBox)().Select(Function(t) CStr(t.Tag) & "=" & t.Text))
             Assert.True(WaitFor(Function() Box(f, "pnlBus1", "Stat01").Text = "Successful..." AndAlso Box(f, "pnlBus1", "Stat02").Text = "Successful..."), shown())
             Assert.Equal("DAC100200  010124  0001", Box(f, "pnlBus1", "Info01").Text)
             Assert.Equal("DAC100200  010124  0002", Box(f, "pnlBus1", "Info02").Text)
             Assert.Equal("Ready...", Box(f, "pnlBus1", "Stat03").Text)
-        Finally
-            f.Dispose()
-            l.Stop()
-            sim.Stop()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub AUnitOnTheChosenBusIsAskedAsTheServersHexLogicalUnit()
-        Dim sim As New ControllerSim.Simulator()
-        sim.Add(TsAddress & "=10:01")
-        sim.Start()
-        Dim l As New TcpListener(IPAddress.Loopback, 18444)
-        l.Start()
-        Dim th As New Threading.Thread(Sub() ServerPort(l)) With {.IsBackground = True}
-        th.Start()
-        Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
-        Try
-            Using mb As New MsgBoxAnswerer()
-                f.Show()
-                Assert.True(WaitFor(Function() Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text = "Connected..."), String.Join("; ", mb.Texts))
-            End Using
-            Kit.Ctl(Of ComboBox)(f, "cboBus").SelectedIndex = 1
-            Kit.Ctl(Of CheckBox)(f, "chkDevUNo10").Checked = True
-            Kit.Ctl(Of Button)(f, "btnTest").PerformClick()
             Assert.True(WaitFor(Function() Box(f, "pnlBus2", "Stat10").Text <> "Ready..."))
             Assert.Equal("Successful...", Box(f, "pnlBus2", "Stat10").Text)
             Assert.Equal("DAC100200  010124  0010", Box(f, "pnlBus2", "Info10").Text)
