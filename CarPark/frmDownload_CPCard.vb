@@ -595,7 +595,8 @@ Public Class frmDownload_CPCard
     End Sub
 
     ''' <summary>
-    ''' Mode 2 uploads and mode 1 removes. The bounds come from the texts of the two range lists.
+    ''' Mode 2 uploads and mode 1 removes. The bounds come from the texts of the two range lists;
+    ''' options 3 and 4 keep to the cards whose SkipAPB is 0 or 1.
     ''' </summary>
     Private Sub RangeCard(ByVal mode As Integer)
         Dim i As Integer
@@ -618,9 +619,9 @@ Public Class frmDownload_CPCard
                 ToCardNo = cboDL_CPCard_From.Text
             End If
 
-            strSQL = "SELECT CP_Card.CardNo, CP_Card.ExpiryDate, Cards.AccTag FROM Cards INNER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo WHERE CAST(CP_Card.CardNo AS bigint) >= '" & Replace(FromCardNo, "'", "''") & "' AND CAST(CP_Card.CardNo AS bigint) <= '" & Replace(ToCardNo, "'", "''") & "' AND CP_Card.Blocked <> '1' ORDER BY CardNo"
+            strSQL = "SELECT CP_Card.CardNo, CP_Card.ExpiryDate, Cards.AccTag FROM Cards INNER JOIN CP_Card ON Cards.CardNo = CP_Card.CardNo WHERE CAST(CP_Card.CardNo AS bigint) >= '" & Replace(FromCardNo, "'", "''") & "' AND CAST(CP_Card.CardNo AS bigint) <= '" & Replace(ToCardNo, "'", "''") & "' AND CP_Card.Blocked <> '1'" & If(cboDL_CPCard_Options.SelectedIndex > 2, " AND CP_Card.SkipAPB = @SkipAPB", "") & " ORDER BY CardNo"
 
-            If db.ExecuteSQLQuery(strSQL, rec) = False Then
+            If db.ExecuteSQLQuery(strSQL, rec, New SqlParameter("@SkipAPB", If(cboDL_CPCard_Options.SelectedIndex = 4, "1", "0"))) = False Then
                 MsgBox("Unable to retrieve car park card from database, upload cards aborted!", vbOKOnly + vbExclamation, "")
                 LOG.WriteErrLog(ErrorLevel.Critical, "frmDownload_CPCard - RangeCard : Failed to retrieve info from CP_Card table <" & strSQL & ">")
                 Exit Sub

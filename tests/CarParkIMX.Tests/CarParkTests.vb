@@ -88,7 +88,8 @@ Public Class CarParkTests
     End Sub
 
     ' Upload: the dialog fCPark opens sends each card's CCA (expiry the day before, yyMMdd) and its
-    ' APB reset (CAE) to the ticked CPA300 unit through fCPark's SndCmd.
+    ' APB reset (CAE) to the ticked CPA300 unit through fCPark's SndCmd. Option 3, a range of the
+    ' cards whose SkipAPB is 0, sends none whose SkipAPB is 1.
     <Fact>
     Public Sub UploadSendsCcaAndCaeToCarParkUnit()
         Exec("DELETE FROM CP_Card WHERE CardNo LIKE '99001%'", "DELETE FROM Reader WHERE ReaderTag LIKE 'Q01%'",
@@ -100,8 +101,14 @@ Public Class CarParkTests
              "INSERT INTO ReaderTimezone (ReaderTag, SetNo, TZTag) VALUES ('Q01CP2', '01', 'FreeAccTZ')",
              "INSERT INTO CP_Card (CardNo, StartDate, ExpiryDate, Car1, Car2, Car3, ParkingLotNo, SendBit, Description, SkipAPB, Blocked) " &
              "VALUES ('9900111', '20240101', '20300301', 'WXD1', '', '', '', '0', '', '1', '0')")
+        For Each c In {"9900110", "9900112"}
+            AddCardHolder(c, "Q01S" & c, "Holder", "Q01ACC")
+            Exec("INSERT INTO CP_Card (CardNo, StartDate, ExpiryDate, Car1, Car2, Car3, ParkingLotNo, SendBit, Description, SkipAPB, Blocked) " &
+                 "VALUES ('" & c & "', '20240101', '20300301', '', '', '', '', '0', '', '0', '0')")
+        Next
         Dim digit = Rows("SELECT CardNumberDigit FROM SystemInformation")(0)(0)
-        Dim card = If(digit = "1", Convert.ToInt64("9900111").ToString("X").PadLeft(6, "0"c), "9900111")
+        Dim hex = Function(c As String) If(digit = "1", Convert.ToInt64(c).ToString("X").PadLeft(6, "0"c), c)
+        Dim card = hex("9900111")
         Dim sent As New List(Of String)
         Using mb As New MsgBoxAnswerer(), frm = Open(sent, "0")
             Using OnDialog(Of CarPark.frmDownload_CPCard)(
@@ -115,9 +122,23 @@ Public Class CarParkTests
                 End Sub)
                 Click(frm, "tsbtnCP_Upload")
             End Using
+            Assert.Contains("3,013CCA" & card & "30022800", sent)
+            Assert.Contains("3,013CAE" & card & "03", sent)
+            sent.Clear()
+            Using OnDialog(Of CarPark.frmDownload_CPCard)(
+                Sub(d)
+                    Ctl(Of RadioButton)(d, "rdoDL_CPCard_Upload").Checked = True
+                    Ctl(Of ComboBox)(d, "cboDL_CPCard_Options").SelectedIndex = 3
+                    Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_From"), "9900110")
+                    Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_To"), "9900112")
+                    Dim readers = Ctl(Of CheckedListBox)(d, "clbDL_CPCard_Readers")
+                    readers.SetItemChecked(readers.Items.IndexOf("Q01CP2"), True)
+                    Ctl(Of Button)(d, "btnDL_CPCard_Send").PerformClick()
+                End Sub)
+                Click(frm, "tsbtnCP_Upload")
+            End Using
         End Using
-        Assert.Contains("3,013CCA" & card & "30022800", sent)
-        Assert.Contains("3,013CAE" & card & "03", sent)
+        Assert.Equal({"3,013CCA" & hex("9900110") & "30022800", "3,013CCA" & hex("9900112") & "30022800"}, sent.Where(Function(c) c.StartsWith("3,013CCA")).ToArray())
     End Sub
 
     ' Batch delete: the cards moved to the removal list are deleted from CP_Card and from every
