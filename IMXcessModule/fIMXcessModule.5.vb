@@ -721,6 +721,7 @@ Partial Public Class fIMXcessModule
         Dim sSQLSelect As String = "SELECT CardNo FROM IMX_CardsHistory WHERE CardNo = '" & WhichCard.Replace("'", "''") & "'"
         Dim arrList As ArrayList = New ArrayList
 
+        objDB.DBServer = DBPath
         ' A failed query returns True, the same as a found card, so a caller reading True alone
         ' cannot tell the two cases apart.
         If Not objDB.ExecuteSQLQuery(sSQLSelect, arrList) Then

@@ -271,7 +271,8 @@ Public Class IMXcessTests
         End Try
     End Sub
 
-    ' Recycling an issued user card clears the card and moves its record to history.
+    ' Recycling an issued user card clears the card and moves its record to history, where the
+    ' history lookup finds it and no other card.
     <Fact>
     Public Sub RecycleAnIssuedCard()
         Try
@@ -283,6 +284,7 @@ Public Class IMXcessTests
                 Assert.Contains("Recycle card successful", mb.Texts)
                 Assert.Empty(Rows("SELECT CardNo FROM IMX_Cards WHERE CardNo = '" & CardNo(31) & "'"))
                 Assert.Equal(User, Rows("SELECT Recycled_By FROM IMX_CardsHistory WHERE CardNo = '" & CardNo(31) & "'").Single()(0))
+                Assert.Equal({True, False}, {CardNo(31), CardNo(32)}.Select(Function(c) CBool(CallPrivate(frm, "IsCardInHistory", c, 0))))
                 Assert.Equal("Empty Card", ReadCard(frm)(1))
             End Using
         Finally
