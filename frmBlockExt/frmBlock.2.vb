@@ -406,15 +406,15 @@ Partial Public Class frmBlock
                         sCurrentItem = Split(alItems(i), "|")
 
                         If sCurrentItem(0) = "0" Then
-                            dgvBlock.Rows(d).Cells("Door And Lift Block").Value = True
+                            dgvBlock.Rows(d).Cells("(Door & Lift) Block").Value = True
                         Else
-                            dgvBlock.Rows(d).Cells("Door And Lift Block").Value = False
+                            dgvBlock.Rows(d).Cells("(Door & Lift) Block").Value = False
                         End If
                     End If
                 Next
 
-                ' The car park query runs only for rows that show car park access rights.
-                If dgvBlock.Rows(d).Cells("Car Park Access Rights").Value <> "-" Then
+                ' The car park query runs only for rows that show car park access.
+                If dgvBlock.Rows(d).Cells("Car Park Access").Value <> "No" Then
                     sSQL = "SELECT SendBit FROM CP_Card WHERE CardNo = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
                     alItems.Clear()
                     If DB.ExecuteSQLQuery(sSQL, alItems) = False Then
@@ -426,9 +426,9 @@ Partial Public Class frmBlock
                         If alItems.Count > 0 Then
                             sCurrentItem2 = Split(alItems(i), "|")
                             If sCurrentItem2(0) = "0" Then
-                                dgvBlock.Rows(d).Cells("Car Park Block").Value = True
+                                dgvBlock.Rows(d).Cells("(Car Park) Block").Value = True
                             Else
-                                dgvBlock.Rows(d).Cells("Car Park Block").Value = False
+                                dgvBlock.Rows(d).Cells("(Car Park) Block").Value = False
                             End If
                         End If
                     Next
@@ -475,16 +475,16 @@ Partial Public Class frmBlock
                         sCurrentItem = Split(alItems(i), "|")
 
                         If sCurrentItem(0) = "0" Then
-                            dgvBlock.Rows(d).Cells("Door And Lift Block").Value = False
+                            dgvBlock.Rows(d).Cells("(Door & Lift) Block").Value = False
                         Else
-                            dgvBlock.Rows(d).Cells("Door And Lift Block").Value = True
+                            dgvBlock.Rows(d).Cells("(Door & Lift) Block").Value = True
                         End If
                     End If
                 Next
 
-                ' Cards shown with "-" car park rights have no CP_Card row, so no query is made
+                ' Cards shown with "No" car park access have no CP_Card row, so no query is made
                 ' for them.
-                If dgvBlock.Rows(d).Cells("Car Park Access Rights").Value <> "-" Then
+                If dgvBlock.Rows(d).Cells("Car Park Access").Value <> "No" Then
 
                     sSQL = "SELECT Blocked FROM CP_Card WHERE CardNo = '" & Replace(dgvBlock.Rows(d).Cells("Card No").Value.ToString, "'", "''") & "' "
                     alItems.Clear()
@@ -497,9 +497,9 @@ Partial Public Class frmBlock
                         If alItems.Count > 0 Then
                             sCurrentItem2 = Split(alItems(i), "|")
                             If sCurrentItem2(0) = "0" Then
-                                dgvBlock.Rows(d).Cells("Car Park Block").Value = False
+                                dgvBlock.Rows(d).Cells("(Car Park) Block").Value = False
                             Else
-                                dgvBlock.Rows(d).Cells("Car Park Block").Value = True
+                                dgvBlock.Rows(d).Cells("(Car Park) Block").Value = True
                             End If
                         End If
                     Next

@@ -39,15 +39,15 @@ Partial Public Class frmBlock
                             ' blocked. The first pipe-separated field is SendBit because it is the
                             ' only selected column.
                             If arrSplit(0) = "0" Then
-                                dgvBlock.Rows(i).Cells("Door And Lift Block").Value = True
+                                dgvBlock.Rows(i).Cells("(Door & Lift) Block").Value = True
                             Else
-                                dgvBlock.Rows(i).Cells("Door And Lift Block").Value = False
+                                dgvBlock.Rows(i).Cells("(Door & Lift) Block").Value = False
                             End If
                         End If
                     Next
-                    ' The car park lookup is skipped for cards whose access rights column shows
-                    ' "-", leaving their Car Park Block cell as it was.
-                    If dgvBlock.Rows(i).Cells("Car Park Access Rights").Value <> "-" Then
+                    ' The car park lookup is skipped for cards whose car park access column shows
+                    ' "No", leaving their (Car Park) Block cell as it was.
+                    If dgvBlock.Rows(i).Cells("Car Park Access").Value <> "No" Then
                         Sql = "SELECT SendBit FROM CP_Card WHERE CardNO = '" & SqlText(dgvBlock.Rows(i).Cells("Card No").Value.ToString) & "' "
                         If objDB.ExecuteSQLQuery(Sql, arr) = False Then
                             LOG.WriteErrLog(ErrorLog, "frmBlockExt - RefreshGrid : Failed to find info <" & Sql & ">")
@@ -57,9 +57,9 @@ Partial Public Class frmBlock
                                 If arr.Count > 0 Then
                                     arrSplit = Split(arr(k), "|")  'If it is blocked, update the DGV.
                                     If arrSplit(0) = "0" Then
-                                        dgvBlock.Rows(i).Cells("Car Park Block").Value = True
+                                        dgvBlock.Rows(i).Cells("(Car Park) Block").Value = True
                                     Else
-                                        dgvBlock.Rows(i).Cells("Car Park Block").Value = False
+                                        dgvBlock.Rows(i).Cells("(Car Park) Block").Value = False
                                     End If
                                 End If
                             Next

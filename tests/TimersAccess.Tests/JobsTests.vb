@@ -169,6 +169,10 @@ Public Class JobsTests
         Ctl(Of Button)(f, "btnApply").PerformClick() : Pump(1000)
         Assert.Equal("1", Rows("SELECT Blocked FROM Cards WHERE CardNo = 'C17K'").Single())
         Assert.True(sent.Any(Function(s) s.Contains("CCD") AndAlso s.Contains("C17K")), String.Join(" / ", Messages) & " :: " & String.Join(",", sent))
+        ' a refresh reads the stored block back into the loader's box
+        grid.Rows(0).Cells(6).Value = False
+        Invoke(f, "RefreshGrid")
+        Assert.Equal(True, grid.Rows(0).Cells(6).Value)
         ' unblock: the card goes back to the unit with CCA
         sent.Clear()
         grid.Rows(0).Cells(6).Value = False
