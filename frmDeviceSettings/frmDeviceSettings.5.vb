@@ -61,8 +61,9 @@ Partial Public Class frmDeviceSettings
     End Sub
 
     ''' <summary>
-    ''' Sends one TTN command per time zone row. Each command holds the zone's SetNo followed by the
-    ''' reader's timer set number for each of the eight day columns.
+    ''' Sends one TTN command per time zone row whose eight day timers are all on the reader. Each
+    ''' command holds the zone's SetNo followed by the reader's timer set number for each of the
+    ''' eight day columns.
     ''' </summary>
     Private Sub SendTimezone(ByVal ReaderTag As String, ByVal ReaderUnitNo As String)
         Dim SQL As String = "SELECT ReaderTimezone.SetNo, Timezone.MonTmr, Timezone.TueTmr, Timezone.WedTmr, Timezone.ThuTmr, Timezone.FriTmr, Timezone.SatTmr, Timezone.SunTmr, Timezone.HolTmr FROM ReaderTimezone INNER JOIN Timezone ON ReaderTimezone.TZTag = Timezone.TZTag WHERE ReaderTimezone.ReaderTag = '" & Replace(ReaderTag, "'", "''") & "'"
@@ -121,10 +122,16 @@ Partial Public Class frmDeviceSettings
                             ' The timer set number is written as two digits, so 3 becomes "03". A
                             ' value that is not numeric throws and ends the whole send.
                             Data = Data & String.Format("{0:00}", CInt(Seg(0).Trim))
+                        Else
+                            ' A day whose timer is not on this reader has no set number, so this
+                            ' row's TTN is logged and not sent.
+                            LOG.WriteErrLog(ErrorLog, "frmDeviceSettings - SendTimezone : No ReaderTimer row found <" & SQL & ">")
+                            Data = ""
+                            Exit For
                         End If
                         Application.DoEvents()
                     Next
-                    SendCmd.Invoke(Data)
+                    If Data <> "" Then SendCmd.Invoke(Data)
                 Next
             End If
         Catch ex As Exception

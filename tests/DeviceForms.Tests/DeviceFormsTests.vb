@@ -109,6 +109,7 @@ Public Class DeviceFormsTests
         Try
             Dim sent As New List(Of String)
             MakeReader("Q16M", "0", "A1") : MakeReader("Q16E", "063", "02")
+            Exec("INSERT INTO ReaderTimer VALUES ('01', 'Q16D', 'FreeAccTimer')")
             Dim f = NewDevSettings(sent, 0)
             Using mb As New MsgBoxAnswerer()
                 f.Show() : Application.DoEvents()
@@ -120,6 +121,8 @@ Public Class DeviceFormsTests
             Assert.NotEmpty(sent)
             Assert.All(sent, Sub(s) Assert.Matches("^[135],062[A-Z]{3}", s))
             Assert.Contains(sent, Function(s) s.Substring(5, 3) = "TDT")
+            ' NoAccTZ's timer is not on this door, so its TTN would lack its eight day fields.
+            Assert.Equal({"3,062TTN010101010101010101"}, sent.Where(Function(s) s.Substring(5, 3) = "TTN").ToArray())
         Finally
             Cleanup()
         End Try
