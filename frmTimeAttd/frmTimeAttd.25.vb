@@ -157,10 +157,12 @@ Partial Public Class frmTimeAttd
             ' database bulk copy for New_TimeAttd_DailyWork data
             If Not (DBFn.ExecuteSQLBulkCopy(TimeAttd, "New_TimeAttd_DailyWork")) Then
                 LOG.WriteErrLog(0, "frmTimeAttd - UpdateAttdChanges : Unable to save daily work attendance records")
+                MsgBox("Unable to save daily work attendance records", MsgBoxStyle.Exclamation, "MAIS Client")
             End If
 
             If Not (DBFn.ExecuteSQLBulkCopy(TimeAttdWork, "New_TimeAttd_Daily")) Then
                 LOG.WriteErrLog(0, "frmTimeAttd - UpdateAttdChanges : Unable to save daily attendance records")
+                MsgBox("Unable to save daily attendance records", MsgBoxStyle.Exclamation, "MAIS Client")
             End If
 
             ' Must run after the bulk copies, because these UPDATEs only touch rows that were just
@@ -253,6 +255,7 @@ Partial Public Class frmTimeAttd
 
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmTimeAttd - UpdateAttdChanges : " & ex.Message)
+            MsgBox("Unable to update staff's attendance", MsgBoxStyle.Exclamation, "MAIS Client")
         Finally
             DBFn.Close()
         End Try
