@@ -40,6 +40,9 @@ Partial Public Class frmTimeAttd
             ' The working span includes the break. For example, 8 h 30 min with a 60 minute break
             ' gives 570 minutes after SchdWorkIn.
             InDuration = (WorkHour_Hour * 60) + WorkHour_Min + BreakDur
+            ' A set with no fixed start time ("99:99") starts the day at its first swipe, as in
+            ' CalcFlexibleWorkSchd, so lateness does not apply.
+            If SchdWorkIn = "99:99" Then SchdWorkIn = If(TransWork(iDay).InOutTime.Count > 0, Split(TransWork(iDay).InOutTime(0), "|")(0), "00:00")
             EndWorkIn = Convert.ToDateTime(SchdWorkIn).AddMinutes(InDuration)
             ' Overtime starts where the working span ends. If MaxOTDur is 0, StartWorkOT equals
             ' EndWorkOT and no overtime window exists.

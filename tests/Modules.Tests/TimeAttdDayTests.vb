@@ -57,6 +57,22 @@ Partial Public Class TimeAttdTests
         End Try
     End Sub
 
+    ' Q37C's flexible set 7 saved with no fixed start time ("9999"): each day starts at the first
+    ' swipe, so Monday 0850-1830 is 480 minutes with 40 OT from 1750, and Tuesday 0930-1730 is
+    ' 420 minutes, an early out 60 short, as the first pass counts them.
+    <Fact>
+    Public Sub FlexibleSetWithNoStartTimeCountsFromTheFirstSwipe()
+        Try
+            TwoStaffProcessed()
+            Exec("UPDATE TimeAttd_FlexWorkSchd SET StartWorkTime = '9999', GraceAfterStart = '0' WHERE WorkSchd_Set = '7'")
+            ProcessMarch4To(5)
+            Assert.Equal("1,1,0,0,900,40,60", String.Join(",", Rows("SELECT Valid, EarlyOut, LateIn, EarlyOut_LateIn, TotalWorkHours, TotalWorkOT, TotalWorkShort FROM TimeAttd_Month WHERE StaffNo = 'Q37C' AND AttdMonth = '03' AND AttdYear = '2024'").Single()))
+        Finally
+            Exec("UPDATE TimeAttd_FlexWorkSchd SET StartWorkTime = '0900' WHERE WorkSchd_Set = '7'")
+            Cleanup()
+        End Try
+    End Sub
+
     ' A database whose set 1 has no Holiday row (seven rows): Q37A on set 9, whose Tuesday is an
     ' off day, works Monday 4 March 2024 from 0830 to 1800, a Valid Monday of 8.5 hours.
     <Fact>
