@@ -131,7 +131,14 @@ Partial Public Class frmTimeAttd
             ' Runs only after the three deletes above, so the rebuilt day is not removed again. It
             ' fills nWorkHours, nWorkOT, nWorkShort, Remark and CurTimeAttd for the save
             ' below. The argument order differs from the RetrieveWorkSchedule call, so keep it
-            ' matched to CalcNormalWorkSchd2's own parameter list.
+            ' matched to CalcNormalWorkSchd2's own parameter list. A flexible set is counted by
+            ' its own rule, as CalculateWorkingHours2 does.
+            If WorkSchdTypeStr = "FLEX" Then
+                CalcFlexibleWorkSchd2(SDate, FlexWorkSchd(WorkSchdType).TotalWorkHours_Hours, FlexWorkSchd(WorkSchdType).TotalWorkHours_Min, FormatTimeStr(FlexWorkSchd(WorkSchdType).StartWorkTime),
+                                      FlexWorkSchd(WorkSchdType).GraceBeforeStart, FlexWorkSchd(WorkSchdType).GraceAfterStart, FlexWorkSchd(WorkSchdType).BreakDuration,
+                                      FlexWorkSchd(WorkSchdType).MaxOTDuration, FlexWorkSchd(WorkSchdType).MinOTDurationStart, WorkType,
+                                      StaffWork, StaffWorkDay, HoliDate, HoliDescp, nWorkHours, nWorkOT, nWorkShort, Remark, CurTimeAttd)
+            Else
             CalcNormalWorkSchd2(
             SDate,
             WorkIn,
@@ -151,6 +158,7 @@ Partial Public Class frmTimeAttd
             Remark,
             CurTimeAttd,
             GPWorkLunchIn)
+            End If
 
             SaveProcessedDataIntoDataTable(cboTA_AttdEditor_StaffNo.Text.Trim, SDate, nWorkHours, nWorkOT, nWorkShort, CurTimeAttd, Remark, TimeAttd, TimeAttdWork, GPOTValid)
 

@@ -73,6 +73,29 @@ Partial Public Class TimeAttdTests
         End Try
     End Sub
 
+    ' In the editor, Q37C's (flexible set 7) Tuesday out time changed from 1730 to 1830 is counted
+    ' by the flexible rule: in late at 0930, 510 minutes to 1800 less the break = 450, 30 OT to
+    ' 1830 and 30 short.
+    <Fact>
+    Public Sub FlexibleDayEditedIsCountedByItsSchedule()
+        Try
+            TwoStaffProcessed()
+            Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(3)
+                Ctl(Of DateTimePicker)(frm, "dtpTimeAttdEditor").Value = New Date(2024, 3, 5)
+                Ctl(Of ComboBox)(frm, "cboTA_AttdEditor_StaffNo").SelectedItem = "Q37C"
+                Press(Ctl(Of Button)(frm, "btnTA_AttdEditor_Edit"))
+                Dim grid = Ctl(Of DataGridView)(frm, "dgvTA_AttdEditor_Data")
+                grid.CurrentCell = grid.Rows(0).Cells(2)
+                grid.Rows(0).Cells(2).Value = "1830"
+                CallPrivate(frm, "dgvTA_AttdEditor_Data_CellEndEdit", grid, New DataGridViewCellEventArgs(2, 0))
+                Press(Ctl(Of Button)(frm, "btnTA_AttdEditor_Update"))
+            End Using
+            Assert.Equal("450,30,30", String.Join(",", Rows("SELECT WorkHours, WorkOT, WorkShort FROM New_TimeAttd_Daily WHERE StaffNo = 'Q37C' AND SDate = '20240305'").Single()))
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
     ' A database whose set 1 has no Holiday row (seven rows): Q37A on set 9, whose Tuesday is an
     ' off day, works Monday 4 March 2024 from 0830 to 1800, a Valid Monday of 8.5 hours.
     <Fact>
