@@ -416,26 +416,26 @@ Partial Public Class Startup
         Dim AutoBackupString As String
         Dim AutoBackupPath As String = Nothing
         Dim SQLString As String = Nothing
-        ' Backups go to the BackupMAIS_DB subfolder, and backups taken before a purge go to
-        ' PurgeMAIS_DB. Any other mode leaves both names Nothing.
-        If ProcessMode = "Backup" Then
-            AutoBackupPath = "BackupMAIS_DB"
-            ' This program creates the folder, but BACKUP DATABASE writes the file through the SQL
-            ' Server service. The path must therefore name the same folder for both.
-            If Not System.IO.Directory.Exists(txtBackupPath.Text & "\" & AutoBackupPath) Then
-                System.IO.Directory.CreateDirectory(txtBackupPath.Text & "\" & AutoBackupPath)
-            End If
-            ' The file name is stamped to the minute, so a backup at 14:05 ends in "-1405.bak".
-            ' Two backups in the same minute use the same file.
-            SQLString = "MAISv2.0_" & DateTime.Now.ToString("yyyyMMdd") & "-" & DateTime.Now.ToString("HHmm") & ".bak"
-        ElseIf ProcessMode = "Purge" Then
-            AutoBackupPath = "PurgeMAIS_DB"
-            If Not System.IO.Directory.Exists(txtBackupPath.Text & "\" & AutoBackupPath) Then
-                System.IO.Directory.CreateDirectory(txtBackupPath.Text & "\" & AutoBackupPath)
-            End If
-            SQLString = "MAISv2.0_" & DateTime.Now.ToString("yyyyMMdd") & "-" & DateTime.Now.ToString("HHmm") & ".bak"
-        End If
         Try
+            ' Backups go to the BackupMAIS_DB subfolder, and backups taken before a purge go to
+            ' PurgeMAIS_DB. Any other mode leaves both names Nothing.
+            If ProcessMode = "Backup" Then
+                AutoBackupPath = "BackupMAIS_DB"
+                ' This program creates the folder, but BACKUP DATABASE writes the file through the SQL
+                ' Server service. The path must therefore name the same folder for both.
+                If Not System.IO.Directory.Exists(txtBackupPath.Text & "\" & AutoBackupPath) Then
+                    System.IO.Directory.CreateDirectory(txtBackupPath.Text & "\" & AutoBackupPath)
+                End If
+                ' The file name is stamped to the minute, so a backup at 14:05 ends in "-1405.bak".
+                ' Two backups in the same minute use the same file.
+                SQLString = "MAISv2.0_" & DateTime.Now.ToString("yyyyMMdd") & "-" & DateTime.Now.ToString("HHmm") & ".bak"
+            ElseIf ProcessMode = "Purge" Then
+                AutoBackupPath = "PurgeMAIS_DB"
+                If Not System.IO.Directory.Exists(txtBackupPath.Text & "\" & AutoBackupPath) Then
+                    System.IO.Directory.CreateDirectory(txtBackupPath.Text & "\" & AutoBackupPath)
+                End If
+                SQLString = "MAISv2.0_" & DateTime.Now.ToString("yyyyMMdd") & "-" & DateTime.Now.ToString("HHmm") & ".bak"
+            End If
             BackupPath = txtBackupPath.Text & "\" & AutoBackupPath & "\" & SQLString
             ' NOINIT appends a second backup made in the same minute to the existing file instead
             ' of overwriting it. SKIP ignores expiry checks on that file. The path is

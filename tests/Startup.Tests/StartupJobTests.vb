@@ -109,6 +109,12 @@ Public Class StartupJobTests
         Assert.NotNull(bak)
         Assert.Contains(mark, File.ReadAllText(bak.FullName))
         Assert.Equal(before + 1, Count("SELECT COUNT(*) FROM AuditTrail WHERE Description LIKE 'Manually - Success to backup%' AND FormName = 'MAIS Startup'"))
+        ' A backup folder that cannot be made (a file stands in its path) is a failed backup.
+        Dim failed = Count("SELECT COUNT(*) FROM AuditTrail WHERE Description LIKE 'Failed to backup MAIS database%' AND FormName = 'MAIS Startup'")
+        File.WriteAllText(Path.Combine(BackupDir, "file"), "")
+        Find(Of TextBox)(f, "txtBackupPath").Text = Path.Combine(BackupDir, "file", "sub")
+        CallPrivate(f, "btnBackup_Click", f, EventArgs.Empty)
+        Assert.Equal(failed + 1, Count("SELECT COUNT(*) FROM AuditTrail WHERE Description LIKE 'Failed to backup MAIS database%' AND FormName = 'MAIS Startup'"))
         f.Dispose()
     End Sub
 
