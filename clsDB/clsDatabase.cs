@@ -134,8 +134,6 @@ namespace clsDB
 			try
 			{
 				//   Open Sql connection
-				// When the connection fails this still returns true because the error was only
-				// logged by OpenSQLConn, and no rows are copied.
 				if (OpenSQLConn())
 				{
 					// The connection is closed once the copy ends.
@@ -151,6 +149,10 @@ namespace clsDB
 					{
 						CloseSQLConn();
 					}
+				}
+				else
+				{
+					return false;
 				}
 			}
 			catch (Exception ex)

@@ -78,6 +78,7 @@ Public Class ClsDatabaseTests
         Dim db As New clsDB.clsDatabase
         db.DBServer = "127.0.0.1,1"
         Assert.False(db.CheckDBConnection())
+        Assert.False(db.ExecuteSQLBulkCopy(New DataTable, "StandInT_Bulk"))
     End Sub
 
     <Fact>
