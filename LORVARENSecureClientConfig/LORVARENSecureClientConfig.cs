@@ -141,6 +141,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change IP Address
         LORVARENParam.VelraVikServerIP = ServerIP;
         //Save Change
@@ -155,6 +157,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change SQL Path
         LORVARENParam.VelraVikSQLPath = SQLPath;
         //Save Change
@@ -167,6 +171,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change Option
         LORVARENParam.LORVARENIndividualCardColor = IndividualCardColor;
         //Save Change
@@ -179,6 +185,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change Option
         LORVARENParam.MaxReconnect = MaxReconnect;
         //Save Change
@@ -190,6 +198,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change Option
         LORVARENParam.ReconnectDelay = ReconnectDelay;
         //Save Change
@@ -202,6 +212,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change Option
         LORVARENParam.EnableMyCardReader = EnableMyCardReader ? -1 : 0;
         //Save Change
@@ -214,6 +226,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change Option
         LORVARENParam.EnableCarParkIOBoard = EnableCarParkIOBoard ? -1 : 0;
         //Save Change
@@ -226,6 +240,8 @@ public class LORVARENSecureClientConfig
     {
         //Load Parameter
         LORVARENCliParam LORVARENParam = LoadConfigParam(LORVARENFilePath);
+        if (LORVARENParam == null)
+            return false;
         //Change Option
         LORVARENParam.BuildingFloor = BuildingFloor;
         //Save Change

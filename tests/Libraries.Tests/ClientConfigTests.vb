@@ -30,6 +30,8 @@ Public Class ClientConfigTests
     <Fact>
     Public Sub MissingFileLoadsAsNothing()
         Dim cfg As New LORVARENSecureClientConfig
-        Assert.Null(cfg.LoadConfigParam(NewFolder()))
+        Dim dir As String = NewFolder()
+        Assert.Null(cfg.LoadConfigParam(dir))
+        Assert.False(cfg.SaveServerIP(dir, "10.0.0.1"))
     End Sub
 End Class
