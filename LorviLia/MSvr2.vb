@@ -35,7 +35,7 @@ Partial Module MSvr2
     ''' Upper bound MMaxDevice gives indices 0..128; units are addressed 1..128.
     ''' </summary>
     Public DeviceController(MMaxDevice) As Door
-    Public CardRecords(0) As Cards
+    Public CardRecords(MMaxCards) As Cards
     Public mProcActive As Boolean
     Public DeviceTerminalSvr() As TerminalServer
     Public TotalTermSvr As Integer
@@ -510,8 +510,8 @@ Partial Module MSvr2
                     MLog.WriteLog(2, ModuleID & " Error : Unable to retrieve staffname from database with staffno (" & acData(2).Trim & ")")
                 End If
 
-                ' Row i is stored at CardRecords(i) starting from 0, so the array must already
-                ' hold at least resData.Count elements.
+                ' Row i is stored at CardRecords(i) starting from 0, within the MMaxCards + 1
+                ' elements the array is declared with.
                 With CardRecords(iLoop)
                     .CardNo = acData(0).Trim
                     .StaffNo = acData(1).Trim

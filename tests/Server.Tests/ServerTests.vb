@@ -144,4 +144,19 @@ Public Class ServerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub EveryCardIsLoadedIntoTheCardRecords()
+        UseDb()
+        Try
+            For Each c In {"990011", "990012"}
+                Assert.True(MSvr2.DBCommand("INSERT INTO Cards (CardNo, StaffNo, PIN, Start_Date, Expiry_Date, AccTag, LiftAccTag, CardType, TmpCardNo, SkipAPB, SendBit, ExpiryCheckBit, IMX_Mgmt, Blocked) VALUES ('" & c & "', '', '', '20200101', '20991231', '', '', '', '', '0', 1, 0, '0', '0')"))
+            Next
+            MSvr2.PopulateCardList()
+            Assert.Contains(MSvr2.CardRecords, Function(r) r.CardNo = "990011")
+            Assert.Contains(MSvr2.CardRecords, Function(r) r.CardNo = "990012")
+        Finally
+            MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo IN ('990011', '990012')")
+        End Try
+    End Sub
+
 End Class
