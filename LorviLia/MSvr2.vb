@@ -507,7 +507,7 @@ Partial Module MSvr2
 
                 ' The failure is only logged; the card is still stored, with an empty name.
                 If Not RetrieveStaffName(acData(1).Trim, StaffName) Then
-                    MLog.WriteLog(2, ModuleID & " Error : Unable to retrieve staffname from database with staffno (" & acData(2).Trim & ")")
+                    MLog.WriteLog(2, ModuleID & " Error : Unable to retrieve staffname from database with staffno (" & acData(1).Trim & ")")
                 End If
 
                 ' Row i is stored at CardRecords(i) starting from 0, within the MMaxCards + 1
