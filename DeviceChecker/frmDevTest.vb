@@ -45,6 +45,8 @@ Public Class frmDevTest
                         While (wskConn.CtlState = MSWinsockLib.StateConstants.sckConnecting)
                             System.Windows.Forms.Application.DoEvents()
                         End While
+                        ' Ending in the error or closed state is a failed connect, which Load reports.
+                        If wskConn.CtlState <> MSWinsockLib.StateConstants.sckConnected Then Return RC
                         txtSvrStat.Text = "Connected..."
                         SvrConnected = True
                         RC = True
@@ -187,8 +189,8 @@ Public Class frmDevTest
 
         If Not ConnectToServer() Then
             MsgBox("Unable to connect to the MAIS server, please make sure that the MAIS server is running and the settings is correct.", MsgBoxStyle.Exclamation, "Device Test Tool")
-            ' ConnectToServer has already shown its own message. Disabling the whole form blocks
-            ' every control, including btnReconnect.
+            ' ConnectToServer (or wskConn_Error) has already shown its own message. Disabling the
+            ' whole form blocks every control, including btnReconnect.
             Me.Enabled = False
             Exit Sub
         End If

@@ -116,4 +116,19 @@ Public Class DevCheckTests
             l.Stop()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ARefusedConnectIsShownDisconnected()
+        ' Nothing listens on the server's client port, so the connect ends in the error state.
+        Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
+        Try
+            Using mb As New MsgBoxAnswerer()
+                f.Show()
+                Assert.Contains(mb.Texts, Function(t) t.StartsWith("Unable to connect to the MAIS server"))
+            End Using
+            Assert.Equal("Disconnected...", Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
