@@ -81,6 +81,9 @@ Partial Public Class fMSvr2
                     ' CM|CardNo|StaffNo|ExpiryDate|Accessibility|LiftAccessibility|SkipAPB, and
                     ' CA|CardNo|StaffNo|PIN|StartDate|ExpiryDate|Accessibility|LiftAccessibility|CardType|SkipAPB.
                     Arr = CardCommandList.Item(i).Split("|"c)
+                    ' A short line gets empty fields up to the ten of CA. Each command's last field
+                    ' is required, so the checks below reject the line and the batch goes on.
+                    ReDim Preserve Arr(Math.Max(Arr.Length - 1, 9))
                     Select Case Arr(0)
                         Case "CU" 'Update Card Expiry Date
                             CardNo = Arr(1)

@@ -491,6 +491,9 @@ Partial Public Class fMSvrSettings
                     ' split command data by delimiter "|"
                     ' data format :    CommandCode|CardNo|StaffNo|CardType|Expiry|AccessLevel|LiftAccessLevel|PIN|Special Features|Skip Antipassback
                     CardData = CardCommandList(x).Split(New Char() {"|"c})
+                    ' A short line gets empty fields up to the ten of CA. Each command's last field
+                    ' is required, so the checks below reject the line and the batch goes on.
+                    ReDim Preserve CardData(Math.Max(CardData.Length - 1, 9))
 
                     ' identify Command type 
                     Select Case CardData(0)

@@ -70,6 +70,7 @@ Public Class ServerJobsTests
 
             File.WriteAllLines(Path.Combine(Dir, "cards.txt"), {
                 "CU|460001|20301231",
+                "CU|460002",
                 "CM|460002|T46S1|20301130|T46ACC||1",
                 "CA|460003|T46S1|4321|20250101|20301031|T46ACC||USR|0",
                 "CA|460004|T46S1||20250101|20301031|T46ACC||USR|0",
