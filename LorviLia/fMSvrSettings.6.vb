@@ -387,6 +387,9 @@ Partial Public Class fMSvrSettings
 
         Try
 
+            ' A batch still being processed is finished first, so a second click does not read
+            ' into its list while it runs.
+            If ThCardCmd IsNot Nothing Then ThCardCmd.Join()
             ' A missing file is skipped with no message or log entry.
             If My.Computer.FileSystem.FileExists(CardCommandFilePath) Then
                 ReadCardCommandFromFile(CardCommandFilePath)
