@@ -435,6 +435,7 @@ Partial Public Class fMSvrSettings
                 ' An empty file starts no thread, so it is never deleted. Deletion only happens at
                 ' the end of ProcessCardCommand.
                 GotCardCmd = True
+                CardCmdFilePath = CardCommandFilePath
 
                 ' start card command processing
                 ThCardCmd = New Thread(AddressOf ProcessCardCommand)
@@ -630,17 +631,17 @@ Partial Public Class fMSvrSettings
     End Sub
 
     ''' <summary>
-    ''' This deletes whatever path the text box holds at this moment, trimmed the same way as in
-    ''' ProcessUpdateCardCommand.
+    ''' This runs on the worker thread and deletes the file the batch was read from, whatever the
+    ''' text box holds by then.
     ''' </summary>
     Private Sub DeleteCardCommandFile()
 
-        If File.Exists(Trim(txtEnCardCmd.Text)) Then
+        If File.Exists(CardCmdFilePath) Then
 
             ' file exist 
             Try
 
-                File.Delete(Trim(txtEnCardCmd.Text))
+                File.Delete(CardCmdFilePath)
 
             Catch ex As Exception
                 MLog.WriteCardCommandLog(MSvr2.MSvrCfgParam.PathSaveCardCommand, 2, "<DeleteCardCommandFile> Error : Delete processed card command file failed. Exception : " & ex.Message)

@@ -121,10 +121,11 @@ Partial Public Class fMSvrSettings
     Private Updated As Boolean
     ''' <summary>
     ''' The list is created empty with the form, so it can be added to before any file is read.
-    ''' CardCmdFileStrm and ThCardCmd, in contrast, stay Nothing until assigned.
+    ''' CardCmdFileStrm, CardCmdFilePath and ThCardCmd, in contrast, stay Nothing until assigned.
     ''' </summary>
     Private CardCommandList As New List(Of String)
     Private CardCmdFileStrm As FileStream
+    Private CardCmdFilePath As String
     Private ThCardCmd As Thread
     Private GotCardCmd As Boolean = False
 #End Region

@@ -103,6 +103,24 @@ Public Class ServerJobsTests
                 Assert.Contains(q, Function(c) c.Contains("05CCA") And c.Contains(Card))
             Next
             Assert.Contains(q, Function(c) c.Contains("05CCA4600040004"))
+
+            ' The settings dialog's button runs the same job: a file sent while the one before is
+            ' processed waits for it, and each file is deleted once its own lines are done.
+            Using New MsgBoxAnswerer(DialogResult.Yes)
+                Dim d As New fMSvrSettings
+                d.Show()
+                File.WriteAllLines(Path.Combine(Dir, "a.txt"), {"CM|460001", "CU|460001|20311231"})
+                File.WriteAllLines(Path.Combine(Dir, "b.txt"), {"CU|460002|20311130"})
+                For Each Name In {"a.txt", "b.txt"}
+                    d.txtEnCardCmd.Text = Path.Combine(Dir, Name)
+                    GetType(fMSvrSettings).GetMethod("ProcessUpdateCardCommand", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d, Nothing)
+                Next
+                Pump(Function() Not File.Exists(Path.Combine(Dir, "a.txt")) And Not File.Exists(Path.Combine(Dir, "b.txt")), 20)
+                d.Close()
+            End Using
+            Assert.False(File.Exists(Path.Combine(Dir, "a.txt")))
+            Assert.Equal("20311231", Field("SELECT Expiry_Date FROM Cards WHERE CardNo = '460001'"))
+            Assert.Equal("20311130", Field("SELECT Expiry_Date FROM Cards WHERE CardNo = '460002'"))
         Finally
             MSvr2.mProcActive = False
             MSvr2.MSvrCfgParam.EnableCardCommand = False
