@@ -121,8 +121,8 @@ Partial Module MSvr2
             ElseIf Command = "CM" Then
                 ' GetCardInfo runs after the UPDATE, so it reads back the row just written. For CM
                 ' that keeps the new AccTag and LiftAccTag but fills PIN and StartDate from the
-                ' database. For CU, all four values come from the stored card, because CU only
-                ' carries the expiry date.
+                ' database. For CU, all four values and SkipAPB come from the stored card, because
+                ' CU only carries the expiry date.
                 GetCardInfo(CardNo, Accessibility, LiftAccessibility, PIN, StartDate)
                 ' Every reader is sent a delete before the card is re-added. Readers outside the
                 ' card's new access set are therefore left without it. CU skips this step and only
@@ -130,7 +130,7 @@ Partial Module MSvr2
                 DeleteCardFromSystem(CardNo)
                 ProcessCardCommandDevice(CardNo, Accessibility, LiftAccessibility, StartDate, ExpiryDate, PIN, SkipAPB)
             ElseIf Command = "CU" Then
-                GetCardInfo(CardNo, Accessibility, LiftAccessibility, PIN, StartDate)
+                GetCardInfo(CardNo, Accessibility, LiftAccessibility, PIN, StartDate, SkipAPB)
                 ProcessCardCommandDevice(CardNo, Accessibility, LiftAccessibility, StartDate, ExpiryDate, PIN, SkipAPB)
             ElseIf Command = "CD" Then
                 DeleteCardFromSystem(CardNo)
@@ -191,9 +191,9 @@ Partial Module MSvr2
     ''' The arguments are ByRef. When the query fails or finds no row, they keep the caller's
     ''' values. Fields arrive pipe-separated in SELECT order.
     ''' </summary>
-    Friend Sub GetCardInfo(ByVal CardNo As String, ByRef Accessibility As String, ByRef LiftAccessibility As String, ByRef PIN As String, ByRef StartDate As String)
+    Friend Sub GetCardInfo(ByVal CardNo As String, ByRef Accessibility As String, ByRef LiftAccessibility As String, ByRef PIN As String, ByRef StartDate As String, Optional ByRef SkipAPB As String = Nothing)
         Dim Result As Boolean
-        Dim Sql As String = "SELECT PIN, AccTag, LiftAccTag, Start_Date FROM Cards WHERE CardNo = '" & EscapeSql(CardNo) & "'"
+        Dim Sql As String = "SELECT PIN, AccTag, LiftAccTag, Start_Date, SkipAPB FROM Cards WHERE CardNo = '" & EscapeSql(CardNo) & "'"
         Dim Output As New ArrayList
         Dim QueryResult() As String
 
@@ -207,6 +207,7 @@ Partial Module MSvr2
                 Accessibility = QueryResult(1)
                 LiftAccessibility = QueryResult(2)
                 StartDate = QueryResult(3)
+                SkipAPB = QueryResult(4)
             End If
         End If
     End Sub

@@ -407,7 +407,7 @@ Partial Public Class fMSvr2
             DeleteCardFromSystem(CardNo)
             ProcessCardCommandDevice(CardNo, Accessibility, LiftAccessibility, StartDate, ExpiryDate, PIN, SkipAPB)
         ElseIf Command = "CU" Then
-            GetCardInfo(CardNo, Accessibility, LiftAccessibility, PIN, StartDate)
+            GetCardInfo(CardNo, Accessibility, LiftAccessibility, PIN, StartDate, SkipAPB)
             ProcessCardCommandDevice(CardNo, Accessibility, LiftAccessibility, StartDate, ExpiryDate, PIN, SkipAPB)
         End If
     End Sub

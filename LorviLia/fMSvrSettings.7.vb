@@ -296,9 +296,9 @@ Partial Public Class fMSvrSettings
                 DeleteCardFromSystem(CardNo)
                 ProcessCardCommandDevice(CardNo, Accessibility, LiftAccessibility, StartDate, ExpiryDate, PIN, SkipAPB)
             ElseIf Command = "CU" Then
-                ' CU validated only CardNo and ExpiryDate, so its access rights, PIN and start
-                ' date are taken from the stored row.
-                GetCardInfo(CardNo, Accessibility, LiftAccessibility, PIN, StartDate)
+                ' CU validated only CardNo and ExpiryDate, so its access rights, PIN, start date
+                ' and skip-APB setting are taken from the stored row.
+                GetCardInfo(CardNo, Accessibility, LiftAccessibility, PIN, StartDate, SkipAPB)
                 ProcessCardCommandDevice(CardNo, Accessibility, LiftAccessibility, StartDate, ExpiryDate, PIN, SkipAPB)
             End If
         End If
@@ -586,8 +586,8 @@ Partial Public Class fMSvrSettings
         Return bGotReader
     End Function
 
-    Private Sub GetCardInfo(ByVal CardNo As String, ByRef Accessibility As String, ByRef LiftAccessibility As String, ByRef PIN As String, ByRef StartDate As String)
-        Dim sQuery As String = "SELECT PIN, AccTag, LiftAccTag, Start_Date FROM Cards WHERE CardNo = '" & SqlText(CardNo) & "'"
+    Private Sub GetCardInfo(ByVal CardNo As String, ByRef Accessibility As String, ByRef LiftAccessibility As String, ByRef PIN As String, ByRef StartDate As String, Optional ByRef SkipAPB As String = Nothing)
+        Dim sQuery As String = "SELECT PIN, AccTag, LiftAccTag, Start_Date, SkipAPB FROM Cards WHERE CardNo = '" & SqlText(CardNo) & "'"
         Dim GotResult As New ArrayList
         Dim aryResults() As String
 
@@ -599,13 +599,14 @@ Partial Public Class fMSvrSettings
 
 
         If GotResult.Count > 0 Then
-            ' Fields arrive joined by "|" in SELECT order: PIN, AccTag, LiftAccTag, Start_Date.
-            ' Unlike the reader queries, they are not trimmed.
+            ' Fields arrive joined by "|" in SELECT order: PIN, AccTag, LiftAccTag, Start_Date,
+            ' SkipAPB. Unlike the reader queries, they are not trimmed.
             aryResults = Split(GotResult.Item(0).ToString, "|")
             PIN = aryResults(0)
             Accessibility = aryResults(1)
             LiftAccessibility = aryResults(2)
             StartDate = aryResults(3)
+            SkipAPB = aryResults(4)
         End If
     End Sub
 

@@ -41,7 +41,8 @@ Public Class ServerJobsTests
 
     Private Shared Sub Cleanup()
         MSvr2.DBCommand("DELETE FROM Cards WHERE CardNo IN ('460001', '460002', '460003', '460004', '460005')")
-        MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag = 'T46D1'")
+        MSvr2.DBCommand("DELETE FROM CP_Card WHERE CardNo IN ('460001', '460002', '460003', '460004', '460005')")
+        MSvr2.DBCommand("DELETE FROM Reader WHERE ReaderTag IN ('T46D1', 'T46P1')")
         MSvr2.DBCommand("DELETE FROM Accessibility WHERE AccTag = 'T46ACC'")
         MSvr2.DBCommand("DELETE FROM Personnel WHERE StaffNo = 'T46S1'")
     End Sub
@@ -62,11 +63,16 @@ Public Class ServerJobsTests
             MSvr2.DBCommand("INSERT INTO Accessibility (AccTag, DoorTag, SetNo, Description) VALUES ('T46ACC', 'T46D1', '01', 'T46')")
             MSvr2.DBCommand("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, CardDatabase, CardPIN, DoorSensor, FloorPlan) " &
                             "VALUES ('T46D1', '05', '01', '0', '05', '00', '0', '00', '0', '0', '0', '0', '0', '')")
-            Assert.True(MSvr2.DBCommand("INSERT INTO Cards VALUES ('460001', 'T46S1', '0001', '20240101', '20291231', 'T46ACC', '', 'USR', '', '0', 1, 0, '0', '0')"))
+            MSvr2.DBCommand("INSERT INTO Accessibility (AccTag, DoorTag, SetNo, Description) VALUES ('T46ACC', 'T46P1', '01', 'T46')")
+            MSvr2.DBCommand("INSERT INTO Reader (ReaderTag, UnitNo, ControllerType, PINOffset, LockReleaseTime, ATZ_LockRelease, Enable_ATZLR, ATZ_PIN, AntiPassback, InhibitAccess, CardDatabase, CardPIN, DoorSensor, FloorPlan) " &
+                            "VALUES ('T46P1', '06', '03', '0', '05', '00', '0', '00', '0', '0', '0', '0', '0', '')")
+            Assert.True(MSvr2.DBCommand("INSERT INTO Cards VALUES ('460001', 'T46S1', '0001', '20240101', '20291231', 'T46ACC', '', 'USR', '', '1', 1, 0, '0', '0')"))
             Assert.True(MSvr2.DBCommand("INSERT INTO Cards VALUES ('460002', 'T46S1', '0002', '20240101', '20291231', 'T46ACC', '', 'USR', '', '0', 1, 0, '0', '0')"))
             MSvr2.DeviceController(5).DoorActive = True
             MSvr2.DeviceController(5).DoorModel = "01"
             MSvr2.DeviceController(5).DoorUnitNo = "05"
+            MSvr2.DeviceController(6).DoorActive = True      ' a car park unit: the CU keeps the card's stored skip-APB
+            MSvr2.DeviceController(6).DoorModel = "03"
 
             File.WriteAllLines(Path.Combine(Dir, "cards.txt"), {
                 "CU|460001|20301231",
@@ -103,6 +109,8 @@ Public Class ServerJobsTests
                 Assert.Contains(q, Function(c) c.Contains("05CCA") And c.Contains(Card))
             Next
             Assert.Contains(q, Function(c) c.Contains("05CCA4600040004"))
+            Assert.Contains(q, Function(c) c.Contains("CAE46000103"))
+            Assert.Equal("1", Field("SELECT SkipAPB FROM CP_Card WHERE CardNo = '460001'"))
 
             ' The settings dialog's button runs the same job: a file sent while the one before is
             ' processed waits for it, and each file is deleted once its own lines are done.
@@ -121,10 +129,14 @@ Public Class ServerJobsTests
             Assert.False(File.Exists(Path.Combine(Dir, "a.txt")))
             Assert.Equal("20311231", Field("SELECT Expiry_Date FROM Cards WHERE CardNo = '460001'"))
             Assert.Equal("20311130", Field("SELECT Expiry_Date FROM Cards WHERE CardNo = '460002'"))
+            SyncLock MSvr2.CommandQ
+                Assert.Contains(MSvr2.CommandQ.ToArray(), Function(c) CStr(c).Contains("CAE46000103"))
+            End SyncLock
         Finally
             MSvr2.mProcActive = False
             MSvr2.MSvrCfgParam.EnableCardCommand = False
             MSvr2.DeviceController(5).DoorActive = False
+            MSvr2.DeviceController(6).DoorActive = False
             Cleanup()
             If f IsNot Nothing Then f.Dispose()
             Directory.Delete(Dir, True)
