@@ -46,6 +46,9 @@ Partial Public Class fMSvr2
                 End If
             End Try
         End SyncLock
+        ' With no batch for ProcessCardCommand (an empty file, or one that could not be opened or
+        ' read), the timer that the tick turned off is turned on again, so a later tick tries again.
+        If Not GotCardCmd Then ReenableCardCmdTimer()
     End Sub
 
     Private Sub DeleteCardCommandFile()

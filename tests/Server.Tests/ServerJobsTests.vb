@@ -74,13 +74,7 @@ Public Class ServerJobsTests
             MSvr2.DeviceController(6).DoorActive = True      ' a car park unit: the CU keeps the card's stored skip-APB
             MSvr2.DeviceController(6).DoorModel = "03"
 
-            File.WriteAllLines(Path.Combine(Dir, "cards.txt"), {
-                "CU|460001|20301231",
-                "CU|460002",
-                "CM|460002|T46S1|20301130|T46ACC||1",
-                "CA|460003|T46S1|4321|20250101|20301031|T46ACC||USR|0",
-                "CA|460004|T46S1||20250101|20301031|T46ACC||USR|0",
-                "CA|460005|T46S1|123456|20250101|20301031|T46ACC||USR|0"})
+            File.WriteAllText(Path.Combine(Dir, "cards.txt"), "")     ' still empty at the first ticks
             MSvr2.MSvrCfgParam.EnableCardCommand = True
             MSvr2.MSvrCfgParam.PathSaveCardCommand = Dir
             MSvr2.MSvrCfgParam.CardCommandFilename = "cards.txt"
@@ -90,6 +84,14 @@ Public Class ServerJobsTests
             End SyncLock
             MSvr2.mProcActive = True
             GetType(fMSvr2).GetMethod("ActiveCardCommandTimer", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {True})
+            Pump(Function() False, 2)
+            File.WriteAllLines(Path.Combine(Dir, "cards.txt"), {
+                "CU|460001|20301231",
+                "CU|460002",
+                "CM|460002|T46S1|20301130|T46ACC||1",
+                "CA|460003|T46S1|4321|20250101|20301031|T46ACC||USR|0",
+                "CA|460004|T46S1||20250101|20301031|T46ACC||USR|0",
+                "CA|460005|T46S1|123456|20250101|20301031|T46ACC||USR|0"})
 
             Pump(Function() Not File.Exists(Path.Combine(Dir, "cards.txt")), 20)
             Pump(Function() False, 1)
