@@ -134,10 +134,11 @@ Partial Public Class frmTimeAttd
             ' matched to CalcNormalWorkSchd2's own parameter list. A flexible set is counted by
             ' its own rule, as CalculateWorkingHours2 does.
             If WorkSchdTypeStr = "FLEX" Then
-                CalcFlexibleWorkSchd2(SDate, FlexWorkSchd(WorkSchdType).TotalWorkHours_Hours, FlexWorkSchd(WorkSchdType).TotalWorkHours_Min, FormatTimeStr(FlexWorkSchd(WorkSchdType).StartWorkTime),
-                                      FlexWorkSchd(WorkSchdType).GraceBeforeStart, FlexWorkSchd(WorkSchdType).GraceAfterStart, FlexWorkSchd(WorkSchdType).BreakDuration,
-                                      FlexWorkSchd(WorkSchdType).MaxOTDuration, FlexWorkSchd(WorkSchdType).MinOTDurationStart, WorkType,
-                                      StaffWork, StaffWorkDay, HoliDate, HoliDescp, nWorkHours, nWorkOT, nWorkShort, Remark, CurTimeAttd)
+                With FlexWorkSchd(WorkSchdType)
+                    CalcFlexibleWorkSchd2(SDate, .TotalWorkHours_Hours, .TotalWorkHours_Min, FormatTimeStr(.StartWorkTime), .GraceBeforeStart, .GraceAfterStart,
+                                          .BreakDuration, .MaxOTDuration, .MinOTDurationStart, WorkType,
+                                          StaffWork, StaffWorkDay, HoliDate, HoliDescp, nWorkHours, nWorkOT, nWorkShort, Remark, CurTimeAttd)
+                End With
             Else
             CalcNormalWorkSchd2(
             SDate,
