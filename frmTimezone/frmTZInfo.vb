@@ -754,7 +754,7 @@ Public Class frmTZInfo
 
         GetDoorTZ(DoorTag, DoorTzList)
 
-        For i As Integer = 0 To 29
+        For i As Integer = 0 To 30
             If DoorTzList(i, 0) <> "" Or DoorTzList(i, 0) <> Nothing Then
                 Me.GetTZTimerTag(DoorTzList(i, 0))
             End If

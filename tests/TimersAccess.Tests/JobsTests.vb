@@ -85,6 +85,32 @@ Public Class JobsTests
         Assert.DoesNotContain("T17B", b) ' D17B has no TZ17B
     End Sub
 
+    ' A door's timezone at the last set, 30, keeps its timer; a day with no timer (the holiday) gives no blank timer row.
+    <Fact>
+    Public Sub Timezone_Edited_KeepsSet30Timer_AndWritesNoBlankTimer()
+        StartAnswering()
+        For Each t In {"T17A", "T17C", "T17D"}
+            Exec("DELETE FROM Timer WHERE TimerTag = @p0", t)
+            Exec("INSERT INTO Timer VALUES (@p0,'0800','1700','0000','0000','0000','0000','0000','0000')", t)
+        Next
+        Exec("DELETE FROM Timezone WHERE TZTag IN ('TZ17A','TZ17D')")
+        Exec("INSERT INTO Timezone VALUES ('TZ17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A','')")
+        Exec("INSERT INTO Timezone VALUES ('TZ17D','T17D','T17D','T17D','T17D','T17D','T17D','T17D','T17D')")
+        AddReader("D17A", "117", "02")
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17A'")
+        Exec("DELETE FROM ReaderTimer WHERE ReaderTag = 'D17A'")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17A','03','TZ17A')")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17A','30','TZ17D')")
+        Exec("INSERT INTO ReaderTimer VALUES ('03','D17A','T17A')")
+        Exec("INSERT INTO ReaderTimer VALUES ('04','D17A','T17D')")
+        Dim info As New frmTimezone.frmTZInfo With {.DBPath = Server, .WhichMode = 2, .TZTagInfo = "TZ17A", .User = "t17"}
+        info.Show() : Pump()
+        info.UpdateSelection(1, "T17C")
+        Ctl(Of Button)(info, "btnTZInfo_OK").PerformClick() : Pump()
+        Dim a = Rows("SELECT TimerTag FROM ReaderTimer WHERE ReaderTag = 'D17A'")
+        Assert.Contains("T17D", a)
+    End Sub
+
     <Fact>
     Public Sub GAPB_DoorAndCarParkGroup_ListsBothKinds_AndCarParkModeIsFound()
         StartAnswering()
