@@ -166,9 +166,9 @@ Public Class frmTZInfo
     End Sub
 
     Private Sub AddDoorTimerProtection(ByVal DoorTimerTag As String)
-        ' Duplicates are skipped by exact, case-sensitive match. An empty tag is added like any
-        ' other.
-        If TmrList.IndexOf(DoorTimerTag) < 0 Then
+        ' Duplicates are skipped by exact, case-sensitive match. An empty tag (a day with no
+        ' timer) is no timer and is skipped.
+        If TmrList.IndexOf(DoorTimerTag) < 0 And DoorTimerTag <> "" Then
             TmrList.Add(DoorTimerTag)
         End If
     End Sub

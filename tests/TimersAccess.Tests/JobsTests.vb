@@ -109,6 +109,7 @@ Public Class JobsTests
         Ctl(Of Button)(info, "btnTZInfo_OK").PerformClick() : Pump()
         Dim a = Rows("SELECT TimerTag FROM ReaderTimer WHERE ReaderTag = 'D17A'")
         Assert.Contains("T17D", a)
+        Assert.DoesNotContain("", a)
     End Sub
 
     <Fact>
