@@ -360,12 +360,12 @@ Public Class frmTZInfo
             If DoorTagList.Count = 0 Then
 
                 'Add timer not use by  door yet
-                SaveTZ()
+                If SaveTZ() = False Then Exit Sub
             Else
 
                 If CheckDoorTimer() Then
 
-                    SaveTZ()
+                    If SaveTZ() = False Then Exit Sub
                     ' SaveDoorTimer rebuilds each door's timer list and slot map itself; it runs only
                     ' once CheckDoorTimer has passed every door.
                     SaveDoorTimer()
@@ -416,7 +416,7 @@ Public Class frmTZInfo
         End Try
     End Function
 
-    Private Sub SaveTZ()
+    Private Function SaveTZ() As Boolean
         Dim SQLStr As String = ""
         Dim db As New clsDatabase
         db.DBServer = DBPath
@@ -430,8 +430,8 @@ Public Class frmTZInfo
                 Case 2  'Update mode
                     SQLStr = "UPDATE Timezone SET MonTmr = '" & SQLSafe(txtTZInfo_TagMon.Text) & "', TueTmr = '" & SQLSafe(txtTZInfo_TagTue.Text) & "', WedTmr = '" & SQLSafe(txtTZInfo_TagWed.Text) & "', ThuTmr = '" & SQLSafe(txtTZInfo_TagThu.Text) & "', FriTmr = '" & SQLSafe(txtTZInfo_TagFri.Text) & "', SatTmr = '" & SQLSafe(txtTZInfo_TagSat.Text) & "', SunTmr = '" & SQLSafe(txtTZInfo_TagSun.Text) & "', HolTmr = '" & SQLSafe(txtTZInfo_TagHol.Text) & "' WHERE TZTag = '" & SQLSafe(txtTZInfo_Tag.Text) & "'"
             End Select
-            ' A failure is only reported. The caller still goes on to SaveDoorTimer and the audit
-            ' trail.
+            ' A failure is reported and returns False, so the caller writes no door timers and no
+            ' audit trail, and the dialog stays open.
             If db.ExecuteSQLCommand(SQLStr) = False Then
                 If WhichMode = 1 Then    'add mode
                     MsgBox("Unable to save timezone <" & txtTZInfo_Tag.Text & ">", MsgBoxStyle.Exclamation, FrmTitle)
@@ -440,13 +440,16 @@ Public Class frmTZInfo
                     MsgBox("Unable to update timezone <" & txtTZInfo_Tag.Text & ">", MsgBoxStyle.Exclamation, FrmTitle)
                     LOG.WriteErrLog(errLev.vError, "frmTZInfo - SaveTZ : Failed to update info to Timezone table <" & SQLStr & ">")
                 End If
+                Return False
             End If
+            Return True
         Catch ex As Exception
             LOG.WriteErrLog(errLev.vError, "frmTZInfo - SaveTZ : " & ex.Message)
+            Return False
         Finally
             db.Close()
         End Try
-    End Sub
+    End Function
 
     Private Sub RetrieveTZInfo(ByVal TimezoneTagInfo As String)
         Dim SQLStr As String = "SELECT TZTag, MonTmr, TueTmr, WedTmr, ThuTmr, FriTmr, SatTmr, SunTmr, HolTmr FROM Timezone WHERE TZTag = '" & SQLSafe(TimezoneTagInfo) & "'"

@@ -112,6 +112,22 @@ Public Class JobsTests
         Assert.DoesNotContain("", a)
     End Sub
 
+    ' A timezone that cannot be stored (a tag longer than the column's 25) is not reported saved.
+    <Fact>
+    Public Sub Timezone_AddFails_DialogStaysOpen_AndNoSaveIsAudited()
+        StartAnswering()
+        Dim tag = New String("Z"c, 30)
+        Exec("DELETE FROM AuditTrail WHERE Description = @p0", "Save new Timezone <" & tag & ">")
+        Dim info As New frmTimezone.frmTZInfo With {.DBPath = Server, .WhichMode = 1, .TZTagInfo = "", .User = "t17"}
+        info.Show() : Pump()
+        Ctl(Of TextBox)(info, "txtTZInfo_Tag").Text = tag
+        Ctl(Of Button)(info, "btnTZInfo_OK").PerformClick() : Pump()
+        Assert.Contains(Messages, Function(m) m.Contains("Unable to save timezone"))
+        Assert.NotEqual(DialogResult.OK, info.DialogResult)
+        Assert.Empty(Rows("SELECT Description FROM AuditTrail WHERE Description = @p0", "Save new Timezone <" & tag & ">"))
+        info.Close()
+    End Sub
+
     <Fact>
     Public Sub GAPB_DoorAndCarParkGroup_ListsBothKinds_AndCarParkModeIsFound()
         StartAnswering()
