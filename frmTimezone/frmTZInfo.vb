@@ -369,6 +369,8 @@ Public Class frmTZInfo
                     ' SaveDoorTimer rebuilds each door's timer list and slot map itself; it runs only
                     ' once CheckDoorTimer has passed every door.
                     SaveDoorTimer()
+                Else
+                    Exit Sub
                 End If
 
             End If

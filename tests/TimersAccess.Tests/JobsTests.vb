@@ -128,6 +128,40 @@ Public Class JobsTests
         info.Close()
     End Sub
 
+    ' Answering No to an IMX door's 8-timer warning saves nothing, and nothing is logged or reported saved.
+    <Fact>
+    Public Sub Timezone_NoAtTimerLimit_DialogStaysOpen_AndNoSaveIsAudited()
+        StartAnswering()
+        Dim tmrs = Enumerable.Range(1, 9).Select(Function(i) "T17L" & i).ToArray()
+        For Each t In tmrs
+            Exec("DELETE FROM Timer WHERE TimerTag = @p0", t)
+            Exec("INSERT INTO Timer VALUES (@p0,'0800','1700','0000','0000','0000','0000','0000','0000')", t)
+        Next
+        Exec("DELETE FROM Timezone WHERE TZTag IN ('TZ17L','TZ17N')")
+        Exec("INSERT INTO Timezone VALUES ('TZ17L',@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)", tmrs.Take(8).Cast(Of Object).ToArray())
+        Exec("INSERT INTO Timezone VALUES ('TZ17N',@p0,@p0,@p0,@p0,@p0,@p0,@p0,@p0)", tmrs(8))
+        AddReader("D17A", "117", "A1")
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17A'")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17A','03','TZ17L')")
+        Exec("INSERT INTO ReaderTimezone VALUES ('D17A','04','TZ17N')")
+        Exec("DELETE FROM AuditTrail WHERE Description = 'Edit Timezone <TZ17L>'")
+        Dim info As New frmTimezone.frmTZInfo With {.DBPath = Server, .WhichMode = 2, .TZTagInfo = "TZ17L", .User = "t17"}
+        info.Show() : Pump()
+        ' Yes to "Are you sure?", then No to the warning
+        Dim n = Messages.Count, sw As New Timer With {.Interval = 20}
+        AddHandler sw.Tick, Sub() If Messages.Count > n Then Answer = "No"
+        sw.Start()
+        Try
+            Ctl(Of Button)(info, "btnTZInfo_OK").PerformClick() : Pump()
+        Finally
+            sw.Stop() : Answer = "Yes"
+        End Try
+        Assert.Contains(Messages, Function(m) m.Contains("cannot more than  8 sets"))
+        Assert.NotEqual(DialogResult.OK, info.DialogResult)
+        Assert.Empty(Rows("SELECT Description FROM AuditTrail WHERE Description = 'Edit Timezone <TZ17L>'"))
+        info.Close()
+    End Sub
+
     <Fact>
     Public Sub GAPB_DoorAndCarParkGroup_ListsBothKinds_AndCarParkModeIsFound()
         StartAnswering()
