@@ -467,12 +467,9 @@ Partial Public Class frmBlock
                                     ' doors whose timezone tag is "FreeAccTZ". Fields: 0 UnitNo, 1
                                     ' PIN, 2 SetNo, 3 TZTag, 4 ControllerType, 5 ExpiryDate.
                                     TempSetNo = "00"
-                                    TempExpDate = Mid$(Trim(Array1(5)), 3)
-                                    ' This takes the text from the third character onward and then
-                                    ' subtracts 1 as a number, so "20251231" gives "251231" and
-                                    ' then 251230. The result is numeric, so it carries no leading
-                                    ' zeros.
-                                    TempExpDate = TempExpDate - 1
+                                    ' The controller gets the day before the expiry date (yyyyMMdd)
+                                    ' as yyMMdd, so "20250301" gives "250228".
+                                    TempExpDate = DateTime.ParseExact(Trim(Array1(5)), "yyyyMMdd", Nothing).AddDays(-1).ToString("yyMMdd")
 
                                     If (Array1(3) = "FreeAccTZ") Then
                                         UploadSendCmd = QueuePrioMed & "," & Trim(Array1(0)) & "CCA" & TempCardNo & TempExpDate & TempSetNo

@@ -5,10 +5,11 @@ Public Class JobsTests
     ' The readers, staff and cards the tests add (units within the 1..128 the reader form allows) go again after each
     ' test, so that the server and other parts never meet them.
     Public Sub Dispose() Implements IDisposable.Dispose
-        Exec("DELETE FROM Reader WHERE ReaderTag IN ('D17A','D17B','D17G','C17G','D17K','D17M')")
-        Exec("DELETE FROM Cards WHERE CardNo IN ('C17E','C17F','C17K','C17M')")
-        Exec("DELETE FROM Personnel WHERE StaffNo IN ('S17E','S17F','S17K','S17M')")
-        Exec("DELETE FROM Accessibility WHERE AccTag IN ('AC17','AC17K','AC17M')")
+        Exec("DELETE FROM Reader WHERE ReaderTag IN ('D17A','D17B','D17G','C17G','D17K','D17M','P17N')")
+        Exec("DELETE FROM Cards WHERE CardNo IN ('C17E','C17F','C17K','C17M','C17N')")
+        Exec("DELETE FROM CP_Card WHERE CardNo = 'C17N'")
+        Exec("DELETE FROM Personnel WHERE StaffNo IN ('S17E','S17F','S17K','S17M','S17N')")
+        Exec("DELETE FROM Accessibility WHERE AccTag IN ('AC17','AC17K','AC17M','AC17N')")
         Exec("DELETE FROM AntiPassback_ExcludeCard WHERE AntiPassbackTag = 'G17'")
     End Sub
 
@@ -256,6 +257,32 @@ Public Class JobsTests
         Ctl(Of Button)(f, "btnApply").PerformClick() : Pump(1000)
         Assert.Equal("0", Rows("SELECT Blocked FROM Cards WHERE CardNo = 'C17K'").Single())
         Assert.True(sent.Any(Function(s) s.Contains("CCA") AndAlso s.Contains("C17K")), String.Join(" / ", Messages) & " :: " & String.Join(",", sent))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Block_CarParkExpiryOnFirstOfMonth_SendsTheDayBefore()
+        StartAnswering()
+        AddReader("P17N", "123", "03")
+        Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17N'")
+        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17N', 'P17N', '01')")
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'P17N'")
+        Exec("INSERT INTO ReaderTimezone VALUES ('P17N', '01', 'FreeAccTZ')")
+        SeedCard("S17N", "C17N", "20991231", "AC17N")
+        Exec("DELETE FROM CP_Card WHERE CardNo = 'C17N'")
+        Exec("INSERT INTO CP_Card (CardNo, StartDate, ExpiryDate, Car1, Car2, Car3, ParkingLotNo, SendBit, Description, SkipAPB, Blocked) " &
+             "VALUES ('C17N', '20200101', '20050301', '', '', '', '', '0', '', '0', '0')")
+        Dim sent As New List(Of String)
+        Dim f As New frmBlockExt.frmBlock With {.DBPath = Server, .User = "t17", .CardDigit = "0", .QueuePrioMed = 3,
+            .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ", .QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "}
+        f.SendCmd = Sub(s) sent.Add(s)
+        f.Show() : Pump()
+        Ctl(Of TabControl)(f, "tabBlockExt").SelectedIndex = 1 : Pump()
+        Ctl(Of ComboBox)(f, "cboBlock_StaffNo").Text = "S17N | Staff S17N"
+        Ctl(Of Button)(f, "btnBlock_Search").PerformClick() : Pump()
+        Ctl(Of Button)(f, "btnApply").PerformClick() : Pump(1000)
+        ' 1 March 2005 goes to the car-park unit as the day before, 28 February 2005.
+        Assert.Contains("3,123CCAC17N05022800", sent)
         f.Close()
     End Sub
 
