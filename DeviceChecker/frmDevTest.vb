@@ -189,12 +189,18 @@ Public Class frmDevTest
 
         If Not ConnectToServer() Then
             MsgBox("Unable to connect to the MAIS server, please make sure that the MAIS server is running and the settings is correct.", MsgBoxStyle.Exclamation, "Device Test Tool")
-            ' ConnectToServer (or wskConn_Error) has already shown its own message. Disabling the
-            ' whole form blocks every control, including btnReconnect.
-            Me.Enabled = False
+            ' ConnectToServer (or wskConn_Error) has already shown its own message. Only the test
+            ' controls are disabled, so the settings and btnReconnect stay usable.
+            SetControls(False)
             Exit Sub
         End If
 
+    End Sub
+
+    Private Sub btnReconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReconnect.Click
+        ' The control is left in the error or closed state by a failed or dropped link.
+        wskConn.Close()
+        ConnectToServer()
     End Sub
 
     Private Sub btnSvrSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSvrSettings.Click

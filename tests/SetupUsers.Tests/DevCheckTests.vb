@@ -131,4 +131,26 @@ Public Class DevCheckTests
             f.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AfterARefusedConnectTheSettingsStayUsableAndReconnectConnects()
+        Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
+        Dim l As New TcpListener(IPAddress.Loopback, 18444)
+        Try
+            Using mb As New MsgBoxAnswerer()
+                f.Show()
+                Assert.Contains(mb.Texts, Function(t) t.StartsWith("Unable to connect to the MAIS server"))
+            End Using
+            Assert.True(Kit.Ctl(Of Button)(f, "btnSvrSettings").Enabled)
+            Assert.False(Kit.Ctl(Of Button)(f, "btnTest").Enabled)
+            ' The server is started, and the user clicks the connect button.
+            l.Start()
+            Kit.Ctl(Of Button)(f, "btnReconnect").PerformClick()
+            Assert.True(WaitFor(Function() Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text = "Connected..."))
+            Assert.True(Kit.Ctl(Of Button)(f, "btnTest").Enabled)
+        Finally
+            f.Dispose()
+            l.Stop()
+        End Try
+    End Sub
 End Class
