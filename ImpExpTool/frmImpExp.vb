@@ -141,6 +141,8 @@ Public Class frmImpExp
 
         Catch ex As Exception
             LOG.WriteErrLog(ErrLev.L0_Major, "frmImpExp - btnImpCards_Click : " & ex.Message)
+            fPrgBar.Close()
+            MsgBox("Import card data failed!", MsgBoxStyle.Exclamation, "")
 
         End Try
 

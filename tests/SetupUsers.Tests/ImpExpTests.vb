@@ -40,6 +40,21 @@ Public Class ImpExpTests
             f.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub AMissingImportFileIsReportedAndTheProgressWindowCloses()
+        Dim f = Open()
+        Try
+            Kit.Ctl(Of TextBox)(f, "txtImpCard").Text = Path.Combine(Path.GetTempPath(), "t41_missing_" & Guid.NewGuid().ToString("N") & ".csv")
+            Using mb As New MsgBoxAnswerer()
+                Kit.Ctl(Of Button)(f, "btnImpCards").PerformClick()
+                Assert.Contains("Import card data failed!", mb.Texts)
+            End Using
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(o) TypeOf o Is ImpExpTool.frmPrgBar AndAlso o.Visible)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     ' Chooses controls on a modal form of the given type once it is shown (inside the caller's modal loop).
     Private Shared Function OnForm(typeName As String, act As Action(Of Form)) As Timer
         Dim t As New Timer With {.Interval = 150}
