@@ -646,7 +646,13 @@ Public Class frmImpExp
 
             Application.DoEvents()
 
-            Result = ProcessExportQuery()
+            Try
+                Result = ProcessExportQuery()
+            Catch ex As Exception
+                ' An export file that cannot be replaced or written throws in ExportData; Result stays
+                ' False, so the export is reported failed as in ProcessExport.
+                LOG.WriteErrLog(ErrLev.L0_Major, "frmImpExp - btnExp2File_Click : " & ex.Message)
+            End Try
 
             If Result Then
                 fPrgBar.Close()

@@ -157,6 +157,23 @@ Public Class ImpExpTests
     End Sub
 
     <Fact>
+    Public Sub ChosenFieldsExportToAFileThatCannotBeWrittenIsReportedFailed()
+        ' No file can be made in /proc, as a file that another program holds open cannot be replaced.
+        Dim f = Open()
+        Try
+            Kit.Ctl(Of TabControl)(f, "tabctrlImpExp").SelectedIndex = 1
+            Kit.Ctl(Of ComboBox)(f, "cboExpField1").SelectedIndex = 1
+            Using fd As New Kit.FileDialogAnswerer("/proc/t41_export.csv"), mb As New MsgBoxAnswerer()
+                Kit.Invoke(f, "btnExp2File_Click", Nothing, EventArgs.Empty)
+                Assert.Contains("Export card data failed!", mb.Texts)
+            End Using
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(o) TypeOf o Is ImpExpTool.frmPrgBar AndAlso o.Visible)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TransactionsOfChosenTypesInTheDateRangeAreExported()
         Kit.Exec("DELETE FROM TransRecord WHERE DevTag = 'T41Dev'")
         Kit.Exec("INSERT INTO TransRecord VALUES ('19990102', '0800', '01', 'T41Dev', '01', '004161', '3', '', '10')",
