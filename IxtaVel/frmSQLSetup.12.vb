@@ -193,8 +193,9 @@ Partial Public Class frmSQLSetup
 
             'Add new field
             sSQL = "IF NOT EXISTS(SELECT * FROM information_schema.columns WHERE table_name ='DB_Version' AND column_name = "
-            ' Revision is NOT NULL, so it can only be added while DB_Version has no rows.
-            sSQL_cmd = sSQL & "'Revision') BEGIN ALTER TABLE DB_Version ADD Revision nvarchar(3) NOT NULL END"
+            ' The DEFAULT '0' lets this NOT NULL column be added to a DB_Version that already holds
+            ' its version row; InsertDB_Version then sets the revision.
+            sSQL_cmd = sSQL & "'Revision') BEGIN ALTER TABLE DB_Version ADD Revision nvarchar(3) NOT NULL DEFAULT '0' END"
             cmd = New SqlCommand(sSQL_cmd, SQLConn)
 
             If Not cmd.ExecuteNonQuery Then
