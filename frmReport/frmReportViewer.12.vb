@@ -100,6 +100,9 @@ Partial Public Class frmReportViewer
             End If
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmReportViewer - APBTrans : " & ex.Message)
+            MsgBox("Unable to load the anti-passback transaction report", MsgBoxStyle.Exclamation, "MAIS - Report Viewer")
+            Me.DialogResult = Windows.Forms.DialogResult.Abort
+            Me.Close()
         Finally
             ' Runs even after the Exit Sub calls above, so the connection is always released.
             db.Close()

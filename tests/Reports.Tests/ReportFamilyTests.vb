@@ -166,6 +166,17 @@ Public Class ReportFamilyTests
     End Sub
 
     <Fact>
+    Public Sub APBTrans_AnUnknownStatusCode_TellsTheUserAndClosesTheViewer()
+        Seeded(Sub()
+                   ReportViewerTests.Exec("INSERT INTO apbtransaction VALUES ('20240111','080000','Z8C1','Z8R1','05','0','0')")
+                   Using mb As New MsgBoxAnswerer(), v = Open(eReports.APBTrans, "btnRptSort_View", Sub(f) Dates(f, "dtpAPB_sDate", "dtpAPB_eDate", New Date(2024, 1, 11), New Date(2024, 1, 11)))
+                       Assert.Contains("Unable to load the anti-passback transaction report", mb.Texts)
+                       Assert.True(v.IsDisposed, "the hidden viewer was left open")
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LiftAndVisitorReports()
         Seeded(Sub()
                    SameRows({"Z8F1|1, 2|0000000000000000||", "Z8F2|3, 4|0000000000000000||"}, Z8(Rows(eReports.FloorSelection, "VelraVikDataSet_FlrSelection")))
