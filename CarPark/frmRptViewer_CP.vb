@@ -104,6 +104,9 @@ Public Class frmRptViewer_CP
             Me.Show()
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmRptViewer_CP - CP_CardsReport : " & ex.Message)
+            MsgBox("Unable to load the car park cards report", MsgBoxStyle.Exclamation, FrmTitle)
+            Me.DialogResult = DialogResult.Abort
+            Me.Close()
         Finally
             SQL.Close()
         End Try
@@ -245,6 +248,9 @@ Public Class frmRptViewer_CP
             Me.Show()
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmRptViewer_CP - CP_ActivityReport : " & ex.Message)
+            MsgBox("Unable to load the car park activity report", MsgBoxStyle.Exclamation, FrmTitle)
+            Me.DialogResult = DialogResult.Abort
+            Me.Close()
         Finally
             SQL.Close()
         End Try
@@ -463,6 +469,9 @@ Public Class frmRptViewer_CP
             Me.Show()
         Catch ex As Exception
             LOG.WriteErrLog(0, "frmRptViewer_CP - CP_IncompProcDataReport : " & ex.Message)
+            MsgBox("Unable to load the CP_IncompProcData report", MsgBoxStyle.Exclamation, FrmTitle)
+            Me.DialogResult = DialogResult.Abort
+            Me.Close()
         Finally
             SQL_New.Close()
         End Try

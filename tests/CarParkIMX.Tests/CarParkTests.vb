@@ -427,6 +427,32 @@ Public Class CarParkTests
         End Try
     End Sub
 
+    ' A report whose rows hold a NULL in a column the schema leaves nullable (a card's car, a
+    ' transaction's user, an incomplete record's in-time) says so and closes its viewer, instead of
+    ' leaving the user with no report and no word.
+    <Fact>
+    Public Sub ReportThatFailsTellsTheUserAndCloses()
+        AddTwoCards()
+        Exec("UPDATE CP_Card SET Car2 = NULL WHERE CardNo = '9900201'",
+             "INSERT INTO TransRecord VALUES ('" & Day & "', '0900', '03', 'Q02CP3', '01', '9900201', '0', NULL, '00')",
+             "INSERT INTO CP_IncompProcData VALUES ('" & Day & "', 'Q02S1', '9900201', NULL, '', '1', '')")
+        Try
+            Using mb As New MsgBoxAnswerer(), frm = Open(New List(Of String), "0")
+                InfoTab(frm)
+                For Each d In {"dtpCPRpt_ActSelect_SDate", "dtpCPRpt_ActSelect_EDate", "dtpCP_IncompProcData_SDate_F", "dtpCP_IncompProcData_SDate_T"}
+                    Ctl(Of DateTimePicker)(frm, d).Value = New Date(2001, 3, 15)
+                Next
+                For i = 0 To 2
+                    Ctl(Of ComboBox)(frm, "cboCPRpt_RptSelect").SelectedIndex = i
+                    Ctl(Of Button)(frm, "btnCPRpt_ViewRpt").PerformClick()
+                Next
+                Assert.Equal({"Unable to load the car park cards report", "Unable to load the car park activity report", "Unable to load the CP_IncompProcData report"}, mb.Texts)
+            End Using
+        Finally
+            Cleanup()
+        End Try
+    End Sub
+
     ' The three reports open in frmRptViewer_CP with the rows their filters pick: cards, activity, incomplete records.
     <Fact>
     Public Sub ReportsHoldTheirRows()
