@@ -113,7 +113,8 @@ Public Class JobsTests
         Assert.DoesNotContain("", a)
     End Sub
 
-    ' A timezone that cannot be stored (a tag longer than the column's 25) is not reported saved.
+    ' A timezone that cannot be stored is not reported saved. The tag, set past the box's limit of 25, is longer than
+    ' the column, so the insert fails as it would with the database failing.
     <Fact>
     Public Sub Timezone_AddFails_DialogStaysOpen_AndNoSaveIsAudited()
         StartAnswering()
