@@ -320,11 +320,10 @@ Partial Public Class fIMXcessModule
             Exit Sub
         End If
         ' The reader serial is treated as decimal text. Zero padding does not change its value,
-        ' and Hex gives uppercase digits, padded to the serial's eight, e.g. "255" becomes
-        ' "00000255", then 255, then "000000FF". Text that is not a number makes CLng raise an
-        ' exception.
+        ' and Hex gives uppercase digits without leading zeros, e.g. "255" becomes "00000255",
+        ' then 255, then "FF". Text that is not a number makes CLng raise an exception.
         MifareSno = MifareSno.PadLeft(8, "0")
-        MifareSno = Hex(CLng(MifareSno)).PadLeft(8, "0")
+        MifareSno = Hex(CLng(MifareSno))
         ' The hex serial becomes a Wiegand 26 value and then the 20-bit number. That number is the
         ' card key for every lookup below and for the saved record.
         WiegandHex = ConvertMifareToWiegand26(MifareSno)
@@ -477,7 +476,7 @@ Partial Public Class fIMXcessModule
             Exit Sub
         End If
         MifareSno = MifareSno.PadLeft(8, "0")
-        MifareSno = Hex(CLng(MifareSno)).PadLeft(8, "0")
+        MifareSno = Hex(CLng(MifareSno))
         WiegandHex = ConvertMifareToWiegand26(MifareSno)
         IMXcardSno = ConvertWiegand26To20Bit(WiegandHex)
         '-- Check whether the card is current IMXcess card
@@ -594,7 +593,7 @@ Partial Public Class fIMXcessModule
             Exit Sub
         End If
         MifareSno = MifareSno.PadLeft(8, "0")
-        MifareSno = Hex(CLng(MifareSno)).PadLeft(8, "0")
+        MifareSno = Hex(CLng(MifareSno))
         WiegandHex = ConvertMifareToWiegand26(MifareSno)
         IMXcardSno = ConvertWiegand26To20Bit(WiegandHex)
         '-- Check whether the card is current IMXcess card

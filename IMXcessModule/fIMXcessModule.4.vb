@@ -26,10 +26,10 @@ Partial Public Class fIMXcessModule
                 mLog.WriteErrLog(0, "fIMXcessModule - IssueUnblockAll : Error <" & ErrorVal(iError) & ">")
             Else
                 ' The encoder serial is read as decimal digits and re-expressed in hex, e.g.
-                ' "1234" pads to "00001234", CLng gives 1234, and Hex gives "4D2", which is
-                ' padded back to the serial's eight hex digits, "000004D2".
+                ' "1234" pads to "00001234", CLng gives 1234, and Hex gives "4D2". Hex adds no
+                ' leading zeros, so the result can be shorter than eight characters.
                 MifareSN = MifareSN.PadLeft(8, "0")
-                MifareSN = Hex(CLng(MifareSN)).PadLeft(8, "0")
+                MifareSN = Hex(CLng(MifareSN))
                 CardWiegand26 = ConvertMifareToWiegand26(MifareSN)
                 ' The 20-bit Wiegand form is the card number used for every database lookup and
                 ' record below, not the raw Mifare serial.
@@ -138,7 +138,7 @@ Partial Public Class fIMXcessModule
                 mLog.WriteErrLog(0, "fIMXcessModule - btnBlock_IssueTo_Click : Error <" & ErrorVal(iError) & ">")
             Else
                 MifareSN = MifareSN.PadLeft(8, "0")
-                MifareSN = Hex(CLng(MifareSN)).PadLeft(8, "0")
+                MifareSN = Hex(CLng(MifareSN))
                 CardWiegand26 = ConvertMifareToWiegand26(MifareSN)
                 CardWiegand20 = ConvertWiegand26To20Bit(CardWiegand26)
 
@@ -444,7 +444,7 @@ Partial Public Class fIMXcessModule
             ' The conversion runs before the encoder result is checked. The converted value is
             ' only used on the success branch.
             MifareSN = MifareSN.PadLeft(8, "0")
-            MifareSN = Hex(CLng(MifareSN)).PadLeft(8, "0")
+            MifareSN = Hex(CLng(MifareSN))
             If iError <> 0 Then
                 MsgBox(ErrorVal(iError), MsgBoxStyle.Exclamation, "")
                 mLog.WriteErrLog(0, "fIMXcessModule - btnUnblock_IssueTo_Click : Error <" & ErrorVal(iError) & ">")

@@ -637,11 +637,11 @@ Partial Public Class fIMXcessModule
         iResult = mIMXcess.IsCardInEncoder(sCardNo) ' card number is in Mifare format
 
         ' An empty result pads to 00000000 and converts to 0. Similarly, 00000123 becomes 123,
-        ' which Hex turns into 7B, padded to the serial's eight hex digits, 0000007B.
+        ' which Hex turns into 7B.
         sCardNo = sCardNo.PadLeft(8, "0")           ' if it is something numeric, pad a zero infront
 
         '   Convert Mifare to iMXcess card (002--> F02)
-        sCardNo = Hex(CLng(sCardNo)).PadLeft(8, "0") ' Convert the number to hexadecimal
+        sCardNo = Hex(CLng(sCardNo))                ' Convert the number to hexadecimal
 
         If Not iResult = 0 Then
             MsgBox(mIMXcess.ErrorVal(iResult), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "")

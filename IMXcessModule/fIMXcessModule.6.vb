@@ -293,13 +293,12 @@ Partial Public Class fIMXcessModule
         End If
 
 
-        ' CLng reads the encoder value as decimal, and Hex writes it as uppercase hex, padded to
-        ' eight digits. For example, "255" becomes "000000FF". Leading zeros added to the decimal
-        ' text do not change the value. Non-numeric text makes CLng throw here, and no handler
-        ' catches it.
+        ' CLng reads the encoder value as decimal, and Hex writes it as uppercase hex without
+        ' leading zeros. For example, "255" becomes "FF". Leading zeros added here do not change
+        ' the value. Non-numeric text makes CLng throw here, and no handler catches it.
         CardVal = CardVal.PadLeft(8, "0")
 
-        CardVal = Hex(CLng(CardVal)).PadLeft(8, "0")
+        CardVal = Hex(CLng(CardVal))
 
         CardW26No = ConvertMifareToWiegand26(CardVal)
 

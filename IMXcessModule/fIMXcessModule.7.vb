@@ -20,9 +20,9 @@ Partial Public Class fIMXcessModule
             mLog.WriteErrLog(0, "fIMXcessModule - IssueSecurity : Error <" & ErrorVal(RetVal) & ">")
         Else
             ' Padding does not change the value CLng reads: "12345" and "00012345" both give Hex
-            ' "3039", padded to "00003039". An empty read becomes "00000000", which is 0.
+            ' "3039". An empty read becomes "00000000", which is 0 and Hex "0".
             CurrReadCardNo = CurrReadCardNo.PadLeft(8, "0"c)
-            CurrReadCardNo = ConvertMifareToWiegand26(Hex(CLng(CurrReadCardNo)).PadLeft(8, "0"c))
+            CurrReadCardNo = ConvertMifareToWiegand26(Hex(CLng(CurrReadCardNo)))
             DisplayCardNo = ConvertWiegand26To20Bit(CurrReadCardNo)
             ' The empty flags tested below describe whatever card the view last showed. If that is
             ' a different number, the view is read again for this card before the flags are used.

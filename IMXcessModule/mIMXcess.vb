@@ -585,7 +585,9 @@ Module mIMXcess
 
     ''' <summary>
     ''' Takes a hex serial and returns "site, card" in decimal. Characters 3-4 become the site code
-    ''' and characters 5-8 the card code. For example "0012AB34" gives "018, 043828".
+    ''' and characters 5-8 the card code. For example "0012AB34" gives "018, 043828". The callers'
+    ''' Hex gives no leading zeros, so a shorter serial is padded to its eight digits first: "12AB34"
+    ''' gives the same "018, 043828".
     ''' </summary>
     Public Function ConvertMifareToWiegand26(ByVal CardNo As String) As String
         Dim Rtn As String = ""
@@ -593,13 +595,14 @@ Module mIMXcess
         Dim CardCode As String
 
         Try
+            CardNo = CardNo.PadLeft(8, "0"c)
             SiteCode = String.Format("{0:000}", Long.Parse(Mid$(CardNo, 3, 2), System.Globalization.NumberStyles.HexNumber))
             CardCode = String.Format("{0:000000}", Long.Parse(Mid$(CardNo, 5, 4), System.Globalization.NumberStyles.HexNumber))
 
             Rtn = SiteCode + ", " + CardCode
         Catch ex As Exception
-            ' Shows a message box, so call it only from the UI thread. Short or non-hex input ends
-            ' up here and returns "".
+            ' Shows a message box, so call it only from the UI thread. Non-hex input ends up here
+            ' and returns "".
             MsgBox("Convert Serial No <" + CardNo + "> to wiegand 26-bit card no. failed. Error : " + ex.Message, MsgBoxStyle.Exclamation, "")
             Call mLog.WriteErrLog(0, "mIMXcess - ConvertMifareToWiegand26() : " + ex.Message)
             Rtn = ""
