@@ -125,18 +125,7 @@ Public Class CarParkTests
             Assert.Contains("3,013CCA" & card & "30022800", sent)
             Assert.Contains("3,013CAE" & card & "03", sent)
             sent.Clear()
-            Using OnDialog(Of CarPark.frmDownload_CPCard)(
-                Sub(d)
-                    Ctl(Of RadioButton)(d, "rdoDL_CPCard_Upload").Checked = True
-                    Ctl(Of ComboBox)(d, "cboDL_CPCard_Options").SelectedIndex = 3
-                    Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_From"), "9900110")
-                    Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_To"), "9900112")
-                    Dim readers = Ctl(Of CheckedListBox)(d, "clbDL_CPCard_Readers")
-                    readers.SetItemChecked(readers.Items.IndexOf("Q01CP2"), True)
-                    Ctl(Of Button)(d, "btnDL_CPCard_Send").PerformClick()
-                End Sub)
-                Click(frm, "tsbtnCP_Upload")
-            End Using
+            SendRange(frm, "rdoDL_CPCard_Upload", 3, "9900110", "9900112", "Q01CP2")
         End Using
         Assert.Equal({"3,013CCA" & hex("9900110") & "30022800", "3,013CCA" & hex("9900112") & "30022800"}, sent.Where(Function(c) c.StartsWith("3,013CCA")).ToArray())
     End Sub
@@ -249,6 +238,22 @@ Public Class CarParkTests
         If i >= 0 Then cbo.SelectedIndex = i Else cbo.Text = text
     End Sub
 
+    ' The dialog fCPark's upload button opens: a range of cards, in the given mode and option, to one ticked unit.
+    Private Shared Sub SendRange(ByVal frm As Form, ByVal mode As String, ByVal opt As Integer, ByVal fromNo As String, ByVal toNo As String, ByVal reader As String)
+        Using OnDialog(Of CarPark.frmDownload_CPCard)(
+            Sub(d)
+                Ctl(Of RadioButton)(d, mode).Checked = True
+                Ctl(Of ComboBox)(d, "cboDL_CPCard_Options").SelectedIndex = opt
+                Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_From"), fromNo)
+                Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_To"), toNo)
+                Dim readers = Ctl(Of CheckedListBox)(d, "clbDL_CPCard_Readers")
+                readers.SetItemChecked(readers.Items.IndexOf(reader), True)
+                Ctl(Of Button)(d, "btnDL_CPCard_Send").PerformClick()
+            End Sub)
+            Click(frm, "tsbtnCP_Upload")
+        End Using
+    End Sub
+
     ' The info tab, where the bay board and the reports are.
     Private Shared Sub InfoTab(ByVal frm As Form)
         Ctl(Of TabControl)(frm, "tabCPark").SelectedTab = CType(Member(frm, "tpgCP_Info"), TabPage)
@@ -290,18 +295,7 @@ Public Class CarParkTests
         Dim sent As New List(Of String)
         Try
             Using mb As New MsgBoxAnswerer(DialogResult.Yes), frm = Open(sent, "0")
-                Using OnDialog(Of CarPark.frmDownload_CPCard)(
-                    Sub(d)
-                        Ctl(Of RadioButton)(d, "rdoDL_CPCard_Remove").Checked = True
-                        Ctl(Of ComboBox)(d, "cboDL_CPCard_Options").SelectedIndex = 1
-                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_From"), "0009900203")
-                        Pick(Ctl(Of ComboBox)(d, "cboDL_CPCard_To"), "9900201")
-                        Dim readers = Ctl(Of CheckedListBox)(d, "clbDL_CPCard_Readers")
-                        readers.SetItemChecked(readers.Items.IndexOf("Q02CP1"), True)
-                        Ctl(Of Button)(d, "btnDL_CPCard_Send").PerformClick()
-                    End Sub)
-                    Click(frm, "tsbtnCP_Upload")
-                End Using
+                SendRange(frm, "rdoDL_CPCard_Remove", 1, "0009900203", "9900201", "Q02CP1")
             End Using
             Assert.Equal({"3,021CCD0009900203", "3,021CCD9900201", "3,021CCD9900202"}, sent.Where(Function(c) c.StartsWith("3,021")).ToArray())
         Finally

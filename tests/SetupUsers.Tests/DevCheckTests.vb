@@ -118,22 +118,8 @@ Public Class DevCheckTests
     End Sub
 
     <Fact>
-    Public Sub ARefusedConnectIsShownDisconnected()
-        ' Nothing listens on the server's client port, so the connect ends in the error state.
-        Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
-        Try
-            Using mb As New MsgBoxAnswerer()
-                f.Show()
-                Assert.Contains(mb.Texts, Function(t) t.StartsWith("Unable to connect to the MAIS server"))
-            End Using
-            Assert.Equal("Disconnected...", Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text)
-        Finally
-            f.Dispose()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub AfterARefusedConnectTheSettingsStayUsableAndReconnectConnects()
+        ' Nothing listens on the server's client port yet, so the connect ends in the error state.
         Dim f As New DeviceChecker.frmDevTest With {.SvrIP = "127.0.0.1"}
         Dim l As New TcpListener(IPAddress.Loopback, 18444)
         Try
@@ -141,6 +127,7 @@ Public Class DevCheckTests
                 f.Show()
                 Assert.Contains(mb.Texts, Function(t) t.StartsWith("Unable to connect to the MAIS server"))
             End Using
+            Assert.Equal("Disconnected...", Kit.Ctl(Of TextBox)(f, "txtSvrStat").Text)
             Assert.True(Kit.Ctl(Of Button)(f, "btnSvrSettings").Enabled)
             Assert.False(Kit.Ctl(Of Button)(f, "btnTest").Enabled)
             ' The server is started, and the user clicks the connect button.

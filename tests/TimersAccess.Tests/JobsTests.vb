@@ -56,10 +56,7 @@ Public Class JobsTests
     <Fact>
     Public Sub Timezone_EditedOnTwoDoors_EachDoorKeepsItsOwnTimers()
         StartAnswering()
-        For Each t In {"T17A", "T17B", "T17C"}
-            Exec("DELETE FROM Timer WHERE TimerTag = @p0", t)
-            Exec("INSERT INTO Timer VALUES (@p0,'0800','1700','0000','0000','0000','0000','0000','0000')", t)
-        Next
+        AddTimers("T17A", "T17B", "T17C")
         Exec("DELETE FROM Timezone WHERE TZTag IN ('TZ17A','TZ17B')")
         Exec("INSERT INTO Timezone VALUES ('TZ17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A')")
         Exec("INSERT INTO Timezone VALUES ('TZ17B','T17B','T17B','T17B','T17B','T17B','T17B','T17B','T17B')")
@@ -90,10 +87,7 @@ Public Class JobsTests
     <Fact>
     Public Sub Timezone_Edited_KeepsSet30Timer_AndWritesNoBlankTimer()
         StartAnswering()
-        For Each t In {"T17A", "T17C", "T17D"}
-            Exec("DELETE FROM Timer WHERE TimerTag = @p0", t)
-            Exec("INSERT INTO Timer VALUES (@p0,'0800','1700','0000','0000','0000','0000','0000','0000')", t)
-        Next
+        AddTimers("T17A", "T17C", "T17D")
         Exec("DELETE FROM Timezone WHERE TZTag IN ('TZ17A','TZ17D')")
         Exec("INSERT INTO Timezone VALUES ('TZ17A','T17A','T17A','T17A','T17A','T17A','T17A','T17A','')")
         Exec("INSERT INTO Timezone VALUES ('TZ17D','T17D','T17D','T17D','T17D','T17D','T17D','T17D','T17D')")
@@ -135,10 +129,7 @@ Public Class JobsTests
     Public Sub Timezone_NoAtTimerLimit_DialogStaysOpen_AndNoSaveIsAudited()
         StartAnswering()
         Dim tmrs = Enumerable.Range(1, 9).Select(Function(i) "T17L" & i).ToArray()
-        For Each t In tmrs
-            Exec("DELETE FROM Timer WHERE TimerTag = @p0", t)
-            Exec("INSERT INTO Timer VALUES (@p0,'0800','1700','0000','0000','0000','0000','0000','0000')", t)
-        Next
+        AddTimers(tmrs)
         Exec("DELETE FROM Timezone WHERE TZTag IN ('TZ17L','TZ17N')")
         Exec("INSERT INTO Timezone VALUES ('TZ17L',@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)", tmrs.Take(8).Cast(Of Object).ToArray())
         Exec("INSERT INTO Timezone VALUES ('TZ17N',@p0,@p0,@p0,@p0,@p0,@p0,@p0,@p0)", tmrs(8))
@@ -218,6 +209,35 @@ Public Class JobsTests
         f.Close()
     End Sub
 
+    ' Timers open 08:00 to 17:00, made afresh.
+    Private Shared Sub AddTimers(ParamArray tags() As String)
+        For Each t In tags
+            Exec("DELETE FROM Timer WHERE TimerTag = @p0", t)
+            Exec("INSERT INTO Timer VALUES (@p0,'0800','1700','0000','0000','0000','0000','0000','0000')", t)
+        Next
+    End Sub
+
+    ' A reader of the given controller type, alone in its access group at one set, on one timezone.
+    Private Shared Sub AddDoorOnZone(reader As String, unit As String, ctrlType As String, accTag As String, setNo As String, tzTag As String)
+        AddReader(reader, unit, ctrlType)
+        Exec("DELETE FROM Accessibility WHERE AccTag = @p0", accTag)
+        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES (@p0, @p1, @p2)", accTag, reader, setNo)
+        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = @p0", reader)
+        Exec("INSERT INTO ReaderTimezone VALUES (@p0, @p1, @p2)", reader, setNo, tzTag)
+    End Sub
+
+    ' frmBlock as the client opens it, on its Block tab with the staff's cards searched; its commands go into sent.
+    Private Shared Function BlockTabFor(staff As String, sent As List(Of String)) As frmBlockExt.frmBlock
+        Dim f As New frmBlockExt.frmBlock With {.DBPath = Server, .User = "t17", .CardDigit = "0", .QueuePrioMed = 3,
+            .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ", .QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "}
+        f.SendCmd = Sub(s) sent.Add(s)
+        f.Show() : Pump()
+        Ctl(Of TabControl)(f, "tabBlockExt").SelectedIndex = 1 : Pump()
+        Ctl(Of ComboBox)(f, "cboBlock_StaffNo").Text = staff & " | Staff " & staff
+        Ctl(Of Button)(f, "btnBlock_Search").PerformClick() : Pump()
+        Return f
+    End Function
+
     Friend Shared Sub SeedCard(staff As String, card As String, expiry As String, accTag As String)
         Exec("DELETE FROM Personnel WHERE StaffNo = @p0", staff)
         Exec("INSERT INTO Personnel (StaffNo, Name, DeptTag, PostTag, WorkSchd_Set) VALUES (@p0, 'Staff ' + @p0, '', '', '')", staff)
@@ -228,20 +248,10 @@ Public Class JobsTests
     <Fact>
     Public Sub Block_SendsCCD_ThroughCallersSendCmd()
         StartAnswering()
-        AddReader("D17K", "121", "02")
-        Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17K'")
-        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17K', 'D17K', '03')")
-        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17K'")
-        Exec("INSERT INTO ReaderTimezone VALUES ('D17K', '03', 'TZ17K')")
+        AddDoorOnZone("D17K", "121", "02", "AC17K", "03", "TZ17K")
         SeedCard("S17K", "C17K", "20991231", "AC17K")
         Dim sent As New List(Of String)
-        Dim f As New frmBlockExt.frmBlock With {.DBPath = Server, .User = "t17", .CardDigit = "0", .QueuePrioMed = 3,
-            .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ", .QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "}
-        f.SendCmd = Sub(s) sent.Add(s)
-        f.Show() : Pump()
-        Ctl(Of TabControl)(f, "tabBlockExt").SelectedIndex = 1 : Pump()
-        Ctl(Of ComboBox)(f, "cboBlock_StaffNo").Text = "S17K | Staff S17K"
-        Ctl(Of Button)(f, "btnBlock_Search").PerformClick() : Pump()
+        Dim f = BlockTabFor("S17K", sent)
         Dim grid = Ctl(Of DataGridView)(f, "dgvBlock")
         Assert.Equal(1, grid.Rows.Count)
         grid.Rows(0).Cells(6).Value = True
@@ -264,23 +274,13 @@ Public Class JobsTests
     <Fact>
     Public Sub Block_CarParkExpiryOnFirstOfMonth_SendsTheDayBefore()
         StartAnswering()
-        AddReader("P17N", "123", "03")
-        Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17N'")
-        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17N', 'P17N', '01')")
-        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'P17N'")
-        Exec("INSERT INTO ReaderTimezone VALUES ('P17N', '01', 'FreeAccTZ')")
+        AddDoorOnZone("P17N", "123", "03", "AC17N", "01", "FreeAccTZ")
         SeedCard("S17N", "C17N", "20991231", "AC17N")
         Exec("DELETE FROM CP_Card WHERE CardNo = 'C17N'")
         Exec("INSERT INTO CP_Card (CardNo, StartDate, ExpiryDate, Car1, Car2, Car3, ParkingLotNo, SendBit, Description, SkipAPB, Blocked) " &
              "VALUES ('C17N', '20200101', '20050301', '', '', '', '', '0', '', '0', '0')")
         Dim sent As New List(Of String)
-        Dim f As New frmBlockExt.frmBlock With {.DBPath = Server, .User = "t17", .CardDigit = "0", .QueuePrioMed = 3,
-            .QueryCtrlType_MF = " WHERE (ControllerType < 'A%') ", .QueryCtrlType_MFR = " WHERE Reader.ControllerType < 'A%' "}
-        f.SendCmd = Sub(s) sent.Add(s)
-        f.Show() : Pump()
-        Ctl(Of TabControl)(f, "tabBlockExt").SelectedIndex = 1 : Pump()
-        Ctl(Of ComboBox)(f, "cboBlock_StaffNo").Text = "S17N | Staff S17N"
-        Ctl(Of Button)(f, "btnBlock_Search").PerformClick() : Pump()
+        Dim f = BlockTabFor("S17N", sent)
         Ctl(Of Button)(f, "btnApply").PerformClick() : Pump(1000)
         ' 1 March 2005 goes to the car-park unit as the day before, 28 February 2005.
         Assert.Contains("3,123CCAC17N05022800", sent)
@@ -290,11 +290,7 @@ Public Class JobsTests
     <Fact>
     Public Sub ManualExpiry_SendsExpiredCardToItsDoor()
         StartAnswering()
-        AddReader("D17M", "122", "02")
-        Exec("DELETE FROM Accessibility WHERE AccTag = 'AC17M'")
-        Exec("INSERT INTO Accessibility (AccTag, DoorTag, SetNo) VALUES ('AC17M', 'D17M', '03')")
-        Exec("DELETE FROM ReaderTimezone WHERE ReaderTag = 'D17M'")
-        Exec("INSERT INTO ReaderTimezone VALUES ('D17M', '03', 'TZ17M')")
+        AddDoorOnZone("D17M", "122", "02", "AC17M", "03", "TZ17M")
         SeedCard("S17M", "C17M", "20000101", "AC17M")
         Dim sent As New List(Of String)
         Dim f As New frmBlockExt.frmManual With {.DBPath = Server, .User = "t17", .CardDigit = "0", .QueuePrioMed = 3,
